@@ -1,0 +1,4 @@
+Partial Class form4fn
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

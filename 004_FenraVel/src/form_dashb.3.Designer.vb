@@ -1,0 +1,4 @@
+Partial Class form_dashb
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Controls, menu and layout are declared in the designer partial.
+''' </summary>
+Public Class form_grupouser
+
+
+End Class

@@ -1,0 +1,32 @@
+Imports System.Data.SqlClient
+Imports System.Xml.XPath
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraReports.UI
+Imports DevExpress.XtraPivotGrid
+
+Public Class form_transparencia
+
+    Private Sub SairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
+        Dim imgPath As String = INIRead(sPath, projeto, "tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
+        ' The image is reloaded from file each time so transparency is applied to the original
+        ' rather than stacking on the last result.
+        Dim img1 As New Bitmap(imgPath)
+        img1 = form1.GetImgTransparent(img1, TrackBar1.Value / 10)
+        nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).BackgroundImage = CType(img1, Bitmap)
+        ' Slider steps are tenths, e.g. 7 gives 0.7; the text follows the current culture,
+        ' matching CDbl on load.
+        Dim transp As String = TrackBar1.Value / 10
+        INIWrite(sPath, projeto, "tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1) & "_transp", transp, False)
+    End Sub
+
+    Private Sub form_transparencia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim transp As String = INIRead(sPath, projeto, "tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1) & "_transp")
+        If IsNumeric(transp) = True Then
+            TrackBar1.Value = CDbl(transp) * 10
+        End If
+    End Sub
+End Class

@@ -1,0 +1,55 @@
+Partial Class form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents EditarTítuloDaCélulaToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents EditarTítuloDaCélulaToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents EditarTítuloDaCélulaToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents EditarTítuloDaCélulaToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents EditarTítuloDaCélulaToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ExcluirTileToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents DuplicarGridToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents VisibilidadeToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents atu As ToolStripMenuItem
+    Friend WithEvents DrilldownNoGridToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DrilldownNoBIToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DrilldownComBIToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TreeViewToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AtivarTemplateToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents LimparTodosFiltrosAplicadosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExcluirCorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TXTColunadoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DrillComToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripComboBox2 As ToolStripComboBox
+    Friend WithEvents ToolStripMenuItem30 As ToolStripMenuItem
+    Friend WithEvents CopiarParaÁreaDeTransferênciaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents VerNoGráficoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DesmarcarTodosCheckboxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MarcarTodosCheckboxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExecutarProgramaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExecutaProgramaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NovaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ConfigurarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents calendar As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents statusfiltros As ToolStripStatusLabel
+    Friend WithEvents ToolStripMenuItem21 As ToolStripMenuItem
+    Friend WithEvents PercentualSTotalGeralToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditarEmTabelaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents pnNavBar As Panel
+    Friend WithEvents lbNavBar As Label
+    Friend WithEvents Context_calendario As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem23 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As ToolStripMenuItem
+    Friend WithEvents AlternarProjetosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LocalizarPastaPlanilhaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

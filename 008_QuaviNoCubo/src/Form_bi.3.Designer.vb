@@ -1,0 +1,4 @@
+Partial Class Form_bi
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form_ccubex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents TabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage4 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents miniToolStrip As MenuStrip
+    Friend WithEvents ToolStrip3 As ToolStrip
+    Friend WithEvents ToolStripButton34 As ToolStripButton
+    Friend WithEvents ToolStripButton36 As ToolStripButton
+    Friend WithEvents ToolStripButton37 As ToolStripButton
+    Friend WithEvents ToolStripButton38 As ToolStripButton
+    Friend WithEvents ToolStripButton39 As ToolStripButton
+    Friend WithEvents ToolStripButton40 As ToolStripButton
+    Friend WithEvents ToolStripButton41 As ToolStripButton
+    Friend WithEvents ToolStripButton42 As ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents ToolStripButton43 As ToolStripButton
+    Friend WithEvents ToolStripDropDownButton3 As ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem54 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem55 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem56 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem57 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem58 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem59 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem60 As ToolStripMenuItem
+    Friend WithEvents ToolStripButton44 As ToolStripButton
+    Friend WithEvents ToolStripButton45 As ToolStripButton
+    Friend WithEvents ToolStripButton46 As ToolStripButton
+    Friend WithEvents ToolStripButton47 As ToolStripButton
+    Friend WithEvents ToolStripButton48 As ToolStripButton
+    Friend WithEvents MenuStrip3 As MenuStrip
+    Friend WithEvents ToolStripMenuItem103 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem104 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem105 As ToolStripMenuItem
+    Friend WithEvents ToolStrip4 As ToolStrip
+    Friend WithEvents ToolStripButton50 As ToolStripButton
+    Friend WithEvents ToolStripButton52 As ToolStripButton
+    Friend WithEvents ToolStripButton53 As ToolStripButton
+    Friend WithEvents ToolStripButton54 As ToolStripButton
+    Friend WithEvents ToolStripButton55 As ToolStripButton
+    Friend WithEvents ToolStripButton56 As ToolStripButton
+    Friend WithEvents ToolStripButton57 As ToolStripButton
+    Friend WithEvents ToolStripButton58 As ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents ToolStripButton59 As ToolStripButton
+    Friend WithEvents ToolStripDropDownButton4 As ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem106 As ToolStripMenuItem
+End Class

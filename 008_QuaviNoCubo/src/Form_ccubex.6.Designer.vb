@@ -1,0 +1,51 @@
+Partial Class Form_ccubex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton10 As ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripButton11 As ToolStripButton
+    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem119 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem120 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem121 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem122 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem123 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem124 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem125 As ToolStripMenuItem
+    Friend WithEvents ToolStripButton12 As ToolStripButton
+    Friend WithEvents ToolStripButton13 As ToolStripButton
+    Friend WithEvents ToolStripButton14 As ToolStripButton
+    Friend WithEvents ToolStripButton15 As ToolStripButton
+    Friend WithEvents ToolStripButton16 As ToolStripButton
+    Friend WithEvents ToolStripButton65 As ToolStripButton
+    Friend WithEvents ToolStripButton66 As ToolStripButton
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents InformaçõesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem34 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem89 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem97 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem126 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem127 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem128 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem129 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem130 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem131 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents AnálisedetendênciaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CorrelaçãoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem134 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem135 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem136 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem137 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem138 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem139 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem140 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem141 As ToolStripMenuItem
+    Friend WithEvents AparênciaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem143 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem144 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem145 As ToolStripMenuItem
+End Class

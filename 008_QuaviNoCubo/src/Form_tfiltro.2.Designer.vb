@@ -1,0 +1,53 @@
+Partial Class Form_tfiltro
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents h4 As ComboBox
+    Friend WithEvents h2 As ComboBox
+    Friend WithEvents h3 As Label
+    Friend WithEvents h1 As Label
+    Friend WithEvents ComboBox1 As ComboBox
+    Friend WithEvents ListBox2 As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents ListBox1 As ComboBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents pick1 As DateTimePicker
+    Friend WithEvents pick2 As DateTimePicker
+    Friend WithEvents tfiltroe As Label
+    Friend WithEvents tfiltrod As Label
+    Friend WithEvents tfiltroa As Label
+    Friend WithEvents tfiltroc As Label
+    Friend WithEvents tfiltrob As Label
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FiltrosAdicionaisToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OKToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AplicarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents tfiltro As Label
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents TextBox2 As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents tfiltrof As Label
+    Friend WithEvents listbox3 As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3f As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3e As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3d As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3c As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3b As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3a As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Checked1 As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents Label7 As Label
+    Friend WithEvents ComboBox3 As ComboBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents ComboBox2 As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Button2 As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents ListBox4 As ListBox
+    Friend WithEvents ComboBox4 As ComboBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents CheckBox1 As CheckBox
+    Friend WithEvents CamposAutorizadosToolStripMenuItem As ToolStripMenuItem
+End Class

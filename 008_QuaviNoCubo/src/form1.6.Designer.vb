@@ -1,0 +1,54 @@
+Partial Class form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContextMenuStrip8bi As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem14 As ToolStripMenuItem
+    Friend WithEvents ImprimirToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EnviarEmailToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents dropdown As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents ContextMenuStrip7list As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem15 As ToolStripMenuItem
+    Friend WithEvents AtualizarTelaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditorDeQuerysToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MostrarFiltrosAplicadosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CenárioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EditorDeQuerysToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EditorDeQuerysToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents DicionárioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlternarPainéisToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents MoverLinhaGridToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FrenteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TrásToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PrimeiroToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UltimoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FazerCópiaDoProjetoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlterarCorDeFundoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ColorDialog1 As ColorDialog
+    Friend WithEvents AlterarCorDasLetrasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents ContextMenuStrip8_tab As ContextMenuStrip
+    Friend WithEvents RenomearToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents CorDeFundoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EsticarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlinharAbasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TopoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EsquerdaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DireitaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RodapéToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SelecionarCorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuEditarTodos As ContextMenuStrip
+    Friend WithEvents EditarTodosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TransparênciaFundoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AlterarImagemToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents imagem As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents ContextMenuStrip8bii As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem16 As ToolStripMenuItem
+    Friend WithEvents PercentualSemCampoOriginalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PercentualScolunaSemCampoOriginalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PercentualSlinhaSemCampoOriginalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lookup As DevExpress.XtraNavBar.NavBarItem
+    Friend WithEvents ContextMenuStrip5_image As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem17 As ToolStripMenuItem
+    Friend WithEvents DockManager1 As DevExpress.XtraBars.Docking.DockManager
+End Class

@@ -1,0 +1,4 @@
+Partial Class EditDash
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form9_chart
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents LinkLabel2 As LinkLabel
+    Friend WithEvents LinkLabel3 As LinkLabel
+    Friend WithEvents ArquivoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SalvarToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SairToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents TestarToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ExcluirToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents AparênciaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents QueryToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SalvarESairToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ID As ToolStripMenuItem
+    Friend WithEvents label4 As ToolStripMenuItem
+    Friend WithEvents label56 As ToolStripMenuItem
+    Friend WithEvents CheckBox17 As CheckBox
+    Friend WithEvents CheckBox18 As CheckBox
+    Friend WithEvents CheckBox19 As CheckBox
+    Friend WithEvents CheckBox20 As CheckBox
+    Friend WithEvents CheckBox21 As CheckBox
+    Friend WithEvents TextBox4 As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents textbox1e As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Label55 As Label
+    Friend WithEvents TextBox17 As TextBox
+    Friend WithEvents CheckBox22 As CheckBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents TextBox5 As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents CheckBox23 As CheckBox
+    Friend WithEvents CheckBox28 As CheckBox
+    Friend WithEvents CheckBox27 As CheckBox
+    Friend WithEvents CheckBox25 As CheckBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents TextBox22 As TextBox
+    Friend WithEvents CheckBox26 As CheckBox
+    Friend WithEvents TextBox21 As TextBox
+    Friend WithEvents Label25 As Label
+    Friend WithEvents TextBox6 As TextBox
+    Friend WithEvents Label28 As Label
+    Friend WithEvents CheckBox24 As CheckBox
+    Friend WithEvents CheckBox29 As CheckBox
+    Friend WithEvents TabPage13 As TabPage
+    Friend WithEvents Label29 As Label
+    Friend WithEvents ComboBox1 As ComboBox
+    Friend WithEvents TabPage14 As TabPage
+    Friend WithEvents Label30 As Label
+    Friend WithEvents ComboBox9 As ComboBox
+    Friend WithEvents TabPage15 As TabPage
+    Friend WithEvents Label31 As Label
+    Friend WithEvents ComboBox10 As ComboBox
+    Friend WithEvents CheckBox30 As CheckBox
+    Friend WithEvents LinkLabel4 As LinkLabel
+End Class

@@ -1,0 +1,3 @@
+Partial Class TextBox4
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class form_tfiltron
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents OKToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AplicarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FiltrosAdicionaisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CamposAutorizadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pick1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents pick2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents h4 As System.Windows.Forms.ComboBox
+    Friend WithEvents h2 As System.Windows.Forms.ComboBox
+    Friend WithEvents h3 As System.Windows.Forms.Label
+    Friend WithEvents h1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
+    Friend WithEvents Checked1 As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents listbox3j As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents tfiltroj As System.Windows.Forms.Label
+    Friend WithEvents listbox3i As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents tfiltroi As System.Windows.Forms.Label
+    Friend WithEvents listbox3 As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3f As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3e As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3d As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3c As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3b As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents listbox3a As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Friend WithEvents tfiltrof As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,46 @@
+Imports DevExpress.XtraEditors
+
+Partial Public Class form_tfiltron
+Inherits XtraForm
+
+    Public Sub verifica_filtro_j()
+        If form1.emcarga Or emcancela Then Exit Sub
+        If vtem("filtroj") Then
+            Dim vsql As String = INIRead(sPath, projeto, "query_filtroj", "", False, False)
+            If Trim(vsql) = "" Then
+                vsql = le("filtroj")
+            End If
+            If Trim(vsql) <> "" Then
+                If InStr(LCase(vsql), "#tfiltro") > 0 Then
+                    vsql = Replace(vsql, "#tfiltroi#", listbox3i.EditValue)
+                    vsql = Replace(vsql, "#tfiltroe#", listbox3e.EditValue)
+                    vsql = Replace(vsql, "#tfiltrod#", listbox3d.EditValue)
+                    vsql = Replace(vsql, "#tfiltroc#", listbox3c.EditValue)
+                    vsql = Replace(vsql, "#tfiltrob#", listbox3b.EditValue)
+                    vsql = Replace(vsql, "#tfiltroa#", listbox3a.EditValue)
+
+                    Dim fil As String = listbox3.EditValue
+
+                    vsql = form1.repc(form1.repq(vsql), "", Nothing, Nothing)
+
+                    If Trim(vsql) <> "" Then
+                        listbox3i.Enabled = True
+                        listbox3i.EditValue = ""
+                        monta_list(listbox3i, vsql, "", "j", "", tfiltroi)
+
+                        tfiltrof.Text = INIRead(sPath, projeto, "nome_filtroj", "", False, False)
+
+                        If CType(listbox3i.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
+                            tfiltroi.Visible = True
+                            listbox3i.Visible = True
+                        Else
+                            listbox3i.Enabled = False
+                        End If
+
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+End Class
