@@ -147,7 +147,7 @@ Public Class Form_criaNET
 
         ListBox1.Items.Clear()
 
-        Dim FILEp As String = Application.StartupPath + "\" & modulo & "\final.txt"
+        Dim FILEp As String = Application.StartupPath + "\" & IIf(winc = "sim", "bi\", "") & modulo & "\final.txt"
         Dim sw1 As New System.IO.StreamWriter(FILEp, False, System.Text.Encoding.GetEncoding("UTF-8"))
         sw1.WriteLine("")
         sw1.Close()
@@ -1151,6 +1151,11 @@ Public Class Form_criaNET
         Dim webBrowserIsClosed As New Process
         webBrowserIsClosed.StartInfo.WorkingDirectory = Application.StartupPath & "\log"
         webBrowserIsClosed.StartInfo.FileName = vempresa & ".html"
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            'Mono opens no document through the shell: the desktop's opener (xdg-utils) shows the log
+            webBrowserIsClosed.StartInfo.Arguments = webBrowserIsClosed.StartInfo.FileName
+            webBrowserIsClosed.StartInfo.FileName = "xdg-open"
+        End If
         webBrowserIsClosed.Start()
 
         End

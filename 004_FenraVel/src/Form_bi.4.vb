@@ -238,7 +238,7 @@ Partial Public Class Form_bi
                         tiporow = "Valor"
                         Dim vlinha = False
                         Dim vvl = Split(vetor_linha, "|")
-                        For io = 0 To UBound(vvl)
+                        For io As Integer = 0 To UBound(vvl)
                             If Trim(vvl(io)) = Trim(valob(0)) Then
                                 vlinha = True
                                 Exit For

@@ -1228,7 +1228,36 @@ Partial Module Module1
             End If
         End Try
     End Function
-    Public Sub grava_log(ByVal name As String, x1 As String, x2 As String, Optional ByVal limpa As String = "")
+    ''' <summary>
+    ''' The open reader of commandx for its provider (joined from QuaviNo's Module1, where it stands).
+    ''' </summary>
+    Public Function odatareader(commandx As Object, Optional tipo2 As String = "")
+        Dim tipo As String = ""
+        If Trim(tipo2) <> "" Then
+            tipo = tipo2
+        Else
+            tipo = acha_conexao(commandx.connection.ConnectionString)
+        End If
+        tipo = acha_tipoc(tipo_nome(tipo))
+        Select Case LCase(tipo)
+            Case "oledb"
+                Dim dr As System.Data.OleDb.OleDbDataReader = commandx.executereader
+                odatareader = dr
+            Case "mysqlclient", "sqlite", "oracleclient", "postgreclient"
+                Dim dr As Devart.Data.Universal.UniDataReader = commandx.executereader
+                odatareader = dr
+            Case "firebirdclient"
+                Dim dr As FirebirdSql.Data.FirebirdClient.FbDataReader = commandx.executereader
+                odatareader = dr
+            Case "sqlclient"
+                Dim dr As System.Data.SqlClient.SqlDataReader = commandx.ExecuteReader
+                odatareader = dr
+            Case Else
+                Dim dr As System.Data.Odbc.OdbcDataReader = commandx.ExecuteReader
+                odatareader = dr
+        End Select
+    End Function
+    Public Sub grava_log(ByVal name As String, x1 As String, Optional x2 As String = "", Optional ByVal limpa As String = "")
         ' The default "True" means a missing desativar_log key turns logging off; only an explicit
         ' other value enables it.
         If Trim(INI.INIRead(spathg, "geral", "desativar_log", "True")) <> "True" Then

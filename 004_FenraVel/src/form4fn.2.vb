@@ -19,7 +19,7 @@ Partial Public Class form4fn
     ''' e, h, i and j, and the two free filters. It also lists the desktop and web connections
     ''' available to each filter. Nothing is written back here.
     ''' </summary>
-    Private Sub Form4f_Load(sender As Object, e As EventArgs)
+    Private Sub Form4f_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = form4_projeton.Icon
         Me.Text = form4_projeton.Text
         Call manual_translate(Me, "filtroadicional")

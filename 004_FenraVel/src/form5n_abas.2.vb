@@ -254,6 +254,10 @@ Partial Public Class form5n_abas
         status.Text = "Tabpage salva."
     End Sub
 
+    Private Sub SalvarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarToolStripMenuItem.Click
+        salvar()
+    End Sub
+
     Private Sub SalvarESairToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarESairToolStripMenuItem.Click
         salvar()
         Me.Close()

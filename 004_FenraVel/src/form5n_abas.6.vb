@@ -307,7 +307,7 @@ Partial Public Class form5n_abas
 
         ' References to the moved page are rewritten in the files of every other page; the
         ' destination page is skipped.
-        For i = 1 To INIRead(sPath, projeto, "tabpages")
+        For i As Integer = 1 To INIRead(sPath, projeto, "tabpages")
             Try
                 If i <> nd Then
                     Dim chamadas = From f As IO.FileInfo In New IO.DirectoryInfo(pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(i)).EnumerateFiles("*.*")

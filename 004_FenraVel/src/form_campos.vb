@@ -1,7 +1,7 @@
 Public Class Form_campos
 
   Private Sub Form_campos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-    Me.Icon = FenraVel.nform.Icon
+    Me.Icon = Global.FenraVel.nform.Icon
     Me.Text = "Lista de Campos Disponiveis"
     ' The report's DataSource must be a DataTable; any other type makes this CType throw.
     Dim dt As DataTable = CType(nform.report.DataSource, DataTable)

@@ -5,7 +5,7 @@ Public Class form_camposautorizados
     End Sub
 
     Private Sub form_camposautorizados_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = FenraVel.nform.Icon
+        Me.Icon = Global.FenraVel.nform.Icon
         Me.Text = "Campos Autorizados para filtro"
         If Trim(form_tfiltron.ComboBox2.Text) = "" Then
             MsgBox("Selecione a fonte de dados nos filtros dinamicos primeiro!")

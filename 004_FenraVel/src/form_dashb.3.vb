@@ -38,7 +38,7 @@ Partial Public Class form_dashb
             ' 0-9 (48-57) or be "_". The name becomes an INI key prefix and part of the batch file
             ' name.
             If (Asc(Mid(nome, a, 1)) >= 97 And Asc(Mid(nome, a, 1)) <= 122 Or Asc(Mid(nome, a, 1)) >= 65 And Asc(Mid(nome, a, 1)) <= 90 Or Asc(Mid(nome, a, 1)) >= 48 And Asc(Mid(nome, a, 1)) <= 57 Or Mid(nome, a, 1) = "_") = False Then
-                MessageBox.Show(Form.ActiveForm, "Atenção, nome inválido, não pode conter acentos, espaços ou qualquer caracter especial!", FenraVel.projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(Form.ActiveForm, "Atenção, nome inválido, não pode conter acentos, espaços ou qualquer caracter especial!", Global.FenraVel.projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Exit Sub
             End If

@@ -6,6 +6,25 @@ Public Class form_filtropadrao
         AddHandler Me.Load, AddressOf form_filtropadrao_Load
     End Sub
 
+    ''' <summary>
+    ''' Shows the saved default filter of the item named in Label1 (field, values, "first value"),
+    ''' reading the item's data source once (dt is emptied so that atualiza queries it).
+    ''' </summary>
+    Private Sub form_filtropadrao_Load(sender As Object, e As EventArgs)
+        dt = Nothing
+        CheckBox1.Checked = (INIRead(vpath, Label1.Text, "filtropadraoprim", "", False, False) = "True")
+        Dim campo As String = INIRead(vpath, Label1.Text, "filtropadraoc", "", False, False)
+        ComboBox1.Text = campo
+        If Trim(campo) <> "" And Not CheckBox1.Checked Then atualiza()
+        If dt IsNot Nothing Then
+            ComboBox1.Items.Clear()
+            For Each c As DataColumn In dt.Columns
+                ComboBox1.Items.Add(c.ColumnName)
+            Next
+            ComboBox1.Text = campo
+        End If
+    End Sub
+
     Private Sub SairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem.Click
         Me.Close()
     End Sub

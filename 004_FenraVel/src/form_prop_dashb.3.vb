@@ -172,11 +172,11 @@ Partial Public Class form_prop_dashb
 
         If cor <> "" Then
             Try
-                colorDialog1.Color = Drawing.ColorTranslator.FromHtml("#" & cor)
+                colorDialog1.Color = System.Drawing.ColorTranslator.FromHtml("#" & cor)
             Catch ex As Exception
                 Try
 
-                    colorDialog1.Color = Drawing.Color.FromName(cor)
+                    colorDialog1.Color = System.Drawing.Color.FromName(cor)
 
                 Catch exx As Exception
 
@@ -244,7 +244,7 @@ Partial Public Class form_prop_dashb
             ' backcolor is also written by SimpleButton29 as Color.Name. This handler writes the
             ' ColorTranslator.ToHtml form and reads it without adding "#". If nothing parses, the
             ' dialog opens on its default color.
-            colorDialog1.Color = Drawing.ColorTranslator.FromHtml(INIRead(vpath, itemName, "backcolor"))
+            colorDialog1.Color = System.Drawing.ColorTranslator.FromHtml(INIRead(vpath, itemName, "backcolor"))
         Catch ex As Exception
 
         End Try

@@ -20,7 +20,7 @@ Partial Public Class form_tfiltron
                     pick2.EditValue = DateAdd(DateInterval.Day, -1, Now).ToShortDateString
                 Case 2
                     Dim wd As Integer = 7
-                    Dim d As Integer = Day(Now)
+                    Dim d As Integer = DateAndTime.Day(Now)
                     Dim x = wd - Weekday(Now, vbSunday)
                     pick1.EditValue = DateAdd(DateInterval.Day, wd - Weekday(Now, vbSunday) - wd + 1, Now)
                     pick2.EditValue = DateAdd(DateInterval.Day, x + 1, Now)

@@ -467,7 +467,7 @@ Partial Public Class form_tfiltron
                 ' In VB & binds looser than -, so Year(Now) - 1 is computed before the
                 ' concatenation; in 2024 this gives "01/01/2023".
                 data1 = "01/01/" & Year(Now) - 1
-                data2 = Day(Now) & "/" & Month(Now) & "/" & Year(Now)
+                data2 = DateAndTime.Day(Now) & "/" & Month(Now) & "/" & Year(Now)
                 ' aanteriorfinal replaces today's date with 31 December of the current year.
                 If INI.INIRead(sPath, projeto, "aanteriorfinal", "", False, False) = "True" Then
                     data2 = "31/12/" & Year(Now)

@@ -282,7 +282,7 @@ Public Class splash
                 End
             End If
             Dim afc100 As Boolean = False
-            If DateDiff(DateInterval.Day, Now, dtorig) <= 20 And INIRead(configfile, "section", "tipo") = "dt" Then
+            If DateDiff(DateInterval.Day, Now, CDate(dtorig)) <= 20 And INIRead(configfile, "section", "tipo") = "dt" Then
                 Dim Writer As StreamWriter
                 Dim Fs As FileStream
                 Fs = New FileStream(licfile2, FileMode.Create, FileAccess.Write, FileShare.Read)
@@ -294,7 +294,7 @@ Public Class splash
                 Else
                     Writer.WriteLine(cifrar(dtorig))
                 End If
-                Dim dt As String = acha_idioma("Sua cópia DEMO vai expirar em " & DateDiff(DateInterval.Day, Now, dtorig) & " dias, ative agora!")
+                Dim dt As String = acha_idioma("Sua cópia DEMO vai expirar em " & DateDiff(DateInterval.Day, Now, CDate(dtorig)) & " dias, ative agora!")
                 XtraMessageBox.Show(dt, ambi, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 afc100 = True
                 form_serialn.Label5.Text = dt
@@ -312,11 +312,11 @@ Public Class splash
                 Else
                     Writer.WriteLine(cifrar(dtorig))
                 End If
-                If XtraMessageBox.Show(acha_idioma("Atenção, você tem") & " " & DateDiff(DateInterval.Day, Now, dtorig) & " " & acha_idioma("dias para registrar o BI, deseja validar agora?"), ambi, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                    form_serialn.Label5.Text = acha_idioma("Atenção, você tem") & " " & DateDiff(DateInterval.Day, Now, dtorig) & " " & acha_idioma("dias para registrar o BI")
+                If XtraMessageBox.Show(acha_idioma("Atenção, você tem") & " " & DateDiff(DateInterval.Day, Now, CDate(dtorig)) & " " & acha_idioma("dias para registrar o BI, deseja validar agora?"), ambi, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                    form_serialn.Label5.Text = acha_idioma("Atenção, você tem") & " " & DateDiff(DateInterval.Day, Now, CDate(dtorig)) & " " & acha_idioma("dias para registrar o BI")
                     afc100 = True
                 End If
-                If DateDiff(DateInterval.Day, Now, dtorig) < 0 Then
+                If DateDiff(DateInterval.Day, Now, CDate(dtorig)) < 0 Then
                     afc100 = True
                     form_serialn.Label5.Text = ""
                 End If

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Ionic.Zip
 Imports System.Net
-Imports SharpCompress.Archive
+Imports SharpCompress.Archives
 Imports SharpCompress.Common
 
 Public NotInheritable Class SplashScreen
@@ -72,7 +72,7 @@ Public NotInheritable Class SplashScreen
 
 		If Trim(INI.INIRead(pastaprojeto & "\Configs\" & "config_" & projeto & ".ini", projeto, "nabrir")) = "True" Then
 
-			For Each Process In Process.GetProcesses()
+			For Each Process As Process In Process.GetProcesses()
 
 				If InStr(LCase(Process.ProcessName), "quavinoapp") > 0 Then
 					SetForegroundWindow(Process.MainWindowHandle)
@@ -321,10 +321,10 @@ Public NotInheritable Class SplashScreen
 				Dim archive = ArchiveFactory.Open(fileorigem)
 				For Each entry In archive.Entries
 					If Not entry.IsDirectory Then
-						If entry.FilePath = "quavino.exe" Then
+						If entry.Key = "quavino.exe" Then
 						Else
 							Try
-								entry.WriteToDirectory(filedestino, ExtractOptions.ExtractFullPath Or ExtractOptions.Overwrite)
+								entry.WriteToDirectory(filedestino, New ExtractionOptions With {.ExtractFullPath = True, .Overwrite = True})
 							Catch ex As Exception
 								grava_log("erro ao atualizar", ex.Message, "")
 							End Try
@@ -361,6 +361,7 @@ Public NotInheritable Class SplashScreen
 			Dim filedestino As String = pastaprojeto
 
 			If Not System.IO.Directory.Exists(pastaprojeto & "\" & projeto) Then
+				pasta = projeto
 				System.IO.Directory.CreateDirectory(pastaprojeto & "\" & pasta)
 				System.IO.Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini")
 				System.IO.Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini\TabPage1")
@@ -398,7 +399,7 @@ Public NotInheritable Class SplashScreen
 				Using zip1 As ZipFile = ZipFile.Read(pastaprojeto & "\" & projeto & ".zip")
 					Dim eAndM As ZipEntry
 					For Each eAndM In zip1
-						eAndM.Extract(pastaprojeto, FenraVel.OverwriteSilently)
+						eAndM.Extract(pastaprojeto, ExtractExistingFileAction.OverwriteSilently)
 					Next
 				End Using
 

@@ -360,7 +360,11 @@ ByVal KeyName As String)
         Dim ret As Integer
         Dim empt As String = Nothing
         ' A null lpString makes WritePrivateProfileString delete the key.
-        ret = WritePrivateProfileString(SectionName, KeyName, empt, INIPath)
+        Try
+            ret = WritePrivateProfileString(SectionName, KeyName, empt, INIPath)
+        Catch ex As NullReferenceException
+            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
+        End Try
     End Sub
 
 

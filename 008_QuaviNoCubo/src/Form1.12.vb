@@ -188,7 +188,7 @@ Partial Public Class form1
                             Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
                             If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, ipmt, Now) >= itxt Then
+                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
                                     wher = ""
                                 End If
                             End If
@@ -217,7 +217,7 @@ Partial Public Class form1
                             Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
                             If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, ipmt, Now) >= itxt Then
+                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
                                     wher2 = ""
                                 End If
                             End If
@@ -248,7 +248,7 @@ Partial Public Class form1
                             Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
                             If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, ipmt, Now) >= itxt Then
+                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
                                     wher3 = ""
                                 End If
                             End If

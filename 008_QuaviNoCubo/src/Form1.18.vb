@@ -125,29 +125,29 @@ Partial Public Class form1
                                             If 0 And Trim(str3) <> "" Then
                                                 Select Case Trim(str3)
                                                     Case CStr(1) ' (1, negrito; 2, italico; 3, negrito e italico; 4, sublinhado; 5, negrito e sublinhado; 6, sublinhado e italico; 9; tachado; 10 tachado e negrito; 11 tachado e italico)
-                                                        tipofon = Drawing.FontStyle.Bold
+                                                        tipofon = System.Drawing.FontStyle.Bold
                                                     Case "2"
-                                                        tipofon = Drawing.FontStyle.Italic
+                                                        tipofon = System.Drawing.FontStyle.Italic
                                                     Case "3"
-                                                        tipofon = Drawing.FontStyle.Bold Or FontStyle.Italic
+                                                        tipofon = System.Drawing.FontStyle.Bold Or FontStyle.Italic
                                                     Case "4"
-                                                        tipofon = Drawing.FontStyle.Underline
+                                                        tipofon = System.Drawing.FontStyle.Underline
                                                     Case "5"
-                                                        tipofon = Drawing.FontStyle.Bold Or FontStyle.Underline
+                                                        tipofon = System.Drawing.FontStyle.Bold Or FontStyle.Underline
                                                     Case "6"
-                                                        tipofon = Drawing.FontStyle.Italic Or FontStyle.Underline
+                                                        tipofon = System.Drawing.FontStyle.Italic Or FontStyle.Underline
                                                     Case "9"
-                                                        tipofon = Drawing.FontStyle.Strikeout
+                                                        tipofon = System.Drawing.FontStyle.Strikeout
                                                     Case "10"
-                                                        tipofon = Drawing.FontStyle.Bold Or FontStyle.Strikeout
+                                                        tipofon = System.Drawing.FontStyle.Bold Or FontStyle.Strikeout
                                                     Case "11"
-                                                        tipofon = Drawing.FontStyle.Italic Or FontStyle.Strikeout
+                                                        tipofon = System.Drawing.FontStyle.Italic Or FontStyle.Strikeout
                                                     Case Else
-                                                        tipofon = Drawing.FontStyle.Regular
+                                                        tipofon = System.Drawing.FontStyle.Regular
                                                 End Select
                                             End If
 
-                                            fontePers = New Drawing.Font(descfonte, CSng(tamfonte), tipofon)
+                                            fontePers = New System.Drawing.Font(descfonte, CSng(tamfonte), tipofon)
                                             eks.Rows(e.RowIndex).Cells(str(0)).Style.Font = fontePers
 
                                         End If
@@ -217,16 +217,16 @@ Partial Public Class form1
                                 ' row being painted. If the first row says "Total" while
                                 ' mostrarinicio is off, it is still the last row that gets
                                 ' coloured.
-                                eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 ' This holds only when one row carries both labels in its first
                                 ' three cells. The neighbouring row is then coloured too.
                                 If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                    eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                    eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 End If
                             Else
-                                eks.Rows(0).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                eks.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                    eks.Rows(1).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                    eks.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 End If
                             End If
                         End If
@@ -245,14 +245,14 @@ Partial Public Class form1
                         Dim corfundo As String
                         corfundo = INIRead(vpath, vgauge, "cortotal", "", False, False)
                         If Trim(INIRead(vpath, vgauge, "mostrarinicio", "", False, False)) <> "True" Then
-                            eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                            eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             End If
                         Else
-                            eks.Rows(0).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                            eks.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                eks.Rows(1).DefaultCellStyle.BackColor = Drawing.Color.FromName(corfundo)
+                                eks.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             End If
                         End If
 

@@ -285,7 +285,7 @@ Partial Public Class Form_ccubex
         End If
     End Sub
 
-    Public Sub abre(ByVal tp As Form_ccubex, Optional ByVal nome1 As String = "")
+    Public Sub abre(Optional ByVal tp As Form_ccubex = Nothing, Optional ByVal nome1 As String = "")
         ' The wait dialog is closed in Finally on every path, including the early Exit Sub after a
         ' failed load.
         Dim espera As New WaitDialogForm("", "Atualizando dados...")

@@ -13,6 +13,7 @@ Partial Public Class ffiltro
     ''' </summary>
     Dim inopen As Boolean
     Dim tb1 As String
+    Dim dcube1 As AxCCubeX4.AxContourCubeX
     Sub New()
         InitializeComponent()
     End Sub

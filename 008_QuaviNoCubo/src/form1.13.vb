@@ -35,7 +35,7 @@ Imports System.Web
 Partial Public Class form1
     Inherits System.Windows.Forms.Form
 
-    Public Sub grava_log(name As String, x1 As String, x2 As String, Optional limpa As String = "")
+    Public Sub grava_log(name As String, x1 As String, Optional x2 As String = "", Optional limpa As String = "")
         ' Logging is off unless desativar_log holds something other than "True"; a missing key
         ' counts as "True".
         If Trim(INIRead(spathg, "geral", "desativar_log", "True", False, False)) = "True" Then Exit Sub

@@ -21,14 +21,13 @@ Partial Public Class form1
     ''' holds 51 rows by 3 columns.
     ''' </summary>
     Private dfilter(50, 2)
-    Private exportar As Boolean = True
+    Public exportar As Boolean = True
 
     Public blogin As Boolean = False
     Private serial As String = ""
 
     Public versao As String = "32"
 
-    Private Property Tooltip As New System.Windows.Forms.ToolTip()
     Private pvac As Integer = 0
 
     Private xnom As String = ""
@@ -71,7 +70,7 @@ Partial Public Class form1
 
     Private campos As String = ""
     Private vrod As Integer = 0
-    Private vnometab(100) As String
+    Public vnometab(100) As String
     ''' <summary>
     ''' Object elements, 21 rows by 3 columns.
     ''' </summary>

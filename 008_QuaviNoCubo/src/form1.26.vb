@@ -487,12 +487,12 @@ Partial Public Class form1
     End Sub
 
     Private Sub form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If Not System.IO.Directory.Exists(QuaviNoCubo.pastaprojeto & "\BATs") Then
-            System.IO.Directory.CreateDirectory(QuaviNoCubo.pastaprojeto & "\BATs")
+        If Not System.IO.Directory.Exists(pastaprojeto & "\BATs") Then
+            System.IO.Directory.CreateDirectory(pastaprojeto & "\BATs")
         End If
 
-        If Not System.IO.Directory.Exists(QuaviNoCubo.pastaprojeto & "\Temp") Then
-            System.IO.Directory.CreateDirectory(QuaviNoCubo.pastaprojeto & "\Temp")
+        If Not System.IO.Directory.Exists(pastaprojeto & "\Temp") Then
+            System.IO.Directory.CreateDirectory(pastaprojeto & "\Temp")
         End If
 
     End Sub

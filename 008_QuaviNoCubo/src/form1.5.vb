@@ -604,7 +604,7 @@ Partial Public Class form1
                         ' "tipobanco=" is 10 characters, so the value starts at 11.
                         Dim bpp = Mid(la2(x), 11)
                         INIWrite(spath, pasta1, "tipo_stringODBC", bpp)
-                        If Trim(a) = "" Then form_conexao.grava_tipobanco(Trim(bpp))
+                        If Trim(a) = "" Then grava_tipobanco(Trim(bpp))
                     End If
 
                     If InStr(LCase(la2(x)), "conexaocubo") > 0 Then

@@ -49,12 +49,6 @@ Partial Public Class form1
     Public ptfiltrod As String
     Public ptfiltroe As String
     Public caminhocubo As String
-    ''' <summary>
-    ''' These two-dimensional arrays start as Nothing. Indexing one before it is allocated with
-    ''' ReDim or New throws NullReferenceException. The same applies to datagr, dfiltro, cenario and
-    ''' db.
-    ''' </summary>
-    Private dfilter As Object(,)
     Public comput As String
     ''' <summary>
     ''' 274 is &amp;H112, the Win32 WM_SYSCOMMAND message id. It has to keep this exact value,
@@ -72,7 +66,6 @@ Partial Public Class form1
     Public clines As String()
     Public sqlup As String
     Public vvpath As Object
-    Private db As Object(,)
     Private vcopiar_pasta As String
     Private vcopiar_pastao As String
     Private vcopiar As Object

@@ -131,7 +131,7 @@ Partial Public Class Form5_abas
                 ' The export folder is named after the key, for example "Tabpages3", and holds a
                 ' copy of the "Tabpage3" folder. Import relies on this: the folder name is the
                 ' key, and its parent holds config_<projeto>.ini.
-                CopyDirectory(pastaprojeto & "\" & pasta & "\ini\" & Replace(ComboBox1.Text, "s", ""), fed & "\" & ComboBox1.Text, False, False)
+                form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\" & Replace(ComboBox1.Text, "s", ""), fed & "\" & ComboBox1.Text, False, False)
                 Dim arquivo As String = form1.pconfig()
                 INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text), Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text))), False)
                 INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_backcolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_backcolor")), False)
@@ -180,8 +180,8 @@ Partial Public Class Form5_abas
                 form1.DefaultLookAndFeel1.LookAndFeel.SetSkinStyle("DevExpress Style")
                 Dim nome As String = InputBox("Nome da aba: ")
                 Dim projetoantigo As String = InputBox("Nome do projeto antigo: ")
-                CopyDirectory(str, pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(totaltab), False, False)
-                CopyDirectory(folderorigem & "\datasources\" & projetoantigo, pastaprojeto & "\datasources\" & pasta, False, False)
+                form1.CopyDirectory(str, pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(totaltab), False, False)
+                form1.CopyDirectory(folderorigem & "\datasources\" & projetoantigo, pastaprojeto & "\datasources\" & pasta, False, False)
                 Dim arquivoorigem As String = Trim(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(totaltab) & "\" & projetoantigo & ".xml")
                 Dim arquivodestino As String = Trim(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(totaltab) & "\" & projeto & ".xml")
                 'renomeia o arquivo de origem

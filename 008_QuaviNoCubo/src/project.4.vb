@@ -231,12 +231,12 @@ Partial Public Class project
         If Not Directory.Exists(Application.StartupPath & "\Datasources\" & pasta) Then
             Directory.CreateDirectory(Application.StartupPath & "\Datasources\" & pasta)
         End If
-        CopyDirectory(Application.StartupPath & "\Datasources\" & nome_interno_antigo, Application.StartupPath & "\Datasources\" & projeto, False, False)
+        form1.CopyDirectory(Application.StartupPath & "\Datasources\" & nome_interno_antigo, Application.StartupPath & "\Datasources\" & projeto, False, False)
 
         If Not Directory.Exists(Application.StartupPath & "\TXTs\" & pasta) Then
             Directory.CreateDirectory(Application.StartupPath & "\TXTs\" & pasta)
         End If
-        CopyDirectory(Application.StartupPath & "\TXTs\" & nome_interno_antigo, Application.StartupPath & "\TXTs\" & projeto, False, False)
+        form1.CopyDirectory(Application.StartupPath & "\TXTs\" & nome_interno_antigo, Application.StartupPath & "\TXTs\" & projeto, False, False)
         ' .memo file names carry the project name and are renamed to match the new folder.
         Dim theFiles = From f In New DirectoryInfo(Application.StartupPath & "\TXTs\" & pasta).EnumerateFiles("*.memo")
         For Each f As FileInfo In theFiles
@@ -246,7 +246,7 @@ Partial Public Class project
         If Not Directory.Exists(Application.StartupPath & "\cenarios\" & pasta) Then
             Directory.CreateDirectory(Application.StartupPath & "\cenarios\" & pasta)
         End If
-        CopyDirectory(Application.StartupPath & "\cenarios\" & nome_interno_antigo, Application.StartupPath & "\cenarios\" & projeto, False, False)
+        form1.CopyDirectory(Application.StartupPath & "\cenarios\" & nome_interno_antigo, Application.StartupPath & "\cenarios\" & projeto, False, False)
 
         TextBox1.Text = projeto
         System.Windows.Forms.MessageBox.Show(System.Windows.Forms.Form.ActiveForm, "Projeto novo criado. Voce deve FECHAR e abrir com o novo nome. Não esqueça de alterar a string de conexao e query inicial.", projeto, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)

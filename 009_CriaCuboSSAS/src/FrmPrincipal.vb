@@ -76,11 +76,11 @@ Public Class FrmPrincipal
             lbxProgresso.Items.Add("Servidor Conectado")
             ' A non-empty command line means unattended mode, so messages go to the HTML log
             ' instead of message boxes. The same rule holds throughout the form.
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Servidor SSAS Conectado. ")
             End If
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Conectar ao SSAS " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Conectar ao SSAS " & ex.Message)
@@ -99,13 +99,13 @@ Public Class FrmPrincipal
             ' Connects first when no server object exists yet.
             If Servidor Is Nothing Then btnConecta_Click(btnConecta, System.EventArgs.Empty)
             BancoDados = objOlap.CriaBancoDados(Servidor, txbBancoDadosOLAP.Text)
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Banco de Dados de dados criado.")
             End If
 
             lbxProgresso.Items.Add("Banco de Dados Criado")
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Criar o Banco de Dados " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Criar o Banco de Dados " & ex.Message)
@@ -182,7 +182,6 @@ Public Class FrmPrincipal
                 query = "Select top 1 * from [" & nometabelafatos & "]"
                 strCnnDest = strCnnOri
             Else
-                Me.query = "Select top 1 * from [" & nometabelafatos & "]"
                 nometabelafatos = ""
                 EhTabelaFixa = False
             End If
@@ -191,13 +190,13 @@ Public Class FrmPrincipal
             dt = Me.ExecutaSQLDataTable(Me.query, tconex, tpconex)
 
             If dt Is Nothing Then
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Erro ao processar dados.")
                 End If
                 End
             Else
                 ' The row count is logged only for query sources in command-line mode.
-                If Trim(tfato) = "" And Command() <> "" Then
+                If Trim(tfato) = "" And Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Nro de linhas a processar: " & Trim(dt.Rows.Count))
                 End If
             End If
@@ -328,7 +327,7 @@ Public Class FrmPrincipal
             lbxProgresso.Items.Add("Parâmetros Carregados  ")
 
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Carregar os Parâmetros " & ex.Message)
             Else
                 MessageBox.Show("Erro ao  Carregar os Parâmetros " & ex.Message)
@@ -393,7 +392,7 @@ Public Class FrmPrincipal
             Me.tvBancoDados.Nodes.Clear()
             Me.pbProgresso.Maximum = 12
             Me.lbxProgresso.Items.Add("Carregando os Parâmetros")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Carregando os Parâmetros")
             End If
 
@@ -403,14 +402,14 @@ Public Class FrmPrincipal
             ' Exit Sub here still runs the Finally block, so cleanup happens and command-line
             ' runs end.
             If Me.LstDimensao.Count = 0 Then
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("*** Erro: zero dimensões criadas!")
                 End If
                 Exit Sub
             End If
 
             Me.lbxProgresso.Items.Add("Parâmetros Carregados")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Parâmetros Carregados")
             End If
             release()
@@ -419,7 +418,7 @@ Public Class FrmPrincipal
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Deletando tabelas auxiliares.")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Deletando tabelas auxiliares.")
             End If
             Me.lbxProgresso.Refresh()
@@ -427,13 +426,13 @@ Public Class FrmPrincipal
             ' Nothing on the first run.
             objOlap.DeletaAuxiliares(Me.EsquemaDados, strCnnDest)
             Me.lbxProgresso.Items.Add("Tabelas Auxiliares SQL Deletadas ")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Tabelas Auxiliares SQL Deletadas")
             End If
 
             If EhTabelaFixa = False Then
                 Me.lbxProgresso.Items.Add("Populando Tabela de Fatos")
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Populando Tabela de Fatos")
                 End If
                 Me.lbxProgresso.Refresh()
@@ -441,7 +440,7 @@ Public Class FrmPrincipal
                 ' The returned name replaces nometabelafatos, and every later step uses it.
                 nometabelafatos = objOlap.PopulaFatos(dt, strCnnDest, LstDimensao, LstMedida)
                 Me.lbxProgresso.Items.Add("Tabela de Fatos Populada")
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Tabela de Fatos Populada")
                 End If
             End If
@@ -450,7 +449,7 @@ Public Class FrmPrincipal
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Populando As Dimensões")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Populando as Dimensões")
             End If
 
@@ -459,13 +458,13 @@ Public Class FrmPrincipal
             ' closing cleanup and final log line are skipped. The same holds for every other
             ' End inside this Try.
             If objOlap.PopulaDimensoes(strCnnDest, nometabelafatos, LstDimensao, EhTabelaFixa) = False Then
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Erro ao popular dimensões.")
                 End If
                 End
             Else
                 Me.lbxProgresso.Items.Add("Dimensões Populadas")
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Dimensões Populadas")
                 End If
 
@@ -474,47 +473,47 @@ Public Class FrmPrincipal
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Conectando ao Servidor")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Conectando ao Servidor")
             End If
             Me.lbxProgresso.Refresh()
             Servidor = objOlap.ConectaSSAS(serverolap, providerolap)
             Me.lbxProgresso.Items.Add("Servidor Conectado")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Servidor Conectado")
             End If
 
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Criando o Banco de Dados")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando o Banco de Dados")
             End If
             Me.lbxProgresso.Refresh()
 
             BancoDados = objOlap.CriaBancoDados(Servidor, nomebancodados)
             Me.lbxProgresso.Items.Add("Banco de Dados Criado")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Banco de Dados Criado")
             End If
             Me.pbProgresso.Value += 1
 
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Criando Fonte de Dados")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando Fonte de Dados")
             End If
             Me.lbxProgresso.Refresh()
             FonteDados = objOlap.CriaFonteDados(Servidor, BancoDados, strCnnDest, "DSO" & nomebancodados, txbProviderOLTP.Text)
 
             Me.lbxProgresso.Items.Add("Fonte de Dados Criada")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Fonte de Dados Criada")
             End If
             Me.lbxProgresso.Refresh()
 
             Me.lbxProgresso.Items.Add("Criando Esquema de Dados")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando Esquema de Dados")
             End If
             Me.pbProgresso.Value += 1
@@ -522,38 +521,38 @@ Public Class FrmPrincipal
             EsquemaDados = objOlap.CriaEsquema("DSE" & nomebancodados, FonteDados, strCnnDest, nometabelafatos, LstDimensao, EhTabelaFixa)
 
             Me.lbxProgresso.Items.Add("Esquema de Dados Criado")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Esquema de Dados Criado")
             End If
             Me.lbxProgresso.Refresh()
             Me.lbxProgresso.Items.Add("Criando Visão da Fonte de Dados")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando Visão da Fonte de Dados")
             End If
             Me.lbxProgresso.Refresh()
             VisaoFonteDados = objOlap.CriaVisaoFonteDados(BancoDados, FonteDados, EsquemaDados, "DSV" & nomebancodados)
 
             Me.lbxProgresso.Items.Add("Visão da Fonte de Dados Criada")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Visão da Fonte de Dados Criada")
             End If
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
 
             Me.lbxProgresso.Items.Add("Criando As Dimensões")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando as Dimensões")
             End If
             Me.lbxProgresso.Refresh()
             Dimensoes = objOlap.CriaDimensoes(BancoDados, Me.EsquemaDados, Me.VisaoFonteDados, nometabelafatos)
 
             Me.lbxProgresso.Items.Add("Dimensoes Criadas")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Dimensões Criadas")
             End If
 
             Me.lbxProgresso.Items.Add("Criando o Cubo")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando o Cubo")
             End If
             Me.lbxProgresso.Refresh()
@@ -562,17 +561,17 @@ Public Class FrmPrincipal
 
             If Not Cubo Is Nothing Then
                 Me.lbxProgresso.Items.Add("Cubo Criado")
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("Cubo Criado")
                 End If
             Else
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("*** Erro ao criar o cubo")
                 End If
                 End
             End If
             Me.lbxProgresso.Items.Add("Criando As Dimensões")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Criando campos calculados")
             End If
 
@@ -580,14 +579,14 @@ Public Class FrmPrincipal
             Cubo = objOlap.CriaCalculadas(Cubo, LstCalculada)
 
             Me.lbxProgresso.Items.Add("Cubo Criado")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Cubo Criado")
             End If
             Me.pbProgresso.Value += 1
             Me.lbxProgresso.Refresh()
 
             Me.lbxProgresso.Items.Add("Processando o Cubo")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Processando o Cubo")
             End If
 
@@ -596,7 +595,7 @@ Public Class FrmPrincipal
             objOlap.ProcessaCubo(Me.BancoDados)
 
             Me.lbxProgresso.Items.Add("Cubo Processado")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Cubo Processado")
             End If
             Me.pbProgresso.Value += 1
@@ -608,7 +607,7 @@ Public Class FrmPrincipal
             Me.pbProgresso.Value = Me.pbProgresso.Maximum
             Me.lbxProgresso.Refresh()
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Criar o Cubo " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Criar o Cubo " & ex.Message)
@@ -617,20 +616,20 @@ Public Class FrmPrincipal
         Finally
             Me.lbxProgresso.Refresh()
             lbxProgresso.Items.Add("Deletando as Tabelas Auxiliares SQL ")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Deletando as Tabelas OLTP")
             End If
             lbxProgresso.Refresh()
             objOlap.DeletaAuxiliares(Me.EsquemaDados, strCnnDest)
             lbxProgresso.Items.Add("Tabelas Auxiliares SQL Deletadas ")
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("Tabelas Auxiliares SQL Deletadas")
             End If
             ' Written in both modes, unlike the guarded log lines.
             grava_log("  ** Final criação do CUBO")
 
             lbxProgresso.Refresh()
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 End
             End If
         End Try
@@ -655,7 +654,7 @@ Public Class FrmPrincipal
             Next
             cnnstr2.close()
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Deletar as Tabelas OLTP " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Deletar as Tabelas OLTP" & ex.Message)
@@ -675,7 +674,7 @@ Public Class FrmPrincipal
             objOlap.ProcessaCubo(Me.BancoDados)
             lbxProgresso.Items.Add("Cubo Processado")
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Processar  Cubo " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Processar o Cubo " & ex.Message)
@@ -693,7 +692,7 @@ Public Class FrmPrincipal
         Try
             lbxProgresso.Items.Add("Dimensões Populadas")
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Popular as Dimensões " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Popular As Dimensões " & ex.Message)
@@ -754,7 +753,7 @@ Public Class FrmPrincipal
         txbBancoDadosOLAP.Text = "vendas_demo"
         txbBancoDadosOLTP.Text = "vendas_demo"
 
-        If Trim(Command()) <> "" Then
+        If Trim(Microsoft.VisualBasic.Command()) <> "" Then
             Dim x() As String
             ' Arguments are separated by "/": 0 parameter directory, 1 cube and OLAP database
             ' name, 2 OLAP server, 3 OLAP provider, 4 fact table shown in the form, 5 query or
@@ -762,7 +761,7 @@ Public Class FrmPrincipal
             ' connection string, 9 connection type, 10 destination connection string, 11 OLTP
             ' provider, 12 optional fixed fact table. Fewer than twelve fields throw an
             ' IndexOutOfRangeException below, and a value containing "/" is split as well.
-            x = Split(Command(), "/")
+            x = Split(Microsoft.VisualBasic.Command(), "/")
             diretorioarquivos = x(0)
             nomecubo = x(1)
             nomebancodados = x(1)
@@ -870,7 +869,7 @@ Public Class FrmPrincipal
         Try
             lbxProgresso.Items.Add("Arquivo do Cubo Gerado")
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Criar o Arquivo do Cubo " & ex.Message)
             Else
                 MessageBox.Show("Erro ao Criar o Arquivo do Cubo " & ex.Message)
@@ -900,7 +899,7 @@ Public Class FrmPrincipal
         Me.lbxProgresso.Items.Clear()
         Me.pbProgresso.Value = 0
         If geraarquivo() Then
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 End
             End If
 
@@ -916,7 +915,7 @@ Public Class FrmPrincipal
 
         Catch ex As Exception
 
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Criar o Arquivo do Cubo " & ex.Message)
             Else
                 MessageBox.Show("*** Erro ao Criar o Gerar o Arquivo do Cubo ")
@@ -978,7 +977,7 @@ Public Class FrmPrincipal
             Dim adapter2 = New OleDbDataAdapter(commandx)
             Return adapter2
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro adapter: " & ex.Message)
             Else
                 MessageBox.Show("Erro adapter: " & ex.Message)
@@ -1045,11 +1044,11 @@ Public Class FrmPrincipal
                 da.Fill(dt)
                 Return dt
             ElseIf tipo2 = "oracleclient" Then
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("*** Abrindo conexao.. ")
                 End If
                 Dim objconn = New Devart.Data.Oracle.OracleConnection(constring)
-                If Command() <> "" Then
+                If Microsoft.VisualBasic.Command() <> "" Then
                     grava_log("*** Abrindo comando.. ")
                 End If
 
@@ -1072,7 +1071,7 @@ Public Class FrmPrincipal
             da2.Fill(dt2)
             Return dt2
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro SQL datatable: " & ex.Message)
             Else
                 MessageBox.Show("Erro SQL datatable: " & ex.Message)
@@ -1114,7 +1113,7 @@ Public Class FrmPrincipal
             Dim cnnstr3 = New OdbcConnection(conex)
             Return cnnstr3
         Catch ex As Exception
-            If Command() <> "" Then
+            If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro Conexão: " & ex.Message)
             Else
                 MessageBox.Show("Erro Conexão: " & ex.Message)

@@ -423,7 +423,7 @@ Partial Public Class Form9_chart
             ChartControl1.Name = vgauge
 
             AddHandler ChartControl1.ObjectHotTracked, AddressOf ChartControl1_ObjectHotTracked
-            testa_chart()
+            testa_chart_new()
         Catch ex As Exception
             ' After any exception, the controls past the failing step keep their designer values.
             ' Execution still goes on to vcarrega and to the qsql save below.

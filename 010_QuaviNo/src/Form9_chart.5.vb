@@ -142,7 +142,7 @@ Partial Public Class Form9_chart
 
         End Try
         salvar()
-        testa_chart()
+        testa_chart_new()
 
     End Sub
 
@@ -480,7 +480,7 @@ Partial Public Class Form9_chart
 
         End Try
         salvar()
-        testa_chart()
+        testa_chart_new()
 
     End Sub
 

@@ -20,7 +20,7 @@ Partial Public Class Form_tfiltro
                     Dim da As Date
 
                     i = 7 ' Periodo em Dias
-                    d = Day(Now)
+                    d = Microsoft.VisualBasic.Day(Now)
 
                     If 1 = 1 Then
 

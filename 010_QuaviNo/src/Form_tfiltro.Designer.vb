@@ -760,4 +760,5 @@ Partial Class Form_tfiltro
         PerformLayout()
     End Sub
 
+    Private components As System.ComponentModel.IContainer
 End Class

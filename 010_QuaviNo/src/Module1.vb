@@ -58,6 +58,15 @@ Module Module1
     Public vdata As String = ""
     Public sq As String = ""
     Public isweba As Boolean = False
+    Public isweb As Boolean = False
+    ''' <summary>
+    ''' The project's main form, as the forms shared with FenraVel (004) name it: here the one form1.
+    ''' </summary>
+    Public ReadOnly Property nform As form1
+        Get
+            Return form1
+        End Get
+    End Property
     Public clogin As String = ""
     Public cpass As String = ""
 
@@ -1506,7 +1515,7 @@ Module Module1
     ''' Logging is off unless desativar_log is set to something other than "True"; a missing key
     ''' counts as "True".
     ''' </summary>
-    Public Sub grava_log(name As String, x1 As String, x2 As String, Optional limpa As String = "")
+    Public Sub grava_log(name As String, x1 As String, Optional x2 As String = "", Optional limpa As String = "")
         If Trim(INIRead(spathg, "geral", "desativar_log", "True")) = "True" Then Exit Sub
 
         'cria caminho de pastas e subpastas 

@@ -110,6 +110,9 @@ namespace CynoLor
         {
             InitializeComponent();
 
+            this.LostFocus += new EventHandler(Licenca_LostFocus);
+            this.ControlAdded += new ControlEventHandler(Licenca_ControlAdded);
+
             // call method that performs last pass control initialization before it is shown.
             // Recommended to be 'virtual' and to be called at the end of every constructor.
             this.OnCreateControl();

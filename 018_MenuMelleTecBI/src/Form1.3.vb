@@ -111,7 +111,7 @@ Partial Public Class Form1
 
             AddDocumentManager()
 
-            AddHandler view.EndDragging, AddressOf a
+            AddHandler view.EndDragging, AddressOf view_drag
 
 
             nomeconfig = pastaprojeto + "\TXTs\" + projeto + ".menu"

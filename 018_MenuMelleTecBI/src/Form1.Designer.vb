@@ -1,6 +1,179 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
+    'Exigido pelo Windows Form Designer
+    'Ele pode ser modificado usando o Windows Form Designer.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
+        Me.GrupoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.igrupo = New System.Windows.Forms.ToolStripComboBox()
+        Me.PesquisarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripTextBox1 = New System.Windows.Forms.ToolStripTextBox()
+        Me.DesenvolvimentoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.JanelaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProjetoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UsuáriosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExportarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ManualToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ManualToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ManualWebToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TutoriaisGeraisToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TutoriaisToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DicasToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UsandoOBIToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TutoriaisEmVídeoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.XToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SuporteRemotoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LogoffToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.EditarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MenuStrip1.SuspendLayout()
+        Me.ContextMenuStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'MenuStrip1
+        '
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GrupoToolStripMenuItem, Me.igrupo, Me.PesquisarToolStripMenuItem, Me.ToolStripTextBox1, Me.DesenvolvimentoToolStripMenuItem, Me.ManualToolStripMenuItem, Me.LogoffToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(920, 27)
+        Me.MenuStrip1.TabIndex = 0
+        '
+        'GrupoToolStripMenuItem
+        '
+        Me.GrupoToolStripMenuItem.Name = "GrupoToolStripMenuItem"
+        Me.GrupoToolStripMenuItem.Text = "Grupo:"
+        '
+        'igrupo
+        '
+        Me.igrupo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.igrupo.Name = "igrupo"
+        Me.igrupo.Size = New System.Drawing.Size(160, 23)
+        '
+        'PesquisarToolStripMenuItem
+        '
+        Me.PesquisarToolStripMenuItem.Name = "PesquisarToolStripMenuItem"
+        Me.PesquisarToolStripMenuItem.Text = "Pesquisar:"
+        '
+        'ToolStripTextBox1
+        '
+        Me.ToolStripTextBox1.Name = "ToolStripTextBox1"
+        Me.ToolStripTextBox1.Size = New System.Drawing.Size(160, 23)
+        Me.ToolStripTextBox1.TextBox.MinimumSize = New System.Drawing.Size(160, 0)
+        '
+        'DesenvolvimentoToolStripMenuItem
+        '
+        Me.DesenvolvimentoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.JanelaToolStripMenuItem1, Me.ProjetoToolStripMenuItem, Me.UsuáriosToolStripMenuItem, Me.ExportarToolStripMenuItem})
+        Me.DesenvolvimentoToolStripMenuItem.Name = "DesenvolvimentoToolStripMenuItem"
+        Me.DesenvolvimentoToolStripMenuItem.Text = "Desenvolvimento"
+        '
+        'JanelaToolStripMenuItem1
+        '
+        Me.JanelaToolStripMenuItem1.Name = "JanelaToolStripMenuItem1"
+        Me.JanelaToolStripMenuItem1.Text = "Novo painel"
+        '
+        'ProjetoToolStripMenuItem
+        '
+        Me.ProjetoToolStripMenuItem.Name = "ProjetoToolStripMenuItem"
+        Me.ProjetoToolStripMenuItem.Text = "Projeto"
+        '
+        'UsuáriosToolStripMenuItem
+        '
+        Me.UsuáriosToolStripMenuItem.Name = "UsuáriosToolStripMenuItem"
+        Me.UsuáriosToolStripMenuItem.Text = "Usuários"
+        '
+        'ExportarToolStripMenuItem
+        '
+        Me.ExportarToolStripMenuItem.Name = "ExportarToolStripMenuItem"
+        Me.ExportarToolStripMenuItem.Text = "Exportar projetos"
+        '
+        'ManualToolStripMenuItem
+        '
+        Me.ManualToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ManualToolStripMenuItem1, Me.ManualWebToolStripMenuItem, Me.TutoriaisGeraisToolStripMenuItem, Me.XToolStripMenuItem, Me.SuporteRemotoToolStripMenuItem})
+        Me.ManualToolStripMenuItem.Name = "ManualToolStripMenuItem"
+        Me.ManualToolStripMenuItem.Text = "Ajuda"
+        '
+        'ManualToolStripMenuItem1
+        '
+        Me.ManualToolStripMenuItem1.Name = "ManualToolStripMenuItem1"
+        Me.ManualToolStripMenuItem1.Text = "Manual"
+        '
+        'ManualWebToolStripMenuItem
+        '
+        Me.ManualWebToolStripMenuItem.Name = "ManualWebToolStripMenuItem"
+        Me.ManualWebToolStripMenuItem.Text = "Manual web"
+        '
+        'TutoriaisGeraisToolStripMenuItem
+        '
+        Me.TutoriaisGeraisToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TutoriaisToolStripMenuItem1, Me.DicasToolStripMenuItem1, Me.UsandoOBIToolStripMenuItem, Me.TutoriaisEmVídeoToolStripMenuItem})
+        Me.TutoriaisGeraisToolStripMenuItem.Name = "TutoriaisGeraisToolStripMenuItem"
+        Me.TutoriaisGeraisToolStripMenuItem.Text = "Tutoriais em vídeo"
+        '
+        'TutoriaisToolStripMenuItem1
+        '
+        Me.TutoriaisToolStripMenuItem1.Name = "TutoriaisToolStripMenuItem1"
+        Me.TutoriaisToolStripMenuItem1.Text = "Tutoriais"
+        '
+        'DicasToolStripMenuItem1
+        '
+        Me.DicasToolStripMenuItem1.Name = "DicasToolStripMenuItem1"
+        Me.DicasToolStripMenuItem1.Text = "Dicas"
+        '
+        'UsandoOBIToolStripMenuItem
+        '
+        Me.UsandoOBIToolStripMenuItem.Name = "UsandoOBIToolStripMenuItem"
+        Me.UsandoOBIToolStripMenuItem.Text = "Usando o BI"
+        '
+        'TutoriaisEmVídeoToolStripMenuItem
+        '
+        Me.TutoriaisEmVídeoToolStripMenuItem.Name = "TutoriaisEmVídeoToolStripMenuItem"
+        Me.TutoriaisEmVídeoToolStripMenuItem.Text = "Treinamento"
+        '
+        'XToolStripMenuItem
+        '
+        Me.XToolStripMenuItem.Name = "XToolStripMenuItem"
+        Me.XToolStripMenuItem.Text = "Artigos"
+        '
+        'SuporteRemotoToolStripMenuItem
+        '
+        Me.SuporteRemotoToolStripMenuItem.Name = "SuporteRemotoToolStripMenuItem"
+        Me.SuporteRemotoToolStripMenuItem.Text = "Suporte remoto"
+        '
+        'LogoffToolStripMenuItem
+        '
+        Me.LogoffToolStripMenuItem.Name = "LogoffToolStripMenuItem"
+        Me.LogoffToolStripMenuItem.Text = "Logoff"
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditarToolStripMenuItem})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(105, 26)
+        '
+        'EditarToolStripMenuItem
+        '
+        Me.EditarToolStripMenuItem.Name = "EditarToolStripMenuItem"
+        Me.EditarToolStripMenuItem.Text = "Editar"
+        '
+        'Form1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(920, 600)
+        Me.Controls.Add(Me.MenuStrip1)
+        Me.MainMenuStrip = Me.MenuStrip1
+        Me.Name = "Form1"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
     Friend WithEvents DockManager1 As DevExpress.XtraBars.Docking.DockManager
     Private WithEvents barDockControl3 As DevExpress.XtraBars.BarDockControl
     Private WithEvents barDockControl4 As DevExpress.XtraBars.BarDockControl

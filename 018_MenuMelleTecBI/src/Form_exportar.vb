@@ -30,6 +30,7 @@ Public Class form_exportar
     ''' </summary>
     Sub backup(Optional n As Integer = 0, Optional xx As String = "", Optional aaba As Boolean = False)
         Dim nome_projeto As String = Me.pastaprojeto
+        pastaprojeto = Form1.pastaprojeto
         ' Nothing at all happens unless modo equals "desenv".
         If modo = "desenv" Then
             Dim r As Integer = -1

@@ -303,7 +303,7 @@ Public Class splash
                     MsgBox(ex.ToString)
                 End Try
 
-                Me.Close()
+                If Not Me.Visible Then Me.Close()
             Else
                 dr.Close()
                 MsgBox("Usuario ou senha inválidos!", MsgBoxStyle.Information)
@@ -331,7 +331,7 @@ Public Class splash
                     MsgBox(ex.ToString)
                 End Try
 
-                Me.Close()
+                If Not Me.Visible Then Me.Close()
             Else
                 dr.Close()
                 MsgBox("Usuario ou senha inválidos!", MsgBoxStyle.Information)

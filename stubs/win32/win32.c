@@ -1,6 +1,6 @@
 /*
  * Stand-in for the Windows DLL functions the programs declare (kernel32, user32, gdi32,
- * shell32), built with gcc into libwin32.so and mapped by Mono <dllmap> in each App.config.
+ * shell32, advapi32 CryptoAPI), built with gcc into libwin32.so and mapped by Mono <dllmap> in each App.config.
  * The INI functions do the real work on the file, as Windows does; the others only let the
  * callers go on. Files are read and written as UTF-8 (a byte that is not UTF-8 is read as
  * Latin-1). Under Mono a VB Declare passes each String as UTF-8 whatever its charset, so the W
@@ -10,11 +10,14 @@
  */
 #include <ctype.h>
 #include <dirent.h>
+#include <dlfcn.h>
+#include <malloc.h>
 #include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
 #include <strings.h>
+#include <sys/mman.h>
 #include <sys/stat.h>
 #include <unistd.h>
 
@@ -443,7 +446,48 @@ int GetVolumeInformation(const char *r, char *n, int ns, uint32_t *s, uint32_t *
 }
 
 /* Window functions: there is no window manager to command here; each reports success. */
-intptr_t CreateRoundRectRgn(int x1, int y1, int x2, int y2, int w, int h) { return 0; }
+/* gdi32 CreateRoundRectRgn: the rounded rectangle as a libgdiplus region, since under Mono an HRGN
+ * is a GpRegion* (Region.FromHrgn clones it, Region.ReleaseHrgn deletes it). The VB callers
+ * declare the result as a 32-bit Integer, so the region is moved below 2 GB, into a page of its own
+ * laid out as glibc lays out a chunk it maps itself: GdipDeleteRegion's free() unmaps it. */
+intptr_t CreateRoundRectRgn(int x1, int y1, int x2, int y2, int w, int h)
+{
+    static void *gdip;
+    static int (*newpath)(int, void **), (*arc)(void *, int, int, int, int, float, float),
+        (*closefig)(void *), (*pathrgn)(void *, void **), (*delpath)(void *), (*delrgn)(void *);
+    if (!gdip) {
+        if (!(gdip = dlopen("libgdiplus.so.0", RTLD_NOW))) return 0;
+        newpath = dlsym(gdip, "GdipCreatePath"); arc = dlsym(gdip, "GdipAddPathArcI");
+        closefig = dlsym(gdip, "GdipClosePathFigure"); pathrgn = dlsym(gdip, "GdipCreateRegionPath");
+        delpath = dlsym(gdip, "GdipDeletePath"); delrgn = dlsym(gdip, "GdipDeleteRegion");
+    }
+    void *path = NULL, *rgn = NULL;
+    if (!newpath || !arc || !closefig || !pathrgn || !delpath || !delrgn || newpath(0, &path) != 0) return 0;
+    arc(path, x1, y1, w, h, 180, 90);
+    arc(path, x2 - w, y1, w, h, 270, 90);
+    arc(path, x2 - w, y2 - h, w, h, 0, 90);
+    arc(path, x1, y2 - h, w, h, 90, 90);
+    closefig(path);
+    pathrgn(path, &rgn);
+    delpath(path);
+    if (!rgn) return 0;
+    size_t page = (size_t)sysconf(_SC_PAGESIZE), n = malloc_usable_size(rgn);
+    int flags = MAP_PRIVATE | MAP_ANONYMOUS;
+#ifdef MAP_32BIT
+    flags |= MAP_32BIT;
+#endif
+    unsigned char *block = mmap((void *)0x40000000, page, PROT_READ | PROT_WRITE, flags, -1, 0);
+    if (block == MAP_FAILED || (uintptr_t)block + page > 0x7fffffff || n + 2 * sizeof(size_t) > page) {
+        if (block != MAP_FAILED) munmap(block, page);
+        delrgn(rgn);
+        return 0;
+    }
+    ((size_t *)block)[0] = 0;           /* prev_size */
+    ((size_t *)block)[1] = page | 2;    /* size | IS_MMAPPED */
+    memcpy(block + 2 * sizeof(size_t), rgn, n);
+    free(rgn);                          /* the shell only: its contents now belong to the copy */
+    return (intptr_t)(block + 2 * sizeof(size_t));
+}
 intptr_t SetParent(intptr_t child, intptr_t parent) { return 0; }
 intptr_t SetParentW(intptr_t child, intptr_t parent) { return 0; }
 intptr_t SetParentA(intptr_t child, intptr_t parent) { return 0; }
@@ -455,3 +499,120 @@ int ShellExecuteA(int64_t hwnd, const char *op, const char *file, const char *pa
 int SetProcessWorkingSetSize(intptr_t proc, int min, int max) { return 1; }
 int SetProcessWorkingSetSizeW(intptr_t proc, int min, int max) { return 1; }
 int SetProcessWorkingSetSizeA(intptr_t proc, int min, int max) { return 1; }
+/* ADOMD.NET (009) asks for the console window when it starts: there is none. */
+intptr_t GetConsoleWindow(void) { return 0; }
+
+/* ---- advapi32 CryptoAPI, for 012 CadCypher: an MD5 hash of the password and an RC4 key derived
+ * from it as the Strong provider does (128 bits, no salt: the first 16 bytes of the hash). ---- */
+typedef struct { uint32_t s[4]; uint64_t len; unsigned char buf[64]; } md5_t;
+typedef struct { unsigned char S[256]; unsigned i, j; } rc4_t;
+
+static void md5_block(uint32_t *s, const unsigned char *p)
+{
+    static const uint32_t K[64] = {
+        0xd76aa478, 0xe8c7b756, 0x242070db, 0xc1bdceee, 0xf57c0faf, 0x4787c62a, 0xa8304613, 0xfd469501,
+        0x698098d8, 0x8b44f7af, 0xffff5bb1, 0x895cd7be, 0x6b901122, 0xfd987193, 0xa679438e, 0x49b40821,
+        0xf61e2562, 0xc040b340, 0x265e5a51, 0xe9b6c7aa, 0xd62f105d, 0x02441453, 0xd8a1e681, 0xe7d3fbc8,
+        0x21e1cde6, 0xc33707d6, 0xf4d50d87, 0x455a14ed, 0xa9e3e905, 0xfcefa3f8, 0x676f02d9, 0x8d2a4c8a,
+        0xfffa3942, 0x8771f681, 0x6d9d6122, 0xfde5380c, 0xa4beea44, 0x4bdecfa9, 0xf6bb4b60, 0xbebfbc70,
+        0x289b7ec6, 0xeaa127fa, 0xd4ef3085, 0x04881d05, 0xd9d4d039, 0xe6db99e5, 0x1fa27cf8, 0xc4ac5665,
+        0xf4292244, 0x432aff97, 0xab9423a7, 0xfc93a039, 0x655b59c3, 0x8f0ccc92, 0xffeff47d, 0x85845dd1,
+        0x6fa87e4f, 0xfe2ce6e0, 0xa3014314, 0x4e0811a1, 0xf7537e82, 0xbd3af235, 0x2ad7d2bb, 0xeb86d391 };
+    static const unsigned char R[16] = { 7, 12, 17, 22, 5, 9, 14, 20, 4, 11, 16, 23, 6, 10, 15, 21 };
+    uint32_t M[16], a = s[0], b = s[1], c = s[2], d = s[3];
+    for (int i = 0; i < 16; i++)
+        M[i] = p[4 * i] | (p[4 * i + 1] << 8) | (p[4 * i + 2] << 16) | ((uint32_t)p[4 * i + 3] << 24);
+    for (int i = 0; i < 64; i++) {
+        uint32_t f; int g, r = R[(i / 16) * 4 + i % 4];
+        if (i < 16) { f = (b & c) | (~b & d); g = i; }
+        else if (i < 32) { f = (d & b) | (~d & c); g = (5 * i + 1) % 16; }
+        else if (i < 48) { f = b ^ c ^ d; g = (3 * i + 5) % 16; }
+        else { f = c ^ (b | ~d); g = (7 * i) % 16; }
+        uint32_t t = d, x = a + f + K[i] + M[g];
+        d = c; c = b; b = b + ((x << r) | (x >> (32 - r))); a = t;
+    }
+    s[0] += a; s[1] += b; s[2] += c; s[3] += d;
+}
+
+static void md5_update(md5_t *m, const unsigned char *p, size_t n)
+{
+    while (n--) {
+        m->buf[m->len++ % 64] = *p++;
+        if (m->len % 64 == 0) md5_block(m->s, m->buf);
+    }
+}
+
+static void md5_final(md5_t m, unsigned char out[16])
+{
+    uint64_t bits = m.len * 8;
+    unsigned char pad = 0x80, zero = 0;
+    md5_update(&m, &pad, 1);
+    while (m.len % 64 != 56) md5_update(&m, &zero, 1);
+    for (int i = 0; i < 8; i++) { unsigned char b = (unsigned char)(bits >> (8 * i)); md5_update(&m, &b, 1); }
+    for (int i = 0; i < 16; i++) out[i] = (unsigned char)(m.s[i / 4] >> (8 * (i % 4)));
+}
+
+static int crypt_provider;
+
+int CryptAcquireContextA(intptr_t *prov, const char *container, const char *provider, uint32_t type, uint32_t flags)
+{
+    *prov = (intptr_t)&crypt_provider;
+    return 1;
+}
+
+int CryptAcquireContextW(intptr_t *prov, const wchar16 *container, const wchar16 *provider, uint32_t type, uint32_t flags)
+{
+    return CryptAcquireContextA(prov, NULL, NULL, type, flags);
+}
+
+int CryptCreateHash(intptr_t prov, uint32_t alg, intptr_t key, uint32_t flags, intptr_t *hash)
+{
+    if (alg != 0x8003) return 0; /* CALG_MD5 only */
+    md5_t *m = calloc(1, sizeof(md5_t));
+    m->s[0] = 0x67452301; m->s[1] = 0xefcdab89; m->s[2] = 0x98badcfe; m->s[3] = 0x10325476;
+    *hash = (intptr_t)m;
+    return 1;
+}
+
+int CryptHashData(intptr_t hash, const unsigned char *data, uint32_t len, uint32_t flags)
+{
+    md5_update((md5_t *)hash, data, len);
+    return 1;
+}
+
+int CryptDeriveKey(intptr_t prov, uint32_t alg, intptr_t hash, uint32_t flags, intptr_t *key)
+{
+    if (alg != 0x6801) return 0; /* CALG_RC4 only */
+    unsigned char k[16];
+    md5_final(*(md5_t *)hash, k);
+    rc4_t *r = calloc(1, sizeof(rc4_t));
+    for (int i = 0; i < 256; i++) r->S[i] = (unsigned char)i;
+    for (int i = 0, j = 0; i < 256; i++) {
+        j = (j + r->S[i] + k[i % 16]) & 255;
+        unsigned char t = r->S[i]; r->S[i] = r->S[j]; r->S[j] = t;
+    }
+    *key = (intptr_t)r;
+    return 1;
+}
+
+static void rc4_apply(rc4_t *r, unsigned char *data, uint32_t len)
+{
+    for (uint32_t n = 0; n < len; n++) {
+        r->i = (r->i + 1) & 255; r->j = (r->j + r->S[r->i]) & 255;
+        unsigned char t = r->S[r->i]; r->S[r->i] = r->S[r->j]; r->S[r->j] = t;
+        data[n] ^= r->S[(r->S[r->i] + r->S[r->j]) & 255];
+    }
+}
+
+int CryptEncrypt(intptr_t key, intptr_t hash, int final, uint32_t flags, unsigned char *data, uint32_t *len, uint32_t buflen)
+{
+    if (*len > buflen) return 0;
+    rc4_apply((rc4_t *)key, data, *len);
+    return 1;
+}
+
+int CryptDecrypt(intptr_t key, intptr_t hash, int final, uint32_t flags, unsigned char *data, uint32_t *len)
+{
+    rc4_apply((rc4_t *)key, data, *len);
+    return 1;
+}

@@ -787,5 +787,12 @@ Namespace My
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+
+        '''<summary>
+        '''  My.Resources.Resources.X, as several forms name these resources, reads the same ones.
+        '''</summary>
+        Friend Class Resources
+            Inherits My.Resources
+        End Class
     End Class
 End Namespace

@@ -1,0 +1,115 @@
+using System;
+using System.IO;
+using System.Text;
+using Xunit;
+
+namespace CSharpTools.Tests
+{
+    public class EmailTests
+    {
+        const string Anexo = "vendas de dezembro: 42";
+
+        static void AssertDelivered(SmtpServer smtp)
+        {
+            string[] msgs = smtp.Messages();
+            Assert.Single(msgs);
+            Assert.Contains("Subject: Relatorio de vendas", msgs[0]);
+            Assert.Contains("To: cliente@example.com", msgs[0]);
+            Assert.Contains("filename=relatorio.txt", msgs[0]);
+            Assert.Contains(Convert.ToBase64String(Encoding.ASCII.GetBytes(Anexo)), msgs[0]);
+        }
+
+        [Fact]
+        public void Emailsender_SendsMailWithAttachmentOverStartTls()
+        {
+            using (var smtp = new SmtpServer())
+            {
+                string anexo = Path.Combine(smtp.Dir, "relatorio.txt");
+                File.WriteAllText(anexo, Anexo);
+                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo);
+
+                Assert.Equal(77, Tools.Run(Tools.Exe("002_emailsender", "emailsender"), smtp.Dir, smtp.ClientEnv, xml));
+                AssertDelivered(smtp);
+            }
+        }
+
+        [Fact]
+        public void CadUtil_Email_SendsMailWithAttachment()
+        {
+            using (var smtp = new SmtpServer())
+            {
+                string anexo = Path.Combine(smtp.Dir, "relatorio.txt");
+                File.WriteAllText(anexo, Anexo);
+                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo);
+
+                Assert.Equal(77, Tools.Run(Tools.Exe("017_CadUtil", "CadUtil"), smtp.Dir, smtp.ClientEnv, "email", xml));
+                AssertDelivered(smtp);
+            }
+        }
+
+        [Fact]
+        public void CadUtil_Email_MissingAttachment_Exits99AndSendsNothing()
+        {
+            using (var smtp = new SmtpServer())
+            {
+                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port,
+                    Path.Combine(smtp.Dir, "naoexiste.pdf"));
+
+                Assert.Equal(99, Tools.Run(Tools.Exe("017_CadUtil", "CadUtil"), smtp.Dir, smtp.ClientEnv, "EMAIL", xml));
+                Assert.Empty(smtp.Messages());
+                Assert.Contains("Arquivo anexo inexistente", File.ReadAllText(Path.Combine(smtp.Dir, "CadMail.log")));
+            }
+        }
+
+        [Fact]
+        public void Emailsender_UnreachableHost_Exits99()
+        {
+            string dir = Tools.NewDir();
+            string xml = Tools.MailXml(Path.Combine(dir, "mail.xml"), "semhost.invalid", 25, "");
+
+            Assert.Equal(99, Tools.Run(Tools.Exe("002_emailsender", "emailsender"), dir, null, xml));
+            Assert.Contains("semhost.invalid", File.ReadAllText(Path.Combine(dir, "emailsender.exe.log")));
+            Directory.Delete(dir, true);
+        }
+    }
+
+    public class PdfTests
+    {
+        [Fact]
+        public void Mesclarpdf_MergesBothFilesInOrder()
+        {
+            string dir = Tools.NewDir();
+            string a = Tools.MakePdf(Path.Combine(dir, "a.pdf"), 300), b = Tools.MakePdf(Path.Combine(dir, "b.pdf"), 500);
+            string result = Path.Combine(dir, "a+b.pdf");
+
+            Assert.Equal(77, Tools.Run(Tools.Exe("006_mesclarpdf", "mesclarpdf"), dir, null, a, b, result));
+            Assert.Equal(new double[] { 300, 500 }, Tools.PageWidths(result));
+            Directory.Delete(dir, true);
+        }
+
+        [Fact]
+        public void CadUtil_Pdf_MergesBothFilesInOrder()
+        {
+            string dir = Tools.NewDir();
+            string a = Tools.MakePdf(Path.Combine(dir, "a.pdf"), 300), b = Tools.MakePdf(Path.Combine(dir, "b.pdf"), 500);
+            string result = Path.Combine(dir, "a+b.pdf");
+
+            Assert.Equal(77, Tools.Run(Tools.Exe("017_CadUtil", "CadUtil"), dir, null, "PDF", b, a, result));
+            Assert.Equal(new double[] { 500, 300 }, Tools.PageWidths(result));
+            Directory.Delete(dir, true);
+        }
+
+        [Fact]
+        public void Mesclarpdf_MissingInput_Exits99WithoutResult()
+        {
+            string dir = Tools.NewDir();
+            string a = Tools.MakePdf(Path.Combine(dir, "a.pdf"), 300);
+            string result = Path.Combine(dir, "r.pdf");
+
+            Assert.Equal(99, Tools.Run(Tools.Exe("006_mesclarpdf", "mesclarpdf"), dir, null, a, Path.Combine(dir, "falta.pdf"), result));
+            Assert.False(File.Exists(result));
+            Assert.Contains("PDF 2", File.ReadAllText(Path.Combine(dir, "mesclarpdf.exe.log")));
+            Directory.Delete(dir, true);
+        }
+    }
+}
