@@ -297,7 +297,7 @@ Partial Public Class Form4f
         ' Every "path" in the connection string becomes the project folder, so file-based sources
         ' can be given relative to the project.
         stringconx = Replace(stringconx, "path", pastaprojeto)
-        Dim c = oconexao(stringconx, tcon, acha_tipoc(tcon), "")
+        Dim c = oconexao(stringconx, tcon, acha_tipoc(tcon), "", "")
         ' The query goes through form1.repq and then form1.repc before it runs, so the test uses
         ' the substituted text, not the raw box contents.
         queryf = form1.repc(form1.repq(queryf), "", Nothing, Nothing)

@@ -6,7 +6,7 @@ Public Class Form_tabela
     Private Sub Form_tabela_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim xconexao As String = conexaot
         ComboBox7.Items.Clear()
-        Dim conexao As Object = oconexao(xconexao, "x", "", "")
+        Dim conexao As Object = oconexao(xconexao, "x", "", "", "")
         conexao.open()
         ' Restrictions are catalog, schema, table name and type; "TABLE" drops views and system
         ' tables, and column 2 holds TABLE_NAME.

@@ -13,6 +13,10 @@ Partial Module Module1
     Public iconn As Icon
     Public temporodizio As String
     Public ttempoatualizacao As String
+    ' Read by the classes linked from 008 (isweb, as in QuaviNo's Module1) and 018 (asistema, as in
+    ' MenuMelleTecBI's Module1).
+    Public isweb As Boolean = False
+    Public asistema As String
     Public llogin As String
     Public ssenha As String
     Public vmudamodo As Boolean = False

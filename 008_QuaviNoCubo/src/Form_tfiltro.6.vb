@@ -20,7 +20,7 @@ Partial Public Class Form_tfiltro
                 Case 2
 
                     Dim label3_Text As Integer = 7
-                    Dim diaHoje As Integer = Day(Now)
+                    Dim diaHoje As Integer = Microsoft.VisualBasic.Day(Now)
                     Dim label2_Text As Object = label3_Text - Weekday(Now, FirstDayOfWeek.Sunday)
 
                     pick1.Value = DateAdd(DateInterval.Day, ((label3_Text - Weekday(Now, FirstDayOfWeek.Sunday)) - (label3_Text)) + 1, Now)

@@ -13,6 +13,8 @@ Partial Public Class form1
     Public gaugexbc As DevExpress.XtraPivotGrid.PivotGridControl
     ''' <summary>Set by admin after a dashboard is added; the splash clears exportardashb for users without export rights.</summary>
     Public issql As Boolean = False
+    ''' <summary>The project groups Form3_panels lists (as the menu's group box of MenuMelleTecBI's Form1).</summary>
+    Friend WithEvents igrupo As New ToolStripComboBox
     Public exportardashb As Boolean = True
 
     ''' <summary>
@@ -114,7 +116,7 @@ Partial Public Class form1
     End Sub
 
     ''' <summary>Chart of the component named rightcontrol: copies its series into destino.</summary>
-    Public Sub load_chart(origem As DevExpress.XtraCharts.ChartControl, destino As DevExpress.XtraCharts.ChartControl, zoom As Boolean, a1 As String, a2 As String, a3 As String, a4 As String, a5 As String, a6 As String, rightcontrol As String)
+    Public Function load_chart(origem As DevExpress.XtraCharts.ChartControl, destino As DevExpress.XtraCharts.ChartControl, zoom As Boolean, a1 As String, a2 As String, a3 As String, a4 As String, a5 As String, a6 As String, rightcontrol As String) As DevExpress.XtraCharts.ChartControl
         Dim c As Control() = TabControl1.SelectedTabPage.Controls.Find(rightcontrol, True)
         If c.Length > 0 AndAlso TypeOf c(0) Is DevExpress.XtraCharts.ChartControl AndAlso c(0) IsNot destino Then
             Dim o As DevExpress.XtraCharts.ChartControl = CType(c(0), DevExpress.XtraCharts.ChartControl)
@@ -123,8 +125,11 @@ Partial Public Class form1
             For Each s As DevExpress.XtraCharts.Series In o.Series
                 destino.Series.Add(s)
             Next
+            Return destino
         End If
-    End Sub
+        ' Nothing when no chart of that name is on the tab (fchart1 of 008 then closes).
+        Return Nothing
+    End Function
 
     ' ---- menu commands of admin on the open project ----
 

@@ -180,7 +180,7 @@ Partial Class Form_tabpgrupos
         '
         'PictureBox2
         '
-        Me.PictureBox2.Image = Global.QuaviNo.My.Resources.queda
+        Me.PictureBox2.Image = My.Resources.queda
         Me.PictureBox2.Location = New System.Drawing.Point(229, 166)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(18, 21)
@@ -189,7 +189,7 @@ Partial Class Form_tabpgrupos
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = Global.QuaviNo.My.Resources.crescimento
+        Me.PictureBox1.Image = My.Resources.crescimento
         Me.PictureBox1.Location = New System.Drawing.Point(229, 120)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(18, 21)

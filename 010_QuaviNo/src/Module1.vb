@@ -1483,7 +1483,7 @@ Module Module1
     ''' Opens conn and returns an open reader; the caller closes both. On failure the error is
     ''' logged, shown when mostra is True, and Nothing is returned.
     ''' </summary>
-    Public Function ExecutaSQLDataReader(ByVal sql As String, constring As String, tipo2 As String, ByVal mostra As Boolean, conn As Object)
+    Public Function ExecutaSQLDataReader(ByVal sql As String, constring As String, tipo2 As String, ByVal mostra As Boolean, conn As Object, Optional vlogin As String = "")
         Dim sqlOP As Object
 
         sqlOP = ocommand(sql, conn, , , tipo2)
@@ -2110,7 +2110,7 @@ Module Module1
     ''' <summary>
     ''' Returns an unopened connection object for the engine; the caller opens and closes it.
     ''' </summary>
-    Function oconexao(Optional conexao As String = "", Optional tipo As String = "", Optional tipo1 As String = "", Optional etl As String = "") As Object
+    Function oconexao(Optional conexao As String = "", Optional tipo As String = "", Optional tipo1 As String = "", Optional etl As String = "", Optional vlogin As String = "") As Object
         Dim tipo_nome1 As String = tipo_nome(tipo1)
         ' dotConnect Universal picks its engine from the Provider key, so one is appended when the
         ' string has none. Oracle and MySQL also get Direct=True, and "mysqlclient" becomes

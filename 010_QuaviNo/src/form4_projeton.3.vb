@@ -592,7 +592,7 @@ Partial Public Class form4_projeton
 
                         ' Only the first matching row is read. kk and the project name are written
                         ' as quoted literals, with single quotes in the project name doubled.
-                        sql = "Select * from " & pconexaou & " where tabpages='" & Trim(kk) & "' and projeto='" & Replace(projeto, "'", "''") & "'"
+                        sql = "Select * from " & pconexaou & " where tabpages='" & Trim(kk) & "' and projeto='" & Strings.Replace(projeto, "'", "''") & "'"
 
                         Dim sconecta As Object = oconexao(conexaou, "", tipou, "")
                         Dim doreader As Object = ExecutaSQLDataReader(sql, conexaou, tipou, False, sconecta)

@@ -362,7 +362,7 @@ Partial Public Class form4_projeton
         ' With vmenu, a per-user "_tabas" flag is saved and the connection dialog is shown before
         ' this form closes.
         If vmenu Then
-            Call INIWrite(sPath, projeto, loginformn.UsernameTextBox.Text & "_tabas", "True", False)
+            Call INIWrite(sPath, projeto, LoginForm.UsernameTextBox.Text & "_tabas", "True", False)
             form_conexao.ShowDialog()
             Me.Close()
         End If

@@ -53,7 +53,7 @@ Partial Class form_Indic
         '
         'SairToolStripMenuItem
         '
-        Me.SairToolStripMenuItem.Image = Global.QuaviNo.My.Resources.Resources.sair1
+        Me.SairToolStripMenuItem.Image = My.Resources.Resources.sair1
         Me.SairToolStripMenuItem.Name = "SairToolStripMenuItem"
         Me.SairToolStripMenuItem.Size = New System.Drawing.Size(54, 20)
         Me.SairToolStripMenuItem.Text = "Sair"
@@ -74,7 +74,7 @@ Partial Class form_Indic
         '
         'Button1
         '
-        Me.Button1.Image = Global.QuaviNo.My.Resources.Resources.executar
+        Me.Button1.Image = My.Resources.Resources.executar
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Button1.Location = New System.Drawing.Point(544, 3)
         Me.Button1.Name = "Button1"

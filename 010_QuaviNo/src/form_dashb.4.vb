@@ -193,7 +193,7 @@ Partial Public Class form_dashb
             MsgBox("Marque a opção ETL, na aba opções!")
         Else
             'rodar a SQL
-            Dim sShape As DataTable = form1.le_datasource(textbox1.Text, Nothing, "agora")
+            Dim sShape As DataTable = form1.le_datasource(textbox1.Text, Nothing, "agora", "")
             If Not sShape Is Nothing Then
                 Dim query_str = "CREATE TABLE " + tabela_etl.Text + " (" + Chr(13) + Chr(10)
                 Dim vcampos As String = ""

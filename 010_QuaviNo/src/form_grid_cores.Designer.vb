@@ -80,7 +80,7 @@ Partial Class form_grid_cores
         '
         'SalvarESairToolStripMenuItem
         '
-        Me.SalvarESairToolStripMenuItem.Image = Global.QuaviNo.My.Resources.Resources.Salvar
+        Me.SalvarESairToolStripMenuItem.Image = My.Resources.Resources.Salvar
         Me.SalvarESairToolStripMenuItem.Name = "SalvarESairToolStripMenuItem"
         Me.SalvarESairToolStripMenuItem.Size = New System.Drawing.Size(66, 20)
         Me.SalvarESairToolStripMenuItem.Text = "Salvar"

@@ -245,7 +245,7 @@ Partial Class form_link
         '
         'RodarQuerysToolStripMenuItem
         '
-        Me.RodarQuerysToolStripMenuItem.Image = Global.QuaviNo.My.Resources.Resources.executar
+        Me.RodarQuerysToolStripMenuItem.Image = My.Resources.Resources.executar
         Me.RodarQuerysToolStripMenuItem.Name = "RodarQuerysToolStripMenuItem"
         Me.RodarQuerysToolStripMenuItem.Size = New System.Drawing.Size(104, 20)
         Me.RodarQuerysToolStripMenuItem.Text = "Rodar querys"
@@ -261,7 +261,7 @@ Partial Class form_link
         '
         'SairToolStripMenuItem
         '
-        Me.SairToolStripMenuItem.Image = Global.QuaviNo.My.Resources.Resources.sair1
+        Me.SairToolStripMenuItem.Image = My.Resources.Resources.sair1
         Me.SairToolStripMenuItem.Name = "SairToolStripMenuItem"
         Me.SairToolStripMenuItem.Size = New System.Drawing.Size(54, 20)
         Me.SairToolStripMenuItem.Text = "Sair"

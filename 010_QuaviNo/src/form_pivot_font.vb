@@ -16,23 +16,23 @@ Public Class form_pivot_font
         Dim fonte As String
         ' Label1.Text must be set before Load, since it names the section for reading and saving.
         ' A blank key keeps the designer font.
-        fonte = QuaviNo.INI.INIRead(vpath, Me.Label1.Text, "fonte_cell")
+        fonte = INI.INIRead(vpath, Me.Label1.Text, "fonte_cell")
         If Trim(fonte) <> "" Then
-            Button1.Font = QuaviNo.form1.FontFromString(fonte)
+            Button1.Font = form1.FontFromString(fonte)
         End If
-        fonte = QuaviNo.INI.INIRead(vpath, Me.Label1.Text, "fonte_header")
+        fonte = INI.INIRead(vpath, Me.Label1.Text, "fonte_header")
         If Trim(fonte) <> "" Then
-            Button3.Font = QuaviNo.form1.FontFromString(fonte)
+            Button3.Font = form1.FontFromString(fonte)
         End If
         ' Button6 holds the web cell font and Button4 the web header font; the save handler must
         ' use the same mapping.
-        fonte = QuaviNo.INI.INIRead(vpath, Me.Label1.Text, "fonte_cell_web")
+        fonte = INI.INIRead(vpath, Me.Label1.Text, "fonte_cell_web")
         If Trim(fonte) <> "" Then
-            Button6.Font = QuaviNo.form1.FontFromString(fonte)
+            Button6.Font = form1.FontFromString(fonte)
         End If
-        fonte = QuaviNo.INI.INIRead(vpath, Me.Label1.Text, "fonte_header_web")
+        fonte = INI.INIRead(vpath, Me.Label1.Text, "fonte_header_web")
         If Trim(fonte) <> "" Then
-            Button4.Font = QuaviNo.form1.FontFromString(fonte)
+            Button4.Font = form1.FontFromString(fonte)
         End If
 
     End Sub
@@ -40,10 +40,10 @@ Public Class form_pivot_font
     Private Sub SalvarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarToolStripMenuItem.Click
 
         ' All four keys are written, so keys absent at load get the designer font.
-        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, "fonte_cell", form1.FontToString(Button1.Font), False)
-        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, "fonte_header", form1.FontToString(Button3.Font), False)
-        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, "fonte_cell_web", form1.FontToString(Button6.Font), False)
-        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, "fonte_header_web", form1.FontToString(Button4.Font), False)
+        INI.INIWrite(vpath, Me.Label1.Text, "fonte_cell", form1.FontToString(Button1.Font), False)
+        INI.INIWrite(vpath, Me.Label1.Text, "fonte_header", form1.FontToString(Button3.Font), False)
+        INI.INIWrite(vpath, Me.Label1.Text, "fonte_cell_web", form1.FontToString(Button6.Font), False)
+        INI.INIWrite(vpath, Me.Label1.Text, "fonte_header_web", form1.FontToString(Button4.Font), False)
         MsgBox("Salvo com sucesso!")
 
     End Sub

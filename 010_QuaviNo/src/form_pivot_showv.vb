@@ -15,9 +15,9 @@ Public Class form_pivot_showv
                     ' With tipo "%" the key comes from column 1 and the value from column 0;
                     ' otherwise column 0 plus "_showv" is the key and column 1 the value.
                     If Me.tipo = "%" Then
-                        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, rows.Cells(1).Value, rows.Cells(0).Value, False)
+                        INI.INIWrite(vpath, Me.Label1.Text, rows.Cells(1).Value, rows.Cells(0).Value, False)
                     Else
-                        QuaviNo.INI.INIWrite(vpath, Me.Label1.Text, rows.Cells(0).Value & "_showv", rows.Cells(1).Value, False)
+                        INI.INIWrite(vpath, Me.Label1.Text, rows.Cells(0).Value & "_showv", rows.Cells(1).Value, False)
                     End If
 
                 End If

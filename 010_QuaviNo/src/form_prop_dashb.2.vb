@@ -193,7 +193,7 @@ Partial Public Class form_prop_dashb
         ' value as a name.
         scor = Trim(INI.INIRead(vpath, itemName, "cardbackcolor", , False, False))
         colorDialog1 = New ColorDialog
-        QuaviNo.form_grid_cores.monta_custom("groupcolor", itemName, colorDialog1)
+        form_grid_cores.monta_custom("groupcolor", itemName, colorDialog1)
 
         If scor <> "" Then
             ' If both parses fail, the dialog opens on its default colour.
@@ -212,7 +212,7 @@ Partial Public Class form_prop_dashb
         If (colorDialog1.ShowDialog() = DialogResult.OK) Then
 
             INIWrite(vpath, itemName, "cardbackcolor", colorDialog1.Color.Name)
-            QuaviNo.form_grid_cores.salva_custom("cardbackcolor", itemName, colorDialog1)
+            form_grid_cores.salva_custom("cardbackcolor", itemName, colorDialog1)
 
         End If
 
@@ -507,7 +507,7 @@ Partial Public Class form_prop_dashb
 
         scor = Trim(INI.INIRead(vpath, itemName, "backcolor", , False, False))
 
-        QuaviNo.form_grid_cores.monta_custom("groupcolor", itemName, colorDialog1)
+        form_grid_cores.monta_custom("groupcolor", itemName, colorDialog1)
 
         ' Same two-step parse as the card colour. A failure leaves the dialog on its default
         ' colour.
@@ -526,7 +526,7 @@ Partial Public Class form_prop_dashb
         ' Unlike the card colour, cancelling here removes the stored background colour.
         If (colorDialog1.ShowDialog() = DialogResult.OK) Then
             INIWrite(vpath, itemName, "backcolor", colorDialog1.Color.Name)
-            QuaviNo.form_grid_cores.salva_custom("backcolor", itemName, colorDialog1)
+            form_grid_cores.salva_custom("backcolor", itemName, colorDialog1)
             status.Text = "Cor salva."
         Else
             INI.INIDelete(vpath, itemName, "backcolor")

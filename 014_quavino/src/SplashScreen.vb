@@ -217,7 +217,7 @@ Public NotInheritable Class SplashScreen
                     Dim e1 As ZipEntry
                     ' here, we extract every entry, but we could extract conditionally based on entry name, size, date, etc.
                     For Each e1 In zip1
-                        e1.Extract(pastaprojeto, FenraVel.OverwriteSilently)
+                        e1.Extract(pastaprojeto, ExtractExistingFileAction.OverwriteSilently)
                     Next
                 End Using
 

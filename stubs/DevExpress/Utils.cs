@@ -38,6 +38,7 @@ namespace DevExpress.Utils
         private Color foreColor = Color.Empty, backColor = Color.Empty;
         internal Control Owner;
 
+        public static Font DefaultFont => Control.DefaultFont;
         public AppearanceObject() { }
         public AppearanceObject(Control owner) { Owner = owner; }
 
@@ -77,6 +78,7 @@ namespace DevExpress.Utils
         public bool Active { get => tip.Active; set => tip.Active = value; }
         public void SetToolTip(Control control, string text) { tip.SetToolTip(control, text); }
         /// <summary>Shows the hint of args (its super tooltip's lines, else its text) at a screen point.</summary>
+        public void HideHint() { var owner = Form.ActiveForm; if (owner != null) tip.Hide(owner); }
         public void ShowHint(ToolTipControllerShowEventArgs args, Point screenPoint)
         {
             var owner = Form.ActiveForm;

@@ -15,7 +15,7 @@ namespace DevExpress.XtraBars.Docking
         public DockManager() { }
         public DockManager(IContainer container) { container?.Add(this); }
         public ContainerControl Form { get; set; }
-        public string[] TopZIndexControls { get; set; }
+        public System.Collections.Generic.List<string> TopZIndexControls { get; } = new System.Collections.Generic.List<string>();
         public object MenuManager { get; set; }
         public void BeginInit() { }
         public void EndInit() { }

@@ -9,7 +9,7 @@ using DevExpress.Utils.Drawing;
 namespace DevExpress.XtraBars.Ribbon.Gallery
 {
     public enum ItemCheckMode { None, SingleCheck, SingleRadio, Multiple, SingleRadioInGroup, SingleCheckInGroup }
-    public enum ShowScrollBar { Auto, Show, Hide }
+    public enum ShowScrollBar { Auto, Show, Hide, Hidden }
 
     public class BaseGallery
     {

@@ -20,8 +20,17 @@ namespace DevExpress.XtraCharts.Wizard
         public void UnregisterPage(WizardPage page) { Pages.Remove(page); }
     }
 
+    public enum DataPageTab { SeriesBinding, Points, SeriesDataMember }
+
+    public class WizardDataPage : WizardPage
+    {
+        public WizardDataPage() : base("Data") { }
+        public List<DataPageTab> HiddenPageTabs { get; } = new List<DataPageTab>();
+    }
+
     public class ChartWizard
     {
+        public WizardDataPage DataPage { get; } = new WizardDataPage();
         private readonly ChartControl chart;
 
         public ChartWizard(ChartControl chart)

@@ -45,8 +45,40 @@ namespace DevExpress.XtraCharts
         public XYDiagramPane Pane { get; set; }
     }
 
+    public class Marker : ChartElement
+    {
+        public bool Visible { get; set; } = true;
+        public Color Color { get; set; }
+    }
+
+    public class SimpleMarker : Marker
+    {
+        public int Size { get; set; } = 8;
+    }
+
+    public class LineStyle : ChartElement
+    {
+        public int Thickness { get; set; } = 1;
+        public System.Drawing.Drawing2D.DashStyle DashStyle { get; set; }
+    }
+
+    public class ExplodedSeriesPointCollection : Collection<SeriesPoint>
+    {
+        /// <summary>Explodes the point, or takes it back when it already is.</summary>
+        public void ToggleExplodedState(SeriesPoint point) { if (Contains(point)) Remove(point); else Add(point); }
+    }
+
+    public class PieSeriesViewBase : SeriesViewBase
+    {
+        public ExplodedSeriesPointCollection ExplodedPoints { get; } = new ExplodedSeriesPointCollection();
+    }
+
+    public class PieSeriesView : PieSeriesViewBase { }
+
     public class LineSeriesView : XYDiagramSeriesViewBase
     {
+        public Marker LineMarkerOptions { get; } = new SimpleMarker();
+        public LineStyle LineStyle { get; } = new LineStyle();
         public DefaultBoolean MarkerVisibility { get; set; } = DefaultBoolean.Default;
     }
     public class BarSeriesView : XYDiagramSeriesViewBase { }
@@ -78,6 +110,7 @@ namespace DevExpress.XtraCharts
         public PointOptions PointOptions { get; } = new PointOptions();
         public PointOptions LegendPointOptions { get; } = new PointOptions();
         public bool ShowInLegend { get; set; } = true;
+        public ScaleType ArgumentScaleType { get; set; } = ScaleType.Auto;
         public DefaultBoolean ToolTipEnabled { get; set; } = DefaultBoolean.Default;
         public ViewType ViewType { get; set; }
         public void ChangeView(ViewType viewType) { ViewType = viewType; View = null; }
@@ -157,8 +190,27 @@ namespace DevExpress.XtraCharts
         public bool ShowCrosshairLabels { get; set; } = true;
     }
 
+    public enum NumericFormat { General, Scientific, Fixed, Currency, Percent, Number }
+    public enum ScaleType { Qualitative, Numerical, DateTime, Auto }
+    public enum LegendAlignmentVertical { TopOutside, Top, Center, Bottom, BottomOutside }
+    public enum LegendAlignmentHorizontal { LeftOutside, Left, Center, Right, RightOutside }
+
+    public class NumericOptions
+    {
+        public NumericFormat Format { get; set; } = NumericFormat.General;
+        public int Precision { get; set; } = 2;
+    }
+
+    public class RectangularBorder
+    {
+        public bool Visible { get; set; } = true;
+        public int Thickness { get; set; } = 1;
+        public Color Color { get; set; } = Color.Empty;
+    }
+
     public class AxisBase : ChartElement
     {
+        public NumericOptions NumericOptions { get; } = new NumericOptions();
         public AxisLabel Label { get; } = new AxisLabel();
         public AxisRange Range { get; } = new AxisRange();
         public string VisibleInPanesSerializable { get; set; }
@@ -196,6 +248,10 @@ namespace DevExpress.XtraCharts
             get { return Visibility != DefaultBoolean.False; }
             set { Visibility = value ? DefaultBoolean.True : DefaultBoolean.False; }
         }
+        public Font Font { get; set; } = Control.DefaultFont;
+        public Color TextColor { get; set; } = Color.Black;
+        public LegendAlignmentVertical AlignmentVertical { get; set; } = LegendAlignmentVertical.Top;
+        public LegendAlignmentHorizontal AlignmentHorizontal { get; set; } = LegendAlignmentHorizontal.RightOutside;
     }
 
     public class SeriesTemplate : SeriesBase { }
@@ -322,6 +378,15 @@ namespace DevExpress.XtraCharts
         public ChartTitleCollection Titles { get; } = new ChartTitleCollection();
         public CrosshairOptions CrosshairOptions { get; } = new CrosshairOptions();
         public bool RuntimeHitTesting { get; set; }
+        public RectangularBorder BorderOptions { get; } = new RectangularBorder();
+        public bool AutoBindingSettingsEnabled { get; set; } = true;
+        public event HotTrackEventHandler ObjectSelected;
+        /// <summary>A click on the chart raises ObjectSelected for it.</summary>
+        protected override void OnMouseClick(MouseEventArgs e)
+        {
+            base.OnMouseClick(e);
+            ObjectSelected?.Invoke(this, new HotTrackEventArgs { Object = this });
+        }
         public bool RuntimeSelection { get; set; }
         public DefaultBoolean ToolTipEnabled { get; set; } = DefaultBoolean.Default;
         public void RefreshData() { Invalidate(); }
@@ -430,7 +495,9 @@ namespace DevExpress.XtraCharts
         public FillStyle2D FillStyle { get; } = new FillStyle2D();
     }
 
-    public class CustomDrawSeriesEventArgs : EventArgs
+    public class CustomDrawSeriesEventArgsBase : EventArgs { }
+
+    public class CustomDrawSeriesEventArgs : CustomDrawSeriesEventArgsBase
     {
         public Series Series { get; set; }
         public DrawOptions SeriesDrawOptions { get; } = new DrawOptions();

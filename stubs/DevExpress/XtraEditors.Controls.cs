@@ -14,6 +14,8 @@ namespace DevExpress.XtraEditors.Controls
     public enum EditValueChangedFiringMode { Default, Buffered }
     public enum PictureSizeMode { Clip, Stretch, Zoom, StretchHorizontal, StretchVertical, Squeeze }
 
+    public enum SearchMode { AutoComplete, AutoFilter, OnlyInPopup, AutoSearch }
+
     public delegate void ItemCheckEventHandler(object sender, ItemCheckEventArgs e);
 
     public class ItemCheckEventArgs : EventArgs

@@ -85,6 +85,59 @@ namespace DevExpress.XtraEditors.Repository
         private bool itemsBound;
     }
 
+    public class LookUpColumnInfo
+    {
+        public LookUpColumnInfo() { }
+        public LookUpColumnInfo(string fieldName) { FieldName = fieldName; Caption = fieldName; }
+        public string FieldName { get; set; }
+        public string Caption { get; set; }
+        public bool Visible { get; set; } = true;
+        public int Width { get; set; }
+    }
+
+    public class LookUpColumnInfoCollection : System.Collections.ObjectModel.Collection<LookUpColumnInfo>
+    {
+        public LookUpColumnInfo this[string fieldName]
+        {
+            get { foreach (var c in this) if (c.FieldName == fieldName) return c; return null; }
+        }
+        public void AddRange(LookUpColumnInfo[] columns) { foreach (var c in columns) Add(c); }
+    }
+
+    /// <summary>The list of a lookup editor: a data source shown by DisplayMember, valued by ValueMember.</summary>
+    public class RepositoryItemLookUpEdit : RepositoryItemComboBox
+    {
+        private object dataSource;
+        public string DisplayMember { get; set; }
+        public string ValueMember { get; set; }
+        public bool ShowHeader { get; set; } = true;
+        public SearchMode SearchMode { get; set; }
+        public LookUpColumnInfoCollection Columns { get; } = new LookUpColumnInfoCollection();
+        public object DataSource
+        {
+            get { return dataSource; }
+            set
+            {
+                dataSource = value;
+                if (OwnerEdit is ComboBox cb)
+                {
+                    cb.DataSource = null;
+                    cb.DisplayMember = DisplayMember ?? "";
+                    cb.ValueMember = ValueMember ?? "";
+                    cb.DataSource = value;
+                }
+            }
+        }
+        public void ForceInitialize() { }
+        /// <summary>One column per field of the data source.</summary>
+        public void PopulateColumns()
+        {
+            Columns.Clear();
+            var table = dataSource as System.Data.DataTable ?? (dataSource as System.Data.DataView)?.Table;
+            if (table != null) foreach (System.Data.DataColumn c in table.Columns) Columns.Add(new LookUpColumnInfo(c.ColumnName));
+        }
+    }
+
     public class RepositoryItemPopupContainerEdit : RepositoryItemButtonEdit
     {
     }

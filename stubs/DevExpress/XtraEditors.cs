@@ -325,7 +325,11 @@ namespace DevExpress.XtraEditors
     }
 
     /// <summary>A lookup editor: a combo box of the values the code gives it.</summary>
-    public class LookUpEdit : ComboBoxEdit { }
+    public class LookUpEdit : ComboBoxEdit
+    {
+        internal override RepositoryItemComboBox CreateProperties() => new RepositoryItemLookUpEdit();
+        public new RepositoryItemLookUpEdit Properties => (RepositoryItemLookUpEdit)base.Properties;
+    }
 
     public class CheckEdit : CheckBox
     {
@@ -450,6 +454,15 @@ namespace DevExpress.XtraEditors
             if (e is MouseEventArgs m && m.Button != MouseButtons.Left) return;
             base.OnClick(e);
         }
+    }
+
+    /// <summary>A scrollable panel of the suite; the tab page derives from it, so here it is a TabPage.</summary>
+    public class XtraScrollableControl : TabPage
+    {
+    }
+
+    public class XtraPanel : XtraScrollableControl
+    {
     }
 
     /// <summary>The panel a popup editor shows its content in.</summary>

@@ -54,6 +54,7 @@ namespace DevExpress.XtraNavBar
         public NavBarItemLink(NavBarItem item) { Item = item; }
         public NavBarItem Item { get; }
         public string Caption => Item.Caption;
+        public string ItemName => Item.Name;
         public NavBarGroup Group { get; internal set; }
     }
 
@@ -101,6 +102,8 @@ namespace DevExpress.XtraNavBar
         private readonly NavBarControl owner;
         internal NavItemCollection(NavBarControl owner) { this.owner = owner; }
         public void AddRange(NavBarItem[] items) { foreach (var i in items) Add(i); }
+        /// <summary>Adds a new item and gives it back.</summary>
+        public NavBarItem Add() { var i = new NavBarItem(); Add(i); return i; }
         protected override void InsertItem(int index, NavBarItem item)
         {
             base.InsertItem(index, item);

@@ -9,7 +9,7 @@ using DevExpress.LookAndFeel;
 
 namespace DevExpress.XtraTab
 {
-    public class XtraTabPage : TabPage
+    public class XtraTabPage : DevExpress.XtraEditors.XtraPanel
     {
         private bool pageVisible = true;
         internal XtraTabControl OwnerTab;
@@ -48,7 +48,7 @@ namespace DevExpress.XtraTab
     {
         public void BeginInit() { }
         public void EndInit() { }
-        public XtraTabControl() { TabPages = new XtraTabPageCollection(this); }
+        public XtraTabControl() { TabPages = new XtraTabPageCollection(this); AppearancePage = new PageAppearance(this); }
         public new XtraTabPageCollection TabPages { get; }
         public XtraTabPage SelectedTabPage
         {
@@ -62,6 +62,7 @@ namespace DevExpress.XtraTab
         }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
+        public PageAppearance AppearancePage { get; private set; }
         public TabHeaderLocation HeaderLocation
         {
             get { return Alignment == TabAlignment.Bottom ? TabHeaderLocation.Bottom : Alignment == TabAlignment.Left ? TabHeaderLocation.Left : Alignment == TabAlignment.Right ? TabHeaderLocation.Right : TabHeaderLocation.Top; }

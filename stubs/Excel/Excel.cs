@@ -28,6 +28,8 @@ namespace Microsoft.Office.Interop.Excel
         public Worksheet ActiveSheet => ActiveWorkbook?.Worksheets[1];
         public Range Cells => ActiveSheet.Cells;
         public bool DisplayAlerts { get; set; }
+        public bool IgnoreRemoteRequests { get; set; }
+        public Window ActiveWindow => new Window(this);
         public bool Visible
         {
             get { return visible; }
@@ -40,6 +42,14 @@ namespace Microsoft.Office.Interop.Excel
         public void Quit() { Workbooks.Close(); }
     }
 
+    /// <summary>The window of the active workbook; closing it closes the workbook.</summary>
+    public class Window
+    {
+        private readonly Application app;
+        internal Window(Application app) { this.app = app; }
+        public void Close(object saveChanges = null) { app.Workbooks.Close(); }
+    }
+
     public class Workbooks : IEnumerable
     {
         private readonly Application app;
@@ -47,8 +57,8 @@ namespace Microsoft.Office.Interop.Excel
         internal Workbooks(Application app) { this.app = app; }
         public int Count => list.Count;
         public Workbook this[object index] => (Workbook)list[Convert.ToInt32(index) - 1];
-        public Workbook Add(object template = null) { var w = new Workbook(new XLWorkbook()); w.Worksheets.Add(); list.Add(w); return w; }
-        public Workbook Open(string file) { var w = new Workbook(new XLWorkbook(file)) { FullName = file }; list.Add(w); return w; }
+        public Workbook Add(object template = null) { var w = new Workbook(new XLWorkbook(), app); w.Worksheets.Add(); list.Add(w); return w; }
+        public Workbook Open(string file) { var w = new Workbook(new XLWorkbook(file), app) { FullName = file }; list.Add(w); return w; }
         public void Close() { list.Clear(); }
         public IEnumerator GetEnumerator() => list.GetEnumerator();
     }
@@ -56,7 +66,8 @@ namespace Microsoft.Office.Interop.Excel
     public class Workbook
     {
         internal readonly XLWorkbook book;
-        internal Workbook(XLWorkbook book) { this.book = book; Worksheets = new Sheets(this); }
+        internal Workbook(XLWorkbook book, Application app) { this.book = book; Application = app; Worksheets = new Sheets(this); }
+        public Application Application { get; }
         public Sheets Worksheets { get; }
         public Sheets Sheets => Worksheets;
         public string FullName { get; internal set; }

@@ -6,24 +6,33 @@ Imports criadataNET
 Public Class Form_criaNETTests
 
     Private Const Conexao As String = "Driver={MariaDB Unicode};Server=127.0.0.1;Port=3306;Database=demo;Uid=demo;Pwd=demo;"
-    Private ReadOnly exe As String = Application.StartupPath
+    Private ReadOnly exe As String = AppDomain.CurrentDomain.BaseDirectory
     Private ReadOnly saida As String = Path.Combine(Path.GetTempPath(), "criadata_tests")
 
+    Public Sub New()
+        Directory.CreateDirectory(saida)
+    End Sub
+
     ''' <summary>Runs criadata.exe (it ends with End) and gives its exit code.</summary>
-    Private Function Roda(args As String) As Integer
+    Private Function Roda(args As String, Optional fechaMensagens As Boolean = False) As Integer
         Dim psi As New ProcessStartInfo("mono", """criadata.exe"" """ & args & """") With {
-            .WorkingDirectory = exe, .UseShellExecute = False}
+            .WorkingDirectory = exe, .UseShellExecute = False, .RedirectStandardError = True}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         psi.EnvironmentVariables("BROWSER") = "true" ' xdg-open shows the log with no browser
         Using p = Process.Start(psi)
-            If Not p.WaitForExit(60000) Then p.Kill() : Return -1
+            For i = 1 To 200
+                If p.WaitForExit(300) Then Exit For
+                ' the code shows each error in a message box: the user closes it
+                If fechaMensagens Then X11.CloseShownWindows()
+            Next
+            If Not p.HasExited Then p.Kill() : Return -1
+            If p.ExitCode <> 0 Then Console.Error.WriteLine(exe & ": " & p.StandardError.ReadToEnd())
             Return p.ExitCode
         End Using
     End Function
 
     <Fact>
     Public Sub MontaSql_BuildsTheCubeFileAndLog()
-        Directory.CreateDirectory(saida)
         Dim cub As String = Path.Combine(saida, "vendas.cub")
         File.Delete(cub)
         ' the cube folder goes as a Windows path, the arguments being split on "/"
@@ -40,25 +49,32 @@ Public Class Form_criaNETTests
     End Sub
 
     <Fact>
-    Public Sub ExecutaSQLDataTable_BadConnectionLogsTheDriverError()
-        Dim log As String = Path.Combine(exe, "log", ".html")
-        File.Delete(log)
-        Dim tabela As DataTable = Nothing
-        Using form As New Form_criaNET()
-            ' the code shows the error in a message box, then logs it
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            tabela = form.ExecutaSQLDataTable("select produto from vendas", Conexao.Replace("3306", "1"))
-            t.Stop()
-        End Using
+    Public Sub MontaSql_QueryWithNoRowsLogsSemDados()
+        ' a cube "vazio": the sample's definition, with a query that gives no rows
+        Dim vazio As String = Path.Combine(exe, "bi", "vazio")
+        Directory.CreateDirectory(vazio)
+        For Each f In Directory.GetFiles(Path.Combine(exe, "bi", "vendas"), "*.t*")
+            File.Copy(f, Path.Combine(vazio, Path.GetFileName(f)), True)
+        Next
+        File.WriteAllText(Path.Combine(vazio, "sql.txt"), "select data, produto, regiao, vendedor, quantidade, valor from vendas where valor < 0" & vbLf)
+        File.Delete(Path.Combine(saida, "vazio.cub"))
 
-        Assert.Null(tabela)
-        Assert.Contains("select produto from vendas / ", File.ReadAllText(log))
-        Assert.Contains("Can't connect", File.ReadAllText(log))
+        Dim rc = Roda("/u/p/criadatacubo/vazio/vazio/" & Conexao & "/" & saida.Replace("/", "\") & "\//sim")
+
+        Assert.Equal(0, rc)
+        Assert.Contains("<br>Sem dados", File.ReadAllText(Path.Combine(exe, "log", "vazio.html")))
+        Assert.Contains("Sem dados", File.ReadAllText(Path.Combine(vazio, "final.txt")))
+        Assert.False(File.Exists(Path.Combine(saida, "vazio.cub")))
+    End Sub
+
+    <Fact>
+    Public Sub MontaSql_BadConnectionStringLogsTheError()
+        Dim rc = Roda("/u/p/criadatacubo/vendas/vendas/" & Conexao.Replace("3306", "1") & "/" & saida.Replace("/", "\") & "\//sim", True)
+
+        Assert.Equal(0, rc)
+        Dim log As String = File.ReadAllText(Path.Combine(exe, "log", "vendas.html"))
+        Assert.Contains("select data, produto, regiao, vendedor, quantidade, valor from vendas / System.Data.Odbc.OdbcException", log)
+        Assert.Contains("Can't connect to server on '127.0.0.1'", log)
+        Assert.DoesNotContain("Cubo criado", log)
     End Sub
 End Class
