@@ -7,15 +7,17 @@ Imports System.Text
 ''' </summary>
 Module INI
 
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    ' The strings that may be Nothing go as UTF-8 pointers (Nothing: a null pointer), as the stand-in
+    ' library reads them; Mono's default marshalling of a Declare string fails on Nothing.
+    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpFileName As String) As Integer
 
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" ( _
-        ByVal lpApplicationName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpDefault As String, _
+        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpApplicationName As String, _
+        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpKeyName As String, _
+        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpDefault As String, _
         ByVal lpReturnedString As String, _
         ByVal nSize As Integer, _
-        ByVal lpFileName As String) As Integer
+        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpFileName As String) As Integer
 
     ''' <summary>
     ''' Chooses a path by file name: layout.ini and config_ files are parsed from cached lines, and

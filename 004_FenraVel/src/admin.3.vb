@@ -29,6 +29,8 @@ Partial Public Class admin
 
                 pprojeto = a
                 dprojeto = sender.text
+                ' form1 opens the project named in projeto.
+                projeto = a
 
                 Dim s1 = INIRead(sPath, pprojeto, "caption", "", False, False)
 
@@ -196,6 +198,8 @@ Partial Public Class admin
         pprojeto = pproj
         dprojeto = dproj
         novoprojeto = texto
+        ' form1 opens the project named in projeto.
+        projeto = pproj
         Dim frm As New form1
         frm.ControlBox = False
         frm.TopLevel = False

@@ -673,7 +673,8 @@ Partial Public Class form1
                 conexaou = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password=YOUR_DB_PASSWORD;Data Source=" + conf2
             End If
             sqlu = INIRead(spath3, "section", "sqlu", "user", False, False)
-            tipou = "oledb"
+            ' The user table is reached as LoginForm reaches it: config1's tipo_stringODBC, or Jet (oledb).
+            tipou = IIf(InStr(conexaou, "Microsoft.Jet") > 0, "oledb", acha_tipoc(INIRead(spath3, "section", "tipo_stringODBC", "odbc", False, False)))
 
             ' When user.db exists, SQLite and the UserFenraVel table take precedence over the Access
             ' database and any conexaou setting.

@@ -416,9 +416,28 @@ Partial Public Class form1
         Return ExecutaSQLDataTable(CStr(sql), constring, tipo2)
     End Function
 
+    ''' <summary>
+    ''' The statement typed in a TextBox (004 passes its INSERT/UPDATE/DELETE this way) runs on
+    ''' the database as it is; other text goes the way of the String form.
+    ''' </summary>
     Public Function ExecutaSQLScalar(sql As Object, constring As String, Optional result As String = "", Optional tipo1 As String = "", Optional gauge As Object = Nothing, Optional a6 As String = "")
-        If TypeOf sql Is Control Then sql = CType(sql, Control).Text
-        Return ExecutaSQLScalar(CStr(sql), constring, result, tipo1, gauge)
+        If Not TypeOf sql Is Control Then Return ExecutaSQLScalar(CStr(sql), constring, result, tipo1, gauge)
+        Dim texto As String = Trim(CType(sql, Control).Text)
+        If texto = "" Then Return Nothing
+        Dim conn As Object = Nothing
+        Try
+            conn = oconexao(constring, IIf(Trim(constring) <> "", "x", ""), tipo1, "")
+            Dim cmd = ocommand(texto, conn, IIf(Trim(constring) <> "", "x", ""), "", tipo1, "")
+            conn.Open()
+            Dim res = cmd.ExecuteScalar
+            If IsDBNull(res) Then res = 0
+            Return res
+        Catch ex As Exception
+            If modo = "desenv" Then MessageBox.Show(Form.ActiveForm, "Erro(1scalar): " & ex.Message & vbCr & " query: " & texto)
+            Return 0
+        Finally
+            If conn IsNot Nothing Then conn.Close()
+        End Try
     End Function
 
     Public Function executaini(sql As Control) As Object

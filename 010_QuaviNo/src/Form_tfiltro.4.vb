@@ -15,7 +15,7 @@ Partial Public Class Form_tfiltro
     ''' Fills one filter slot, identified by the suffix sup, from queryf. A non-blank tfiltro1v
     ''' restricts which rows are loaded. With vinic "True" the match is by prefix instead of exact.
     ''' </summary>
-    Sub monta_list(ByVal listbox3x As DevExpress.XtraEditors.CheckedComboBoxEdit, queryf As String, ByVal tfiltro1v As String, ByVal sup As String, Optional ByVal vinic As String = "False", Optional tfiltro As Label = Nothing)
+    Sub monta_list(ByVal listbox3x As DevExpress.XtraEditors.CheckedComboBoxEdit, queryf As String, Optional ByVal tfiltro1v As String = "", Optional ByVal sup As String = "", Optional ByVal vinic As String = "False", Optional tfiltro As Label = Nothing)
         ' A disabled slot hides its dropdown and label and loads nothing, so the form stays as it
         ' was.
         If vtem("filtro" & sup) = False Then

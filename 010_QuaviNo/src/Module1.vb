@@ -59,6 +59,7 @@ Module Module1
     Public sq As String = ""
     Public isweba As Boolean = False
     Public isweb As Boolean = False
+    Public asistema As String = ""
     ''' <summary>
     ''' The project's main form, as the forms shared with FenraVel (004) name it: here the one form1.
     ''' </summary>

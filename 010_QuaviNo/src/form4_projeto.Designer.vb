@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class form4_projeto
     Inherits System.Windows.Forms.Form
 

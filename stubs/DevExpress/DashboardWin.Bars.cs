@@ -104,6 +104,8 @@ namespace DevExpress.DashboardWin.Bars
     public class FileNewBarItem : BarButtonItem { }
     public class FileOpenBarItem : BarButtonItem { }
     public class FileSaveAsBarItem : BarButtonItem { }
+    public class FileSaveBarItem : BarButtonItem { }
+    public class HistoryBarItem : BarButtonItem { }
     public class FilterElementShowAllValueBarItem : BarButtonItem { }
     public class GalleryChartLegendPositionItem : RibbonGalleryBarItem { }
     public class GalleryChartSeriesTypeItem : RibbonGalleryBarItem { }

@@ -39,7 +39,10 @@ namespace DevExpress.DashboardWin
         public DashboardPopupMenu PopupMenu { get; set; }
         public DashboardPrintingOptions PrintingOptions { get; } = new DashboardPrintingOptions();
         public void ExportToPdf(string path) => DashboardPdf.Write(this, path);
+        public DashboardActionOnClose ActionOnClose { get; set; }
     }
+
+    public enum DashboardActionOnClose { Prompt, Discard, Save }
 
     public class DashboardViewer : Panel, DevExpress.DashboardWin.Native.IUnderlyingControlProvider
     {

@@ -95,10 +95,10 @@ namespace DevExpress.Utils
     public class SuperToolTip
     {
         public ToolTipItemCollection Items { get; } = new ToolTipItemCollection();
-        public override string ToString() => string.Join(Environment.NewLine, Items.ConvertAll(i => i.Text));
+        public override string ToString() => string.Join(Environment.NewLine, Items.ConvertAll(i => (i as ToolTipItem)?.Text));
     }
 
-    public class ToolTipItemCollection : System.Collections.Generic.List<ToolTipItem>
+    public class ToolTipItemCollection : System.Collections.Generic.List<BaseToolTipItem>
     {
         public ToolTipItem Add(string text) { var i = new ToolTipItem { Text = text }; Add(i); return i; }
     }
@@ -138,7 +138,9 @@ namespace DevExpress.Utils
     }
 
     /// <summary>An item of a super tooltip: its text.</summary>
-    public class ToolTipItem
+    public class BaseToolTipItem { }
+
+    public class ToolTipItem : BaseToolTipItem
     {
         public string Text { get; set; }
     }

@@ -224,7 +224,9 @@ namespace DevExpress.XtraCharts
 
     public class Diagram : ChartElement { }
 
-    public class XYDiagram : Diagram
+    public class XYDiagram2D : Diagram { }
+
+    public class XYDiagram : XYDiagram2D
     {
         public XYDiagramPaneCollection Panes { get; } = new XYDiagramPaneCollection();
         public AxisX AxisX { get; } = new AxisX();
@@ -495,11 +497,13 @@ namespace DevExpress.XtraCharts
         public FillStyle2D FillStyle { get; } = new FillStyle2D();
     }
 
-    public class CustomDrawSeriesEventArgsBase : EventArgs { }
+    public class CustomDrawSeriesEventArgsBase : EventArgs
+    {
+        public Series Series { get; set; }
+    }
 
     public class CustomDrawSeriesEventArgs : CustomDrawSeriesEventArgsBase
     {
-        public Series Series { get; set; }
         public DrawOptions SeriesDrawOptions { get; } = new DrawOptions();
         public DrawOptions LegendDrawOptions { get; } = new DrawOptions();
         public string LegendText { get; set; }

@@ -512,6 +512,8 @@ namespace DevExpress.XtraEditors
         public void EndInit() { }
     }
 
+    public enum SplitPanelVisibility { Both, Panel1, Panel2 }
+
     public class SplitContainerControl : SplitContainer
     {
         public SplitContainerControl()
@@ -523,6 +525,18 @@ namespace DevExpress.XtraEditors
         }
         public new SplitGroupPanel Panel1 { get; }
         public new SplitGroupPanel Panel2 { get; }
+        private SplitPanelVisibility panelVisibility = SplitPanelVisibility.Both;
+        /// <summary>Which panels show: the hidden one is collapsed.</summary>
+        public SplitPanelVisibility PanelVisibility
+        {
+            get { return panelVisibility; }
+            set
+            {
+                panelVisibility = value;
+                Panel1Collapsed = value == SplitPanelVisibility.Panel2;
+                Panel2Collapsed = value == SplitPanelVisibility.Panel1;
+            }
+        }
         public int SplitterPosition
         {
             get { return SplitterDistance; }

@@ -5,6 +5,8 @@ using System.Windows.Forms;
 
 namespace DevExpress.XtraPivotGrid
 {
+    public enum PivotGridValueType { Value = 0, Total = 1, GrandTotal = 2, CustomTotal = 3 }
+
     public enum PivotGroupInterval { Default, Date, DateDay, DateDayOfWeek, DateDayOfYear, DateWeekOfMonth, DateWeekOfYear, DateMonth, DateQuarter, DateYear, YearAge, MonthAge, WeekAge, DayAge, Alphabetical, Numeric, Hour, Minute, Second, DateMonthYear, DateQuarterYear, DateHour, DateHourMinute, DateHourMinuteSecond, Custom }
 
     public enum PivotArea { RowArea = 0, ColumnArea = 1, FilterArea = 2, DataArea = 3 }

@@ -100,16 +100,13 @@ Public Class AlarmSettingsFormTests
 
     <Fact>
     Public Sub DueSchedule_StartsFenraVelOnTimerTick()
-        Dim due As Date = Date.Now.AddSeconds(1)
-        form.INIWrite(ini, "carga", "alarmdate", due)
-        form.recarrega()
-        While Date.Now < due
-            Threading.Thread.Sleep(20)
-        End While
-        form.AlarmTimer.Enabled = True
-        Application.DoEvents()
         Dim tick = GetType(AlarmSettingsForm).GetMethod("AlarmTimer_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        tick.Invoke(form, {Nothing, EventArgs.Empty})
+        ' The tick compares the time to the second: a few tries, in case the second turns over.
+        For attempt = 1 To 3
+            form.INIWrite(ini, "carga", "alarmdate", Date.Now)
+            form.recarrega()
+            tick.Invoke(form, {Nothing, EventArgs.Empty})
+        Next
         Assert.Equal("cliente/demo/etl=carga", WaitForRun())
     End Sub
 

@@ -37,7 +37,9 @@ Public Class FenraVelTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal AndAlso f.Visible Then
-                                       texts.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " " & f.Text)
+                                       ' Mono's message box draws its text itself: it is in a field of the form.
+                                       Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
+                                       texts.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text).Concat(fields)) & " " & f.Text)
                                        If fill IsNot Nothing Then fill(f)
                                        f.DialogResult = result
                                    End If
@@ -59,6 +61,144 @@ Public Class FenraVelTests
         port = CInt(p.StandardOutput.ReadLine())
         Return p
     End Function
+
+    Private Shared Function Xdo(args As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim o As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return o
+    End Function
+
+    ''' <summary>The widths of the program's visible windows.</summary>
+    Private Shared Function Widths(pid As Integer) As List(Of Integer)
+        Dim l As New List(Of Integer)
+        For Each w In Xdo("search --onlyvisible --pid " & pid & " --name .").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim m = System.Text.RegularExpressions.Regex.Match(Xdo("getwindowgeometry " & w), "Geometry: (\d+)x")
+            If m.Success Then l.Add(CInt(m.Groups(1).Value))
+        Next
+        Return l
+    End Function
+
+    ''' <summary>
+    ''' As a user: start FenraVel.exe, answer No to registering now, type the login and the password;
+    ''' the login opens admin, the big menu window.
+    ''' </summary>
+    <Fact>
+    Public Sub Login_RightPassword_OpensAdmin()
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", "FenraVel.exe") With {.WorkingDirectory = pasta, .UseShellExecute = False})
+        Try
+            For i = 1 To 60
+                If Widths(p.Id).Count > 0 Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Threading.Thread.Sleep(2000)
+            Xdo("key Tab Return")
+            Threading.Thread.Sleep(2000)
+            Xdo("type --delay 50 admin")
+            Xdo("key Tab")
+            Xdo("type --delay 50 admin")
+            Xdo("key Return")
+            Dim aberto As Boolean = False
+            For i = 1 To 60
+                If Widths(p.Id).Any(Function(w) w > 800) Then aberto = True : Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.True(aberto)
+        Finally
+            p.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>Reads one value of user.db through the program's own connection (the Devart stand-in on SQLite).</summary>
+    Private Function UserDb(sql As String) As Object
+        Dim cs As String = "Provider=SQLite; Data Source =" & Path.Combine(pasta, "user.db") & ";Version=3;"
+        Dim dr As Object = Module1.ExecutaSQLDataReader(sql, cs, "sqlite", False, Module1.oconexao(cs, "sqlite", "sqlite"))
+        Try
+            If dr.Read() Then Return dr(0)
+            Return Nothing
+        Finally
+            dr.Close()
+        End Try
+    End Function
+
+    Private Shared Sub Invoke(target As Object, handler As String)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ChangePassword_StoresNewPasswordCiphered()
+        GlobalVariables.LoginName = "demo"
+        Module1.sqlu = "UserFenraVel"
+        Module1.nform = New form1
+        Dim a As New admin
+        Dim shown = Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement37_Click"),
+                           Sub(dlg)
+                               For Each t In dlg.Controls.OfType(Of TextBox)()
+                                   t.Text = "nova123"
+                               Next
+                           End Sub)
+        Assert.Contains(shown, Function(x) x.Contains("Senha alterada!"))
+        Assert.Equal(Module1.cifrar("nova123"), UserDb("select senha from UserFenraVel where usuario='demo'"))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordExpired_AsksForNewPassword()
+        INI.INIWrite(config1, "section", "primeiroacesso", "True")
+        INI.INIWrite(config1, "section", "dprim_admin", Now.AddDays(-3).ToString())
+        INI.INIWrite(config1, "section", "admin_dlogin", Now.AddDays(-1).ToString())
+        GlobalVariables.LoginName = "admin"
+        Dim s As New splash
+        s.textbox1.Text = "admin"
+        Dim shown = Answer(DialogResult.Cancel, AddressOf s.primacesso)
+        Assert.Contains(shown, Function(x) x.Contains("É necessário alterar sua senha agora."))
+        Assert.Equal("primm", Global.FenraVel.My.MyProject.Forms.form_usernew.Tag)
+    End Sub
+
+    <Fact>
+    Public Sub Language_English_IsStoredForTheProject()
+        Module1.projeto = "demo"
+        Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
+        Dim a As New admin
+        Dim shown = Answer(DialogResult.No, Sub() Invoke(a, "AccordionControlElement33_Click"))
+        Assert.Contains(shown, Function(x) x.Contains("Idioma alterado para inglês"))
+        Assert.Equal("EN", INI.INIRead(Module1.sPath, "demo", "culture", "", False, False))
+        INI.INIWrite(Module1.sPath, "demo", "culture", "PT-BR")
+    End Sub
+
+    <Fact>
+    Public Sub OpenProject_DocksForm1WithTheProjectTabs()
+        Module1.modo = "desenv"
+        GlobalVariables.LoginName = "admin"
+        Dim a As New admin
+        Dim item As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo", .Tag = "demo"}
+        Answer(DialogResult.No, Sub() a.GetType().GetMethod("clique", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {item, EventArgs.Empty}))
+        Dim f = Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0))
+        Assert.Equal("demo", Module1.projeto)
+        Assert.Equal("demo", INI.INIRead(menu, "MenuBI", "ultimoprojeto", "", False, False))
+    End Sub
+
+    <Fact>
+    Public Sub NewProject_CreatesFoldersSettingsAndMenuEntry()
+        Module1.modo = "desenv"
+        GlobalVariables.LoginName = "admin"
+        Dim dir As String = Path.Combine(pasta, "vendas2")
+        If Directory.Exists(dir) Then Directory.Delete(dir, True)
+        Dim a As New admin
+        Answer(DialogResult.No, Sub() Invoke(a, "AccordionControlElement29_Click"),
+               Sub(dlg)
+                   Dim n = TryCast(dlg, form_novoprojeto)
+                   If n Is Nothing OrElse n.TextBox2.Text <> "" Then Exit Sub
+                   n.TextBox2.Text = "vendas2"
+                   n.TextBox1.Text = "Vendas 2"
+                   n.SimpleButton1.PerformClick()
+               End Sub)
+        Assert.True(Directory.Exists(Path.Combine(dir, "ini", "TabPage1")))
+        Dim cfg As String = Path.Combine(pasta, "Configs", "config_vendas2.ini")
+        Assert.Equal("Vendas 2", INI.INIRead(cfg, "vendas2", "caption", "", False, False))
+        Assert.Equal("vendas2", INI.INIRead(menu, "panel1", "modulo", "", False, False))
+        Directory.Delete(dir, True)
+        File.Delete(cfg)
+    End Sub
 
     <Fact>
     Public Sub Login_WrongPassword_IsRefused()

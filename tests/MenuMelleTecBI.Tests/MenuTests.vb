@@ -23,6 +23,11 @@ Public Class MenuTests
         Forms.Form3_panels = Nothing
         Forms.fusuarios = Nothing
         Forms.form_exportar = Nothing
+        Forms.form4 = Nothing
+        ' Dialogs the code leaves to the collector (its FolderBrowserDialog) are finalized now,
+        ' while the display is still there.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Apaga("t018")
         Apaga("d018")
         Apaga("n018")
@@ -183,22 +188,33 @@ Public Class MenuTests
 
     <Fact>
     Public Sub Exportar_gera_o_zip_do_projeto()
+        ' A BI project folder (its modules' settings in Configs\, each module's folder) and the
+        ' folder chosen for the export.
+        Dim projetos = Path.Combine(Path.GetTempPath(), "projetos018")
         Dim destino = Path.Combine(Path.GetTempPath(), "exporta018")
-        If Directory.Exists(destino) Then Directory.Delete(destino, True)
+        For Each d In {projetos, destino}
+            If Directory.Exists(d) Then Directory.Delete(d, True)
+        Next
+        Directory.CreateDirectory(Path.Combine(projetos, "Configs"))
+        Directory.CreateDirectory(Path.Combine(projetos, "vendas_demo", "ini"))
         Directory.CreateDirectory(destino)
-        Directory.CreateDirectory(Path.Combine(Pasta, "vendas_demo", "ini"))
-        File.WriteAllText(Path.Combine(Pasta, "vendas_demo", "ini", "a.txt"), "a")
-        ' The BI app keeps a module's settings in Configs\ (the menu's own are in configs\).
-        Directory.CreateDirectory(Path.Combine(Pasta, "Configs"))
-        File.WriteAllText(Path.Combine(Pasta, "Configs", "config_vendas_demo.ini"), "[vendas_demo]" & vbLf & "pastabackup=" & destino & vbLf)
+        File.WriteAllText(Path.Combine(projetos, "vendas_demo", "ini", "a.txt"), "a")
+        File.WriteAllText(Path.Combine(projetos, "Configs", "config_vendas_demo.ini"), "[vendas_demo]" & vbLf & "pastabackup=" & destino & vbLf)
         Menu("d018")
-        Dim x = Forms.form_exportar
-        Using d = New Dialogos().Tela("DialogForm", Sub(fb) fb.DialogResult = DialogResult.OK)
-            x.Show()
-            x.ListBox1.SelectedItem = "vendas_demo"
-            x.ExportarToolStripMenuItem.PerformClick()
-            Assert.Equal({"Publicação efetuada com sucesso em: " & destino & "\vendas_demo"}, d.Mensagens)
-        End Using
+        Forms.Form1.pastaprojeto = projetos
+        Dim antes = Environment.CurrentDirectory
+        Environment.CurrentDirectory = projetos
+        Try
+            Dim x = Forms.form_exportar
+            Using d = New Dialogos().Tela("DialogForm", Sub(fb) fb.DialogResult = DialogResult.OK)
+                x.Show()
+                x.ListBox1.SelectedItem = "vendas_demo"
+                x.ExportarToolStripMenuItem.PerformClick()
+                Assert.Equal({"Publicação efetuada com sucesso em: " & destino & "\vendas_demo"}, d.Mensagens)
+            End Using
+        Finally
+            Environment.CurrentDirectory = antes
+        End Try
         Using z = Ionic.Zip.ZipFile.Read(Path.Combine(destino, "vendas_demo.zip"))
             Assert.Contains("configs/config_vendas_demo.ini", z.EntryFileNames)
             Assert.Contains("vendas_demo/ini/a.txt", z.EntryFileNames)

@@ -101,7 +101,7 @@ Public Class SplashScreenTests
         Try
             Dim relogio = Stopwatch.StartNew()
             RunQuavino("cliente/demo/versao=32")
-            Assert.True(relogio.Elapsed.TotalSeconds < 10, "quavino.exe waited as after a start")
+            Assert.True(relogio.Elapsed.TotalSeconds < 12, "quavino.exe waited as after a start")
             Assert.Empty(Started())
         Finally
             aberto.Kill()

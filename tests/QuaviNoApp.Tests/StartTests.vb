@@ -1,0 +1,111 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The start of quavinoapp.exe on a copy of the demo project that ships beside it: the project
+''' through Module1 and the INI files, the login against the demo users table (MariaDB, started by
+''' .ci/services) and the licence and trial check of Form1_shown, run as the program itself.
+''' </summary>
+Public Class StartTests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "quavino_" & Guid.NewGuid().ToString("N"))
+    Private Shared ReadOnly saida As String = Path.GetDirectoryName(New Uri(GetType(StartTests).Assembly.CodeBase).LocalPath)
+
+    Public Sub New()
+        For Each item In {"Configs", "demo", "images", "BI"}
+            My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
+        Next
+        pastaprojeto = pasta
+        projeto = "demo"
+        modo = "cliente"
+        sPath = pconfig()
+        sPath1 = pasta & "\Configs\config1.ini"
+        conexaou = INIRead(sPath1, "section", "conexaou", "")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(pasta, True)
+    End Sub
+
+    <Fact>
+    Public Sub Start_Form1LoadsTheDemoProjectTabs()
+        Using f As New form1
+            f.carrega_tabpages()
+            Assert.Equal("Vendas", f.TabControl1.TabPages(0).Text)
+            Assert.Equal("QuaviNo Demo", INIRead(f.pconfig(), projeto, "caption", ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Login_AcceptsTheDemoUserAndRefusesAWrongPassword()
+        Using l As New LoginForm
+            l.UsernameTextBox.Text = "demo"
+            l.PasswordTextBox.Text = "demo"
+            Assert.True(l.acessar())
+            Assert.Equal("N", GlobalVariables.pot)
+            l.PasswordTextBox.Text = "errada"
+            Assert.False(l.acessar())
+        End Using
+    End Sub
+
+    ' ---- the licence and trial check (Form1_shown ends the program on its refusals) ----
+
+    ''' <summary>Writes the licence file: last use, expiry (both ciphered) and an empty licence line.</summary>
+    Private Sub Licenca(ultimoUso As Date, expira As Date, tipo As String)
+        File.WriteAllLines(Path.Combine(pasta, "wclst.dll"), {cifrar(CStr(ultimoUso)), cifrar(CStr(expira)), ""})
+        INIWrite(sPath1, "section", "tipo", tipo)
+    End Sub
+
+    ''' <summary>
+    ''' Starts quavinoapp.exe on the copy, waits for the licence message (its caption is the
+    ''' project), presses the button named, and tells whether the program then ended.
+    ''' </summary>
+    Private Function Inicia(botao As String) As Boolean
+        Dim exe = Path.Combine(saida, "quavinoapp.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ desenv/demo/pastaprojeto=" & pasta.Replace("/", "\")) With {.UseShellExecute = False}
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p = Process.Start(psi)
+            Try
+                Assert.True(Clica(botao), "no licence message")
+                Return p.WaitForExit(15000)
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
+        End Using
+    End Function
+
+    Private Shared Function Clica(nome As String) As Boolean
+        For i = 1 To 120
+            Dim busca = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^" & nome & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim janela = busca.StandardOutput.ReadToEnd().Trim()
+            busca.WaitForExit()
+            If janela <> "" Then
+                Threading.Thread.Sleep(500)
+                Process.Start("xdotool", "mousemove --window " & janela.Split(CChar(vbLf)).Last() & " 5 5 click 1").WaitForExit()
+                Return True
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Return False
+    End Function
+
+    <Fact>
+    Public Sub Licence_ClockSetBackEndsTheProgram()
+        Licenca(Now.AddDays(2), Now.AddDays(20), "cliente")
+        Assert.True(Inicia("OK"))
+    End Sub
+
+    <Fact>
+    Public Sub Licence_ExpiredDemoEndsTheProgram()
+        Licenca(Now.AddDays(-1), Now.AddDays(-2), "dt")
+        Assert.True(Inicia("OK"))
+    End Sub
+
+    <Fact>
+    Public Sub Licence_UnregisteredCopyAsksAndGoesOnWithATrialDate()
+        Assert.False(Inicia("No"))
+        Dim linhas = File.ReadAllLines(Path.Combine(pasta, "wclst.dll"))
+        Assert.Equal("", linhas(2))
+        Assert.InRange(CDate(decifrar(linhas(1))), Now.AddDays(29), Now.AddDays(31))
+    End Sub
+End Class
