@@ -6,7 +6,7 @@ Partial Public Class form4_projeton
 
     Private WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
 
-    Private Sub project_Loadn(sender As Object, e As EventArgs)
+    Private Sub project_Loadn(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = iconn
         Me.Text = "Configuração do Projeto"
         MenuStrip1.Visible = True

@@ -541,13 +541,13 @@ Partial Public Class form1
 
     End Sub
 
-    Private Sub EditarAbasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarAbasToolStripMenuItem.Click
+    Private Sub EditarAbasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditarAbasToolStripMenuItem.Click, NovaToolStripMenuItem.Click
         editaabas()
 
 
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem18.Click
 
 
         If (TypeOf rightcontrol Is ChartControl) Then

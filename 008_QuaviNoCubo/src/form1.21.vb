@@ -246,7 +246,7 @@ Partial Public Class form1
                 Dim datacubo1 As String = File.GetLastWriteTime(caminhocubo + "\" + cuboname + "\" + cuboname + "_old.cub")
                 ' Slash-separated arguments. For cube "vendas", DSN "D1" and cube root "C:\c"
                 ' this gives /alj/alj/criadatacubo/vendas/vendas/D1/C:\c\vendas\//sim.
-                Dim arguments As String = "/alj/alj/criadatacubo/" + cuboname + "/" + cuboname + "/" & odbc(0) & "/" & caminhocubo & "\" & cuboname & "\" & "//sim"
+                Dim arguments As String = "/alj/alj/criadatacubo/" + cuboname + "/" + cuboname + "/" & odbc(0) & "/" & Replace(caminhocubo & "\" & cuboname & "\", "/", "\") & "//sim"
 
                 myProcess.StartInfo.Arguments = arguments
                 myProcess.Start()

@@ -153,7 +153,9 @@ Partial Public Class form1
     Public Sub salva_tempo()
         Dim f As Form = Application.OpenForms("form_tempoatualizacao")
         If f Is Nothing Then Exit Sub
-        Dim tempo As String = CObj(f).ComboBoxEdit1.Text
+        Dim c As Control() = f.Controls.Find("ComboBoxEdit1", True)
+        If c.Length = 0 Then Exit Sub
+        Dim tempo As String = c(0).Text
         INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "rtimer", tempo, False)
         ToolStripComboBox1.Text = tempo
     End Sub

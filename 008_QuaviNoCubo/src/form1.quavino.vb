@@ -196,6 +196,30 @@ Partial Public Class form1
             Return False
         End Try
     End Function
+    ' ---- handlers that nothing wired ----
+
+    ''' <summary>Sizes the tabs and panels to the window as Form1_shown does, then places the navbar.</summary>
+    Private Sub form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        If TabControl1 Is Nothing Then Exit Sub
+        TabControl1.Height = Me.Height - 100
+        TabControl1.Width = Me.Width - 20
+        Panel1.Width = TabControl1.Width
+        TableLayoutPanel1.Width = TabControl1.Width
+        MenuStrip1.Width = Me.Width
+        CorrectNavbarPosition()
+    End Sub
+
+    ''' <summary>A refresh interval typed in the combo (minutes or hh:mm) is kept, as a picked one is.</summary>
+    Private Sub ToolStripComboBox1_LostFocus(sender As Object, e As EventArgs) Handles ToolStripComboBox1.LostFocus
+        INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "rtimer", ToolStripComboBox1.Text, False)
+        le_timer()
+    End Sub
+
+    ''' <summary>"Sincronizar WEB" of the tab menu: publishes the project (Publicar).</summary>
+    Private Sub SincronizarWEBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SincronizarWEBToolStripMenuItem.Click
+        Publicar.ShowDialog()
+    End Sub
+
     ' ConvertToRecordset and TranslateType: as in Form_criaNET of criadata (003), which builds cubes the same way.
     Public Function ConvertToRecordset(ByVal inTable As DataTable) As ADODB.Recordset
 

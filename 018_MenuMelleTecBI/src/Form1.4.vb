@@ -185,7 +185,7 @@ Partial Public Class Form1
                 End If
 
 
-                shellretorno = Shell(cockpit & " " & Trim(acao2) & "/" & modulo2 & "/menu" & tit & pastaparam, AppWinStyle.NormalFocus)
+                shellretorno = Shell(cockpit.Replace("\"c, IO.Path.DirectorySeparatorChar) & " " & Trim(acao2) & "/" & modulo2 & "/menu" & tit & pastaparam, AppWinStyle.NormalFocus)
                 Me.WindowState = FormWindowState.Minimized
             Else
                 If Trim(modulow) <> "" Then

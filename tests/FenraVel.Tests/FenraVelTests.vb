@@ -25,10 +25,16 @@ Public Class FenraVelTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        GlobalVariables.LoginName = ""
+        ' The refresh and rotation timers of the form1 a test docked stop with the test.
+        For Each f In abertos
+            f.Timer1.Stop()
+            f.Timer2.Stop()
             f.Dispose()
         Next
     End Sub
+
+    Private ReadOnly abertos As New List(Of form1)
 
     ''' <summary>Runs a job, answering each modal dialog it opens; returns the texts the dialogs showed.</summary>
     Private Shared Function Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
@@ -173,6 +179,7 @@ Public Class FenraVelTests
         Dim item As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo", .Tag = "demo"}
         Answer(DialogResult.No, Sub() a.GetType().GetMethod("clique", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {item, EventArgs.Empty}))
         Dim f = Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0))
+        abertos.Add(f)
         Assert.Equal("demo", Module1.projeto)
         Assert.Equal("demo", INI.INIRead(menu, "MenuBI", "ultimoprojeto", "", False, False))
     End Sub
@@ -192,12 +199,155 @@ Public Class FenraVelTests
                    n.TextBox1.Text = "Vendas 2"
                    n.SimpleButton1.PerformClick()
                End Sub)
+        abertos.AddRange(a.FluentDesignFormContainer1.Controls.OfType(Of form1)())
         Assert.True(Directory.Exists(Path.Combine(dir, "ini", "TabPage1")))
         Dim cfg As String = Path.Combine(pasta, "Configs", "config_vendas2.ini")
         Assert.Equal("Vendas 2", INI.INIRead(cfg, "vendas2", "caption", "", False, False))
         Assert.Equal("vendas2", INI.INIRead(menu, "panel1", "modulo", "", False, False))
         Directory.Delete(dir, True)
         File.Delete(cfg)
+    End Sub
+
+    ''' <summary>admin with a form1 of the demo project docked, as clique leaves it.</summary>
+    Private Function AdminWithDemo() As admin
+        Module1.modo = "desenv"
+        Module1.projeto = "demo"
+        Module1.pasta = "demo"
+        Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
+        GlobalVariables.LoginName = "admin"
+        Dim a As New admin
+        Dim f As New form1 With {.TopLevel = False}
+        abertos.Add(f)
+        Module1.nform = f
+        a.FluentDesignFormContainer1.Controls.Add(f)
+        Return a
+    End Function
+
+    <Fact>
+    Public Sub ProjectSettings_SavesCaption()
+        Dim a As admin = AdminWithDemo()
+        ' The form1 here was never shown, so reloading its filters after the dialog fails; what the
+        ' dialog saved is what is checked.
+        Answer(DialogResult.OK, Sub() Assert.ThrowsAny(Of Exception)(Sub() Invoke(a, "mconfiguracoes_Click")),
+               Sub(dlg)
+                   Dim p = TryCast(dlg, form4_projeton)
+                   If p Is Nothing OrElse p.TextBox4.Text = "Demo de vendas" Then Exit Sub
+                   p.TextBox4.Text = "Demo de vendas"
+                   p.SalvarESairToolStripMenuItem.PerformClick()
+               End Sub)
+        Assert.Equal("Demo de vendas", INI.INIRead(Module1.sPath, "demo", "caption", "", False, False))
+        INI.INIWrite(Module1.sPath, "demo", "caption", "Demo")
+    End Sub
+
+    <Fact>
+    Public Sub ClientMode_SwitchesFromDeveloperMode()
+        Dim a As admin = AdminWithDemo()
+        Invoke(a, "AccordionControlElement24_Click")
+        Assert.Equal("cliente", Module1.modo)
+    End Sub
+
+    <Fact>
+    Public Sub TabRotation_StoresSecondsAndStartsTimer()
+        Dim a As admin = AdminWithDemo()
+        Answer(DialogResult.OK, Sub() Invoke(a, "rodizioabas_Click"),
+               Sub(dlg)
+                   For Each t In dlg.Controls.OfType(Of TextBox)()
+                       t.Text = "30"
+                   Next
+               End Sub)
+        Assert.Equal("30", INI.INIRead(Module1.sPath, "demo", "rabas", "", False, False))
+        Assert.Equal("30", CType(a.FluentDesignFormContainer1.Controls(0), form1).ToolStripTextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SearchProject_HidesOtherProjects()
+        Dim a As New admin
+        Dim grupo As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Selecione o Projeto"}
+        grupo.Elements.Add(New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo"})
+        grupo.Elements.Add(New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Estoque"})
+        a.mprojetos.Elements.Add(grupo)
+        Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement30_Click"),
+               Sub(dlg)
+                   For Each t In dlg.Controls.OfType(Of TextBox)()
+                       t.Text = "est"
+                   Next
+               End Sub)
+        Assert.False(grupo.Elements(0).Visible)
+        Assert.True(grupo.Elements(1).Visible)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshTime_IsSavedAndShownInTheMenu()
+        Dim a As admin = AdminWithDemo()
+        Answer(DialogResult.None, Sub() Invoke(a, "tempoatualizacao_Click"),
+               Sub(dlg)
+                   Dim t = TryCast(dlg, form_tempoatualizacao)
+                   If t Is Nothing Then Exit Sub
+                   t.ComboBoxEdit1.Text = "5"
+                   t.SimpleButton1.PerformClick()
+               End Sub)
+        Assert.Equal("5", INI.INIRead(Module1.sPath, "demo", "rtimer", "", False, False))
+        Assert.Equal("5", CType(a.FluentDesignFormContainer1.Controls(0), form1).ToolStripComboBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EditUrl_StoresTheProjectAddress()
+        Dim a As admin = AdminWithDemo()
+        Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement26_Click"),
+               Sub(dlg)
+                   For Each t In dlg.Controls.OfType(Of TextBox)()
+                       t.Text = "http://127.0.0.1/demo"
+                   Next
+               End Sub)
+        Assert.Equal("http://127.0.0.1/demo", INI.INIRead(Module1.sPath, "demo", "url", "", False, False))
+    End Sub
+
+    <Fact>
+    Public Sub Backup_CopiesTheProjectFolderAndSettings()
+        Dim a As admin = AdminWithDemo()
+        ' The folder dialog starts at pastaprojeto & ".\temp", the folder the copy goes to when kept.
+        Dim destino As String = pasta & "." & Path.DirectorySeparatorChar & "temp"
+        If Directory.Exists(destino) Then Directory.Delete(destino, True)
+        Dim shown = Answer(DialogResult.Yes, Sub() Invoke(a, "AccordionControlElement19_Click"))
+        Dim copia As String = Directory.GetDirectories(destino, "demo_*").Single()
+        Assert.True(File.Exists(Path.Combine(copia, "configs", "config_demo.ini")))
+        Assert.True(Directory.Exists(Path.Combine(copia, "demo", "ini", "TabPage1")))
+        Assert.Contains(shown, Function(x) x.Contains("Cópia exportada com sucesso"))
+        Directory.Delete(pasta & ".", True)
+    End Sub
+
+    <Fact>
+    Public Sub CheckVersion_OffersNewerVersionFromUpdateSite()
+        Dim site As String = Path.Combine(Path.GetTempPath(), "fenravel_site")
+        Directory.CreateDirectory(site)
+        File.WriteAllText(Path.Combine(site, "versao.txt"), "quavino.exe,2099-01-01" & vbLf)
+        Dim server As Process = Process.Start(New ProcessStartInfo("python3", "-c ""import http.server,sys,os; os.chdir(sys.argv[1]); s=http.server.HTTPServer(('127.0.0.1',0),http.server.SimpleHTTPRequestHandler); print(s.server_address[1],flush=True); s.serve_forever()"" """ & site & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Try
+            INI.INIWrite(Path.Combine(pasta, "configs", "config_geral.ini"), "geral", "lsite", "http://127.0.0.1:" & server.StandardOutput.ReadLine())
+            Dim a As New admin
+            Dim shown = Answer(DialogResult.No, Sub() a.verificar(1))
+            Assert.Contains(shown, Function(x) x.Contains("Confirma atualização de versão?"))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Appearance_SavesCaptionAndSkin()
+        Module1.projeto = "MenuBI"
+        Dim a As New admin
+        Dim feito As Boolean = False
+        Answer(DialogResult.OK, Sub() Invoke(a, "mambiente_Click"),
+               Sub(dlg)
+                   Dim f = TryCast(dlg, form_ambiente)
+                   If f Is Nothing OrElse feito Then Exit Sub
+                   feito = True
+                   f.TextBox4.Text = "BI Vendas"
+                   f.ComboBox10.Text = "Office 2019 Colorful"
+                   f.ToolStripMenuItem1.PerformClick()
+               End Sub)
+        Assert.Equal("BI Vendas", a.Text)
+        Assert.Equal("Office 2019 Colorful", INI.INIRead(menu, "MenuBI", "skin", "", False, False))
     End Sub
 
     <Fact>

@@ -52,7 +52,8 @@ Public Class StartTests
 
     ''' <summary>Writes the licence file: last use, expiry (both ciphered) and an empty licence line.</summary>
     Private Sub Licenca(ultimoUso As Date, expira As Date, tipo As String)
-        File.WriteAllLines(Path.Combine(pasta, "wclst.dll"), {cifrar(CStr(ultimoUso)), cifrar(CStr(expira)), ""})
+        Dim ptbr As New Globalization.CultureInfo("pt-BR")
+        File.WriteAllLines(Path.Combine(pasta, "wclst.dll"), {cifrar(ultimoUso.ToString(ptbr)), cifrar(expira.ToString(ptbr)), ""})
         INIWrite(sPath1, "section", "tipo", tipo)
     End Sub
 
@@ -62,7 +63,7 @@ Public Class StartTests
     ''' </summary>
     Private Function Inicia(botao As String) As Boolean
         Dim exe = Path.Combine(saida, "quavinoapp.exe")
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ desenv/demo/pastaprojeto=" & pasta.Replace("/", "\")) With {.UseShellExecute = False}
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & "'") With {.UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Using p = Process.Start(psi)
             Try
@@ -76,7 +77,7 @@ Public Class StartTests
 
     Private Shared Function Clica(nome As String) As Boolean
         For i = 1 To 120
-            Dim busca = Process.Start(New ProcessStartInfo("xdotool", "search --name ""^" & nome & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim busca = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^" & nome & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim janela = busca.StandardOutput.ReadToEnd().Trim()
             busca.WaitForExit()
             If janela <> "" Then
@@ -91,7 +92,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Licence_ClockSetBackEndsTheProgram()
-        Licenca(Now.AddDays(2), Now.AddDays(20), "cliente")
+        Licenca(Now.AddDays(2), Now.AddDays(40), "cliente")
         Assert.True(Inicia("OK"))
     End Sub
 
@@ -106,6 +107,6 @@ Public Class StartTests
         Assert.False(Inicia("No"))
         Dim linhas = File.ReadAllLines(Path.Combine(pasta, "wclst.dll"))
         Assert.Equal("", linhas(2))
-        Assert.InRange(CDate(decifrar(linhas(1))), Now.AddDays(29), Now.AddDays(31))
+        Assert.InRange(Date.Parse(decifrar(linhas(1)), New Globalization.CultureInfo("pt-BR")), Now.AddDays(29), Now.AddDays(31))
     End Sub
 End Class

@@ -1,0 +1,99 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' A copy of the demo project that ships beside quavinocubo.exe, with a cube tile on its first tab
+''' (section bi_1 of layout.ini, cube "vendas" in BI\vendas\, the file criadata.exe builds from
+''' the demo table vendas), and the globals Form1_shown sets from the command line desenv/demo.
+''' The window itself is not shown (Form1_shown holds the licence check).
+''' </summary>
+Public Class ProjetoDemo
+    Implements IDisposable
+
+    Public ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "quavinocubo_" & Guid.NewGuid().ToString("N"))
+    Public Shared ReadOnly saida As String = Path.GetDirectoryName(New Uri(GetType(ProjetoDemo).Assembly.CodeBase).LocalPath)
+    Public ReadOnly layout As String
+
+    Public Sub New()
+        For Each item In {"Configs", "demo", "images", "BI"}
+            My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
+        Next
+        Directory.CreateDirectory(Path.Combine(pasta, "BI", "vendas"))
+        File.Copy(Path.Combine(saida, "vendas.cub"), Path.Combine(pasta, "BI", "vendas", "vendas.cub"), True)
+        layout = Path.Combine(pasta, "demo", "ini", "Tabpage1", "layout.ini")
+        File.WriteAllText(layout, "[bi_1]" & vbCrLf & "left=10" & vbCrLf & "top=10" & vbCrLf & "width=600" & vbCrLf & "height=400" & vbCrLf &
+                          "nomeinterno=vendas" & vbCrLf & "volumes=True" & vbCrLf &
+                          "value=select data, produto, regiao, vendedor, quantidade, valor from vendas" & vbCrLf)
+        pastaprojeto = pasta
+        projeto = "demo"
+        Module1.pasta = "demo"
+        modo = "desenv"
+        sPath = pconfig()
+        sPath1 = pasta & "\Configs\config1.ini"
+        conexaou = INIRead(sPath1, "section", "conexaou", "")
+        INIWrite(sPath, "topmost", "esconder", "true") ' carrega_sql shows the window only without this
+        Module1.tabp = Nothing
+    End Sub
+
+    ''' <summary>The main window with the first tab loaded (carrega_tabpages, then carrega_sql as Form1_shown does).</summary>
+    Public Function Abre() As form1
+        Dim f As form1 = Global.QuaviNoCubo.My.MyProject.Forms.form1
+        f.caminhocubo = pasta & "\BI"
+        f.carrega_tabpages()
+        f.emcarga = False ' as Form1_shown does after it
+        Module1.tabp = f.TabControl1.TabPages(0)
+        f.carrega_sql()
+        Return f
+    End Function
+
+    ''' <summary>The cube viewer the tile put on the first tab.</summary>
+    Public Shared Function Cubo(f As form1) As Form_ccubex
+        Return CType(Module1.tabp.Controls("form_ccubex"), Form_ccubex)
+    End Function
+
+    ''' <summary>
+    ''' Answers each modal dialog (MsgBox, InputBox) that the job opens; a file dialog gets the
+    ''' file name typed in and its Save/Open button pressed, as a user does.
+    ''' </summary>
+    Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If Not f.Modal Then Continue For
+                                   Dim todos = Controles(f)
+                                   Dim nome = todos.OfType(Of ComboBox)().FirstOrDefault()
+                                   Dim botao = todos.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+                                   Console.WriteLine("DIALOG " & f.Text & ": " & String.Join(" | ", todos.Select(Function(c) c.GetType().Name & "=" & c.Text)))
+                                   If arquivo IsNot Nothing AndAlso nome IsNot Nothing AndAlso botao IsNot Nothing Then
+                                       nome.Text = arquivo
+                                       botao.PerformClick()
+                                   Else
+                                       f.DialogResult = result
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            job()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    Private Shared Function Controles(c As Control) As List(Of Control)
+        Dim lista As New List(Of Control)
+        For Each filho As Control In c.Controls
+            lista.Add(filho)
+            lista.AddRange(Controles(filho))
+        Next
+        Return lista
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Global.QuaviNoCubo.My.MyProject.Forms.form1 IsNot Nothing Then Global.QuaviNoCubo.My.MyProject.Forms.form1.Dispose()
+        Global.QuaviNoCubo.My.MyProject.Forms.form1 = Nothing
+        Try
+            Directory.Delete(pasta, True)
+        Catch ex As IOException
+        End Try
+    End Sub
+End Class
