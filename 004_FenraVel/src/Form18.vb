@@ -29,7 +29,11 @@ Public Class Form18
                         nform.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True, False)
                     End If
                 Next
-                nform.CopyDirectory(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True, False)
+                If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
+                    CopyDirectoryftp(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True)
+                Else
+                    nform.CopyDirectory(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True, False)
+                End If
 
                 status.Text = "Indicadores publicados com sucesso."
             Catch ex As Exception
@@ -45,6 +49,11 @@ Public Class Form18
         request.Credentials = New Net.NetworkCredential(loginftp.Text, senhaftp.Text)
 
         request.Method = "MKD"
+        ' The folder is made by sending the request; one that already exists is answered 550.
+        Try
+            request.GetResponse().Close()
+        Catch ex As WebException
+        End Try
 
         Return True
 

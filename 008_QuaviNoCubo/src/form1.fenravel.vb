@@ -344,14 +344,37 @@ Partial Public Class form1
         MessageBox.Show(ActiveForm, acha_idioma("Instalador gerado em: ", Nothing, 0) & destino, projeto)
     End Sub
 
-    ''' <summary>The project's saved version and the date its settings last changed.</summary>
+    ''' <summary>
+    ''' The project's version on its update site (lsite of config_&lt;projeto&gt;.ini, where Publicar
+    ''' has versao.txt and &lt;projeto&gt;.zip sent): the date of the project's line of the site's
+    ''' versao.txt against that of the versao.txt beside the program, as admin.verificar does for
+    ''' the program.
+    ''' </summary>
     Public Sub verificarprojeto()
-        Dim arq As String = pastaprojeto & "\configs\config_" & projeto & ".ini"
-        Dim versao As String = INIRead(arq, projeto, "versao", "", False, False)
-        Dim dt As String = ""
-        If File.Exists(arq) Then dt = File.GetLastWriteTime(arq).ToString
-        MessageBox.Show(ActiveForm, acha_idioma("Versão do projeto: ", Nothing, 0) & versao & vbCrLf & dt, projeto)
+        Try
+            Dim site As String = New System.Net.WebClient().DownloadString(INIRead(spath, projeto, "lsite", "", False, False) & "/versao.txt")
+            Dim local As String = ""
+            If File.Exists(Application.StartupPath & "\versao.txt") Then local = File.ReadAllText(Application.StartupPath & "\versao.txt")
+            Dim dsite As String = datadoprojeto(site)
+            Dim dlocal As String = datadoprojeto(local)
+            If IsDate(dsite) AndAlso (Not IsDate(dlocal) OrElse CDate(dsite) > CDate(dlocal)) Then
+                MessageBox.Show(ActiveForm, acha_idioma("Nova versão do projeto: ", Nothing, 0) & dsite, projeto)
+            Else
+                MessageBox.Show(ActiveForm, acha_idioma("Seu projeto já está atualizado!", Nothing, 0), projeto)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ActiveForm, acha_idioma("Erro ao verificar versão: ", Nothing, 0) & ex.Message, projeto)
+        End Try
     End Sub
+
+    ''' <summary>The date of the project's line ("projeto,data") of a versao.txt; "" when it has none.</summary>
+    Private Function datadoprojeto(txt As String) As String
+        For Each linha As String In Split(txt, vbLf)
+            Dim c As String() = Split(linha, ",")
+            If UBound(c) > 0 AndAlso Trim(LCase(c(0))) = LCase(projeto) Then Return Trim(c(1).Replace(vbCr, ""))
+        Next
+        Return ""
+    End Function
 
     ' ---- charts and grids of the current dashboard ----
 

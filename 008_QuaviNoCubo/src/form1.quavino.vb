@@ -67,9 +67,16 @@ Partial Public Class form1
         End Set
     End Property
 
-    ''' <summary>Shows the active scenario of the current tab in the status bar (as the cube forms do).</summary>
+    ''' <summary>Shows in the status bar the dimensions filtered in the cube grid of the current tab.</summary>
     Sub mostra_filtro()
-        statusfiltros.Text = "Cenário ativo: " & cenario(tabpp(), tabpi())
+        Dim filtrados As New List(Of String)
+        Dim f As Form_ccubex = TryCast(tabp.Controls("form_ccubex"), Form_ccubex)
+        If f IsNot Nothing Then
+            For Each d As CCubeX4.CubeDim In f.dcube1n(f).Cube.Dims
+                If d.HasFilter Then filtrados.Add(d.Caption)
+            Next
+        End If
+        statusfiltros.Text = acha_idioma("Filtros: ", Nothing) & String.Join(", ", filtrados)
     End Sub
 
     ''' <summary>After a cube is (re)opened on the current tab.</summary>

@@ -187,7 +187,8 @@ namespace AxCCubeX4
         internal GridSection(object[] values, int rows) { this.values = values; this.rows = rows; }
         public int CurrentWidth => values.Length;
         public object GetValue(int i) => values[i];
-        public IContourDatapoint Datapoint => new Point(rows);
+        /// <summary>The section's point: its Cardinality is the number of values (dimensions) it holds.</summary>
+        public IContourDatapoint Datapoint => new Point(values.Length);
         private class Point : IContourDatapoint { public Point(int n) { Cardinality = n; } public int Cardinality { get; } }
     }
 
@@ -272,8 +273,8 @@ namespace AxCCubeX4
             return Cube.Shown().Where(r => dims.Select((d, i) => CubeDim.Key(Cube.ValueOf(d, r)) == CubeDim.Key(tuple[i])).All(x => x));
         }
 
-        /// <summary>The cell of vertical section row and horizontal section col.</summary>
-        public ViewCell GetViewCell(int row, int col)
+        /// <summary>The cell of horizontal section col and vertical section row (the callers give the column first).</summary>
+        public ViewCell GetViewCell(int col, int row)
         {
             var v = VAxis; var h = HAxis;
             IEnumerable<object[]> rows = Cube.Shown();
@@ -300,7 +301,7 @@ namespace AxCCubeX4
             for (int i = 0; i < v.Count; i++)
             {
                 var line = v[i].Select(CubeDim.Key).ToList();
-                for (int j = 0; j < h.Count; j++) foreach (var f in facts) line.Add(GetViewCell(i, j).DisplayText(f));
+                for (int j = 0; j < h.Count; j++) foreach (var f in facts) line.Add(GetViewCell(j, i).DisplayText(f));
                 table.Add(line);
             }
             var w = new StringBuilder();

@@ -71,8 +71,9 @@ namespace Microsoft.Office.Interop.Excel
         public Sheets Worksheets { get; }
         public Sheets Sheets => Worksheets;
         public string FullName { get; internal set; }
-        public void SaveAs(object file, params object[] rest) { book.SaveAs(Convert.ToString(file)); FullName = Convert.ToString(file); }
-        public void Save() { if (FullName != null) book.Save(); }
+        /// <summary>Writes the workbook (as .xlsx content) under the name given, whatever its extension (e.g. .xls).</summary>
+        public void SaveAs(object file, params object[] rest) { using (var s = File.Create(Convert.ToString(file))) book.SaveAs(s); FullName = Convert.ToString(file); }
+        public void Save() { if (FullName != null) SaveAs(FullName); }
         public void Close(object saveChanges = null) { }
     }
 
@@ -134,5 +135,6 @@ namespace Microsoft.Office.Interop.Excel
             }
         }
         public Font Font => new Font(cell);
+        public object NumberFormat { get => cell.Style.NumberFormat.Format; set => cell.Style.NumberFormat.Format = Convert.ToString(value); }
     }
 }

@@ -41,4 +41,16 @@ Public Class CuboTests
         ProjetoDemo.Responde(DialogResult.No, Sub() c.TextoToolStripMenuItem.PerformClick(), txt)
         Assert.StartsWith("Produto" & vbTab, File.ReadAllText(txt))
     End Sub
+    <Fact>
+    Public Sub ExportToExcel_WritesAWorkbookThroughExcelApplication()
+        Dim xls = Path.Combine(p.pasta, "vendas.xls")
+        ' Exportar > Excel (manual): the sheet is filled through CreateObject("Excel.Application")
+        ProjetoDemo.Responde(DialogResult.No, Sub() c.ExcelmanualToolStripMenuItem.PerformClick(), xls)
+        Using s = File.OpenRead(xls), book As New ClosedXML.Excel.XLWorkbook(s)
+            Dim folha = book.Worksheet(1)
+            Assert.Equal("Produto", folha.Cell(1, 2).GetString())
+            Assert.Equal("Quantidade", folha.Cell(1, 4).GetString())
+            Assert.Equal("Centro-Oeste/2024", folha.Cell(2, 4).GetString())
+        End Using
+    End Sub
 End Class

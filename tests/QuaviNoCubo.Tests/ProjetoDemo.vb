@@ -60,9 +60,9 @@ Public Class ProjetoDemo
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If Not f.Modal Then Continue For
                                    Dim todos = Controles(f)
-                                   Dim nome = todos.OfType(Of ComboBox)().FirstOrDefault()
+                                   Dim nome = todos.OfType(Of ComboBox)().FirstOrDefault(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
                                    Dim botao = todos.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
-                                   Console.WriteLine("DIALOG " & f.Text & ": " & String.Join(" | ", todos.Select(Function(c) c.GetType().Name & "=" & c.Text)))
+                                   If Environment.GetEnvironmentVariable("DIALOGS") IsNot Nothing Then Console.WriteLine("DIALOG " & f.Text & ": " & String.Join(" | ", todos.Select(Function(c) c.Text)))
                                    If arquivo IsNot Nothing AndAlso nome IsNot Nothing AndAlso botao IsNot Nothing Then
                                        nome.Text = arquivo
                                        botao.PerformClick()
