@@ -1072,7 +1072,7 @@ Public Class Form_criaNET
 
                             Dim cubosf As String
                             If UBound(comandos) > 3 Then
-                                cubosf = Replace(LCase(Trim(comandos(7))), "path", Application.StartupPath) + vempresa
+                                cubosf = Replace(Trim(comandos(7)), "path", Application.StartupPath, , , CompareMethod.Text) + vempresa
                             Else
                                 cubosf = Application.StartupPath & "\" & modulo & "\cubos\" & vempresa & "_" & moduloN
                             End If

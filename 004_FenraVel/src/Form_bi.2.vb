@@ -1,7 +1,7 @@
 Partial Public Class Form_bi
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form_bi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form_bi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         pivot1 = nform.gaugexbc
         manual_translate(Me, "bi")

@@ -7,17 +7,17 @@ Imports System.Text
 ''' </summary>
 Module INI
 
-    ' The strings that may be Nothing go as UTF-8 pointers (Nothing: a null pointer), as the stand-in
-    ' library reads them; Mono's default marshalling of a Declare string fails on Nothing.
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpFileName As String) As Integer
+    ' The strings that may be Nothing go as LPTStr pointers (Nothing: a null pointer; UTF-8 under Mono, as the stand-in
+    ' library reads them); Mono's default marshalling of a Declare string fails on Nothing.
+    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As Integer
 
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" ( _
-        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpApplicationName As String, _
-        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpKeyName As String, _
-        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpDefault As String, _
+        <MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String, _
+        <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, _
+        <MarshalAs(UnmanagedType.LPTStr)> ByVal lpDefault As String, _
         ByVal lpReturnedString As String, _
         ByVal nSize As Integer, _
-        <MarshalAs(UnmanagedType.LPUTF8Str)> ByVal lpFileName As String) As Integer
+        <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As Integer
 
     ''' <summary>
     ''' Chooses a path by file name: layout.ini and config_ files are parsed from cached lines, and

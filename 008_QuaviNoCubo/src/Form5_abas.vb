@@ -36,7 +36,7 @@ Partial Public Class Form5_abas
 	''' Lists the tabs this user may see, selects the current tab in the list and loads the
 	''' alignment and rotation options, all from the settings file or the rights table.
 	''' </summary>
-	Private Sub Form5_Load(sender As Object, e As EventArgs)
+	Private Sub Form5_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		Try
 			If Trim(INI.INIRead(spath, projeto, GlobalVariables.LoginName & "_check14", "False", False, False)) = "True" Then
 				Panel5.Enabled = False

@@ -235,7 +235,11 @@ Module INI
         teste = Nothing
 
         ' A null value makes the API delete the key.
-        Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+        Try
+            Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+        Catch ex As NullReferenceException
+            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
+        End Try
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once; for other files it is reread from form1.pconfig
@@ -256,7 +260,11 @@ Module INI
         teste2 = Nothing
 
         ' A null key makes the API delete the whole section.
-        Call WritePrivateProfileString(SectionName, teste, teste2, INIPath)
+        Try
+            Call WritePrivateProfileString(SectionName, teste, teste2, INIPath)
+        Catch ex As NullReferenceException
+            ' Mono throws after the call, when it copies the Nothing back; the section is deleted.
+        End Try
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             form1.lines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)

@@ -70,6 +70,8 @@ Partial Public Class form1
 
                     Else
                         sict = Trim(INIRead(spath, projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
+                        ' The project settings and the tab editor keep the list in pconfigp.
+                        If sict = "" Then sict = Trim(INIRead(pconfigp(), projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
                     End If
 
                     If Trim(sict) <> "" Then

@@ -246,10 +246,14 @@ Partial Public Class form1
                 Dim datacubo1 As String = File.GetLastWriteTime(caminhocubo + "\" + cuboname + "\" + cuboname + "_old.cub")
                 ' Slash-separated arguments. For cube "vendas", DSN "D1" and cube root "C:\c"
                 ' this gives /alj/alj/criadatacubo/vendas/vendas/D1/C:\c\vendas\//sim.
-                Dim arguments As String = "/alj/alj/criadatacubo/" + cuboname + "/" + cuboname + "/" & odbc(0) & "/" & Replace(caminhocubo & "\" & cuboname & "\", "/", "\") & "//sim"
+                ' The folder goes with backslashes ("/" splits the arguments), doubled since Mono reads
+                ' one as an escape in the argument string.
+                Dim arguments As String = "/alj/alj/criadatacubo/" + cuboname + "/" + cuboname + "/" & odbc(0) & "/" & Replace(Replace(caminhocubo & "\" & cuboname & "\", "/", "\"), "\", "\\") & "//sim"
 
                 myProcess.StartInfo.Arguments = arguments
                 myProcess.Start()
+                ' Under Mono the started builder is named after mono, not "criadata": wait for it first.
+                myProcess.WaitForExit()
                 ' Blocks the UI thread in 5-second steps until no process named criadata is
                 ' running, including ones not started here.
                 Dim vpro2() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessesByName("criadata")

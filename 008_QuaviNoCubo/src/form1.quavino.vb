@@ -84,9 +84,11 @@ Partial Public Class form1
         mostra_filtro()
     End Sub
 
-    ''' <summary>Puts the outside (filter) dimensions of the cube grids in caption order.</summary>
+    ''' <summary>Puts the outside (filter) dimensions of the current tab's cube grids in caption order.</summary>
     Sub reordena()
-        For Each grade As AxCCubeX4.AxContourCubeX In {Form_ccubex.dcube1, Form_ccubex.dcube1a, Form_ccubex.dcube1b, Form_ccubex.dcube1c}
+        Dim f As Form_ccubex = TryCast(tabp.Controls("form_ccubex"), Form_ccubex)
+        If f Is Nothing Then Exit Sub
+        For Each grade As AxCCubeX4.AxContourCubeX In {f.dcube1, f.dcube1a, f.dcube1b, f.dcube1c}
             Dim dims = grade.Cube.GetAxisDims(CCubeX4.TxDimAxis.xda_outside)
             Dim nomes As New List(Of String)
             For Each d As CCubeX4.CubeDim In dims

@@ -74,7 +74,7 @@ Partial Public Class project
     ''' Sets up the settings screen, then either loads the saved project, starts a new one or saves,
     ''' depending on the command line, the config file and vmenu.
     ''' </summary>
-    Private Sub project_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub project_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Reuses the main window's icon so both windows look the same.
         Icon = form1.Icon
         MenuStrip1.Visible = True

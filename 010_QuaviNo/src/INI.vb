@@ -245,7 +245,11 @@ Module INI
     Public Sub INIDelete(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String)
         Dim ss As String = Nothing
         ' A null value makes WritePrivateProfileString delete the key.
-        WritePrivateProfileString(SectionName, KeyName, ss, INIPath)
+        Try
+            WritePrivateProfileString(SectionName, KeyName, ss, INIPath)
+        Catch ex As NullReferenceException
+            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
+        End Try
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once. File.ReadAllLines throws if the file does not exist.
             lines = File.ReadAllLines(INIPath, Encoding.Default)
@@ -261,7 +265,11 @@ Module INI
         ss = Nothing
         kk = Nothing
         ' A null key makes WritePrivateProfileString delete the whole section.
-        WritePrivateProfileString(SectionName, ss, kk, INIPath)
+        Try
+            WritePrivateProfileString(SectionName, ss, kk, INIPath)
+        Catch ex As NullReferenceException
+            ' Mono throws after the call, when it copies the Nothing back; the section is deleted.
+        End Try
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             lines = File.ReadAllLines(INIPath, Encoding.Default)
             slines = INIPath

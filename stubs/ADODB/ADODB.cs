@@ -57,6 +57,7 @@ namespace ADODB
         internal Fields(Recordset rs) { this.rs = rs; }
 
         public int Count => list.Count;
+        internal void Clear() => list.Clear();
 
         public Field this[object index]
         {

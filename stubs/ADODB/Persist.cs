@@ -1,5 +1,5 @@
 // ADODB stand-in, continued: the members the cube layout files (.lt) of quavinocubo use. A
-// recordset is saved as text (a line of field names, then one tab-separated line per row; enums
+// recordset is saved as text (a line of field names, then one tab-separated line per row, backslash, tab and line breaks escaped; enums
 // as their numbers) and opened again from that file; Filter "Field='value'" keeps the rows whose
 // field holds the value; GetRows gives the rows from the current one as an array (field, row).
 using System;
@@ -72,7 +72,7 @@ namespace ADODB
             var w = new StringBuilder();
             w.AppendLine(string.Join("\t", Enumerable.Range(0, Fields.Count).Select(i => Fields[i].Name)));
             foreach (object[] r in all ?? rows)
-                w.AppendLine(string.Join("\t", r.Select(v => v is Enum ? Convert.ToInt32(v).ToString() : Convert.ToString(v, System.Globalization.CultureInfo.InvariantCulture))));
+                w.AppendLine(string.Join("\t", r.Select(v => Escape(v is Enum ? Convert.ToInt32(v).ToString() : Convert.ToString(v, System.Globalization.CultureInfo.InvariantCulture)))));
             File.WriteAllText(Destination, w.ToString(), new UTF8Encoding(false));
         }
 
@@ -80,10 +80,16 @@ namespace ADODB
         {
             string[] lines = File.ReadAllLines(file, Encoding.UTF8);
             if (lines.Length == 0) return;
+            Fields.Clear(); // opened again (after Close) from a file: that file's fields only
+            filter = "";
             foreach (string n in lines[0].Split('\t')) Fields.Append(n, DataTypeEnum.adVariant);
             rows.Clear();
-            foreach (string l in lines.Skip(1)) rows.Add(l.Split('\t').Cast<object>().ToArray());
+            foreach (string l in lines.Skip(1)) rows.Add(l.Split('\t').Select(v => (object)System.Text.RegularExpressions.Regex.Unescape(v)).ToArray());
             all = null;
         }
+
+        /// <summary>A value on one line: backslash, tab and line breaks (axis sections join values with Lf) escaped.</summary>
+        private static string Escape(string v) =>
+            (v ?? "").Replace("\\", "\\\\").Replace("\t", "\\t").Replace("\n", "\\n").Replace("\r", "\\r");
     }
 }

@@ -32,9 +32,27 @@ Public Class FenraVelTests
             f.Timer2.Stop()
             f.Dispose()
         Next
+        For Each f In vistos
+            f.Dispose()
+        Next
+        vistos.Clear()
+        For Each f In criados
+            f.Dispose()
+        Next
     End Sub
 
+    ''' <summary>The forms a test creates itself.</summary>
+    Private ReadOnly criados As New List(Of Form)
+
+    Private Function Criado(Of T As Form)(f As T) As T
+        criados.Add(f)
+        Return f
+    End Function
+
     Private ReadOnly abertos As New List(Of form1)
+
+    ''' <summary>The dialogs the jobs opened; disposed with the test (Mono's finalizer of a form left undisposed fails).</summary>
+    Private Shared ReadOnly vistos As New List(Of Form)
 
     ''' <summary>Runs a job, answering each modal dialog it opens; returns the texts the dialogs showed.</summary>
     Private Shared Function Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
@@ -43,6 +61,7 @@ Public Class FenraVelTests
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal AndAlso f.Visible Then
+                                       If Not vistos.Contains(f) Then vistos.Add(f)
                                        ' Mono's message box draws its text itself: it is in a field of the form.
                                        Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
                                        texts.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text).Concat(fields)) & " " & f.Text)
@@ -135,8 +154,8 @@ Public Class FenraVelTests
     Public Sub ChangePassword_StoresNewPasswordCiphered()
         GlobalVariables.LoginName = "demo"
         Module1.sqlu = "UserFenraVel"
-        Module1.nform = New form1
-        Dim a As New admin
+        Module1.nform = Criado(New form1)
+        Dim a As admin = Criado(New admin)
         Dim shown = Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement37_Click"),
                            Sub(dlg)
                                For Each t In dlg.Controls.OfType(Of TextBox)()
@@ -153,7 +172,7 @@ Public Class FenraVelTests
         INI.INIWrite(config1, "section", "dprim_admin", Now.AddDays(-3).ToString())
         INI.INIWrite(config1, "section", "admin_dlogin", Now.AddDays(-1).ToString())
         GlobalVariables.LoginName = "admin"
-        Dim s As New splash
+        Dim s As splash = Criado(New splash)
         s.textbox1.Text = "admin"
         Dim shown = Answer(DialogResult.Cancel, AddressOf s.primacesso)
         Assert.Contains(shown, Function(x) x.Contains("É necessário alterar sua senha agora."))
@@ -164,7 +183,7 @@ Public Class FenraVelTests
     Public Sub Language_English_IsStoredForTheProject()
         Module1.projeto = "demo"
         Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Dim shown = Answer(DialogResult.No, Sub() Invoke(a, "AccordionControlElement33_Click"))
         Assert.Contains(shown, Function(x) x.Contains("Idioma alterado para inglês"))
         Assert.Equal("EN", INI.INIRead(Module1.sPath, "demo", "culture", "", False, False))
@@ -175,7 +194,7 @@ Public Class FenraVelTests
     Public Sub OpenProject_DocksForm1WithTheProjectTabs()
         Module1.modo = "desenv"
         GlobalVariables.LoginName = "admin"
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Dim item As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo", .Tag = "demo"}
         Answer(DialogResult.No, Sub() a.GetType().GetMethod("clique", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {item, EventArgs.Empty}))
         Dim f = Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0))
@@ -190,7 +209,7 @@ Public Class FenraVelTests
         GlobalVariables.LoginName = "admin"
         Dim dir As String = Path.Combine(pasta, "vendas2")
         If Directory.Exists(dir) Then Directory.Delete(dir, True)
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Answer(DialogResult.No, Sub() Invoke(a, "AccordionControlElement29_Click"),
                Sub(dlg)
                    Dim n = TryCast(dlg, form_novoprojeto)
@@ -215,7 +234,7 @@ Public Class FenraVelTests
         Module1.pasta = "demo"
         Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
         GlobalVariables.LoginName = "admin"
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Dim f As New form1 With {.TopLevel = False}
         abertos.Add(f)
         Module1.nform = f
@@ -261,7 +280,7 @@ Public Class FenraVelTests
 
     <Fact>
     Public Sub SearchProject_HidesOtherProjects()
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Dim grupo As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Selecione o Projeto"}
         grupo.Elements.Add(New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo"})
         grupo.Elements.Add(New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Estoque"})
@@ -324,7 +343,7 @@ Public Class FenraVelTests
         Dim server As Process = Process.Start(New ProcessStartInfo("python3", "-c ""import http.server,sys,os; os.chdir(sys.argv[1]); s=http.server.HTTPServer(('127.0.0.1',0),http.server.SimpleHTTPRequestHandler); print(s.server_address[1],flush=True); s.serve_forever()"" """ & site & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         Try
             INI.INIWrite(Path.Combine(pasta, "configs", "config_geral.ini"), "geral", "lsite", "http://127.0.0.1:" & server.StandardOutput.ReadLine())
-            Dim a As New admin
+            Dim a As admin = Criado(New admin)
             Dim shown = Answer(DialogResult.No, Sub() a.verificar(1))
             Assert.Contains(shown, Function(x) x.Contains("Confirma atualização de versão?"))
         Finally
@@ -335,7 +354,7 @@ Public Class FenraVelTests
     <Fact>
     Public Sub Appearance_SavesCaptionAndSkin()
         Module1.projeto = "MenuBI"
-        Dim a As New admin
+        Dim a As admin = Criado(New admin)
         Dim feito As Boolean = False
         Answer(DialogResult.OK, Sub() Invoke(a, "mambiente_Click"),
                Sub(dlg)
@@ -344,15 +363,119 @@ Public Class FenraVelTests
                    feito = True
                    f.TextBox4.Text = "BI Vendas"
                    f.ComboBox10.Text = "Office 2019 Colorful"
-                   f.ToolStripMenuItem1.PerformClick()
+                   ' Clicked after this tick returns: the click opens a message box of its own.
+                   f.BeginInvoke(New Action(AddressOf f.ToolStripMenuItem1.PerformClick))
                End Sub)
         Assert.Equal("BI Vendas", a.Text)
         Assert.Equal("Office 2019 Colorful", INI.INIRead(menu, "MenuBI", "skin", "", False, False))
     End Sub
 
+    ''' <summary>The FenraVel.exe processes running (their command lines in /proc).</summary>
+    Private Shared Function Instancias() As List(Of Integer)
+        Dim l As New List(Of Integer)
+        For Each d In Directory.GetDirectories("/proc")
+            Dim pid As Integer
+            If Not Integer.TryParse(Path.GetFileName(d), pid) Then Continue For
+            Try
+                If File.ReadAllText(Path.Combine(d, "cmdline")).Contains("FenraVel.exe") Then l.Add(pid)
+            Catch ex As Exception
+            End Try
+        Next
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub Logoff_StartsFenraVelAgain()
+        Dim antes = Instancias()
+        Dim a As admin = Criado(New admin)
+        Dim logoff = a.GetType().GetMethod("AccordionControlElement28_Click_1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim novos As New List(Of Integer)
+        Try
+            logoff.Invoke(a, {Nothing, EventArgs.Empty})
+            For i = 1 To 40
+                novos = Instancias().Except(antes).ToList()
+                If novos.Count > 0 Then Exit For
+                Threading.Thread.Sleep(250)
+            Next
+            Assert.NotEmpty(novos)
+        Finally
+            For Each pid In novos
+                Process.GetProcessById(pid).Kill()
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>Picks a folder in the folder dialog the job opened (Mono's dialog form and its owner).</summary>
+    Private Shared Sub EscolhePasta(dlg As Form, pastaescolhida As String)
+        Dim owner = dlg.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(dlg)
+        If TypeOf owner Is FolderBrowserDialog Then
+            GetType(FolderBrowserDialog).GetField("selectedPath", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(owner, pastaescolhida)
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub ImportProject_BringsInACopyAndItsMenuEntry()
+        Dim copia As String = Path.Combine(Path.GetTempPath(), "estoque_copia")
+        If Directory.Exists(copia) Then Directory.Delete(copia, True)
+        Directory.CreateDirectory(Path.Combine(copia, "estoque", "ini", "TabPage1"))
+        Directory.CreateDirectory(Path.Combine(copia, "configs"))
+        File.WriteAllText(Path.Combine(copia, "configs", "config_estoque.ini"), "[estoque]" & vbLf & "caption=Estoque" & vbLf & "tabpages=1" & vbLf)
+        Dim a As admin = AdminWithDemo()
+        Dim shown = Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement20_Click"), Sub(dlg) EscolhePasta(dlg, copia))
+        Try
+            Assert.True(Directory.Exists(Path.Combine(pasta, "estoque", "ini", "TabPage1")))
+            Assert.Equal("estoque", INI.INIRead(menu, "panel1", "modulo", "", False, False))
+            Assert.Equal("Estoque", INI.INIRead(menu, "panel1", "titulo", "", False, False))
+            Assert.Contains(shown, Function(x) x.Contains("Projeto importado: estoque"))
+        Finally
+            Directory.Delete(copia, True)
+            If Directory.Exists(Path.Combine(pasta, "estoque")) Then Directory.Delete(Path.Combine(pasta, "estoque"), True)
+            File.Delete(Path.Combine(pasta, "Configs", "config_estoque.ini"))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Installer_CopiesTheProgramWithTheProject()
+        Dim destino As String = Path.Combine(Path.GetTempPath(), "fenravel_instalador")
+        If Directory.Exists(destino) Then Directory.Delete(destino, True)
+        Directory.CreateDirectory(destino)
+        Dim a As admin = AdminWithDemo()
+        Try
+            Dim shown = Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement23_Click"), Sub(dlg) EscolhePasta(dlg, destino))
+            Assert.True(File.Exists(Path.Combine(destino, "demo", "FenraVel.exe")))
+            Assert.True(File.Exists(Path.Combine(destino, "demo", "configs", "config_demo.ini")))
+            Assert.True(Directory.Exists(Path.Combine(destino, "demo", "demo", "ini", "TabPage1")))
+            Assert.Contains(shown, Function(x) x.Contains("Instalador gerado em"))
+        Finally
+            Directory.Delete(destino, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A demo copy past its trial date (the licence file as the program writes it: last use, end
+    ''' of trial, no serial) shows the code's message and the program ends.
+    ''' </summary>
+    <Fact>
+    Public Sub Licence_ExpiredDemo_EndsTheProgram()
+        File.WriteAllLines(Path.Combine(pasta, "wclst.dll"), {Module1.cifrar(CStr(Now)), Module1.cifrar(CStr(Now.AddDays(-1))), ""})
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", "FenraVel.exe") With {.WorkingDirectory = pasta, .UseShellExecute = False})
+        Try
+            For i = 1 To 60
+                If Widths(p.Id).Count > 0 Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Threading.Thread.Sleep(1500)
+            Xdo("key Return")
+            Assert.True(p.WaitForExit(15000))
+        Finally
+            If Not p.HasExited Then p.Kill()
+            File.Delete(Path.Combine(pasta, "wclst.dll"))
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Login_WrongPassword_IsRefused()
-        Dim s As New splash
+        Dim s As splash = Criado(New splash)
         s.xstring = "Provider=SQLite; Data Source =" & Path.Combine(pasta, "user.db") & ";Version=3;"
         s.textbox1.Text = "admin"
         s.Textbox2.Text = "errada"
@@ -367,7 +490,7 @@ Public Class FenraVelTests
         Dim server As Process = LicServer(port)
         Try
             INI.INIWrite(config1, "section", "url_lic", "http://127.0.0.1:" & port & "/biweb/serial.aspx")
-            Dim f As New form_serialn With {.computador = "host1"}
+            Dim f As form_serialn = Criado(New form_serialn With {.computador = "host1"})
             Answer(DialogResult.None, Sub() f.ShowDialog(),
                    Sub(dlg)
                        Dim d = TryCast(dlg, form_serialn)
@@ -385,7 +508,7 @@ Public Class FenraVelTests
     <Fact>
     Public Sub Licence_Activation_WithoutServer_GivesNoConnection()
         INI.INIWrite(config1, "section", "url_lic", "http://127.0.0.1:9/biweb/serial.aspx")
-        Dim f As New form_serialn With {.computador = "host1"}
+        Dim f As form_serialn = Criado(New form_serialn With {.computador = "host1"})
         Answer(DialogResult.None, Sub() f.ShowDialog(), Sub(dlg) TryCast(dlg, form_serialn)?.SimpleButton1.PerformClick())
         Assert.Equal("-3", f.serial1)
     End Sub

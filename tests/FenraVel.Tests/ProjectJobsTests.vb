@@ -13,7 +13,6 @@ Public Class ProjectJobsTests
 
     Private ReadOnly pasta As String = Application.StartupPath
     Private ReadOnly menu As String = Path.Combine(Application.StartupPath, "configs", "MenuBI_config.ini")
-    Private ReadOnly geral As String = Path.Combine(Application.StartupPath, "configs", "config_geral.ini")
     Private ReadOnly servidores As New List(Of Process)
     Private ReadOnly abertos As New List(Of form1)
     Private ReadOnly temp As String = Path.Combine(Path.GetTempPath(), "fenravel_" & Guid.NewGuid().ToString("N"))
@@ -210,6 +209,20 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub Connections_Test_OpensTheProjectDatabase()
+        ' MariaDB of .ci/services, through the MySQL provider (the Devart stand-in).
+        Dim feito As Boolean = False
+        Dim shown = Answer(DialogResult.OK, Sub() Invoke(AdminWith("demo"), "mconexoes_Click"),
+                           Function(dlg) Em(Of form_conexao)(dlg, feito,
+                                                            Sub(c)
+                                                                c.ComboBox5.SelectedIndex = c.ComboBox5.Items.IndexOf("MySQL")
+                                                                c.TextBox3.Text = "Server=127.0.0.1;Port=3306;Database=demo;Uid=demo;Pwd=demo;Direct=True;Provider=mysql"
+                                                                c.TestarConexãoToolStripMenuItem.PerformClick()
+                                                            End Sub))
+        Assert.Contains(shown, Function(x) x.Contains("Teste realizado com sucesso!"))
+    End Sub
+
+    <Fact>
     Public Sub ProjectSettings_Expiry_IsStoredCipheredInTheProjectLicenceFile()
         Dim dll As String = Path.Combine(pasta, "Configs", "config_demo.dll")
         File.Delete(dll)
@@ -225,6 +238,23 @@ Public Class ProjectJobsTests
         Assert.Equal(New Date(2030, 1, 31), CDate(Module1.decifrar(INI.INIRead(dll, "demo", "data_expiracao", "", False, False))).Date)
         Assert.Equal("Licença vencida", Module1.decifrar(INI.INIRead(dll, "demo", "texto_expiracao", "", False, False)))
         File.Delete(dll)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectSettings_MenuGroup_ListsTheProjectUnderItsGroup()
+        Dim a As admin = AdminWith("demo")
+        Settings(a, DialogResult.OK,
+                 Sub(p)
+                     p.ComboBox4.Text = "Vendas"
+                     p.SalvarESairToolStripMenuItem.PerformClick()
+                 End Sub)
+        Assert.Equal("Vendas", INI.INIRead(menu, "panel0", "grupo", "", False, False))
+        ' The accordion, built again, shows the project under its group.
+        ' (admin's Load names the menu file.)
+        a.spathadm = menu
+        Answer(DialogResult.OK, AddressOf a.monta)
+        Dim grupo = a.mprojetos.Elements.Cast(Of DevExpress.XtraBars.Navigation.AccordionControlElement)().Single(Function(x) x.Text = "Vendas")
+        Assert.Contains(grupo.Elements.Cast(Of DevExpress.XtraBars.Navigation.AccordionControlElement)(), Function(x) CStr(x.Tag) = "demo")
     End Sub
 
     <Fact>

@@ -59,15 +59,17 @@ Public Class StartTests
 
     ''' <summary>
     ''' Starts quavinoapp.exe on the copy, waits for the licence message (its caption is the
-    ''' project), presses the button named, and tells whether the program then ended.
+    ''' project), presses the buttons named, and tells whether the program then ended.
     ''' </summary>
-    Private Function Inicia(botao As String) As Boolean
+    Private Function Inicia(ParamArray botoes() As String) As Boolean
         Dim exe = Path.Combine(saida, "quavinoapp.exe")
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & "'") With {.UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Using p = Process.Start(psi)
             Try
-                Assert.True(Clica(botao), "no licence message")
+                For Each botao In botoes
+                    Assert.True(Clica(botao), "no button " & botao)
+                Next
                 Return p.WaitForExit(15000)
             Finally
                 If Not p.HasExited Then p.Kill()
@@ -108,5 +110,21 @@ Public Class StartTests
         Dim linhas = File.ReadAllLines(Path.Combine(pasta, "wclst.dll"))
         Assert.Equal("", linhas(2))
         Assert.InRange(Date.Parse(decifrar(linhas(1)), New Globalization.CultureInfo("pt-BR")), Now.AddDays(29), Now.AddDays(31))
+    End Sub
+
+    <Fact>
+    Public Sub Licence_RegistrationIsRefusedByTheLicenceServerAndTheTrialGoesOn()
+        Dim raiz = Path.GetFullPath(Path.Combine(saida, "..", "..", "..", ".."))
+        Dim psi As New ProcessStartInfo("python3", """" & Path.Combine(raiz, "stubs", "FenraVelLicServer", "licserver.py") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using servidor = Process.Start(psi)
+            Try
+                INIWrite(sPath1, "section", "url_lic", "http://127.0.0.1:" & servidor.StandardOutput.ReadLine().Trim() & "/serial.aspx")
+                ' Register now? Yes; the dialog's Validar; the refusal ("Login ou senha inválidos") OK
+                Assert.False(Inicia("Yes", "Validar", "OK"))
+                Assert.Equal("", File.ReadAllLines(Path.Combine(pasta, "wclst.dll"))(2))
+            Finally
+                servidor.Kill()
+            End Try
+        End Using
     End Sub
 End Class

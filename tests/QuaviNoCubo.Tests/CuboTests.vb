@@ -53,4 +53,43 @@ Public Class CuboTests
             Assert.Equal("Centro-Oeste/2024", folha.Cell(2, 4).GetString())
         End Using
     End Sub
+    <Fact>
+    Public Sub Scenario_SavedLayoutOpensAgain()
+        Dim grade = c.dcube1n(c)
+        grade.Cube.Dims("vendedor").MoveTo(CCubeX4.TxDimAxis.xda_vertical)
+        f.cenario(f.tabpp(), f.tabpi()) = "porvendedor"
+        ' Cenários > Salvar: "Cenário ... salvo com sucesso!" (OK)
+        ProjetoDemo.Responde(DialogResult.OK, AddressOf c.salvar_cenario)
+        Assert.True(File.Exists(Path.Combine(p.pasta, "BI", "vendas", "porvendedor.lt")))
+        grade.Cube.Dims("vendedor").MoveTo(CCubeX4.TxDimAxis.xda_outside)
+        ' the scenario picked in form_cenarios is opened by abre
+        ProjetoDemo.Responde(DialogResult.OK, Sub() c.abre(Nothing, "porvendedor"))
+        Assert.Contains("vendedor", c.dcube1n(c).VAxis.Dims.Select(Function(d) d.Name))
+    End Sub
+    <Fact>
+    Public Sub Trend_AnalysesTheViewInAGridAndChart()
+        ' the user leaves one fact in the view ("Selecione apenas um valor para rodar a Auto-Análise.")
+        For Each fato In {"quantidade", "preco_medio", "RecCount"}
+            c.dcube1n(c).Facts(fato).Visible = False
+        Next
+        ProjetoDemo.Dialogos.Clear()
+        ProjetoDemo.Responde(DialogResult.OK, Sub() c.AnálisedetendênciaToolStripMenuItem.PerformClick())
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.form_tendenciacubo
+        Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
+        Assert.True(t.grid1.Rows.Count > 1)
+        Assert.True(CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count > 0)
+    End Sub
+
+    <Fact>
+    Public Sub Correlation_ComparesTwoFacts()
+        ' the user leaves two facts in the view ("Selecione somente DOIS valores para correlacionar!")
+        For Each fato In {"preco_medio", "RecCount"}
+            c.dcube1n(c).Facts(fato).Visible = False
+        Next
+        ProjetoDemo.Dialogos.Clear()
+        ProjetoDemo.Responde(DialogResult.OK, Sub() c.CorrelaçãoToolStripMenuItem.PerformClick())
+        Dim r = Global.QuaviNoCubo.My.MyProject.Forms.frelacao
+        Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
+        Assert.True(r.grid1.Rows.Count > 0)
+    End Sub
 End Class

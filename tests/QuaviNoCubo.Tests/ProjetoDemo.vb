@@ -54,6 +54,9 @@ Public Class ProjetoDemo
     ''' Answers each modal dialog (MsgBox, InputBox) that the job opens; a file dialog gets the
     ''' file name typed in and its Save/Open button pressed, as a user does.
     ''' </summary>
+    ''' <summary>The modal windows Responde answered (caption: texts of their controls).</summary>
+    Public Shared ReadOnly Dialogos As New List(Of String)
+
     Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
@@ -62,7 +65,10 @@ Public Class ProjetoDemo
                                    Dim todos = Controles(f)
                                    Dim nome = todos.OfType(Of ComboBox)().FirstOrDefault(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown)
                                    Dim botao = todos.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
-                                   If Environment.GetEnvironmentVariable("DIALOGS") IsNot Nothing Then Console.WriteLine("DIALOG " & f.Text & ": " & String.Join(" | ", todos.Select(Function(c) c.Text)))
+                                   ' Mono's message box draws its text: it is read from the form's field
+                                   Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                                   Dialogos.Add(f.Text & ": " & CStr(texto) & " " & String.Join(" | ", todos.Select(Function(c) c.Text)))
+                                   If Environment.GetEnvironmentVariable("DIALOGS") IsNot Nothing Then Console.WriteLine("DIALOG " & Dialogos.Last())
                                    If arquivo IsNot Nothing AndAlso nome IsNot Nothing AndAlso botao IsNot Nothing Then
                                        nome.Text = arquivo
                                        botao.PerformClick()

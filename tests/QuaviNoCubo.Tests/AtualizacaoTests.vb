@@ -1,0 +1,42 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>Refresh interval and tab rotation of the dashboard (end-user mode), typed in the tool strip.</summary>
+Public Class AtualizacaoTests
+    Implements IDisposable
+
+    Private ReadOnly p As New ProjetoDemo
+    Private f As form1
+
+    Public Sub New()
+        modo = "cliente"
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f = p.Abre())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        p.Dispose()
+    End Sub
+
+    ''' <summary>The user leaves the box: its LostFocus event, as the tool strip raises it.</summary>
+    Private Shared Sub SaiDe(item As ToolStripControlHost)
+        GetType(ToolStripControlHost).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Refresh_TypedIntervalIsKeptAndTimed()
+        f.ToolStripComboBox1.Text = "2"
+        SaiDe(f.ToolStripComboBox1)
+        Assert.Equal("2", INIRead(sPath, projeto, "rtimer", "", False, False))
+        Assert.True(f.Timer1.Enabled)
+        Assert.Equal(120000, f.Timer1.Interval)
+    End Sub
+
+    <Fact>
+    Public Sub TabRotation_SecondsAreKeptAndTimed()
+        f.ToolStripTextBox1.Text = "30"
+        SaiDe(f.ToolStripTextBox1)
+        Assert.Equal("30", INIRead(sPath, projeto, "rabas", "", False, False))
+        Assert.True(f.Timer2.Enabled)
+        Assert.Equal(30000, f.Timer2.Interval)
+    End Sub
+End Class

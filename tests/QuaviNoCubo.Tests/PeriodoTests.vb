@@ -1,0 +1,37 @@
+Imports System.Windows.Forms
+
+''' <summary>The global period filter of the dashboard (Form_tfiltro, menu Filtros).</summary>
+Public Class PeriodoTests
+    Implements IDisposable
+
+    Private ReadOnly p As New ProjetoDemo
+    Private f As form1
+
+    Public Sub New()
+        INIWrite(sPath, projeto, "mesmoano", "True") ' the period must lie in one year
+        INIWrite(sPath, projeto, "sfiltro", "True")  ' the chosen filters are kept
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f = p.Abre())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Global.QuaviNoCubo.My.MyProject.Forms.Form_tfiltro.Hide()
+        p.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PeriodFilter_RefusesTwoYearsAndTakesAPeriodOfOne()
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.Form_tfiltro
+        t.Show()
+        t.pick1.Value = New Date(2023, 11, 1)
+        t.pick2.Value = New Date(2024, 2, 1)
+        ProjetoDemo.Dialogos.Clear()
+        ProjetoDemo.Responde(DialogResult.OK, Sub() t.OKToolStripMenuItem.PerformClick())
+        Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("Anos devem ser iguais!"))
+        Assert.True(t.Visible)
+        t.pick1.Value = New Date(2024, 1, 1)
+        ProjetoDemo.Dialogos.Clear()
+        ProjetoDemo.Responde(DialogResult.OK, Sub() t.OKToolStripMenuItem.PerformClick())
+        Assert.Empty(ProjetoDemo.Dialogos)
+        Assert.False(t.Visible)
+    End Sub
+End Class
