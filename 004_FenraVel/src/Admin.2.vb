@@ -113,6 +113,7 @@ Partial Public Class admin
             ' The close entry is hidden for every command-line start, including development mode.
             Me.mfechar.Visible = False
             Dim frm2 As New form1
+            nform = frm2
 
             frm2.ControlBox = False
             frm2.TopLevel = False

@@ -45,6 +45,7 @@ Partial Public Class admin
                 End If
 
                 form5 = New form1
+                nform = form5
 
                 form5.ControlBox = False
                 form5.TopLevel = False
@@ -201,6 +202,7 @@ Partial Public Class admin
         ' form1 opens the project named in projeto.
         projeto = pproj
         Dim frm As New form1
+        nform = frm
         frm.ControlBox = False
         frm.TopLevel = False
         frm.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None

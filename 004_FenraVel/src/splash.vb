@@ -646,7 +646,7 @@ Public Class splash
         If Trim(INIRead(sPath1, "Section", "primeiroacesso")) = "True" Then
             Dim pri As String = Trim(INIRead(sPath1, "section", "dprim_" & Me.textbox1.Text))
             If pri = "" Then
-                If MsgBox("Primeiro Acesso ao sistema. É necessário alterar sua senha." & Chr(13) & "Clique em OK para alterar agora." & Chr(13) & "- você tem 7 dias para alterar sua senha.", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, ambi) = MsgBoxResult.Ok Then
+                If MsgBox("Primeiro Acesso ao sistema. É necessário alterar sua senha." & Chr(13) & "Clique em OK para alterar agora." & Chr(13) & "- você tem 7 dias para alterar sua senha.", MsgBoxStyle.OkOnly, ambi) = MsgBoxResult.Ok Then
                     Dim p As New form_usernew
                     p.Tag = "primeiro"
                     p.text2.Text = Me.textbox1.Text

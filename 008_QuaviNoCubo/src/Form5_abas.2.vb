@@ -154,17 +154,17 @@ Partial Public Class Form5_abas
                 Try
                     Dim conuse As Boolean = False
                     Dim queryu As String = decifrar(INI.INIRead(spath1, "section", "queryuc"))
-                    ' When no query is configured, the default user table is read through OLE DB
-                    ' regardless of the configured connection type.
+                    ' When no query is configured, the default user table is read as form1 and the
+                    ' login reach it (sqlu over tipou: OLE DB for user.mdb).
                     If Trim(queryu) = "" Then
-                        queryu = "Select usuario from " & GlobalVariables.sqlu
+                        queryu = "Select usuario from " & sqlu
                     Else
                         conuse = True
                     End If
                     Dim tipocon As String = form1.acha_tipoc(INI.INIRead(spath1, "section", "tipo_stringODBC"))
 
                     If conuse = False Then
-                        tipocon = "oledb"
+                        tipocon = tipou
                     End If
 
                     Dim patus As String = pastaprojeto & "\user.mdb"
@@ -185,6 +185,8 @@ Partial Public Class Form5_abas
                 ' Allowed users are read from pconfigp, not from the pconfig file used for the
                 ' other fields.
                 t = Trim(INI.INIRead(form1.pconfigp, projeto, Trim(ComboBox1.Text) & "_usuarios"))
+                ' A list not yet moved to pconfigp stands in spath (see project.carrega).
+                If t = "" Then t = Trim(INI.INIRead(spath, projeto, Trim(ComboBox1.Text) & "_usuarios"))
 
                 If Not Trim(t) = "" Then
                     Dim i = Split(t, ",")

@@ -177,8 +177,9 @@ Partial Public Class Form5_abas
                 form1.TabControl1.TabIndex = ComboBox1.SelectedIndex
             End If
             ' Tab folders are numbered from 1: SelectedIndex 0 maps to TabPage1. A missing folder
-            ' is taken to mean a new tab, which is added to the main window.
-            If IO.Directory.Exists(Application.StartupPath() & "\" & pasta & "\ini\TabPage" & Trim(ComboBox1.SelectedIndex + 1)) = False Then
+            ' is taken to mean a new tab, which is added to the main window. form1 and the demo project
+            ' name the folder Tabpage<n>, a different name on a case-sensitive file system.
+            If IO.Directory.Exists(Application.StartupPath() & "\" & pasta & "\ini\TabPage" & Trim(ComboBox1.SelectedIndex + 1)) = False And IO.Directory.Exists(Application.StartupPath() & "\" & pasta & "\ini\Tabpage" & Trim(ComboBox1.SelectedIndex + 1)) = False Then
                 IO.Directory.CreateDirectory(Application.StartupPath() & "\" & pasta & "\ini\TabPage" & Trim(ComboBox1.SelectedIndex + 1))
                 form1.TabControl1.TabPages.Add(TextBox2.Text)
                 ' This overwrites any earlier backup with the config as just written.

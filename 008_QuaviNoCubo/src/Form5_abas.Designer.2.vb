@@ -16,6 +16,7 @@ Partial Class Form5_abas
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.Panel5 = New System.Windows.Forms.Panel()
         Me.Open1 = New System.Windows.Forms.OpenFileDialog()
+        Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.Label18 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
@@ -48,6 +49,8 @@ Partial Class Form5_abas
         Me.Label14 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
         Me.CheckBox9 = New System.Windows.Forms.CheckBox()
+        Me.Button7 = New System.Windows.Forms.Button()
+        Me.Button6 = New System.Windows.Forms.Button()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
         Me.CheckBox8 = New System.Windows.Forms.CheckBox()
         Me.CheckBox7 = New System.Windows.Forms.CheckBox()
@@ -256,6 +259,16 @@ Partial Class Form5_abas
         Me.CheckBox9.Name = "CheckBox9"
         Me.CheckBox9.Text = "Só o ícone"
         Me.GroupBox1.Controls.Add(Me.CheckBox9)
+        Me.Button7.Location = New System.Drawing.Point(70, 100)
+        Me.Button7.Size = New System.Drawing.Size(100, 23)
+        Me.Button7.Name = "Button7"
+        Me.Button7.Text = "Ícone..."
+        Me.GroupBox1.Controls.Add(Me.Button7)
+        Me.Button6.Location = New System.Drawing.Point(180, 100)
+        Me.Button6.Size = New System.Drawing.Size(100, 23)
+        Me.Button6.Name = "Button6"
+        Me.Button6.Text = "Sem ícone"
+        Me.GroupBox1.Controls.Add(Me.Button6)
         Me.GroupBox5.Location = New System.Drawing.Point(8, 296)
         Me.GroupBox5.Size = New System.Drawing.Size(370, 170)
         Me.GroupBox5.Name = "GroupBox5"

@@ -84,6 +84,8 @@ Partial Public Class Form5_abas
 							con.close()
 						Else
 							Dim lgintabx As String = Trim(INI.INIRead(form1.pconfigp(), projeto, "tabpages" & Trim(nt) & "_usuarios"))
+							' A list not yet moved to pconfigp stands in spath (see project.carrega).
+							If lgintabx = "" Then lgintabx = Trim(INI.INIRead(spath, projeto, "tabpages" & Trim(nt) & "_usuarios"))
 							ptabx = lgintabx
 
 						End If

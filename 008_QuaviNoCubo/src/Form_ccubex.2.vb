@@ -5,7 +5,7 @@ Partial Public Class Form_ccubex
 
     Friend WithEvents dcube1a As AxCCubeX4.AxContourCubeX
 
-    Private Sub Form_ccubex_Load(sender As Object, e As EventArgs)
+    Private Sub Form_ccubex_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Title and icon come from form1 so this window matches the main window.
         Me.Text = form1.Text
         Me.Icon = form1.Icon

@@ -55,7 +55,7 @@ Partial Public Class form1
                 Exit Sub
             End If
 
-            Dim bmp As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+            Dim bmp As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
 
             Dim objGraphics As Graphics = Graphics.FromImage(bmp)
 
@@ -167,7 +167,7 @@ Partial Public Class form1
             ' folder without a dialog.
             If n = 0 Then
 
-                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
 
                 tabp.DrawToBitmap(b, tabp.ClientRectangle)
                 Save1.Title = "Selecione uma caminho"
@@ -229,7 +229,7 @@ Partial Public Class form1
                     spath = pastaprojeto & "\temp\MelleTecBI.jpg"
                 End If
 
-                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
 
                 tabp.DrawToBitmap(b, tabp.ClientRectangle)
                 ' The content is always JPEG, whatever extension spath has.

@@ -115,7 +115,7 @@ Partial Public Class form1
         End If
     End Sub
 
-    ''' <summary>Chart of the component named rightcontrol: copies its series into destino.</summary>
+    ''' <summary>Chart of the component named rightcontrol: copies its series (or a cube grid's view) into destino.</summary>
     Public Function load_chart(origem As DevExpress.XtraCharts.ChartControl, destino As DevExpress.XtraCharts.ChartControl, zoom As Boolean, a1 As String, a2 As String, a3 As String, a4 As String, a5 As String, a6 As String, rightcontrol As String) As DevExpress.XtraCharts.ChartControl
         Dim c As Control() = TabControl1.SelectedTabPage.Controls.Find(rightcontrol, True)
         If c.Length > 0 AndAlso TypeOf c(0) Is DevExpress.XtraCharts.ChartControl AndAlso c(0) IsNot destino Then
@@ -124,6 +124,24 @@ Partial Public Class form1
             destino.Series.Clear()
             For Each s As DevExpress.XtraCharts.Series In o.Series
                 destino.Series.Add(s)
+            Next
+            Return destino
+        End If
+        ' A cube grid of that name (fchart1 opened from Form_ccubex): a series per visible fact and
+        ' column of the view, a point per row (its dimension values joined by "/").
+        If c.Length > 0 AndAlso TypeOf c(0) Is AxCCubeX4.AxContourCubeX Then
+            Dim cubo As AxCCubeX4.AxContourCubeX = CType(c(0), AxCCubeX4.AxContourCubeX)
+            destino.Series.Clear()
+            For j = 0 To Math.Max(cubo.HAxis.Length, 1) - 1
+                Dim coluna As String = If(cubo.HAxis.Width > 0, String.Join("/", Enumerable.Range(0, cubo.HAxis.GetSection(j).CurrentWidth).Select(Function(k) CStr(cubo.HAxis.GetSection(j).GetValue(k)))) & " ", "")
+                For Each fato As CCubeX4.IGridFact In cubo.VisibleFacts
+                    Dim serie As New DevExpress.XtraCharts.Series(coluna & fato.Caption, DevExpress.XtraCharts.ViewType.Bar)
+                    For i = 0 To Math.Max(cubo.VAxis.Length, 1) - 1
+                        Dim linha As String = If(cubo.VAxis.Width > 0, String.Join("/", Enumerable.Range(0, cubo.VAxis.GetSection(i).CurrentWidth).Select(Function(k) CStr(cubo.VAxis.GetSection(i).GetValue(k)))), "")
+                        serie.Points.Add(New DevExpress.XtraCharts.SeriesPoint(linha, CDbl(pegaval(cubo.GetViewCell(j, i).DisplayText(fato)))))
+                    Next
+                    destino.Series.Add(serie)
+                Next
             Next
             Return destino
         End If

@@ -313,7 +313,7 @@ Partial Class project
         Me.Label12.Location = New System.Drawing.Point(250, 71)
         Me.Label12.Size = New System.Drawing.Size(100, 17)
         Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Data final (datef30):"
+        Me.Label12.Text = "Data final:"
         Me.TabPage1.Controls.Add(Me.Label12)
         Me.TextBox40.Location = New System.Drawing.Point(350, 68)
         Me.TextBox40.Size = New System.Drawing.Size(80, 20)

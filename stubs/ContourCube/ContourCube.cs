@@ -126,7 +126,8 @@ namespace CCubeX4
 
         public int Count => items.Count;
         public void Clear() => items.Clear();
-        public IEnumerator GetEnumerator() => items.GetEnumerator();
+        /// <summary>Walks the items as they were when it began (the code adds facts while it walks them).</summary>
+        public IEnumerator GetEnumerator() => items.ToArray().GetEnumerator();
         internal IEnumerable<T> All => items;
 
         /// <summary>An item by name or, failing that, by its zero-based index.</summary>

@@ -250,8 +250,9 @@ namespace AxCCubeX4
 
     public partial class AxContourCubeX
     {
-        public GridAxis HAxis => new GridAxis(this, TxDimAxis.xda_horizontal);
-        public GridAxis VAxis => new GridAxis(this, TxDimAxis.xda_vertical);
+        private GridAxis hAxis, vAxis; // kept, so that what the code sets on an axis (DrillDownLevel, TreeMode) stays
+        public GridAxis HAxis => hAxis ?? (hAxis = new GridAxis(this, TxDimAxis.xda_horizontal));
+        public GridAxis VAxis => vAxis ?? (vAxis = new GridAxis(this, TxDimAxis.xda_vertical));
         public GridCell CurrentCell { get; } = new GridCell();
         public bool Transposed { get; set; }
         public bool NoGrandTotals { get; set; }

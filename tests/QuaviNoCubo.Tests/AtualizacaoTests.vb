@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-''' <summary>Refresh interval and tab rotation of the dashboard (end-user mode), typed in the tool strip.</summary>
+''' <summary>The dashboard in end-user mode: refresh interval and tab rotation typed in the tool strip, screen export.</summary>
 Public Class AtualizacaoTests
     Implements IDisposable
 
@@ -38,5 +38,15 @@ Public Class AtualizacaoTests
         Assert.Equal("30", INIRead(sPath, projeto, "rabas", "", False, False))
         Assert.True(f.Timer2.Enabled)
         Assert.Equal(30000, f.Timer2.Interval)
+    End Sub
+    <Fact>
+    Public Sub ExportScreen_SavesTheTabAsAJpegImage()
+        Dim imagem = Path.Combine(p.pasta, "tela.jpg")
+        ' Exportar Tela > Imagem: the file dialog, then "Mensagem exportada em ..., deseja abrir agora?" (No)
+        ProjetoDemo.Responde(DialogResult.No, Sub() f.ImagemToolStripMenuItem.PerformClick(), imagem)
+        Using b As New System.Drawing.Bitmap(imagem)
+            Assert.Equal(System.Drawing.Imaging.ImageFormat.Jpeg.Guid, b.RawFormat.Guid)
+            Assert.Equal(Module1.tabp.Width, b.Width)
+        End Using
     End Sub
 End Class

@@ -92,4 +92,33 @@ Public Class CuboTests
         Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
         Assert.True(r.grid1.Rows.Count > 0)
     End Sub
+    <Fact>
+    Public Sub Chart_ShowsTheViewInFchart1()
+        For Each fato In {"quantidade", "preco_medio", "RecCount"}
+            c.dcube1n(c).Facts(fato).Visible = False
+        Next
+        ' Gráfico of the cube tool strip: fchart1 (modeless) charts the view
+        c.ToolStripButton65.PerformClick()
+        Dim grafico = Application.OpenForms.OfType(Of fchart1)().Single()
+        Try
+            Dim serie = grafico.Chartcontrol1.Series.Cast(Of DevExpress.XtraCharts.Series)().First(Function(s) s.Name = "Sul/2024 Valor")
+            Dim notebook = serie.Points.Cast(Of DevExpress.XtraCharts.SeriesPoint)().First(Function(pt) pt.Argument = "Notebook/1")
+            Assert.Equal(7200.0, notebook.Values(0))
+        Finally
+            grafico.Close()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub AnalysisMenus_PercentInvertAndExpand()
+        Dim grade = c.dcube1n(c)
+        c.PercentualToolStripMenuItem.PerformClick()
+        Assert.True(grade.Facts("Perc_valor").Visible)
+        Assert.Equal("#####0.00%", grade.Facts("Perc_valor").Appearance.Format)
+        Assert.False(grade.Facts("valor").Enabled)
+        c.inverteToolStripMenuItem.PerformClick()
+        Assert.True(grade.Transposed)
+        Assert.Equal({"regiao", "Ano (data)"}, grade.VAxis.Dims.Select(Function(d) d.Name).ToArray())
+        c.ExpandeToolStripMenuItem.PerformClick()
+        Assert.Equal(1, grade.VAxis.DrillDownLevel)
+    End Sub
 End Class

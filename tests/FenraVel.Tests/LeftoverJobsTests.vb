@@ -1,0 +1,131 @@
+Imports System.Globalization
+Imports System.Threading
+Imports FenraVel
+
+''' <summary>
+''' FenraVel.exe's jobs left from the first tests: the refresh time of a project opened from the
+''' menu, the first access and the Chinese language.
+''' </summary>
+Public Class LeftoverJobsTests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Application.StartupPath
+    Private ReadOnly config1 As String = Path.Combine(Application.StartupPath, "configs", "config1.ini")
+    Private ReadOnly vistos As New List(Of Form)
+
+    Public Sub New()
+        ' As splash's first start: the shipped templates put in place.
+        For Each db In {"user", "menu", "favoritos", "auditoria"}
+            File.Copy(Path.Combine(pasta, db & "_novo.db"), Path.Combine(pasta, db & ".db"), True)
+        Next
+        For Each ini In {"config1", "config_geral", "MenuBI_config"}
+            File.Copy(Path.Combine(pasta, "configs", ini & "_novo.ini"), Path.Combine(pasta, "configs", ini & ".ini"), True)
+        Next
+        Module1.pastaprojeto = pasta
+        Module1.projeto = "demo"
+        Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
+        Module1.modo = "desenv"
+        GlobalVariables.LoginName = "admin"
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        GlobalVariables.LoginName = ""
+        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        ' The tab page a loaded form1 left as the current one goes with it.
+        Module1.tabp = Nothing
+        For Each f In vistos
+            If TypeOf f Is form1 Then CType(f, form1).Timer1.Stop() : CType(f, form1).Timer2.Stop()
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Runs a job, answering each modal dialog it opens (after fill); returns the dialogs' texts.</summary>
+    Private Function Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                       If Not vistos.Contains(f) Then vistos.Add(f)
+                                       ' Mono's message box draws its text itself: it is in a field of the form.
+                                       Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
+                                       texts.Add(String.Join(" ", fields) & " " & f.Text)
+                                       If fill IsNot Nothing Then fill(f)
+                                       If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = result
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            job()
+        Finally
+            t.Stop()
+        End Try
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' A project opened from the menu (admin.abre, as after a new project) gets the refresh time:
+    ''' the docked form1 shows it.
+    ''' </summary>
+    <Fact>
+    Public Sub RefreshTime_OfTheProjectOpenedFromTheMenu_IsShownInIt()
+        Dim a As New admin
+        vistos.Add(a)
+        ' As the menu's Novo projeto before it calls abre: a splash left open is closed.
+        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Answer(DialogResult.No, Sub() a.abre("demo", "Demo"))
+        Dim f = Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0))
+        vistos.Add(f)
+        Answer(DialogResult.None, Sub() a.GetType().GetMethod("tempoatualizacao_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {Nothing, EventArgs.Empty}),
+               Sub(dlg)
+                   Dim t = TryCast(dlg, form_tempoatualizacao)
+                   If t Is Nothing Then Exit Sub
+                   t.ComboBoxEdit1.Text = "7"
+                   t.SimpleButton1.PerformClick()
+               End Sub)
+        Assert.Equal("7", f.ToolStripComboBox1.Text)
+        INI.INIWrite(Module1.sPath, "demo", "rtimer", "Desativar")
+    End Sub
+
+    ''' <summary>The first access of a user (no dprim_ date yet) takes him to form_usernew to change his password.</summary>
+    <Fact>
+    Public Sub FirstAccess_OpensChangeOfPassword()
+        INI.INIWrite(config1, "section", "primeiroacesso", "True")
+        Dim s As New splash
+        vistos.Add(s)
+        s.textbox1.Text = "admin"
+        Dim tag As Object = Nothing
+        ' The user presses the message's first button; form_usernew is then left with Sair.
+        Dim shown = Answer(DialogResult.Cancel, AddressOf s.primacesso,
+                           Sub(dlg)
+                               If TypeOf dlg Is form_usernew Then
+                                   tag = dlg.Tag
+                               Else
+                                   dlg.Controls.OfType(Of Button)().FirstOrDefault()?.PerformClick()
+                               End If
+                           End Sub)
+        Assert.Contains(shown, Function(x) x.Contains("Primeiro Acesso ao sistema"))
+        Assert.Equal("primeiro", tag)
+    End Sub
+
+    ''' <summary>Chinese is stored as CN, which the restarted program's form1 turns into the zh-CN culture.</summary>
+    <Fact>
+    Public Sub Language_Chinese_StartsInZhCN()
+        Dim a As New admin
+        vistos.Add(a)
+        Dim antes As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Dim antesui As CultureInfo = Thread.CurrentThread.CurrentUICulture
+        Try
+            Answer(DialogResult.No, Sub() a.GetType().GetMethod("AccordionControlElement35_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {Nothing, EventArgs.Empty}))
+            Dim f As New form1
+            vistos.Add(f)
+            f.idiomam()
+            Assert.Equal("zh-CN", Thread.CurrentThread.CurrentCulture.Name)
+        Finally
+            Thread.CurrentThread.CurrentCulture = antes
+            Thread.CurrentThread.CurrentUICulture = antesui
+            INI.INIWrite(Module1.sPath, "demo", "culture", "PT-BR")
+        End Try
+    End Sub
+End Class

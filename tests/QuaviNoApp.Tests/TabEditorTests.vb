@@ -1,0 +1,57 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The tab editor (form1's menu Abas > Editar abas opens Form5_abas) on a copy of the demo project,
+''' with the globals Form1_shown sets from the command line desenv/demo; its user list comes from the
+''' demo users table (MariaDB, started by .ci/services).
+''' </summary>
+Public Class TabEditorTests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "quavino_" & Guid.NewGuid().ToString("N"))
+    ' salvar makes the folder of a new tab under the program's folder (here the test's)
+    Private ReadOnly novaPasta As String = Path.Combine(Application.StartupPath, "demo", "ini", "TabPage2")
+
+    Public Sub New()
+        Dim saida = Path.GetDirectoryName(New Uri(GetType(TabEditorTests).Assembly.CodeBase).LocalPath)
+        For Each item In {"Configs", "demo"}
+            My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
+        Next
+        pastaprojeto = pasta
+        projeto = "demo"
+        Module1.pasta = "demo"
+        modo = "desenv"
+        sPath = pconfig()
+        sPath1 = pasta & "\Configs\config1.ini"
+        conexaou = INIRead(sPath1, "section", "conexaou", "")
+        sqlu = INIRead(sPath1, "section", "sqlu", "user")
+        tipou = acha_tipoc(INIRead(sPath1, "section", "tipo_stringODBC", "odbc"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Directory.Exists(novaPasta) Then Directory.Delete(novaPasta, True)
+        Global.QuaviNo.My.MyProject.Forms.form1 = Nothing
+        Directory.Delete(pasta, True)
+    End Sub
+
+    <Fact>
+    Public Sub NewTab_IsSavedInTheTabsListAndAddedToTheMainWindow()
+        Dim abas = Global.QuaviNo.My.MyProject.Forms.form1.TabControl1.TabPages
+        Dim antes = abas.Count
+        Using f As New Form5_abas
+            f.Show() ' its Load lists the project's tabs
+            Assert.Equal("Tabpages1", f.ComboBox1.Text)
+            Assert.Equal("Vendas", f.TextBox2.Text)
+            Assert.Contains("demo", f.List6.Items.Cast(Of Object).Select(Function(u) CStr(u)))
+            f.NovaToolStripMenuItem1.PerformClick()
+            f.TextBox2.Text = "Regioes"
+            f.SalvarToolStripMenuItem.PerformClick()
+            Assert.Equal("Tabpage salva.", f.status.Text)
+        End Using
+        Assert.Equal("2", INIRead(sPath, "demo", "tabpages", ""))
+        Assert.Equal("Regioes", INIRead(sPath, "demo", "tabpages2", ""))
+        Assert.True(Directory.Exists(novaPasta))
+        Assert.Equal(antes + 1, abas.Count)
+        Assert.Equal("Regioes", abas(abas.Count - 1).Text)
+    End Sub
+End Class
