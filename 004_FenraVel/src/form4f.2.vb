@@ -10,7 +10,7 @@ Imports System.IO.Ports
 Partial Public Class Form4f
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form4f_Load(sender As Object, e As EventArgs)
+    Private Sub Form4f_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The icon and title are taken from form4_projeton.
         Me.Icon = form4_projeton.Icon
         Me.Text = form4_projeton.Text
