@@ -4,6 +4,8 @@ Partial Public Class Form_bi
     Private Sub Form_bi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         pivot1 = nform.gaugexbc
+        ' No caller sets the tab folder: it is form1's tabpag() of the current tab.
+        tabpag = nform.tabpag()
         manual_translate(Me, "bi")
         tutorial(MenuStrip1, "bi")
         idioma(Me, "bi")

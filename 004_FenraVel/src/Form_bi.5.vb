@@ -217,11 +217,12 @@ Partial Public Class Form_bi
         With chk7
             .HeaderText = acha_idioma("Formatar condicional")
             .Name = "formatar"
-            .Text = "Abrir"
-            .UseColumnTextForLinkValue = True
         End With
         ' Inserting at Count appends the column at the end.
         GridView2.Columns.Insert(GridView2.Columns.Count, chk7)
+        ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
+        chk7.Text = "Abrir"
+        chk7.UseColumnTextForLinkValue = True
 
         GridView2.Columns(0).Width = 550
         GridView2.Columns(1).Width = 100
@@ -336,21 +337,21 @@ Partial Public Class Form_bi
         With chk6
             .HeaderText = acha_idioma("Formatar condicional")
             .Name = "formatar"
-            .Text = acha_idioma("Abrir")
-            .UseColumnTextForLinkValue = True
         End With
         ' Must be added right after the five total columns to land at index 11.
         GridView1.Columns.Insert(GridView1.Columns.Count, chk6)
+        chk6.Text = acha_idioma("Abrir")
+        chk6.UseColumnTextForLinkValue = True
 
         Dim chk8 As New DataGridViewLinkColumn()
         With chk8
             .HeaderText = acha_idioma("Expandir data")
             .Name = "expandir"
-            .Text = acha_idioma("Opções Data")
-            .UseColumnTextForLinkValue = True
         End With
         ' Lands at index 12, the index GridView1_CellContentClick tests for date options.
         GridView1.Columns.Insert(GridView1.Columns.Count, chk8)
+        chk8.Text = acha_idioma("Opções Data")
+        chk8.UseColumnTextForLinkValue = True
 
 
         GridView1.Columns.Add("tooltip", acha_idioma("Tooltip"))
@@ -386,7 +387,8 @@ Partial Public Class Form_bi
         End With
         GridView1.Columns.Add(chk18)
 
-        GridView1.Columns(9).Width = 0
+        ' .NET raises a width below MinimumWidth to it; Mono throws, so the minimum is given here.
+        GridView1.Columns(9).Width = Math.Max(0, GridView1.Columns(9).MinimumWidth)
 
         GridView1.Columns(1).Width = 200
         GridView1.Columns(0).Width = 150

@@ -88,9 +88,10 @@ Partial Public Class Form_bi
             Dim tot_c As New DataGridViewLinkColumn
             tot_c.HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
             tot_c.Name = "formatar"
+            GridView2.Columns.Insert(GridView2.Columns.Count, tot_c)
+            ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
             tot_c.Text = "Abrir"
             tot_c.UseColumnTextForLinkValue = True
-            GridView2.Columns.Insert(GridView2.Columns.Count, tot_c)
         Else
             GridView2.Width = 800
         End If
@@ -228,18 +229,18 @@ Partial Public Class Form_bi
         Dim tot_f As New DataGridViewLinkColumn
         tot_f.HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
         tot_f.Name = "formatar"
-        tot_f.Text = acha_idioma("Abrir", Nothing, 0)
-        tot_f.UseColumnTextForLinkValue = True
         ' Inserting at Columns.Count appends the column at the end.
         GridView1.Columns.Insert(GridView1.Columns.Count, tot_f)
+        tot_f.Text = acha_idioma("Abrir", Nothing, 0)
+        tot_f.UseColumnTextForLinkValue = True
 
         'column 12
         Dim tot_exp As New DataGridViewLinkColumn
         tot_exp.HeaderText = acha_idioma("Expandir data", Nothing, 0)
         tot_exp.Name = "expandir"
+        GridView1.Columns.Insert(GridView1.Columns.Count, tot_exp)
         tot_exp.Text = acha_idioma("Opções Data", Nothing, 0)
         tot_exp.UseColumnTextForLinkValue = True
-        GridView1.Columns.Insert(GridView1.Columns.Count, tot_exp)
 
         If Trim(TextBox7.Text) = "" Then
             GridView1.Columns.Add("tooltip", acha_idioma("Tooltip", Nothing, 0))
@@ -263,7 +264,8 @@ Partial Public Class Form_bi
             showv.Name = "showv"
             GridView1.Columns.Add(showv)
         End If
-        GridView1.Columns(9).Width = 0
+        ' .NET raises a width below MinimumWidth to it; Mono throws, so the minimum is given here.
+        GridView1.Columns(9).Width = Math.Max(0, GridView1.Columns(9).MinimumWidth)
         GridView1.Columns(1).Width = 200
         GridView1.Columns(0).Width = 150
         GridView1.AllowUserToResizeColumns = False

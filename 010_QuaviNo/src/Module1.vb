@@ -33,7 +33,7 @@ Module Module1
     ''' <summary>
     ''' Fixed once at module load from the startup folder.
     ''' </summary>
-    Public spathg As String = pastaprojeto & "\configs\config_geral.ini"
+    Public spathg As String = pastaprojeto & "\Configs\config_geral.ini"
     Public isetl As Boolean = False
     Public tbconexaou As Integer = 0
     Public vtfiltro, vtfiltroa, vtfiltrob, vtfiltroc, vtfiltrod, _
@@ -1383,7 +1383,7 @@ Module Module1
     'Tabela: TAUDITORIA, tendo como campos: Data, Projeto, Objeto, Login, Ação
     Public Sub grava_auditoria(projeto As String, objeto As String, login As String, acao As String)
         Dim pastaprojeto As String = Application.StartupPath
-        Dim spathg As String = pastaprojeto & "\configs\config_geral.ini"
+        Dim spathg As String = pastaprojeto & "\Configs\config_geral.ini"
 
         ' Auditing is off unless ativar_auditoria is exactly "True" in the general file.
         If Trim(INIRead(spathg, "geral", "ativar_auditoria")) = "True" Then
