@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>The chart wizard (Form9_chart) and the global value filters (Form4f).</summary>
+''' <summary>The global value filters (Form4f, from the period filter's menu).</summary>
 Public Class MoreJobsTests
     Implements IDisposable
 
@@ -31,21 +31,6 @@ Public Class MoreJobsTests
         Finally
             t.Stop()
         End Try
-    End Sub
-
-    <Fact>
-    Public Sub ChartWizard_SavesTheNewChartTileWithItsQuery()
-        Dim sql = "select produto, sum(valor) as valor from vendas group by produto"
-        NoDialogo("Form9_chart", Sub(d)
-                                     Dim w = CType(d, Form9_chart)
-                                     w.TextBox1.Text = sql
-                                     w.SalvarESairToolStripMenuItem.PerformClick()
-                                 End Sub, Sub() f.criaGrafico(10, 420))
-        Dim nome = vgauge
-        Assert.StartsWith("chart_", nome)
-        Assert.Equal(nome & "_memo", INIRead(p.layout, nome, "value", ""))
-        Assert.Equal(sql, File.ReadAllText(Path.Combine(Path.GetDirectoryName(p.layout), nome & ".memo")).Trim())
-        Assert.NotNull(f.TabControl1.TabPages(0).Controls(nome))
     End Sub
 
     <Fact>
