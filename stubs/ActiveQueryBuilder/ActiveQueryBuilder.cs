@@ -154,93 +154,27 @@ namespace ActiveQueryBuilder.Core
         public object SubQueryNavBarEnabled { get; set; }
     }
 
-    public class QueryColumnListOptions_ColumnsOptions_AggregateColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_AliasColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_ConditionTypeColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_CriteriaColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_CriteriaOrColumns
+    public class QueryColumnListOptions_ColumnOptions
     {
         public object Caption { get; set; }
         public object Index { get; set; }
         public object Width { get; set; }
     }
 
-    public class QueryColumnListOptions_ColumnsOptions_ExpressionColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_GroupingAndAggregateColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_GroupingColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_OutputColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_SortColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_SortOrderColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
-    public class QueryColumnListOptions_ColumnsOptions_SortTypeColumn
-    {
-        public object Index { get; set; }
-        public object Width { get; set; }
-    }
-
     public class QueryColumnListOptions_ColumnsOptions
     {
-        public QueryColumnListOptions_ColumnsOptions_AggregateColumn AggregateColumn { get; } = new QueryColumnListOptions_ColumnsOptions_AggregateColumn();
-        public QueryColumnListOptions_ColumnsOptions_AliasColumn AliasColumn { get; } = new QueryColumnListOptions_ColumnsOptions_AliasColumn();
-        public QueryColumnListOptions_ColumnsOptions_ConditionTypeColumn ConditionTypeColumn { get; } = new QueryColumnListOptions_ColumnsOptions_ConditionTypeColumn();
-        public QueryColumnListOptions_ColumnsOptions_CriteriaColumn CriteriaColumn { get; } = new QueryColumnListOptions_ColumnsOptions_CriteriaColumn();
-        public QueryColumnListOptions_ColumnsOptions_CriteriaOrColumns CriteriaOrColumns { get; } = new QueryColumnListOptions_ColumnsOptions_CriteriaOrColumns();
-        public QueryColumnListOptions_ColumnsOptions_ExpressionColumn ExpressionColumn { get; } = new QueryColumnListOptions_ColumnsOptions_ExpressionColumn();
-        public QueryColumnListOptions_ColumnsOptions_GroupingAndAggregateColumn GroupingAndAggregateColumn { get; } = new QueryColumnListOptions_ColumnsOptions_GroupingAndAggregateColumn();
-        public QueryColumnListOptions_ColumnsOptions_GroupingColumn GroupingColumn { get; } = new QueryColumnListOptions_ColumnsOptions_GroupingColumn();
-        public QueryColumnListOptions_ColumnsOptions_OutputColumn OutputColumn { get; } = new QueryColumnListOptions_ColumnsOptions_OutputColumn();
-        public QueryColumnListOptions_ColumnsOptions_SortColumn SortColumn { get; } = new QueryColumnListOptions_ColumnsOptions_SortColumn();
-        public QueryColumnListOptions_ColumnsOptions_SortOrderColumn SortOrderColumn { get; } = new QueryColumnListOptions_ColumnsOptions_SortOrderColumn();
-        public QueryColumnListOptions_ColumnsOptions_SortTypeColumn SortTypeColumn { get; } = new QueryColumnListOptions_ColumnsOptions_SortTypeColumn();
+        public QueryColumnListOptions_ColumnOptions AggregateColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions AliasColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions ConditionTypeColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions CriteriaColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions CriteriaOrColumns { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions ExpressionColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions GroupingAndAggregateColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions GroupingColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions OutputColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions SortColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions SortOrderColumn { get; } = new QueryColumnListOptions_ColumnOptions();
+        public QueryColumnListOptions_ColumnOptions SortTypeColumn { get; } = new QueryColumnListOptions_ColumnOptions();
     }
 
     public class QueryColumnListOptions
@@ -284,126 +218,35 @@ namespace ActiveQueryBuilder.Core
         public object TextHoverColor { get; set; }
     }
 
-    public class SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat_JoinConditionFormat
+    public class SQLFormattingOptions_ClauseFormat
     {
         public object NewLineBefore { get; set; }
     }
 
-    public class SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat
+    public class SQLFormattingOptions_FromClauseFormat
     {
-        public SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat_JoinConditionFormat JoinConditionFormat { get; } = new SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat_JoinConditionFormat();
-    }
-
-    public class SQLFormattingOptions_CTESubQueryFormat_HavingFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_CTESubQueryFormat_WhereFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_CTESubQueryFormat
-    {
-        public SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat FromClauseFormat { get; } = new SQLFormattingOptions_CTESubQueryFormat_FromClauseFormat();
-        public SQLFormattingOptions_CTESubQueryFormat_HavingFormat HavingFormat { get; } = new SQLFormattingOptions_CTESubQueryFormat_HavingFormat();
-        public SQLFormattingOptions_CTESubQueryFormat_WhereFormat WhereFormat { get; } = new SQLFormattingOptions_CTESubQueryFormat_WhereFormat();
-    }
-
-    public class SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat_JoinConditionFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat
-    {
-        public SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat_JoinConditionFormat JoinConditionFormat { get; } = new SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat_JoinConditionFormat();
-    }
-
-    public class SQLFormattingOptions_DerivedQueryFormat_HavingFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_DerivedQueryFormat_WhereFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_DerivedQueryFormat
-    {
-        public SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat FromClauseFormat { get; } = new SQLFormattingOptions_DerivedQueryFormat_FromClauseFormat();
-        public SQLFormattingOptions_DerivedQueryFormat_HavingFormat HavingFormat { get; } = new SQLFormattingOptions_DerivedQueryFormat_HavingFormat();
-        public SQLFormattingOptions_DerivedQueryFormat_WhereFormat WhereFormat { get; } = new SQLFormattingOptions_DerivedQueryFormat_WhereFormat();
-    }
-
-    public class SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat_JoinConditionFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat
-    {
-        public SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat_JoinConditionFormat JoinConditionFormat { get; } = new SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat_JoinConditionFormat();
+        public SQLFormattingOptions_ClauseFormat JoinConditionFormat { get; } = new SQLFormattingOptions_ClauseFormat();
         public object NewLineAfterDatasource { get; set; }
     }
 
-    public class SQLFormattingOptions_ExpressionSubQueryFormat_HavingFormat
+    public class SQLFormattingOptions_QueryFormat
     {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_ExpressionSubQueryFormat_WhereFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_ExpressionSubQueryFormat
-    {
-        public SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat FromClauseFormat { get; } = new SQLFormattingOptions_ExpressionSubQueryFormat_FromClauseFormat();
-        public SQLFormattingOptions_ExpressionSubQueryFormat_HavingFormat HavingFormat { get; } = new SQLFormattingOptions_ExpressionSubQueryFormat_HavingFormat();
+        public SQLFormattingOptions_FromClauseFormat FromClauseFormat { get; } = new SQLFormattingOptions_FromClauseFormat();
+        public SQLFormattingOptions_ClauseFormat HavingFormat { get; } = new SQLFormattingOptions_ClauseFormat();
         public object MainPartsFromNewLine { get; set; }
-        public SQLFormattingOptions_ExpressionSubQueryFormat_WhereFormat WhereFormat { get; } = new SQLFormattingOptions_ExpressionSubQueryFormat_WhereFormat();
-    }
-
-    public class SQLFormattingOptions_MainQueryFormat_FromClauseFormat_JoinConditionFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_MainQueryFormat_FromClauseFormat
-    {
-        public SQLFormattingOptions_MainQueryFormat_FromClauseFormat_JoinConditionFormat JoinConditionFormat { get; } = new SQLFormattingOptions_MainQueryFormat_FromClauseFormat_JoinConditionFormat();
-    }
-
-    public class SQLFormattingOptions_MainQueryFormat_HavingFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_MainQueryFormat_WhereFormat
-    {
-        public object NewLineBefore { get; set; }
-    }
-
-    public class SQLFormattingOptions_MainQueryFormat
-    {
-        public SQLFormattingOptions_MainQueryFormat_FromClauseFormat FromClauseFormat { get; } = new SQLFormattingOptions_MainQueryFormat_FromClauseFormat();
-        public SQLFormattingOptions_MainQueryFormat_HavingFormat HavingFormat { get; } = new SQLFormattingOptions_MainQueryFormat_HavingFormat();
-        public SQLFormattingOptions_MainQueryFormat_WhereFormat WhereFormat { get; } = new SQLFormattingOptions_MainQueryFormat_WhereFormat();
+        public SQLFormattingOptions_ClauseFormat WhereFormat { get; } = new SQLFormattingOptions_ClauseFormat();
     }
 
     public class SQLFormattingOptions : System.ComponentModel.ISupportInitialize
     {
-        public SQLFormattingOptions_CTESubQueryFormat CTESubQueryFormat { get; } = new SQLFormattingOptions_CTESubQueryFormat();
-        public SQLFormattingOptions_DerivedQueryFormat DerivedQueryFormat { get; } = new SQLFormattingOptions_DerivedQueryFormat();
+        public SQLFormattingOptions_QueryFormat CTESubQueryFormat { get; } = new SQLFormattingOptions_QueryFormat();
+        public SQLFormattingOptions_QueryFormat DerivedQueryFormat { get; } = new SQLFormattingOptions_QueryFormat();
         public object DynamicIndents { get; set; }
         public object DynamicRightMargin { get; set; }
         public object ExpandVirtualFields { get; set; }
         public object ExpandVirtualObjects { get; set; }
-        public SQLFormattingOptions_ExpressionSubQueryFormat ExpressionSubQueryFormat { get; } = new SQLFormattingOptions_ExpressionSubQueryFormat();
-        public SQLFormattingOptions_MainQueryFormat MainQueryFormat { get; } = new SQLFormattingOptions_MainQueryFormat();
+        public SQLFormattingOptions_QueryFormat ExpressionSubQueryFormat { get; } = new SQLFormattingOptions_QueryFormat();
+        public SQLFormattingOptions_QueryFormat MainQueryFormat { get; } = new SQLFormattingOptions_QueryFormat();
         public void BeginInit() { }
         public void EndInit() { }
     }
