@@ -1,3 +1,4 @@
+Imports System.Runtime.InteropServices
 Imports System.IO
 
 ''' <summary>
@@ -22,8 +23,8 @@ Public Class AlarmSettingsForm
 
 
     Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" _
-Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String,
-    ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String,
+    <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As Integer
 
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" _
     Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String,
@@ -360,11 +361,7 @@ ByVal KeyName As String)
         Dim ret As Integer
         Dim empt As String = Nothing
         ' A null lpString makes WritePrivateProfileString delete the key.
-        Try
-            ret = WritePrivateProfileString(SectionName, KeyName, empt, INIPath)
-        Catch ex As NullReferenceException
-            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
-        End Try
+        ret = WritePrivateProfileString(SectionName, KeyName, empt, INIPath)
     End Sub
 
 

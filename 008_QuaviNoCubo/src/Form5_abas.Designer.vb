@@ -62,4 +62,5 @@ Partial Class Form5_abas
     Friend WithEvents Button8 As Button
     Friend WithEvents Button9 As Button
     Friend WithEvents Button10 As Button
+    Friend WithEvents Button14 As Button
 End Class

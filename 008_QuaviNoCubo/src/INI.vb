@@ -5,7 +5,7 @@ Imports System.Text
 
 Module INI
 
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As Integer
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, Optional ByVal DefaultValue As String = "", Optional ByVal tp As Boolean = False, Optional ByVal utf As Boolean = False) As String
@@ -235,11 +235,7 @@ Module INI
         teste = Nothing
 
         ' A null value makes the API delete the key.
-        Try
-            Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
-        Catch ex As NullReferenceException
-            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
-        End Try
+        Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once; for other files it is reread from form1.pconfig
@@ -260,11 +256,7 @@ Module INI
         teste2 = Nothing
 
         ' A null key makes the API delete the whole section.
-        Try
-            Call WritePrivateProfileString(SectionName, teste, teste2, INIPath)
-        Catch ex As NullReferenceException
-            ' Mono throws after the call, when it copies the Nothing back; the section is deleted.
-        End Try
+        Call WritePrivateProfileString(SectionName, teste, teste2, INIPath)
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             form1.lines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)

@@ -232,8 +232,9 @@ Partial Public Class form1
                 Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
 
                 tabp.DrawToBitmap(b, tabp.ClientRectangle)
-                ' The content is always JPEG, whatever extension spath has.
-                b.Save(spath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                ' The content is always JPEG, whatever extension spath has. The path goes with the
+                ' system's separator: Mono's libgdiplus takes it as written.
+                b.Save(Replace(spath, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
 
             End If
             ' The menu item is shown again only when the export finishes without an exception.

@@ -158,12 +158,16 @@ Partial Public Class form1
                 mailMsg.IsBodyHtml = True
                 mailMsg.Priority = System.Net.Mail.MailPriority.Normal
                 Dim htmlBody As System.Net.Mail.AlternateView = System.Net.Mail.AlternateView.CreateAlternateViewFromString(repc(repq(texto), "") & "<br/><br/><img src=cid:companylogo>", Nothing, "text/html")
-                Dim lkres As New System.Net.Mail.LinkedResource("") With {
+                ' The image of the open tab goes in the body and as the attachment.
+                criaimagem(2, "")
+                Dim lkres As New System.Net.Mail.LinkedResource(pastaprojeto & "\temp\MelleTecBI.jpg") With {
                     .ContentId = "companylogo"
                 }
+                htmlBody.LinkedResources.Add(lkres)
+                mailMsg.AlternateViews.Add(htmlBody)
                 Dim att As System.Net.Mail.Attachment
 
-                att = New System.Net.Mail.Attachment("")
+                att = New System.Net.Mail.Attachment(pastaprojeto & "\temp\MelleTecBI.jpg")
                 mailMsg.Attachments.Add(att)
 
                 Dim cserver As String = INIRead(spath0, projeto, "servidor", "", True, False)

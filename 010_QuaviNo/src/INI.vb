@@ -1,7 +1,8 @@
+Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Text
 Module INI
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpFileName As String) As Integer
     Private Declare Unicode Function [GetPrivateProfileString] Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     Public Function INIRead(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, Optional ByVal DefaultValue As String = "", Optional ByVal tp As Boolean = False, Optional ByVal utf As Boolean = False) As String 'reler
@@ -245,11 +246,7 @@ Module INI
     Public Sub INIDelete(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String)
         Dim ss As String = Nothing
         ' A null value makes WritePrivateProfileString delete the key.
-        Try
-            WritePrivateProfileString(SectionName, KeyName, ss, INIPath)
-        Catch ex As NullReferenceException
-            ' Mono throws after the call, when it copies the Nothing back; the key is deleted.
-        End Try
+        WritePrivateProfileString(SectionName, KeyName, ss, INIPath)
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once. File.ReadAllLines throws if the file does not exist.
             lines = File.ReadAllLines(INIPath, Encoding.Default)
@@ -265,11 +262,7 @@ Module INI
         ss = Nothing
         kk = Nothing
         ' A null key makes WritePrivateProfileString delete the whole section.
-        Try
-            WritePrivateProfileString(SectionName, ss, kk, INIPath)
-        Catch ex As NullReferenceException
-            ' Mono throws after the call, when it copies the Nothing back; the section is deleted.
-        End Try
+        WritePrivateProfileString(SectionName, ss, kk, INIPath)
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             lines = File.ReadAllLines(INIPath, Encoding.Default)
             slines = INIPath

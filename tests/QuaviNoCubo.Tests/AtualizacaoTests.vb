@@ -49,4 +49,29 @@ Public Class AtualizacaoTests
             Assert.Equal(Module1.tabp.Width, b.Width)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Email_SendsTheTabImageToTheSmtpServer()
+        Dim caixa = Path.Combine(p.pasta, "caixa")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        INIWrite(sPath, "demo", "origem", "bi@example.org")
+        INIWrite(sPath, "demo", "servidor", "127.0.0.1", True)
+        INIWrite(sPath, "demo", "porta", CStr(porta), True)
+        ' what Form_envia_mail saves for the user
+        INIWrite(sPath, "_email", "titulo", "Vendas do dia")
+        INIWrite(sPath, "_email", "emails", "ana@example.org")
+        INIWrite(sPath, "_email", "abas", "Vendas")
+        Using smtp = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox """ & caixa & """") With {.UseShellExecute = False})
+            Threading.Thread.Sleep(1500)
+            ProjetoDemo.Responde(DialogResult.OK, Sub() f.EnviarToolStripMenuItem.PerformClick())
+            smtp.Kill()
+        End Using
+        Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("E-mail(s) enviado(s)!"))
+        Dim mail = File.ReadAllText(Directory.GetFiles(Path.Combine(caixa, "new")).Single())
+        Assert.Contains("Subject: Vendas do dia", mail)
+        Assert.Contains("MelleTecBI.jpg", mail)
+    End Sub
 End Class

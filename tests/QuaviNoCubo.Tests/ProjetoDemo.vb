@@ -14,7 +14,7 @@ Public Class ProjetoDemo
     Public ReadOnly layout As String
 
     Public Sub New()
-        For Each item In {"Configs", "demo", "images", "BI"}
+        For Each item In {"Configs", "demo", "images", "BI", "Templates_modelo"}
             My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
         Next
         Directory.CreateDirectory(Path.Combine(pasta, "BI", "vendas"))
@@ -50,12 +50,13 @@ Public Class ProjetoDemo
         Return CType(Module1.tabp.Controls("form_ccubex"), Form_ccubex)
     End Function
 
+    ''' <summary>The modal windows Responde answered (caption: texts of their controls).</summary>
+    Public Shared ReadOnly Dialogos As New List(Of String)
+
     ''' <summary>
     ''' Answers each modal dialog (MsgBox, InputBox) that the job opens; a file dialog gets the
     ''' file name typed in and its Save/Open button pressed, as a user does.
     ''' </summary>
-    ''' <summary>The modal windows Responde answered (caption: texts of their controls).</summary>
-    Public Shared ReadOnly Dialogos As New List(Of String)
 
     Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing)
         Dim t As New Timer With {.Interval = 300}
