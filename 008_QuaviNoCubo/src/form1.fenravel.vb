@@ -115,20 +115,8 @@ Partial Public Class form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' Chart of the component named rightcontrol: copies its series (or a cube grid's view) into
-    ''' destino. With no name, the chart tile origem as the chart wizard saved it (its style in
-    ''' &lt;name&gt;.xml and its query in &lt;name&gt;.memo beside the tab's layout.ini) is loaded with
-    ''' the query's rows into destino, or into origem itself when there is no destino.
-    ''' </summary>
+    ''' <summary>Chart of the component named rightcontrol: copies its series (or a cube grid's view) into destino.</summary>
     Public Function load_chart(origem As DevExpress.XtraCharts.ChartControl, destino As DevExpress.XtraCharts.ChartControl, zoom As Boolean, a1 As String, a2 As String, a3 As String, a4 As String, a5 As String, a6 As String, rightcontrol As String) As DevExpress.XtraCharts.ChartControl
-        If Trim(rightcontrol) = "" Then
-            Dim alvo As DevExpress.XtraCharts.ChartControl = If(destino, origem)
-            Dim arquivo As String = Replace(vpathf(), "layout.ini", origem.Name)
-            If File.Exists(arquivo & ".xml") Then alvo.LoadFromFile(arquivo & ".xml")
-            If File.Exists(arquivo & ".memo") Then alvo.DataSource = ExecutaSQLDataTable(repc(repq(File.ReadAllText(arquivo & ".memo")), ""), xstring(""))
-            Return alvo
-        End If
         Dim c As Control() = TabControl1.SelectedTabPage.Controls.Find(rightcontrol, True)
         If c.Length > 0 AndAlso TypeOf c(0) Is DevExpress.XtraCharts.ChartControl AndAlso c(0) IsNot destino Then
             Dim o As DevExpress.XtraCharts.ChartControl = CType(c(0), DevExpress.XtraCharts.ChartControl)

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>The global value filters (Form4f, from the period filter's menu); a new chart tile (desenv).</summary>
+''' <summary>The global value filters (Form4f, from the period filter's menu).</summary>
 Public Class MoreJobsTests
     Implements IDisposable
 
@@ -50,18 +50,5 @@ Public Class MoreJobsTests
         Assert.Equal("Produto", INIRead(conf, "demo", "nome_filtro", ""))
         Assert.Equal("produto", INIRead(conf, "demo", "campo_filtro", ""))
         Assert.Equal("select distinct produto from vendas", File.ReadAllText(Path.Combine(p.pasta, "TXTs", "demo", "demo_filtro.memo")).Trim())
-    End Sub
-
-    <Fact>
-    Public Sub ChartWizard_SaveAndExit_LoadsTheQueryIntoTheNewTile()
-        ' a "Grafico" link dropped on the tab opens the chart wizard
-        NoDialogo("Form9_chart", Sub(d)
-                                     Dim w = CType(d, Form9_chart)
-                                     w.TextBox1.Text = "select produto, sum(valor) as valor from vendas group by produto"
-                                     w.SalvarESairToolStripMenuItem.PerformClick()
-                                 End Sub, Sub() f.criaGrafico(20, 20))
-        Dim grafico = CType(Module1.tabp.Controls("chart_1"), DevExpress.XtraCharts.ChartControl)
-        Assert.Equal("chart_1_memo", INIRead(p.layout, "chart_1", "value", ""))
-        Assert.Equal(5, CType(grafico.DataSource, DataTable).Rows.Count)
     End Sub
 End Class

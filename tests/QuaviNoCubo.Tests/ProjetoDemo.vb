@@ -14,7 +14,7 @@ Public Class ProjetoDemo
     Public ReadOnly layout As String
 
     Public Sub New()
-        For Each item In {"Configs", "demo", "images", "BI", "Templates_modelo"}
+        For Each item In {"Configs", "demo", "images", "BI"}
             My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
         Next
         Directory.CreateDirectory(Path.Combine(pasta, "BI", "vendas"))
@@ -57,7 +57,6 @@ Public Class ProjetoDemo
     ''' Answers each modal dialog (MsgBox, InputBox) that the job opens; a file dialog gets the
     ''' file name typed in and its Save/Open button pressed, as a user does.
     ''' </summary>
-
     Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
