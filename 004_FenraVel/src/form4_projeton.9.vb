@@ -1,4 +1,5 @@
-' imag: the default icon of the ComboBox8 choice, as in 004's copy of this form (form4_projeton.7.vb).
+' imag of the project settings form: here, not in form4_projeton.7.vb, so that quavinoapp's copy
+' of the form (010), which calls it too, builds this one.
 Partial Class form4_projeton
     ''' <summary>
     ''' Maps a ComboBox8 index to its built-in icon. Indexes with no Return, and any out-of-range
