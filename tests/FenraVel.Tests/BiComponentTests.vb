@@ -8,17 +8,9 @@ Public Class BiComponentTests
     Private ReadOnly layout As String = Path.Combine(Application.StartupPath, "demo", "ini", "TabPage1", "layout.ini")
     Private ReadOnly guardados As New Dictionary(Of String, String)
     Private ReadOnly arquivos As String()
-    Private ReadOnly vistos As New List(Of Form)
 
     Public Sub New()
-        ' As splash's first start: the shipped templates put in place.
-        For Each db In {"user", "menu", "favoritos", "auditoria"}
-            File.Copy(Path.Combine(pasta, db & "_novo.db"), Path.Combine(pasta, db & ".db"), True)
-        Next
-        For Each ini In {"config1", "config_geral", "MenuBI_config"}
-            File.Copy(Path.Combine(pasta, "configs", ini & "_novo.ini"), Path.Combine(pasta, "configs", ini & ".ini"), True)
-        Next
-        Module1.pastaprojeto = pasta
+        PoeModelos(pasta)
         Module1.projeto = "demo"
         Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
         Module1.modo = "desenv"
@@ -34,37 +26,13 @@ Public Class BiComponentTests
         GlobalVariables.LoginName = ""
         DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
         Module1.tabp = Nothing
-        For Each f In vistos
-            If TypeOf f Is form1 Then CType(f, form1).Timer1.Stop() : CType(f, form1).Timer2.Stop()
-            f.Dispose()
-        Next
+        Descarta()
         For Each kv In guardados
             File.WriteAllText(kv.Key, kv.Value)
         Next
         For Each novo In Directory.GetFiles(Path.GetDirectoryName(layout)).Except(arquivos)
             File.Delete(novo)
         Next
-    End Sub
-
-    ''' <summary>Runs a job, acting on each modal dialog it opens (else answering it with result).</summary>
-    Private Sub Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing)
-        Dim t As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                                       If Not vistos.Contains(f) Then vistos.Add(f)
-                                       If fill IsNot Nothing Then fill(f)
-                                       ' Form_bi is left to close itself (Salvar e Sair).
-                                       If f.Visible AndAlso f.DialogResult = DialogResult.None AndAlso TypeOf f IsNot Form_bi Then f.DialogResult = result
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            job()
-        Finally
-            t.Stop()
-        End Try
     End Sub
 
     ''' <summary>
@@ -82,12 +50,16 @@ Public Class BiComponentTests
         Module1.modo = "desenv"
         Dim bi As Form_bi = Nothing
         Answer(DialogResult.Cancel, Sub() a.cria_comp("bi"),
-               Sub(dlg)
-                   If TypeOf dlg IsNot Form_bi OrElse bi IsNot Nothing Then Exit Sub
-                   bi = CType(dlg, Form_bi)
-                   bi.TextBox1.Text = "select produto, valor from vendas"
-                   bi.SalvarESairToolStripMenuItem.PerformClick()
-               End Sub)
+               Function(dlg)
+                   ' Form_bi is left to close itself (Salvar e Sair).
+                   If TypeOf dlg IsNot Form_bi Then Return False
+                   If bi Is Nothing Then
+                       bi = CType(dlg, Form_bi)
+                       bi.TextBox1.Text = "select produto, valor from vendas"
+                       bi.SalvarESairToolStripMenuItem.PerformClick()
+                   End If
+                   Return True
+               End Function)
         Assert.NotNull(bi)
         Assert.Equal("bi_1", bi.label4.Text)
         Assert.Equal(19, bi.GridView1.Columns.Count)

@@ -13,15 +13,8 @@ Public Class FenraVelTests
     Private ReadOnly menu As String = Path.Combine(Application.StartupPath, "configs", "MenuBI_config.ini")
 
     Public Sub New()
-        ' The first start of splash (fm_main_Load) renames the shipped templates into place.
-        For Each db In {"user", "menu", "favoritos", "auditoria"}
-            File.Copy(Path.Combine(pasta, db & "_novo.db"), Path.Combine(pasta, db & ".db"), True)
-        Next
-        For Each ini In {"config1", "config_geral", "MenuBI_config"}
-            File.Copy(Path.Combine(pasta, "configs", ini & "_novo.ini"), Path.Combine(pasta, "configs", ini & ".ini"), True)
-        Next
+        PoeModelos(pasta)
         File.Delete(Path.Combine(pasta, "wclst.dll"))
-        Module1.pastaprojeto = pasta
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -32,10 +25,7 @@ Public Class FenraVelTests
             f.Timer2.Stop()
             f.Dispose()
         Next
-        For Each f In vistos
-            f.Dispose()
-        Next
-        vistos.Clear()
+        Descarta()
         For Each f In criados
             f.Dispose()
         Next
@@ -50,34 +40,6 @@ Public Class FenraVelTests
     End Function
 
     Private ReadOnly abertos As New List(Of form1)
-
-    ''' <summary>The dialogs the jobs opened; disposed with the test (Mono's finalizer of a form left undisposed fails).</summary>
-    Private Shared ReadOnly vistos As New List(Of Form)
-
-    ''' <summary>Runs a job, answering each modal dialog it opens; returns the texts the dialogs showed.</summary>
-    Private Shared Function Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible Then
-                                       If Not vistos.Contains(f) Then vistos.Add(f)
-                                       ' Mono's message box draws its text itself: it is in a field of the form.
-                                       Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
-                                       texts.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text).Concat(fields)) & " " & f.Text)
-                                       If fill IsNot Nothing Then fill(f)
-                                       f.DialogResult = result
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            job()
-        Finally
-            t.Stop()
-        End Try
-        Return texts
-    End Function
 
     ''' <summary>Starts the licence server stand-in (stubs/FenraVelLicServer) on a free port.</summary>
     Private Shared Function LicServer(ByRef port As Integer) As Process

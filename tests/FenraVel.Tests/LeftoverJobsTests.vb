@@ -11,17 +11,9 @@ Public Class LeftoverJobsTests
 
     Private ReadOnly pasta As String = Application.StartupPath
     Private ReadOnly config1 As String = Path.Combine(Application.StartupPath, "configs", "config1.ini")
-    Private ReadOnly vistos As New List(Of Form)
 
     Public Sub New()
-        ' As splash's first start: the shipped templates put in place.
-        For Each db In {"user", "menu", "favoritos", "auditoria"}
-            File.Copy(Path.Combine(pasta, db & "_novo.db"), Path.Combine(pasta, db & ".db"), True)
-        Next
-        For Each ini In {"config1", "config_geral", "MenuBI_config"}
-            File.Copy(Path.Combine(pasta, "configs", ini & "_novo.ini"), Path.Combine(pasta, "configs", ini & ".ini"), True)
-        Next
-        Module1.pastaprojeto = pasta
+        PoeModelos(pasta)
         Module1.projeto = "demo"
         Module1.sPath = Path.Combine(pasta, "Configs", "config_demo.ini")
         Module1.modo = "desenv"
@@ -33,36 +25,8 @@ Public Class LeftoverJobsTests
         DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
         ' The tab page a loaded form1 left as the current one goes with it.
         Module1.tabp = Nothing
-        For Each f In vistos
-            If TypeOf f Is form1 Then CType(f, form1).Timer1.Stop() : CType(f, form1).Timer2.Stop()
-            f.Dispose()
-        Next
+        Descarta()
     End Sub
-
-    ''' <summary>Runs a job, answering each modal dialog it opens (after fill); returns the dialogs' texts.</summary>
-    Private Function Answer(result As DialogResult, job As Action, Optional fill As Action(Of Form) = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                                       If Not vistos.Contains(f) Then vistos.Add(f)
-                                       ' Mono's message box draws its text itself: it is in a field of the form.
-                                       Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
-                                       texts.Add(String.Join(" ", fields) & " " & f.Text)
-                                       If fill IsNot Nothing Then fill(f)
-                                       If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = result
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            job()
-        Finally
-            t.Stop()
-        End Try
-        Return texts
-    End Function
 
     ''' <summary>
     ''' A project opened from the menu (admin.abre, as after a new project) gets the refresh time:

@@ -18,19 +18,13 @@ Public Class ProjectJobsTests
     Private ReadOnly temp As String = Path.Combine(Path.GetTempPath(), "fenravel_" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        ' As splash's first start: the shipped templates put in place.
-        For Each db In {"user", "menu", "favoritos", "auditoria"}
-            File.Copy(Path.Combine(pasta, db & "_novo.db"), Path.Combine(pasta, db & ".db"), True)
-        Next
-        For Each ini In {"config1", "config_geral", "MenuBI_config"}
-            File.Copy(Path.Combine(pasta, "configs", ini & "_novo.ini"), Path.Combine(pasta, "configs", ini & ".ini"), True)
-        Next
-        Module1.pastaprojeto = pasta
+        PoeModelos(pasta)
         Directory.CreateDirectory(temp)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         GlobalVariables.LoginName = ""
+        Descarta()
         For Each f In abertos
             f.Timer1.Stop()
             f.Timer2.Stop()
@@ -41,32 +35,6 @@ Public Class ProjectJobsTests
         Next
         Directory.Delete(temp, True)
     End Sub
-
-    ''' <summary>
-    ''' Runs a job, answering each modal dialog it opens (fill, when given, sees it first; True: fill
-    ''' keeps it open and closes it itself); returns the texts the dialogs showed.
-    ''' </summary>
-    Private Shared Function Answer(result As DialogResult, job As Action, Optional fill As Func(Of Form, Boolean) = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible Then
-                                       ' Mono's message box draws its text itself: it is in a field of the form.
-                                       Dim fields = f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))
-                                       texts.Add(String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text).Concat(fields)) & " " & f.Text)
-                                       If fill Is Nothing OrElse Not fill(f) Then f.DialogResult = result
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            job()
-        Finally
-            t.Stop()
-        End Try
-        Return texts
-    End Function
 
     Private Shared Sub Invoke(target As Object, handler As String)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, EventArgs.Empty})
