@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>The cube tile: opening it in Form_ccubex and its analysis and export menus.</summary>
+''' <summary>The cube tile: opening it in Form_ccubex, its analysis and export menus and its dimension filter.</summary>
 Public Class CuboTests
     Implements IDisposable
 
@@ -120,5 +120,23 @@ Public Class CuboTests
         Assert.Equal({"regiao", "Ano (data)"}, grade.VAxis.Dims.Select(Function(d) d.Name).ToArray())
         c.ExpandeToolStripMenuItem.PerformClick()
         Assert.Equal(1, grade.VAxis.DrillDownLevel)
+    End Sub
+
+    ''' <summary>The dimension filter (mfiltro, opened from a dimension's title).</summary>
+    <Fact>
+    Public Sub DimensionFilter_KeepsOnlyTheCheckedValuesInTheGrid()
+        Dim grade = c.dcube1n(c)
+        Using m As New mfiltro
+            m.Label2.Text = "Produto"
+            m.Label3.Text = "produto"
+            m.Show()
+            For i = 0 To m.CheckedListBox1.Items.Count - 1
+                m.CheckedListBox1.SetItemChecked(i, CStr(m.CheckedListBox1.Items(i)) = "Notebook")
+            Next
+            m.Button1.PerformClick()
+        End Using
+        Dim produtos = Enumerable.Range(0, grade.VAxis.Length).Select(Function(i) CStr(grade.VAxis.GetSection(i).GetValue(0))).Distinct().ToArray()
+        Assert.Equal({"Notebook"}, produtos)
+        Assert.Equal("Filtros: Produto", f.statusfiltros.Text)
     End Sub
 End Class

@@ -55,9 +55,10 @@ Public Class ProjetoDemo
 
     ''' <summary>
     ''' Answers each modal dialog (MsgBox, InputBox) that the job opens; a file dialog gets the
-    ''' file name typed in and its Save/Open button pressed, as a user does.
+    ''' file name typed in and its Save/Open button pressed, as a user does. usuario, when given,
+    ''' sees each dialog first and does the user's part there (True: that dialog is not answered).
     ''' </summary>
-    Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing)
+    Public Shared Sub Responde(result As DialogResult, job As Action, Optional arquivo As String = Nothing, Optional usuario As Func(Of Form, Boolean) = Nothing)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -69,6 +70,7 @@ Public Class ProjetoDemo
                                    Dim texto = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
                                    Dialogos.Add(f.Text & ": " & CStr(texto) & " " & String.Join(" | ", todos.Select(Function(c) c.Text)))
                                    If Environment.GetEnvironmentVariable("DIALOGS") IsNot Nothing Then Console.WriteLine("DIALOG " & Dialogos.Last())
+                                   If usuario IsNot Nothing AndAlso usuario(f) Then Continue For
                                    If arquivo IsNot Nothing AndAlso nome IsNot Nothing AndAlso botao IsNot Nothing Then
                                        nome.Text = arquivo
                                        botao.PerformClick()
