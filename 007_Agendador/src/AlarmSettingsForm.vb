@@ -255,6 +255,7 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
     Public Sub excluir()
         If ComboBox1.SelectedIndex >= 0 Then
             If MsgBox("Deseja excluir agendamento: " & Me.ComboBox1.Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Dim nome As String = Me.ComboBox1.Text
                 ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
                 Dim dsemana As String = ""
                 For i = 0 To ComboBox1.Items.Count - 1
@@ -265,12 +266,12 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
                 Next
                 INIWrite(pconfig(), "NomesAlarmes", "NomesAlarmes", dsemana)
 
-                INIDelete(pconfig(), Me.ComboBox1.Text, "nhoras")
-                INIDelete(pconfig(), Me.ComboBox1.Text, "alarmday")
-                INIDelete(pconfig(), Me.ComboBox1.Text, "alarmdate")
-                INIDelete(pconfig(), Me.ComboBox1.Text, "alarmenabled")
-                INIDelete(pconfig(), Me.ComboBox1.Text, "programa")
-                INIDelete(pconfig(), Me.ComboBox1.Text, "parametros")
+                INIDelete(pconfig(), nome, "nhoras")
+                INIDelete(pconfig(), nome, "alarmday")
+                INIDelete(pconfig(), nome, "alarmdate")
+                INIDelete(pconfig(), nome, "alarmenabled")
+                INIDelete(pconfig(), nome, "programa")
+                INIDelete(pconfig(), nome, "parametros")
                 MsgBox("Agendamento excluído!")
                 recarrega()
             End If

@@ -88,6 +88,9 @@ Public Class AlarmSettingsFormTests
         Answer(DialogResult.Yes, AddressOf form.excluir)
         Assert.DoesNotContain("carga", form.INIRead(ini, "NomesAlarmes", "NomesAlarmes", ""))
         Assert.DoesNotContain("carga", form.ComboBox1.Items.Cast(Of String)())
+        For Each chave In {"nhoras", "alarmday", "alarmdate", "alarmenabled", "programa", "parametros"}
+            Assert.Equal("", form.INIRead(ini, "carga", chave, ""))
+        Next
     End Sub
 
     <Fact>
