@@ -230,6 +230,7 @@ namespace emailsender {
 
 	            // adiciona a visualização HTML com as imagens associadas na mensagem
 	            EmailMessage.AlternateViews.Add(avHtml);
+	            EmailMessage.Body = ""; // Mono: with a null Body the HTML view goes alone, without its images
 
                 SmtpServer.Port = Porta;            // Porta do Servidor SMTP
                 // Realiza a autenticação na conta que será utilizada para enviar o email, somente no caso de autenticação com e-mail do smtp

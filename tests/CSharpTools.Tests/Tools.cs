@@ -64,13 +64,13 @@ namespace CSharpTools.Tests
             return widths;
         }
 
-        public static string MailXml(string path, string host, int port, string anexos) =>
+        public static string MailXml(string path, string host, int port, string anexos, string imagens = "") =>
             WriteXml(path, "<?xml version=\"1.0\" encoding=\"utf-8\"?>\n<email>" +
                 "<para>cliente@example.com</para><de>bi@example.com</de><assunto>Relatorio de vendas</assunto>" +
-                "<corpo>&lt;p&gt;Segue o relatorio.&lt;/p&gt;</corpo>" +
+                "<corpo>&lt;p&gt;Segue o relatorio.&lt;/p&gt;&lt;img src=\"cid:i1\"&gt;</corpo>" +
                 $"<servidor>{host}</servidor><porta>{port}</porta>" +
                 $"<usuario>{SmtpServer.User}</usuario><senha>{SmtpServer.Password}</senha>" +
-                $"<confirmacao>0</confirmacao><listaarquivos>{anexos}</listaarquivos></email>");
+                $"<confirmacao>0</confirmacao><listaarquivos>{anexos}</listaarquivos><listaimagens>{imagens}</listaimagens></email>");
 
         static string WriteXml(string path, string text) { File.WriteAllText(path, text); return path; }
     }

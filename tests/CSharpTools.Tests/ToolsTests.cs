@@ -1,6 +1,8 @@
 using System;
 using System.IO;
+using System.Linq;
 using System.Text;
+using System.Text.RegularExpressions;
 using Xunit;
 
 namespace CSharpTools.Tests
@@ -9,43 +11,43 @@ namespace CSharpTools.Tests
     {
         const string Anexo = "vendas de dezembro: 42";
 
-        static void AssertDelivered(SmtpServer smtp)
-        {
-            string[] msgs = smtp.Messages();
-            Assert.Single(msgs);
-            Assert.Contains("Subject: Relatorio de vendas", msgs[0]);
-            Assert.Contains("To: cliente@example.com", msgs[0]);
-            Assert.Contains("filename=relatorio.txt", msgs[0]);
-            Assert.Contains(Convert.ToBase64String(Encoding.ASCII.GetBytes(Anexo)), msgs[0]);
-        }
-
-        [Fact]
-        public void Emailsender_SendsMailWithAttachmentOverStartTls()
+        /// <summary>
+        /// Sends the mail (HTML body with the inline image cid:i1, the attachment or none) with the
+        /// program and checks what arrives: the body in a MIME part of its own (not the preamble
+        /// before the first boundary) and the image as the part with Content-ID &lt;i1&gt;.
+        /// </summary>
+        static void SendAndCheck(bool comAnexo, string part, string name, params string[] args)
         {
             using (var smtp = new SmtpServer())
             {
-                string anexo = Path.Combine(smtp.Dir, "relatorio.txt");
-                File.WriteAllText(anexo, Anexo);
-                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo);
+                string anexo = comAnexo ? Path.Combine(smtp.Dir, "relatorio.txt") : "", imagem = Path.Combine(smtp.Dir, "logo.jpg");
+                if (comAnexo) File.WriteAllText(anexo, Anexo);
+                File.WriteAllText(imagem, "logo");
+                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo, imagem);
 
-                Assert.Equal(77, Tools.Run(Tools.Exe("002_emailsender", "emailsender"), smtp.Dir, smtp.ClientEnv, xml));
-                AssertDelivered(smtp);
+                Assert.Equal(77, Tools.Run(Tools.Exe(part, name), smtp.Dir, smtp.ClientEnv, args.Concat(new[] { xml }).ToArray()));
+                string[] msgs = smtp.Messages();
+                Assert.Single(msgs);
+                Assert.Contains("Subject: Relatorio de vendas", msgs[0]);
+                Assert.Contains("To: cliente@example.com", msgs[0]);
+                Assert.Equal(comAnexo, msgs[0].Contains("filename=relatorio.txt"));
+                Assert.Equal(comAnexo, msgs[0].Contains(Convert.ToBase64String(Encoding.ASCII.GetBytes(Anexo))));
+                Assert.Matches(new Regex(@"\n--.+\r?\ncontent-type: text/html.*\r?\n(.+\r?\n)*\r?\n<p>Segue o relatorio.</p>", RegexOptions.IgnoreCase), msgs[0]);
+                Assert.Matches(new Regex(@"^content-id: <i1>\r?\n\r?\n" + Regex.Escape(Convert.ToBase64String(Encoding.ASCII.GetBytes("logo"))), RegexOptions.IgnoreCase | RegexOptions.Multiline), msgs[0]);
             }
         }
 
-        [Fact]
-        public void CadUtil_Email_SendsMailWithAttachment()
-        {
-            using (var smtp = new SmtpServer())
-            {
-                string anexo = Path.Combine(smtp.Dir, "relatorio.txt");
-                File.WriteAllText(anexo, Anexo);
-                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo);
+        [Theory]
+        [InlineData(true)]
+        [InlineData(false)]
+        public void Emailsender_SendsHtmlMailWithInlineImageOverStartTls(bool comAnexo) =>
+            SendAndCheck(comAnexo, "002_emailsender", "emailsender");
 
-                Assert.Equal(77, Tools.Run(Tools.Exe("017_CadUtil", "CadUtil"), smtp.Dir, smtp.ClientEnv, "email", xml));
-                AssertDelivered(smtp);
-            }
-        }
+        [Theory]
+        [InlineData(true)]
+        [InlineData(false)]
+        public void CadUtil_Email_SendsHtmlMailWithInlineImage(bool comAnexo) =>
+            SendAndCheck(comAnexo, "017_CadUtil", "CadUtil", "email");
 
         [Fact]
         public void CadUtil_Email_MissingAttachment_Exits99AndSendsNothing()

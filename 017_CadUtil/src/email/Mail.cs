@@ -323,6 +323,7 @@ namespace CadUtil.email
 
                 // The view is added only after all linked resources are attached to it.
                 email.AlternateViews.Add(htmlView);
+                email.Body = ""; // Mono: with a null Body the HTML view goes alone, without its images
                 servidor_email.Port = Porta;
                 servidor_email.Credentials = new NetworkCredential(Usuario, Senha);
                 // SSL is always on, so the server must support STARTTLS on the given port.
