@@ -105,7 +105,7 @@ Partial Public Class Form_ccubex
         form1.mostra_filtro()
     End Sub
 
-    Private Sub InverteToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton21.Click, ToolStripButton53.Click, ToolStripButton37.Click, inverteToolStripMenuItem.Click, ToolStripMenuItem65.Click, ToolStripButton5.Click
+    Private Sub InverteToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles ToolStripButton21.Click, ToolStripButton53.Click, ToolStripButton37.Click, inverteToolStripMenuItem.Click, ToolStripMenuItem65.Click, ToolStripButton5.Click, ToolStripMenuItem34.Click
 
         ' Every toolbar button and menu item listed runs the same config("inverte"), so swapping
         ' behaves the same wherever it is started.
@@ -113,7 +113,7 @@ Partial Public Class Form_ccubex
 
     End Sub
 
-    Private Sub AgregaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgregaToolStripMenuItem.Click, ToolStripButton22.Click, ToolStripButton6.Click, ToolStripButton54.Click, ToolStripButton38.Click, ToolStripMenuItem66.Click
+    Private Sub AgregaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgregaToolStripMenuItem.Click, ToolStripButton22.Click, ToolStripButton6.Click, ToolStripButton54.Click, ToolStripButton38.Click, ToolStripMenuItem66.Click, ToolStripMenuItem42.Click
 
         ' All listed buttons and menu items share config("agrega").
         config("agrega")

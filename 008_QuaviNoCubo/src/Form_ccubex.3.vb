@@ -133,7 +133,7 @@ Partial Public Class Form_ccubex
     ''' <summary>
     ''' One handler serves the expand buttons and menu items of every tool strip.
     ''' </summary>
-    Private Sub ExpandeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click, ToolStripButton23.Click, ExpandeToolStripMenuItem.Click, ToolStripButton55.Click, ToolStripMenuItem67.Click, ToolStripButton39.Click
+    Private Sub ExpandeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click, ToolStripButton23.Click, ExpandeToolStripMenuItem.Click, ToolStripButton55.Click, ToolStripMenuItem67.Click, ToolStripButton39.Click, ToolStripMenuItem89.Click
         config("expande")
     End Sub
 
@@ -207,7 +207,7 @@ Partial Public Class Form_ccubex
         salvar_cenario()
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click, ToolStripButton24.Click, ToolStripButton40.Click, ToolStripMenuItem68.Click, ToolStripButton56.Click, PercentualToolStripMenuItem.Click
+    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click, ToolStripButton24.Click, ToolStripButton40.Click, ToolStripMenuItem68.Click, ToolStripButton56.Click, PercentualToolStripMenuItem.Click, ToolStripMenuItem97.Click
         config("percentual")
     End Sub
 

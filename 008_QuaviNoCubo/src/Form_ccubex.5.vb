@@ -237,11 +237,11 @@ Partial Public Class Form_ccubex
         form_tendenciacubo.ShowDialog()
     End Sub
 
-    Private Sub OrdenarPorLinhaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton41.Click, ToolStripButton57.Click, ToolStripMenuItem73.Click, OrdenarporLinhaToolStripMenuItem.Click, ToolStripButton9.Click, ToolStripButton25.Click
+    Private Sub OrdenarPorLinhaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton41.Click, ToolStripButton57.Click, ToolStripMenuItem73.Click, OrdenarporLinhaToolStripMenuItem.Click, ToolStripButton9.Click, ToolStripButton25.Click, ToolStripMenuItem130.Click
         config("ordenarlinha")
     End Sub
 
-    Private Sub OrdenarPorColunaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton42.Click, ToolStripButton58.Click, ToolStripMenuItem74.Click, OrdenarporColunaToolStripMenuItem.Click, ToolStripButton10.Click, ToolStripButton26.Click
+    Private Sub OrdenarPorColunaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton42.Click, ToolStripButton58.Click, ToolStripMenuItem74.Click, OrdenarporColunaToolStripMenuItem.Click, ToolStripButton10.Click, ToolStripButton26.Click, ToolStripMenuItem131.Click
         config("ordenarcoluna")
     End Sub
 

@@ -122,6 +122,24 @@ Public Class CuboTests
         Assert.Equal(1, grade.VAxis.DrillDownLevel)
     End Sub
 
+    ''' <summary>The same analyses from the visible menu Opções (InformaçõesToolStripMenuItem).</summary>
+    <Fact>
+    Public Sub OpcoesMenu_ItemsChangeTheView()
+        Dim grade = c.dcube1n(c)
+        c.ToolStripMenuItem97.PerformClick() ' Percentual
+        Assert.True(grade.Facts("Perc_valor").Visible)
+        c.ToolStripMenuItem34.PerformClick() ' Inverte
+        Assert.True(grade.Transposed)
+        c.ToolStripMenuItem89.PerformClick() ' Expande
+        Assert.Equal(1, grade.VAxis.DrillDownLevel)
+        c.ToolStripMenuItem42.PerformClick() ' Agrega
+        Assert.Equal(0, grade.VAxis.DrillDownLevel)
+        c.ToolStripMenuItem130.PerformClick() ' Ordenar por linha
+        Assert.True(c.OrdenarporLinhaToolStripMenuItem.Checked)
+        c.ToolStripMenuItem131.PerformClick() ' Ordenar por coluna
+        Assert.True(c.OrdenarporColunaToolStripMenuItem.Checked)
+    End Sub
+
     ''' <summary>The dimension filter (mfiltro, opened from a dimension's title).</summary>
     <Fact>
     Public Sub DimensionFilter_KeepsOnlyTheCheckedValuesInTheGrid()
