@@ -46,10 +46,6 @@ Partial Public Class Form1
                 conexaou = xstring
             End If
             If Trim(conexaou) = "" Then conexaou = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password=PLACEHOLDER_PASSWORD;Data Source=" & pathu
-            Dim pathmenu As String
-            pathmenu = pastaprojeto & "\menu.mdb"
-            menuu = INIRead(sPath1, "section", "conexaomenu", "")
-            If Trim(menuu) = "" Then menuu = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password=PLACEHOLDER_PASSWORD;Data Source=" & pathmenu
             comando = INIRead(sPath, projeto, "chamada", "")
             If comando = "" Then comando = True
             Text = INIRead(sPath, projeto, "caption", "")

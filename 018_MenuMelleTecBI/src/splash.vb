@@ -59,6 +59,8 @@ Public Class splash
             End If
             conexaou = conexaou.Replace("path", Form1.pastaprojeto)
             xstring = conexaou
+            menuu = INIRead(sPath1, "section", "conexaomenu", "")
+            If Trim(menuu) = "" Then menuu = "Provider=Microsoft.Jet.OLEDB.4.0;Jet OLEDB:Database Password=PLACEHOLDER_PASSWORD;Data Source=" & Form1.pastaprojeto & "\menu.mdb"
 
             Dim ix = INIRead(spath, projeto, "empresa", "")
             If Trim(ix) <> "" Then

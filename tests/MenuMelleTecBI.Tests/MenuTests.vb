@@ -69,7 +69,7 @@ Public Class MenuTests
     Public Sub Menu_mostra_os_paineis_permitidos_ao_usuario()
         Sql("insert into projetos (usuario, nomeprojeto) values (?,?)", "t018", "Vendas_Demo")
         Dim f = Menu("t018")
-        Assert.Equal({"panel0"}, Visiveis(f))
+        Assert.Equal({"panel1"}, Visiveis(f))
         Assert.False(f.DesenvolvimentoToolStripMenuItem.Visible)
     End Sub
 
@@ -77,11 +77,11 @@ Public Class MenuTests
     Public Sub Menu_filtra_por_grupo_e_pesquisa()
         Dim f = Menu("d018")
         Assert.Equal({"Todos", "Comercial", "Financeiro"}, f.igrupo.Items.Cast(Of String)().ToArray())
-        Assert.Equal({"panel0", "panel1", "panel2"}, Visiveis(f))
+        Assert.Equal({"panel1", "panel2", "panel3"}, Visiveis(f))
         f.igrupo.SelectedItem = "Comercial"
-        Assert.Equal({"panel0", "panel1"}, Visiveis(f))
+        Assert.Equal({"panel1", "panel2"}, Visiveis(f))
         f.ToolStripTextBox1.Text = "CUBO"
-        Assert.Equal({"panel1"}, Visiveis(f))
+        Assert.Equal({"panel2"}, Visiveis(f))
     End Sub
 
     <Fact>
@@ -91,10 +91,13 @@ Public Class MenuTests
                                                          u.Text1.Text = "nova018"
                                                          u.SalvarToolStripMenuItem.PerformClick()
                                                          u.Close()
-                                                     End Sub)
-            Entra("t018", "s018", d)
+                                                     End Sub).Tela(Of Form1)(Sub(f) f.Close())
+            Dim s = Entra("t018", "s018", d)
             Assert.StartsWith("Primeiro Acesso", d.Mensagens(0))
-            Assert.Equal("Usuario gravado.", d.Mensagens(1))
+            Assert.Equal({"Usuario gravado.", "Usuario ou senha inválidos!"}, d.Mensagens.Skip(1))
+            s.TextBox2.Text = "nova018"
+            s.Button1.PerformClick()
+            Assert.IsType(Of Form1)(d.Vistas.Last())
         End Using
         Assert.Equal("nova018", Sql("select senha from UserFenraVel where usuario=?", "t018"))
         Assert.NotEqual("", INI.INIRead(Config1, "section", "dprim_t018", ""))
@@ -109,9 +112,9 @@ Public Class MenuTests
         For Each exe In {"QuaviNo.exe", "QuaviNo64.exe", "quavinocubo.exe"}
             Script(Path.Combine(cockpit, exe), saida)
         Next
-        INI.INIWrite(Config, "panel1", "pasta_cockpit", cockpit)
+        INI.INIWrite(Config, "panel2", "pasta_cockpit", cockpit)
         Dim f = Menu("d018")
-        f.dock_click(Tiles(f)("panel1"), EventArgs.Empty)
+        f.dock_click(Tiles(f)("panel2"), EventArgs.Empty)
         Assert.Equal(cockpit & "/quavinocubo.exe desenv/vendas_cubo/menu/titulo=Vendas (cubo)/pastaprojeto=" & Pasta, Espera(saida).Replace("\", "/"))
     End Sub
 
@@ -126,10 +129,10 @@ Public Class MenuTests
             f.novopanel("Estoque", "estoque")
             Assert.Equal({"Layout salvo."}, d.Mensagens)
         End Using
-        Assert.Equal("estoque", INI.INIRead(Config, "panel3", "modulo", ""))
-        Assert.Equal("Dashboard", INI.INIRead(Config, "panel3", "produto", ""))
-        Assert.Contains("panel3", Visiveis(f))
-        Assert.Contains("ControlName=""panel3""", File.ReadAllText(Path.Combine(Pasta, "TXTs", "menubi.menu")))
+        Assert.Equal("estoque", INI.INIRead(Config, "panel4", "modulo", ""))
+        Assert.Equal("Dashboard", INI.INIRead(Config, "panel4", "produto", ""))
+        Assert.Contains("panel4", Visiveis(f))
+        Assert.Contains("ControlName=""panel4""", File.ReadAllText(Path.Combine(Pasta, "TXTs", "menubi.menu")))
     End Sub
 
     <Fact>
@@ -139,17 +142,17 @@ Public Class MenuTests
                                                             p.TextBox1.Text = "Vendas 2024"
                                                             p.SalvarToolStripMenuItem.PerformClick()
                                                         End Sub)
-            Passa(Tiles(f)("panel0"))
+            Passa(Tiles(f)("panel1"))
             f.EditarToolStripMenuItem.PerformClick()
-            Assert.Equal("Vendas 2024", INI.INIRead(Config, "panel0", "titulo", ""))
+            Assert.Equal("Vendas 2024", INI.INIRead(Config, "panel1", "titulo", ""))
         End Using
         Using d = New Dialogos().Responde(DialogResult.Yes).Tela(Of Form3_panels)(Sub(p) p.ExcluirToolStripMenuItem.PerformClick())
-            Passa(Tiles(f)("panel0"))
+            Passa(Tiles(f)("panel1"))
             f.EditarToolStripMenuItem.PerformClick()
-            Assert.Equal({"Tem certeza que deseja excluir o panel panel0 ?", "Panel excluido."}, d.Mensagens)
+            Assert.Equal({"Tem certeza que deseja excluir o panel panel1 ?", "Panel excluido."}, d.Mensagens)
         End Using
-        Assert.Equal("", INI.INIRead(Config, "panel0", "modulo", ""))
-        Assert.Equal({"panel1", "panel2"}, Visiveis(f))
+        Assert.Equal("", INI.INIRead(Config, "panel1", "modulo", ""))
+        Assert.Equal({"panel2", "panel3"}, Visiveis(f))
     End Sub
 
     <Fact>
@@ -166,7 +169,7 @@ Public Class MenuTests
         Assert.Equal(Color.LightSteelBlue.ToArgb(), f.BackColor.ToArgb())
         Assert.Equal("2", INI.INIRead(Config, "menubi", "colunas", ""))
         Dim t = Tiles(f)
-        Assert.Equal(t("panel0").Left, t("panel2").Left)
+        Assert.Equal(t("panel1").Left, t("panel3").Left)
     End Sub
 
     <Fact>
@@ -182,6 +185,10 @@ Public Class MenuTests
             f.UsuáriosToolStripMenuItem.PerformClick()
             Assert.Equal({"Usuario gravado."}, d.Mensagens)
         End Using
+        ' Every tile's module is offered to the user and to the groups.
+        Dim modulos = {"vendas_demo", "vendas_cubo", "financeiro"}
+        Assert.Equal(modulos, Forms.fusuarios.List6.Items.Cast(Of String)())
+        Assert.Equal(modulos, Forms.fusuarios.ListBox1.Items.Cast(Of String)())
         Assert.Equal("pw018", Sql("select senha from UserFenraVel where usuario=?", "n018"))
         Assert.Equal("financeiro", Sql("select nomeprojeto from projetos where usuario=?", "n018"))
     End Sub

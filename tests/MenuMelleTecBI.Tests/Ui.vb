@@ -23,7 +23,7 @@ Friend Module Ui
             File.Copy(f, destino, True)
         Next
         projeto = "menubi" : modo = "desenv" : master = False : free = False
-        xadm = "" : xger = "" : perfildesenv = "" : asistema = ""
+        xadm = "" : xger = "" : perfildesenv = "" : asistema = "" : menuu = Nothing
     End Sub
 
     Public Function Sql(comando As String, ParamArray valores() As Object) As Object
@@ -47,6 +47,7 @@ Friend Module Ui
 
     ''' <summary>The menu as a logged-in user sees it (the user typed in the login form).</summary>
     Public Function Menu(usuario As String) As Form1
+        Forms.splash.Show()
         Forms.splash.TextBox1.Text = usuario
         Dim f As New Form1
         f.Show()
