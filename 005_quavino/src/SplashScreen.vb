@@ -210,6 +210,7 @@ Public NotInheritable Class SplashScreen
 			proc.StartInfo.FileName = "quavinoapp.exe"
 
 		End If
+		If Type.GetType("Mono.Runtime") IsNot Nothing Then proc.StartInfo.Arguments = proc.StartInfo.Arguments.Replace("\", "\\") ' Mono's Process.Start drops single backslashes
 		proc.Start()
 
 		System.Threading.Thread.Sleep(15000)
@@ -303,7 +304,7 @@ Public NotInheritable Class SplashScreen
 
 			If isquavino Then
 
-				files = Directory.GetFiles(Application.StartupPath, "devexpress*.dll")
+				files = Array.FindAll(Directory.GetFiles(Application.StartupPath, "*.dll"), Function(f) LCase(Path.GetFileName(f)) Like "devexpress*.dll") ' Mono: names are case-sensitive
 				Dim dataultimos As Date
 				For i As Integer = 0 To files.Length - 1
 					dataultimos = CDate(File.GetLastWriteTime(files(i)).ToString("dd-MM-yyyy"))
@@ -332,7 +333,7 @@ Public NotInheritable Class SplashScreen
 					End If
 				Next
 
-				files = Directory.GetFiles(Application.StartupPath, "devexpress*.dll")
+				files = Array.FindAll(Directory.GetFiles(Application.StartupPath, "*.dll"), Function(f) LCase(Path.GetFileName(f)) Like "devexpress*.dll") ' Mono: names are case-sensitive
 				For i As Integer = 0 To files.Length - 1
 					Try
 						Dim datazero = CDate(File.GetLastWriteTime(files(i)).ToString("dd-MM-yyyy"))

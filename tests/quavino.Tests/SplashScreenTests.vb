@@ -21,7 +21,7 @@ Public Class SplashScreenTests
         ' quavinoapp.exe / quavinoapp64.exe stand-ins of the test: each records its name and arguments.
         For Each app In {"quavinoapp.exe", "quavinoapp64.exe"}
             Dim fake As String = Path.Combine(pasta, app)
-            File.WriteAllText(fake, "#!/bin/sh" & vbLf & "echo """ & app & " $@"" >> '" & runs & "'" & vbLf)
+            File.WriteAllText(fake, "#!/bin/sh" & vbLf & "printf '%s\n' """ & app & " $*"" >> '" & runs & "'" & vbLf)
             Process.Start("chmod", "+x '" & fake & "'").WaitForExit()
         Next
         File.Delete(runs)
@@ -34,6 +34,9 @@ Public Class SplashScreenTests
             If Directory.Exists(Path.Combine(pasta, d)) Then Directory.Delete(Path.Combine(pasta, d), True)
         Next
         File.Delete(Path.Combine(pasta, "update.rar"))
+        For Each dll In Directory.GetFiles(pasta, "DevExpress.*.dll")
+            File.Delete(dll)
+        Next
         File.Delete(Path.Combine(pasta, "Configs", "config_demo.ini"))
     End Sub
 
@@ -41,6 +44,7 @@ Public Class SplashScreenTests
     Private Function RunQuavino(args As String) As Process
         Dim psi As New ProcessStartInfo("mono", "quavino.exe " & args) With {.WorkingDirectory = pasta, .UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        psi.EnvironmentVariables("LANG") = "pt_BR.UTF-8" ' the culture it was written for: its update reads dates day-first
         Dim p As Process = Process.Start(psi)
         Dim limite = Date.Now.AddSeconds(90)
         While Not p.WaitForExit(1000) AndAlso Date.Now < limite
@@ -119,6 +123,29 @@ Public Class SplashScreenTests
         Assert.Contains("caption=Vendas", File.ReadAllText(Path.Combine(pasta, "demo", "ini", "TabPage1", "layout.ini")))
         Assert.False(File.Exists(Path.Combine(pasta, "demo.zip")))
         Assert.Equal("quavinoapp.exe cliente/demo/update=sim/isquavino=True/isprojeto=True/versao=32", Started().First())
+    End Sub
+
+    <Fact>
+    Public Sub Update_DeletesDevExpressDllOlderThanFirstFound()
+        ServeUpdates()
+        File.Copy(Path.Combine(pasta, "servidor", "update.rar"), Path.Combine(servidor, "update.rar"))
+        File.WriteAllText(Path.Combine(pasta, "DevExpress.Data.v1.dll"), "")
+        File.WriteAllText(Path.Combine(pasta, "DevExpress.Utils.v1.dll"), "")
+        ' The first one quavino.exe finds (in the folder's order, as listed here) gives the date.
+        Dim dlls = Directory.GetFiles(pasta, "DevExpress.*.dll")
+        File.SetLastWriteTime(dlls(1), New Date(2020, 1, 1))
+        RunQuavino("cliente/demo/update=sim/isquavino=True/versao=32")
+        Assert.True(File.Exists(dlls(0)))
+        Assert.False(File.Exists(dlls(1)))
+    End Sub
+
+    <Fact>
+    Public Sub Start_ProjectFolder_ReachesAppWhole()
+        ' As MenuMelleTecBI.exe starts it for a tile; the folder goes with backslashes ("/" splits the
+        ' arguments), each doubled for Mono's Process.Start here.
+        Dim folder As String = servidor.Replace("/", "\")
+        RunQuavino("desenv/demo/menu/versao=32/pastaprojeto=" & folder.Replace("\", "\\"))
+        Assert.Equal({"quavinoapp.exe desenv/demo/menu/versao=32/pastaprojeto=" & folder}, Started())
     End Sub
 
     <Fact>
