@@ -201,10 +201,12 @@ Partial Public Class form5n_abas
         Button13.ForeColor = Color.Black
     End Sub
     ''' <summary>
-    ''' Copies the tab selected in ComboBox1 into a new last tab, together with its layout and
-    ''' config keys.
+    ''' The files of Duplicar, here and in Form5_abas (quavinoapp, quavinocubo): asks the new tab's
+    ''' name, copies the ini folder of aba ("TabpagesN") to the next TabpageN with its layout and
+    ''' config keys, and writes the count and the name. Returns the new number, or 0 when the name
+    ''' is taken.
     ''' </summary>
-    Private Sub DuplicarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DuplicarToolStripMenuItem.Click
+    Public Shared Function duplica(aba As String, n As Integer, ByRef nome As String) As Integer
         Try
             Dim arquivo As String = pconfig()
 
@@ -212,19 +214,19 @@ Partial Public Class form5n_abas
 
             ' Every "s" is removed from the combo text to get the folder name, so "Tabpages3"
             ' becomes "Tabpage3".
-            dir = pastaprojeto & "\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "")
+            dir = pastaprojeto & "\" & projeto & "\ini\" & aba.Replace("s", "")
 
             ' If the counter key is absent, the combo item count is used as the last number.
-            Dim ultimo = CInt(INIRead(arquivo, projeto, "tabpages", Trim(ComboBox1.Items.Count), False, False))
+            Dim ultimo = CInt(INIRead(arquivo, projeto, "tabpages", Trim(n), False, False))
             ultimo = ultimo + 1
 
             Dim copyto As String = dir & ""
-            Dim nome As String = InputBox("Nome da aba: ", "")
+            nome = InputBox("Nome da aba: ", "")
             ' An empty name skips the existence check. If the name already exists, the method
             ' returns without a message.
             If Trim(nome) <> "" Then
                 If nform.existe(nome) = True Then
-                    Exit Sub
+                    Return 0
                 End If
             End If
 
@@ -242,22 +244,6 @@ Partial Public Class form5n_abas
             Next
             ' The counter is saved right after the copy, before the layout and config rewrites.
             INIWrite(arquivo, projeto, "tabpages", Trim(ultimo), False)
-            ComboBox1.Items.Add("Tabpages" & Trim(ultimo))
-            ' The current last tab, the placeholder, becomes the duplicate. A new placeholder is
-            ' added at the end afterwards.
-            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Image = Nothing
-            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Tooltip = ""
-
-            Dim backcolor As String
-            ' begin is the source ini folder here, so the back color is read from the
-            ' config_<projeto>.ini inside it.
-            backcolor = INIRead(Trim(begin & "\config_" & projeto & ".ini"), projeto, after & "_backcolor")
-            If Trim(backcolor) <> "" Then
-                nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).BackColor = Color.FromName(backcolor)
-            End If
-
-            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Name = "Tabpage" & Trim(ultimo)
-            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Text = nome
 
             'vamos trocar o nome da tabpage original para o nome da criada:
             Dim layoutini As String = pastaprojeto & "\" & pasta & "\ini\" & "Tabpage" & Trim(ultimo) & "\" & "layout.ini"
@@ -279,17 +265,17 @@ Partial Public Class form5n_abas
                             Exit For
                         End If
                     Next
-                    ' Config keys use the lowercase plural form, so the folder name "Tabpage3"
-                    ' becomes "tabpages3". Each config line containing it is copied under the new
-                    ' number. For example, "tabpages3_backcolor=Red" is written as
-                    ' "tabpages7_backcolor".
+                    ' Config keys are matched in lowercase plural form, so the folder name
+                    ' "Tabpage3" becomes "tabpages3". Each config line containing it, in any case, is
+                    ' copied under the new number. For example, "Tabpages3_backcolor=Red" is written
+                    ' as "tabpages7_backcolor".
                     after = LCase(after)
                     after = Replace(after, "tabpage", "tabpages")
-                    Dim config = pastaprojeto & "\" & "Configs\Config_" & projeto & ".ini"
+                    Dim config = pastaprojeto & "\" & "Configs\config_" & projeto & ".ini" ' as pconfig names it: file names are case-sensitive here
                     If File.Exists(config) Then
                         Dim lines = File.ReadAllLines(config, System.Text.Encoding.Default)
                         For i = 0 To lines.Length - 1
-                            If InStr(lines(i), after) > 0 Then
+                            If InStr(LCase(lines(i)), after) > 0 Then
                                 ' Lines without "=" are skipped. The key is lowercased before it
                                 ' is written.
                                 Dim pos = InStr(lines(i), "=")
@@ -312,6 +298,38 @@ Partial Public Class form5n_abas
 
             ' The tab name is written after the copied keys.
             INIWrite(arquivo, projeto, "Tabpages" & Trim(ultimo), nome, False)
+            Return ultimo
+        Catch ex As Exception
+
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Copies the tab selected in ComboBox1 into a new last tab, together with its layout and
+    ''' config keys.
+    ''' </summary>
+    Private Sub DuplicarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DuplicarToolStripMenuItem.Click
+        Try
+            Dim nome As String = ""
+            Dim ultimo = duplica(ComboBox1.Text, ComboBox1.Items.Count, nome)
+            If ultimo = 0 Then Exit Sub
+            ComboBox1.Items.Add("Tabpages" & Trim(ultimo))
+            ' The current last tab, the placeholder, becomes the duplicate. A new placeholder is
+            ' added at the end afterwards.
+            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Image = Nothing
+            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Tooltip = ""
+
+            Dim backcolor As String
+            ' The source ini folder's parent, so the back color is read from the
+            ' config_<projeto>.ini inside it.
+            backcolor = INIRead(Trim(pastaprojeto & "\" & projeto & "\ini\config_" & projeto & ".ini"), projeto, ComboBox1.Text.Replace("s", "") & "_backcolor")
+            If Trim(backcolor) <> "" Then
+                nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).BackColor = Color.FromName(backcolor)
+            End If
+
+            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Name = "Tabpage" & Trim(ultimo)
+            nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Text = nome
+
             Dim pagina = New XtraTabPage
             nform.TabControl1.TabPages.Add(pagina)
             Dim def = Application.StartupPath & "\images\nova.png"

@@ -181,24 +181,7 @@ Partial Public Class Form5_abas
             ' name the folder Tabpage<n>, a different name on a case-sensitive file system.
             If IO.Directory.Exists(Application.StartupPath() & "\" & pasta & "\ini\TabPage" & Trim(ComboBox1.SelectedIndex + 1)) = False And IO.Directory.Exists(Application.StartupPath() & "\" & pasta & "\ini\Tabpage" & Trim(ComboBox1.SelectedIndex + 1)) = False Then
                 IO.Directory.CreateDirectory(Application.StartupPath() & "\" & pasta & "\ini\TabPage" & Trim(ComboBox1.SelectedIndex + 1))
-                form1.TabControl1.TabPages.Add(TextBox2.Text)
-                ' This overwrites any earlier backup with the config as just written.
-                File.Copy(form1.pconfig, form1.pconfig & "_bkp", True)
-                ' The new page gets the same drag handlers and AllowDrop as TabPage1, so drops on
-                ' it behave like drops on the existing tabs.
-                AddHandler form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).DragEnter, AddressOf form1.TabPage1_DragEnter
-
-                AddHandler form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).DragDrop, AddressOf form1.TabPage1_DragDrop
-
-                form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).AllowDrop = True
-                form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).BackColor = Button4.BackColor
-
-                form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.BackColor = Button1.BackColor
-                form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.ForeColor = Button13.ForeColor
-                form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Name = TextBox2.Text
-                form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.Font = Button8.Font
-
-                form1.pnNavBar.Visible = True
+                cria_aba()
 
             Else
                 Dim count = form1.TabControl1.TabPages.Count
@@ -310,6 +293,29 @@ Partial Public Class Form5_abas
             INIWrite(arq, projeto, Trim(ComboBox1.Text) & "_filtros", usu, False)
             status.Text = "Tabpage salva."
         End If
+    End Sub
+    ''' <summary>
+    ''' The new tab in form1 (salvar, Duplicar), with the editor's name, colours and font.
+    ''' </summary>
+    Sub cria_aba()
+        form1.TabControl1.TabPages.Add(TextBox2.Text)
+        ' This overwrites any earlier backup with the config as just written.
+        File.Copy(form1.pconfig, form1.pconfig & "_bkp", True)
+        ' The new page gets the same drag handlers and AllowDrop as TabPage1, so drops on
+        ' it behave like drops on the existing tabs.
+        AddHandler form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).DragEnter, AddressOf form1.TabPage1_DragEnter
+
+        AddHandler form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).DragDrop, AddressOf form1.TabPage1_DragDrop
+
+        form1.TabControl1.TabPages.Item(form1.TabControl1.TabPages.Count - 1).AllowDrop = True
+        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).BackColor = Button4.BackColor
+
+        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.BackColor = Button1.BackColor
+        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.ForeColor = Button13.ForeColor
+        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Name = TextBox2.Text
+        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).Appearance.Header.Font = Button8.Font
+
+        form1.pnNavBar.Visible = True
     End Sub
     Private Sub SairToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem1.Click
         Me.Close()

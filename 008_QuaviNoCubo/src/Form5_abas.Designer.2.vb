@@ -9,6 +9,8 @@ Partial Class Form5_abas
         Me.SalvarESairToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExportarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImportarToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DuplicarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AgrupamentoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SairToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.NovaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExcluirToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
@@ -80,7 +82,7 @@ Partial Class Form5_abas
         Me.Button10 = New System.Windows.Forms.Button()
         Me.textbox11 = New DevExpress.XtraEditors.MemoEdit()
         Me.SuspendLayout()
-        Me.ArquivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SalvarToolStripMenuItem, Me.SalvarESairToolStripMenuItem, Me.ExportarToolStripMenuItem1, Me.ImportarToolStripMenuItem1, Me.SairToolStripMenuItem1})
+        Me.ArquivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SalvarToolStripMenuItem, Me.SalvarESairToolStripMenuItem, Me.ExportarToolStripMenuItem1, Me.ImportarToolStripMenuItem1, Me.DuplicarToolStripMenuItem, Me.AgrupamentoToolStripMenuItem, Me.SairToolStripMenuItem1})
         Me.ArquivoToolStripMenuItem.Name = "ArquivoToolStripMenuItem"
         Me.ArquivoToolStripMenuItem.Text = "Arquivo"
         Me.SalvarToolStripMenuItem.Name = "SalvarToolStripMenuItem"
@@ -91,6 +93,10 @@ Partial Class Form5_abas
         Me.ExportarToolStripMenuItem1.Text = "Exportar aba..."
         Me.ImportarToolStripMenuItem1.Name = "ImportarToolStripMenuItem1"
         Me.ImportarToolStripMenuItem1.Text = "Importar aba..."
+        Me.DuplicarToolStripMenuItem.Name = "DuplicarToolStripMenuItem"
+        Me.DuplicarToolStripMenuItem.Text = "Duplicar"
+        Me.AgrupamentoToolStripMenuItem.Name = "AgrupamentoToolStripMenuItem"
+        Me.AgrupamentoToolStripMenuItem.Text = "Agrupamento"
         Me.SairToolStripMenuItem1.Name = "SairToolStripMenuItem1"
         Me.SairToolStripMenuItem1.Text = "Sair"
         Me.NovaToolStripMenuItem1.Name = "NovaToolStripMenuItem1"

@@ -231,9 +231,5 @@ Partial Public Class Form5_abas
         Button13.ForeColor = Color.Black
     End Sub
 
-    Private Sub AgrupamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AgrupamentoToolStripMenuItem.Click
-        Form_tabpgrupos.ShowDialog()
-    End Sub
-
 
 End Class
