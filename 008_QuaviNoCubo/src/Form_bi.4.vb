@@ -403,7 +403,8 @@ Partial Public Class Form_bi
                             valrepr = "2"
                         End If
                         Dim rowArray1 As String() = New String() {Trim(strngu(1)), Trim(strngu(2)), valrepr, "false"}
-                        Me.GridView2.Rows.Add(rowArray1)
+                        ' Mono throws on values beyond the grid's columns (cube mode has three); .NET drops them.
+                        Me.GridView2.Rows.Add(rowArray1.Take(GridView2.Columns.Count).ToArray())
                     Loop
                     sr1000s.Close()
                 End If

@@ -6,7 +6,7 @@ Imports DevExpress.XtraCharts
 Partial Public Class Form_bi
     Inherits Form
 
-    Private Sub Form_bi_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_bi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The default folder comes from the selected tab's zero-based index, so the third tab
         ' gives "Tabpage3".
         Dim tabv = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
@@ -787,7 +787,8 @@ Partial Public Class Form_bi
                     ' formula files list them.
                     If Not (Trim(TextBox7.Text) <> "" And Trim(xsplit(2)) = "Acumulado") Then
                         Dim c2 = {Trim(xsplit(1)), Trim(xsplit(2)), vform1, texto, vdecimais}
-                        GridView2.Rows.Add(c2)
+                        ' Mono throws on values beyond the grid's columns (cube mode has three); .NET drops them.
+                        GridView2.Rows.Add(c2.Take(GridView2.Columns.Count).ToArray())
                     End If
                 End If
             Loop

@@ -140,6 +140,40 @@ Public Class CuboTests
         Assert.True(c.OrdenarporColunaToolStripMenuItem.Checked)
     End Sub
 
+    ''' <summary>The tab's menu Editar (desenv) opens Form_bi on the tile; Rodar query lists the query's columns.</summary>
+    <Fact>
+    Public Sub TabMenuEditar_FormBiRunsTheTileQuery()
+        Dim consulta As String = Nothing, colunas As New List(Of String)
+        ' Form_bi reads the tile from the program's folder (Application.StartupPath): the tile is put there for the job
+        Dim programa = Path.Combine(Application.StartupPath, "demo", "ini", "Tabpage1", "layout.ini")
+        Dim guardado = File.ReadAllText(programa)
+        File.Copy(p.layout, programa, True)
+        ProjetoDemo.Dialogos.Clear()
+        Try
+            ProjetoDemo.Responde(DialogResult.OK, Sub() f.ToolStripMenuItem16.PerformClick(),
+                                 usuario:=Function(d)
+                                              Dim b = TryCast(d, Form_bi)
+                                              If b Is Nothing Then Return False
+                                              If consulta IsNot Nothing Then Return True ' answered once; it closes itself
+                                              consulta = b.TextBox1.Text
+                                              ' after this tick, so that the dialogs Rodar query opens are answered too
+                                              b.BeginInvoke(New Action(Sub()
+                                                                           b.SimpleButton1.PerformClick() ' Rodar query
+                                                                           colunas.AddRange(b.GridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)))
+                                                                           colunas.AddRange(b.GridView2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))
+                                                                           b.Close()
+                                                                       End Sub))
+                                              Return True
+                                          End Function)
+        Finally
+            File.WriteAllText(programa, guardado)
+        End Try
+        Assert.Equal("select data, produto, regiao, vendedor, quantidade, valor from vendas", consulta)
+        Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Object reference") OrElse d.Contains("out of the range"))
+        Assert.Contains("vendedor", colunas) ' the query's columns
+        Assert.Contains("Preço médio", colunas) ' the cube's formula
+    End Sub
+
     ''' <summary>The dimension filter (mfiltro, opened from a dimension's title).</summary>
     <Fact>
     Public Sub DimensionFilter_KeepsOnlyTheCheckedValuesInTheGrid()
