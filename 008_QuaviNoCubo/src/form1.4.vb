@@ -3,6 +3,14 @@ Partial Public Class form1
 
     Private WithEvents Tooltip As ToolTip
 
+    ''' <summary>
+    ''' Sizes the tip to its text before it shows. Nothing creates Tooltip (no control of form1 gets
+    ''' its tip from it), so it never pops up.
+    ''' </summary>
+    Private Sub Tooltip_Popup(sender As Object, e As PopupEventArgs) Handles Tooltip.Popup
+        e.ToolTipSize = TextRenderer.MeasureText(Tooltip.GetToolTip(e.AssociatedControl), e.AssociatedControl.Font)
+    End Sub
+
     Private Sub form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
 
