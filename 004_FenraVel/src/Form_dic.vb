@@ -189,7 +189,7 @@ Public Class Form_dic
                 dt.Rows.Add(newRow)
 
                 DataGridView1.DataSource = dt
-                DataGridView2.DataSource = ""
+                DataGridView2.DataSource = Nothing
                 DataGridView1.Width = TextBox1.Width
                 DataGridView1.Columns(0).Width = 300
                 DataGridView1.Columns(1).Width = 250
@@ -254,7 +254,7 @@ Public Class Form_dic
 
 
                     DataGridView1.DataSource = dt
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
 
 
                 Catch ex As Exception
@@ -280,7 +280,7 @@ Public Class Form_dic
                     tx.Text = sql
                     Dim dtquery As DataTable = form1.ExecutaSQLDataTable(tx, conexao, tipo2, False, "", "")
                     DataGridView1.DataSource = dtquery
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
                 Catch ex As Exception
                     MessageBox.Show(ActiveForm, ex.Message)
                 End Try

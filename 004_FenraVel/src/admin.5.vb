@@ -88,7 +88,10 @@ Partial Public Class admin
 
     Private Sub AccordionControlElement25_Click(sender As Object, e As EventArgs) Handles AccordionControlElement25.Click
         ' agendador.exe is started from the project folder, not the startup folder.
-        Process.Start(Module1.pastaprojeto & "\agendador.exe")
+        Dim proc = New Process()
+        proc.StartInfo.WorkingDirectory = Module1.pastaprojeto
+        proc.StartInfo.FileName = "agendador.exe"
+        proc.Start()
     End Sub
 
     Private Sub AccordionControlElement26_Click(sender As Object, e As EventArgs) Handles editarurl.Click

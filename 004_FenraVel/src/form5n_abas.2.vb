@@ -100,11 +100,12 @@ Partial Public Class form5n_abas
 
         End Try
         If ComboBox1.SelectedIndex >= 0 Then nform.TabControl1.TabIndex = ComboBox1.SelectedIndex
-        ' The folder for tab index i is "ini\TabPage(i+1)", e.g. SelectedIndex 2 gives
-        ' "ini\TabPage3". A missing folder is taken as a new tab and a page is added to the main
+        ' The folder for tab index i is "ini\Tabpage(i+1)", e.g. SelectedIndex 2 gives
+        ' "ini\Tabpage3". A missing folder is taken as a new tab and a page is added to the main
         ' window. An existing folder means the page already there is updated.
-        If IO.Directory.Exists(pastaprojeto + "\" + pasta + "\ini\TabPage" + Trim(ComboBox1.SelectedIndex + 1)) = False Then
-            IO.Directory.CreateDirectory(pastaprojeto + "\" + pasta + "\ini\TabPage" + Trim(ComboBox1.SelectedIndex + 1))
+        ' Linux keeps case: spelt Tabpage, as move, duplicate and delete name the folder.
+        If IO.Directory.Exists(pastaprojeto + "\" + pasta + "\ini\Tabpage" + Trim(ComboBox1.SelectedIndex + 1)) = False Then
+            IO.Directory.CreateDirectory(pastaprojeto + "\" + pasta + "\ini\Tabpage" + Trim(ComboBox1.SelectedIndex + 1))
             nform.TabControl1.TabPages.Add(TextBox2.Text)
             ' The config file is copied to the same path plus "_bkp", overwriting any earlier
             ' copy.
@@ -160,7 +161,8 @@ Partial Public Class form5n_abas
 
                     ' Images are loaded from pastaprojeto\TXTs\<projeto>\, with the file name held
                     ' in the label.
-                    nform.TabControl1.TabPages(t2).Appearance.PageClient.Image = Image.FromFile(pastaprojeto & "\TXTs\" & projeto & "\" & Label12.Text)
+                    ' Mono's Image.FromFile takes no backslash path.
+                    nform.TabControl1.TabPages(t2).Appearance.PageClient.Image = Image.FromFile((pastaprojeto & "\TXTs\" & projeto & "\" & Label12.Text).Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                 Else
                     nform.TabControl1.TabPages(t2).Appearance.Header.BackColor = Button1.BackColor
@@ -200,7 +202,7 @@ Partial Public Class form5n_abas
                     End Try
                 End If
                 If Me.PictureBox2.Image IsNot Nothing Then
-                    Dim img As Image = Image.FromFile(pastaprojeto & "\TXTs\" & projeto & "\" & Label9.Text)
+                    Dim img As Image = Image.FromFile((pastaprojeto & "\TXTs\" & projeto & "\" & Label9.Text).Replace("\"c, IO.Path.DirectorySeparatorChar)) ' Mono: no backslash path
                     ' The icon is scaled to 15x15. It is drawn at 16x16, one pixel past the
                     ' bitmap, so the scaled image reaches the right and bottom edges.
                     Dim bm As New Bitmap(15, 15)

@@ -107,7 +107,8 @@ Partial Public Class form5n_abas
                 End Try
 
                 'copiar as configurações
-                nform.TabControl1.TabPages.RemoveAt(nform.TabControl1.TabPages.Count - 1)
+                ' Only the placeholder goes: form1 (linked from 008) opens with none.
+                If nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Tooltip = "Nova aba" Then nform.TabControl1.TabPages.RemoveAt(nform.TabControl1.TabPages.Count - 1)
                 Dim begin As String = ""
                 Dim after As String = ""
 
@@ -315,7 +316,9 @@ Partial Public Class form5n_abas
             If ultimo = 0 Then Exit Sub
             ComboBox1.Items.Add("Tabpages" & Trim(ultimo))
             ' The current last tab, the placeholder, becomes the duplicate. A new placeholder is
-            ' added at the end afterwards.
+            ' added at the end afterwards. form1 (linked from 008) opens with no placeholder: one
+            ' is added first.
+            If nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Tooltip <> "Nova aba" Then nform.TabControl1.TabPages.Add(New XtraTabPage)
             nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Image = Nothing
             nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).Tooltip = ""
 

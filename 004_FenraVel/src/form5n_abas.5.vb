@@ -86,7 +86,7 @@ Partial Public Class form5n_abas
                 ' relative to the current directory. The background, by contrast, is stored as a
                 ' full path.
                 If (File.Exists(".\TXTs\" & projeto & "\" & sicone)) Then
-                    PictureBox2.Load(".\TXTs\" & projeto & "\" & sicone)
+                    PictureBox2.Load((".\TXTs\" & projeto & "\" & sicone).Replace("\"c, IO.Path.DirectorySeparatorChar)) ' Mono: no backslash path
 
                     Label9.Text = sicone
                     PictureBox2.Visible = True

@@ -126,6 +126,32 @@ Partial Class form5n_abas
         Me.TextBox8 = New System.Windows.Forms.RichTextBox()
         Me.textbox1 = New System.Windows.Forms.ComboBox()
         Me.Label5 = New System.Windows.Forms.Label()
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox8 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox5 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox7 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox4 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox10 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox11 = New System.Windows.Forms.CheckBox()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.TextBox41 = New System.Windows.Forms.TextBox()
+        Me.TextBox42 = New System.Windows.Forms.TextBox()
+        Me.TextBox12 = New System.Windows.Forms.TextBox()
+        Me.Button4 = New System.Windows.Forms.Button()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.List6 = New System.Windows.Forms.ListBox()
+        Me.ListBox1 = New System.Windows.Forms.ListBox()
+        Me.textbox11 = New DevExpress.XtraEditors.MemoEdit()
+        Me.Open1 = New System.Windows.Forms.OpenFileDialog()
+        Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
         Me.SuspendLayout()
         Me.ArquivoToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SalvarToolStripMenuItem, Me.SalvarESairToolStripMenuItem, Me.NovaToolStripMenuItem1, Me.ExcluirToolStripMenuItem1, Me.ExportarToolStripMenuItem1, Me.ImportarToolStripMenuItem1, Me.DuplicarToolStripMenuItem, Me.AgrupamentoToolStripMenuItem, Me.SairToolStripMenuItem1})
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ArquivoToolStripMenuItem, Me.status})
@@ -342,6 +368,104 @@ Partial Class form5n_abas
         Me.Label5.Size = New System.Drawing.Size(220, 24)
         Me.Label5.Name = "Label5"
         Me.XtraTabPage3.Controls.Add(Me.Label5)
+        Me.CheckBox2.Location = New System.Drawing.Point(250, 130)
+        Me.CheckBox2.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox2)
+        Me.CheckBox8.Location = New System.Drawing.Point(490, 130)
+        Me.CheckBox8.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox8.Name = "CheckBox8"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox8)
+        Me.CheckBox1.Location = New System.Drawing.Point(10, 160)
+        Me.CheckBox1.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox1)
+        Me.CheckBox5.Location = New System.Drawing.Point(250, 160)
+        Me.CheckBox5.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox5.Name = "CheckBox5"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox5)
+        Me.CheckBox7.Location = New System.Drawing.Point(490, 160)
+        Me.CheckBox7.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox7.Name = "CheckBox7"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox7)
+        Me.CheckBox4.Location = New System.Drawing.Point(10, 190)
+        Me.CheckBox4.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox4.Name = "CheckBox4"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox4)
+        Me.CheckBox10.Location = New System.Drawing.Point(250, 190)
+        Me.CheckBox10.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox10.Name = "CheckBox10"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox10)
+        Me.CheckBox11.Location = New System.Drawing.Point(490, 190)
+        Me.CheckBox11.Size = New System.Drawing.Size(220, 24)
+        Me.CheckBox11.Name = "CheckBox11"
+        Me.XtraTabPage1.Controls.Add(Me.CheckBox11)
+        Me.TextBox3.Location = New System.Drawing.Point(10, 220)
+        Me.TextBox3.Size = New System.Drawing.Size(220, 24)
+        Me.TextBox3.Name = "TextBox3"
+        Me.XtraTabPage1.Controls.Add(Me.TextBox3)
+        Me.TextBox4.Location = New System.Drawing.Point(250, 220)
+        Me.TextBox4.Size = New System.Drawing.Size(220, 24)
+        Me.TextBox4.Name = "TextBox4"
+        Me.XtraTabPage1.Controls.Add(Me.TextBox4)
+        Me.TextBox41.Location = New System.Drawing.Point(490, 220)
+        Me.TextBox41.Size = New System.Drawing.Size(220, 24)
+        Me.TextBox41.Name = "TextBox41"
+        Me.XtraTabPage1.Controls.Add(Me.TextBox41)
+        Me.TextBox42.Location = New System.Drawing.Point(10, 250)
+        Me.TextBox42.Size = New System.Drawing.Size(220, 24)
+        Me.TextBox42.Name = "TextBox42"
+        Me.XtraTabPage1.Controls.Add(Me.TextBox42)
+        Me.TextBox12.Location = New System.Drawing.Point(250, 250)
+        Me.TextBox12.Size = New System.Drawing.Size(220, 24)
+        Me.TextBox12.Name = "TextBox12"
+        Me.XtraTabPage1.Controls.Add(Me.TextBox12)
+        Me.Button4.Location = New System.Drawing.Point(250, 130)
+        Me.Button4.Size = New System.Drawing.Size(220, 24)
+        Me.Button4.Name = "Button4"
+        Me.XtraTabPage2.Controls.Add(Me.Button4)
+        Me.Button2.Location = New System.Drawing.Point(490, 130)
+        Me.Button2.Size = New System.Drawing.Size(220, 24)
+        Me.Button2.Name = "Button2"
+        Me.XtraTabPage2.Controls.Add(Me.Button2)
+        Me.Button3.Location = New System.Drawing.Point(10, 160)
+        Me.Button3.Size = New System.Drawing.Size(220, 24)
+        Me.Button3.Name = "Button3"
+        Me.XtraTabPage2.Controls.Add(Me.Button3)
+        Me.PictureBox1.Location = New System.Drawing.Point(250, 160)
+        Me.PictureBox1.Size = New System.Drawing.Size(220, 24)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.XtraTabPage2.Controls.Add(Me.PictureBox1)
+        Me.Label12.Location = New System.Drawing.Point(490, 160)
+        Me.Label12.Size = New System.Drawing.Size(220, 24)
+        Me.Label12.Name = "Label12"
+        Me.XtraTabPage2.Controls.Add(Me.Label12)
+        Me.Label9.Location = New System.Drawing.Point(10, 190)
+        Me.Label9.Size = New System.Drawing.Size(220, 24)
+        Me.Label9.Name = "Label9"
+        Me.XtraTabPage2.Controls.Add(Me.Label9)
+        Me.Button5.Location = New System.Drawing.Point(250, 130)
+        Me.Button5.Size = New System.Drawing.Size(220, 24)
+        Me.Button5.Name = "Button5"
+        Me.XtraTabPage3.Controls.Add(Me.Button5)
+        Me.Label2.Location = New System.Drawing.Point(10, 280)
+        Me.Label2.Size = New System.Drawing.Size(220, 24)
+        Me.Label2.Name = "Label2"
+        Me.XtraTabPage1.Controls.Add(Me.Label2)
+        Me.List6.Location = New System.Drawing.Point(10, 310)
+        Me.List6.Size = New System.Drawing.Size(220, 100)
+        Me.List6.Name = "List6"
+        Me.List6.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.XtraTabPage1.Controls.Add(Me.List6)
+        Me.ListBox1.Location = New System.Drawing.Point(250, 310)
+        Me.ListBox1.Size = New System.Drawing.Size(220, 100)
+        Me.ListBox1.Name = "ListBox1"
+        Me.ListBox1.SelectionMode = System.Windows.Forms.SelectionMode.MultiSimple
+        Me.XtraTabPage1.Controls.Add(Me.ListBox1)
+        Me.textbox11.Location = New System.Drawing.Point(10, 160)
+        Me.textbox11.Size = New System.Drawing.Size(220, 100)
+        Me.textbox11.Name = "textbox11"
+        Me.XtraTabPage3.Controls.Add(Me.textbox11)
         Me.ClientSize = New System.Drawing.Size(780, 560)
         Me.Controls.Add(Me.XtraTabControl1)
         Me.Controls.Add(Me.PanelControl2)

@@ -111,7 +111,7 @@ Partial Public Class form_dashb
             textbox5.SelectAll()
         End If
     End Sub
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckBox3_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked Then
             DefinirAlertaToolStripMenuItem.Visible = True
         Else
@@ -144,7 +144,7 @@ Partial Public Class form_dashb
             e.Handled = True
         End If
     End Sub
-    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles etl.CheckedChanged
         If etl.Checked = True Then
             AgendarTarefasToolStripMenuItem.Visible = True
             GerarScriptETLToolStripMenuItem.Visible = True

@@ -177,7 +177,7 @@ Public Class form_dicn
         dtPeriodo.Rows.Add(rowPeriodo)
 
         DataGridView1.DataSource = dtPeriodo 'preenche datagrid
-        DataGridView2.DataSource = ""
+        DataGridView2.DataSource = Nothing
         DataGridView1.Width = TextBox1.Width
         DataGridView1.Columns(0).Width = 300
         DataGridView1.Columns(1).Width = 250

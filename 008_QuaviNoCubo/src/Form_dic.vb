@@ -138,7 +138,7 @@ Public Class Form_dic
                 dr("COLUNA") = "'#diasuteis-Select(month(mm)-year(yyyy)-day(dd) from ...)#'"
                 dt_analises.Rows.Add(dr)
                 DataGridView1.DataSource = dt_analises
-                DataGridView2.DataSource = ""
+                DataGridView2.DataSource = Nothing
                 DataGridView1.Width = TextBox1.Width
                 DataGridView1.Columns(0).Width = 300
                 DataGridView1.Columns(1).Width = 250
@@ -192,7 +192,7 @@ Public Class Form_dic
                         End If
                     Next
                     DataGridView1.DataSource = dt_analises
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
                 Catch ex As Exception
                     MessageBox.Show(Form.ActiveForm, ex.Message)
                 End Try
@@ -214,7 +214,7 @@ Public Class Form_dic
                     End If
                     Dim dt_campos As Data.DataTable = form1.ExecutaSQLDataTable(xquery, conexao, tipo2)
                     DataGridView1.DataSource = dt_campos
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
                 Catch ex As Exception
                     MessageBox.Show(Form.ActiveForm, ex.Message)
                 End Try

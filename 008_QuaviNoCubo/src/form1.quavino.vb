@@ -179,7 +179,11 @@ Partial Public Class form1
     Sub editaabas()
         Timer1.Stop()
         Timer2.Stop()
+#If FENRAVEL Then
+        form5n_abas.ShowDialog()
+#Else
         Form5_abas.ShowDialog()
+#End If
         le_timer()
     End Sub
 

@@ -159,7 +159,7 @@ Public Class Form_dic
                 dr("COLUNA") = "'#wher#' ou '#wher2#' ou '#wher3#'"
                 DT.Rows.Add(dr)
                 DataGridView1.DataSource = DT
-                DataGridView2.DataSource = ""
+                DataGridView2.DataSource = Nothing
                 DataGridView1.Width = TextBox1.Width
                 DataGridView1.Columns(0).Width = 300
                 DataGridView1.Columns(1).Width = 250
@@ -209,7 +209,7 @@ Public Class Form_dic
                     Next
 
                     DataGridView1.DataSource = DT
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
                 Catch ex As Exception
                     MessageBox.Show(Form.ActiveForm, ex.Message)
                 End Try
@@ -227,7 +227,7 @@ Public Class Form_dic
                     End If
                     Dim dt2 As DataTable = form1.ExecutaSQLDataTable(query, conexao, tipo2, False, "")
                     DataGridView1.DataSource = dt2
-                    DataGridView2.DataSource = ""
+                    DataGridView2.DataSource = Nothing
                 Catch ex As Exception
                     MessageBox.Show(Form.ActiveForm, ex.Message)
                 End Try

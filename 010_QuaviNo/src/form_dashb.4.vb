@@ -115,7 +115,7 @@ Partial Public Class form_dashb
         End If
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged
         If CheckBox3.Checked = True Then
             Me.DefinirAlertaToolStripMenuItem.Visible = True
         Else
@@ -157,7 +157,7 @@ Partial Public Class form_dashb
         End If
     End Sub
 
-    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox6_CheckedChanged(sender As Object, e As EventArgs) Handles etl.CheckedChanged
         If etl.Checked = True Then
             AgendarTarefasToolStripMenuItem.Visible = True
             GerarScriptETLToolStripMenuItem.Visible = True

@@ -155,7 +155,7 @@ Public Class form_dicn
         dRow.Item("COLUNA") = "'#wher#' ou '#wher2#' ou '#wher3#'"
         dt2.Rows.Add(dRow)
         DataGridView1.DataSource = dt2
-        DataGridView2.DataSource = ""
+        DataGridView2.DataSource = Nothing
 
         Me.DataGridView1.Width = Me.TextBox1.Width
         ' Columns(0) and (1) only exist once DataSource has generated them from dt2, so this must

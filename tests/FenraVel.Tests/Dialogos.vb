@@ -25,6 +25,14 @@ Module Dialogos
         vistos.Clear()
     End Sub
 
+    ''' <summary>After a job on a project that admin opened: no login, no splash, no current tab page; the dialogs disposed.</summary>
+    Sub Fecha()
+        GlobalVariables.LoginName = ""
+        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Module1.tabp = Nothing
+        Descarta()
+    End Sub
+
     ''' <summary>
     ''' Runs a job, answering each modal dialog it opens with result; fill, when given, sees the dialog
     ''' first (True: fill keeps it open and closes it itself). Returns the texts the dialogs showed.

@@ -1,0 +1,252 @@
+Imports FenraVel
+
+''' <summary>
+''' FenraVel.exe's own tab editor (form5n_abas), the data dictionary, the task scheduler and
+''' form_dashb's alert, schedule and ETL script, each from the demo project the menu opened.
+''' </summary>
+Public Class Issue20Tests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Application.StartupPath
+    Private ReadOnly config As String = Path.Combine(Application.StartupPath, "Configs", "config_demo.ini")
+    Private ReadOnly configp As String = Path.Combine(Application.StartupPath, "Configs", "configp_demo.ini")
+    Private ReadOnly guarda As String = Path.Combine(Path.GetTempPath(), "fenravel20_" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        PoeModelos(pasta)
+        Module1.modo = "desenv"
+        Module1.sPath = config
+        GlobalVariables.LoginName = "admin"
+        ' The jobs change the demo project: its settings and folder are put back afterwards.
+        Directory.CreateDirectory(guarda)
+        File.Copy(config, Path.Combine(guarda, "config_demo.ini"))
+        If File.Exists(configp) Then File.Copy(configp, Path.Combine(guarda, "configp_demo.ini"))
+        CopiaPasta(Path.Combine(pasta, "demo"), Path.Combine(guarda, "demo"))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Fecha()
+        File.Copy(Path.Combine(guarda, "config_demo.ini"), config, True)
+        If File.Exists(config & "_bkp") Then File.Delete(config & "_bkp")
+        If File.Exists(Path.Combine(guarda, "configp_demo.ini")) Then
+            File.Copy(Path.Combine(guarda, "configp_demo.ini"), configp, True)
+        ElseIf File.Exists(configp) Then
+            File.Delete(configp)
+        End If
+        For Each d In Directory.GetDirectories(Path.Combine(pasta, "demo", "ini"))
+            If Path.GetFileName(d) <> "TabPage1" AndAlso Path.GetFileName(d) <> "Tabpage1" Then Directory.Delete(d, True)
+        Next
+        CopiaPasta(Path.Combine(guarda, "demo"), Path.Combine(pasta, "demo"))
+        Directory.Delete(guarda, True)
+    End Sub
+
+    Private Shared Sub CopiaPasta(de As String, para As String)
+        Directory.CreateDirectory(para)
+        For Each f In Directory.GetFiles(de)
+            File.Copy(f, Path.Combine(para, Path.GetFileName(f)), True)
+        Next
+        For Each d In Directory.GetDirectories(de)
+            If New DirectoryInfo(d).Attributes.HasFlag(FileAttributes.ReparsePoint) Then Continue For
+            CopiaPasta(d, Path.Combine(para, Path.GetFileName(d)))
+        Next
+    End Sub
+
+    Private Shared Sub Invoke(target As Object, handler As String)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>admin with the demo project opened from its menu (form1 docked).</summary>
+    Private Function AbreDemo() As admin
+        Dim a As New admin
+        vistos.Add(a)
+        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Answer(DialogResult.No, Sub() a.abre("demo", "Demo"))
+        vistos.Add(CType(a.FluentDesignFormContainer1.Controls(0), Form))
+        Return a
+    End Function
+
+    ''' <summary>
+    ''' Desenvolvimento > Editar abas opens FenraVel's own editor: the demo's tab renamed, a new tab
+    ''' named and saved, and the first one duplicated under a name, all seen in form1 and stored.
+    ''' </summary>
+    <Fact>
+    Public Sub EditTabs_RenameNewAndDuplicate_AreSeenInForm1AndStored()
+        Dim a = AbreDemo()
+        Dim f = CType(a.FluentDesignFormContainer1.Controls(0), form1)
+        Dim editor As form5n_abas = Nothing
+        Answer(DialogResult.OK, Sub() Invoke(a, "editarabas_Click"),
+               Function(dlg)
+                   If TypeOf dlg Is form5n_abas AndAlso editor Is Nothing Then
+                       editor = CType(dlg, form5n_abas)
+                       editor.BeginInvoke(Sub()
+                                              editor.TextBox2.Text = "Vendas"
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              editor.NovaToolStripMenuItem1.PerformClick()
+                                              editor.TextBox2.Text = "Metas"
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              editor.ComboBox1.SelectedIndex = 0
+                                              editor.DuplicarToolStripMenuItem.PerformClick()
+                                              editor.Close()
+                                          End Sub)
+                       Return True
+                   End If
+                   If TypeOf dlg Is form5n_abas Then Return True
+                   ' The name the duplicate gets (InputBox).
+                   Dim t = dlg.Controls.OfType(Of TextBox)().FirstOrDefault()
+                   If t IsNot Nothing Then t.Text = "Vendas 2"
+                   Return False
+               End Function)
+        Assert.NotNull(editor)
+        Assert.Equal("Vendas", INI.INIRead(config, "demo", "tabpages1"))
+        Assert.Equal("Metas", INI.INIRead(config, "demo", "tabpages2"))
+        Assert.Equal("Vendas 2", INI.INIRead(config, "demo", "Tabpages3"))
+        Assert.True(Directory.Exists(Path.Combine(pasta, "demo", "ini", "Tabpage3")))
+        Dim abas = f.TabControl1.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(p) p.Text).ToList()
+        Assert.Equal("Vendas", abas(0))
+        Assert.Contains("Metas", abas)
+        Assert.Contains("Vendas 2", abas)
+    End Sub
+    ''' <summary>The dictionary (Desenvolvimento > Dicionário) tests the demo query, lists its fields and exports them to TXTs\demo.txt.</summary>
+    <Fact>
+    Public Sub Dictionary_ListsTheQueryFieldsAndExportsThem()
+        Dim a = AbreDemo()
+        Dim dic As form_dicn = Nothing
+        Dim campos As New List(Of String)
+        Dim txt As String = Path.Combine(pasta, "TXTs", "demo.txt")
+        If File.Exists(txt) Then File.Delete(txt)
+        Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement14_Click"),
+               Function(dlg)
+                   If Not TypeOf dlg Is form_dicn Then Return False
+                   If dic Is Nothing Then
+                       dic = CType(dlg, form_dicn)
+                       dic.BeginInvoke(Sub()
+                                           dic.TextBox1.Text = "select produto, regiao, valor from vendas"
+                                           dic.Button1.PerformClick()
+                                           campos.AddRange(dic.DataGridView2.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
+                                           dic.ExportarParaXlsToolStripMenuItem.PerformClick()
+                                           dic.Close()
+                                       End Sub)
+                   End If
+                   Return True
+               End Function)
+        Assert.Equal({"produto", "regiao", "valor"}, campos)
+        Assert.Equal("produto;regiao;valor", File.ReadAllLines(txt)(0))
+        Assert.True(File.ReadAllLines(txt).Length > 1)
+    End Sub
+
+    ''' <summary>Desenvolvimento > Agendador de Tarefas starts agendador.exe from the program's folder, and it keeps running.</summary>
+    <Fact>
+    Public Sub TaskScheduler_StartsAgendador_WhichKeepsRunning()
+        ' agendador.exe installed beside the program: 007's build, copied into a folder of its own.
+        Dim pastaag As String = Path.Combine(guarda, "programa")
+        CopiaPasta(Path.GetFullPath(Path.Combine(pasta, "..", "..", "..", "..", "007_Agendador", "src", "bin", "Debug")), pastaag)
+        File.WriteAllText(Path.Combine(pastaag, "issue20.marca"), "")
+        Dim antes = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).ToList()
+        Dim a As New admin
+        vistos.Add(a)
+        ' As FenraVel.exe runs: from its own folder, which is the project folder.
+        Module1.pastaprojeto = pastaag
+        Environment.CurrentDirectory = pastaag
+        Try
+            Invoke(a, "AccordionControlElement25_Click")
+        Finally
+            Module1.pastaprojeto = pasta
+            Environment.CurrentDirectory = pasta
+        End Try
+        ' The processes started in that folder (their working folder holds the mark).
+        Dim meus As New List(Of String)
+        For i = 1 To 50
+            Threading.Thread.Sleep(100)
+            meus = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).Where(Function(n) IsNumeric(n) AndAlso Not antes.Contains(n) AndAlso File.Exists("/proc/" & n & "/cwd/issue20.marca")).ToList()
+            If meus.Count > 0 Then Exit For
+        Next
+        Assert.NotEmpty(meus)
+        Threading.Thread.Sleep(5000)
+        Try
+            Assert.Contains(meus, Function(n) File.Exists("/proc/" & n & "/cwd/issue20.marca") AndAlso File.ReadAllText("/proc/" & n & "/cmdline").Contains("agendador.exe"))
+        Finally
+            For Each n In meus
+                Try
+                    Process.GetProcessById(CInt(n)).Kill()
+                Catch ex As ArgumentException
+                End Try
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Fonte de Dados: ticking Alerta and ETL shows Definir alerta, Agendar Tarefas and Gerar Script
+    ''' ETL; the alert is stored for the data source, the schedule in config_agendador.ini as
+    ''' agendador.exe reads it, the script in BATs.
+    ''' </summary>
+    <Fact>
+    Public Sub DataSource_AlertScheduleAndEtlScript_ShowWhenTickedAndSave()
+        Dim agendador As String = Path.Combine(pasta, "Configs", "config_agendador.ini")
+        Dim bat As String = Path.Combine(pasta, "BATs", "ETL_vendas_ds.bat")
+        Directory.CreateDirectory(Path.GetDirectoryName(bat))
+        If File.Exists(agendador) Then File.Copy(agendador, Path.Combine(guarda, "config_agendador.ini"))
+        Dim a = AbreDemo()
+        Dim ds As form_dashb = Nothing
+        Dim visiveis As New List(Of Boolean)
+        Try
+            Answer(DialogResult.OK, Sub() Invoke(a, "mfontededados_Click"),
+                   Function(dlg)
+                       If TypeOf dlg Is form_dashb Then
+                           If ds Is Nothing Then
+                               ds = CType(dlg, form_dashb)
+                               ds.BeginInvoke(Sub()
+                                                  ds.textbox1.Text = "vendas_ds"
+                                                  ds.textbox5.Text = "select * from vendas"
+                                                  ds.CheckBox3.Checked = True
+                                                  visiveis.Add(ds.DefinirAlertaToolStripMenuItem.Available)
+                                                  ds.DefinirAlertaToolStripMenuItem.PerformClick()
+                                                  ds.etl.Checked = True
+                                                  visiveis.Add(ds.AgendarTarefasToolStripMenuItem.Available)
+                                                  visiveis.Add(ds.GerarScriptETLToolStripMenuItem.Available)
+                                                  ds.AgendarTarefasToolStripMenuItem.PerformClick()
+                                                  ds.GerarScriptETLToolStripMenuItem.PerformClick()
+                                                  ds.Close()
+                                              End Sub)
+                           End If
+                           Return True
+                       End If
+                       If TypeOf dlg Is form_alerta Then
+                           Dim al = CType(dlg, form_alerta)
+                           al.TextBox1.Text = "valor > 100"
+                           al.TextBox2.Text = "ana@example.org"
+                           al.SimpleButton1.PerformClick()
+                           Return True
+                       End If
+                       If TypeOf dlg Is form_schedulern Then
+                           Dim sc = CType(dlg, form_schedulern)
+                           If sc.Tag Is Nothing Then
+                               sc.Tag = "agendado"
+                               sc.BeginInvoke(Sub()
+                                                  sc.AlarmDateTimePicker.Value = Today.AddHours(6)
+                                                  sc.AlarmEnabledCheckBox.Checked = True
+                                                  sc.SalvarToolStripMenuItem.PerformClick()
+                                                  sc.Close()
+                                              End Sub)
+                           End If
+                           Return True
+                       End If
+                       Return False
+                   End Function)
+            Assert.Equal({True, True, True}, visiveis)
+            Assert.Equal("valor > 100", INI.INIRead(config, "vendas_ds", "alerta"))
+            Assert.Equal("ana@example.org", INI.INIRead(config, "vendas_ds", "alerta_email"))
+            Assert.Contains("ETL_vendas_ds", INI.INIRead(agendador, "NomesAlarmes", "NomesAlarmes").Split(","c))
+            Assert.Equal("cliente/demo/etl=vendas_ds", INI.INIRead(agendador, "ETL_vendas_ds", "parametros"))
+            Assert.Equal("True", INI.INIRead(agendador, "ETL_vendas_ds", "alarmenabled"))
+            Assert.Equal(Today.AddHours(6), CDate(INI.INIRead(agendador, "ETL_vendas_ds", "alarmdate")))
+            Assert.Contains("cliente/demo/etl=vendas_ds", File.ReadAllText(bat))
+        Finally
+            If File.Exists(bat) Then File.Delete(bat)
+            If File.Exists(Path.Combine(guarda, "config_agendador.ini")) Then
+                File.Copy(Path.Combine(guarda, "config_agendador.ini"), agendador, True)
+            ElseIf File.Exists(agendador) Then
+                File.Delete(agendador)
+            End If
+        End Try
+    End Sub
+End Class
