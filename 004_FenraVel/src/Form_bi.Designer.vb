@@ -306,7 +306,7 @@ Partial Class Form_bi
         Me.SalvarESairToolStripMenuItem.Name = "SalvarESairToolStripMenuItem"
         Me.SalvarESairToolStripMenuItem.Text = "Salvar e Sair"
         Me.ID.Name = "ID"
-        Me.ID.Text = "ID"
+        Me.ID.Text = "ID:"
         Me.label4.Name = "label4"
         Me.label4.Text = "label4"
         Me.label56.Name = "label56"
@@ -338,6 +338,7 @@ Partial Class Form_bi
         Me.GroupBox1.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox1.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Text = "Nomes para exibir (opcional)"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox1)
         Me.TextBox8.Location = New System.Drawing.Point(250, 10)
         Me.TextBox8.Size = New System.Drawing.Size(220, 24)
@@ -346,6 +347,7 @@ Partial Class Form_bi
         Me.Label37.Location = New System.Drawing.Point(490, 10)
         Me.Label37.Size = New System.Drawing.Size(220, 24)
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Nome para Trimestre:"
         Me.XtraTabPage1.Controls.Add(Me.Label37)
         Me.TextBox7.Location = New System.Drawing.Point(10, 40)
         Me.TextBox7.Size = New System.Drawing.Size(220, 24)
@@ -362,18 +364,22 @@ Partial Class Form_bi
         Me.Label36.Location = New System.Drawing.Point(10, 70)
         Me.Label36.Size = New System.Drawing.Size(220, 24)
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Nome para Semestre:"
         Me.XtraTabPage1.Controls.Add(Me.Label36)
         Me.Label14.Location = New System.Drawing.Point(250, 70)
         Me.Label14.Size = New System.Drawing.Size(220, 24)
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Nome para Quadrimestre:"
         Me.XtraTabPage1.Controls.Add(Me.Label14)
         Me.Label10.Location = New System.Drawing.Point(490, 70)
         Me.Label10.Size = New System.Drawing.Size(220, 24)
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Nome para Bimestre:"
         Me.XtraTabPage1.Controls.Add(Me.Label10)
         Me.Button2.Location = New System.Drawing.Point(10, 100)
         Me.Button2.Size = New System.Drawing.Size(220, 24)
         Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Salvar cor campo"
         Me.XtraTabPage1.Controls.Add(Me.Button2)
         Me.campoletra.Location = New System.Drawing.Point(250, 100)
         Me.campoletra.Size = New System.Drawing.Size(220, 24)
@@ -382,10 +388,12 @@ Partial Class Form_bi
         Me.Label13.Location = New System.Drawing.Point(490, 100)
         Me.Label13.Size = New System.Drawing.Size(220, 24)
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Cor da Letra:"
         Me.XtraTabPage1.Controls.Add(Me.Label13)
         Me.Label9.Location = New System.Drawing.Point(10, 130)
         Me.Label9.Size = New System.Drawing.Size(220, 24)
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Campo:"
         Me.XtraTabPage1.Controls.Add(Me.Label9)
         Me.campo.Location = New System.Drawing.Point(250, 130)
         Me.campo.Size = New System.Drawing.Size(220, 24)
@@ -394,62 +402,77 @@ Partial Class Form_bi
         Me.GroupBox7.Location = New System.Drawing.Point(490, 130)
         Me.GroupBox7.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Text = "Menu de contexto"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox7)
         Me.CheckBox54.Location = New System.Drawing.Point(10, 160)
         Me.CheckBox54.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox54.Name = "CheckBox54"
+        Me.CheckBox54.Text = "Localizar campo"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox54)
         Me.CheckBox53.Location = New System.Drawing.Point(250, 160)
         Me.CheckBox53.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox53.Name = "CheckBox53"
+        Me.CheckBox53.Text = "Ver em gráfico"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox53)
         Me.CheckBox52.Location = New System.Drawing.Point(490, 160)
         Me.CheckBox52.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox52.Name = "CheckBox52"
+        Me.CheckBox52.Text = "Limpar filtros"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox52)
         Me.CheckBox51.Location = New System.Drawing.Point(10, 190)
         Me.CheckBox51.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox51.Name = "CheckBox51"
+        Me.CheckBox51.Text = "Mostrar filtros"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox51)
         Me.CheckBox50.Location = New System.Drawing.Point(250, 190)
         Me.CheckBox50.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox50.Name = "CheckBox50"
+        Me.CheckBox50.Text = "Visualização"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox50)
         Me.CheckBox49.Location = New System.Drawing.Point(490, 190)
         Me.CheckBox49.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox49.Name = "CheckBox49"
+        Me.CheckBox49.Text = "Percentual"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox49)
         Me.CheckBox48.Location = New System.Drawing.Point(10, 220)
         Me.CheckBox48.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox48.Name = "CheckBox48"
+        Me.CheckBox48.Text = "Imprimir"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox48)
         Me.CheckBox47.Location = New System.Drawing.Point(250, 220)
         Me.CheckBox47.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox47.Name = "CheckBox47"
+        Me.CheckBox47.Text = "Exportar"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox47)
         Me.CheckBox46.Location = New System.Drawing.Point(490, 220)
         Me.CheckBox46.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox46.Name = "CheckBox46"
+        Me.CheckBox46.Text = "Análise de Tendência"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox46)
         Me.CheckBox45.Location = New System.Drawing.Point(10, 250)
         Me.CheckBox45.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox45.Name = "CheckBox45"
+        Me.CheckBox45.Text = "Ranking"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox45)
         Me.CheckBox44.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox44.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox44.Name = "CheckBox44"
+        Me.CheckBox44.Text = "Não mostrar cenário"
         Me.TabPage3.Controls.Add(Me.CheckBox44)
         Me.GroupBox5.Location = New System.Drawing.Point(250, 10)
         Me.GroupBox5.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Text = "Conteúdo dos Campos"
         Me.TabPage3.Controls.Add(Me.GroupBox5)
         Me.CheckBox11.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox11.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox11.Name = "CheckBox11"
+        Me.CheckBox11.Text = "Centralizar"
         Me.TabPage3.Controls.Add(Me.CheckBox11)
         Me.CheckBox8.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox8.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox8.Name = "CheckBox8"
+        Me.CheckBox8.Text = "Negrito"
         Me.TabPage3.Controls.Add(Me.CheckBox8)
         Me.tbcfonte3.Location = New System.Drawing.Point(250, 40)
         Me.tbcfonte3.Size = New System.Drawing.Size(220, 24)
@@ -462,10 +485,12 @@ Partial Class Form_bi
         Me.Label31.Location = New System.Drawing.Point(10, 70)
         Me.Label31.Size = New System.Drawing.Size(220, 24)
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Cor do Fundo:"
         Me.TabPage3.Controls.Add(Me.Label31)
         Me.Label32.Location = New System.Drawing.Point(250, 70)
         Me.Label32.Size = New System.Drawing.Size(220, 24)
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Nome da Fonte:"
         Me.TabPage3.Controls.Add(Me.Label32)
         Me.ComboBox14.Location = New System.Drawing.Point(490, 70)
         Me.ComboBox14.Size = New System.Drawing.Size(220, 24)
@@ -474,6 +499,7 @@ Partial Class Form_bi
         Me.Label33.Location = New System.Drawing.Point(10, 100)
         Me.Label33.Size = New System.Drawing.Size(220, 24)
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Tamanho da Fonte:"
         Me.TabPage3.Controls.Add(Me.Label33)
         Me.ComboBox15.Location = New System.Drawing.Point(250, 100)
         Me.ComboBox15.Size = New System.Drawing.Size(220, 24)
@@ -482,10 +508,12 @@ Partial Class Form_bi
         Me.Label34.Location = New System.Drawing.Point(490, 100)
         Me.Label34.Size = New System.Drawing.Size(220, 24)
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Cor da Letra:"
         Me.TabPage3.Controls.Add(Me.Label34)
         Me.GroupBox4.Location = New System.Drawing.Point(10, 130)
         Me.GroupBox4.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Text = "Nome dos campos"
         Me.TabPage3.Controls.Add(Me.GroupBox4)
         Me.tbcfonte2.Location = New System.Drawing.Point(250, 130)
         Me.tbcfonte2.Size = New System.Drawing.Size(220, 24)
@@ -498,10 +526,12 @@ Partial Class Form_bi
         Me.Label25.Location = New System.Drawing.Point(10, 160)
         Me.Label25.Size = New System.Drawing.Size(220, 24)
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Cor do Fundo:"
         Me.TabPage3.Controls.Add(Me.Label25)
         Me.Label28.Location = New System.Drawing.Point(250, 160)
         Me.Label28.Size = New System.Drawing.Size(220, 24)
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Nome da Fonte:"
         Me.TabPage3.Controls.Add(Me.Label28)
         Me.ComboBox11.Location = New System.Drawing.Point(490, 160)
         Me.ComboBox11.Size = New System.Drawing.Size(220, 24)
@@ -510,6 +540,7 @@ Partial Class Form_bi
         Me.Label29.Location = New System.Drawing.Point(10, 190)
         Me.Label29.Size = New System.Drawing.Size(220, 24)
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Tamanho da Fonte:"
         Me.TabPage3.Controls.Add(Me.Label29)
         Me.ComboBox12.Location = New System.Drawing.Point(250, 190)
         Me.ComboBox12.Size = New System.Drawing.Size(220, 24)
@@ -518,10 +549,12 @@ Partial Class Form_bi
         Me.Label30.Location = New System.Drawing.Point(490, 190)
         Me.Label30.Size = New System.Drawing.Size(220, 24)
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Cor da Letra:"
         Me.TabPage3.Controls.Add(Me.Label30)
         Me.GroupBox3.Location = New System.Drawing.Point(10, 220)
         Me.GroupBox3.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Text = "Área de Filtros"
         Me.TabPage3.Controls.Add(Me.GroupBox3)
         Me.tbcfonte1.Location = New System.Drawing.Point(250, 220)
         Me.tbcfonte1.Size = New System.Drawing.Size(220, 24)
@@ -534,10 +567,12 @@ Partial Class Form_bi
         Me.Label21.Location = New System.Drawing.Point(10, 250)
         Me.Label21.Size = New System.Drawing.Size(220, 24)
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Cor do Fundo:"
         Me.TabPage3.Controls.Add(Me.Label21)
         Me.Label22.Location = New System.Drawing.Point(10, 10)
         Me.Label22.Size = New System.Drawing.Size(220, 24)
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Nome da Fonte:"
         Me.TabPage1.Controls.Add(Me.Label22)
         Me.ComboBox8.Location = New System.Drawing.Point(250, 10)
         Me.ComboBox8.Size = New System.Drawing.Size(220, 24)
@@ -546,6 +581,7 @@ Partial Class Form_bi
         Me.Label23.Location = New System.Drawing.Point(490, 10)
         Me.Label23.Size = New System.Drawing.Size(220, 24)
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Tamanho da Fonte:"
         Me.TabPage1.Controls.Add(Me.Label23)
         Me.ComboBox9.Location = New System.Drawing.Point(10, 40)
         Me.ComboBox9.Size = New System.Drawing.Size(220, 24)
@@ -554,10 +590,12 @@ Partial Class Form_bi
         Me.Label24.Location = New System.Drawing.Point(250, 40)
         Me.Label24.Size = New System.Drawing.Size(220, 24)
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Cor da Letra:"
         Me.TabPage1.Controls.Add(Me.Label24)
         Me.GroupBox2.Location = New System.Drawing.Point(490, 40)
         Me.GroupBox2.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Text = "Célula"
         Me.TabPage1.Controls.Add(Me.GroupBox2)
         Me.tbcfonte.Location = New System.Drawing.Point(10, 70)
         Me.tbcfonte.Size = New System.Drawing.Size(220, 24)
@@ -570,10 +608,12 @@ Partial Class Form_bi
         Me.Label18.Location = New System.Drawing.Point(490, 70)
         Me.Label18.Size = New System.Drawing.Size(220, 24)
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Cor do Fundo:"
         Me.TabPage1.Controls.Add(Me.Label18)
         Me.Label20.Location = New System.Drawing.Point(10, 100)
         Me.Label20.Size = New System.Drawing.Size(220, 24)
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Nome da Fonte:"
         Me.TabPage1.Controls.Add(Me.Label20)
         Me.ComboBox7.Location = New System.Drawing.Point(250, 100)
         Me.ComboBox7.Size = New System.Drawing.Size(220, 24)
@@ -582,6 +622,7 @@ Partial Class Form_bi
         Me.Label19.Location = New System.Drawing.Point(490, 100)
         Me.Label19.Size = New System.Drawing.Size(220, 24)
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Tamanho da Fonte:"
         Me.TabPage1.Controls.Add(Me.Label19)
         Me.ComboBox5.Location = New System.Drawing.Point(10, 130)
         Me.ComboBox5.Size = New System.Drawing.Size(220, 24)
@@ -590,10 +631,12 @@ Partial Class Form_bi
         Me.Label17.Location = New System.Drawing.Point(250, 130)
         Me.Label17.Size = New System.Drawing.Size(220, 24)
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Cor da Letra:"
         Me.TabPage1.Controls.Add(Me.Label17)
         Me.CheckBox35.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox35.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox35.Name = "CheckBox35"
+        Me.CheckBox35.Text = "Solicitar login para alterar cenario"
         Me.TabPage1.Controls.Add(Me.CheckBox35)
         Me.ComboBox17.Location = New System.Drawing.Point(10, 160)
         Me.ComboBox17.Size = New System.Drawing.Size(220, 24)
@@ -602,6 +645,7 @@ Partial Class Form_bi
         Me.Label39.Location = New System.Drawing.Point(250, 160)
         Me.Label39.Size = New System.Drawing.Size(220, 24)
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Tipo(opcional):"
         Me.TabPage1.Controls.Add(Me.Label39)
         Me.TextBox3.Location = New System.Drawing.Point(490, 160)
         Me.TextBox3.Size = New System.Drawing.Size(220, 24)
@@ -610,6 +654,7 @@ Partial Class Form_bi
         Me.Label2.Location = New System.Drawing.Point(10, 190)
         Me.Label2.Size = New System.Drawing.Size(220, 24)
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Conexão:"
         Me.TabPage1.Controls.Add(Me.Label2)
         Me.TextBox5.Location = New System.Drawing.Point(250, 190)
         Me.TextBox5.Size = New System.Drawing.Size(220, 24)
@@ -618,6 +663,7 @@ Partial Class Form_bi
         Me.Label6.Location = New System.Drawing.Point(490, 190)
         Me.Label6.Size = New System.Drawing.Size(220, 24)
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Posic Esq:"
         Me.TabPage1.Controls.Add(Me.Label6)
         Me.TextBox6.Location = New System.Drawing.Point(10, 220)
         Me.TextBox6.Size = New System.Drawing.Size(220, 24)
@@ -626,6 +672,7 @@ Partial Class Form_bi
         Me.Label12.Location = New System.Drawing.Point(250, 220)
         Me.Label12.Size = New System.Drawing.Size(220, 24)
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Posic Acima:"
         Me.TabPage1.Controls.Add(Me.Label12)
         Me.TextBox9.Location = New System.Drawing.Point(490, 220)
         Me.TextBox9.Size = New System.Drawing.Size(220, 24)
@@ -638,22 +685,27 @@ Partial Class Form_bi
         Me.Label16.Location = New System.Drawing.Point(10, 10)
         Me.Label16.Size = New System.Drawing.Size(220, 24)
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Descrição:"
         Me.TabPage2.Controls.Add(Me.Label16)
         Me.CheckBox16.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox16.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox16.Name = "CheckBox16"
+        Me.CheckBox16.Text = "Sim"
         Me.TabPage2.Controls.Add(Me.CheckBox16)
         Me.CheckBox13.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox13.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox13.Name = "CheckBox13"
+        Me.CheckBox13.Text = "Não ordenar campos"
         Me.TabPage2.Controls.Add(Me.CheckBox13)
         Me.CheckBox43.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox43.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox43.Name = "CheckBox43"
+        Me.CheckBox43.Text = "Desativar eventos de aparência"
         Me.TabPage2.Controls.Add(Me.CheckBox43)
         Me.Label46.Location = New System.Drawing.Point(250, 40)
         Me.Label46.Size = New System.Drawing.Size(220, 24)
         Me.Label46.Name = "Label46"
+        Me.Label46.Text = "(nem mudar cenário inicial)"
         Me.TabPage2.Controls.Add(Me.Label46)
         Me.TextBox17.Location = New System.Drawing.Point(490, 40)
         Me.TextBox17.Size = New System.Drawing.Size(220, 24)
@@ -662,6 +714,7 @@ Partial Class Form_bi
         Me.Label45.Location = New System.Drawing.Point(10, 70)
         Me.Label45.Size = New System.Drawing.Size(220, 24)
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Altura janela campos:"
         Me.TabPage2.Controls.Add(Me.Label45)
         Me.TextBox16.Location = New System.Drawing.Point(250, 70)
         Me.TextBox16.Size = New System.Drawing.Size(220, 24)
@@ -670,10 +723,12 @@ Partial Class Form_bi
         Me.Label44.Location = New System.Drawing.Point(490, 70)
         Me.Label44.Size = New System.Drawing.Size(220, 24)
         Me.Label44.Name = "Label44"
+        Me.Label44.Text = "Largura janela campos:"
         Me.TabPage2.Controls.Add(Me.Label44)
         Me.Label43.Location = New System.Drawing.Point(10, 100)
         Me.Label43.Size = New System.Drawing.Size(220, 24)
         Me.Label43.Name = "Label43"
+        Me.Label43.Text = "no caminho:"
         Me.TabPage2.Controls.Add(Me.Label43)
         Me.TextBox15.Location = New System.Drawing.Point(250, 100)
         Me.TextBox15.Size = New System.Drawing.Size(220, 24)
@@ -682,18 +737,22 @@ Partial Class Form_bi
         Me.CheckBox32.Location = New System.Drawing.Point(490, 100)
         Me.CheckBox32.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox32.Name = "CheckBox32"
+        Me.CheckBox32.Text = "passar 2o filtro"
         Me.TabPage2.Controls.Add(Me.CheckBox32)
         Me.CheckBox31.Location = New System.Drawing.Point(10, 130)
         Me.CheckBox31.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox31.Name = "CheckBox31"
+        Me.CheckBox31.Text = "passar 1o filtro"
         Me.TabPage2.Controls.Add(Me.CheckBox31)
         Me.CheckBox30.Location = New System.Drawing.Point(250, 130)
         Me.CheckBox30.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox30.Name = "CheckBox30"
+        Me.CheckBox30.Text = "passar coluna"
         Me.TabPage2.Controls.Add(Me.CheckBox30)
         Me.CheckBox29.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox29.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox29.Name = "CheckBox29"
+        Me.CheckBox29.Text = "passar linha"
         Me.TabPage2.Controls.Add(Me.CheckBox29)
         Me.TextBox14.Location = New System.Drawing.Point(10, 160)
         Me.TextBox14.Size = New System.Drawing.Size(220, 24)
@@ -702,18 +761,22 @@ Partial Class Form_bi
         Me.Label42.Location = New System.Drawing.Point(250, 160)
         Me.Label42.Size = New System.Drawing.Size(220, 24)
         Me.Label42.Name = "Label42"
+        Me.Label42.Text = "Ao clicar chamar:"
         Me.TabPage2.Controls.Add(Me.Label42)
         Me.CheckBox28.Location = New System.Drawing.Point(490, 160)
         Me.CheckBox28.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox28.Name = "CheckBox28"
+        Me.CheckBox28.Text = "Abrir com campos fora do cubo na lista de campos"
         Me.TabPage2.Controls.Add(Me.CheckBox28)
         Me.GroupBox6.Location = New System.Drawing.Point(10, 190)
         Me.GroupBox6.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Text = "Abrir em Ranking: "
         Me.TabPage2.Controls.Add(Me.GroupBox6)
         Me.CheckBox27.Location = New System.Drawing.Point(250, 190)
         Me.CheckBox27.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox27.Name = "CheckBox27"
+        Me.CheckBox27.Text = "Agrupar outros itens em outros"
         Me.TabPage2.Controls.Add(Me.CheckBox27)
         Me.TextBox13.Location = New System.Drawing.Point(490, 190)
         Me.TextBox13.Size = New System.Drawing.Size(220, 24)
@@ -722,10 +785,12 @@ Partial Class Form_bi
         Me.Label41.Location = New System.Drawing.Point(10, 220)
         Me.Label41.Size = New System.Drawing.Size(220, 24)
         Me.Label41.Name = "Label41"
+        Me.Label41.Text = "Nro itens:"
         Me.TabPage2.Controls.Add(Me.Label41)
         Me.Label35.Location = New System.Drawing.Point(250, 220)
         Me.Label35.Size = New System.Drawing.Size(220, 24)
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Campo:"
         Me.TabPage2.Controls.Add(Me.Label35)
         Me.ComboBox16.Location = New System.Drawing.Point(490, 220)
         Me.ComboBox16.Size = New System.Drawing.Size(220, 24)
@@ -734,54 +799,67 @@ Partial Class Form_bi
         Me.CheckBox17.Location = New System.Drawing.Point(10, 250)
         Me.CheckBox17.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox17.Name = "CheckBox17"
+        Me.CheckBox17.Text = "Ordem crescente"
         Me.TabPage2.Controls.Add(Me.CheckBox17)
         Me.CheckBox26.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox26.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox26.Name = "CheckBox26"
+        Me.CheckBox26.Text = "Abrir com lista de campos"
         Me.TabPage5.Controls.Add(Me.CheckBox26)
         Me.Label40.Location = New System.Drawing.Point(250, 10)
         Me.Label40.Size = New System.Drawing.Size(220, 24)
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "Opções de Análise"
         Me.TabPage5.Controls.Add(Me.Label40)
         Me.Label15.Location = New System.Drawing.Point(490, 10)
         Me.Label15.Size = New System.Drawing.Size(220, 24)
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Opções de campos"
         Me.TabPage5.Controls.Add(Me.Label15)
         Me.Label7.Location = New System.Drawing.Point(10, 40)
         Me.Label7.Size = New System.Drawing.Size(220, 24)
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Cenário"
         Me.TabPage5.Controls.Add(Me.Label7)
         Me.CheckBox25.Location = New System.Drawing.Point(250, 40)
         Me.CheckBox25.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox25.Name = "CheckBox25"
+        Me.CheckBox25.Text = "Não permitir SALVAR cenário padrão (modo cliente)"
         Me.TabPage5.Controls.Add(Me.CheckBox25)
         Me.CheckBox14.Location = New System.Drawing.Point(490, 40)
         Me.CheckBox14.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox14.Name = "CheckBox14"
+        Me.CheckBox14.Text = "Totais em Negrito"
         Me.TabPage5.Controls.Add(Me.CheckBox14)
         Me.CheckBox12.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox12.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox12.Name = "CheckBox12"
+        Me.CheckBox12.Text = "Não mostrar subtotais"
         Me.TabPage5.Controls.Add(Me.CheckBox12)
         Me.CheckBox10.Location = New System.Drawing.Point(250, 70)
         Me.CheckBox10.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox10.Name = "CheckBox10"
+        Me.CheckBox10.Text = "Negativos usar ("
         Me.TabPage5.Controls.Add(Me.CheckBox10)
         Me.CheckBox9.Location = New System.Drawing.Point(490, 70)
         Me.CheckBox9.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox9.Name = "CheckBox9"
+        Me.CheckBox9.Text = "Abrir BI sem ordenar automático"
         Me.TabPage5.Controls.Add(Me.CheckBox9)
         Me.CheckBox7.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox7.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox7.Name = "CheckBox7"
+        Me.CheckBox7.Text = "Não Mostrar Totais Linha"
         Me.TabPage5.Controls.Add(Me.CheckBox7)
         Me.CheckBox6.Location = New System.Drawing.Point(250, 100)
         Me.CheckBox6.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox6.Name = "CheckBox6"
+        Me.CheckBox6.Text = "Bloquear movimentação"
         Me.TabPage5.Controls.Add(Me.CheckBox6)
         Me.CheckBox5.Location = New System.Drawing.Point(490, 100)
         Me.CheckBox5.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox5.Name = "CheckBox5"
+        Me.CheckBox5.Text = "Não Mostrar Cabeçalhos"
         Me.TabPage5.Controls.Add(Me.CheckBox5)
         Me.ComboBox3.Location = New System.Drawing.Point(10, 130)
         Me.ComboBox3.Size = New System.Drawing.Size(220, 24)
@@ -790,6 +868,7 @@ Partial Class Form_bi
         Me.Label3.Location = New System.Drawing.Point(250, 130)
         Me.Label3.Size = New System.Drawing.Size(220, 24)
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Estilo:"
         Me.TabPage5.Controls.Add(Me.Label3)
         Me.ComboBox2.Location = New System.Drawing.Point(490, 130)
         Me.ComboBox2.Size = New System.Drawing.Size(220, 24)
@@ -798,26 +877,32 @@ Partial Class Form_bi
         Me.Label1.Location = New System.Drawing.Point(10, 160)
         Me.Label1.Size = New System.Drawing.Size(220, 24)
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Borda:"
         Me.TabPage5.Controls.Add(Me.Label1)
         Me.CheckBox4.Location = New System.Drawing.Point(250, 160)
         Me.CheckBox4.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.Text = "Não Salvar Cenário Automaticamente"
         Me.TabPage5.Controls.Add(Me.CheckBox4)
         Me.mtotais.Location = New System.Drawing.Point(490, 160)
         Me.mtotais.Size = New System.Drawing.Size(220, 24)
         Me.mtotais.Name = "mtotais"
+        Me.mtotais.Text = "Não Mostrar Totais Coluna"
         Me.TabPage5.Controls.Add(Me.mtotais)
         Me.CheckBox1.Location = New System.Drawing.Point(10, 190)
         Me.CheckBox1.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "Otimizar Performance (com uma tabela somente)"
         Me.TabPage5.Controls.Add(Me.CheckBox1)
         Me.CheckBox3.Location = New System.Drawing.Point(250, 190)
         Me.CheckBox3.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.Text = "Abrir Resumido (Quando Houverem Mais Campos)"
         Me.TabPage5.Controls.Add(Me.CheckBox3)
         Me.CheckBox2.Location = New System.Drawing.Point(490, 190)
         Me.CheckBox2.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Text = "Salvar Filtros"
         Me.TabPage5.Controls.Add(Me.CheckBox2)
         Me.GridView1.Location = New System.Drawing.Point(10, 220)
         Me.GridView1.Size = New System.Drawing.Size(220, 24)
@@ -826,10 +911,12 @@ Partial Class Form_bi
         Me.SimpleButton7.Location = New System.Drawing.Point(250, 220)
         Me.SimpleButton7.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton7.Name = "SimpleButton7"
+        Me.SimpleButton7.Text = "Editor de Querys"
         Me.TabPage5.Controls.Add(Me.SimpleButton7)
         Me.SimpleButton8.Location = New System.Drawing.Point(490, 220)
         Me.SimpleButton8.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton8.Name = "SimpleButton8"
+        Me.SimpleButton8.Text = "Dicionário"
         Me.TabPage5.Controls.Add(Me.SimpleButton8)
         Me.TextBox1.Location = New System.Drawing.Point(10, 250)
         Me.TextBox1.Size = New System.Drawing.Size(220, 24)
@@ -842,6 +929,7 @@ Partial Class Form_bi
         Me.Label50.Location = New System.Drawing.Point(250, 10)
         Me.Label50.Size = New System.Drawing.Size(220, 24)
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Datasource2:"
         Me.TabPage6.Controls.Add(Me.Label50)
         Me.TextBox20.Location = New System.Drawing.Point(490, 10)
         Me.TextBox20.Size = New System.Drawing.Size(220, 24)
@@ -854,14 +942,17 @@ Partial Class Form_bi
         Me.Label49.Location = New System.Drawing.Point(250, 40)
         Me.Label49.Size = New System.Drawing.Size(220, 24)
         Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Nome campo Contador:"
         Me.TabPage6.Controls.Add(Me.Label49)
         Me.Label48.Location = New System.Drawing.Point(490, 40)
         Me.Label48.Size = New System.Drawing.Size(220, 24)
         Me.Label48.Name = "Label48"
+        Me.Label48.Text = "Nome campo Qtdade:"
         Me.TabPage6.Controls.Add(Me.Label48)
         Me.SimpleButton5.Location = New System.Drawing.Point(10, 70)
         Me.SimpleButton5.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton5.Name = "SimpleButton5"
+        Me.SimpleButton5.Text = "Gerenciar Datasources"
         Me.TabPage6.Controls.Add(Me.SimpleButton5)
         Me.ComboBox18.Location = New System.Drawing.Point(250, 70)
         Me.ComboBox18.Size = New System.Drawing.Size(220, 24)
@@ -870,18 +961,22 @@ Partial Class Form_bi
         Me.Label8.Location = New System.Drawing.Point(490, 70)
         Me.Label8.Size = New System.Drawing.Size(220, 24)
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Datasource:"
         Me.TabPage6.Controls.Add(Me.Label8)
         Me.SimpleButton4.Location = New System.Drawing.Point(10, 100)
         Me.SimpleButton4.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton4.Name = "SimpleButton4"
+        Me.SimpleButton4.Text = "Filtrar (coluna ativa)"
         Me.TabPage6.Controls.Add(Me.SimpleButton4)
         Me.vcheia.Location = New System.Drawing.Point(250, 100)
         Me.vcheia.Size = New System.Drawing.Size(220, 24)
         Me.vcheia.Name = "vcheia"
+        Me.vcheia.Text = "Tela Cheia"
         Me.TabPage6.Controls.Add(Me.vcheia)
         Me.SimpleButton1.Location = New System.Drawing.Point(490, 100)
         Me.SimpleButton1.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton1.Name = "SimpleButton1"
+        Me.SimpleButton1.Text = "Rodar query"
         Me.TabPage6.Controls.Add(Me.SimpleButton1)
         Me.GridView2.Location = New System.Drawing.Point(10, 130)
         Me.GridView2.Size = New System.Drawing.Size(220, 24)
@@ -890,6 +985,7 @@ Partial Class Form_bi
         Me.SimpleButton3.Location = New System.Drawing.Point(250, 130)
         Me.SimpleButton3.Size = New System.Drawing.Size(220, 24)
         Me.SimpleButton3.Name = "SimpleButton3"
+        Me.SimpleButton3.Text = "Rodar query"
         Me.TabPage6.Controls.Add(Me.SimpleButton3)
         Me.MemoEdit1.Location = New System.Drawing.Point(490, 130)
         Me.MemoEdit1.Size = New System.Drawing.Size(220, 24)
@@ -898,14 +994,17 @@ Partial Class Form_bi
         Me.Button1.Location = New System.Drawing.Point(10, 160)
         Me.Button1.Size = New System.Drawing.Size(220, 24)
         Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Editor de expressões"
         Me.TabPage6.Controls.Add(Me.Button1)
         Me.Label5.Location = New System.Drawing.Point(250, 160)
         Me.Label5.Size = New System.Drawing.Size(220, 24)
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Nome 1o contador:"
         Me.TabPage6.Controls.Add(Me.Label5)
         Me.CheckBox34.Location = New System.Drawing.Point(490, 160)
         Me.CheckBox34.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox34.Name = "CheckBox34"
+        Me.CheckBox34.Text = "Usar como função agregada"
         Me.TabPage6.Controls.Add(Me.CheckBox34)
         Me.Label11.Location = New System.Drawing.Point(10, 190)
         Me.Label11.Size = New System.Drawing.Size(220, 24)
@@ -914,6 +1013,7 @@ Partial Class Form_bi
         Me.Label26.Location = New System.Drawing.Point(250, 190)
         Me.Label26.Size = New System.Drawing.Size(220, 24)
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Largura:"
         Me.TabPage6.Controls.Add(Me.Label26)
         Me.TextBox10.Location = New System.Drawing.Point(490, 190)
         Me.TextBox10.Size = New System.Drawing.Size(220, 24)
@@ -922,10 +1022,12 @@ Partial Class Form_bi
         Me.Label27.Location = New System.Drawing.Point(10, 220)
         Me.Label27.Size = New System.Drawing.Size(220, 24)
         Me.Label27.Name = "Label27"
+        Me.Label27.Text = "Altura:"
         Me.TabPage6.Controls.Add(Me.Label27)
         Me.CheckBox24.Location = New System.Drawing.Point(250, 220)
         Me.CheckBox24.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox24.Name = "CheckBox24"
+        Me.CheckBox24.Text = "Permitir só ADM excluir cenário"
         Me.TabPage6.Controls.Add(Me.CheckBox24)
         Me.ClientSize = New System.Drawing.Size(780, 560)
         Me.Controls.Add(Me.TabControl1)

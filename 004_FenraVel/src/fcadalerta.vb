@@ -26,7 +26,14 @@ Public Class fcadalerta
             sr0.Close()
         End If
 
-        GridView1.DataSource = tbl
+        ' Mono's DataGridView bound to a DataTable loses the rows typed into its new row (it adds a
+        ' row of its own for each): the grid holds the rows itself.
+        For Each c As Data.DataColumn In tbl.Columns
+            GridView1.Columns.Add(c.ColumnName, c.ColumnName)
+        Next
+        For Each r As Data.DataRow In tbl.Rows
+            GridView1.Rows.Add(r.ItemArray)
+        Next
 
         GridView1.Columns(0).HeaderText = "Nome Usuário"
         GridView1.Columns(1).HeaderText = "Email"

@@ -501,38 +501,42 @@ Partial Class form4fn
         Me.ArquivoToolStripMenuItem.Name = "ArquivoToolStripMenuItem"
         Me.ArquivoToolStripMenuItem.Text = "Arquivo"
         Me.SalvarToolStripMenuItem1.Name = "SalvarToolStripMenuItem1"
-        Me.SalvarToolStripMenuItem1.Text = "Salvar1"
+        Me.SalvarToolStripMenuItem1.Text = "Salvar"
         Me.SalvarESairToolStripMenuItem.Name = "SalvarESairToolStripMenuItem"
-        Me.SalvarESairToolStripMenuItem.Text = "SalvarESair"
+        Me.SalvarESairToolStripMenuItem.Text = "Salvar e Sair"
         Me.SairToolStripMenuItem.Name = "SairToolStripMenuItem"
         Me.SairToolStripMenuItem.Text = "Sair"
         Me.TestarFiltroToolStripMenuItem.Name = "TestarFiltroToolStripMenuItem"
-        Me.TestarFiltroToolStripMenuItem.Text = "TestarFiltro"
+        Me.TestarFiltroToolStripMenuItem.Text = "Testar Filtro"
         Me.status.Name = "status"
-        Me.status.Text = "status"
+        Me.status.Text = ""
         Me.ATENÇÃONÃOPodeHaverCamposQueRetornemNULLNaQueryToolStripMenuItem.Name = "ATENÇÃONÃOPodeHaverCamposQueRetornemNULLNaQueryToolStripMenuItem"
         Me.ATENÇÃONÃOPodeHaverCamposQueRetornemNULLNaQueryToolStripMenuItem.Text = "ATENÇÃONÃOPodeHaverCamposQueRetornemNULLNaQuery"
         Me.XtraTabControl1.Name = "XtraTabControl1"
         Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage1, Me.XtraTabPage2, Me.XtraTabPage3, Me.XtraTabPage4, Me.XtraTabPage5, Me.XtraTabPage6, Me.XtraTabPage7, Me.XtraTabPage8, Me.XtraTabPage9, Me.XtraTabPage10})
         Me.XtraTabPage1.Name = "XtraTabPage1"
-        Me.XtraTabPage1.Text = "XtraTabPage1"
+        Me.XtraTabPage1.Text = "Opções"
         Me.XtraTabPage1.AutoScroll = True
         Me.GroupBox16.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox16.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox16.Name = "GroupBox16"
+        Me.GroupBox16.Text = "Opções"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox16)
         Me.CheckBox16.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox16.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox16.Name = "CheckBox16"
+        Me.CheckBox16.Text = "Mostrar filtros dinâmicos"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox16)
         Me.CheckBox15.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox15.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox15.Name = "CheckBox15"
+        Me.CheckBox15.Text = "Salvar filtros gerais"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox15)
         Me.GroupBox15.Location = New System.Drawing.Point(10, 40)
         Me.GroupBox15.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox15.Name = "GroupBox15"
+        Me.GroupBox15.Text = "Conexão (opcional)"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox15)
         Me.ComboBox1.Location = New System.Drawing.Point(250, 40)
         Me.ComboBox1.Size = New System.Drawing.Size(220, 24)
@@ -541,6 +545,7 @@ Partial Class form4fn
         Me.Label37.Location = New System.Drawing.Point(490, 40)
         Me.Label37.Size = New System.Drawing.Size(220, 24)
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Nome conexão WEB:"
         Me.XtraTabPage1.Controls.Add(Me.Label37)
         Me.ComboBox5.Location = New System.Drawing.Point(10, 70)
         Me.ComboBox5.Size = New System.Drawing.Size(220, 24)
@@ -549,22 +554,27 @@ Partial Class form4fn
         Me.Label36.Location = New System.Drawing.Point(250, 70)
         Me.Label36.Size = New System.Drawing.Size(220, 24)
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Nome conexão:"
         Me.XtraTabPage1.Controls.Add(Me.Label36)
         Me.Label34.Location = New System.Drawing.Point(490, 70)
         Me.Label34.Size = New System.Drawing.Size(220, 24)
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage1.Controls.Add(Me.Label34)
         Me.GroupBox1.Location = New System.Drawing.Point(10, 100)
         Me.GroupBox1.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Text = "(#tfiltro#) Filtro 1"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox1)
         Me.Label63.Location = New System.Drawing.Point(250, 100)
         Me.Label63.Size = New System.Drawing.Size(220, 24)
         Me.Label63.Name = "Label63"
+        Me.Label63.Text = "Não utilize VIRGULA entre campos"
         Me.XtraTabPage1.Controls.Add(Me.Label63)
         Me.GroupBox17.Location = New System.Drawing.Point(490, 100)
         Me.GroupBox17.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox17.Name = "GroupBox17"
+        Me.GroupBox17.Text = "Conexão (opcional)"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox17)
         Me.ComboBox2.Location = New System.Drawing.Point(10, 130)
         Me.ComboBox2.Size = New System.Drawing.Size(220, 24)
@@ -573,6 +583,7 @@ Partial Class form4fn
         Me.Label38.Location = New System.Drawing.Point(250, 130)
         Me.Label38.Size = New System.Drawing.Size(220, 24)
         Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Nome conexão WEB:"
         Me.XtraTabPage1.Controls.Add(Me.Label38)
         Me.ComboBox3.Location = New System.Drawing.Point(490, 130)
         Me.ComboBox3.Size = New System.Drawing.Size(220, 24)
@@ -581,37 +592,45 @@ Partial Class form4fn
         Me.Label39.Location = New System.Drawing.Point(10, 160)
         Me.Label39.Size = New System.Drawing.Size(220, 24)
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Nome conexão:"
         Me.XtraTabPage1.Controls.Add(Me.Label39)
         Me.XtraTabPage2.Name = "XtraTabPage2"
-        Me.XtraTabPage2.Text = "XtraTabPage2"
+        Me.XtraTabPage2.Text = "Filtro 1"
         Me.XtraTabPage2.AutoScroll = True
         Me.Label40.Location = New System.Drawing.Point(10, 10)
         Me.Label40.Size = New System.Drawing.Size(220, 24)
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage2.Controls.Add(Me.Label40)
         Me.GroupBox8.Location = New System.Drawing.Point(250, 10)
         Me.GroupBox8.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox8.Name = "GroupBox8"
+        Me.GroupBox8.Text = "Opções"
         Me.XtraTabPage2.Controls.Add(Me.GroupBox8)
         Me.CheckBox45.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox45.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox45.Name = "CheckBox45"
+        Me.CheckBox45.Text = "Não abrir selecionado"
         Me.XtraTabPage2.Controls.Add(Me.CheckBox45)
         Me.CheckBox4.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox4.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.Text = "Selecionar 1o item"
         Me.XtraTabPage2.Controls.Add(Me.CheckBox4)
         Me.CheckBox38.Location = New System.Drawing.Point(250, 40)
         Me.CheckBox38.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox38.Name = "CheckBox38"
+        Me.CheckBox38.Text = "Não mostrar TODOS"
         Me.XtraTabPage2.Controls.Add(Me.CheckBox38)
         Me.CheckBox27.Location = New System.Drawing.Point(490, 40)
         Me.CheckBox27.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox27.Name = "CheckBox27"
+        Me.CheckBox27.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage2.Controls.Add(Me.CheckBox27)
         Me.CheckBox8.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox8.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox8.Name = "CheckBox8"
+        Me.CheckBox8.Text = "Mostrar Todos ao final"
         Me.XtraTabPage2.Controls.Add(Me.CheckBox8)
         Me.TextBox10.Location = New System.Drawing.Point(250, 70)
         Me.TextBox10.Size = New System.Drawing.Size(220, 24)
@@ -620,6 +639,7 @@ Partial Class form4fn
         Me.Label12.Location = New System.Drawing.Point(490, 70)
         Me.Label12.Size = New System.Drawing.Size(220, 24)
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Tamanho combo:"
         Me.XtraTabPage2.Controls.Add(Me.Label12)
         Me.TextBox15.Location = New System.Drawing.Point(10, 100)
         Me.TextBox15.Size = New System.Drawing.Size(220, 24)
@@ -628,6 +648,7 @@ Partial Class form4fn
         Me.Label15.Location = New System.Drawing.Point(250, 100)
         Me.Label15.Size = New System.Drawing.Size(220, 24)
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Nome campo filtro:"
         Me.XtraTabPage2.Controls.Add(Me.Label15)
         Me.TextBox14.Location = New System.Drawing.Point(490, 100)
         Me.TextBox14.Size = New System.Drawing.Size(220, 24)
@@ -636,6 +657,7 @@ Partial Class form4fn
         Me.Label14.Location = New System.Drawing.Point(10, 130)
         Me.Label14.Size = New System.Drawing.Size(220, 24)
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Titulo campo filtro:"
         Me.XtraTabPage2.Controls.Add(Me.Label14)
         Me.TextBox13.Location = New System.Drawing.Point(250, 130)
         Me.TextBox13.Size = New System.Drawing.Size(220, 24)
@@ -644,17 +666,20 @@ Partial Class form4fn
         Me.Label13.Location = New System.Drawing.Point(490, 130)
         Me.Label13.Size = New System.Drawing.Size(220, 24)
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage2.Controls.Add(Me.Label13)
         Me.GroupBox2.Location = New System.Drawing.Point(10, 160)
         Me.GroupBox2.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Text = "(#tfiltro2#) Filtro 2"
         Me.XtraTabPage2.Controls.Add(Me.GroupBox2)
         Me.XtraTabPage3.Name = "XtraTabPage3"
-        Me.XtraTabPage3.Text = "XtraTabPage3"
+        Me.XtraTabPage3.Text = "Filtro 2"
         Me.XtraTabPage3.AutoScroll = True
         Me.GroupBox18.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox18.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox18.Name = "GroupBox18"
+        Me.GroupBox18.Text = "Conexão (opcional)"
         Me.XtraTabPage3.Controls.Add(Me.GroupBox18)
         Me.ComboBox4.Location = New System.Drawing.Point(250, 10)
         Me.ComboBox4.Size = New System.Drawing.Size(220, 24)
@@ -663,6 +688,7 @@ Partial Class form4fn
         Me.Label45.Location = New System.Drawing.Point(490, 10)
         Me.Label45.Size = New System.Drawing.Size(220, 24)
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Nome conexão WEB:"
         Me.XtraTabPage3.Controls.Add(Me.Label45)
         Me.ComboBox6.Location = New System.Drawing.Point(10, 40)
         Me.ComboBox6.Size = New System.Drawing.Size(220, 24)
@@ -671,42 +697,52 @@ Partial Class form4fn
         Me.Label46.Location = New System.Drawing.Point(250, 40)
         Me.Label46.Size = New System.Drawing.Size(220, 24)
         Me.Label46.Name = "Label46"
+        Me.Label46.Text = "Nome conexão:"
         Me.XtraTabPage3.Controls.Add(Me.Label46)
         Me.Label47.Location = New System.Drawing.Point(490, 40)
         Me.Label47.Size = New System.Drawing.Size(220, 24)
         Me.Label47.Name = "Label47"
+        Me.Label47.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage3.Controls.Add(Me.Label47)
         Me.GroupBox9.Location = New System.Drawing.Point(10, 70)
         Me.GroupBox9.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox9.Name = "GroupBox9"
+        Me.GroupBox9.Text = "Opções"
         Me.XtraTabPage3.Controls.Add(Me.GroupBox9)
         Me.CheckBox46.Location = New System.Drawing.Point(250, 70)
         Me.CheckBox46.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox46.Name = "CheckBox46"
+        Me.CheckBox46.Text = "Não abrir selecionado"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox46)
         Me.CheckBox39.Location = New System.Drawing.Point(490, 70)
         Me.CheckBox39.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox39.Name = "CheckBox39"
+        Me.CheckBox39.Text = "Não mostrar TODOS"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox39)
         Me.CheckBox9.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox9.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox9.Name = "CheckBox9"
+        Me.CheckBox9.Text = "Mostrar ao final"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox9)
         Me.CheckBox28.Location = New System.Drawing.Point(250, 100)
         Me.CheckBox28.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox28.Name = "CheckBox28"
+        Me.CheckBox28.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox28)
         Me.Label42.Location = New System.Drawing.Point(490, 100)
         Me.Label42.Size = New System.Drawing.Size(220, 24)
         Me.Label42.Name = "Label42"
+        Me.Label42.Text = "Tamanho combo:"
         Me.XtraTabPage3.Controls.Add(Me.Label42)
         Me.Label43.Location = New System.Drawing.Point(10, 130)
         Me.Label43.Size = New System.Drawing.Size(220, 24)
         Me.Label43.Name = "Label43"
+        Me.Label43.Text = "Nome campo filtro:"
         Me.XtraTabPage3.Controls.Add(Me.Label43)
         Me.Label44.Location = New System.Drawing.Point(250, 130)
         Me.Label44.Size = New System.Drawing.Size(220, 24)
         Me.Label44.Name = "Label44"
+        Me.Label44.Text = "Titulo campo filtro:"
         Me.XtraTabPage3.Controls.Add(Me.Label44)
         Me.TextBox11.Location = New System.Drawing.Point(490, 130)
         Me.TextBox11.Size = New System.Drawing.Size(220, 24)
@@ -717,7 +753,7 @@ Partial Class form4fn
         Me.TextBox1.Name = "TextBox1"
         Me.XtraTabPage3.Controls.Add(Me.TextBox1)
         Me.XtraTabPage4.Name = "XtraTabPage4"
-        Me.XtraTabPage4.Text = "XtraTabPage4"
+        Me.XtraTabPage4.Text = "Filtro 3"
         Me.XtraTabPage4.AutoScroll = True
         Me.TextBox2.Location = New System.Drawing.Point(10, 10)
         Me.TextBox2.Size = New System.Drawing.Size(220, 24)
@@ -726,6 +762,7 @@ Partial Class form4fn
         Me.CheckBox1.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox1.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "Selecionar 1o item"
         Me.XtraTabPage4.Controls.Add(Me.CheckBox1)
         Me.TextBox3.Location = New System.Drawing.Point(490, 10)
         Me.TextBox3.Size = New System.Drawing.Size(220, 24)
@@ -734,14 +771,17 @@ Partial Class form4fn
         Me.Label5.Location = New System.Drawing.Point(10, 40)
         Me.Label5.Size = New System.Drawing.Size(220, 24)
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage4.Controls.Add(Me.Label5)
         Me.GroupBox3.Location = New System.Drawing.Point(250, 40)
         Me.GroupBox3.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.Text = "(#tfiltro3#) Filtro 3"
         Me.XtraTabPage4.Controls.Add(Me.GroupBox3)
         Me.GroupBox19.Location = New System.Drawing.Point(490, 40)
         Me.GroupBox19.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox19.Name = "GroupBox19"
+        Me.GroupBox19.Text = "Conexão (opcional)"
         Me.XtraTabPage4.Controls.Add(Me.GroupBox19)
         Me.ComboBox7.Location = New System.Drawing.Point(10, 70)
         Me.ComboBox7.Size = New System.Drawing.Size(220, 24)
@@ -750,6 +790,7 @@ Partial Class form4fn
         Me.Label48.Location = New System.Drawing.Point(250, 70)
         Me.Label48.Size = New System.Drawing.Size(220, 24)
         Me.Label48.Name = "Label48"
+        Me.Label48.Text = "Nome conexão WEB:"
         Me.XtraTabPage4.Controls.Add(Me.Label48)
         Me.ComboBox8.Location = New System.Drawing.Point(490, 70)
         Me.ComboBox8.Size = New System.Drawing.Size(220, 24)
@@ -758,45 +799,55 @@ Partial Class form4fn
         Me.Label49.Location = New System.Drawing.Point(10, 100)
         Me.Label49.Size = New System.Drawing.Size(220, 24)
         Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Nome conexão:"
         Me.XtraTabPage4.Controls.Add(Me.Label49)
         Me.Label50.Location = New System.Drawing.Point(250, 100)
         Me.Label50.Size = New System.Drawing.Size(220, 24)
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage4.Controls.Add(Me.Label50)
         Me.GroupBox10.Location = New System.Drawing.Point(490, 100)
         Me.GroupBox10.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox10.Name = "GroupBox10"
+        Me.GroupBox10.Text = "Opções"
         Me.XtraTabPage4.Controls.Add(Me.GroupBox10)
         Me.CheckBox47.Location = New System.Drawing.Point(10, 130)
         Me.CheckBox47.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox47.Name = "CheckBox47"
+        Me.CheckBox47.Text = "Não abrir selecionado"
         Me.XtraTabPage4.Controls.Add(Me.CheckBox47)
         Me.CheckBox40.Location = New System.Drawing.Point(250, 130)
         Me.CheckBox40.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox40.Name = "CheckBox40"
+        Me.CheckBox40.Text = "Não mostrar TODOS"
         Me.XtraTabPage4.Controls.Add(Me.CheckBox40)
         Me.CheckBox29.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox29.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox29.Name = "CheckBox29"
+        Me.CheckBox29.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage4.Controls.Add(Me.CheckBox29)
         Me.Label3.Location = New System.Drawing.Point(10, 160)
         Me.Label3.Size = New System.Drawing.Size(220, 24)
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Tamanho combo:"
         Me.XtraTabPage4.Controls.Add(Me.Label3)
         Me.XtraTabPage5.Name = "XtraTabPage5"
-        Me.XtraTabPage5.Text = "XtraTabPage5"
+        Me.XtraTabPage5.Text = "Filtro 4"
         Me.XtraTabPage5.AutoScroll = True
         Me.CheckBox10.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox10.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox10.Name = "CheckBox10"
+        Me.CheckBox10.Text = "Mostrar ao final"
         Me.XtraTabPage5.Controls.Add(Me.CheckBox10)
         Me.Label4.Location = New System.Drawing.Point(250, 10)
         Me.Label4.Size = New System.Drawing.Size(220, 24)
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Nome campo filtro:"
         Me.XtraTabPage5.Controls.Add(Me.Label4)
         Me.Label16.Location = New System.Drawing.Point(490, 10)
         Me.Label16.Size = New System.Drawing.Size(220, 24)
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Titulo campo filtro:"
         Me.XtraTabPage5.Controls.Add(Me.Label16)
         Me.TextBox12.Location = New System.Drawing.Point(10, 40)
         Me.TextBox12.Size = New System.Drawing.Size(220, 24)
@@ -813,6 +864,7 @@ Partial Class form4fn
         Me.CheckBox2.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox2.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Text = "Selecionar 1o item"
         Me.XtraTabPage5.Controls.Add(Me.CheckBox2)
         Me.TextBox6.Location = New System.Drawing.Point(250, 70)
         Me.TextBox6.Size = New System.Drawing.Size(220, 24)
@@ -821,14 +873,17 @@ Partial Class form4fn
         Me.Label8.Location = New System.Drawing.Point(490, 70)
         Me.Label8.Size = New System.Drawing.Size(220, 24)
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage5.Controls.Add(Me.Label8)
         Me.GroupBox4.Location = New System.Drawing.Point(10, 100)
         Me.GroupBox4.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Text = "(#tfiltro4) Filtro 4"
         Me.XtraTabPage5.Controls.Add(Me.GroupBox4)
         Me.GroupBox20.Location = New System.Drawing.Point(250, 100)
         Me.GroupBox20.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox20.Name = "GroupBox20"
+        Me.GroupBox20.Text = "Conexão (opcional)"
         Me.XtraTabPage5.Controls.Add(Me.GroupBox20)
         Me.ComboBox9.Location = New System.Drawing.Point(490, 100)
         Me.ComboBox9.Size = New System.Drawing.Size(220, 24)
@@ -837,6 +892,7 @@ Partial Class form4fn
         Me.Label51.Location = New System.Drawing.Point(10, 130)
         Me.Label51.Size = New System.Drawing.Size(220, 24)
         Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Nome conexão WEB:"
         Me.XtraTabPage5.Controls.Add(Me.Label51)
         Me.ComboBox10.Location = New System.Drawing.Point(250, 130)
         Me.ComboBox10.Size = New System.Drawing.Size(220, 24)
@@ -845,45 +901,55 @@ Partial Class form4fn
         Me.Label52.Location = New System.Drawing.Point(490, 130)
         Me.Label52.Size = New System.Drawing.Size(220, 24)
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Nome conexão:"
         Me.XtraTabPage5.Controls.Add(Me.Label52)
         Me.Label53.Location = New System.Drawing.Point(10, 160)
         Me.Label53.Size = New System.Drawing.Size(220, 24)
         Me.Label53.Name = "Label53"
+        Me.Label53.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage5.Controls.Add(Me.Label53)
         Me.XtraTabPage6.Name = "XtraTabPage6"
-        Me.XtraTabPage6.Text = "XtraTabPage6"
+        Me.XtraTabPage6.Text = "Filtro 5"
         Me.XtraTabPage6.AutoScroll = True
         Me.GroupBox11.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox11.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox11.Name = "GroupBox11"
+        Me.GroupBox11.Text = "Opções"
         Me.XtraTabPage6.Controls.Add(Me.GroupBox11)
         Me.CheckBox48.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox48.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox48.Name = "CheckBox48"
+        Me.CheckBox48.Text = "Não abrir selecionado"
         Me.XtraTabPage6.Controls.Add(Me.CheckBox48)
         Me.CheckBox41.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox41.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox41.Name = "CheckBox41"
+        Me.CheckBox41.Text = "Não mostrar TODOS"
         Me.XtraTabPage6.Controls.Add(Me.CheckBox41)
         Me.Label6.Location = New System.Drawing.Point(10, 40)
         Me.Label6.Size = New System.Drawing.Size(220, 24)
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Tamanho combo:"
         Me.XtraTabPage6.Controls.Add(Me.Label6)
         Me.CheckBox30.Location = New System.Drawing.Point(250, 40)
         Me.CheckBox30.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox30.Name = "CheckBox30"
+        Me.CheckBox30.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage6.Controls.Add(Me.CheckBox30)
         Me.CheckBox11.Location = New System.Drawing.Point(490, 40)
         Me.CheckBox11.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox11.Name = "CheckBox11"
+        Me.CheckBox11.Text = "Mostrar ao final"
         Me.XtraTabPage6.Controls.Add(Me.CheckBox11)
         Me.Label7.Location = New System.Drawing.Point(10, 70)
         Me.Label7.Size = New System.Drawing.Size(220, 24)
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Nome campo filtro:"
         Me.XtraTabPage6.Controls.Add(Me.Label7)
         Me.Label17.Location = New System.Drawing.Point(250, 70)
         Me.Label17.Size = New System.Drawing.Size(220, 24)
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Titulo campo filtro:"
         Me.XtraTabPage6.Controls.Add(Me.Label17)
         Me.TextBox16.Location = New System.Drawing.Point(490, 70)
         Me.TextBox16.Size = New System.Drawing.Size(220, 24)
@@ -892,6 +958,7 @@ Partial Class form4fn
         Me.CheckBox3.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox3.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.Text = "Selecionar 1o item"
         Me.XtraTabPage6.Controls.Add(Me.CheckBox3)
         Me.TextBox7.Location = New System.Drawing.Point(250, 100)
         Me.TextBox7.Size = New System.Drawing.Size(220, 24)
@@ -908,17 +975,20 @@ Partial Class form4fn
         Me.Label11.Location = New System.Drawing.Point(250, 130)
         Me.Label11.Size = New System.Drawing.Size(220, 24)
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage6.Controls.Add(Me.Label11)
         Me.GroupBox5.Location = New System.Drawing.Point(490, 130)
         Me.GroupBox5.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Text = "(#tfiltro5) Filtro 5"
         Me.XtraTabPage6.Controls.Add(Me.GroupBox5)
         Me.GroupBox21.Location = New System.Drawing.Point(10, 160)
         Me.GroupBox21.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox21.Name = "GroupBox21"
+        Me.GroupBox21.Text = "Conexão (opcional)"
         Me.XtraTabPage6.Controls.Add(Me.GroupBox21)
         Me.XtraTabPage7.Name = "XtraTabPage7"
-        Me.XtraTabPage7.Text = "XtraTabPage7"
+        Me.XtraTabPage7.Text = "Filtro 6"
         Me.XtraTabPage7.AutoScroll = True
         Me.ComboBox11.Location = New System.Drawing.Point(10, 10)
         Me.ComboBox11.Size = New System.Drawing.Size(220, 24)
@@ -927,6 +997,7 @@ Partial Class form4fn
         Me.Label54.Location = New System.Drawing.Point(250, 10)
         Me.Label54.Size = New System.Drawing.Size(220, 24)
         Me.Label54.Name = "Label54"
+        Me.Label54.Text = "Nome conexão WEB:"
         Me.XtraTabPage7.Controls.Add(Me.Label54)
         Me.ComboBox12.Location = New System.Drawing.Point(490, 10)
         Me.ComboBox12.Size = New System.Drawing.Size(220, 24)
@@ -935,42 +1006,52 @@ Partial Class form4fn
         Me.Label55.Location = New System.Drawing.Point(10, 40)
         Me.Label55.Size = New System.Drawing.Size(220, 24)
         Me.Label55.Name = "Label55"
+        Me.Label55.Text = "Nome conexão:"
         Me.XtraTabPage7.Controls.Add(Me.Label55)
         Me.Label56.Location = New System.Drawing.Point(250, 40)
         Me.Label56.Size = New System.Drawing.Size(220, 24)
         Me.Label56.Name = "Label56"
+        Me.Label56.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage7.Controls.Add(Me.Label56)
         Me.GroupBox12.Location = New System.Drawing.Point(490, 40)
         Me.GroupBox12.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox12.Name = "GroupBox12"
+        Me.GroupBox12.Text = "Opções"
         Me.XtraTabPage7.Controls.Add(Me.GroupBox12)
         Me.CheckBox49.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox49.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox49.Name = "CheckBox49"
+        Me.CheckBox49.Text = "Não abrir selecionado"
         Me.XtraTabPage7.Controls.Add(Me.CheckBox49)
         Me.CheckBox42.Location = New System.Drawing.Point(250, 70)
         Me.CheckBox42.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox42.Name = "CheckBox42"
+        Me.CheckBox42.Text = "Não mostrar TODOS"
         Me.XtraTabPage7.Controls.Add(Me.CheckBox42)
         Me.Label9.Location = New System.Drawing.Point(490, 70)
         Me.Label9.Size = New System.Drawing.Size(220, 24)
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Tamanho combo:"
         Me.XtraTabPage7.Controls.Add(Me.Label9)
         Me.CheckBox31.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox31.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox31.Name = "CheckBox31"
+        Me.CheckBox31.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage7.Controls.Add(Me.CheckBox31)
         Me.CheckBox12.Location = New System.Drawing.Point(250, 100)
         Me.CheckBox12.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox12.Name = "CheckBox12"
+        Me.CheckBox12.Text = "Mostrar ao final"
         Me.XtraTabPage7.Controls.Add(Me.CheckBox12)
         Me.Label10.Location = New System.Drawing.Point(490, 100)
         Me.Label10.Size = New System.Drawing.Size(220, 24)
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Nome campo filtro:"
         Me.XtraTabPage7.Controls.Add(Me.Label10)
         Me.Label18.Location = New System.Drawing.Point(10, 130)
         Me.Label18.Size = New System.Drawing.Size(220, 24)
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Titulo campo filtro:"
         Me.XtraTabPage7.Controls.Add(Me.Label18)
         Me.TextBox17.Location = New System.Drawing.Point(250, 130)
         Me.TextBox17.Size = New System.Drawing.Size(220, 24)
@@ -979,13 +1060,14 @@ Partial Class form4fn
         Me.CheckBox6.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox6.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox6.Name = "CheckBox6"
+        Me.CheckBox6.Text = "Selecionar 1o item"
         Me.XtraTabPage7.Controls.Add(Me.CheckBox6)
         Me.TextBox18.Location = New System.Drawing.Point(10, 160)
         Me.TextBox18.Size = New System.Drawing.Size(220, 24)
         Me.TextBox18.Name = "TextBox18"
         Me.XtraTabPage7.Controls.Add(Me.TextBox18)
         Me.XtraTabPage8.Name = "XtraTabPage8"
-        Me.XtraTabPage8.Text = "XtraTabPage8"
+        Me.XtraTabPage8.Text = "Filtro 7"
         Me.XtraTabPage8.AutoScroll = True
         Me.TextBox19.Location = New System.Drawing.Point(10, 10)
         Me.TextBox19.Size = New System.Drawing.Size(220, 24)
@@ -998,14 +1080,17 @@ Partial Class form4fn
         Me.Label22.Location = New System.Drawing.Point(490, 10)
         Me.Label22.Size = New System.Drawing.Size(220, 24)
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage8.Controls.Add(Me.Label22)
         Me.GroupBox6.Location = New System.Drawing.Point(10, 40)
         Me.GroupBox6.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Text = "(#tfiltro6#) Filtro 6"
         Me.XtraTabPage8.Controls.Add(Me.GroupBox6)
         Me.GroupBox22.Location = New System.Drawing.Point(250, 40)
         Me.GroupBox22.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox22.Name = "GroupBox22"
+        Me.GroupBox22.Text = "Conexão (opcional)"
         Me.XtraTabPage8.Controls.Add(Me.GroupBox22)
         Me.ComboBox13.Location = New System.Drawing.Point(490, 40)
         Me.ComboBox13.Size = New System.Drawing.Size(220, 24)
@@ -1014,6 +1099,7 @@ Partial Class form4fn
         Me.Label57.Location = New System.Drawing.Point(10, 70)
         Me.Label57.Size = New System.Drawing.Size(220, 24)
         Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Nome conexão WEB:"
         Me.XtraTabPage8.Controls.Add(Me.Label57)
         Me.ComboBox14.Location = New System.Drawing.Point(250, 70)
         Me.ComboBox14.Size = New System.Drawing.Size(220, 24)
@@ -1022,45 +1108,55 @@ Partial Class form4fn
         Me.Label58.Location = New System.Drawing.Point(490, 70)
         Me.Label58.Size = New System.Drawing.Size(220, 24)
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "Nome conexão:"
         Me.XtraTabPage8.Controls.Add(Me.Label58)
         Me.Label59.Location = New System.Drawing.Point(10, 100)
         Me.Label59.Size = New System.Drawing.Size(220, 24)
         Me.Label59.Name = "Label59"
+        Me.Label59.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage8.Controls.Add(Me.Label59)
         Me.GroupBox13.Location = New System.Drawing.Point(250, 100)
         Me.GroupBox13.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox13.Name = "GroupBox13"
+        Me.GroupBox13.Text = "Opções"
         Me.XtraTabPage8.Controls.Add(Me.GroupBox13)
         Me.CheckBox50.Location = New System.Drawing.Point(490, 100)
         Me.CheckBox50.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox50.Name = "CheckBox50"
+        Me.CheckBox50.Text = "Não abrir selecionado"
         Me.XtraTabPage8.Controls.Add(Me.CheckBox50)
         Me.CheckBox43.Location = New System.Drawing.Point(10, 130)
         Me.CheckBox43.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox43.Name = "CheckBox43"
+        Me.CheckBox43.Text = "Não mostrar TODOS"
         Me.XtraTabPage8.Controls.Add(Me.CheckBox43)
         Me.CheckBox13.Location = New System.Drawing.Point(250, 130)
         Me.CheckBox13.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox13.Name = "CheckBox13"
+        Me.CheckBox13.Text = "Mostrar ao final"
         Me.XtraTabPage8.Controls.Add(Me.CheckBox13)
         Me.Label19.Location = New System.Drawing.Point(490, 130)
         Me.Label19.Size = New System.Drawing.Size(220, 24)
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Tamanho combo:"
         Me.XtraTabPage8.Controls.Add(Me.Label19)
         Me.CheckBox32.Location = New System.Drawing.Point(10, 160)
         Me.CheckBox32.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox32.Name = "CheckBox32"
+        Me.CheckBox32.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage8.Controls.Add(Me.CheckBox32)
         Me.XtraTabPage9.Name = "XtraTabPage9"
-        Me.XtraTabPage9.Text = "XtraTabPage9"
+        Me.XtraTabPage9.Text = "Filtro 8"
         Me.XtraTabPage9.AutoScroll = True
         Me.Label20.Location = New System.Drawing.Point(10, 10)
         Me.Label20.Size = New System.Drawing.Size(220, 24)
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Nome campo filtro:"
         Me.XtraTabPage9.Controls.Add(Me.Label20)
         Me.Label21.Location = New System.Drawing.Point(250, 10)
         Me.Label21.Size = New System.Drawing.Size(220, 24)
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Titulo campo filtro:"
         Me.XtraTabPage9.Controls.Add(Me.Label21)
         Me.TextBox21.Location = New System.Drawing.Point(490, 10)
         Me.TextBox21.Size = New System.Drawing.Size(220, 24)
@@ -1069,6 +1165,7 @@ Partial Class form4fn
         Me.CheckBox7.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox7.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox7.Name = "CheckBox7"
+        Me.CheckBox7.Text = "Selecionar 1o item"
         Me.XtraTabPage9.Controls.Add(Me.CheckBox7)
         Me.TextBox22.Location = New System.Drawing.Point(250, 40)
         Me.TextBox22.Size = New System.Drawing.Size(220, 24)
@@ -1085,14 +1182,17 @@ Partial Class form4fn
         Me.Label26.Location = New System.Drawing.Point(250, 70)
         Me.Label26.Size = New System.Drawing.Size(220, 24)
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage9.Controls.Add(Me.Label26)
         Me.GroupBox7.Location = New System.Drawing.Point(490, 70)
         Me.GroupBox7.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox7.Name = "GroupBox7"
+        Me.GroupBox7.Text = "Filtro 9 (#tfiltro9#)"
         Me.XtraTabPage9.Controls.Add(Me.GroupBox7)
         Me.GroupBox23.Location = New System.Drawing.Point(10, 100)
         Me.GroupBox23.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox23.Name = "GroupBox23"
+        Me.GroupBox23.Text = "Conexão (opcional)"
         Me.XtraTabPage9.Controls.Add(Me.GroupBox23)
         Me.ComboBox15.Location = New System.Drawing.Point(250, 100)
         Me.ComboBox15.Size = New System.Drawing.Size(220, 24)
@@ -1101,6 +1201,7 @@ Partial Class form4fn
         Me.Label60.Location = New System.Drawing.Point(490, 100)
         Me.Label60.Size = New System.Drawing.Size(220, 24)
         Me.Label60.Name = "Label60"
+        Me.Label60.Text = "Nome conexão WEB:"
         Me.XtraTabPage9.Controls.Add(Me.Label60)
         Me.ComboBox16.Location = New System.Drawing.Point(10, 130)
         Me.ComboBox16.Size = New System.Drawing.Size(220, 24)
@@ -1109,51 +1210,62 @@ Partial Class form4fn
         Me.Label61.Location = New System.Drawing.Point(250, 130)
         Me.Label61.Size = New System.Drawing.Size(220, 24)
         Me.Label61.Name = "Label61"
+        Me.Label61.Text = "Nome conexão:"
         Me.XtraTabPage9.Controls.Add(Me.Label61)
         Me.Label62.Location = New System.Drawing.Point(490, 130)
         Me.Label62.Size = New System.Drawing.Size(220, 24)
         Me.Label62.Name = "Label62"
+        Me.Label62.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage9.Controls.Add(Me.Label62)
         Me.GroupBox14.Location = New System.Drawing.Point(10, 160)
         Me.GroupBox14.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox14.Name = "GroupBox14"
+        Me.GroupBox14.Text = "Opções"
         Me.XtraTabPage9.Controls.Add(Me.GroupBox14)
         Me.XtraTabPage10.Name = "XtraTabPage10"
-        Me.XtraTabPage10.Text = "XtraTabPage10"
+        Me.XtraTabPage10.Text = "Filtro 9"
         Me.XtraTabPage10.AutoScroll = True
         Me.XtraTabPage10.Controls.Add(Me.XtraTabControl2)
         Me.XtraTabPage10.Controls.Add(Me.XtraTabControl3)
         Me.CheckBox51.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox51.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox51.Name = "CheckBox51"
+        Me.CheckBox51.Text = "Não abrir selecionado"
         Me.XtraTabPage10.Controls.Add(Me.CheckBox51)
         Me.CheckBox44.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox44.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox44.Name = "CheckBox44"
+        Me.CheckBox44.Text = "Não mostrar TODOS"
         Me.XtraTabPage10.Controls.Add(Me.CheckBox44)
         Me.CheckBox36.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox36.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox36.Name = "CheckBox36"
+        Me.CheckBox36.Text = "Mostrar ao final"
         Me.XtraTabPage10.Controls.Add(Me.CheckBox36)
         Me.CheckBox33.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox33.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox33.Name = "CheckBox33"
+        Me.CheckBox33.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage10.Controls.Add(Me.CheckBox33)
         Me.Label23.Location = New System.Drawing.Point(250, 40)
         Me.Label23.Size = New System.Drawing.Size(220, 24)
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Tamanho combo:"
         Me.XtraTabPage10.Controls.Add(Me.Label23)
         Me.Label24.Location = New System.Drawing.Point(490, 40)
         Me.Label24.Size = New System.Drawing.Size(220, 24)
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Nome campo filtro:"
         Me.XtraTabPage10.Controls.Add(Me.Label24)
         Me.CheckBox37.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox37.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox37.Name = "CheckBox37"
+        Me.CheckBox37.Text = "Selecionar 1o item"
         Me.XtraTabPage10.Controls.Add(Me.CheckBox37)
         Me.Label25.Location = New System.Drawing.Point(250, 70)
         Me.Label25.Size = New System.Drawing.Size(220, 24)
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Titulo campo filtro:"
         Me.XtraTabPage10.Controls.Add(Me.Label25)
         Me.TextBox34.Location = New System.Drawing.Point(490, 70)
         Me.TextBox34.Size = New System.Drawing.Size(220, 24)
@@ -1174,6 +1286,7 @@ Partial Class form4fn
         Me.Label41.Location = New System.Drawing.Point(10, 130)
         Me.Label41.Size = New System.Drawing.Size(220, 24)
         Me.Label41.Name = "Label41"
+        Me.Label41.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage10.Controls.Add(Me.Label41)
         Me.Label2.Location = New System.Drawing.Point(250, 130)
         Me.Label2.Size = New System.Drawing.Size(220, 24)
@@ -1184,11 +1297,12 @@ Partial Class form4fn
         Me.XtraTabControl2.Size = New System.Drawing.Size(720, 300)
         Me.XtraTabControl2.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage11, Me.XtraTabPage12})
         Me.XtraTabPage11.Name = "XtraTabPage11"
-        Me.XtraTabPage11.Text = "XtraTabPage11"
+        Me.XtraTabPage11.Text = "Filtro livre 1"
         Me.XtraTabPage11.AutoScroll = True
         Me.CheckBox17.Location = New System.Drawing.Point(10, 10)
         Me.CheckBox17.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox17.Name = "CheckBox17"
+        Me.CheckBox17.Text = "Ativar Cod. Barras/QR Code (APP)"
         Me.XtraTabPage11.Controls.Add(Me.CheckBox17)
         Me.TextBox30.Location = New System.Drawing.Point(250, 10)
         Me.TextBox30.Size = New System.Drawing.Size(220, 24)
@@ -1197,6 +1311,7 @@ Partial Class form4fn
         Me.Label32.Location = New System.Drawing.Point(490, 10)
         Me.Label32.Size = New System.Drawing.Size(220, 24)
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Nome campo filtro:"
         Me.XtraTabPage11.Controls.Add(Me.Label32)
         Me.TextBox24.Location = New System.Drawing.Point(10, 40)
         Me.TextBox24.Size = New System.Drawing.Size(220, 24)
@@ -1205,6 +1320,7 @@ Partial Class form4fn
         Me.Label30.Location = New System.Drawing.Point(250, 40)
         Me.Label30.Size = New System.Drawing.Size(220, 24)
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Tamanho filtro:"
         Me.XtraTabPage11.Controls.Add(Me.Label30)
         Me.TextBox27.Location = New System.Drawing.Point(490, 40)
         Me.TextBox27.Size = New System.Drawing.Size(220, 24)
@@ -1213,6 +1329,7 @@ Partial Class form4fn
         Me.Label29.Location = New System.Drawing.Point(10, 70)
         Me.Label29.Size = New System.Drawing.Size(220, 24)
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Conteúdo default:"
         Me.XtraTabPage11.Controls.Add(Me.Label29)
         Me.TextBox25.Location = New System.Drawing.Point(250, 70)
         Me.TextBox25.Size = New System.Drawing.Size(220, 24)
@@ -1221,14 +1338,17 @@ Partial Class form4fn
         Me.Label27.Location = New System.Drawing.Point(490, 70)
         Me.Label27.Size = New System.Drawing.Size(220, 24)
         Me.Label27.Name = "Label27"
+        Me.Label27.Text = "Filtro livre 1:"
         Me.XtraTabPage11.Controls.Add(Me.Label27)
         Me.GroupBox24.Location = New System.Drawing.Point(10, 100)
         Me.GroupBox24.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox24.Name = "GroupBox24"
+        Me.GroupBox24.Text = "(#tfiltro7#) Filtro 7"
         Me.XtraTabPage11.Controls.Add(Me.GroupBox24)
         Me.GroupBox25.Location = New System.Drawing.Point(250, 100)
         Me.GroupBox25.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox25.Name = "GroupBox25"
+        Me.GroupBox25.Text = "Conexão (opcional)"
         Me.XtraTabPage11.Controls.Add(Me.GroupBox25)
         Me.ComboBox17.Location = New System.Drawing.Point(490, 100)
         Me.ComboBox17.Size = New System.Drawing.Size(220, 24)
@@ -1237,6 +1357,7 @@ Partial Class form4fn
         Me.Label64.Location = New System.Drawing.Point(10, 130)
         Me.Label64.Size = New System.Drawing.Size(220, 24)
         Me.Label64.Name = "Label64"
+        Me.Label64.Text = "Nome conexão WEB:"
         Me.XtraTabPage11.Controls.Add(Me.Label64)
         Me.ComboBox18.Location = New System.Drawing.Point(250, 130)
         Me.ComboBox18.Size = New System.Drawing.Size(220, 24)
@@ -1245,45 +1366,55 @@ Partial Class form4fn
         Me.Label65.Location = New System.Drawing.Point(490, 130)
         Me.Label65.Size = New System.Drawing.Size(220, 24)
         Me.Label65.Name = "Label65"
+        Me.Label65.Text = "Nome conexão:"
         Me.XtraTabPage11.Controls.Add(Me.Label65)
         Me.XtraTabPage12.Name = "XtraTabPage12"
-        Me.XtraTabPage12.Text = "XtraTabPage12"
+        Me.XtraTabPage12.Text = "Filtro 7"
         Me.XtraTabPage12.AutoScroll = True
         Me.Label66.Location = New System.Drawing.Point(10, 10)
         Me.Label66.Size = New System.Drawing.Size(220, 24)
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage12.Controls.Add(Me.Label66)
         Me.GroupBox26.Location = New System.Drawing.Point(250, 10)
         Me.GroupBox26.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox26.Name = "GroupBox26"
+        Me.GroupBox26.Text = "Opções"
         Me.XtraTabPage12.Controls.Add(Me.GroupBox26)
         Me.CheckBox18.Location = New System.Drawing.Point(490, 10)
         Me.CheckBox18.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox18.Name = "CheckBox18"
+        Me.CheckBox18.Text = "Não abrir selecionado"
         Me.XtraTabPage12.Controls.Add(Me.CheckBox18)
         Me.CheckBox19.Location = New System.Drawing.Point(10, 40)
         Me.CheckBox19.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox19.Name = "CheckBox19"
+        Me.CheckBox19.Text = "Não mostrar TODOS"
         Me.XtraTabPage12.Controls.Add(Me.CheckBox19)
         Me.CheckBox20.Location = New System.Drawing.Point(250, 40)
         Me.CheckBox20.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox20.Name = "CheckBox20"
+        Me.CheckBox20.Text = "Mostrar ao final"
         Me.XtraTabPage12.Controls.Add(Me.CheckBox20)
         Me.Label67.Location = New System.Drawing.Point(490, 40)
         Me.Label67.Size = New System.Drawing.Size(220, 24)
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Tamanho combo:"
         Me.XtraTabPage12.Controls.Add(Me.Label67)
         Me.CheckBox21.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox21.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox21.Name = "CheckBox21"
+        Me.CheckBox21.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage12.Controls.Add(Me.CheckBox21)
         Me.Label68.Location = New System.Drawing.Point(250, 70)
         Me.Label68.Size = New System.Drawing.Size(220, 24)
         Me.Label68.Name = "Label68"
+        Me.Label68.Text = "Nome campo filtro:"
         Me.XtraTabPage12.Controls.Add(Me.Label68)
         Me.Label69.Location = New System.Drawing.Point(490, 70)
         Me.Label69.Size = New System.Drawing.Size(220, 24)
         Me.Label69.Name = "Label69"
+        Me.Label69.Text = "Titulo campo filtro:"
         Me.XtraTabPage12.Controls.Add(Me.Label69)
         Me.TextBox37.Location = New System.Drawing.Point(10, 100)
         Me.TextBox37.Size = New System.Drawing.Size(220, 24)
@@ -1292,6 +1423,7 @@ Partial Class form4fn
         Me.CheckBox22.Location = New System.Drawing.Point(250, 100)
         Me.CheckBox22.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox22.Name = "CheckBox22"
+        Me.CheckBox22.Text = "Selecionar 1o item"
         Me.XtraTabPage12.Controls.Add(Me.CheckBox22)
         Me.TextBox38.Location = New System.Drawing.Point(490, 100)
         Me.TextBox38.Size = New System.Drawing.Size(220, 24)
@@ -1308,21 +1440,24 @@ Partial Class form4fn
         Me.Label70.Location = New System.Drawing.Point(490, 130)
         Me.Label70.Size = New System.Drawing.Size(220, 24)
         Me.Label70.Name = "Label70"
+        Me.Label70.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage12.Controls.Add(Me.Label70)
         Me.XtraTabControl3.Name = "XtraTabControl3"
         Me.XtraTabControl3.Location = New System.Drawing.Point(10, 10)
         Me.XtraTabControl3.Size = New System.Drawing.Size(720, 300)
         Me.XtraTabControl3.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage13, Me.XtraTabPage14})
         Me.XtraTabPage13.Name = "XtraTabPage13"
-        Me.XtraTabPage13.Text = "XtraTabPage13"
+        Me.XtraTabPage13.Text = "Filtro livre 2"
         Me.XtraTabPage13.AutoScroll = True
         Me.GroupBox27.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox27.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox27.Name = "GroupBox27"
+        Me.GroupBox27.Text = "(#tfiltro8#) Filtro 8"
         Me.XtraTabPage13.Controls.Add(Me.GroupBox27)
         Me.GroupBox28.Location = New System.Drawing.Point(250, 10)
         Me.GroupBox28.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox28.Name = "GroupBox28"
+        Me.GroupBox28.Text = "Conexão (opcional)"
         Me.XtraTabPage13.Controls.Add(Me.GroupBox28)
         Me.ComboBox19.Location = New System.Drawing.Point(490, 10)
         Me.ComboBox19.Size = New System.Drawing.Size(220, 24)
@@ -1331,6 +1466,7 @@ Partial Class form4fn
         Me.Label71.Location = New System.Drawing.Point(10, 40)
         Me.Label71.Size = New System.Drawing.Size(220, 24)
         Me.Label71.Name = "Label71"
+        Me.Label71.Text = "Nome conexão WEB:"
         Me.XtraTabPage13.Controls.Add(Me.Label71)
         Me.ComboBox20.Location = New System.Drawing.Point(250, 40)
         Me.ComboBox20.Size = New System.Drawing.Size(220, 24)
@@ -1339,45 +1475,55 @@ Partial Class form4fn
         Me.Label72.Location = New System.Drawing.Point(490, 40)
         Me.Label72.Size = New System.Drawing.Size(220, 24)
         Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Nome conexão:"
         Me.XtraTabPage13.Controls.Add(Me.Label72)
         Me.Label73.Location = New System.Drawing.Point(10, 70)
         Me.Label73.Size = New System.Drawing.Size(220, 24)
         Me.Label73.Name = "Label73"
+        Me.Label73.Text = "(opcional, por padrão assume do projeto)"
         Me.XtraTabPage13.Controls.Add(Me.Label73)
         Me.GroupBox29.Location = New System.Drawing.Point(250, 70)
         Me.GroupBox29.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox29.Name = "GroupBox29"
+        Me.GroupBox29.Text = "Opções"
         Me.XtraTabPage13.Controls.Add(Me.GroupBox29)
         Me.CheckBox23.Location = New System.Drawing.Point(490, 70)
         Me.CheckBox23.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox23.Name = "CheckBox23"
+        Me.CheckBox23.Text = "Não abrir selecionado"
         Me.XtraTabPage13.Controls.Add(Me.CheckBox23)
         Me.CheckBox24.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox24.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox24.Name = "CheckBox24"
+        Me.CheckBox24.Text = "Não mostrar TODOS"
         Me.XtraTabPage13.Controls.Add(Me.CheckBox24)
         Me.CheckBox25.Location = New System.Drawing.Point(250, 100)
         Me.CheckBox25.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox25.Name = "CheckBox25"
+        Me.CheckBox25.Text = "Mostrar ao final"
         Me.XtraTabPage13.Controls.Add(Me.CheckBox25)
         Me.Label74.Location = New System.Drawing.Point(490, 100)
         Me.Label74.Size = New System.Drawing.Size(220, 24)
         Me.Label74.Name = "Label74"
+        Me.Label74.Text = "Tamanho combo:"
         Me.XtraTabPage13.Controls.Add(Me.Label74)
         Me.CheckBox26.Location = New System.Drawing.Point(10, 130)
         Me.CheckBox26.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox26.Name = "CheckBox26"
+        Me.CheckBox26.Text = "Tornar invisivel ao retornar 1 valor"
         Me.XtraTabPage13.Controls.Add(Me.CheckBox26)
         Me.Label75.Location = New System.Drawing.Point(250, 130)
         Me.Label75.Size = New System.Drawing.Size(220, 24)
         Me.Label75.Name = "Label75"
+        Me.Label75.Text = "Nome campo filtro:"
         Me.XtraTabPage13.Controls.Add(Me.Label75)
         Me.Label76.Location = New System.Drawing.Point(490, 130)
         Me.Label76.Size = New System.Drawing.Size(220, 24)
         Me.Label76.Name = "Label76"
+        Me.Label76.Text = "Titulo campo filtro:"
         Me.XtraTabPage13.Controls.Add(Me.Label76)
         Me.XtraTabPage14.Name = "XtraTabPage14"
-        Me.XtraTabPage14.Text = "XtraTabPage14"
+        Me.XtraTabPage14.Text = "Filtro 8"
         Me.XtraTabPage14.AutoScroll = True
         Me.TextBox41.Location = New System.Drawing.Point(10, 10)
         Me.TextBox41.Size = New System.Drawing.Size(220, 24)
@@ -1386,6 +1532,7 @@ Partial Class form4fn
         Me.CheckBox34.Location = New System.Drawing.Point(250, 10)
         Me.CheckBox34.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox34.Name = "CheckBox34"
+        Me.CheckBox34.Text = "Selecionar 1o item"
         Me.XtraTabPage14.Controls.Add(Me.CheckBox34)
         Me.TextBox42.Location = New System.Drawing.Point(490, 10)
         Me.TextBox42.Size = New System.Drawing.Size(220, 24)
@@ -1402,6 +1549,7 @@ Partial Class form4fn
         Me.Label77.Location = New System.Drawing.Point(490, 40)
         Me.Label77.Size = New System.Drawing.Size(220, 24)
         Me.Label77.Name = "Label77"
+        Me.Label77.Text = "Query opcional de filtro: (ex. loja, filial, etc.)"
         Me.XtraTabPage14.Controls.Add(Me.Label77)
         Me.TextBox31.Location = New System.Drawing.Point(10, 70)
         Me.TextBox31.Size = New System.Drawing.Size(220, 24)
@@ -1410,6 +1558,7 @@ Partial Class form4fn
         Me.Label33.Location = New System.Drawing.Point(250, 70)
         Me.Label33.Size = New System.Drawing.Size(220, 24)
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Nome campo filtro:"
         Me.XtraTabPage14.Controls.Add(Me.Label33)
         Me.TextBox29.Location = New System.Drawing.Point(490, 70)
         Me.TextBox29.Size = New System.Drawing.Size(220, 24)
@@ -1418,6 +1567,7 @@ Partial Class form4fn
         Me.Label31.Location = New System.Drawing.Point(10, 100)
         Me.Label31.Size = New System.Drawing.Size(220, 24)
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Tamanho filtro:"
         Me.XtraTabPage14.Controls.Add(Me.Label31)
         Me.TextBox33.Location = New System.Drawing.Point(250, 100)
         Me.TextBox33.Size = New System.Drawing.Size(220, 24)
@@ -1426,10 +1576,12 @@ Partial Class form4fn
         Me.Label35.Location = New System.Drawing.Point(490, 100)
         Me.Label35.Size = New System.Drawing.Size(220, 24)
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Conteúdo default:"
         Me.XtraTabPage14.Controls.Add(Me.Label35)
         Me.Label28.Location = New System.Drawing.Point(10, 130)
         Me.Label28.Size = New System.Drawing.Size(220, 24)
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Filtro livre 2:"
         Me.XtraTabPage14.Controls.Add(Me.Label28)
         Me.TextBox26.Location = New System.Drawing.Point(250, 130)
         Me.TextBox26.Size = New System.Drawing.Size(220, 24)
@@ -1438,6 +1590,7 @@ Partial Class form4fn
         Me.CheckBox14.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox14.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox14.Name = "CheckBox14"
+        Me.CheckBox14.Text = "Recarregar ao atualizar"
         Me.XtraTabPage14.Controls.Add(Me.CheckBox14)
         Me.ClientSize = New System.Drawing.Size(780, 560)
         Me.Controls.Add(Me.XtraTabControl1)

@@ -194,7 +194,8 @@ Public Class form_power
                         Dim bm As New Bitmap(tabp.Width, tabp.Height, Drawing.Imaging.PixelFormat.Format32bppArgb)
                         tabp.DrawToBitmap(bm, tabp.ClientRectangle)
                         fimg = pastaprojeto & "\temp\" & naba & ".bmp"
-                        bm.Save(fimg, System.Drawing.Imaging.ImageFormat.Bmp)
+                        ' With the system's separator: Mono's libgdiplus takes the path as written.
+                        bm.Save(Replace(fimg, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
                         ' A blank or non-numeric width or height falls back to the captured
                         ' control's own size.
                         If Not IsNumeric(w) Then
@@ -218,7 +219,7 @@ Public Class form_power
                                 Dim bm As New Bitmap(tabp.Controls(obj).Width, tabp.Controls(obj).Height, Drawing.Imaging.PixelFormat.Format16bppRgb555)
                                 tabp.Controls(obj).DrawToBitmap(bm, tabp.Controls(obj).ClientRectangle)
                                 fimg = pastaprojeto & "\temp\" & naba & "_" & obj & ".jpg"
-                                bm.Save(fimg, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                bm.Save(Replace(fimg, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                             End If
                             If Not IsNumeric(w) Then
                                 w = tabp.Controls(obj).Width

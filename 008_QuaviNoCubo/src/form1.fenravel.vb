@@ -516,14 +516,44 @@ Partial Public Class form1
         criabi(0, 0)
     End Sub
 
-    ''' <summary>The data of the current tab for the AI assistant: temp\&lt;login&gt;_&lt;projeto&gt;_TabPageN_.xlsx.</summary>
+    ''' <summary>
+    ''' The data of the current tab for the AI assistant, in the file form_ia uploads (farquivo():
+    ''' temp\&lt;login&gt;_&lt;projeto&gt;_TabpageN_.xlsx): a sheet per component of the tab's layout.ini
+    ''' with the rows it shows, those of its data source (datasource) or of its query (value, or its
+    ''' .memo beside layout.ini), read on the project's connection.
+    ''' </summary>
     Public Sub gerardados()
-        For Each c As Control In TabControl1.SelectedTabPage.Controls
-            If TypeOf c Is DataGridView Then
-                If Not Directory.Exists(pastaprojeto & "\temp") Then Directory.CreateDirectory(pastaprojeto & "\temp")
-                ExportToExcel(CType(c, DataGridView), pastaprojeto & "\temp\" & GlobalVariables.LoginName & "_" & projeto & "_TabPage" & Trim(TabControl1.SelectedTabPageIndex + 1) & "_.xlsx")
-                Exit Sub
+        Dim lay As String = fvpath()
+        If Not File.Exists(lay) Then Exit Sub
+        Dim objExcel As New Microsoft.Office.Interop.Excel.Application()
+        Dim livro As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Add()
+        Dim n As Integer = 0
+        For Each linha As String In File.ReadAllLines(lay)
+            If Not Trim(linha).StartsWith("[") Then Continue For
+            Dim comp As String = Trim(linha).Trim("["c, "]"c)
+            Dim dt As DataTable
+            If Trim(INIRead(lay, comp, "datasource", "", False, False)) <> "" Then
+                dt = le_datasource(Trim(INIRead(lay, comp, "datasource", "", False, False)), Nothing, "", "")
+            Else
+                Dim sql As String = INIRead(lay, comp, "value", "", False, False)
+                Dim memo As String = Path.GetDirectoryName(lay) & "\" & comp & ".memo"
+                If InStr(LCase(sql), "_memo") > 0 Then sql = If(File.Exists(memo), String.Join(" ", File.ReadAllLines(memo)), "")
+                If Trim(sql) = "" Then Continue For
+                dt = ExecutaSQLDataTable(repc(repq(sql), ""), "")
             End If
+            If dt Is Nothing OrElse dt.Columns.Count = 0 Then Continue For
+            n = n + 1
+            Dim folha As Microsoft.Office.Interop.Excel.Worksheet = If(n = 1, livro.Worksheets(1), livro.Worksheets.Add())
+            folha.Name = comp
+            For i = 0 To dt.Columns.Count - 1
+                folha.Cells(1, i + 1) = dt.Columns(i).ColumnName
+                For j = 0 To dt.Rows.Count - 1
+                    folha.Cells(j + 2, i + 1) = dt.Rows(j)(i)
+                Next
+            Next
         Next
+        If n = 0 Then Exit Sub
+        If Not Directory.Exists(pastaprojeto & "\temp") Then Directory.CreateDirectory(pastaprojeto & "\temp")
+        livro.SaveAs(pastaprojeto & "\temp\" & GlobalVariables.LoginName & "_" & projeto & "_Tabpage" & Trim(TabControl1.SelectedTabPageIndex + 1) & "_.xlsx")
     End Sub
 End Class

@@ -1,7 +1,8 @@
 // Stand-in for Arctorus.Documents (a commercial PowerPoint library; not served): the document,
 // pages, picture shapes and exporter form_power builds. The library's licence check refuses
-// every licence file (no key is made), and writing a .pptx is not in the stand-in: Save and
-// Export raise NotSupportedException, which form_power shows through its own error path.
+// every licence file (no key is made). Save and Export write a real .pptx through
+// DocumentFormat.OpenXml (Pptx.cs): a slide per page with its pictures at their bounds (points),
+// the page size given (SizePt, or SizePx from the exporter's callback) and the keywords.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -62,7 +63,7 @@ namespace Arctorus.Documents
         public Page CreatePage() { var p = new Page(); Pages.Add(p); return p; }
         public void Save(ExportType type, Stream output)
         {
-            throw new NotSupportedException("Arctorus.Documents stand-in: writing " + type + " is not available");
+            PptxFile.Write(this, output);
         }
     }
 
@@ -78,7 +79,7 @@ namespace Arctorus.Documents
         }
         public void Export(Stream template, Stream output, DocumentCallback callback)
         {
-            throw new NotSupportedException("Arctorus.Documents stand-in: writing Pptx is not available");
+            PptxFile.Merge(template, output, pictures, callback);
         }
     }
 }

@@ -41,13 +41,7 @@ Public Class BiComponentTests
     ''' </summary>
     <Fact>
     Public Sub BiComponent_OpensFormBiAndSavesTheQuery()
-        Dim a As New admin
-        vistos.Add(a)
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
-        Answer(DialogResult.No, Sub() a.abre("demo", "Demo"))
-        vistos.Add(Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0)))
-        ' form1 took modo from the command line, here the test runner's: the developer's mode back.
-        Module1.modo = "desenv"
+        Dim a As admin = AbreDemo()
         Dim bi As Form_bi = Nothing
         Answer(DialogResult.Cancel, Sub() a.cria_comp("bi"),
                Function(dlg)

@@ -60,6 +60,23 @@ Module Dialogos
         Return texts
     End Function
 
+    ''' <summary>admin with the demo project opened from its menu (the form1 docked), in the developer's mode.</summary>
+    Function AbreDemo() As admin
+        Dim a As New admin
+        vistos.Add(a)
+        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
+        Answer(DialogResult.No, Sub() a.abre("demo", "Demo"))
+        vistos.Add(Assert.IsType(Of form1)(a.FluentDesignFormContainer1.Controls(0)))
+        ' form1 took modo from the command line, here the test runner's: the developer's mode back.
+        Module1.modo = "desenv"
+        Return a
+    End Function
+
+    ''' <summary>Runs a form's event handler (a menu element's Click) as the click does.</summary>
+    Sub Aciona(target As Object, handler As String)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, EventArgs.Empty})
+    End Sub
+
     ''' <summary>As Answer, with a fill that never keeps the dialog open.</summary>
     Function Answer(result As DialogResult, job As Action, fill As Action(Of Form)) As List(Of String)
         Return Answer(result, job, Function(f)
