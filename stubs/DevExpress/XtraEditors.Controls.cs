@@ -68,11 +68,12 @@ namespace DevExpress.XtraEditors.Controls
 
     public class CheckedListBoxItemCollection : Collection<CheckedListBoxItem>
     {
-        public int Add(object value) { Add(value as CheckedListBoxItem ?? new CheckedListBoxItem(value)); return Count - 1; }
-        public int Add(object value, string description) { Add(new CheckedListBoxItem(value, description)); return Count - 1; }
-        public int Add(object value, bool isChecked) { Add(new CheckedListBoxItem(value, isChecked)); return Count - 1; }
-        public int Add(object value, CheckState checkState, bool enabled) { Add(new CheckedListBoxItem(value, null, checkState) { Enabled = enabled }); return Count - 1; }
-        public int Add(object value, string description, CheckState checkState, bool enabled) { Add(new CheckedListBoxItem(value, description, checkState) { Enabled = enabled }); return Count - 1; }
+        // base.Add: a plain Add(item) would pick Add(object) below again (endless).
+        public int Add(object value) { base.Add(value as CheckedListBoxItem ?? new CheckedListBoxItem(value)); return Count - 1; }
+        public int Add(object value, string description) { base.Add(new CheckedListBoxItem(value, description)); return Count - 1; }
+        public int Add(object value, bool isChecked) { base.Add(new CheckedListBoxItem(value, isChecked)); return Count - 1; }
+        public int Add(object value, CheckState checkState, bool enabled) { base.Add(new CheckedListBoxItem(value, null, checkState) { Enabled = enabled }); return Count - 1; }
+        public int Add(object value, string description, CheckState checkState, bool enabled) { base.Add(new CheckedListBoxItem(value, description, checkState) { Enabled = enabled }); return Count - 1; }
         public void AddRange(object[] values) { foreach (var v in values) Add(v); }
         public void AddRange(CheckedListBoxItem[] items) { foreach (var i in items) Add(i); }
     }

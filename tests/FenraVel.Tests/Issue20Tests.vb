@@ -175,7 +175,7 @@ Public Class Issue20Tests
     End Sub
 
     ''' <summary>
-    ''' Fonte de Dados: ticking Alerta and ETL shows Definir alerta, Agendar Tarefas and Gerar Script
+    ''' Fonte de Dados, a new data source (Arquivo > Novo): ticking Exibir Notificação and Modo ETL shows Definir alerta, Agendar Tarefas and Gerar Script
     ''' ETL; the alert is stored for the data source, the schedule in config_agendador.ini as
     ''' agendador.exe reads it, the script in BATs.
     ''' </summary>
@@ -195,7 +195,7 @@ Public Class Issue20Tests
                            If ds Is Nothing Then
                                ds = CType(dlg, form_dashb)
                                ds.BeginInvoke(Sub()
-                                                  ds.textbox1.Text = "vendas_ds"
+                                                  ds.NovoToolStripMenuItem1.PerformClick()
                                                   ds.textbox5.Text = "select * from vendas"
                                                   ds.CheckBox3.Checked = True
                                                   visiveis.Add(ds.DefinirAlertaToolStripMenuItem.Available)
@@ -216,6 +216,11 @@ Public Class Issue20Tests
                            al.TextBox2.Text = "ana@example.org"
                            al.SimpleButton1.PerformClick()
                            Return True
+                       End If
+                       If dlg.Text = "Nome novo" Then
+                           ' Arquivo > Novo asks the data source's name.
+                           dlg.Controls.OfType(Of TextBox)().First().Text = "vendas_ds"
+                           Return False
                        End If
                        If TypeOf dlg Is form_schedulern Then
                            Dim sc = CType(dlg, form_schedulern)
