@@ -51,20 +51,6 @@ Public Class Issue20Tests
         Next
     End Sub
 
-    Private Shared Sub Invoke(target As Object, handler As String)
-        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, {Nothing, EventArgs.Empty})
-    End Sub
-
-    ''' <summary>admin with the demo project opened from its menu (form1 docked).</summary>
-    Private Function AbreDemo() As admin
-        Dim a As New admin
-        vistos.Add(a)
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm()
-        Answer(DialogResult.No, Sub() a.abre("demo", "Demo"))
-        vistos.Add(CType(a.FluentDesignFormContainer1.Controls(0), Form))
-        Return a
-    End Function
-
     ''' <summary>
     ''' Desenvolvimento > Editar abas opens FenraVel's own editor: the demo's tab renamed, a new tab
     ''' named and saved, and the first one duplicated under a name, all seen in form1 and stored.
@@ -74,7 +60,7 @@ Public Class Issue20Tests
         Dim a = AbreDemo()
         Dim f = CType(a.FluentDesignFormContainer1.Controls(0), form1)
         Dim editor As form5n_abas = Nothing
-        Answer(DialogResult.OK, Sub() Invoke(a, "editarabas_Click"),
+        Answer(DialogResult.OK, Sub() Aciona(a, "editarabas_Click"),
                Function(dlg)
                    If TypeOf dlg Is form5n_abas AndAlso editor Is Nothing Then
                        editor = CType(dlg, form5n_abas)
@@ -114,7 +100,7 @@ Public Class Issue20Tests
         Dim campos As New List(Of String)
         Dim txt As String = Path.Combine(pasta, "TXTs", "demo.txt")
         If File.Exists(txt) Then File.Delete(txt)
-        Answer(DialogResult.OK, Sub() Invoke(a, "AccordionControlElement14_Click"),
+        Answer(DialogResult.OK, Sub() Aciona(a, "AccordionControlElement14_Click"),
                Function(dlg)
                    If Not TypeOf dlg Is form_dicn Then Return False
                    If dic Is Nothing Then
@@ -148,7 +134,7 @@ Public Class Issue20Tests
         Module1.pastaprojeto = pastaag
         Environment.CurrentDirectory = pastaag
         Try
-            Invoke(a, "AccordionControlElement25_Click")
+            Aciona(a, "AccordionControlElement25_Click")
         Finally
             Module1.pastaprojeto = pasta
             Environment.CurrentDirectory = pasta
@@ -189,7 +175,7 @@ Public Class Issue20Tests
         Dim ds As form_dashb = Nothing
         Dim visiveis As New List(Of Boolean)
         Try
-            Answer(DialogResult.OK, Sub() Invoke(a, "mfontededados_Click"),
+            Answer(DialogResult.OK, Sub() Aciona(a, "mfontededados_Click"),
                    Function(dlg)
                        If TypeOf dlg Is form_dashb Then
                            If ds Is Nothing Then
