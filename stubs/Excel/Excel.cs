@@ -3,7 +3,7 @@
 // call, reached by New Excel.Application or CreateObject("Excel.Application"). The workbook is a
 // real .xlsx written through ClosedXML: SaveAs writes it where asked; showing the application
 // (Visible = True), as the code does to hand the sheet to the user, writes it to the temp folder
-// (FullName tells where).
+// (FullName tells where), and what the code puts in a shown workbook afterwards is written there too.
 using System;
 using System.Collections;
 using System.IO;
@@ -36,7 +36,7 @@ namespace Microsoft.Office.Interop.Excel
             set
             {
                 visible = value;
-                if (value) foreach (Workbook w in Workbooks) if (w.FullName == null) w.SaveAs(Path.Combine(Path.GetTempPath(), "excel_" + Guid.NewGuid().ToString("N") + ".xlsx"));
+                if (value) foreach (Workbook w in Workbooks) w.Show();
             }
         }
         public void Quit() { Workbooks.Close(); }
@@ -57,7 +57,7 @@ namespace Microsoft.Office.Interop.Excel
         internal Workbooks(Application app) { this.app = app; }
         public int Count => list.Count;
         public Workbook this[object index] => (Workbook)list[Convert.ToInt32(index) - 1];
-        public Workbook Add(object template = null) { var w = new Workbook(new XLWorkbook(), app); w.Worksheets.Add(); list.Add(w); return w; }
+        public Workbook Add(object template = null) { var w = new Workbook(new XLWorkbook(), app); w.Worksheets.Add(); list.Add(w); if (app.Visible) w.Show(); return w; }
         public Workbook Open(string file) { var w = new Workbook(new XLWorkbook(file), app) { FullName = file }; list.Add(w); return w; }
         public void Close() { list.Clear(); }
         public IEnumerator GetEnumerator() => list.GetEnumerator();
@@ -71,8 +71,15 @@ namespace Microsoft.Office.Interop.Excel
         public Sheets Worksheets { get; }
         public Sheets Sheets => Worksheets;
         public string FullName { get; internal set; }
+        private string shown; // the file that stands for the workbook on the screen
         /// <summary>Writes the workbook (as .xlsx content) under the name given, whatever its extension (e.g. .xls).</summary>
-        public void SaveAs(object file, params object[] rest) { using (var s = File.Create(Convert.ToString(file))) book.SaveAs(s); FullName = Convert.ToString(file); }
+        public void SaveAs(object file, params object[] rest) { Write(Convert.ToString(file)); FullName = Convert.ToString(file); }
+        /// <summary>Shows a new workbook: it is written to the temp folder.</summary>
+        internal void Show() { if (FullName == null) SaveAs(shown = Path.Combine(Path.GetTempPath(), "excel_" + Guid.NewGuid().ToString("N") + ".xlsx")); }
+        /// <summary>What the code put in a shown workbook is written to the file that shows it.</summary>
+        internal void Changed() { if (shown != null && Application.Visible) Write(shown); }
+        // through memory: ClosedXML reads the stream of an earlier save again, which a file stream closed has not
+        private void Write(string file) { var m = new MemoryStream(); book.SaveAs(m); File.WriteAllBytes(file, m.ToArray()); }
         public void Save() { if (FullName != null) SaveAs(FullName); }
         public void Close(object saveChanges = null) { }
     }
@@ -83,32 +90,35 @@ namespace Microsoft.Office.Interop.Excel
         internal Sheets(Workbook owner) { this.owner = owner; }
         public int Count => owner.book.Worksheets.Count;
         public Worksheet this[object index] =>
-            new Worksheet(index is string s ? owner.book.Worksheet(s) : owner.book.Worksheet(Convert.ToInt32(index)));
-        public Worksheet Add() => new Worksheet(owner.book.Worksheets.Add("Planilha" + (Count + 1)));
-        public IEnumerator GetEnumerator() { foreach (var w in owner.book.Worksheets) yield return new Worksheet(w); }
+            new Worksheet(index is string s ? owner.book.Worksheet(s) : owner.book.Worksheet(Convert.ToInt32(index)), owner);
+        public Worksheet Add() { var w = new Worksheet(owner.book.Worksheets.Add("Planilha" + (Count + 1)), owner); owner.Changed(); return w; }
+        public IEnumerator GetEnumerator() { foreach (var w in owner.book.Worksheets) yield return new Worksheet(w, owner); }
     }
 
     public class Worksheet
     {
         internal readonly IXLWorksheet sheet;
-        internal Worksheet(IXLWorksheet sheet) { this.sheet = sheet; }
-        public string Name { get => sheet.Name; set => sheet.Name = value; }
-        public Range Cells => new Range(sheet, null);
-        public Columns Columns => new Columns(sheet);
+        private readonly Workbook book;
+        internal Worksheet(IXLWorksheet sheet, Workbook book) { this.sheet = sheet; this.book = book; }
+        public string Name { get => sheet.Name; set { sheet.Name = value; book.Changed(); } }
+        public Range Cells => new Range(sheet, null, book);
+        public Columns Columns => new Columns(sheet, book);
     }
 
     public class Columns
     {
         private readonly IXLWorksheet sheet;
-        internal Columns(IXLWorksheet sheet) { this.sheet = sheet; }
-        public void AutoFit() { sheet.Columns().AdjustToContents(); }
+        private readonly Workbook book;
+        internal Columns(IXLWorksheet sheet, Workbook book) { this.sheet = sheet; this.book = book; }
+        public void AutoFit() { sheet.Columns().AdjustToContents(); book.Changed(); }
     }
 
     public class Font
     {
         private readonly IXLCell cell;
-        internal Font(IXLCell cell) { this.cell = cell; }
-        public bool Bold { get => cell.Style.Font.Bold; set => cell.Style.Font.Bold = value; }
+        private readonly Workbook book;
+        internal Font(IXLCell cell, Workbook book) { this.cell = cell; this.book = book; }
+        public bool Bold { get => cell.Style.Font.Bold; set { cell.Style.Font.Bold = value; book.Changed(); } }
     }
 
     /// <summary>The sheet's cells (Cells(row, col) gives one) or one cell.</summary>
@@ -116,11 +126,12 @@ namespace Microsoft.Office.Interop.Excel
     {
         private readonly IXLWorksheet sheet;
         private readonly IXLCell cell;
-        internal Range(IXLWorksheet sheet, IXLCell cell) { this.sheet = sheet; this.cell = cell; }
+        private readonly Workbook book;
+        internal Range(IXLWorksheet sheet, IXLCell cell, Workbook book) { this.sheet = sheet; this.cell = cell; this.book = book; }
         public object this[object row, object col]
         {
-            get => new Range(sheet, sheet.Cell(Convert.ToInt32(row), Convert.ToInt32(col)));
-            set => new Range(sheet, sheet.Cell(Convert.ToInt32(row), Convert.ToInt32(col))).Value = value is Range r ? r.Value : value;
+            get => new Range(sheet, sheet.Cell(Convert.ToInt32(row), Convert.ToInt32(col)), book);
+            set => new Range(sheet, sheet.Cell(Convert.ToInt32(row), Convert.ToInt32(col)), book).Value = value is Range r ? r.Value : value;
         }
         public object Value
         {
@@ -132,9 +143,10 @@ namespace Microsoft.Office.Interop.Excel
                 else if (value is bool b) cell.Value = b;
                 else if (value is IConvertible && !(value is string)) cell.Value = Convert.ToDouble(value);
                 else cell.Value = Convert.ToString(value);
+                book.Changed();
             }
         }
-        public Font Font => new Font(cell);
-        public object NumberFormat { get => cell.Style.NumberFormat.Format; set => cell.Style.NumberFormat.Format = Convert.ToString(value); }
+        public Font Font => new Font(cell, book);
+        public object NumberFormat { get => cell.Style.NumberFormat.Format; set { cell.Style.NumberFormat.Format = Convert.ToString(value); book.Changed(); } }
     }
 }

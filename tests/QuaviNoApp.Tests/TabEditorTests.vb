@@ -54,4 +54,28 @@ Public Class TabEditorTests
         Assert.Equal(antes + 1, abas.Count)
         Assert.Equal("Regioes", abas(abas.Count - 1).Text)
     End Sub
+
+    ''' <summary>The dictionary (Desenvolvimento > Dicionário, Form_dic): a query run, then Exportar para Excel.</summary>
+    <Fact>
+    Public Sub Dictionary_ExportToExcel_TheWorkbookHoldsTheCells()
+        ' form1.ExportToExcel shows Excel (its stand-in writes the workbook shown to the temp folder)
+        Dim antes = Directory.GetFiles(Path.GetTempPath(), "excel_*.xlsx")
+        Using d As New Form_dic
+            d.Show()
+            d.TextBox1.Text = "select produto, valor from vendas where id <= 2 order by id"
+            d.Button1.PerformClick() ' Rodar
+            d.ExportarParaExcelToolStripMenuItem.PerformClick()
+        End Using
+        Dim livro = Directory.GetFiles(Path.GetTempPath(), "excel_*.xlsx").Except(antes).Single()
+        Try
+            Using s = File.OpenRead(livro), book As New ClosedXML.Excel.XLWorkbook(s)
+                Dim folha = book.Worksheet(1)
+                Assert.Equal("produto", folha.Cell(1, 1).GetString())
+                Assert.Equal("Notebook", folha.Cell(2, 1).GetString())
+                Assert.Equal(4250.0, folha.Cell(3, 2).GetDouble())
+            End Using
+        Finally
+            File.Delete(livro)
+        End Try
+    End Sub
 End Class
