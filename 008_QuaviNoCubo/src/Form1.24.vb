@@ -235,6 +235,19 @@ Partial Public Class form1
         End If
     End Sub
 
+    Private Sub AlternarProjetosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlternarProjetosToolStripMenuItem.Click
+        form_seletor.ShowDialog()
+    End Sub
+
+    ' fusuarios stands in quavinoapp and quavinocubo, not in FenraVel, which builds form1 too.
+    Private Sub UsuáriosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles UsuáriosToolStripMenuItem1.Click
+        mostraform("fusuarios")
+    End Sub
+
+    Private Sub EditorDeQuerysToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EditorDeQuerysToolStripMenuItem.Click
+        Form16_qbuilder.ShowDialog()
+    End Sub
+
     ''' <summary>
     ''' The four navigation items are hidden whenever ok is True, before ok is overridden. The
     ''' edit-title and delete-tile menu items are shown only when ok is True and modo is desenv.

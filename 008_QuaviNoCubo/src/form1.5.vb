@@ -1180,7 +1180,9 @@ Partial Public Class form1
         End If
         ' The stored position defaults to 25 pixels from the right edge and 30 below the window
         ' top. CorrectNavbarPosition then adjusts it.
-        pnNavBar.Left = INIRead(spath, projeto, "NavbarLeft", Me.Width - pnNavBar.Width - 25, False, False)
+        ' Mono: with no window manager the maximized form keeps the width set above (desenv: 250 past
+        ' the screen), so the right edge is the screen's.
+        pnNavBar.Left = INIRead(spath, projeto, "NavbarLeft", Math.Min(Me.Width, Screen.PrimaryScreen.WorkingArea.Width) - pnNavBar.Width - 25, False, False)
         pnNavBar.Top = INIRead(spath, projeto, "NavbarTop", Me.Top + 30, False, False)
         pnNavBar.Height = Me.Height - 100
         NavBarControl1.Height = pnNavBar.Height - NavBarControl1.Top

@@ -136,11 +136,12 @@ Partial Public Class project
         For i As Integer = 1 To Val(num_cfg)
             ' Tab pages without a layout.ini are skipped entirely, including their files and chart
             ' folders.
-            If File.Exists(Application.StartupPath & "\" & nome_interno_antigo & "\ini\TabPage" & Trim(i) & "\layout.ini") = True Then
-                IO.Directory.CreateDirectory(Application.StartupPath & "\" & pasta & "\ini\TabPage" & Trim(i))
+            ' Linux: the tab folders as form1 names them, Tabpage<N> (one folder under Windows).
+            If File.Exists(Application.StartupPath & "\" & nome_interno_antigo & "\ini\Tabpage" & Trim(i) & "\layout.ini") = True Then
+                IO.Directory.CreateDirectory(Application.StartupPath & "\" & pasta & "\ini\Tabpage" & Trim(i))
                 INIWrite(spath, projeto, "tabpages" & Trim(i), INIRead(spath, nome_interno_antigo, "tabpages" & Trim(i), "", False, False), False)
 
-                For Each afile As String In Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\ini\TabPage" & Trim(i))
+                For Each afile As String In Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\ini\Tabpage" & Trim(i))
                     Try
                         ' The source path contains the old name as a folder, so Replace points the
                         ' copy at the new project's folder. Every occurrence is replaced,
@@ -164,7 +165,7 @@ Partial Public Class project
 
                 'parametros dos graficos
                 Try
-                    Dim aut = File.ReadAllLines(Application.StartupPath & "\" & nome_interno_antigo & "\ini\TabPage" & Trim(i) & "\layout.ini")
+                    Dim aut = File.ReadAllLines(Application.StartupPath & "\" & nome_interno_antigo & "\ini\Tabpage" & Trim(i) & "\layout.ini")
                     Dim ux As Integer = -1
                     For n As Integer = 0 To UBound(aut) - 1
                         Dim t = InStr(aut(n), "nomeinterno")
@@ -199,7 +200,7 @@ Partial Public Class project
                         End If
                     Next
                     If ux >= 0 Then
-                        Dim caminhoinitab As String = Application.StartupPath & "\" & projeto & "\ini\TabPage" & Trim(i) & "\layout.ini"
+                        Dim caminhoinitab As String = Application.StartupPath & "\" & projeto & "\ini\Tabpage" & Trim(i) & "\layout.ini"
                         File.WriteAllLines(caminhoinitab, aut)
                     End If
                 Catch ex As Exception

@@ -232,12 +232,13 @@ Partial Public Class Form_bi
         With americacelula
             .HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
             .Name = "formatar"
-            .Text = "Abrir"
-            .UseColumnTextForLinkValue = True
         End With
 
         ' Inserting at Count appends the link column as the last column.
         GridView2.Columns.Insert(GridView2.Columns.Count, americacelula)
+        ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
+        americacelula.Text = "Abrir"
+        americacelula.UseColumnTextForLinkValue = True
 
 
 
@@ -343,22 +344,23 @@ Partial Public Class Form_bi
         With americacelula1
             .HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
             .Name = "formatar"
-            .Text = acha_idioma("Abrir", Nothing, 0)
-            .UseColumnTextForLinkValue = True
         End With
 
         GridView1.Columns.Insert(GridView1.Columns.Count, americacelula1)
+        ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
+        americacelula1.Text = acha_idioma("Abrir", Nothing, 0)
+        americacelula1.UseColumnTextForLinkValue = True
 
 
         Dim expandir As New DataGridViewLinkColumn
         With expandir
             .HeaderText = acha_idioma("Expandir data", Nothing, 0)
             .Name = "expandir"
-            .Text = acha_idioma("Opções Data", Nothing, 0)
-            .UseColumnTextForLinkValue = True
         End With
 
         GridView1.Columns.Insert(GridView1.Columns.Count, expandir)
+        expandir.Text = acha_idioma("Opções Data", Nothing, 0)
+        expandir.UseColumnTextForLinkValue = True
 
 
         GridView1.Columns.Add("tooltip", acha_idioma("Tooltip", Nothing, 0))
@@ -387,7 +389,8 @@ Partial Public Class Form_bi
         shown.Name = "showv"
         GridView1.Columns.Add(shown)
 
-        GridView1.Columns(9).Width = 0
+        ' .NET raises a width below MinimumWidth to it; Mono throws, so the minimum is given here.
+        GridView1.Columns(9).Width = Math.Max(0, GridView1.Columns(9).MinimumWidth)
 
 
         GridView1.Columns(1).Width = 200

@@ -18,6 +18,8 @@ Public Class form_seletor
                 myProcess.Start()
                 ' The new instance is started before form1 closes.
                 form1.Close()
+                ' Mono ignores Close on a form this modal dialog disables: end, as Salvar e reiniciar does.
+                End
             End If
         End If
 

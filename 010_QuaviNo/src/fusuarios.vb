@@ -316,7 +316,8 @@ Public Class fusuarios
             End If
             sbancousuario = INIRead(spath1, "section", "sqlup", "")
             For i = 0 To List6.Items.Count - 1
-                tabn = acha_tabn(List6.Items(i))
+                ' form1 holds the tab names (Module1's vnometab stays empty), as 008's copy of this form reads them
+                tabn = form1.acha_tabn(List6.Items(i))
                 usuar = ""
                 If Not Trim(sbancousuario) = "" Then
                     Dim DadosDoSelect2 = "Select * from " & sbancousuario & " where tabpages='" & sqlvalor(Trim(tabn)) & "' and projeto='" & sqlvalor(projeto) & "'"

@@ -333,7 +333,21 @@ namespace ActiveQueryBuilder.View.WinForms
             if (MetadataProvider == null || !MetadataProvider.Connected) return;
             var c = MetadataProvider.Connection as System.Data.Common.DbConnection;
             if (c == null) return;
-            foreach (DataRow r in c.GetSchema("Tables").Rows) MetadataContainer.Items.Add(r["TABLE_NAME"]);
+            try
+            {
+                foreach (DataRow r in c.GetSchema("Tables").Rows) MetadataContainer.Items.Add(r["TABLE_NAME"]);
+            }
+            catch (ArgumentNullException)
+            {
+                // Mono's ODBC lacks the metadata file GetSchema reads: the standard information_schema instead
+                using (var cmd = c.CreateCommand())
+                {
+                    cmd.CommandText = "select table_schema, table_name from information_schema.tables";
+                    using (var rd = cmd.ExecuteReader())
+                        while (rd.Read())
+                            if (string.Equals(rd.GetString(0), c.Database, StringComparison.OrdinalIgnoreCase)) MetadataContainer.Items.Add(rd.GetString(1));
+                }
+            }
         }
         public void BeginInit() { }
         public void EndInit() { }

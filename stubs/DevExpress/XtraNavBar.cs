@@ -1,6 +1,6 @@
 // Plain stand-in for the DevExpress.XtraNavBar namespace (DevExpress WinForms suite, not served):
 // the navigation bar is a TreeView, one node per visible group and one child per item link; a
-// click on a link's node raises the item's LinkClicked.
+// click on a link's node raises the item's LinkClicked, a drag of it drags the link.
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
@@ -158,6 +158,14 @@ namespace DevExpress.XtraNavBar
                 LinkClicked?.Invoke(this, new NavBarLinkEventArgs(link));
                 link.Item.RaiseLinkClicked(link);
             }
+        }
+
+        // Dragging an enabled item's node drags its link, as the suite's nav bar does.
+        protected override void OnItemDrag(ItemDragEventArgs e)
+        {
+            base.OnItemDrag(e);
+            if ((e.Item as TreeNode)?.Tag is NavBarItemLink link && link.Item.Enabled)
+                DoDragDrop(link, DragDropEffects.Copy | DragDropEffects.Move);
         }
     }
 }

@@ -77,19 +77,24 @@ Public Class StartTests
         End Using
     End Function
 
-    Private Shared Function Clica(nome As String) As Boolean
+    Friend Shared Function Clica(nome As String) As Boolean
+        Dim id = Janela(nome)
+        If id = "" Then Return False
+        Threading.Thread.Sleep(500)
+        Process.Start("xdotool", "mousemove --window " & id & " 5 5 click 1").WaitForExit()
+        Return True
+    End Function
+
+    ''' <summary>The id of the visible window of that name (within a minute), or "".</summary>
+    Friend Shared Function Janela(nome As String) As String
         For i = 1 To 120
             Dim busca = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ""^" & nome & "$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim janela = busca.StandardOutput.ReadToEnd().Trim()
+            Dim id = busca.StandardOutput.ReadToEnd().Trim()
             busca.WaitForExit()
-            If janela <> "" Then
-                Threading.Thread.Sleep(500)
-                Process.Start("xdotool", "mousemove --window " & janela.Split(CChar(vbLf)).Last() & " 5 5 click 1").WaitForExit()
-                Return True
-            End If
+            If id <> "" Then Return id.Split(CChar(vbLf)).Last()
             Threading.Thread.Sleep(500)
         Next
-        Return False
+        Return ""
     End Function
 
     <Fact>

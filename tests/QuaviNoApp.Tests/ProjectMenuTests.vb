@@ -1,0 +1,274 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' The project's menus of form1 (Projeto, Desenvolvimento) and the cube tile, on the demo project
+''' with the globals Form1_shown sets from the command line desenv/demo; the users table and the
+''' sales table are the demo database's (MariaDB, started by .ci/services).
+''' </summary>
+Public Class ProjectMenuTests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "quavino_" & Guid.NewGuid().ToString("N"))
+    Private Shared ReadOnly saida As String = Path.GetDirectoryName(New Uri(GetType(ProjectMenuTests).Assembly.CodeBase).LocalPath)
+    ''' <summary>The modal windows Responde answered: caption and text.</summary>
+    Private ReadOnly dialogos As New List(Of String)
+
+    Public Sub New()
+        For Each item In {"Configs", "demo", "images", "BI"}
+            My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
+        Next
+        Projeto(pasta)
+    End Sub
+
+    ''' <summary>The globals of desenv/demo with the program's folder at raiz.</summary>
+    Private Sub Projeto(raiz As String)
+        pastaprojeto = raiz
+        Module1.projeto = "demo"
+        Module1.pasta = "demo"
+        modo = "desenv"
+        sPath = pconfig()
+        sPath1 = raiz & "\Configs\config1.ini"
+        spathg = raiz & "\Configs\config_geral.ini"
+        conexaou = INIRead(sPath1, "section", "conexaou", "")
+        sqlu = INIRead(sPath1, "section", "sqlu", "user")
+        tipou = acha_tipoc(INIRead(sPath1, "section", "tipo_stringODBC", "odbc"))
+        Module1.tabp = Nothing
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Global.QuaviNo.My.MyProject.Forms.form1 IsNot Nothing Then Global.QuaviNo.My.MyProject.Forms.form1.Dispose()
+        Global.QuaviNo.My.MyProject.Forms.form1 = Nothing
+        Directory.Delete(pasta, True)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the job and answers each modal window it opens once: faz sees it first and gives the
+    ''' user's part there (run after the tick, so its own dialogs are answered too); the windows
+    ''' it gives nothing for get Yes (or OK), an InputBox the next of textos.
+    ''' </summary>
+    Private Sub Responde(job As Action, faz As Func(Of Form, Action), ParamArray textos() As String)
+        Dim respostas As New Queue(Of String)(textos)
+        Dim vistos As New HashSet(Of Form)
+        Dim vez As New Timer With {.Interval = 300}
+        AddHandler vez.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not vistos.Contains(x)).ToList()
+                                   vistos.Add(d)
+                                   ' Mono's message box draws its text: it is read from the form's field
+                                   dialogos.Add(d.Text & ": " & CStr(d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(d)))
+                                   Dim usuario = faz?.Invoke(d)
+                                   If usuario IsNot Nothing Then
+                                       d.BeginInvoke(usuario)
+                                       Continue For
+                                   End If
+                                   Dim caixa = d.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                   If caixa IsNot Nothing AndAlso respostas.Count > 0 Then caixa.Text = respostas.Dequeue()
+                                   d.DialogResult = If(d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                               Next
+                           End Sub
+        Using vez
+            vez.Start()
+            job()
+        End Using
+        ' a dialog left to its finalizer would reach its owner, form1, when that is gone
+        For Each d In vistos
+            d.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>The main window with the demo project's tabs (Form1_shown's carrega_tabpages).</summary>
+    Private Function Principal() As form1
+        Dim f As form1 = Global.QuaviNo.My.MyProject.Forms.form1
+        f.carrega_tabpages()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub SaveAs_CopiesTheDemoProjectUnderANewNameThatThenOpens()
+        ' Salvar como copies the folders beside the program (here the test's output folder)
+        Projeto(Application.StartupPath)
+        Dim novo = "t19" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim config = File.ReadAllText(sPath)
+        Try
+            Using p As New project
+                p.Show()
+                Responde(Sub() p.SalvarComoToolStripMenuItem1.PerformClick(), Nothing, novo, "Vendas Dois")
+            End Using
+            Assert.Contains(dialogos, Function(d) d.Contains("Projeto novo criado"))
+            Assert.True(File.Exists(Path.Combine(Application.StartupPath, novo, "ini", "Tabpage1", "layout.ini")))
+            Assert.True(Directory.Exists(Path.Combine(Application.StartupPath, novo, "Templates")))
+            ' the new project opens with the demo's tab
+            Module1.projeto = novo
+            Module1.pasta = novo
+            sPath = pconfig()
+            Assert.Equal("Vendas", Principal().TabControl1.TabPages(0).Text)
+        Finally
+            File.WriteAllText(Path.Combine(Application.StartupPath, "Configs", "config_demo.ini"), config)
+            File.Delete(Path.Combine(Application.StartupPath, "Configs", "config_" & novo & ".ini"))
+            For Each d In {novo, "Datasources\" & novo, "TXTs\" & novo, "cenarios\" & novo}
+                Dim caminho = Path.Combine(Application.StartupPath, d.Replace("\", "/"))
+                If Directory.Exists(caminho) Then Directory.Delete(caminho, True)
+            Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
+        File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
+        Dim lista As New List(Of String)
+        ' the user picks the second project and answers No to the restart (Yes ends the program)
+        Responde(Sub() Principal().AlternarProjetosToolStripMenuItem.PerformClick(),
+                 Function(d)
+                     Dim s = TryCast(d, form_seletor)
+                     If s Is Nothing Then Return Sub() d.DialogResult = DialogResult.No
+                     Return Sub()
+                                lista.AddRange(s.ListBoxcontrol2.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                s.ListBoxcontrol1.SelectedIndex = s.ListBoxcontrol2.Items.IndexOf("vendas2")
+                                s.SelecionarToolStripMenuItem.PerformClick()
+                                s.Close()
+                            End Sub
+                 End Function)
+        Assert.Equal({"demo", "vendas2"}, lista.OrderBy(Function(x) x))
+        Assert.Contains(dialogos, Function(d) d.Contains("Deseja fechar e abrir o projeto: Vendas Dois?"))
+    End Sub
+
+    <Fact>
+    Public Sub Users_AddTwoWithATabRightAndDeleteOne()
+        Dim u1 = "t19a" & Guid.NewGuid().ToString("N").Substring(0, 5), u2 = "t19b" & Guid.NewGuid().ToString("N").Substring(0, 5)
+        Dim f = Principal()
+        Dim lidos As New List(Of String)
+        Try
+            Responde(Sub() f.UsuáriosToolStripMenuItem1.PerformClick(),
+                     Function(d)
+                         Dim u = TryCast(d, fusuarios)
+                         If u Is Nothing Then Return Nothing
+                         Return Sub()
+                                    For Each nome In {u1, u2}
+                                        u.NovoToolStripMenuItem.PerformClick()
+                                        u.text2.Text = nome
+                                        u.Text1.Text = "senha"
+                                        u.List6.SetSelected(0, True) ' the tab Vendas
+                                        u.SalvarToolStripMenuItem1.PerformClick()
+                                    Next
+                                    lidos.AddRange(u.text2.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                    u.text2.Text = u1
+                                    u.ExcluirToolStripMenuItem.PerformClick() ' Confirma exclusão? Yes
+                                    lidos.Add("-")
+                                    lidos.AddRange(u.text2.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                                    u.Close()
+                                End Sub
+                     End Function)
+            Assert.Equal(2, lidos.TakeWhile(Function(x) x <> "-").Count(Function(x) x = u1 OrElse x = u2))
+            Assert.Equal({u2}, lidos.SkipWhile(Function(x) x <> "-").Where(Function(x) x = u1 OrElse x = u2))
+            Assert.Contains(dialogos, Function(d) d.Contains("Usuário excluído!"))
+            Dim direitos = INIRead(pconfigp(), "demo", "tabpages1_usuarios", "")
+            Assert.Contains(u1, direitos)
+            Assert.Contains(u2, direitos)
+        Finally
+            Using c As New Odbc.OdbcConnection(conexaou), apaga As New Odbc.OdbcCommand("delete from UserFenraVel where usuario = ? or usuario = ?", c)
+                c.Open()
+                apaga.Parameters.AddWithValue("a", cifrar(u1))
+                apaga.Parameters.AddWithValue("b", cifrar(u2))
+                apaga.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub QueryBuilder_BuildsAndRunsAQueryOnTheDemoDatabase()
+        Dim linhas = -1
+        Responde(Sub() Principal().EditorDeQuerysToolStripMenuItem.PerformClick(),
+                 Function(d)
+                     Dim q = TryCast(d, Form16_qbuilder)
+                     If q Is Nothing Then Return Nothing
+                     Return Sub()
+                                q.QueryBuilder1.SQL = "select produto, sum(valor) total from vendas group by produto"
+                                q.ExecutarQUERYToolStripMenuItem.PerformClick()
+                                linhas = CType(CType(q.Controls.Find("dataGridView1", True)(0), DataGridView).DataSource, DataTable).Rows.Count
+                                q.Close()
+                            End Sub
+                 End Function)
+        Assert.Equal(5, linhas)
+        Assert.DoesNotContain(dialogos, Function(d) d.Contains("xmlStream"))
+    End Sub
+
+    <Fact>
+    Public Sub Licence_TheServersRefusalIsShownAndNothingIsKept()
+        Dim raiz = Path.GetFullPath(Path.Combine(saida, "..", "..", "..", ".."))
+        Dim psi As New ProcessStartInfo("python3", """" & Path.Combine(raiz, "stubs", "FenraVelLicServer", "licserver.py") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        File.WriteAllLines(Path.Combine(pasta, "wclst.dll"), {cifrar(Now.ToString()), cifrar(Now.AddDays(30).ToString()), ""})
+        Using servidor = Process.Start(psi)
+            Try
+                INIWrite(sPath1, "section", "url_lic", "http://127.0.0.1:" & servidor.StandardOutput.ReadLine().Trim() & "/serial.aspx")
+                Responde(Sub() Principal().LicenciamentoToolStripMenuItem.PerformClick(),
+                         Function(d) If(TypeOf d Is form_licenciamento, Sub() CType(d, form_licenciamento).SimpleButton1.PerformClick(), Nothing))
+            Finally
+                servidor.Kill()
+            End Try
+        End Using
+        Assert.Contains(dialogos, Function(d) d.Contains("Login ou senha inválidos, contate o fabricante!"))
+        Assert.Equal("", File.ReadAllLines(Path.Combine(pasta, "wclst.dll"))(2))
+        Assert.Equal("dt", INIRead(sPath1, "section", "tipo", ""))
+    End Sub
+
+    <Fact>
+    Public Sub CubeTile_IsBuiltByCriadataAndItsFormBiOpensWithItsFields()
+        ' a saved BI tile: its section in layout.ini and its fields in bi_1_dimension.ini
+        Dim aba = Path.Combine(pasta, "demo", "ini", "Tabpage1")
+        File.WriteAllLines(Path.Combine(aba, "layout.ini"), {"[bi_1]", "left=10", "top=10", "width=600", "height=400", "nomeinterno=vendas", "volumes=True",
+                                                             "value=select data, produto, regiao, vendedor, quantidade, valor from vendas"})
+        File.WriteAllLines(Path.Combine(aba, "bi_1_dimension.ini"), {"data;Data", "produto;Produto", "regiao;Região", "vendedor;Vendedor", "quantidade;Quantidade", "valor;Valor"})
+        INIWrite(sPath, "topmost", "esconder", "true") ' carrega_sql shows the window only without this
+        ' criadata.exe, beside the program (here the test), reads the cube's definition from bi\vendas\ there
+        Dim cubos = Path.Combine(saida, "BI")
+        Dim cub = Path.Combine(cubos, "vendas", "vendas.cub")
+        Dim f = Principal()
+        f.caminhocubo = cubos.Replace("/", "\")
+        f.emcarga = False
+        Module1.tabp = f.TabControl1.TabPages(0)
+        Environment.SetEnvironmentVariable("BROWSER", "true") ' criadata shows its log with xdg-open
+        Try
+            Responde(Sub() f.carrega_sql(), Nothing) ' "O cubo deve ser criado...": Yes
+            Assert.True(File.Exists(cub))
+            Dim campos As New List(Of String), links As New List(Of String)
+            Responde(Sub() f.ToolStripMenuItem16.PerformClick(),
+                     Function(d)
+                         Dim b = TryCast(d, Form_bi)
+                         If b Is Nothing Then Return Nothing
+                         Return Sub()
+                                    campos.AddRange(b.GridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                    links.AddRange({"formatar", "expandir"}.Select(Function(c) CType(b.GridView1.Columns(c), DataGridViewLinkColumn).Text))
+                                    b.Close()
+                                End Sub
+                     End Function)
+            Assert.Equal({"data", "produto", "regiao", "vendedor", "quantidade", "valor"}, campos.Where(Function(c) c <> ""))
+            Assert.Equal({"Abrir", "Opções Data"}, links)
+        Finally
+            File.Delete(cub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Palette_DroppingTheBiItemOnTheTabCreatesTheTile()
+        INIWrite(sPath, "demo", "admin_atalhos", "False") ' the shortcuts window's "Não mostrar novamente"
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(saida, "quavinoapp.exe") & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & "/login=admin/password=admin'") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim layout = Path.Combine(pasta, "demo", "ini", "Tabpage1", "layout.ini")
+        Using p = Process.Start(psi)
+            Try
+                Assert.True(StartTests.Clica("No"), "no licence question") ' register now? No: the trial goes on
+                ' the palette's item BI (its second row) dragged onto the tab Vendas
+                Dim paleta = StartTests.Janela("NavBarControl1"), aba = StartTests.Janela("Vendas")
+                Threading.Thread.Sleep(3000) ' the rest of the start (Form1_shown places the palette last)
+                For Each passo In {paleta & " 47 26 mousedown 1", paleta & " 40 33", paleta & " 20 48", aba & " 300 200", aba & " 200 150", aba & " 160 110 mouseup 1"}
+                    Process.Start(New ProcessStartInfo("xdotool", "mousemove --window " & passo) With {.UseShellExecute = False}).WaitForExit()
+                    Threading.Thread.Sleep(300)
+                Next
+                Assert.True(StartTests.Janela("Propriedades") <> "", "no Form_bi") ' the drop opens the new tile's settings (its first tab)
+                Assert.Equal("demo_Tabpage1", INIRead(layout, "bi_1", "nomeinterno", ""))
+                Assert.Equal("True", INIRead(sPath, "demo", "tabpages1_contemBI", ""))
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
+        End Using
+    End Sub
+End Class
