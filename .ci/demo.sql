@@ -22,7 +22,7 @@ CREATE TABLE UserFenraVel (
 );
 INSERT INTO UserFenraVel (usuario, potimizacao, senha, lerbase, somenteorca, congelado, exportar, extrairdados, cadusuarios, variavel, variavel1, vinculado) VALUES
 ('demo','N','demo','S','N','N','N','','N','','',''),
-('admin','S','admin','S','N','N','N','','S','','',''),
+('admin','S','admin','N','N','N','N','','S','','',''),
 ('dev','S','dev','S','N','N','N','','N','','','');
 
 -- Projects a user may open (004 admin, 004/018 user forms)

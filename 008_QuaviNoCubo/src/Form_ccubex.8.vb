@@ -45,7 +45,7 @@ Partial Public Class Form_ccubex
         nomeCubo = vodbc
         If volume Then
             'nenhuma tela pode estar com a rotina executando
-            w.WriteLine("..\criadata.exe /usuario/senha/criadatacubo/" & nomeinterno & "/" & nomeinterno & "/" & Trim(nomeCubo) & "/" & form1.caminhocubo & "\" & nomeinterno & "\//sim")
+            w.WriteLine("..\criadata.exe /usuario/senha/criadatacubo/" & nomeinterno & "/" & nomeinterno & "/" & Trim(nomeCubo) & "/" & Replace(Replace(form1.caminhocubo & "\" & nomeinterno & "\", "/", "\"), "\", "\\") & "//sim") ' the folder as cria_cubo passes it
         Else
             ' VB applies + before &, so the zero-based tab index is incremented first:
             ' SelectedTabPageIndex 2 gives "tabpage3".

@@ -61,9 +61,10 @@ Partial Public Class form1
 
             ' The copy is clipped to the tab-sized bitmap, so only the tab's area of the screen
             ' ends up in the image.
-            objGraphics.CopyFromScreen(tabp.PointToScreen(New Point(0, 0)).X, tabp.PointToScreen(New Point(0, 0)).Y, 0, 0, Screen.PrimaryScreen.WorkingArea.Size, CopyPixelOperation.SourceCopy)
+            ' The block stays within the screen: Mono's X11 copy fails for one reaching past it (Windows clips it).
+            objGraphics.CopyFromScreen(tabp.PointToScreen(New Point(0, 0)).X, tabp.PointToScreen(New Point(0, 0)).Y, 0, 0, Rectangle.Intersect(Screen.PrimaryScreen.Bounds, New Rectangle(tabp.PointToScreen(New Point(0, 0)), Screen.PrimaryScreen.WorkingArea.Size)).Size, CopyPixelOperation.SourceCopy)
 
-            bmp.Save(".\temp\" & "tabp.bmp", System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp.Save(Replace(".\temp\" & "tabp.bmp", "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg) ' Mono's libgdiplus takes the path as written
 
             'gera base64
             Dim ms As New IO.MemoryStream()

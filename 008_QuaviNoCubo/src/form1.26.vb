@@ -491,8 +491,8 @@ Partial Public Class form1
             System.IO.Directory.CreateDirectory(pastaprojeto & "\BATs")
         End If
 
-        If Not System.IO.Directory.Exists(pastaprojeto & "\Temp") Then
-            System.IO.Directory.CreateDirectory(pastaprojeto & "\Temp")
+        If Not System.IO.Directory.Exists(pastaprojeto & "\temp") Then
+            System.IO.Directory.CreateDirectory(pastaprojeto & "\temp")
         End If
 
     End Sub

@@ -199,8 +199,8 @@ Public Class form_cenarios
     Sub selecionar(txt As String)
         vcenarios = txt
         ' Hides rather than closes, so the instance and vcenarios remain available to whoever
-        ' showed the form.
-        Me.Hide()
+        ' showed the form. (Mono: a dialog that hides leaves form1 disabled; DialogResult hides it too.)
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub grid1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid1.CellContentDoubleClick
         selecionar(grid1.Rows(e.RowIndex).Cells(0).Value)
@@ -678,6 +678,8 @@ Public Class form_cenarios
 
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
         salvar()
+        ' The cube form writes the layout when this form closes with vcenarios set; Salvar keeps it open, so it is written here.
+        If Me.Tag = "salvar" And vcenarios <> "" Then obj.FindForm().SaveLayout(form1.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno", "", False, False) & "\" & vcenarios & ".lt")
         vcenarios = ""
     End Sub
 

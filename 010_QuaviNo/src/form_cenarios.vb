@@ -64,6 +64,7 @@ Public Class form_cenarios
         Dim filePath As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & vgauge & "_cenarios.ini"
         '----------lista acrescentando outros arquivos INI
         Dim reportFolder As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & s
+        System.IO.Directory.CreateDirectory(reportFolder)
         Dim filesfolder = From f In New System.IO.DirectoryInfo(reportFolder).EnumerateFiles(vgauge & "_" & "*.ini")
         For Each f In filesfolder
             If InStr(LCase((f.Name)), "_filter") = 0 And InStr(LCase((f.Name)), "_padrao") = 0 And InStr(LCase((f.Name)), "_cenarios") = 0 Then
@@ -177,7 +178,7 @@ Public Class form_cenarios
     End Sub
     Public Sub selecionar(ByVal txt As String)
         vcenarios = txt
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK ' Mono: a dialog that hides leaves form1 disabled; DialogResult hides it too
     End Sub
     Private Sub grid1_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid1.CellContentDoubleClick
         selecionar(grid1.Rows(e.RowIndex).Cells(0).Value)
@@ -638,6 +639,8 @@ Public Class form_cenarios
 
     Private Sub SalvarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarToolStripMenuItem.Click
         salvar()
+        ' The cube form writes the layout when this form closes with vcenarios set; Salvar keeps it open, so it is written here.
+        If Me.Tag = "salvar" And vcenarios <> "" Then obj.FindForm().SaveLayout(form1.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno", "", False, False) & "\" & vcenarios & ".lt")
         vcenarios = ""
     End Sub
 

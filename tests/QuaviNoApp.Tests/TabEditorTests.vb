@@ -78,4 +78,23 @@ Public Class TabEditorTests
             File.Delete(livro)
         End Try
     End Sub
+    ''' <summary>
+    ''' The scenarios of a cube tile (form_cenarios, as the tile's Opções > Cenários opens it on its grid):
+    ''' Novo, a name and Arquivo > Salvar keep the tab's list of scenarios.
+    ''' </summary>
+    <Fact>
+    Public Sub Scenarios_AreListedForTheTabOnAFreshInstall()
+        Dim f = Global.QuaviNo.My.MyProject.Forms.form1
+        f.carrega_tabpages()
+        Module1.tabp = f.TabControl1.TabPages(0)
+        f.vpathf() ' the tab's layout.ini, as loading the tab sets it
+        vgauge = "bi_1" ' the tile's grid, as Form_ccubex sets it
+        Using c As New form_cenarios(Nothing)
+            c.Show()
+            c.NovoToolStripMenuItem.PerformClick()
+            c.cen.Text = "mensal"
+            c.SalvarToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal({"mensal"}, File.ReadAllLines(Path.Combine(pasta, "cenarios", "demo", "ini", "Tabpage1", "bi_1_cenarios.ini")))
+    End Sub
 End Class
