@@ -12,17 +12,6 @@ Partial Public Class Form_tfiltro
         Me.Top = 150
     End Sub
 
-    ' Mono: ShowDialog disables every open form, this one too once it has been shown, and enables them
-    ' again only when the dialog closes, which this one never does: it hides. Nor does it raise the
-    ' window shown before, which form1 covers once carrega_sql has brought form1 to the front.
-    Private Sub Form_tfiltro_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Not Me.Modal Then Exit Sub
-        For Each f As Form In Application.OpenForms
-            f.Enabled = f Is Me OrElse Not Me.Visible
-        Next
-        Me.TopMost = Me.Visible
-    End Sub
-
     ''' <summary>
     ''' Closing only hides the form, so its control values survive until it is shown again.
     ''' </summary>

@@ -475,7 +475,18 @@ Partial Public Class form1
         Form_tfiltro.Width = 632
         Form_tfiltro.StartPosition = FormStartPosition.CenterScreen
         Form_tfiltro.FormBorderStyle = FormBorderStyle.Sizable
+        ' Mono: ShowDialog disables every open form, this one too (the start has shown it), leaves it
+        ' under form1 (brought to the front since) and enables the forms again only when the dialog
+        ' closes, which this one never does: it hides. While shown it is enabled and on top.
+        Dim mono As EventHandler = Sub()
+                                       For Each f As Form In Application.OpenForms
+                                           f.Enabled = f Is Form_tfiltro OrElse Not Form_tfiltro.Visible
+                                       Next
+                                       Form_tfiltro.TopMost = Form_tfiltro.Visible
+                                   End Sub
+        AddHandler Form_tfiltro.VisibleChanged, mono
         Form_tfiltro.ShowDialog()
+        RemoveHandler Form_tfiltro.VisibleChanged, mono
         ' The form was resized and given a border only for this dialog. Here it goes back to a
         ' borderless, zero-size form at 512,52.
         Form_tfiltro.FormBorderStyle = FormBorderStyle.None
