@@ -96,6 +96,7 @@ Public Class form_cenarios
 
         'Get the info from the drive
         Dim dir As New DirectoryInfo(pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid)
+        dir.Create()
         Dim fileList = From f In dir.EnumerateFiles(vgauge & "_*.ini")
 
         For Each arq As FileInfo In fileList
@@ -231,7 +232,7 @@ Public Class form_cenarios
     ''' </summary>
     Public Sub selecionar(txt As String)
         vcenarios = txt
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK ' Mono: a dialog that hides leaves form1 disabled; DialogResult hides it too
     End Sub
 
     Private Sub grid1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid1.CellContentDoubleClick
@@ -723,6 +724,8 @@ Public Class form_cenarios
 
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
         salvar()
+        ' The cube form writes the layout when this form closes with vcenarios set; Salvar keeps it open, so it is written here.
+        If Me.Tag = "salvar" And vcenarios <> "" Then obj.FindForm().SaveLayout(nform.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno", "", False, False) & "\" & vcenarios & ".lt")
         vcenarios = ""
     End Sub
 
