@@ -164,7 +164,8 @@ Public Class ProjectMenuTests
             Assert.Contains(u1, direitos)
             Assert.Contains(u2, direitos)
         Finally
-            Using c As New Odbc.OdbcConnection(conexaou), apaga As New Odbc.OdbcCommand("delete from UserFenraVel where usuario = ? or usuario = ?", c)
+            ' the demo users table through ODBC (conexaou is the Devart form of the same database)
+            Using c As New Odbc.OdbcConnection("Driver={MariaDB Unicode};Server=127.0.0.1;Port=3306;Database=demo;Uid=demo;Pwd=demo;"), apaga As New Odbc.OdbcCommand("delete from UserFenraVel where usuario = ? or usuario = ?", c)
                 c.Open()
                 apaga.Parameters.AddWithValue("a", cifrar(u1))
                 apaga.Parameters.AddWithValue("b", cifrar(u2))
