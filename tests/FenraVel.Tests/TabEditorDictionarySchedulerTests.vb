@@ -4,7 +4,7 @@ Imports FenraVel
 ''' FenraVel.exe's own tab editor (form5n_abas), the data dictionary, the task scheduler and
 ''' form_dashb's alert, schedule and ETL script, each from the demo project the menu opened.
 ''' </summary>
-Public Class Issue20Tests
+Public Class TabEditorDictionarySchedulerTests
     Implements IDisposable
 
     Private ReadOnly pasta As String = Application.StartupPath
@@ -126,7 +126,7 @@ Public Class Issue20Tests
         ' agendador.exe installed beside the program: 007's build, copied into a folder of its own.
         Dim pastaag As String = Path.Combine(guarda, "programa")
         CopiaPasta(Path.GetFullPath(Path.Combine(pasta, "..", "..", "..", "..", "007_Agendador", "src", "bin", "Debug")), pastaag)
-        File.WriteAllText(Path.Combine(pastaag, "issue20.marca"), "")
+        File.WriteAllText(Path.Combine(pastaag, "agendador.marca"), "")
         Dim antes = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).ToList()
         Dim a As New admin
         vistos.Add(a)
@@ -143,13 +143,13 @@ Public Class Issue20Tests
         Dim meus As New List(Of String)
         For i = 1 To 50
             Threading.Thread.Sleep(100)
-            meus = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).Where(Function(n) IsNumeric(n) AndAlso Not antes.Contains(n) AndAlso File.Exists("/proc/" & n & "/cwd/issue20.marca")).ToList()
+            meus = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).Where(Function(n) IsNumeric(n) AndAlso Not antes.Contains(n) AndAlso File.Exists("/proc/" & n & "/cwd/agendador.marca")).ToList()
             If meus.Count > 0 Then Exit For
         Next
         Assert.NotEmpty(meus)
         Threading.Thread.Sleep(5000)
         Try
-            Assert.Contains(meus, Function(n) File.Exists("/proc/" & n & "/cwd/issue20.marca") AndAlso File.ReadAllText("/proc/" & n & "/cmdline").Contains("agendador.exe"))
+            Assert.Contains(meus, Function(n) File.Exists("/proc/" & n & "/cwd/agendador.marca") AndAlso File.ReadAllText("/proc/" & n & "/cmdline").Contains("agendador.exe"))
         Finally
             For Each n In meus
                 Try
