@@ -3,8 +3,10 @@
 // Load reads back the cube file Save writes; the grid's axes hold the distinct value tuples of
 // the dimensions placed on them (vertical: rows, horizontal: columns), a cell is the sum of a
 // fact's base field over the rows of its row and column tuples, and dimension filters keep the
-// values the code lets through. Reports write the grid as HTML, CSV, text or an Excel-readable
-// table. Members the code calls only; no drawing of its own (the control stays blank).
+// values the code lets through. An axis shows its dimensions down to the drill-down level the
+// code sets, its tuples sorted by a fact's values where the code sorts the grid. Reports write
+// the grid as HTML, CSV, text or an Excel-readable table. Members the code calls only; no
+// drawing of its own (the control stays blank).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -186,7 +188,7 @@ namespace AxCCubeX4
         private readonly int rows;
         internal GridSection(object[] values, int rows) { this.values = values; this.rows = rows; }
         public int CurrentWidth => values.Length;
-        public object GetValue(int i) => values[i];
+        public object GetValue(int i) => i < values.Length ? values[i] : null; // a level collapsed by the drill-down has no value
         /// <summary>The section's point: its Cardinality is the number of values (dimensions) it holds.</summary>
         public IContourDatapoint Datapoint => new Point(values.Length);
         private class Point : IContourDatapoint { public Point(int n) { Cardinality = n; } public int Cardinality { get; } }
@@ -202,10 +204,16 @@ namespace AxCCubeX4
         public List<CubeDim> Dims => grid.Cube.GetAxisDims(Real);
         public int Width => Dims.Count;
         public bool TreeMode { get; set; }
-        public int DrillDownLevel { get; set; }
+        private int? level;
+        /// <summary>The deepest level shown (0: the top dimension only); unset, every level.</summary>
+        public int DrillDownLevel { get => level ?? Width - 1; set => level = value; }
+        /// <summary>The dimensions down to the drill-down level: the axis shows their tuples.</summary>
+        internal List<CubeDim> Shown => Dims.Take(DrillDownLevel + 1).ToList();
+        /// <summary>The value the tuples are sorted by (SortGridByFact), or null.</summary>
+        internal Func<object[], double> SortKey;
         internal List<object[]> Tuples()
         {
-            var dims = Dims;
+            var dims = Shown;
             var seen = new Dictionary<string, object[]>();
             foreach (object[] r in grid.Cube.Shown())
             {
@@ -215,7 +223,7 @@ namespace AxCCubeX4
             }
             var list = seen.Values.ToList();
             list.Sort((a, b) => string.CompareOrdinal(string.Join("\u0001", a.Select(CubeDim.Key)), string.Join("\u0001", b.Select(CubeDim.Key))));
-            return list;
+            return SortKey == null ? list : list.OrderBy(SortKey).ToList();
         }
         public int Length => Tuples().Count;
         public GridSection GetSection(int i)
@@ -268,11 +276,10 @@ namespace AxCCubeX4
         /// <summary>The visible facts of the cube.</summary>
         public List<IGridFact> VisibleFacts => Cube.Facts.All.Where(f => f.Visible).Cast<IGridFact>().ToList();
 
-        internal IEnumerable<object[]> RowsOf(GridAxis axis, object[] tuple)
-        {
-            var dims = axis.Dims;
-            return Cube.Shown().Where(r => dims.Select((d, i) => CubeDim.Key(Cube.ValueOf(d, r)) == CubeDim.Key(tuple[i])).All(x => x));
-        }
+        internal IEnumerable<object[]> RowsOf(GridAxis axis, object[] tuple) => Matching(Cube.Shown(), axis.Shown, tuple);
+
+        private IEnumerable<object[]> Matching(IEnumerable<object[]> rows, List<CubeDim> dims, object[] tuple) =>
+            rows.Where(r => dims.Select((d, i) => CubeDim.Key(Cube.ValueOf(d, r)) == CubeDim.Key(tuple[i])).All(x => x));
 
         /// <summary>The cell of horizontal section col and vertical section row (the callers give the column first).</summary>
         public ViewCell GetViewCell(int col, int row)
@@ -285,9 +292,26 @@ namespace AxCCubeX4
         }
 
         public void CancelFactFiltering(TxDimAxis axis) { foreach (CubeDim d in Cube.Dims) d.Filter(TxFilterOperation.xfo_Reset); }
-        public void CancelFactSorting(object axis) { }
+        /// <summary>Ends the sort of that kind (0 by row, 1 by column).</summary>
+        public void CancelFactSorting(object kind) => (Convert.ToInt32(kind, CultureInfo.InvariantCulture) == 0 ? HAxis : VAxis).SortKey = null;
         public void FilterGridByFact(params object[] args) { }
-        public void SortGridByFact(params object[] args) { }
+
+        /// <summary>
+        /// Sorts by a fact's values, ascending: kind 0 (by row) the columns by their values in row
+        /// `row`, 1 (by column) the rows by their values in column `col` (a column per horizontal
+        /// section and visible fact). The row or column is held by its members.
+        /// </summary>
+        public void SortGridByFact(object kind, object col, object row)
+        {
+            bool byRow = Convert.ToInt32(kind, CultureInfo.InvariantCulture) == 0;
+            int c = Convert.ToInt32(col, CultureInfo.InvariantCulture), r = Convert.ToInt32(row, CultureInfo.InvariantCulture);
+            var facts = VisibleFacts;
+            var fact = (CubeFact)facts[c % facts.Count];
+            GridAxis sorted = byRow ? HAxis : VAxis, by = byRow ? VAxis : HAxis;
+            var dims = by.Shown;
+            object[] at = by.Width > 0 ? by.Tuples()[byRow ? r : c / facts.Count] : new object[0];
+            sorted.SortKey = t => Cube.Sum(fact, Matching(Matching(Cube.Shown(), sorted.Shown, t), dims, at));
+        }
 
         /// <summary>Writes the grid (rows x columns x visible facts) to a file in the given format.</summary>
         public void ReportToFile(string fileName, string title, TxOlapReportType type)
@@ -296,7 +320,7 @@ namespace AxCCubeX4
             if (v.Count == 0) v.Add(new object[0]);
             if (h.Count == 0) h.Add(new object[0]);
             var table = new List<List<string>>();
-            var head = VAxis.Dims.Select(d => d.Caption).ToList();
+            var head = VAxis.Shown.Select(d => d.Caption).ToList();
             foreach (var t in h) foreach (var f in facts) head.Add(string.Join(" ", t.Select(CubeDim.Key).Concat(new[] { f.Caption })).Trim());
             table.Add(head);
             for (int i = 0; i < v.Count; i++)

@@ -122,22 +122,36 @@ Public Class CuboTests
         Assert.Equal(1, grade.VAxis.DrillDownLevel)
     End Sub
 
-    ''' <summary>The same analyses from the visible menu Opções (InformaçõesToolStripMenuItem).</summary>
+    ''' <summary>The same analyses from the visible menu Opções (InformaçõesToolStripMenuItem): each changes the exported CSV.</summary>
     <Fact>
     Public Sub OpcoesMenu_ItemsChangeTheView()
-        Dim grade = c.dcube1n(c)
-        c.ToolStripMenuItem97.PerformClick() ' Percentual
-        Assert.True(grade.Facts("Perc_valor").Visible)
-        c.ToolStripMenuItem34.PerformClick() ' Inverte
-        Assert.True(grade.Transposed)
-        c.ToolStripMenuItem89.PerformClick() ' Expande
-        Assert.Equal(1, grade.VAxis.DrillDownLevel)
-        c.ToolStripMenuItem42.PerformClick() ' Agrega
-        Assert.Equal(0, grade.VAxis.DrillDownLevel)
-        c.ToolStripMenuItem130.PerformClick() ' Ordenar por linha
-        Assert.True(c.OrdenarporLinhaToolStripMenuItem.Checked)
-        c.ToolStripMenuItem131.PerformClick() ' Ordenar por coluna
-        Assert.True(c.OrdenarporColunaToolStripMenuItem.Checked)
+        Dim n = 0
+        ' Exportar > CSV: the file dialog, then "Deseja abrir o arquivo agora?" (No)
+        Dim exporta = Function() As String()
+                          n += 1
+                          Dim csv = Path.Combine(p.pasta, "vendas" & n & ".csv")
+                          ProjetoDemo.Responde(DialogResult.No, Sub() c.CSVToolStripMenuItem.PerformClick(), csv)
+                          Return File.ReadAllLines(csv)
+                      End Function
+        Dim antes = exporta()
+        Dim muda = Function(item As ToolStripMenuItem) As String()
+                       item.PerformClick()
+                       Dim depois = exporta()
+                       Assert.NotEqual(antes, depois)
+                       antes = depois
+                       Return depois
+                   End Function
+        Assert.EndsWith("%", muda(c.ToolStripMenuItem97)(1)) ' Percentual: a percentage beside each fact
+        Assert.StartsWith("Região;Ano (Data);Impressora 2 Quantidade;", muda(c.ToolStripMenuItem34)(0)) ' Inverte
+        Assert.StartsWith("Região;Impressora Quantidade;", muda(c.ToolStripMenuItem42)(0)) ' Agrega: the top dimension of each axis
+        Assert.StartsWith("Região;Ano (Data);Impressora 2 Quantidade;", muda(c.ToolStripMenuItem89)(0)) ' Expande
+        ' Ordenar por linha: the columns by their Quantidade in the current (first) row; por coluna: the rows by the current (first) column
+        Dim linha = muda(c.ToolStripMenuItem130)
+        Dim cab = linha(0).Split(";"c), primeira = linha(1).Split(";"c)
+        Dim porLinha = Enumerable.Range(2, cab.Length - 2).Where(Function(i) cab(i).EndsWith(" Quantidade") AndAlso Not primeira(i).EndsWith("%")).Select(Function(i) CDbl(primeira(i))).ToArray()
+        Dim porColuna = muda(c.ToolStripMenuItem131).Skip(1).Select(Function(l) CDbl(l.Split(";"c)(2))).ToArray()
+        Assert.Equal(porLinha.OrderBy(Function(v) v), porLinha)
+        Assert.Equal(porColuna.OrderBy(Function(v) v), porColuna)
     End Sub
 
     ''' <summary>The tab's menu Editar (desenv) opens Form_bi on the tile; Rodar query lists the query's columns.</summary>

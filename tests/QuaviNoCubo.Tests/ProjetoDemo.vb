@@ -18,6 +18,7 @@ Public Class ProjetoDemo
             My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, item), Path.Combine(pasta, item))
         Next
         Directory.CreateDirectory(Path.Combine(pasta, "BI", "vendas"))
+        Directory.CreateDirectory(Path.Combine(pasta, "temp")) ' form1_Load makes it; the export dialogs open there
         File.Copy(Path.Combine(saida, "vendas.cub"), Path.Combine(pasta, "BI", "vendas", "vendas.cub"), True)
         layout = Path.Combine(pasta, "demo", "ini", "Tabpage1", "layout.ini")
         File.WriteAllText(layout, "[bi_1]" & vbCrLf & "left=10" & vbCrLf & "top=10" & vbCrLf & "width=600" & vbCrLf & "height=400" & vbCrLf &
