@@ -2,11 +2,13 @@
 // quavinoapp; commercial ActiveX, not to be had), beside ContourCube.cs (the cube itself).
 // Load reads back the cube file Save writes; the grid's axes hold the distinct value tuples of
 // the dimensions placed on them (vertical: rows, horizontal: columns), a cell is the sum of a
-// fact's base field over the rows of its row and column tuples, and dimension filters keep the
-// values the code lets through. An axis shows its dimensions down to the drill-down level the
-// code sets, its tuples sorted by a fact's values where the code sorts the grid. Reports write
-// the grid as HTML, CSV, text or an Excel-readable table. Members the code calls only; no
-// drawing of its own (the control stays blank).
+// fact's base field over the rows of its row and column tuples (a formula fact: its formula on the
+// cell's values of the facts it names, %Total(fact) the fact's grand total over the rows shown;
+// + - * / and %Total only, the forms the code gives; a division by zero shows #+INF or #FPERR),
+// and dimension filters keep the values the code lets through. An axis shows its dimensions
+// down to the drill-down level the code sets, its tuples sorted by a fact's values where the
+// code sorts the grid. Reports write the grid as HTML, CSV, text or an Excel-readable table.
+// Members the code calls only; no drawing of its own (the control stays blank).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -127,6 +129,7 @@ namespace CCubeX4
 
         internal double Sum(CubeFact fact, IEnumerable<object[]> part)
         {
+            if (fact.Formula != "") return part.Any() ? new Formula(this, fact.Formula, part).Value() : 0; // an empty cell 0, as a sum's
             CubeBaseFact b = BaseFacts.All.FirstOrDefault(x => string.Equals(x.Name, fact.BaseFact, StringComparison.OrdinalIgnoreCase));
             if (fact.Algorithm == TxFactAlgorithm.xfam_COUNT || b == null || b.SourceAggregator == TxDatasetAggrID.xdsa_COUNT) return part.Count();
             int i = Array.FindIndex(columns, c => string.Equals(c, b.Source != "" ? b.Source : b.Name, StringComparison.OrdinalIgnoreCase));
@@ -134,6 +137,59 @@ namespace CCubeX4
             foreach (object[] r in part)
                 if (i >= 0 && r[i] != null && !(r[i] is DBNull)) s += Convert.ToDouble(r[i], CultureInfo.InvariantCulture);
             return s;
+        }
+
+        /// <summary>
+        /// A formula fact's value over a cell's rows, in the forms the code gives: fact names joined
+        /// by + - * / (* and / first), each its value in the cell, and %Total(fact), the fact's grand
+        /// total over the rows shown.
+        /// </summary>
+        private class Formula
+        {
+            private readonly Cube cube; private readonly string text; private readonly IEnumerable<object[]> part; private int at;
+            internal Formula(Cube cube, string text, IEnumerable<object[]> part) { this.cube = cube; this.text = text; this.part = part; }
+            internal double Value()
+            {
+                double v = Terms();
+                if (at < text.Length) throw new FormatException("Formula not understood: " + text);
+                return v;
+            }
+            private double Terms()
+            {
+                double v = Factors();
+                while (Next('+') || Next('-')) v = text[at - 1] == '+' ? v + Factors() : v - Factors();
+                return v;
+            }
+            private double Factors()
+            {
+                double v = Fact();
+                while (Next('*') || Next('/')) v = text[at - 1] == '*' ? v * Fact() : v / Fact();
+                return v;
+            }
+            private double Fact()
+            {
+                string name = Name();
+                if (!string.Equals(name, "%Total", StringComparison.OrdinalIgnoreCase)) return cube.Sum(cube.Facts.Find(name), part);
+                if (!Next('(')) throw new FormatException("Formula not understood: " + text);
+                CubeFact total = cube.Facts.Find(Name());
+                if (!Next(')')) throw new FormatException("Formula not understood: " + text);
+                return cube.Sum(total, cube.Shown());
+            }
+            private string Name()
+            {
+                while (at < text.Length && text[at] == ' ') at++;
+                int start = at;
+                if (at < text.Length && text[at] == '%') at++;
+                while (at < text.Length && (char.IsLetterOrDigit(text[at]) || text[at] == '_')) at++;
+                return text.Substring(start, at - start);
+            }
+            private bool Next(char c)
+            {
+                while (at < text.Length && text[at] == ' ') at++;
+                if (at >= text.Length || text[at] != c) return false;
+                at++;
+                return true;
+            }
         }
 
         /// <summary>Reads a cube file written by Save: its facts, dimensions and rows.</summary>
@@ -243,6 +299,7 @@ namespace AxCCubeX4
         {
             var f = (CubeFact)fact;
             double v = grid.Cube.Sum(f, rows);
+            if (double.IsNaN(v) || double.IsInfinity(v)) return v > 0 ? "#+INF" : "#FPERR"; // a formula divided by zero: the texts fexcel.pegaval reads
             return f.Appearance.Format != "" ? v.ToString(f.Appearance.Format) : v.ToString();
         }
     }

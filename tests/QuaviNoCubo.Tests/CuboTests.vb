@@ -141,7 +141,19 @@ Public Class CuboTests
                        antes = depois
                        Return depois
                    End Function
-        Assert.EndsWith("%", muda(c.ToolStripMenuItem97)(1)) ' Percentual: a percentage beside each fact
+        ' Percentual: beside each fact its percentage of the fact's grand total (same caption, cells ending with %)
+        Dim perc = muda(c.ToolStripMenuItem97), pcab = perc(0).Split(";"c)
+        Dim celulas = perc.Skip(1).Select(Function(l) l.Split(";"c)).ToArray()
+        Dim qtd = Enumerable.Range(2, pcab.Length - 2).Where(Function(i) pcab(i).EndsWith(" Quantidade")).ToArray()
+        Dim valores = qtd.Where(Function(i) Not celulas(0)(i).EndsWith("%")).ToArray(), percs = qtd.Except(valores).ToArray()
+        Dim total = celulas.Sum(Function(l) valores.Sum(Function(i) CDbl(l(i))))
+        Assert.Equal(valores.Length, percs.Length)
+        For Each l In celulas
+            For k = 0 To valores.Length - 1
+                Dim esperado = CDbl(l(valores(k))) / total * 100
+                Assert.InRange(CDbl(l(percs(k)).TrimEnd("%"c)), esperado - 0.006, esperado + 0.006)
+            Next
+        Next
         Assert.StartsWith("Região;Ano (Data);Impressora 2 Quantidade;", muda(c.ToolStripMenuItem34)(0)) ' Inverte
         Assert.StartsWith("Região;Impressora Quantidade;", muda(c.ToolStripMenuItem42)(0)) ' Agrega: the top dimension of each axis
         Assert.StartsWith("Região;Ano (Data);Impressora 2 Quantidade;", muda(c.ToolStripMenuItem89)(0)) ' Expande
