@@ -532,8 +532,9 @@ Partial Public Class form1
             If Not Trim(linha).StartsWith("[") Then Continue For
             Dim comp As String = Trim(linha).Trim("["c, "]"c)
             Dim dt As DataTable
-            If Trim(INIRead(lay, comp, "datasource", "", False, False)) <> "" Then
-                dt = le_datasource(Trim(INIRead(lay, comp, "datasource", "", False, False)), Nothing, "", "")
+            Dim fonte As String = Trim(INIRead(lay, comp, "datasource", "", False, False))
+            If fonte <> "" Then
+                dt = le_datasource(fonte, Nothing, "", "")
             Else
                 Dim sql As String = INIRead(lay, comp, "value", "", False, False)
                 Dim memo As String = Path.GetDirectoryName(lay) & "\" & comp & ".memo"
