@@ -100,6 +100,11 @@ Public Class ProjetoDemo
     Public Sub Dispose() Implements IDisposable.Dispose
         If Global.QuaviNoCubo.My.MyProject.Forms.form1 IsNot Nothing Then Global.QuaviNoCubo.My.MyProject.Forms.form1.Dispose()
         Global.QuaviNoCubo.My.MyProject.Forms.form1 = Nothing
+        ' The other windows the job opened go too: left to the domain's unload, Mono finalizes a window
+        ' with an owner after its controls' fonts and the runner dies before its summary
+        For Each campo In Global.QuaviNoCubo.My.MyProject.Forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public)
+            If GetType(Form).IsAssignableFrom(campo.FieldType) Then CType(campo.GetValue(Global.QuaviNoCubo.My.MyProject.Forms), Form)?.Dispose()
+        Next
         Try
             Directory.Delete(pasta, True)
         Catch ex As IOException
