@@ -328,6 +328,8 @@ Partial Public Class Form_bi
 
                     End If
                 Next
+                ' Mono opens the first cell's editor (EditOnEnter) empty as the rows are added: reload it.
+                GridView1.RefreshEdit()
 
                 command.Connection.close()
                 'CARREGAR GRDI 2

@@ -161,21 +161,21 @@ Partial Class form5n_abas
         Me.SalvarToolStripMenuItem.Name = "SalvarToolStripMenuItem"
         Me.SalvarToolStripMenuItem.Text = "Salvar"
         Me.SalvarESairToolStripMenuItem.Name = "SalvarESairToolStripMenuItem"
-        Me.SalvarESairToolStripMenuItem.Text = "SalvarESair"
+        Me.SalvarESairToolStripMenuItem.Text = "Salvar e sair"
         Me.NovaToolStripMenuItem1.Name = "NovaToolStripMenuItem1"
-        Me.NovaToolStripMenuItem1.Text = "Nova1"
+        Me.NovaToolStripMenuItem1.Text = "Nova"
         Me.ExcluirToolStripMenuItem1.Name = "ExcluirToolStripMenuItem1"
-        Me.ExcluirToolStripMenuItem1.Text = "Excluir1"
+        Me.ExcluirToolStripMenuItem1.Text = "Excluir"
         Me.ExportarToolStripMenuItem1.Name = "ExportarToolStripMenuItem1"
-        Me.ExportarToolStripMenuItem1.Text = "Exportar1"
+        Me.ExportarToolStripMenuItem1.Text = "Exportar aba..."
         Me.ImportarToolStripMenuItem1.Name = "ImportarToolStripMenuItem1"
-        Me.ImportarToolStripMenuItem1.Text = "Importar1"
+        Me.ImportarToolStripMenuItem1.Text = "Importar aba..."
         Me.DuplicarToolStripMenuItem.Name = "DuplicarToolStripMenuItem"
         Me.DuplicarToolStripMenuItem.Text = "Duplicar"
         Me.AgrupamentoToolStripMenuItem.Name = "AgrupamentoToolStripMenuItem"
         Me.AgrupamentoToolStripMenuItem.Text = "Agrupamento"
         Me.SairToolStripMenuItem1.Name = "SairToolStripMenuItem1"
-        Me.SairToolStripMenuItem1.Text = "Sair1"
+        Me.SairToolStripMenuItem1.Text = "Sair"
         Me.status.Name = "status"
         Me.status.Text = "status"
         Me.PanelControl1.Dock = System.Windows.Forms.DockStyle.Top
@@ -204,7 +204,7 @@ Partial Class form5n_abas
         Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.XtraTabControl1.TabPages.AddRange(New DevExpress.XtraTab.XtraTabPage() {Me.XtraTabPage1, Me.XtraTabPage2, Me.XtraTabPage3})
         Me.XtraTabPage1.Name = "XtraTabPage1"
-        Me.XtraTabPage1.Text = "XtraTabPage1"
+        Me.XtraTabPage1.Text = "Opções"
         Me.XtraTabPage1.AutoScroll = True
         Me.GroupBox1.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox1.Size = New System.Drawing.Size(220, 24)
@@ -259,7 +259,7 @@ Partial Class form5n_abas
         Me.CheckBox9.Name = "CheckBox9"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox9)
         Me.XtraTabPage2.Name = "XtraTabPage2"
-        Me.XtraTabPage2.Text = "XtraTabPage2"
+        Me.XtraTabPage2.Text = "Ícone"
         Me.XtraTabPage2.AutoScroll = True
         Me.TextBox6.Location = New System.Drawing.Point(10, 10)
         Me.TextBox6.Size = New System.Drawing.Size(220, 24)
@@ -314,7 +314,7 @@ Partial Class form5n_abas
         Me.Button8.Name = "Button8"
         Me.XtraTabPage2.Controls.Add(Me.Button8)
         Me.XtraTabPage3.Name = "XtraTabPage3"
-        Me.XtraTabPage3.Text = "XtraTabPage3"
+        Me.XtraTabPage3.Text = "Todas as abas"
         Me.XtraTabPage3.AutoScroll = True
         Me.Button9.Location = New System.Drawing.Point(10, 10)
         Me.Button9.Size = New System.Drawing.Size(220, 24)
@@ -473,6 +473,7 @@ Partial Class form5n_abas
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "form5n_abas"
+        Me.Text = "Abas"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Drawing
 Imports DevExpress.XtraCharts
 Imports DevExpress.DataAccess.DataFederation
@@ -35,5 +36,17 @@ Public Class form_calculatedn
     Private Sub form_calculatedn_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = nform.Icon
         Me.Text = "Campos Calculados"
+        ' The formulas of Fórmulas padrão (form_formula): TXTs\formulas\<category>\<name>.ini holds the expression.
+        Directory.CreateDirectory(pastaprojeto & "\TXTs\formulas")
+        For Each pasta_tipo As String In Directory.GetDirectories(pastaprojeto & "\TXTs\formulas")
+            For Each nome_arq As String In Directory.GetFiles(pasta_tipo)
+                If InStr(LCase(Path.GetFileName(nome_arq)), "_descritivo", CompareMethod.Binary) = 0 Then
+                    Dim reader As StreamReader
+                    reader = New StreamReader(nome_arq, False)
+                    ListBox1.Items.Add(Path.GetFileName(pasta_tipo) & " : " & Path.GetFileNameWithoutExtension(nome_arq) & " : " & reader.ReadLine)
+                    reader.Close()
+                End If
+            Next
+        Next
     End Sub
 End Class

@@ -427,7 +427,7 @@ Partial Public Class form_dashb
         Dim sw As New System.IO.StreamWriter(file, false, System.Text.Encoding.Default)
         ' A relative executable path inside a batch file resolves against the working directory
         ' the script is started from, not the BATs folder.
-        sw.WriteLine("..\quavino.exe cliente/" & projeto & "/etl=" & argsetl)
+        sw.WriteLine("..\" & fenravel & " cliente/" & projeto & "/etl=" & argsetl)
         sw.Close()
         MessageBox.Show(Form.ActiveForm, "Atenção, criado script ETL em: " & vbCr & file)
     End Sub

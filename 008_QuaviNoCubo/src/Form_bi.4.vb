@@ -339,6 +339,8 @@ Partial Public Class Form_bi
                     End If
                 End If
             Next
+            ' Mono opens the first cell's editor (EditOnEnter) empty as the rows are added: reload it.
+            Me.GridView1.RefreshEdit()
             ocmd.Connection.close()
             Dim tabeax As String
             ' The folder name comes from the selected page index plus one, so index 0 gives

@@ -55,14 +55,7 @@ Partial Public Class form1
                 Exit Sub
             End If
 
-            Dim bmp As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
-
-            Dim objGraphics As Graphics = Graphics.FromImage(bmp)
-
-            ' The copy is clipped to the tab-sized bitmap, so only the tab's area of the screen
-            ' ends up in the image.
-            ' The block stays within the screen: Mono's X11 copy fails for one reaching past it (Windows clips it).
-            objGraphics.CopyFromScreen(tabp.PointToScreen(New Point(0, 0)).X, tabp.PointToScreen(New Point(0, 0)).Y, 0, 0, Rectangle.Intersect(Screen.PrimaryScreen.Bounds, New Rectangle(tabp.PointToScreen(New Point(0, 0)), Screen.PrimaryScreen.WorkingArea.Size)).Size, CopyPixelOperation.SourceCopy)
+            Dim bmp As Bitmap = copiaaba()
 
             bmp.Save(Replace(".\temp\" & "tabp.bmp", "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg) ' Mono's libgdiplus takes the path as written
 
@@ -98,6 +91,20 @@ Partial Public Class form1
 
 
     End Sub
+
+    ' The tab as the screen shows it, repainted once the menu's drop-down has closed (criaimagem too:
+    ' Mono's DrawToBitmap paints no child controls).
+    Private Function copiaaba() As Bitmap
+        tabp.Refresh()
+        Application.DoEvents()
+        Dim bmp As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
+        Dim objGraphics As Graphics = Graphics.FromImage(bmp)
+        ' The copy is clipped to the tab-sized bitmap, so only the tab's area of the screen
+        ' ends up in the image.
+        ' The block stays within the screen: Mono's X11 copy fails for one reaching past it (Windows clips it).
+        objGraphics.CopyFromScreen(tabp.PointToScreen(New Point(0, 0)).X, tabp.PointToScreen(New Point(0, 0)).Y, 0, 0, Rectangle.Intersect(Screen.PrimaryScreen.Bounds, New Rectangle(tabp.PointToScreen(New Point(0, 0)), Screen.PrimaryScreen.WorkingArea.Size)).Size, CopyPixelOperation.SourceCopy)
+        Return bmp
+    End Function
 
     Private Sub ImagemToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImagemToolStripMenuItem.Click
 
@@ -168,9 +175,7 @@ Partial Public Class form1
             ' folder without a dialog.
             If n = 0 Then
 
-                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
-
-                tabp.DrawToBitmap(b, tabp.ClientRectangle)
+                Dim b As Bitmap = copiaaba()
                 Save1.Title = "Selecione uma caminho"
                 Save1.InitialDirectory = pastaprojeto & "\temp"
                 Save1.FileName = "MelleTecBI.jpg"
@@ -179,7 +184,7 @@ Partial Public Class form1
                     If Trim(spath) = "" Then
                         'do nothing
                     Else
-                        b.Save(spath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        b.Save(Replace(spath, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg) ' Mono's libgdiplus takes the path as written
                         Dim dir1 As DialogResult
                         dir1 = MessageBox.Show(Form.ActiveForm, acha_idioma("Mensagem exportada em ", Nothing, 0) & spath & acha_idioma(", deseja abrir agora?", Nothing, 0) _
                             , projeto,
@@ -230,9 +235,7 @@ Partial Public Class form1
                     spath = pastaprojeto & "\temp\MelleTecBI.jpg"
                 End If
 
-                Dim b As New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' Mono's libgdiplus cannot write 64 bpp as JPEG
-
-                tabp.DrawToBitmap(b, tabp.ClientRectangle)
+                Dim b As Bitmap = copiaaba()
                 ' The content is always JPEG, whatever extension spath has. The path goes with the
                 ' system's separator: Mono's libgdiplus takes it as written.
                 b.Save(Replace(spath, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)

@@ -13,7 +13,7 @@ Partial Public Class form1
                 resultadobackup = MessageBox.Show(Form.ActiveForm, acha_idioma("Deseja fazer uma cópia/exportar seu projeto?", Nothing, 0), projeto, MessageBoxButtons.YesNo)
             End If
             If n = 1 Or n = 5 Or resultadobackup = DialogResult.Yes Then
-                Dim fld As New FolderBrowserDialog With {.Description = acha_idioma("Selecione um caminho para salvar sua cópia ou exportar:", Nothing, 0), .SelectedPath = pastaprojeto & ".\temp"}
+                Dim fld As New FolderBrowserDialog With {.Description = acha_idioma("Selecione um caminho para salvar sua cópia ou exportar:", Nothing, 0), .SelectedPath = pastaprojeto & "\temp"} ' Windows read ".\temp" after the folder as its temp; Linux, a sibling "<folder>."
                 fld.ShowDialog()
                 Dim caminho As String = fld.SelectedPath
                 Dim diretorio = ""

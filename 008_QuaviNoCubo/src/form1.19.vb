@@ -417,7 +417,8 @@ Partial Public Class form1
         graph.DrawImage(img, New Rectangle(0, 0, bmpTransp.Width, bmpTransp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, attx)
 
 
-        Dim bmpp As Bitmap = New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+        ' Mono's libgdiplus makes no 64bpp bitmap (NotImplemented): 32bpp.
+        Dim bmpp As Bitmap = New Bitmap(tabp.Width, tabp.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
         tabp.DrawToBitmap(bmpp, tabp.ClientRectangle)
 
         attx.Dispose()

@@ -133,10 +133,12 @@ Partial Public Class form1
             Dim cubo As AxCCubeX4.AxContourCubeX = CType(c(0), AxCCubeX4.AxContourCubeX)
             destino.Series.Clear()
             For j = 0 To Math.Max(cubo.HAxis.Length, 1) - 1
+                If cubo.HAxis.Width > 0 AndAlso cubo.HAxis.GetSection(j).CurrentWidth = 0 Then Continue For ' the totals section
                 Dim coluna As String = If(cubo.HAxis.Width > 0, String.Join("/", Enumerable.Range(0, cubo.HAxis.GetSection(j).CurrentWidth).Select(Function(k) CStr(cubo.HAxis.GetSection(j).GetValue(k)))) & " ", "")
                 For Each fato As CCubeX4.IGridFact In cubo.VisibleFacts
                     Dim serie As New DevExpress.XtraCharts.Series(coluna & fato.Caption, DevExpress.XtraCharts.ViewType.Bar)
                     For i = 0 To Math.Max(cubo.VAxis.Length, 1) - 1
+                        If cubo.VAxis.Width > 0 AndAlso cubo.VAxis.GetSection(i).CurrentWidth = 0 Then Continue For
                         Dim linha As String = If(cubo.VAxis.Width > 0, String.Join("/", Enumerable.Range(0, cubo.VAxis.GetSection(i).CurrentWidth).Select(Function(k) CStr(cubo.VAxis.GetSection(i).GetValue(k)))), "")
                         serie.Points.Add(New DevExpress.XtraCharts.SeriesPoint(linha, CDbl(pegaval(cubo.GetViewCell(j, i).DisplayText(fato)))))
                     Next

@@ -462,6 +462,8 @@ Partial Public Class Form_bi
                             End Try
                         End If
                     Next
+                    ' Mono opens the first cell's editor (EditOnEnter) empty as the rows are added: reload it.
+                    GridView1.RefreshEdit()
 
                     scomm.Connection.close()
 

@@ -10,8 +10,10 @@ using System;
 using System.Collections;
 using System.Collections.Generic;
 using System.ComponentModel;
+using System.Drawing;
 using System.Globalization;
 using System.IO;
+using System.Linq;
 using System.Text;
 using System.Windows.Forms;
 
@@ -114,6 +116,7 @@ namespace CCubeX4
                 foreach (CubeDim d in cube.Dims) if (d != this && d.Axis == axis) position = Math.Max(position, d.Position + 1);
             }
             Position = position;
+            cube.Grid?.Invalidate();
         }
     }
 
@@ -210,6 +213,8 @@ namespace CCubeX4
         public CalcContext CalcContext { get; } = new CalcContext();
         public bool Active { get; set; }
         internal string TotalsString { get; set; } = "";
+        /// <summary>The grid showing the cube, if any: it is drawn again when the view changes.</summary>
+        internal AxCCubeX4.AxContourCubeX Grid { get; set; }
 
         /// <summary>Reads the rows of an ADODB.Recordset; each field a base fact or dimension names must be there.</summary>
         public void Open(object source, int count)
@@ -340,14 +345,21 @@ namespace AxCCubeX4
 {
     using CCubeX4;
 
-    /// <summary>The ContourCube grid control: a plain control holding its cube.</summary>
-    public partial class AxContourCubeX : Control, ISupportInitialize
+    /// <summary>
+    /// The ContourCube grid control, holding its cube. It shows the view as a plain text grid: a
+    /// line of the outside dimensions' titles, one of the column dimensions' titles, then the table
+    /// the reports write (its head starts with the row dimensions' titles); a double click on a
+    /// title raises OnDimTitleDblClick with that dimension.
+    /// </summary>
+    public partial class AxContourCubeX : ScrollableControl, ISupportInitialize
     {
         public AxContourCubeX()
         {
-            Cube = new Cube();
+            Cube = new Cube { Grid = this };
             Facts = new ViewFacts(Cube);
             Dims = new ViewDims(Cube);
+            AutoScroll = true;
+            SetStyle(ControlStyles.OptimizedDoubleBuffer | ControlStyles.AllPaintingInWmPaint | ControlStyles.ResizeRedraw, true);
         }
 
         [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
@@ -360,7 +372,8 @@ namespace AxCCubeX4
         [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public ViewDims Dims { get; }
 
-        public bool Active { get; set; }
+        private bool active;
+        public bool Active { get => active; set { active = value; Invalidate(); } }
 
         public string TotalsString
         {
@@ -375,6 +388,68 @@ namespace AxCCubeX4
         public event IContourGridEvents_OnDimTitleDblClickEventHandler OnDimTitleDblClick;
         /// <summary>After a dimension filter changed.</summary>
         public event EventHandler OnFiltered;
+
+        /// <summary>After the cube's filter is applied: the grid is drawn again and OnFiltered raised.</summary>
+        internal void Filtered()
+        {
+            Invalidate();
+            OnFiltered?.Invoke(this, EventArgs.Empty);
+        }
+
+        /// <summary>The cells shown, each with its box, its text and, for a title, its dimension.</summary>
+        private List<(Rectangle box, string text, CubeDim dim)> Cells()
+        {
+            var lines = new List<List<(string, CubeDim)>>();
+            List<(string, CubeDim)> Titles(IEnumerable<CubeDim> dims) => dims.Select(d => (d.Caption, d)).ToList();
+            var outside = Cube.GetAxisDims(TxDimAxis.xda_outside).Where(d => !d.HideWhenOutside);
+            if (outside.Any()) lines.Add(Titles(outside));
+            int rowDims = VAxis.Shown.Count;
+            if (HAxis.Shown.Count > 0) lines.Add(Enumerable.Repeat(("", (CubeDim)null), rowDims).Concat(Titles(HAxis.Shown)).ToList());
+            var table = Table();
+            lines.Add(Titles(VAxis.Shown).Concat(table[0].Skip(rowDims).Select(t => (t, (CubeDim)null))).ToList());
+            lines.AddRange(table.Skip(1).Select(l => l.Select(t => (t, (CubeDim)null)).ToList()));
+            var widths = new List<int>();
+            foreach (var l in lines)
+                for (int i = 0; i < l.Count; i++)
+                {
+                    int w = TextRenderer.MeasureText(l[i].Item1, Font).Width + 6;
+                    if (i < widths.Count) widths[i] = Math.Max(widths[i], w); else widths.Add(w);
+                }
+            int h = Font.Height + 6, top = Covered();
+            var cells = new List<(Rectangle, string, CubeDim)>();
+            for (int r = 0; r < lines.Count; r++)
+                for (int i = 0, x = 0; i < lines[r].Count; x += widths[i], i++)
+                    cells.Add((new Rectangle(x, top + r * h, widths[i], h), lines[r][i].Item1, lines[r][i].Item2));
+            return cells;
+        }
+
+        /// <summary>The height of the top that controls in front of it cover (the cube form docks its menu over the grid): the grid is drawn below.</summary>
+        private int Covered() => Parent == null ? 0 : Parent.Controls.Cast<Control>()
+            .Where(c => Parent.Controls.GetChildIndex(c) < Parent.Controls.GetChildIndex(this) && c.Top <= Top && c.Bottom > Top && c.Left < Right && c.Right > Left)
+            .Select(c => c.Bottom - Top).DefaultIfEmpty(0).Max();
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            var cells = Cells();
+            var all = cells.Aggregate(Rectangle.Empty, (u, c) => Rectangle.Union(u, c.box));
+            AutoScrollMinSize = new Size(all.Right + 1, all.Bottom + 1);
+            e.Graphics.TranslateTransform(AutoScrollPosition.X, AutoScrollPosition.Y);
+            foreach (var c in cells)
+            {
+                e.Graphics.FillRectangle(c.dim != null ? SystemBrushes.Control : SystemBrushes.Window, c.box);
+                e.Graphics.DrawRectangle(SystemPens.ControlDark, c.box);
+                TextRenderer.DrawText(e.Graphics, c.text, Font, c.box, ForeColor, TextFormatFlags.VerticalCenter | TextFormatFlags.Left);
+            }
+        }
+
+        protected override void OnMouseDoubleClick(MouseEventArgs e)
+        {
+            base.OnMouseDoubleClick(e);
+            var at = new Point(e.X - AutoScrollPosition.X, e.Y - AutoScrollPosition.Y);
+            var title = Cells().FirstOrDefault(c => c.dim != null && c.box.Contains(at));
+            if (title.dim != null) OnDimTitleDblClick?.Invoke(this, new IContourGridEvents_OnDimTitleDblClickEvent(title.dim));
+        }
     }
 
     public class IContourGridEvents_OnDimTitleDblClickEvent : EventArgs

@@ -7,8 +7,9 @@
 // + - * / and %Total only, the forms the code gives; a division by zero shows #+INF or #FPERR),
 // and dimension filters keep the values the code lets through. An axis shows its dimensions
 // down to the drill-down level the code sets, its tuples sorted by a fact's values where the
-// code sorts the grid. Reports write the grid as HTML, CSV, text or an Excel-readable table.
-// Members the code calls only; no drawing of its own (the control stays blank).
+// code sorts the grid, then a totals section where its first dimension shows totals. Reports
+// write the grid as HTML, CSV, text or an Excel-readable table.
+// Members the code calls only; the control shows the reports' table (ContourCube.cs).
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -100,7 +101,7 @@ namespace CCubeX4
     {
         private readonly Cube cube;
         internal DimsFilter(Cube cube) { this.cube = cube; }
-        public void Apply() { }
+        public void Apply() => cube.Grid?.Filtered();
         public void FilterAll(string dim, TxFilterOperation operation) => cube.Dims[dim].Filter(operation);
     }
 
@@ -262,7 +263,7 @@ namespace AxCCubeX4
         public bool TreeMode { get; set; }
         private int? level;
         /// <summary>The deepest level shown (0: the top dimension only); unset, every level.</summary>
-        public int DrillDownLevel { get => level ?? Width - 1; set => level = value; }
+        public int DrillDownLevel { get => level ?? Width - 1; set { level = value; grid.Invalidate(); } }
         /// <summary>The dimensions down to the drill-down level: the axis shows their tuples.</summary>
         internal List<CubeDim> Shown => Dims.Take(DrillDownLevel + 1).ToList();
         /// <summary>The value the tuples are sorted by (SortGridByFact), or null.</summary>
@@ -281,10 +282,14 @@ namespace AxCCubeX4
             list.Sort((a, b) => string.CompareOrdinal(string.Join("\u0001", a.Select(CubeDim.Key)), string.Join("\u0001", b.Select(CubeDim.Key))));
             return SortKey == null ? list : list.OrderBy(SortKey).ToList();
         }
-        public int Length => Tuples().Count;
+        /// <summary>The tuples and, last, the totals section (no values: the whole axis) where the
+        /// first dimension shows totals and the grid's are not switched off.</summary>
+        private List<object[]> Sections() =>
+            Width > 0 && !Dims[0].NoTotals && !grid.NoTotals && !grid.NoGrandTotals ? Tuples().Concat(new[] { new object[0] }).ToList() : Tuples();
+        public int Length => Sections().Count;
         public GridSection GetSection(int i)
         {
-            object[] t = Tuples()[i];
+            object[] t = Sections()[i];
             return new GridSection(t, grid.RowsOf(this, t).Count());
         }
     }
@@ -319,7 +324,8 @@ namespace AxCCubeX4
         public GridAxis HAxis => hAxis ?? (hAxis = new GridAxis(this, TxDimAxis.xda_horizontal));
         public GridAxis VAxis => vAxis ?? (vAxis = new GridAxis(this, TxDimAxis.xda_vertical));
         public GridCell CurrentCell { get; } = new GridCell();
-        public bool Transposed { get; set; }
+        private bool transposed;
+        public bool Transposed { get => transposed; set { transposed = value; Invalidate(); } }
         public bool NoGrandTotals { get; set; }
         public bool NoTotals { get; set; }
         public GridStyle DimFilter { get; } = new GridStyle();
@@ -336,7 +342,7 @@ namespace AxCCubeX4
         internal IEnumerable<object[]> RowsOf(GridAxis axis, object[] tuple) => Matching(Cube.Shown(), axis.Shown, tuple);
 
         private IEnumerable<object[]> Matching(IEnumerable<object[]> rows, List<CubeDim> dims, object[] tuple) =>
-            rows.Where(r => dims.Select((d, i) => CubeDim.Key(Cube.ValueOf(d, r)) == CubeDim.Key(tuple[i])).All(x => x));
+            rows.Where(r => dims.Zip(tuple, (d, v) => CubeDim.Key(Cube.ValueOf(d, r)) == CubeDim.Key(v)).All(x => x)); // a totals section (no values) matches every row
 
         /// <summary>The cell of horizontal section col and vertical section row (the callers give the column first).</summary>
         public ViewCell GetViewCell(int col, int row)
@@ -350,7 +356,11 @@ namespace AxCCubeX4
 
         public void CancelFactFiltering(TxDimAxis axis) { foreach (CubeDim d in Cube.Dims) d.Filter(TxFilterOperation.xfo_Reset); }
         /// <summary>Ends the sort of that kind (0 by row, 1 by column).</summary>
-        public void CancelFactSorting(object kind) => (Convert.ToInt32(kind, CultureInfo.InvariantCulture) == 0 ? HAxis : VAxis).SortKey = null;
+        public void CancelFactSorting(object kind)
+        {
+            (Convert.ToInt32(kind, CultureInfo.InvariantCulture) == 0 ? HAxis : VAxis).SortKey = null;
+            Invalidate();
+        }
         public void FilterGridByFact(params object[] args) { }
 
         /// <summary>
@@ -368,10 +378,11 @@ namespace AxCCubeX4
             var dims = by.Shown;
             object[] at = by.Width > 0 ? by.Tuples()[byRow ? r : c / facts.Count] : new object[0];
             sorted.SortKey = t => Cube.Sum(fact, Matching(Matching(Cube.Shown(), sorted.Shown, t), dims, at));
+            Invalidate();
         }
 
-        /// <summary>Writes the grid (rows x columns x visible facts) to a file in the given format.</summary>
-        public void ReportToFile(string fileName, string title, TxOlapReportType type)
+        /// <summary>The grid as the reports write it: a head line (the row dimensions' captions, a column per horizontal section and visible fact), a line per row.</summary>
+        internal List<List<string>> Table()
         {
             var v = VAxis.Tuples(); var h = HAxis.Tuples(); var facts = VisibleFacts;
             if (v.Count == 0) v.Add(new object[0]);
@@ -386,6 +397,13 @@ namespace AxCCubeX4
                 for (int j = 0; j < h.Count; j++) foreach (var f in facts) line.Add(GetViewCell(j, i).DisplayText(f));
                 table.Add(line);
             }
+            return table;
+        }
+
+        /// <summary>Writes the grid (rows x columns x visible facts) to a file in the given format.</summary>
+        public void ReportToFile(string fileName, string title, TxOlapReportType type)
+        {
+            var table = Table();
             var w = new StringBuilder();
             if (type == TxOlapReportType.xolaprpt_HTML || type == TxOlapReportType.xolaprpt_XLS)
             {

@@ -63,7 +63,13 @@ namespace DevExpress.Utils
         public Color BackColor2 { get; set; }
         public Color BorderColor { get; set; }
         public LinearGradientMode GradientMode { get; set; }
-        public Image Image { get; set; }
+        private Image image;
+        /// <summary>A tab control's PageClient image is the background image of its pages (a page's own, of that page).</summary>
+        public Image Image
+        {
+            get { return image; }
+            set { image = value; if (Owner is DevExpress.XtraTab.XtraTabControl tabs) foreach (Control page in tabs.TabPages) page.BackgroundImage = value; else if (Owner is DevExpress.XtraTab.XtraTabPage) Owner.BackgroundImage = value; }
+        }
     }
 
     /// <summary>Shows tooltips of the controls of a form (a WinForms ToolTip).</summary>

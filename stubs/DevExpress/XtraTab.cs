@@ -88,7 +88,7 @@ namespace DevExpress.XtraTab
         protected override void OnControlAdded(ControlEventArgs e)
         {
             base.OnControlAdded(e);
-            if (e.Control is XtraTabPage p) TabPages.Adopt(p);
+            if (e.Control is XtraTabPage p) { TabPages.Adopt(p); if (p.BackgroundImage == null) p.BackgroundImage = AppearancePage.PageClient.Image; }
         }
     }
 

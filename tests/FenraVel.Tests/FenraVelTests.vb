@@ -286,15 +286,15 @@ Public Class FenraVelTests
     <Fact>
     Public Sub Backup_CopiesTheProjectFolderAndSettings()
         Dim a As admin = AdminWithDemo()
-        ' The folder dialog starts at pastaprojeto & ".\temp", the folder the copy goes to when kept.
-        Dim destino As String = pasta & "." & Path.DirectorySeparatorChar & "temp"
+        ' The folder dialog starts at the program folder's temp, where the copy goes when kept.
+        Dim destino As String = Path.Combine(pasta, "temp")
         If Directory.Exists(destino) Then Directory.Delete(destino, True)
         Dim shown = Answer(DialogResult.Yes, Sub() Invoke(a, "AccordionControlElement19_Click"))
         Dim copia As String = Directory.GetDirectories(destino, "demo_*").Single()
         Assert.True(File.Exists(Path.Combine(copia, "configs", "config_demo.ini")))
         Assert.True(Directory.Exists(Path.Combine(copia, "demo", "ini", "TabPage1")))
         Assert.Contains(shown, Function(x) x.Contains("Cópia exportada com sucesso"))
-        Directory.Delete(pasta & ".", True)
+        Directory.Delete(copia, True)
     End Sub
 
     <Fact>

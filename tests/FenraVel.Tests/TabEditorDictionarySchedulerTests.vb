@@ -240,4 +240,78 @@ Public Class TabEditorDictionarySchedulerTests
             End If
         End Try
     End Sub
+
+    ''' <summary>Fonte de Dados > Gerar Script ETL: the script starts the running program (FenraVel.exe) with the ETL arguments.</summary>
+    <Fact>
+    Public Sub DataSource_EtlScript_StartsTheRunningProgram()
+        Dim bat As String = Path.Combine(pasta, "BATs", "ETL_etl_ds.bat")
+        Directory.CreateDirectory(Path.GetDirectoryName(bat))
+        Dim a = AbreDemo()
+        Dim ds As form_dashb = Nothing
+        Answer(DialogResult.OK, Sub() Aciona(a, "mfontededados_Click"),
+               Function(dlg)
+                   If dlg.Text = "Nome novo" Then dlg.Controls.OfType(Of TextBox)().First().Text = "etl_ds"
+                   If Not TypeOf dlg Is form_dashb OrElse ds IsNot Nothing Then Return TypeOf dlg Is form_dashb
+                   ds = CType(dlg, form_dashb)
+                   ds.BeginInvoke(Sub()
+                                      ds.NovoToolStripMenuItem1.PerformClick()
+                                      ds.etl.Checked = True
+                                      ds.GerarScriptETLToolStripMenuItem.PerformClick()
+                                      ds.Close()
+                                  End Sub)
+                   Return True
+               End Function)
+        Try
+            Assert.Equal("..\" & Module1.fenravel & " cliente/demo/etl=etl_ds", File.ReadAllLines(bat)(0))
+        Finally
+            File.Delete(bat)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dados > Campos Calculados lists the formulas saved in Fórmulas padrão as "category : name : expression";
+    ''' Adicionar no datasource corrente adds the one picked to the dashboard's current data source, once.
+    ''' </summary>
+    <Fact>
+    Public Sub CalculatedFields_ListTheStandardFormulasAndAddThePickedOne()
+        Dim a = AbreDemo()
+        Dim ff As New form_formula
+        vistos.Add(ff)
+        ff.Show()
+        ff.ComboBox1.SelectedIndex = 0
+        For Each formula In {({"Dobro", "[valor]*2"}), ({"Metade", "[valor]/2"})}
+            ff.TextBox2.Text = formula(0)
+            ff.TextBox1.Text = formula(1)
+            Answer(DialogResult.OK, Sub() ff.SalvarToolStripMenuItem.PerformClick())
+        Next
+        a.cria_comp("dashboard")
+        Dim f = CType(a.FluentDesignFormContainer1.Controls(0), form1)
+        ' The data source picked in the dashboard designer (its stand-in has no data source browser).
+        f.dash.SelectedDataSource = New DevExpress.DashboardCommon.DashboardDataSource With {.Name = "vendas_ds"}
+        Dim cc As form_calculatedn = Nothing
+        Dim itens As New List(Of String)
+        Dim textos As List(Of String)
+        Try
+            textos = Answer(DialogResult.OK, Sub() Aciona(a, "AccordionControlElement16_Click"),
+                            Function(dlg)
+                                If Not TypeOf dlg Is form_calculatedn OrElse cc IsNot Nothing Then Return TypeOf dlg Is form_calculatedn
+                                cc = CType(dlg, form_calculatedn)
+                                cc.BeginInvoke(Sub()
+                                                   itens.AddRange(cc.ListBox1.Items.Cast(Of String)())
+                                                   cc.ListBox1.SelectedItem = "Matemática : Metade : [valor]/2"
+                                                   cc.AdicionarNoDatasourceCorrenteToolStripMenuItem.PerformClick()
+                                                   cc.AdicionarNoDatasourceCorrenteToolStripMenuItem.PerformClick()
+                                                   cc.Close()
+                                               End Sub)
+                                Return True
+                            End Function)
+        Finally
+            Directory.Delete(Path.Combine(pasta, "TXTs", "formulas"), True)
+        End Try
+        Assert.Equal({"Matemática : Dobro : [valor]*2", "Matemática : Metade : [valor]/2"}, itens.OrderBy(Function(i) i))
+        Dim campo = Assert.Single(f.dash.SelectedDataSource.CalculatedFields)
+        Assert.Equal({"Metade", "[valor]/2"}, {campo.Name, campo.Expression})
+        Assert.Contains(textos, Function(t) t.Contains("Cálculo adicionado ao datasource corrente!"))
+        Assert.Contains(textos, Function(t) t.Contains("já existente"))
+    End Sub
 End Class

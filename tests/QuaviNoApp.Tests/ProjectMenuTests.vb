@@ -249,6 +249,27 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
+    Public Sub CubeTile_FormBiRodarQueryAndSalvarKeepEveryFieldName()
+        Dim aba = Path.Combine(pasta, "demo", "ini", "Tabpage1")
+        File.WriteAllLines(Path.Combine(aba, "layout.ini"), {"[bi_1]", "left=10", "nomeinterno=vendas", "volumes=True", "value=select data, produto, regiao, vendedor, quantidade, valor from vendas"})
+        INIWrite(sPath, "topmost", "esconder", "true")
+        Dim f = Principal()
+        f.emcarga = False
+        Module1.tabp = f.TabControl1.TabPages(0)
+        Responde(Sub() f.carrega_sql(), Function(d) Sub() d.DialogResult = DialogResult.No) ' no cube built
+        ' the tile's Editar: Rodar query, Arquivo > Salvar
+        Responde(Sub() f.ToolStripMenuItem16.PerformClick(),
+                 Function(d) If(TypeOf d IsNot Form_bi, Nothing, Sub()
+                                                                    Dim b = CType(d, Form_bi)
+                                                                    b.TabControl1.SelectedTabPage = b.TabPage1
+                                                                    b.SimpleButton1.PerformClick()
+                                                                    b.SalvarToolStripMenuItem1.PerformClick()
+                                                                    b.Close()
+                                                                End Sub))
+        Assert.Equal({"data", "produto", "quantidade", "regiao", "valor", "vendedor"}, File.ReadAllLines(Path.Combine(aba, "bi_1_dimension.ini")).Select(Function(l) l.Split(";"c)(0)))
+    End Sub
+
+    <Fact>
     Public Sub Palette_DroppingTheBiItemOnTheTabCreatesTheTile()
         INIWrite(sPath, "demo", "admin_atalhos", "False") ' the shortcuts window's "Não mostrar novamente"
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(saida, "quavinoapp.exe") & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & "/login=admin/password=admin'") With {.UseShellExecute = False}

@@ -51,6 +51,27 @@ Public Class AtualizacaoTests
     End Sub
 
     <Fact>
+    Public Sub ExportScreen_ImageGoesToTheFolderTheDialogOpensAt()
+        ' the dialog opens at the project's temp: Save with its file name, then "deseja abrir agora?" No
+        ProjetoDemo.Responde(DialogResult.No, Sub() f.ImagemToolStripMenuItem.PerformClick(), "MelleTecBI.jpg")
+        Assert.True(File.Exists(Path.Combine(p.pasta, "temp", "MelleTecBI.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub ExportScreen_ImageShowsTheCubeTile()
+        ' the window on the screen as it stands (Form1_shown, the start and licence check, not run)
+        GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, True)
+        f.Show()
+        Dim imagem = Path.Combine(p.pasta, "tela.jpg")
+        ProjetoDemo.Responde(DialogResult.No, Sub() f.ImagemToolStripMenuItem.PerformClick(), imagem)
+        Using b As New System.Drawing.Bitmap(imagem)
+            ' the tile's area (layout.ini: left 10, top 10, 600 x 400)
+            Dim cores = (From x In Enumerable.Range(10, 600) From y In Enumerable.Range(10, 400) Select b.GetPixel(x, y)).Distinct().Count()
+            Assert.True(cores > 1, cores & " colour(s)")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Email_SendsTheTabImageToTheSmtpServer()
         Dim caixa = Path.Combine(p.pasta, "caixa")
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)

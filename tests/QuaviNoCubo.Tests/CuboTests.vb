@@ -53,6 +53,25 @@ Public Class CuboTests
             Assert.Equal("Centro-Oeste/2024", folha.Cell(2, 4).GetString())
         End Using
     End Sub
+    ''' <summary>Exportar > Excel (manual) holds every row and column of the CSV export of the same view.</summary>
+    <Fact>
+    Public Sub ExcelManual_HoldsEveryRowAndColumnOfTheCsv()
+        Dim csv = Path.Combine(p.pasta, "vendas.csv"), xls = Path.Combine(p.pasta, "vendas.xls")
+        ProjetoDemo.Responde(DialogResult.No, Sub() c.CSVToolStripMenuItem.PerformClick(), csv)
+        ProjetoDemo.Responde(DialogResult.No, Sub() c.ExcelmanualToolStripMenuItem.PerformClick(), xls)
+        Dim linhas = File.ReadAllLines(csv).Select(Function(l) l.Split(";"c)).ToArray()
+        Using s = File.OpenRead(xls), book As New ClosedXML.Excel.XLWorkbook(s)
+            ' the sheet: Produto and Mês in columns 2-3; row 1 the facts' captions, row 2 each column section at its first fact
+            Dim folha = book.Worksheet(1), colunas As New List(Of String), secao = ""
+            For k = 4 To folha.LastColumnUsed().ColumnNumber()
+                If folha.Cell(2, k).GetString() <> "" Then secao = folha.Cell(2, k).GetString().Replace("/", " ")
+                colunas.Add(secao & " " & folha.Cell(1, k).GetString())
+            Next
+            Assert.Equal(linhas(0).Skip(2), colunas)
+            Assert.Equal(linhas.Skip(1).Select(Function(l) l(0) & "/" & l(1)),
+                         Enumerable.Range(3, folha.LastRowUsed().RowNumber() - 2).Select(Function(r) folha.Cell(r, 2).GetString() & "/" & folha.Cell(r, 3).GetString()))
+        End Using
+    End Sub
     <Fact>
     Public Sub Scenario_SavedLayoutOpensAgain()
         Dim grade = c.dcube1n(c)
@@ -213,8 +232,22 @@ Public Class CuboTests
             Next
             m.Button1.PerformClick()
         End Using
-        Dim produtos = Enumerable.Range(0, grade.VAxis.Length).Select(Function(i) CStr(grade.VAxis.GetSection(i).GetValue(0))).Distinct().ToArray()
+        Dim produtos = Enumerable.Range(0, grade.VAxis.Length - 1).Select(Function(i) CStr(grade.VAxis.GetSection(i).GetValue(0))).Distinct().ToArray() ' the last section: the totals
         Assert.Equal({"Notebook"}, produtos)
         Assert.Equal("Filtros: Produto", f.statusfiltros.Text)
+    End Sub
+
+    ''' <summary>A double click on a dimension's title in the grid opens that dimension's filter (mfiltro).</summary>
+    <Fact>
+    Public Sub DimensionTitle_DoubleClickOpensItsFilter()
+        Dim grade = c.dcube1n(c), aberto As String = Nothing
+        ' the outside dimensions' titles head the grid, below the Opções menu that covers its top: Vendedor first
+        Dim clique As New MouseEventArgs(MouseButtons.Left, 2, 5, c.MenuStrip1.Bottom - grade.Top + 5, 0)
+        ProjetoDemo.Responde(DialogResult.Cancel, Sub() GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grade, {clique}),
+                             usuario:=Function(d)
+                                          If TypeOf d Is mfiltro Then aberto = CType(d, mfiltro).Label2.Text & "/" & CType(d, mfiltro).Label3.Text
+                                          Return False
+                                      End Function)
+        Assert.Equal("Vendedor/vendedor", aberto)
     End Sub
 End Class
