@@ -435,7 +435,7 @@ Partial Public Class admin
             INI.INIWrite(sPath, modo, "caption", tit1, False)
             INI.INIWrite(sPath, modo, "telacheia", "sim", False)
             INI.INIWrite(sPath, modo, "mantercheia", "sim", False)
-            INI.INIWrite(sPath, modo, GlobalVariables.LoginName & "_tabas", "Todas", False)
+            INI.INIWrite(sPath, modo, GlobalVariables.LoginName & "_tabas", "True", False)
             INI.INIWrite(sPath, modo, "isweb", nn.CheckBox1.Checked, False)
             INI.INIWrite(sPath, modo, "grupo", nn.textbox6.Text, False)
 

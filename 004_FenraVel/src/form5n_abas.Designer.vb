@@ -195,10 +195,12 @@ Partial Class form5n_abas
         Me.Label19.Location = New System.Drawing.Point(490, 10)
         Me.Label19.Size = New System.Drawing.Size(220, 24)
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Nome:"
         Me.PanelControl2.Controls.Add(Me.Label19)
         Me.Label18.Location = New System.Drawing.Point(10, 40)
         Me.Label18.Size = New System.Drawing.Size(220, 24)
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Aba:"
         Me.PanelControl2.Controls.Add(Me.Label18)
         Me.XtraTabControl1.Name = "XtraTabControl1"
         Me.XtraTabControl1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -209,6 +211,7 @@ Partial Class form5n_abas
         Me.GroupBox1.Location = New System.Drawing.Point(10, 10)
         Me.GroupBox1.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Text = "Ícone"
         Me.XtraTabPage1.Controls.Add(Me.GroupBox1)
         Me.Button14.Location = New System.Drawing.Point(250, 10)
         Me.Button14.Size = New System.Drawing.Size(220, 24)
@@ -257,6 +260,7 @@ Partial Class form5n_abas
         Me.CheckBox9.Location = New System.Drawing.Point(10, 130)
         Me.CheckBox9.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox9.Name = "CheckBox9"
+        Me.CheckBox9.Text = "Só o ícone"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox9)
         Me.XtraTabPage2.Name = "XtraTabPage2"
         Me.XtraTabPage2.Text = "Ícone"
@@ -268,14 +272,17 @@ Partial Class form5n_abas
         Me.Button7.Location = New System.Drawing.Point(250, 10)
         Me.Button7.Size = New System.Drawing.Size(220, 24)
         Me.Button7.Name = "Button7"
+        Me.Button7.Text = "Ícone..."
         Me.XtraTabPage2.Controls.Add(Me.Button7)
         Me.Button6.Location = New System.Drawing.Point(490, 10)
         Me.Button6.Size = New System.Drawing.Size(220, 24)
         Me.Button6.Name = "Button6"
+        Me.Button6.Text = "Sem ícone"
         Me.XtraTabPage2.Controls.Add(Me.Button6)
         Me.Label14.Location = New System.Drawing.Point(10, 40)
         Me.Label14.Size = New System.Drawing.Size(220, 24)
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Altura:"
         Me.XtraTabPage2.Controls.Add(Me.Label14)
         Me.PictureBox2.Location = New System.Drawing.Point(250, 40)
         Me.PictureBox2.Size = New System.Drawing.Size(220, 24)
@@ -288,22 +295,27 @@ Partial Class form5n_abas
         Me.Label13.Location = New System.Drawing.Point(10, 70)
         Me.Label13.Size = New System.Drawing.Size(220, 24)
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Largura:"
         Me.XtraTabPage2.Controls.Add(Me.Label13)
         Me.Button12.Location = New System.Drawing.Point(250, 70)
         Me.Button12.Size = New System.Drawing.Size(220, 24)
         Me.Button12.Name = "Button12"
+        Me.Button12.Text = "Cabeçalho da aba ativa"
         Me.XtraTabPage2.Controls.Add(Me.Button12)
         Me.Button1.Location = New System.Drawing.Point(490, 70)
         Me.Button1.Size = New System.Drawing.Size(220, 24)
         Me.Button1.Name = "Button1"
+        Me.Button1.Text = "Fundo do cabeçalho"
         Me.XtraTabPage2.Controls.Add(Me.Button1)
         Me.Button13.Location = New System.Drawing.Point(10, 100)
         Me.Button13.Size = New System.Drawing.Size(220, 24)
         Me.Button13.Name = "Button13"
+        Me.Button13.Text = "Letras do cabeçalho"
         Me.XtraTabPage2.Controls.Add(Me.Button13)
         Me.Button11.Location = New System.Drawing.Point(250, 100)
         Me.Button11.Size = New System.Drawing.Size(220, 24)
         Me.Button11.Name = "Button11"
+        Me.Button11.Text = "Fonte web"
         Me.XtraTabPage2.Controls.Add(Me.Button11)
         Me.Button10.Location = New System.Drawing.Point(490, 100)
         Me.Button10.Size = New System.Drawing.Size(220, 24)
@@ -312,6 +324,7 @@ Partial Class form5n_abas
         Me.Button8.Location = New System.Drawing.Point(10, 130)
         Me.Button8.Size = New System.Drawing.Size(220, 24)
         Me.Button8.Name = "Button8"
+        Me.Button8.Text = "Fonte"
         Me.XtraTabPage2.Controls.Add(Me.Button8)
         Me.XtraTabPage3.Name = "XtraTabPage3"
         Me.XtraTabPage3.Text = "Todas as abas"
@@ -327,10 +340,12 @@ Partial Class form5n_abas
         Me.Label15.Location = New System.Drawing.Point(490, 10)
         Me.Label15.Size = New System.Drawing.Size(220, 24)
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Largura:"
         Me.XtraTabPage3.Controls.Add(Me.Label15)
         Me.GroupBox5.Location = New System.Drawing.Point(10, 40)
         Me.GroupBox5.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Text = "Opções"
         Me.XtraTabPage3.Controls.Add(Me.GroupBox5)
         Me.ComboBox5.Location = New System.Drawing.Point(250, 40)
         Me.ComboBox5.Size = New System.Drawing.Size(220, 24)
@@ -339,18 +354,22 @@ Partial Class form5n_abas
         Me.Label24.Location = New System.Drawing.Point(490, 40)
         Me.Label24.Size = New System.Drawing.Size(220, 24)
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Alinhar abas:"
         Me.XtraTabPage3.Controls.Add(Me.Label24)
         Me.CheckBox34.Location = New System.Drawing.Point(10, 70)
         Me.CheckBox34.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox34.Name = "CheckBox34"
+        Me.CheckBox34.Text = "Mostrar rodízio"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox34)
         Me.CheckBox44.Location = New System.Drawing.Point(250, 70)
         Me.CheckBox44.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox44.Name = "CheckBox44"
+        Me.CheckBox44.Text = "Rodízio no login"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox44)
         Me.GroupBox6.Location = New System.Drawing.Point(490, 70)
         Me.GroupBox6.Size = New System.Drawing.Size(220, 24)
         Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox6.Text = "Todas as abas"
         Me.XtraTabPage3.Controls.Add(Me.GroupBox6)
         Me.CheckBox6.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox6.Size = New System.Drawing.Size(220, 24)
@@ -367,6 +386,7 @@ Partial Class form5n_abas
         Me.Label5.Location = New System.Drawing.Point(10, 130)
         Me.Label5.Size = New System.Drawing.Size(220, 24)
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Filtros:"
         Me.XtraTabPage3.Controls.Add(Me.Label5)
         Me.CheckBox2.Location = New System.Drawing.Point(250, 130)
         Me.CheckBox2.Size = New System.Drawing.Size(220, 24)

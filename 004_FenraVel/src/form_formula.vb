@@ -56,7 +56,8 @@ Public Class form_formula
             Dim ii As Integer
             For ii = Len(nome_arq) To 1 Step -1
                 Dim jj As Integer
-                jj = InStr(Mid(nome_arq, ii, 1), "\", CompareMethod.Binary)
+                ' Mono gives the last separator as "/": it counts as "\" too.
+                jj = InStr(Replace(Mid(nome_arq, ii, 1), "/", "\"), "\", CompareMethod.Binary)
                 If jj > 0 Then
                     nome_arq = Mid(nome_arq, jj + 1)
                 End If
@@ -106,7 +107,7 @@ Public Class form_formula
                 Dim ii As Integer
                 For ii = Len(nome_arq) To 1 Step -1
                     Dim jj As Integer
-                    jj = InStr(Mid(nome_arq, ii, 1), "\", CompareMethod.Binary)
+                    jj = InStr(Replace(Mid(nome_arq, ii, 1), "/", "\"), "\", CompareMethod.Binary)
                     If jj > 0 Then
                         nome_arq = Mid(nome_arq, jj + 1)
                     End If
@@ -175,7 +176,7 @@ Public Class form_formula
                 Dim ii As Integer
                 For ii = Len(nome_arq) To 1 Step -1
                     Dim jj As Integer
-                    jj = InStr(Mid(nome_arq, ii, 1), "\", CompareMethod.Binary)
+                    jj = InStr(Replace(Mid(nome_arq, ii, 1), "/", "\"), "\", CompareMethod.Binary)
                     If jj > 0 Then
                         nome_arq = Mid(nome_arq, jj + 1)
                     End If

@@ -532,6 +532,7 @@ Partial Public Class form1
                         Dim vv = InStr(ps(xx), "=")
                         If vv > 0 Then
                             xlogin = Trim(Mid(ps(xx), vv + 1))
+                            GlobalVariables.LoginName = xlogin
 
                         End If
                     End If

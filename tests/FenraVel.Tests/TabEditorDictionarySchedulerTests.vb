@@ -314,4 +314,36 @@ Public Class TabEditorDictionarySchedulerTests
         Assert.Contains(textos, Function(t) t.Contains("Cálculo adicionado ao datasource corrente!"))
         Assert.Contains(textos, Function(t) t.Contains("já existente"))
     End Sub
+
+    ''' <summary>
+    ''' Dados > Fórmulas: two formulas saved in Matemática are listed by their names; the category picked
+    ''' again and one of them picked shows its formula and description; Excluir on it removes its two files.
+    ''' </summary>
+    <Fact>
+    Public Sub StandardFormulas_SavedAreListedByNameReopenedAndDeleted()
+        AbreDemo()
+        Dim ff As New form_formula
+        vistos.Add(ff)
+        ff.Show()
+        ff.ComboBox1.SelectedIndex = 0
+        Dim tipo = Path.Combine(pasta, "TXTs", "formulas", "Matemática")
+        Try
+            For Each formula In {({"v_total2", "[valor]*2", "O dobro do valor"}), ({"v_metade", "[valor]/2", "A metade do valor"})}
+                ff.TextBox2.Text = formula(0)
+                ff.TextBox1.Text = formula(1)
+                ff.TextBox3.Text = formula(2)
+                Answer(DialogResult.OK, Sub() ff.SalvarToolStripMenuItem.PerformClick())
+            Next
+            Assert.Equal({"v_metade", "v_total2"}, ff.ComboBox2.Items.Cast(Of String)().OrderBy(Function(i) i))
+            ff.ComboBox1.SelectedIndex = 1
+            ff.ComboBox1.SelectedIndex = 0
+            ff.ComboBox2.SelectedItem = "v_total2"
+            Assert.Equal({"v_total2", "[valor]*2", "O dobro do valor"}, {ff.TextBox2.Text, ff.TextBox1.Text, ff.TextBox3.Text})
+            Answer(DialogResult.Yes, Sub() ff.ExcluirToolStripMenuItem.PerformClick())
+            Assert.Equal({"v_metade.ini", "v_metade_descritivo.ini"}, Directory.GetFiles(tipo).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+            Assert.Equal({"v_metade"}, ff.ComboBox2.Items.Cast(Of String)())
+        Finally
+            Directory.Delete(Path.Combine(pasta, "TXTs", "formulas"), True)
+        End Try
+    End Sub
 End Class

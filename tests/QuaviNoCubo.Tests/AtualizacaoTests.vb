@@ -74,19 +74,11 @@ Public Class AtualizacaoTests
     <Fact>
     Public Sub Email_SendsTheTabImageToTheSmtpServer()
         Dim caixa = Path.Combine(p.pasta, "caixa")
-        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        l.Start()
-        Dim porta = CType(l.LocalEndpoint, Net.IPEndPoint).Port
-        l.Stop()
-        INIWrite(sPath, "demo", "origem", "bi@example.org")
-        INIWrite(sPath, "demo", "servidor", "127.0.0.1", True)
-        INIWrite(sPath, "demo", "porta", CStr(porta), True)
         ' what Form_envia_mail saves for the user
         INIWrite(sPath, "_email", "titulo", "Vendas do dia")
         INIWrite(sPath, "_email", "emails", "ana@example.org")
         INIWrite(sPath, "_email", "abas", "Vendas")
-        Using smtp = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox """ & caixa & """") With {.UseShellExecute = False})
-            Threading.Thread.Sleep(1500)
+        Using smtp = ProjetoDemo.ServidorDeEmail(caixa)
             ProjetoDemo.Responde(DialogResult.OK, Sub() f.EnviarToolStripMenuItem.PerformClick())
             smtp.Kill()
         End Using

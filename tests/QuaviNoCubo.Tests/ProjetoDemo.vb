@@ -46,6 +46,20 @@ Public Class ProjetoDemo
         Return f
     End Function
 
+    ''' <summary>A local SMTP server (aiosmtpd) writing to the maildir caixa, set as the project's mail server.</summary>
+    Public Shared Function ServidorDeEmail(caixa As String) As Diagnostics.Process
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        INIWrite(sPath, "demo", "origem", "bi@example.org")
+        INIWrite(sPath, "demo", "servidor", "127.0.0.1", True)
+        INIWrite(sPath, "demo", "porta", CStr(porta), True)
+        Dim smtp = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox """ & caixa & """") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(1500)
+        Return smtp
+    End Function
+
     ''' <summary>The cube viewer the tile put on the first tab.</summary>
     Public Shared Function Cubo(f As form1) As Form_ccubex
         Return CType(Module1.tabp.Controls("form_ccubex"), Form_ccubex)
