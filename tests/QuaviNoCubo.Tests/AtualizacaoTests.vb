@@ -65,8 +65,7 @@ Public Class AtualizacaoTests
         Dim imagem = Path.Combine(p.pasta, "tela.jpg")
         ProjetoDemo.Responde(DialogResult.No, Sub() f.ImagemToolStripMenuItem.PerformClick(), imagem)
         Using b As New System.Drawing.Bitmap(imagem)
-            ' the tile's area (layout.ini: left 10, top 10, 600 x 400)
-            Dim cores = (From x In Enumerable.Range(10, 600) From y In Enumerable.Range(10, 400) Select b.GetPixel(x, y)).Distinct().Count()
+            Dim cores = ProjetoDemo.CoresDoCubo(b)
             Assert.True(cores > 1, cores & " colour(s)")
         End Using
     End Sub

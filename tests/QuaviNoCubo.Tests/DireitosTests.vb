@@ -44,8 +44,7 @@ Public Class DireitosTests
         Dim mail = File.ReadAllText(Directory.GetFiles(Path.Combine(caixa, "new")).Single())
         Dim anexo = Text.RegularExpressions.Regex.Match(mail, "filename=MelleTecBI\.jpg\s+([A-Za-z0-9+/=\s]+)").Groups(1).Value
         Using b As New System.Drawing.Bitmap(New MemoryStream(Convert.FromBase64String(anexo)))
-            ' the tile's area (layout.ini: left 10, top 10, 600 x 400)
-            Dim cores = (From x In Enumerable.Range(10, 600) From y In Enumerable.Range(10, 400) Select b.GetPixel(x, y)).Distinct().Count()
+            Dim cores = ProjetoDemo.CoresDoCubo(b)
             Assert.True(cores > 1, cores & " colour(s)")
         End Using
     End Sub

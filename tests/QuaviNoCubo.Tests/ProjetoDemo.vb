@@ -60,6 +60,11 @@ Public Class ProjetoDemo
         Return smtp
     End Function
 
+    ''' <summary>The colours in the cube tile's area of an image of the tab (layout.ini: left 10, top 10, 600 x 400).</summary>
+    Public Shared Function CoresDoCubo(b As System.Drawing.Bitmap) As Integer
+        Return (From x In Enumerable.Range(10, 600) From y In Enumerable.Range(10, 400) Select b.GetPixel(x, y)).Distinct().Count()
+    End Function
+
     ''' <summary>The cube viewer the tile put on the first tab.</summary>
     Public Shared Function Cubo(f As form1) As Form_ccubex
         Return CType(Module1.tabp.Controls("form_ccubex"), Form_ccubex)
