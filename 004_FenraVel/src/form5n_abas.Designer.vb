@@ -374,6 +374,7 @@ Partial Class form5n_abas
         Me.CheckBox6.Location = New System.Drawing.Point(10, 100)
         Me.CheckBox6.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox6.Name = "CheckBox6"
+        Me.CheckBox6.Text = "Invisível"
         Me.XtraTabPage3.Controls.Add(Me.CheckBox6)
         Me.TextBox8.Location = New System.Drawing.Point(250, 100)
         Me.TextBox8.Size = New System.Drawing.Size(220, 24)
@@ -391,34 +392,42 @@ Partial Class form5n_abas
         Me.CheckBox2.Location = New System.Drawing.Point(250, 130)
         Me.CheckBox2.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Text = "Abrir ao iniciar"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox2)
         Me.CheckBox8.Location = New System.Drawing.Point(490, 130)
         Me.CheckBox8.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox8.Name = "CheckBox8"
+        Me.CheckBox8.Text = "Ocultar nome"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox8)
         Me.CheckBox1.Location = New System.Drawing.Point(10, 160)
         Me.CheckBox1.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Text = "Período inicial"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox1)
         Me.CheckBox5.Location = New System.Drawing.Point(250, 160)
         Me.CheckBox5.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox5.Name = "CheckBox5"
+        Me.CheckBox5.Text = "Período final"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox5)
         Me.CheckBox7.Location = New System.Drawing.Point(490, 160)
         Me.CheckBox7.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox7.Name = "CheckBox7"
+        Me.CheckBox7.Text = "Contém BI"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox7)
         Me.CheckBox4.Location = New System.Drawing.Point(10, 190)
         Me.CheckBox4.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.Text = "Atualizar"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox4)
         Me.CheckBox10.Location = New System.Drawing.Point(250, 190)
         Me.CheckBox10.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox10.Name = "CheckBox10"
+        Me.CheckBox10.Text = "Tamanho original"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox10)
         Me.CheckBox11.Location = New System.Drawing.Point(490, 190)
         Me.CheckBox11.Size = New System.Drawing.Size(220, 24)
         Me.CheckBox11.Name = "CheckBox11"
+        Me.CheckBox11.Text = "Mobile"
         Me.XtraTabPage1.Controls.Add(Me.CheckBox11)
         Me.TextBox3.Location = New System.Drawing.Point(10, 220)
         Me.TextBox3.Size = New System.Drawing.Size(220, 24)
@@ -443,14 +452,17 @@ Partial Class form5n_abas
         Me.Button4.Location = New System.Drawing.Point(250, 130)
         Me.Button4.Size = New System.Drawing.Size(220, 24)
         Me.Button4.Name = "Button4"
+        Me.Button4.Text = "Fundo da aba"
         Me.XtraTabPage2.Controls.Add(Me.Button4)
         Me.Button2.Location = New System.Drawing.Point(490, 130)
         Me.Button2.Size = New System.Drawing.Size(220, 24)
         Me.Button2.Name = "Button2"
+        Me.Button2.Text = "Imagem..."
         Me.XtraTabPage2.Controls.Add(Me.Button2)
         Me.Button3.Location = New System.Drawing.Point(10, 160)
         Me.Button3.Size = New System.Drawing.Size(220, 24)
         Me.Button3.Name = "Button3"
+        Me.Button3.Text = "Remover"
         Me.XtraTabPage2.Controls.Add(Me.Button3)
         Me.PictureBox1.Location = New System.Drawing.Point(250, 160)
         Me.PictureBox1.Size = New System.Drawing.Size(220, 24)
@@ -467,10 +479,12 @@ Partial Class form5n_abas
         Me.Button5.Location = New System.Drawing.Point(250, 130)
         Me.Button5.Size = New System.Drawing.Size(220, 24)
         Me.Button5.Name = "Button5"
+        Me.Button5.Text = "Mover"
         Me.XtraTabPage3.Controls.Add(Me.Button5)
         Me.Label2.Location = New System.Drawing.Point(10, 280)
         Me.Label2.Size = New System.Drawing.Size(220, 24)
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Usuários:"
         Me.XtraTabPage1.Controls.Add(Me.Label2)
         Me.List6.Location = New System.Drawing.Point(10, 310)
         Me.List6.Size = New System.Drawing.Size(220, 100)
