@@ -43,11 +43,10 @@ namespace emailsender {
 					// parameter file are not fetched while reading.
 					reader.XmlResolver = null;
 					while (reader.Read()) {
-						if (reader.NodeType == XmlNodeType.Element) {
+						if (reader.NodeType == XmlNodeType.Element && !reader.IsEmptyElement) {
 							switch (reader.Name) {
-								// Each field reads the next node and takes its value, so a field
-								// whose element is empty picks up whatever node comes next instead
-								// of an empty string.
+								// Each field reads the next node and takes its value; a self-closing
+								// empty element is skipped and its field keeps its initial value.
 								case "para": reader.Read(); para = reader.Value; break;
 								case "de": reader.Read(); de = reader.Value; break;
 								case "assunto": reader.Read(); assunto = reader.Value; break;
