@@ -11,7 +11,7 @@ namespace brateTo
     [Guid("76CC4837-8F47-44A9-8D2F-C355503E0431")]
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces(typeof(NFSE_Events))]
-    public class NFSe
+    public class NFSe : INFSe
     {
         #region Atributos
         /// <summary>
@@ -36,6 +36,15 @@ namespace brateTo
         public RetornoCancelamentoNFSe RetornoCancelamento = new RetornoCancelamentoNFSe();
 
         public RetornoConsultaNFSe RetornoConsulta = new RetornoConsultaNFSe();
+
+        RetornoEnvioRPS INFSe.RetornoEnvio
+        { get { return RetornoEnvio; } set { RetornoEnvio = value; } }
+
+        RetornoCancelamentoNFSe INFSe.RetornoCancelamento
+        { get { return RetornoCancelamento; } set { RetornoCancelamento = value; } }
+
+        RetornoConsultaNFSe INFSe.RetornoConsulta
+        { get { return RetornoConsulta; } set { RetornoConsulta = value; } }
         #endregion
 
         #region Métodos 
