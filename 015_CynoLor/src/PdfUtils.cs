@@ -196,13 +196,13 @@ namespace CynoLor
 
                 if (!File.Exists(source))
                 {
-                    ErroUniao("Erro: PDF 1 não encontrado: " + source);
+                    if (ErroUniao != null) ErroUniao("Erro: PDF 1 não encontrado: " + source);
                     return;
                 }
 
                 if (!File.Exists(source2))
                 {
-                    ErroUniao("Erro: PDF 2 não encontrado: " + source2);
+                    if (ErroUniao != null) ErroUniao("Erro: PDF 2 não encontrado: " + source2);
                     return;
                 }
 
@@ -220,11 +220,11 @@ namespace CynoLor
                     }
                 }
 
-                UniaoConcluida();
+                if (UniaoConcluida != null) UniaoConcluida();
             }
             catch (Exception err)
             {
-                ErroUniao(err.Message);
+                if (ErroUniao != null) ErroUniao(err.Message);
             }
         }
 
