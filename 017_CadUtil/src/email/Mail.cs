@@ -60,15 +60,14 @@ namespace CadUtil.email
                 reader.DtdProcessing = DtdProcessing.Prohibit;
                 while (reader.Read())
                 {
-                    if (reader.NodeType == XmlNodeType.Element)
+                    if (reader.NodeType == XmlNodeType.Element && !reader.IsEmptyElement)
                     {
                         switch (reader.Name)
                         {
                             case "para":
                                 {
                                     // Each field takes the value of the node right after its start
-                                    // tag, so a field written as an empty element reads an empty
-                                    // value and can consume the next tag instead.
+                                    // tag; a self-closing empty element is skipped and keeps its initial value.
                                     reader.Read();
                                     para = reader.Value;
                                     break;
