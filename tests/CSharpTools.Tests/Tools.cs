@@ -64,9 +64,10 @@ namespace CSharpTools.Tests
             return widths;
         }
 
-        public static string MailXml(string path, string host, int port, string anexos, string imagens = "") =>
+        /// <summary>The mail's parameter file; an empty subject is written as a self-closing element.</summary>
+        public static string MailXml(string path, string host, int port, string anexos, string imagens = "", string assunto = "Relatorio de vendas") =>
             WriteXml(path, "<?xml version=\"1.0\" encoding=\"utf-8\"?>\n<email>" +
-                "<para>cliente@example.com</para><de>bi@example.com</de><assunto>Relatorio de vendas</assunto>" +
+                "<para>cliente@example.com</para><de>bi@example.com</de>" + (assunto == "" ? "<assunto/>" : $"<assunto>{assunto}</assunto>") +
                 "<corpo>&lt;p&gt;Segue o relatorio.&lt;/p&gt;&lt;img src=\"cid:i1\"&gt;</corpo>" +
                 $"<servidor>{host}</servidor><porta>{port}</porta>" +
                 $"<usuario>{SmtpServer.User}</usuario><senha>{SmtpServer.Password}</senha>" +

@@ -16,19 +16,19 @@ namespace CSharpTools.Tests
         /// program and checks what arrives: the body in a MIME part of its own (not the preamble
         /// before the first boundary) and the image as the part with Content-ID &lt;i1&gt;.
         /// </summary>
-        static void SendAndCheck(bool comAnexo, string part, string name, params string[] args)
+        static void SendAndCheck(bool comAnexo, string assunto, string part, string name, params string[] args)
         {
             using (var smtp = new SmtpServer())
             {
                 string anexo = comAnexo ? Path.Combine(smtp.Dir, "relatorio.txt") : "", imagem = Path.Combine(smtp.Dir, "logo.jpg");
                 if (comAnexo) File.WriteAllText(anexo, Anexo);
                 File.WriteAllText(imagem, "logo");
-                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo, imagem);
+                string xml = Tools.MailXml(Path.Combine(smtp.Dir, "mail.xml"), "localhost", smtp.Port, anexo, imagem, assunto);
 
                 Assert.Equal(77, Tools.Run(Tools.Exe(part, name), smtp.Dir, smtp.ClientEnv, args.Concat(new[] { xml }).ToArray()));
                 string[] msgs = smtp.Messages();
                 Assert.Single(msgs);
-                Assert.Contains("Subject: Relatorio de vendas", msgs[0]);
+                Assert.Equal(assunto != "", msgs[0].Contains("Subject: Relatorio de vendas"));
                 Assert.Contains("To: cliente@example.com", msgs[0]);
                 Assert.Equal(comAnexo, msgs[0].Contains("filename=relatorio.txt"));
                 Assert.Equal(comAnexo, msgs[0].Contains(Convert.ToBase64String(Encoding.ASCII.GetBytes(Anexo))));
@@ -38,16 +38,18 @@ namespace CSharpTools.Tests
         }
 
         [Theory]
-        [InlineData(true)]
-        [InlineData(false)]
-        public void Emailsender_SendsHtmlMailWithInlineImageOverStartTls(bool comAnexo) =>
-            SendAndCheck(comAnexo, "002_emailsender", "emailsender");
+        [InlineData(true, "Relatorio de vendas")]
+        [InlineData(false, "Relatorio de vendas")]
+        [InlineData(false, "")]
+        public void Emailsender_SendsHtmlMailWithInlineImageOverStartTls(bool comAnexo, string assunto) =>
+            SendAndCheck(comAnexo, assunto, "002_emailsender", "emailsender");
 
         [Theory]
-        [InlineData(true)]
-        [InlineData(false)]
-        public void CadUtil_Email_SendsHtmlMailWithInlineImage(bool comAnexo) =>
-            SendAndCheck(comAnexo, "017_CadUtil", "CadUtil", "email");
+        [InlineData(true, "Relatorio de vendas")]
+        [InlineData(false, "Relatorio de vendas")]
+        [InlineData(false, "")]
+        public void CadUtil_Email_SendsHtmlMailWithInlineImage(bool comAnexo, string assunto) =>
+            SendAndCheck(comAnexo, assunto, "017_CadUtil", "CadUtil", "email");
 
         [Fact]
         public void CadUtil_Email_MissingAttachment_Exits99AndSendsNothing()
