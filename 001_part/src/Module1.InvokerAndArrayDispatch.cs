@@ -54,7 +54,7 @@ internal partial class Module1
         }
         else if (2 == array.Rank)
         {
-            baz(objValue, pPBValue);
+            SetTwoDimArrayValue(objValue, pPBValue);
         }
     }
 
@@ -67,115 +67,115 @@ internal partial class Module1
         // are distinct types and each has its own copier.
         if (type == typeof(DateTime?[]))
         {
-            bdo(objValue, pPBValue);
+            SetNullableDateTimeArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(byte?[]))
         {
-            bcl(objValue, pPBValue);
+            SetNullableByteArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(byte[]))
         {
-            bez(objValue, pPBValue);
+            SetByteArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(byte[][]))
         {
-            beh(objValue, pPBValue);
+            SetByteArrayArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(char?[]))
         {
-            bdt(objValue, pPBValue);
+            SetNullableCharArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(short?[]))
         {
-            bcn(objValue, pPBValue);
+            SetNullableInt16ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(ushort?[]))
         {
-            bcp(objValue, pPBValue);
+            SetNullableUInt16ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(int?[]))
         {
-            bcr(objValue, pPBValue);
+            SetNullableInt32ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(uint?[]))
         {
-            bct(objValue, pPBValue);
+            SetNullableUInt32ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(long?[]))
         {
-            bcv(objValue, pPBValue);
+            SetNullableInt64ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(ulong?[]))
         {
-            bcw(objValue, pPBValue);
+            SetNullableUInt64ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(float?[]))
         {
-            bcz(objValue, pPBValue);
+            SetNullableSingleArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(double?[]))
         {
-            bdb(objValue, pPBValue);
+            SetNullableDoubleArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(decimal?[]))
         {
-            bdf(objValue, pPBValue);
+            SetNullableDecimalArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(string[]))
         {
-            bdd(objValue, pPBValue);
+            SetStringArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(bool?[]))
         {
-            bcj(objValue, pPBValue);
+            SetNullableBooleanArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(DateTime[]))
         {
-            bfk(objValue, pPBValue);
+            SetDateTimeArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(char[]))
         {
-            bfl(objValue, pPBValue);
+            SetCharArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(short[]))
         {
-            bfa(objValue, pPBValue);
+            SetInt16ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(ushort[]))
         {
-            bfb(objValue, pPBValue);
+            SetUInt16ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(int[]))
         {
-            bfc(objValue, pPBValue);
+            SetInt32ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(uint[]))
         {
-            bfd(objValue, pPBValue);
+            SetUInt32ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(long[]))
         {
-            bfe(objValue, pPBValue);
+            SetInt64ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(ulong[]))
         {
-            bff(objValue, pPBValue);
+            SetUInt64ArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(float[]))
         {
-            bfg(objValue, pPBValue);
+            SetSingleArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(double[]))
         {
-            bfh(objValue, pPBValue);
+            SetDoubleArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(decimal[]))
         {
-            bfj(objValue, pPBValue);
+            SetDecimalArrayValue(objValue, pPBValue);
         }
         else if (type == typeof(bool[]))
         {
-            bey(objValue, pPBValue);
+            SetBooleanArrayValue(objValue, pPBValue);
         }
     }
 }

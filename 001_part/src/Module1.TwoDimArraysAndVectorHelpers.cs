@@ -8,7 +8,7 @@ internal partial class Module1
 	/// Converts a two-dimensional .NET array into the host value at pPBValue, choosing the
 	/// converter by the array's exact runtime type.
 	/// </summary>
-	internal static unsafe void baz(object objValue, [Out] DotNetNS.IPBValue* pPBValue)
+	internal static unsafe void SetTwoDimArrayValue(object objValue, [Out] DotNetNS.IPBValue* pPBValue)
 	{
 		// GetType is an instance call, so a null objValue throws here before any converter runs.
 		Type type = objValue.GetType();
@@ -16,139 +16,139 @@ internal partial class Module1
 		// order of the checks does not change the result.
 		if (type == typeof(DateTime?[,]))
 		{
-			bdp(objValue, pPBValue);
+			SetNullableDateTimeArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(byte?[,]))
 		{
-			bej(objValue, pPBValue);
+			SetNullableByteArray2DValue(objValue, pPBValue);
 			return;
 		}
 		// This type is a two-dimensional array whose elements are byte arrays, not a plain
 		// two-dimensional byte array.
 		if (type == typeof(byte[,][]))
 		{
-			bdr(objValue, pPBValue);
+			SetByteArrayArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(char?[,]))
 		{
-			bdq(objValue, pPBValue);
+			SetNullableCharArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(short?[,]))
 		{
-			bek(objValue, pPBValue);
+			SetNullableInt16Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(ushort?[,]))
 		{
-			bel(objValue, pPBValue);
+			SetNullableUInt16Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(int?[,]))
 		{
-			bem(objValue, pPBValue);
+			SetNullableInt32Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(uint?[,]))
 		{
-			ben(objValue, pPBValue);
+			SetNullableUInt32Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(long?[,]))
 		{
-			beo(objValue, pPBValue);
+			SetNullableInt64Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(ulong?[,]))
 		{
-			bep(objValue, pPBValue);
+			SetNullableUInt64Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(float?[,]))
 		{
-			beq(objValue, pPBValue);
+			SetNullableSingleArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(double?[,]))
 		{
-			ber(objValue, pPBValue);
+			SetNullableDoubleArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(decimal?[,]))
 		{
-			bet(objValue, pPBValue);
+			SetNullableDecimalArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(string[,]))
 		{
-			bes(objValue, pPBValue);
+			SetStringArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(bool?[,]))
 		{
-			bei(objValue, pPBValue);
+			SetNullableBooleanArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(DateTime[,]))
 		{
-			bfy(objValue, pPBValue);
+			SetDateTimeArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(byte[,]))
 		{
-			bfn(objValue, pPBValue);
+			SetByteArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(char[,]))
 		{
-			bfz(objValue, pPBValue);
+			SetCharArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(short[,]))
 		{
-			bfo(objValue, pPBValue);
+			SetInt16Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(ushort[,]))
 		{
-			bfp(objValue, pPBValue);
+			SetUInt16Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(int[,]))
 		{
-			bfq(objValue, pPBValue);
+			SetInt32Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(uint[,]))
 		{
-			bfr(objValue, pPBValue);
+			SetUInt32Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(long[,]))
 		{
-			bfs(objValue, pPBValue);
+			SetInt64Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(ulong[,]))
 		{
-			bft(objValue, pPBValue);
+			SetUInt64Array2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(float[,]))
 		{
-			bfu(objValue, pPBValue);
+			SetSingleArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(double[,]))
 		{
-			bfv(objValue, pPBValue);
+			SetDoubleArray2DValue(objValue, pPBValue);
 			return;
 		}
 		if (type == typeof(decimal[,]))
 		{
-			bfx(objValue, pPBValue);
+			SetDecimalArray2DValue(objValue, pPBValue);
 			return;
 		}
 		// Any type not listed returns without writing to pPBValue, so the caller gets no value for
@@ -157,7 +157,7 @@ internal partial class Module1
 		{
 			return;
 		}
-		bfm(objValue, pPBValue);
+		SetBooleanArray2DValue(objValue, pPBValue);
 	}
 
 	/// <summary>
