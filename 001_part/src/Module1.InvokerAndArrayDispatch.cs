@@ -36,7 +36,7 @@ internal partial class Module1
             return csValue;
         }
         csValue = new DotNetInvokerNS.CCSValue();
-        object value = beu(pPBValue);
+        object value = ConvertToObject(pPBValue);
         csValue.SetValue(value);
         return csValue;
     }

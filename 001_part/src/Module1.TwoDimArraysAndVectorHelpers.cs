@@ -164,7 +164,7 @@ internal partial class Module1
 	/// Registers objValue with the instance manager and returns its handle. It returns 0 when
 	/// objValue or type is null, so 0 means nothing was registered.
 	/// </summary>
-	internal static ulong bga(object objValue, Type type)
+	internal static ulong RegisterDotNetObject(object objValue, Type type)
 	{
 		if (null != objValue && (Type)null != type)
 		{
