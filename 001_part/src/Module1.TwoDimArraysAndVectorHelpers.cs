@@ -682,7 +682,7 @@ internal partial class Module1
 	/// Copies the range [_First, _Last) to _Dest and returns the end of the copied range. memmove
 	/// allows the ranges to overlap. The other typed copies follow the same pattern.
 	/// </summary>
-	internal static unsafe double* bkx([In] double* _First, [In] double* _Last, [Out] double* _Dest, [In] std.allocator_double* _Al)
+	internal static unsafe double* CopyMemmove([In] double* _First, [In] double* _Last, [Out] double* _Dest, [In] std.allocator_double* _Al)
 	{
 		// The byte count is truncated to int, so a range must stay under 2 GB.
 		int num = (int)((long)_Last - (long)_First);
@@ -692,7 +692,7 @@ internal partial class Module1
 		return (double*)((long)(num >> 3) * 8L + (long)_Dest);
 	}
 
-	internal static unsafe double* bky([In] double** _It)
+	internal static unsafe double* LoadPointer([In] double** _It)
 	{
 		return *_It;
 	}
@@ -717,14 +717,14 @@ internal partial class Module1
 		*_Ptr = *s;
 	}
 
-	internal static unsafe float* bld([In] float* _First, [In] float* _Last, [Out] float* _Dest, [In] std.allocator_float* _Al)
+	internal static unsafe float* CopyMemmove([In] float* _First, [In] float* _Last, [Out] float* _Dest, [In] std.allocator_float* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (float*)((long)(num >> 2) * 4L + (long)_Dest);
 	}
 
-	internal static unsafe float* ble([In] float** _It)
+	internal static unsafe float* LoadPointer([In] float** _It)
 	{
 		return *_It;
 	}
@@ -749,7 +749,7 @@ internal partial class Module1
 		buv(_Ptr, s);
 	}
 
-	internal static unsafe std.__non_rtti_object* blk([In][Out] std.__non_rtti_object** _It)
+	internal static unsafe std.__non_rtti_object* LoadPointer([In][Out] std.__non_rtti_object** _It)
 	{
 		return *_It;
 	}
@@ -769,14 +769,14 @@ internal partial class Module1
 		*(short*)_Ptr = *(short*)s;
 	}
 
-	internal static unsafe char* blo([In] char* _First, [In] char* _Last, [Out] char* _Dest, [In] std.allocator* _Al)
+	internal static unsafe char* CopyMemmove([In] char* _First, [In] char* _Last, [Out] char* _Dest, [In] std.allocator* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (char*)((long)(num >> 1) * 2L + (long)_Dest);
 	}
 
-	internal static unsafe char* blp([In] char** _It)
+	internal static unsafe char* LoadPointer([In] char** _It)
 	{
 		return *_It;
 	}
@@ -804,14 +804,14 @@ internal partial class Module1
 	/// <summary>
 	/// For bytes no scaling is needed, and the result is simply _Dest + num.
 	/// </summary>
-	internal static unsafe byte* blu([In] byte* _First, [In] byte* _Last, [Out] byte* _Dest, [In] std.allocator_byte* _Al)
+	internal static unsafe byte* CopyMemmove([In] byte* _First, [In] byte* _Last, [Out] byte* _Dest, [In] std.allocator_byte* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (byte*)((long)num + (long)_Dest);
 	}
 
-	internal static unsafe byte* blv([In] byte** _It)
+	internal static unsafe byte* LoadPointer([In] byte** _It)
 	{
 		return *_It;
 	}
@@ -836,14 +836,14 @@ internal partial class Module1
 		*_Ptr = *s;
 	}
 
-	internal static unsafe long* bma([In] long* _First, [In] long* _Last, [Out] long* _Dest, [In] std.allocator_long* _Al)
+	internal static unsafe long* CopyMemmove([In] long* _First, [In] long* _Last, [Out] long* _Dest, [In] std.allocator_long* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (long*)((long)(num >> 3) * 8L + (long)_Dest);
 	}
 
-	internal static unsafe long* bmb([In] long** _It)
+	internal static unsafe long* LoadPointer([In] long** _It)
 	{
 		return *_It;
 	}
@@ -868,14 +868,14 @@ internal partial class Module1
 		*(int*)_Ptr = *(int*)s;
 	}
 
-	internal static unsafe uint* bmg([In] uint* _First, [In] uint* _Last, [Out] uint* _Dest, [In] std.allocator_uint* _Al)
+	internal static unsafe uint* CopyMemmove([In] uint* _First, [In] uint* _Last, [Out] uint* _Dest, [In] std.allocator_uint* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (uint*)((long)(num >> 2) * 4L + (long)_Dest);
 	}
 
-	internal static unsafe uint* bmh([In][Out] uint** _It)
+	internal static unsafe uint* LoadPointer([In][Out] uint** _It)
 	{
 		return *_It;
 	}
@@ -900,14 +900,14 @@ internal partial class Module1
 		*_Ptr = *s;
 	}
 
-	internal static unsafe int* bmm([In] int* _First, [In] int* _Last, [Out] int* _Dest, [In] std.allocator_int* _Al)
+	internal static unsafe int* CopyMemmove([In] int* _First, [In] int* _Last, [Out] int* _Dest, [In] std.allocator_int* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (int*)((long)(num >> 2) * 4L + (long)_Dest);
 	}
 
-	internal static unsafe int* bmn([In] int** _It)
+	internal static unsafe int* LoadPointer([In] int** _It)
 	{
 		return *_It;
 	}
@@ -932,14 +932,14 @@ internal partial class Module1
 		*_Ptr = *s;
 	}
 
-	internal static unsafe ushort* bms([In] ushort* _First, [In] ushort* _Last, [Out] ushort* _Dest, [In] std.allocator_ushort* _Al)
+	internal static unsafe ushort* CopyMemmove([In] ushort* _First, [In] ushort* _Last, [Out] ushort* _Dest, [In] std.allocator_ushort* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (ushort*)((long)(num >> 1) * 2L + (long)_Dest);
 	}
 
-	internal static unsafe ushort* bmt([In] ushort** _It)
+	internal static unsafe ushort* LoadPointer([In] ushort** _It)
 	{
 		return *_It;
 	}
@@ -964,14 +964,14 @@ internal partial class Module1
 		*_Ptr = *s;
 	}
 
-	internal static unsafe short* bmy([In] short* _First, [In] short* _Last, [Out] short* _Dest, [In] std.allocator_short* _Al)
+	internal static unsafe short* CopyMemmove([In] short* _First, [In] short* _Last, [Out] short* _Dest, [In] std.allocator_short* _Al)
 	{
 		int num = (int)((long)_Last - (long)_First);
 		memmove(_Dest, _First, (uint)num);
 		return (short*)((long)(num >> 1) * 2L + (long)_Dest);
 	}
 
-	internal static unsafe short* bmz([In][Out] short** _It)
+	internal static unsafe short* LoadPointer([In][Out] short** _It)
 	{
 		return *_It;
 	}
@@ -995,7 +995,7 @@ internal partial class Module1
 	/// Frees the buffer held by a reallocation guard. Offset 4 holds the buffer pointer (0 means
 	/// nothing to free) and offset 8 holds the element count.
 	/// </summary>
-	internal static unsafe void bnd([In][Out] std.type_info._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.type_info._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1034,7 +1034,7 @@ internal partial class Module1
 	/// Here the count at offset 8 is already in bytes because elements are 1 byte, so it is not
 	/// shifted.
 	/// </summary>
-	internal static unsafe void bne([In][Out] std.__imp_placement_new._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_placement_new._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1058,7 +1058,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bng([In][Out] std.vector_optimizer._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.vector_optimizer._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1082,7 +1082,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bnh([In][Out] std.vector_constraint._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.vector_constraint._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1106,7 +1106,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bni([In][Out] std.__imp_right._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_right._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1130,7 +1130,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bnj([In][Out] std.__imp_fwide._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_fwide._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1154,7 +1154,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bnk([In][Out] std.__imp_to_type._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_to_type._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1178,7 +1178,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bnl([In][Out] std.__imp_to_state._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_to_state._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1202,7 +1202,7 @@ internal partial class Module1
 		}
 	}
 
-	internal static unsafe void bnm([In][Out] std.__imp_Tinfo._Reallocation_guard* s)
+	internal static unsafe void ReleaseReallocationGuard([In][Out] std.__imp_Tinfo._Reallocation_guard* s)
 	{
 		uint num = (uint)(*(int*)((byte*)s + 4));
 		if (num != 0)
@@ -1234,7 +1234,7 @@ internal partial class Module1
 	/// Replaces the vector's buffer. It frees the old one, then points first, used-end and
 	/// capacity-end into _Newvec. _Newsize and _Newcapacity are element counts.
 	/// </summary>
-	internal static unsafe void bno([Out] std.vector_optimizer* s, [In] double* _Newvec, uint _Newsize, uint _Newcapacity)
+	internal static unsafe void ChangeArray([Out] std.vector_optimizer* s, [In] double* _Newvec, uint _Newsize, uint _Newcapacity)
 	{
 		uint num = (uint)(*(int*)s);
 		// A null first pointer means the vector never had a buffer, so there is nothing to free.
@@ -1275,7 +1275,7 @@ internal partial class Module1
 	{
 	}
 
-	internal static unsafe void bnq([Out] std.vector_constraint* s, [In] float* _Newvec, uint _Newsize, uint _Newcapacity)
+	internal static unsafe void ChangeArray([Out] std.vector_constraint* s, [In] float* _Newvec, uint _Newsize, uint _Newcapacity)
 	{
 		uint num = (uint)(*(int*)s);
 		if (num != 0)
@@ -1313,7 +1313,7 @@ internal partial class Module1
 	{
 	}
 
-	internal static unsafe void bnu([Out] std.type_info* s, [In] char* _Newvec, uint _Newsize, uint _Newcapacity)
+	internal static unsafe void ChangeArray([Out] std.type_info* s, [In] char* _Newvec, uint _Newsize, uint _Newcapacity)
 	{
 		uint num = (uint)(*(int*)s);
 		if (num != 0)
