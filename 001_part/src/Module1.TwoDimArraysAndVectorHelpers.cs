@@ -196,7 +196,7 @@ internal partial class Module1
 	/// element size, here 12 bytes. _Pos is not compared with the size, so the caller must keep it
 	/// below the element count.
 	/// </summary>
-	internal static unsafe std.__imp_placement_new* bgb(std.__imp_locale* s, uint _Pos)
+	internal static unsafe std.__imp_placement_new* ElementAt(std.__imp_locale* s, uint _Pos)
 	{
 		// For example, _Pos 3 gives first + 36.
 		return (std.__imp_placement_new*)(*(int*)s + (int)(_Pos * 12u));
@@ -222,7 +222,7 @@ internal partial class Module1
 	/// <summary>
 	/// Stride is 8 bytes, so _Pos 3 is first + 24.
 	/// </summary>
-	internal static unsafe double* bgd(std.vector_optimizer* s, uint _Pos)
+	internal static unsafe double* ElementAt(std.vector_optimizer* s, uint _Pos)
 	{
 		return (double*)(*(int*)s + (int)(_Pos * 8u));
 	}
@@ -237,7 +237,7 @@ internal partial class Module1
 		bhb(s, _Val);
 	}
 
-	internal static unsafe float* bgf(std.vector_constraint* s, uint _Pos)
+	internal static unsafe float* ElementAt(std.vector_constraint* s, uint _Pos)
 	{
 		return (float*)(*(int*)s + (int)(_Pos * 4u));
 	}
@@ -255,7 +255,7 @@ internal partial class Module1
 	/// <summary>
 	/// Stride is 24 bytes, so _Pos 2 is first + 48.
 	/// </summary>
-	internal static unsafe std.__non_rtti_object* bgh(std.bad_alloc* s, uint _Pos)
+	internal static unsafe std.__non_rtti_object* ElementAt(std.bad_alloc* s, uint _Pos)
 	{
 		return (std.__non_rtti_object*)(*(int*)s + (int)(_Pos * 24u));
 	}
@@ -270,7 +270,7 @@ internal partial class Module1
 		bhh(s, _Val);
 	}
 
-	internal static unsafe char* bgj(std.type_info* s, uint _Pos)
+	internal static unsafe char* ElementAt(std.type_info* s, uint _Pos)
 	{
 		return (char*)(*(int*)s + (int)(_Pos * 2u));
 	}
@@ -288,7 +288,7 @@ internal partial class Module1
 	/// <summary>
 	/// Stride is 1 byte, so _Pos is the byte offset itself.
 	/// </summary>
-	internal static unsafe byte* bgl(std.__imp_placement_new* s, uint _Pos)
+	internal static unsafe byte* ElementAt(std.__imp_placement_new* s, uint _Pos)
 	{
 		return (byte*)(*(int*)s + (int)_Pos);
 	}
@@ -303,12 +303,12 @@ internal partial class Module1
 		bhn(s, _Val);
 	}
 
-	internal static unsafe int* bgn(std.__imp_streampos* s, uint _Pos)
+	internal static unsafe int* ElementAt(std.__imp_streampos* s, uint _Pos)
 	{
 		return (int*)(*(int*)s + (int)(_Pos * 4u));
 	}
 
-	internal static unsafe long* bgo(std.__imp_right* s, uint _Pos)
+	internal static unsafe long* ElementAt(std.__imp_right* s, uint _Pos)
 	{
 		return (long*)(*(int*)s + (int)(_Pos * 8u));
 	}
@@ -323,7 +323,7 @@ internal partial class Module1
 		bhq(s, _Val);
 	}
 
-	internal static unsafe uint* bgq(std.__imp_fwide* s, uint _Pos)
+	internal static unsafe uint* ElementAt(std.__imp_fwide* s, uint _Pos)
 	{
 		return (uint*)(*(int*)s + (int)(_Pos * 4u));
 	}
@@ -338,7 +338,7 @@ internal partial class Module1
 		bht(s, _Val);
 	}
 
-	internal static unsafe int* bgs(std.__imp_Tinfo* s, uint _Pos)
+	internal static unsafe int* ElementAt(std.__imp_Tinfo* s, uint _Pos)
 	{
 		return (int*)(*(int*)s + (int)(_Pos * 4u));
 	}
@@ -353,7 +353,7 @@ internal partial class Module1
 		bhw(s, _Val);
 	}
 
-	internal static unsafe ushort* bgu(std.__imp_to_type* s, uint _Pos)
+	internal static unsafe ushort* ElementAt(std.__imp_to_type* s, uint _Pos)
 	{
 		return (ushort*)(*(int*)s + (int)(_Pos * 2u));
 	}
@@ -368,7 +368,7 @@ internal partial class Module1
 		bhz(s, _Val);
 	}
 
-	internal static unsafe short* bgw(std.__imp_to_state* s, uint _Pos)
+	internal static unsafe short* ElementAt(std.__imp_to_state* s, uint _Pos)
 	{
 		return (short*)(*(int*)s + (int)(_Pos * 2u));
 	}
