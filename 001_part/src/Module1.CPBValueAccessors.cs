@@ -84,7 +84,7 @@ unsafe internal partial class Module1
             int first_Right = FirstOf(vctValue);
             // The element count is bytes over 4. For example, first 0x2000 and last 0x2010 span 16
             // bytes, which is 4 elements.
-            ahr(vArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 2));
+            EpAssignRange(vArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 2));
         }
     }
     internal static void SetDouble(DotNetNS.CPBValue* s, double dValue, int bIsRef)
@@ -132,7 +132,7 @@ unsafe internal partial class Module1
             int first_Right = FirstOf(vctValue);
             // Double elements are 8 bytes, so the byte span is shifted right by 3. A span of 24
             // bytes gives 3 elements.
-            ahm(dArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 3));
+            EqAssignRange(dArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 3));
         }
 
         *Field(s, ArrayDimensionOffset) = 1;
@@ -171,7 +171,7 @@ unsafe internal partial class Module1
         if (dArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahm(dArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 3));
+            EqAssignRange(dArray, first_Right, (uint)((LastOf(vctValue) - first_Right) >> 3));
         }
     }
     /// <summary>
@@ -200,7 +200,7 @@ unsafe internal partial class Module1
                 }
 
 
-        aoi((std.bt*)((byte*)s + StringOffset), lpValue, (uint)(pszEnd - lpValue));
+        AssignString((std.bt*)((byte*)s + StringOffset), lpValue, (uint)(pszEnd - lpValue));
     }
     /// <summary>
     /// Like the other getters, this returns 0 and leaves *lpValue alone when the type code differs.
@@ -242,7 +242,7 @@ unsafe internal partial class Module1
             int first_Right = FirstOf(vctValue);
             // String elements are 24 bytes: a 16-byte buffer, then size, then capacity. A span of
             // 72 bytes gives 3 strings.
-            ahw(sArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(sArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
         *Field(s, ArrayDimensionOffset) = 1;
 
@@ -276,7 +276,7 @@ unsafe internal partial class Module1
         if (sArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(sArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(sArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
     }
     /// <summary>
@@ -304,7 +304,7 @@ unsafe internal partial class Module1
                 }
 
 
-        aoi((std.bt*)((byte*)s + BlobOffset), pValue, (uint)(pszEnd - pValue));
+        AssignString((std.bt*)((byte*)s + BlobOffset), pValue, (uint)(pszEnd - pValue));
     }
 
 
@@ -340,7 +340,7 @@ unsafe internal partial class Module1
         if (blobArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(blobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(blobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
         *Field(s, ArrayDimensionOffset) = 1;
 
@@ -376,7 +376,7 @@ unsafe internal partial class Module1
         if (blobArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(blobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(blobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
     }
     /// <summary>
@@ -403,7 +403,7 @@ unsafe internal partial class Module1
                 }
 
 
-        aoi((std.bt*)((byte*)s + ClobOffset), pValue, (uint)(pszEnd - pValue));
+        AssignString((std.bt*)((byte*)s + ClobOffset), pValue, (uint)(pszEnd - pValue));
     }
 
 
@@ -439,7 +439,7 @@ unsafe internal partial class Module1
         if (clobArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(clobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(clobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
         *Field(s, ArrayDimensionOffset) = 1;
                   
@@ -475,7 +475,7 @@ unsafe internal partial class Module1
         if (clobArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(clobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(clobArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
     }
     /// <summary>
@@ -502,7 +502,7 @@ unsafe internal partial class Module1
                 }
 
 
-        aoi((std.bt*)((byte*)s + BytesOffset), pValue, (uint)(pszEnd - pValue));
+        AssignString((std.bt*)((byte*)s + BytesOffset), pValue, (uint)(pszEnd - pValue));
     }
 
 
@@ -538,7 +538,7 @@ unsafe internal partial class Module1
         if (bytesArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(bytesArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(bytesArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
         *Field(s, ArrayDimensionOffset) = 1;
 
@@ -575,7 +575,7 @@ unsafe internal partial class Module1
         if (bytesArray != vctValue)
         {
             int first_Right = FirstOf(vctValue);
-            ahw(bytesArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
+            EoAssignRange(bytesArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 24));
         }
 
     }
@@ -594,7 +594,7 @@ unsafe internal partial class Module1
         {
             uint first_Right = (uint)FirstOf(vctValue);
             // Char vector elements are one byte, so the byte span is the count.
-            aig(cArray, first_Right, (uint)LastOf(vctValue) - first_Right);
+            EmAssignRange(cArray, first_Right, (uint)LastOf(vctValue) - first_Right);
         }
 
     }
@@ -646,7 +646,7 @@ unsafe internal partial class Module1
             int first_Right = FirstOf(vctValue);
             // Each element is itself a 12-byte vector header, so a span of 36 bytes gives 3 inner
             // vectors.
-            ahh(cArrayArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 12));
+            ErAssignRange(cArrayArray, first_Right, (uint)((LastOf(vctValue) - first_Right) / 12));
         }
     }
     /// <summary>
@@ -724,7 +724,7 @@ unsafe internal partial class Module1
             int first_Right = FirstOf(vArrayNull);
              int count_Right = (LastOf(vArrayNull) - first_Right) >> 2;
 
-             aja(arrayNull, first_Right, (uint) count_Right);
+             EiAssignRange(arrayNull, first_Right, (uint) count_Right);
         }
     }
     /// <summary>
@@ -881,7 +881,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ahh(s, first_Right, (uint)((LastOf(_Right) - first_Right) / 12));
+            ErAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) / 12));
         }
         return s;
     }
@@ -906,7 +906,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ahm(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 3));
+            EqAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 3));
         }
         return s;
     }
@@ -931,7 +931,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ahr(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
+            EpAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
         }
         return s;
     }
@@ -959,7 +959,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ahw(s, first_Right, (uint)((LastOf(_Right) - first_Right) / 24));
+            EoAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) / 24));
         }
         return s;
     }
@@ -987,7 +987,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            aib(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
+            EnAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
         }
         return s;
     }
@@ -1015,7 +1015,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             uint first_Right = (uint)FirstOf(_Right);
-            aig(s, first_Right, (uint)LastOf(_Right) - first_Right);
+            EmAssignRange(s, first_Right, (uint)LastOf(_Right) - first_Right);
         }
         return s;
     }
@@ -1041,7 +1041,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ail(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
+            ElAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
         }
         return s;
     }
@@ -1067,7 +1067,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            aiq(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 3));
+            EkAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 3));
         }
         return s;
     }
@@ -1092,7 +1092,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            aiv(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
+            EjAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
         }
         return s;
     }
@@ -1117,7 +1117,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            aja(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
+            EiAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 2));
         }
         return s;
     }
@@ -1142,7 +1142,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ajf(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
+            EhAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
         }
         return s;
     }
@@ -1167,7 +1167,7 @@ unsafe internal partial class Module1
         if (s != _Right)
         {
             int first_Right = FirstOf(_Right);
-            ajk(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
+            EgAssignRange(s, first_Right, (uint)((LastOf(_Right) - first_Right) >> 1));
         }
         return s;
     }
@@ -1213,7 +1213,7 @@ unsafe internal partial class Module1
              while (*pszEnd != '\0');
         }
 
-        return(aoi(s, _Ptr, (uint)(pszEnd - _Ptr)));
+        return(AssignString(s, _Ptr, (uint)(pszEnd - _Ptr)));
     }
     internal static void ReleaseCc(std.cc* s)
     {

@@ -494,7 +494,7 @@ internal unsafe partial class Module1
             result = *(int*)vctValue;
             // Shorts are two bytes, so the count is (last - first) >> 1. For example, a 6-byte
             // span holds 3 values.
-            ajk(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
+            EgAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -537,7 +537,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            ajk(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
+            EgAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
         }
     }
 
@@ -582,7 +582,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            ajf(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
+            EhAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -619,7 +619,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            ajf(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
+            EhAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
         }
     }
 
@@ -661,7 +661,7 @@ internal unsafe partial class Module1
         {
             result = *(int*)vctValue;
             // Ints are four bytes, so the byte span is shifted right by 2.
-            aja(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
+            EiAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -698,7 +698,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            aja(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
+            EiAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
         }
     }
 
@@ -739,7 +739,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            aiv(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
+            EjAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -776,7 +776,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            aiv(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
+            EjAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
         }
     }
 
@@ -818,7 +818,7 @@ internal unsafe partial class Module1
         {
             result = *(int*)vctValue;
             // Elements are eight bytes, so a 24-byte span gives 3 values.
-            aiq(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 3));
+            EkAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 3));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -855,7 +855,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            aiq(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 3));
+            EkAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 3));
         }
     }
 
@@ -896,7 +896,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            ail(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
+            ElAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -933,7 +933,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            ail(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
+            ElAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
         }
     }
 
@@ -975,7 +975,7 @@ internal unsafe partial class Module1
         {
             result = *(int*)vctValue;
             // Bytes need no shift, because the span in bytes is already the count.
-            aig(target, (uint)result, (uint)(*(int*)((int)vctValue + 4) - result));
+            EmAssignRange(target, (uint)result, (uint)(*(int*)((int)vctValue + 4) - result));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -1012,7 +1012,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = (uint)(*(int*)vctValue);
-            aig(target, first, (uint)(*(int*)((int)vctValue + 4)) - first);
+            EmAssignRange(target, first, (uint)(*(int*)((int)vctValue + 4)) - first);
         }
     }
 
@@ -1057,7 +1057,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            aja(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
+            EiAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -1094,7 +1094,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            aja(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
+            EiAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 2));
         }
     }
 
@@ -1135,7 +1135,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            aib(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
+            EnAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 1));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -1172,7 +1172,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            aib(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
+            EnAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) >> 1));
         }
     }
 
@@ -1207,7 +1207,7 @@ internal unsafe partial class Module1
 
             // The length is in characters and excludes the terminator. For "ab", end stops 4 bytes
             // past lpValue, giving 2.
-            aoi((std.bt*)((int)pbValue + 255), lpValue, (uint)((((byte*)end) - ((byte*)lpValue)) >> 1));
+            AssignString((std.bt*)((int)pbValue + 255), lpValue, (uint)((((byte*)end) - ((byte*)lpValue)) >> 1));
         }
     }
 
@@ -1263,7 +1263,7 @@ internal unsafe partial class Module1
         {
             result = *(int*)vctValue;
             // Each string element spans 24 bytes, so the count is the byte span divided by 24.
-            ahw(target, result, (uint)((*(int*)((int)vctValue + 4) - result) / 24));
+            EoAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) / 24));
         }
 
         *(int*)((int)pbValue + 20) = 1;
@@ -1300,7 +1300,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             first = *(int*)vctValue;
-            ahw(target, first, (uint)((*(int*)((int)vctValue + 4) - first) / 24));
+            EoAssignRange(target, first, (uint)((*(int*)((int)vctValue + 4) - first) / 24));
         }
     }
 
@@ -1341,7 +1341,7 @@ internal unsafe partial class Module1
         if ((IntPtr)target != (IntPtr)vctValue)
         {
             result = *(int*)vctValue;
-            ahr(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
+            EpAssignRange(target, result, (uint)((*(int*)((int)vctValue + 4) - result) >> 2));
         }
 
         *(int*)((int)pbValue + 20) = 1;
