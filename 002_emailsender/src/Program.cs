@@ -174,8 +174,6 @@ namespace emailsender {
                 EmailMessage.Subject = Assunto;             // Asssunto do email que será enviado
                 EmailMessage.IsBodyHtml = true;             // Habilita o corpo do E-mail para receber o conteúdo HTML 
 
-                string HtmlBody = Corpo;
-
                 // Solicita a confirmaçao do E-mail
                 if (avisoLeitura)
                 {
@@ -188,7 +186,7 @@ namespace emailsender {
 
                 // Cria a visualização HTML do corpo do E-mail, onde as imagens serão inseridas
 
-                AlternateView avHtml = AlternateView.CreateAlternateViewFromString(HtmlBody, Encoding.UTF8, "text/html");
+                AlternateView avHtml = AlternateView.CreateAlternateViewFromString(Corpo, Encoding.UTF8, "text/html");
 
                 // Verifica se tem anexos e anexa os mesmos
                 if (anexos != null && anexos.Length > 0)

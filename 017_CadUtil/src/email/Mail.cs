@@ -265,8 +265,6 @@ namespace CadUtil.email
                 email.Subject = Assunto;
                 email.IsBodyHtml = true;
 
-                String CorpoHtml = Corpo;
-
                 if (avisoLeitura)
                 {
                     // Asks the server for a delivery notice and the recipient's client for a read
@@ -277,7 +275,7 @@ namespace CadUtil.email
                 // The body is sent only as an HTML alternate view, so inline images can be
                 // attached to it as linked resources.
                 AlternateView htmlView =
-                    AlternateView.CreateAlternateViewFromString(CorpoHtml, Encoding.UTF8, "text/html");
+                    AlternateView.CreateAlternateViewFromString(Corpo, Encoding.UTF8, "text/html");
 
                 if (anexos != null && anexos.Length > 0)
                 {
