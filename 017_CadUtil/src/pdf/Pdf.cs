@@ -39,14 +39,14 @@ namespace CadUtil.pdf
             }
 
             // Import mode is required so the pages can be copied into another document.
-            using (PdfDocument outPdf = PdfReader.Open(arqParaMerge, PdfDocumentOpenMode.Import))
+            using (PdfDocument pdfParaMerge = PdfReader.Open(arqParaMerge, PdfDocumentOpenMode.Import))
             {
-                using (PdfDocument inPdf = PdfReader.Open(arqBase, PdfDocumentOpenMode.Import))
+                using (PdfDocument pdfBase = PdfReader.Open(arqBase, PdfDocumentOpenMode.Import))
                 {
                     using (PdfDocument novoPdf = new PdfDocument())
                     {
-                        CopyPages(outPdf, novoPdf);
-                        CopyPages(inPdf, novoPdf);
+                        CopyPages(pdfParaMerge, novoPdf);
+                        CopyPages(pdfBase, novoPdf);
                         // An existing output file is overwritten, and an error while opening or
                         // saving is not caught, so it does not produce exit code 99.
                         novoPdf.Save(arqNovo);
