@@ -344,8 +344,8 @@ namespace CadUtil.email
             try
             {
                 StreamWriter sw = new StreamWriter("CadMail.log", true, Encoding.Default);
-                var tadora = DateTime.Now.ToString();
-                sw.WriteLine(String.Format("CadMail: {0} - {1}", tadora, mensagem));
+                var dataHora = DateTime.Now.ToString();
+                sw.WriteLine(String.Format("CadMail: {0} - {1}", dataHora, mensagem));
                 sw.Flush();
                 sw.Close();
             }

@@ -75,8 +75,8 @@ namespace CadUtil.pdf
             try
             {
                 StreamWriter sw = new StreamWriter("CadMergeRTF.log", true, Encoding.Default);
-                var tadora = DateTime.Now.ToString();
-                sw.WriteLine(String.Format("CadMergeRTF: {0} - {1}", tadora, mensagem));
+                var dataHora = DateTime.Now.ToString();
+                sw.WriteLine(String.Format("CadMergeRTF: {0} - {1}", dataHora, mensagem));
                 sw.Flush();
                 sw.Close();
             }
