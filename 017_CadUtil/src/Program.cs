@@ -19,7 +19,7 @@ namespace CadUtil
 
             // The verb is case-insensitive, while an unknown verb falls through and the process
             // ends with exit code 0.
-            switch ($"{args[0].ToUpper()}")
+            switch (args[0].ToUpper())
             {
                 case "EMAIL":
                     {
