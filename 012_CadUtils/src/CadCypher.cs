@@ -144,19 +144,19 @@ namespace CadUtils
                 }
             #endregion
 
-            byte[] pPassword2 = System.Text.Encoding.Default.GetBytes(ablob_data);
-            byte[] pPassword3 = new byte[pPassword2.Length];
+            byte[] pBlob = System.Text.Encoding.Default.GetBytes(ablob_data);
+            byte[] pData = new byte[pBlob.Length];
 
-            for (int i = 0; i < pPassword2.Length; i++)
-                pPassword3[i] = pPassword2[i];
+            for (int i = 0; i < pBlob.Length; i++)
+                pData[i] = pBlob[i];
 
-            for (int i = pPassword2.Length; i < pPassword3.Length; i++)
+            for (int i = pBlob.Length; i < pData.Length; i++)
             {
-                pPassword3[i] = 20;
+                pData[i] = 20;
             }
 
 
-            dwLength = (uint)pPassword3.Length;
+            dwLength = (uint)pData.Length;
 
             //Descriptografa o blob com a chave de sessão
             if (!Crypt32.CryptDecrypt(
@@ -164,13 +164,13 @@ namespace CadUtils
                 IntPtr.Zero,     // Nao utiliza hash
                 0,               // Final Boolean
                 0,               // Reservado
-                pPassword3,       // Dados criptografados
+                pData,            // Dados criptografados
                 ref dwLength))   // Tamanho do buffer
             {
             }
             else
             {
-                string ls_ret = System.Text.Encoding.Default.GetString(pPassword3);
+                string ls_ret = System.Text.Encoding.Default.GetString(pData);
                 return ls_ret;
             }
 
@@ -229,18 +229,18 @@ namespace CadUtils
             }
             #endregion
 
-            byte[] pPassword2 = System.Text.Encoding.Default.GetBytes(ablob_data);
-            byte[] pPassword3 = new byte[pPassword2.Length];
+            byte[] pBlob = System.Text.Encoding.Default.GetBytes(ablob_data);
+            byte[] pData = new byte[pBlob.Length];
 
-            for (int i = 0; i < pPassword2.Length; i++)
-                pPassword3[i] = pPassword2[i];
+            for (int i = 0; i < pBlob.Length; i++)
+                pData[i] = pBlob[i];
 
-            for (int i = pPassword2.Length; i < pPassword3.Length; i++)
+            for (int i = pBlob.Length; i < pData.Length; i++)
             {
-                pPassword3[i] = 20;
+                pData[i] = 20;
             }
 
-            dwLength = (uint)pPassword3.Length;
+            dwLength = (uint)pData.Length;
 
             // Criptografa o blob com a chave de sessão
             if (!Crypt32.CryptEncrypt(
@@ -248,14 +248,14 @@ namespace CadUtils
                 IntPtr.Zero,     // Nao utiliza hash
                 1,               // Final Boolean
                 0,               // Reservado
-                pPassword3,       // Dados a criptografar
+                pData,            // Dados a criptografar
                 ref dwLength,    // Tamanho do buffer
                 dwLength))       // Tamanho buffer
             {
             }
             else
             {
-                string ls_ret = System.Text.Encoding.Default.GetString(pPassword3);
+                string ls_ret = System.Text.Encoding.Default.GetString(pData);
                 return ls_ret;
             }
 
