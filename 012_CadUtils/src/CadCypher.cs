@@ -170,8 +170,7 @@ namespace CadUtils
             }
             else
             {
-                string ls_ret = System.Text.Encoding.Default.GetString(pData);
-                return ls_ret;
+                return System.Text.Encoding.Default.GetString(pData);
             }
 
             return string.Empty;
@@ -255,8 +254,7 @@ namespace CadUtils
             }
             else
             {
-                string ls_ret = System.Text.Encoding.Default.GetString(pData);
-                return ls_ret;
+                return System.Text.Encoding.Default.GetString(pData);
             }
 
             return string.Empty;
