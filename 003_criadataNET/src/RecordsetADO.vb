@@ -12,7 +12,7 @@ Module RecordsetADO
         Dim errp As String = ""
         Try
             Dim rs As New ADODB.Recordset
-            rs.CursorLocation = 3 'CursorLocation.adUseClient
+            rs.CursorLocation = ADODB.CursorLocationEnum.adUseClient
 
 
             Dim flds As ADODB.Fields = rs.Fields

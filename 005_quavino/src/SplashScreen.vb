@@ -253,7 +253,7 @@ Public NotInheritable Class SplashScreen
 
 	Sub atualizar()
 
-		ServicePointManager.SecurityProtocol = 3072  'Tls12
+		ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
 		Dim Download As New WebClient
 		Dim urlini As String

@@ -27,8 +27,7 @@ Partial Public Class Form1
                     grupo = senteca(1)
                 End If
             Next
-            ' The value 2 is FormWindowState.Maximized.
-            MyBase.WindowState = 2
+            MyBase.WindowState = FormWindowState.Maximized
             ' This path uses projeto as it stands now; it is rebuilt below because projeto can
             ' still change.
             sPath = pastaprojeto & "\configs\" & projeto & "_config.ini"
