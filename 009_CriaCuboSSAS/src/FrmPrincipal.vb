@@ -320,7 +320,7 @@ Public Class FrmPrincipal
                     ' "COUNT(DISTINCT(Cliente))" yields the argument "DISTINCT(Cliente".
                     Dim fim As Integer = abc(1).IndexOf("(")
                     Dim inicio As Integer = abc(1).IndexOf(")")
-                    LstDistinct.Add(abc(1).ToString.Substring(0, fim) & ";" & abc(1).ToString.Substring(fim + 1, inicio - fim - 1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
+                    LstDistinct.Add(abc(1).Substring(0, fim) & ";" & abc(1).Substring(fim + 1, inicio - fim - 1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
                 End If
             Next
 

@@ -654,13 +654,13 @@ Public Class ObjetosOLAP
         Try
 
             If flgTabelaFixa = False Then
-                If CType(OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec" & "_" & NmTabelaFatos).Columns(NmColuna).DataType), System.Data.OleDb.OleDbType).ToString.ToUpper.IndexOf("DATE") > -1 Then
+                If OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec" & "_" & NmTabelaFatos).Columns(NmColuna).DataType).ToString.ToUpper.IndexOf("DATE") > -1 Then
                     Return (New DataItem("MelleTec" & "_" & NmTabelaFatos, NmColuna)) 'Field added (Removido o tipo da coluna 'Date pois estava deificulatdo a delimitação do cubo)
                 Else
                     Return (New DataItem("MelleTec" & "_" & NmTabelaFatos, NmColuna, OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec" & "_" & NmTabelaFatos).Columns(NmColuna).DataType))) 'Field added
                 End If
             Else
-                If CType(OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables(NmTabelaFatos).Columns(NmColuna).DataType), System.Data.OleDb.OleDbType).ToString.ToUpper.IndexOf("DATE") > -1 Then
+                If OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables(NmTabelaFatos).Columns(NmColuna).DataType).ToString.ToUpper.IndexOf("DATE") > -1 Then
                     Return (New DataItem(NmTabelaFatos, NmColuna)) 'Field added (Removido o tipo da coluna 'Date pois estava deificulatdo a delimitação do cubo)
                 Else
                     Return (New DataItem(NmTabelaFatos, NmColuna, OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables(NmTabelaFatos).Columns(NmColuna).DataType))) 'Field added

@@ -468,7 +468,7 @@ Public Class ObjetosOLAP
             ' Columns whose restricted OleDb type name contains "DATE" (such as Date or DBDate)
             ' get a DataItem without an explicit type. Every other column carries its converted
             ' type.
-            If CType(OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec_" & NmTabelaFatos).Columns(NmColuna).DataType()), OleDbType).ToString.ToUpper.IndexOf("DATE") > -1 Then
+            If OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec_" & NmTabelaFatos).Columns(NmColuna).DataType()).ToString.ToUpper.IndexOf("DATE") > -1 Then
                 Return New DataItem("MelleTec_" & NmTabelaFatos, NmColuna)
             Else
                 Return New DataItem("MelleTec_" & NmTabelaFatos, NmColuna, OleDbTypeConverter.GetRestrictedOleDbType(instVisaoFonteDados.Schema.Tables("MelleTec_" & NmTabelaFatos).Columns(NmColuna).DataType()))
