@@ -315,12 +315,12 @@ Public Class FrmPrincipal
                 If InStr(Trim(abc(1).ToUpper), "SUM(") = 0 And InStr(Trim(abc(1).ToUpper), "COUNT(") = 0 And InStr(Trim(abc(1).ToUpper), "DISTINCT(") = 0 Then
                     LstCalculada.Add(abc(1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
                 Else
-                    ' fim holds the first "(" and inicio the first ")", so the argument is the
+                    ' inicio holds the first "(" and fim the first ")", so the argument is the
                     ' text between them. With nested calls it stops at the first ")", e.g.
                     ' "COUNT(DISTINCT(Cliente))" yields the argument "DISTINCT(Cliente".
-                    Dim fim As Integer = abc(1).IndexOf("(")
-                    Dim inicio As Integer = abc(1).IndexOf(")")
-                    LstDistinct.Add(abc(1).Substring(0, fim) & ";" & abc(1).Substring(fim + 1, inicio - fim - 1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
+                    Dim inicio As Integer = abc(1).IndexOf("(")
+                    Dim fim As Integer = abc(1).IndexOf(")")
+                    LstDistinct.Add(abc(1).Substring(0, inicio) & ";" & abc(1).Substring(inicio + 1, fim - inicio - 1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
                 End If
             Next
 
