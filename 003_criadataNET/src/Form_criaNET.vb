@@ -982,12 +982,12 @@ Public Class Form_criaNET
                             usa = 0
                         End If
                     End If
-                    For aening = 0 To Val(usa)
+                    For iloja = 0 To Val(usa)
                         Dim filial As Object
 
-                        If aening < Val(usa) Then
-                            If Not aening = Val(usa) Then
-                                filial = " Loja: " & Replace(consulta(aening), ";", " e ")
+                        If iloja < Val(usa) Then
+                            If Not iloja = Val(usa) Then
+                                filial = " Loja: " & Replace(consulta(iloja), ";", " e ")
                             End If
                         Else
                             filial = ""
@@ -1148,15 +1148,15 @@ Public Class Form_criaNET
             Next
         Next
 
-        Dim webBrowserIsClosed As New Process
-        webBrowserIsClosed.StartInfo.WorkingDirectory = Application.StartupPath & "\log"
-        webBrowserIsClosed.StartInfo.FileName = vempresa & ".html"
+        Dim abrelog As New Process
+        abrelog.StartInfo.WorkingDirectory = Application.StartupPath & "\log"
+        abrelog.StartInfo.FileName = vempresa & ".html"
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             'Mono opens no document through the shell: the desktop's opener (xdg-utils) shows the log
-            webBrowserIsClosed.StartInfo.Arguments = webBrowserIsClosed.StartInfo.FileName
-            webBrowserIsClosed.StartInfo.FileName = "xdg-open"
+            abrelog.StartInfo.Arguments = abrelog.StartInfo.FileName
+            abrelog.StartInfo.FileName = "xdg-open"
         End If
-        webBrowserIsClosed.Start()
+        abrelog.Start()
 
         End
     End Sub
