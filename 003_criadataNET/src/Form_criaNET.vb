@@ -1775,7 +1775,6 @@ cont1:
             If Cnt > 0 Then
 
                 INIRead = res1.Substring(0, Cnt)
-                INIRead = INIRead
             Else
                 INIRead = ""
 
