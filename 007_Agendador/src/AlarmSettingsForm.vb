@@ -347,10 +347,7 @@ ByVal KeyName As String, ByVal DefaultValue As String, Optional tp As Boolean = 
         ' N counts the characters copied. A key that is present but empty also returns
         ' DefaultValue.
         If (N > 0) Then
-            Dim ret As String
-            ret = S.Substring(0, N)
-
-            INIRead = ret
+            INIRead = S.Substring(0, N)
         Else
             INIRead = DefaultValue
         End If
@@ -369,8 +366,7 @@ ByVal KeyName As String)
     Public Sub INIWrite(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal TheValue As String, Optional cif As Boolean = False)
         Try
             Dim ret As Integer
-            Dim ret1 As String = TheValue
-            ret = WritePrivateProfileString(SectionName, KeyName, ret1, INIPath)
+            ret = WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
         Catch ex As Exception
             MsgBox("Erro INIWrite: " & ex.ToString)
         End Try
