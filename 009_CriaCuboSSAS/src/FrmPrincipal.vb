@@ -126,8 +126,7 @@ Public Class FrmPrincipal
     Function RemoveEspacos(ByVal Entrada As String) As String
         If String.IsNullOrEmpty(Entrada) Then Return ""
 
-        Dim ret As String = Entrada.Replace(" ", "")
-        Return ret
+        Return Entrada.Replace(" ", "")
 
     End Function
 
@@ -359,8 +358,7 @@ Public Class FrmPrincipal
     ''' </summary>
     Function ColunaTabelaFatosExiste(ByVal Tabela As DataTable, ByVal nmColuna As String) As DataColumn
         If Tabela.Columns.Contains(nmColuna) Then
-            Dim dc As DataColumn = Tabela.Columns(nmColuna)
-            Return dc
+            Return Tabela.Columns(nmColuna)
         End If
         Return Nothing
     End Function

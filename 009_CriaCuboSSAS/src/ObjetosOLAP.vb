@@ -151,8 +151,7 @@ Public Class ObjetosOLAP
 
         Try
 
-            Dim strConnection As String = strCnn
-            Dim cnnBancoDados As New SqlClient.SqlConnection(strConnection)
+            Dim cnnBancoDados As New SqlClient.SqlConnection(strCnn)
             Dim strTabelaAt As String()
             Dim strTabela As String
             Dim lndimensao As String
