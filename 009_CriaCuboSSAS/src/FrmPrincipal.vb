@@ -1128,61 +1128,61 @@ Public Class FrmPrincipal
         Select Case tipo2
             Case "oledb"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 = New OleDbCommand(query1, connx)
-                    Return cnnstr2
+                    Dim cmd = New OleDbCommand(query1, connx)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New OleDbCommand()
-                    Return cnnstr2
+                    Dim cmd = New OleDbCommand()
+                    Return cmd
                 End If
 
             Case "mysqlclient"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 As MySqlConnection = connx
-                    Dim cnnstr3 = New MySqlCommand(query1, cnnstr2)
-                    Return cnnstr3
+                    Dim conn As MySqlConnection = connx
+                    Dim cmd = New MySqlCommand(query1, conn)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New MySqlCommand()
-                    Return cnnstr2
+                    Dim cmd = New MySqlCommand()
+                    Return cmd
                 End If
             Case "oracleclient"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 = New Devart.Data.Oracle.OracleCommand(query1, connx)
-                    Return cnnstr2
+                    Dim cmd = New Devart.Data.Oracle.OracleCommand(query1, connx)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New Devart.Data.Oracle.OracleCommand()
-                    Return cnnstr2
+                    Dim cmd = New Devart.Data.Oracle.OracleCommand()
+                    Return cmd
                 End If
             Case "postgreclient"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 = New Devart.Data.PostgreSql.PgSqlCommand(query1, connx)
-                    Return cnnstr2
+                    Dim cmd = New Devart.Data.PostgreSql.PgSqlCommand(query1, connx)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New Devart.Data.PostgreSql.PgSqlCommand()
-                    Return cnnstr2
+                    Dim cmd = New Devart.Data.PostgreSql.PgSqlCommand()
+                    Return cmd
                 End If
             Case "firebirdclient"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 = New FirebirdSql.Data.FirebirdClient.FbCommand(query1, connx)
-                    Return cnnstr2
+                    Dim cmd = New FirebirdSql.Data.FirebirdClient.FbCommand(query1, connx)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New FirebirdSql.Data.FirebirdClient.FbCommand()
-                    Return cnnstr2
+                    Dim cmd = New FirebirdSql.Data.FirebirdClient.FbCommand()
+                    Return cmd
                 End If
             Case "sqlclient"
                 If Not connx Is Nothing Then
-                    Dim cnnstr2 = New SqlCommand(query1, connx)
-                    Return cnnstr2
+                    Dim cmd = New SqlCommand(query1, connx)
+                    Return cmd
                 Else
-                    Dim cnnstr2 = New SqlClient.SqlCommand()
-                    Return cnnstr2
+                    Dim cmd = New SqlClient.SqlCommand()
+                    Return cmd
                 End If
         End Select
         If Not connx Is Nothing Then
-            Dim cnnstr2 = New OdbcCommand(query1, connx)
-            Return cnnstr2
+            Dim cmd = New OdbcCommand(query1, connx)
+            Return cmd
         Else
-            Dim cnnstr2 = New OdbcCommand()
-            Return cnnstr2
+            Dim cmd = New OdbcCommand()
+            Return cmd
         End If
     End Function
 
