@@ -332,31 +332,31 @@ Public Class form_cenarios
     End Sub
     Public Sub salvar()
         If vlogin("") = True Then
-            Dim baddoi As Boolean = False
+            Dim achou As Boolean = False
             For i As Integer = 0 To grid1.RowCount - 1
                 ' The default row must still be present. It is compared after lower-casing,
                 ' against the translated "padrao".
                 If Trim(LCase(grid1.Rows(i).Cells(0).Value)) = acha_idioma("padrao", Nothing, 0) Then
-                    baddoi = True
+                    achou = True
                     Exit For
                 End If
             Next
-            If baddoi = False Then
+            If achou = False Then
                 MsgBox(acha_idioma("Cenário padrão não pode ser excluido!", Nothing, 0))
                 Exit Sub
             End If
             Dim vcen As String = ""
             If cen.Visible = True Then
-                baddoi = False
+                achou = False
                 ' Duplicate names are rejected ignoring case and surrounding spaces, so "Sales"
                 ' clashes with " sales ".
                 For i As Integer = 0 To grid1.RowCount - 1
                     If Trim(LCase(grid1.Rows(i).Cells(0).Value)) = Trim(LCase(cen.Text)) Then
-                        baddoi = True
+                        achou = True
                         Exit For
                     End If
                 Next
-                If baddoi = True Then
+                If achou = True Then
                     MsgBox(acha_idioma("Cenário já existe!", Nothing, 0))
                     Exit Sub
                 End If
@@ -488,16 +488,16 @@ Public Class form_cenarios
             End If
 
             cen.Text = ""
-            baddoi = False
+            achou = False
             ' If the view being saved or created is no longer in the grid (removed by excluir),
             ' the default view is reopened. selecionar hides the form.
             For i As Integer = 0 To grid1.RowCount - 1
                 If Trim(LCase(grid1.Rows(i).Cells(0).Value)) <> "" And Trim(LCase(grid1.Rows(i).Cells(0).Value)) = Trim(LCase(vcen)) Then
-                    baddoi = True
+                    achou = True
                     Exit For
                 End If
             Next
-            If baddoi = False Then
+            If achou = False Then
                 MsgBox(acha_idioma("Atenção, cenário atual foi excluído, o cenário PADRAO será reaberto!", Nothing, 0), MsgBoxStyle.Information)
                 clogin = ""
                 cpass = ""

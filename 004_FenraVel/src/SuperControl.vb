@@ -15,9 +15,9 @@ Public Class SuperControl
                 Exit Sub
             End If
         Next
-        Dim WeakTextbox As New SuperControl
-        WeakTextbox.Control = cont
-        SuperControls.Add(WeakTextbox)
+        Dim newsupercont As New SuperControl
+        newsupercont.Control = cont
+        SuperControls.Add(newsupercont)
 
     End Sub
 

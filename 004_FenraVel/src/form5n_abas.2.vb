@@ -115,17 +115,17 @@ Partial Public Class form5n_abas
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Appearance.Header.ForeColor = Button13.ForeColor
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Name = TextBox2.Text
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Appearance.Header.Font = Button8.Font
-            Dim osanta As String = Button4.BackColor.ToString
-            If osanta <> "" Then
+            Dim corfundo As String = Button4.BackColor.ToString
+            If corfundo <> "" Then
                 Try
-                    Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & osanta))
+                    Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & corfundo))
                     AddHandler nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Paint, Sub(sender, e)
                                                                                                                Dim height As Integer = 50
                                                                                                                Dim width As Integer = 50
                                                                                                                e.Graphics.FillRectangle(aTextBrush, New Rectangle(0, 0, width, height))
                                                                                                            End Sub
                 Catch ex As Exception
-                    Dim aTextBrush As New SolidBrush(Color.FromName(osanta))
+                    Dim aTextBrush As New SolidBrush(Color.FromName(corfundo))
                     AddHandler nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Paint, Sub(sender, e)
                                                                                                                Dim height As Integer = 50
                                                                                                                Dim width As Integer = 50
@@ -169,17 +169,17 @@ Partial Public Class form5n_abas
                     nform.TabControl1.TabPages(t2).Appearance.Header.ForeColor = Button13.ForeColor
                     nform.TabControl1.TabPages(t2).Appearance.PageClient.Image = Nothing
                 End If
-                Dim osanta As String = Button4.BackColor.ToString
-                If osanta <> "" Then
+                Dim corfundo As String = Button4.BackColor.ToString
+                If corfundo <> "" Then
                     Try
-                        Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & osanta))
+                        Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & corfundo))
                         AddHandler nform.TabControl1.TabPages(t2).Paint, Sub(sender, e)
                                                                              Dim height As Integer = 50
                                                                              Dim width As Integer = 50
                                                                              e.Graphics.FillRectangle(aTextBrush, New Rectangle(0, 0, width, height))
                                                                          End Sub
                     Catch ex As Exception
-                        Dim aTextBrush As New SolidBrush(Color.FromName(osanta))
+                        Dim aTextBrush As New SolidBrush(Color.FromName(corfundo))
                         AddHandler nform.TabControl1.TabPages(t2).Paint, Sub(sender, e)
                                                                              Dim height As Integer = 50
                                                                              Dim width As Integer = 50

@@ -37,14 +37,14 @@ Public Class form_schedulern
         Dim nomealarmesArray() = Split(nomealarmes, ",")
 
         ComboBox1.Items.Clear()
-        Dim ztrova As Boolean = False
+        Dim achou As Boolean = False
         For x As Integer = 0 To UBound(nomealarmesArray)
             If Trim(nomealarmesArray(x)) = Trim(ComboBox1.Text) Then
-                ztrova = True
+                achou = True
                 Exit For
             End If
         Next
-        If ztrova = False Then
+        If achou = False Then
             ' Adds a separator before appending. For example, both "a,b" and "a,b," plus job c
             ' become "a,b,c,".
             If Len(nomealarmes) > 0 AndAlso Not nomealarmes.EndsWith(",") Then

@@ -280,10 +280,10 @@ Public Class form_tendencia
             Dim aa As New ArrayList
             Dim resa As New Data.DataTable
             With resa
-                Dim benner() As String = Split(vrow, ",")
-                .Columns.Add(benner(0), GetType(String))
-                If benner.Length > 1 Then
-                    .Columns.Add(benner(1), GetType(String))
+                Dim camposlinha() As String = Split(vrow, ",")
+                .Columns.Add(camposlinha(0), GetType(String))
+                If camposlinha.Length > 1 Then
+                    .Columns.Add(camposlinha(1), GetType(String))
                 End If
                 .Columns.Add(vcolumn, GetType(String))
                 .Columns.Add(vdata, GetType(Double))

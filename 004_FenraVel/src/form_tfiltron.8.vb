@@ -119,33 +119,33 @@ Partial Public Class form_tfiltron
 
                     Try
                         objconno.Open()
-                        Dim objdrguru = odatareader(objcommando, "")
+                        Dim objReader = odatareader(objcommando, "")
                         objcommando.CommandTimeout = 5000
-                        Dim guru As String = ""
+                        Dim datavalue As String = ""
                         ListBox1.Items.Clear()
-                        While objdrguru.Read()
+                        While objReader.Read()
                             Dim xanomes As String
                             Try
-                                guru = IIf(IsDBNull(objdrguru(0).ToString), "", objdrguru(0).ToString)
+                                datavalue = IIf(IsDBNull(objReader(0).ToString), "", objReader(0).ToString)
                                 If Trim(tipo_formato) = "integer" Then
                                     Dim xval As String = ""
                                     ' Integer-format values are sliced into two digits, two digits
                                     ' and four digits. A 7-digit value gets a leading zero first,
                                     ' e.g. 1052024 → "01052024" → "01/05/2024", while 25122023 →
                                     ' "25/12/2023".
-                                    If Len(guru.ToString) < 8 Then
+                                    If Len(datavalue.ToString) < 8 Then
                                         xval = "0"
                                     Else
                                         xval = ""
                                     End If
-                                    xval = xval + guru
+                                    xval = xval + datavalue
 
                                     xanomes = Mid(xval, 1, 2) + "/" + Mid(xval, 3, 2) + "/" + Mid(xval, 5, 4)
                                 Else
                                     If Trim(tipo_formato) = "string" Then
-                                        xanomes = guru
+                                        xanomes = datavalue
                                     Else
-                                        If guru <> "" Then xanomes = FormatDateTime(CDate(guru), DateFormat.ShortDate) Else xanomes = ""
+                                        If datavalue <> "" Then xanomes = FormatDateTime(CDate(datavalue), DateFormat.ShortDate) Else xanomes = ""
                                     End If
                                 End If
                             Catch ex As Exception
@@ -634,11 +634,11 @@ Partial Public Class form_tfiltron
                         cnconn.Open()
                         Dim reader = odatareader(cnrs, "")
                         cnrs.CommandTimeout = 5000
-                        Dim xragui As String = ""
+                        Dim hora As String = ""
                         While reader.Read()
-                            xragui = IIf(IsDBNull(reader(0).ToString), "", reader(0).ToString)
-                            h2.Items.Add(xragui)
-                            h4.Items.Add(xragui)
+                            hora = IIf(IsDBNull(reader(0).ToString), "", reader(0).ToString)
+                            h2.Items.Add(hora)
+                            h4.Items.Add(hora)
                         End While
 
                     Catch ex As Exception
