@@ -18,9 +18,9 @@ Partial Public Class form1
         Dim descfonte As String
 
         Dim tipofon As System.Drawing.FontStyle
-        Dim eks As DataGridView
-        eks = CType(sender, DataGridView)
-        vgauge = eks.Name
+        Dim grade As DataGridView
+        grade = CType(sender, DataGridView)
+        vgauge = grade.Name
 
         If Not (dragging And Not emcarga) Then
 
@@ -30,21 +30,21 @@ Partial Public Class form1
                 Dim corheader As String
                 corheader = INIRead(vpath, vgauge, "corheader", "", False, False)
 
-                eks.EnableHeadersVisualStyles = True
+                grade.EnableHeadersVisualStyles = True
                 If Trim(corheader) <> "" Then
-                    eks.ColumnHeadersDefaultCellStyle.ForeColor = System.Drawing.Color.FromName(corheader)
+                    grade.ColumnHeadersDefaultCellStyle.ForeColor = System.Drawing.Color.FromName(corheader)
                 End If
 
                 ' An empty or unrecognised value falls back to centre alignment.
                 Select Case Trim(INIRead(vpath, vgauge, "fonteal", "", False, False))
                 Case "Esquerda"
-                    eks.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+                    grade.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                 Case "Direita"
-                    eks.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                    grade.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 Case "Centro"
-                    eks.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    grade.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 Case Else
-                    eks.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                    grade.ColumnHeadersDefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 End Select
 
                 Try
@@ -84,15 +84,15 @@ Partial Public Class form1
                                     ' matches when low <= value <= high, inclusive, and an empty
                                     ' (DBNull) cell counts as 0. For example, the fields "0;100"
                                     ' match both a cell holding 55 and an empty cell.
-                                    If CDbl(IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(str(0)).Value), 0, eks.Rows(e.RowIndex).Cells(str(0)).Value)) >= CDbl(str(1)) And CDbl(IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(str(0)).Value), 0, eks.Rows(e.RowIndex).Cells(str(0)).Value)) <= CDbl(str(2)) Then
+                                    If CDbl(IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(str(0)).Value), 0, grade.Rows(e.RowIndex).Cells(str(0)).Value)) >= CDbl(str(1)) And CDbl(IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(str(0)).Value), 0, grade.Rows(e.RowIndex).Cells(str(0)).Value)) <= CDbl(str(2)) Then
                                         achou = True
                                     End If
                                 Else
                                     ' With a non-numeric low bound, the trimmed cell text must
                                     ' equal either the second or the third field exactly, and an
                                     ' empty cell compares as "".
-                                    If Trim(IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(str(0)).Value), "", eks.Rows(e.RowIndex).Cells(str(0)).Value)) = Trim(str(1)) _
-                                            Or Trim(IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(str(0)).Value), "", eks.Rows(e.RowIndex).Cells(str(0)).Value)) = Trim(str(2)) Then
+                                    If Trim(IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(str(0)).Value), "", grade.Rows(e.RowIndex).Cells(str(0)).Value)) = Trim(str(1)) _
+                                            Or Trim(IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(str(0)).Value), "", grade.Rows(e.RowIndex).Cells(str(0)).Value)) = Trim(str(2)) Then
                                         achou = True
                                     End If
                                 End If
@@ -148,7 +148,7 @@ Partial Public Class form1
                                             End If
 
                                             fontePers = New System.Drawing.Font(descfonte, CSng(tamfonte), tipofon)
-                                            eks.Rows(e.RowIndex).Cells(str(0)).Style.Font = fontePers
+                                            grade.Rows(e.RowIndex).Cells(str(0)).Style.Font = fontePers
 
                                         End If
 
@@ -159,10 +159,10 @@ Partial Public Class form1
                                         ' The colour is first read as hex without the "#", as in
                                         ' "FF0000". When that fails, it is read as a colour name
                                         ' such as "Red".
-                                        eks.Rows(e.RowIndex).DefaultCellStyle.ForeColor = ColorTranslator.FromHtml("#" & str(4))
+                                        grade.Rows(e.RowIndex).DefaultCellStyle.ForeColor = ColorTranslator.FromHtml("#" & str(4))
                                     Catch errx As Exception
                                         Try
-                                            eks.Rows(e.RowIndex).DefaultCellStyle.ForeColor = System.Drawing.Color.FromName(str(4))
+                                            grade.Rows(e.RowIndex).DefaultCellStyle.ForeColor = System.Drawing.Color.FromName(str(4))
                                         Catch erx As Exception
                                         End Try
 
@@ -172,15 +172,15 @@ Partial Public Class form1
                                     ' default.
                                     If Trim(str(5)) <> "" And Trim(str(5)) <> "0" Then
                                         Try
-                                            eks.Rows(e.RowIndex).DefaultCellStyle.BackColor = ColorTranslator.FromHtml("#" & str(5))
+                                            grade.Rows(e.RowIndex).DefaultCellStyle.BackColor = ColorTranslator.FromHtml("#" & str(5))
                                         Catch errx As Exception
                                             Try
-                                                eks.Rows(e.RowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(str(5))
+                                                grade.Rows(e.RowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(str(5))
                                             Catch erx As Exception
                                             End Try
                                         End Try
                                     Else
-                                        eks.Rows(e.RowIndex).DefaultCellStyle.BackColor = Nothing
+                                        grade.Rows(e.RowIndex).DefaultCellStyle.BackColor = Nothing
                                     End If
 
                                 End If
@@ -199,13 +199,13 @@ Partial Public Class form1
                 ' Total and Média rows sit at the end of the grid, or at the start when
                 ' mostrarinicio is True. So only the first and last rows are checked. Cells 0 and
                 ' 1 are always read, so the grid needs at least two columns.
-                If e.RowIndex = (eks.RowCount - 1) And (Trim(INIRead(vpath, eks.Name, "desabilitar", "", False, False)) <> "True") Then
+                If e.RowIndex = (grade.RowCount - 1) And (Trim(INIRead(vpath, grade.Name, "desabilitar", "", False, False)) <> "True") Then
                     Dim str1, str2, str3 As String
-                    str1 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(0).Value), "", eks.Rows(e.RowIndex).Cells(0).Value)
-                    str2 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(1).Value), "", eks.Rows(e.RowIndex).Cells(1).Value)
+                    str1 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(0).Value), "", grade.Rows(e.RowIndex).Cells(0).Value)
+                    str2 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(1).Value), "", grade.Rows(e.RowIndex).Cells(1).Value)
                     str3 = ""
-                    If eks.ColumnCount > 2 Then
-                        str3 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(2).Value), "", eks.Rows(e.RowIndex).Cells(2).Value)
+                    If grade.ColumnCount > 2 Then
+                        str3 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(2).Value), "", grade.Rows(e.RowIndex).Cells(2).Value)
                     End If
                     If str1 = "Total" Or str2 = "Total" Or str3 = "Total" Or str1 = "Média" Or str2 = "Média" Or str3 = "Média" Then
                         Dim corfundo As String
@@ -217,42 +217,42 @@ Partial Public Class form1
                                 ' row being painted. If the first row says "Total" while
                                 ' mostrarinicio is off, it is still the last row that gets
                                 ' coloured.
-                                eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                grade.Rows(grade.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 ' This holds only when one row carries both labels in its first
                                 ' three cells. The neighbouring row is then coloured too.
                                 If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                    eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                    grade.Rows(grade.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 End If
                             Else
-                                eks.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                grade.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                    eks.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                    grade.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                                 End If
                             End If
                         End If
                     End If
 
 
-                ElseIf (e.RowIndex = 0) And (Trim(INIRead(vpath, eks.Name, "desabilitar", "", False, False)) <> "True") Then
+                ElseIf (e.RowIndex = 0) And (Trim(INIRead(vpath, grade.Name, "desabilitar", "", False, False)) <> "True") Then
                     Dim str1, str2, str3 As String
-                    str1 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(0).Value), "", eks.Rows(e.RowIndex).Cells(0).Value)
-                    str2 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(1).Value), "", eks.Rows(e.RowIndex).Cells(1).Value)
+                    str1 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(0).Value), "", grade.Rows(e.RowIndex).Cells(0).Value)
+                    str2 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(1).Value), "", grade.Rows(e.RowIndex).Cells(1).Value)
                     str3 = ""
-                    If eks.ColumnCount > 2 Then
-                        str3 = IIf(IsDBNull(eks.Rows(e.RowIndex).Cells(2).Value), "", eks.Rows(e.RowIndex).Cells(2).Value)
+                    If grade.ColumnCount > 2 Then
+                        str3 = IIf(IsDBNull(grade.Rows(e.RowIndex).Cells(2).Value), "", grade.Rows(e.RowIndex).Cells(2).Value)
                     End If
                     If str1 = "Total" Or str2 = "Total" Or str3 = "Total" Or str1 = "Média" Or str2 = "Média" Or str3 = "Média" Then
                         Dim corfundo As String
                         corfundo = INIRead(vpath, vgauge, "cortotal", "", False, False)
                         If Trim(INIRead(vpath, vgauge, "mostrarinicio", "", False, False)) <> "True" Then
-                            eks.Rows(eks.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                            grade.Rows(grade.Rows.Count - 1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                eks.Rows(eks.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                grade.Rows(grade.Rows.Count - 2).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             End If
                         Else
-                            eks.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                            grade.Rows(0).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             If (str1 = "Total" Or str2 = "Total" Or str3 = "Total") And (str1 = "Média" Or str2 = "Média" Or str3 = "Média") Then
-                                eks.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
+                                grade.Rows(1).DefaultCellStyle.BackColor = System.Drawing.Color.FromName(corfundo)
                             End If
                         End If
 

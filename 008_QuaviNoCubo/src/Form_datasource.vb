@@ -22,18 +22,18 @@ Public Class Form_datasource
             Dim FR As New StreamReader(infoPath)
             While FR.Peek <> -1
                 Dim wvet() As String = Split(FR.ReadLine, "|")
-                Dim wdeciframes = ""
+                Dim wnomebanco = ""
                 Dim wdash = ""
                 If Trim(wvet(0)) <> "" Then
                     If UBound(wvet) >= 5 Then
-                        wdeciframes = wvet(5)
+                        wnomebanco = wvet(5)
                     End If
 
                     If UBound(wvet) >= 6 Then
                         wdash = wvet(6)
                     End If
                     With GridView1
-                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), Trim(wvet(3)), Trim(wvet(4)), wdeciframes, wdash}
+                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), Trim(wvet(3)), Trim(wvet(4)), wnomebanco, wdash}
                         .Rows.Add(row)
                     End With
                 End If

@@ -30,10 +30,10 @@ Partial Public Class form1
         ' refresh is refused: perm_msg is shown if set, otherwise it jumps silently to Salta.
         ' An empty result or a different value lets the build go on.
         If Trim(pqueryparc) <> "" Then
-            Dim Coning = oconexao("", "", tipoconc, "")
-            Dim comando = ocommand(pqueryparc, Coning, "", "", tipoconc, "")
+            Dim conn = oconexao("", "", tipoconc, "")
+            Dim comando = ocommand(pqueryparc, conn, "", "", tipoconc, "")
             comando.CommandTimeout = 99999999
-            Coning.Open()
+            conn.Open()
             Dim rstp = odatareader(comando, tipoconc)
             comando.CommandTimeout = 99999999
             If rstp.read Then
@@ -48,7 +48,7 @@ Partial Public Class form1
                     End If
                     GoTo Salta
                 End If
-                Coning.close()
+                conn.close()
             End If
 
         End If

@@ -31,14 +31,14 @@ Public Class form_analise
 
         While qreader.read
             ' Slot order must match the grid columns: name, type, description, source.
-            Dim dvioeven0(3) As String
-            dvioeven0(0) = Trim(qreader("nome"))
+            Dim valores(3) As String
+            valores(0) = Trim(qreader("nome"))
 
-            dvioeven0(1) = Trim(qreader("tipo"))
-            dvioeven0(2) = Trim(qreader("descricao"))
-            dvioeven0(3) = Trim(qreader("origem"))
+            valores(1) = Trim(qreader("tipo"))
+            valores(2) = Trim(qreader("descricao"))
+            valores(3) = Trim(qreader("origem"))
 
-            GridView1.Rows.Add(dvioeven0)
+            GridView1.Rows.Add(valores)
         End While
 
     End Sub

@@ -19,7 +19,7 @@ Public Class form_campos
             Dim LinhaComDimensao As String
             Dim LinhaDimensaoSplitada() As String
             Dim campos() As String
-            Dim okum As Boolean
+            Dim disponivel As Boolean
 
             While objReaderd.Peek() <> -1
 
@@ -36,18 +36,18 @@ Public Class form_campos
                         ' Skips dimensions whose key already appears in the row list, then the
                         ' column list, compared trimmed.
                         campos = Split(form_tendenciacubo.nome_linha, ",")
-                        okum = True
+                        disponivel = True
 
                         For pp = 0 To UBound(campos)
 
 
                             If Trim(campos(pp)) = Trim(LinhaDimensaoSplitada(0)) Then
-                                okum = False
+                                disponivel = False
                             End If
 
                         Next
 
-                        If okum = True Then
+                        If disponivel = True Then
 
                             campos = Split(form_tendenciacubo.nome_coluna, ",")
 
@@ -55,11 +55,11 @@ Public Class form_campos
 
 
                                 If Trim(campos(pp)) = Trim(LinhaDimensaoSplitada(0)) Then
-                                    okum = False
+                                    disponivel = False
                                 End If
 
                             Next
-                            If okum = True Then
+                            If disponivel = True Then
 
                                 ' ListBox1 shows the label and the hidden ListBox2 holds the key
                                 ' at the same index, so both must be added together to stay

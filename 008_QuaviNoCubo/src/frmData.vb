@@ -39,9 +39,9 @@ Public Class frmData
         ' Commits a pending checkbox edit so the last click is saved.
         GridView1.EndEdit()
         Dim sw As StreamWriter = New StreamWriter(arquivo, False, System.Text.Encoding.Default)
-        For Each riga As DataGridViewRow In GridView1.Rows
+        For Each r As DataGridViewRow In GridView1.Rows
             ' A blank first cell is skipped. Each line is name|explode|position.
-            If Trim(Trim(riga.Cells(0).Value)) <> "" Then sw.WriteLine(Trim(riga.Cells(0).Value) & "|" & Trim(riga.Cells(1).Value) & "|" & Trim(riga.Cells(2).Value))
+            If Trim(Trim(r.Cells(0).Value)) <> "" Then sw.WriteLine(Trim(r.Cells(0).Value) & "|" & Trim(r.Cells(1).Value) & "|" & Trim(r.Cells(2).Value))
         Next
         sw.Close()
         status.Text = "Salvo com sucesso"

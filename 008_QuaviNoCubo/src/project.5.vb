@@ -211,11 +211,11 @@ Partial Public Class project
                 Catch ex3 As Exception
 
                 End Try
-                Dim quemmm As String = fquemm(ComboBox8.SelectedIndex)
+                Dim que As String = fquemm(ComboBox8.SelectedIndex)
 
                 imagex.Image = Image.FromFile(Application.StartupPath & "\images\" & lk)
 
-                INIWrite(spathg, "imagens", quemmm, lk, False)
+                INIWrite(spathg, "imagens", que, lk, False)
 
                 Select Case ComboBox8.SelectedIndex
                     Case 0
@@ -275,8 +275,8 @@ Partial Public Class project
 
     Private Sub Label57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label57.Click
 
-        Dim quemmm As String = fquemm(ComboBox8.SelectedIndex)
-        INIDelete(spath, "imagens", quemmm)
+        Dim que As String = fquemm(ComboBox8.SelectedIndex)
+        INIDelete(spath, "imagens", que)
 
         ' Only the preview is cleared. The form1 menu icons keep their current image.
         imagex.Image = Nothing
@@ -290,10 +290,10 @@ Partial Public Class project
     ''' </summary>
     Private Sub ComboBox8_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox8.SelectedIndexChanged
         Try
-            Dim quemmm As String = fquemm(ComboBox8.SelectedIndex)
-            Dim lk As String = INIRead(spathg, "imagens", quemmm)
+            Dim que As String = fquemm(ComboBox8.SelectedIndex)
+            Dim lk As String = INIRead(spathg, "imagens", que)
             If Trim(lk) = "" Then
-                lk = INIRead(spath, projeto, quemmm)
+                lk = INIRead(spath, projeto, que)
             End If
 
             If Trim(lk) <> "" Then
