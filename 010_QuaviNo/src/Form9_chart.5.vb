@@ -211,7 +211,7 @@ Partial Public Class Form9_chart
                 Dim cmd As Object = Nothing
                 Dim row1 As DataRow = Nothing
                 Dim resq As String
-                Dim fmtcolbecame As String
+                Dim fmt_col As String
                 sql = MemoEdit1.Text
                 If InStr(sql, "#detalhes#") > 0 Then
                     If Trim(deta) = "" Then
@@ -265,9 +265,9 @@ Partial Public Class Form9_chart
                 For Each row1 In schemaTable.Rows
                     Try
 
-                        fmtcolbecame = acha_formato(Trim(row1("ColumnName")), "")
+                        fmt_col = acha_formato(Trim(row1("ColumnName")), "")
 
-                        Dim arrayToken As String() = Split(fmtcolbecame, ";")
+                        Dim arrayToken As String() = Split(fmt_col, ";")
                         Dim fmt_col1 As String
                         Dim fmt_pr As String
                         Dim fmt_def As String
@@ -276,7 +276,7 @@ Partial Public Class Form9_chart
                         ' used. With "x;2;Total;10" the row gets decimais "2", screen name "Total"
                         ' and size "10". The fourth token may be missing. With fewer than three
                         ' tokens, indexing throws and the Catch skips that column's row.
-                        If Trim(fmtcolbecame) <> "" Then
+                        If Trim(fmt_col) <> "" Then
                             fmt_col1 = arrayToken(1)
                             fmt_pr = arrayToken(2)
                             If UBound(arrayToken) > 2 Then

@@ -228,17 +228,17 @@ Partial Public Class Form_bi
         GridView2.Columns.Add(agtotal)
 
 
-        Dim americacelula As New DataGridViewLinkColumn
-        With americacelula
+        Dim colformatar As New DataGridViewLinkColumn
+        With colformatar
             .HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
             .Name = "formatar"
         End With
 
         ' Inserting at Count appends the link column as the last column.
-        GridView2.Columns.Insert(GridView2.Columns.Count, americacelula)
+        GridView2.Columns.Insert(GridView2.Columns.Count, colformatar)
         ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
-        americacelula.Text = "Abrir"
-        americacelula.UseColumnTextForLinkValue = True
+        colformatar.Text = "Abrir"
+        colformatar.UseColumnTextForLinkValue = True
 
 
 
@@ -340,16 +340,16 @@ Partial Public Class Form_bi
         GridView1.Columns(10).Width = 50
 
 
-        Dim americacelula1 As New DataGridViewLinkColumn
-        With americacelula1
+        Dim colformatar1 As New DataGridViewLinkColumn
+        With colformatar1
             .HeaderText = acha_idioma("Formatar condicional", Nothing, 0)
             .Name = "formatar"
         End With
 
-        GridView1.Columns.Insert(GridView1.Columns.Count, americacelula1)
+        GridView1.Columns.Insert(GridView1.Columns.Count, colformatar1)
         ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
-        americacelula1.Text = acha_idioma("Abrir", Nothing, 0)
-        americacelula1.UseColumnTextForLinkValue = True
+        colformatar1.Text = acha_idioma("Abrir", Nothing, 0)
+        colformatar1.UseColumnTextForLinkValue = True
 
 
         Dim expandir As New DataGridViewLinkColumn

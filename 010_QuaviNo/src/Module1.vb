@@ -1300,7 +1300,7 @@ Module Module1
 
     End Function
     Public Function AESE(ByVal plaintext As String, ByVal key As String) As String
-        Dim csptest As New RijndaelManaged()
+        Dim rijn As New RijndaelManaged()
         Dim cipherstring As String
         Dim sha As New SHA256Cng()
         Dim ciphertext As String = ""
@@ -1309,13 +1309,13 @@ Module Module1
         Try
             ' A fresh random IV per call, so the same input encrypts differently each time. AESD
             ' reads the IV back from the front of the result.
-            csptest.GenerateIV()
+            rijn.GenerateIV()
 
             ' Key is the SHA-256 hash of the key string's ASCII bytes: always 32 bytes, so
             ' AES-256.
-            csptest.Key = sha.ComputeHash(ASCIIEncoding.ASCII.GetBytes(key))
-            csptest.Mode = CipherMode.CBC
-            Dim sencryptor As ICryptoTransform = csptest.CreateEncryptor()
+            rijn.Key = sha.ComputeHash(ASCIIEncoding.ASCII.GetBytes(key))
+            rijn.Mode = CipherMode.CBC
+            Dim sencryptor As ICryptoTransform = rijn.CreateEncryptor()
             ' ASCII encoding maps each non-ASCII character to "?", so accented text does not
             ' survive a round trip.
             Dim ssourcebytes As Byte() = ASCIIEncoding.ASCII.GetBytes(plaintext)
@@ -1323,7 +1323,7 @@ Module Module1
 
             ' Result layout is base64(IV) + base64(ciphertext) with no separator. AESD depends on
             ' the IV part ending in "==".
-            Return Convert.ToBase64String(csptest.IV) + Convert.ToBase64String(sencryptor.TransformFinalBlock(ssourcebytes, 0, ssourcebytes.Length))
+            Return Convert.ToBase64String(rijn.IV) + Convert.ToBase64String(sencryptor.TransformFinalBlock(ssourcebytes, 0, ssourcebytes.Length))
 
         Catch ex As Exception
             ' On failure the exception message is returned in place of the ciphertext.
@@ -1333,7 +1333,7 @@ Module Module1
     End Function
 
     Public Function AESD(ByVal ciphertext As String, ByVal key As String) As String
-        Dim csptest As New RijndaelManaged()
+        Dim rijn As New RijndaelManaged()
         Dim decyptstring As String, obj As Object, plaintext, iv As String
         Dim sha As New SHA256Cng()
 
@@ -1360,10 +1360,10 @@ Module Module1
 
             ' Same key derivation as AESE: SHA-256 of the key's ASCII bytes gives a 32-byte key,
             ' so AES-256 whatever the key's length.
-            csptest.Key = sha.ComputeHash(ASCIIEncoding.ASCII.GetBytes(key))
-            csptest.IV = Convert.FromBase64String(iv)
-            csptest.Mode = CipherMode.CBC
-            decryptor = csptest.CreateDecryptor()
+            rijn.Key = sha.ComputeHash(ASCIIEncoding.ASCII.GetBytes(key))
+            rijn.IV = Convert.FromBase64String(iv)
+            rijn.Mode = CipherMode.CBC
+            decryptor = rijn.CreateDecryptor()
             sourcebytes = Convert.FromBase64String(ciphertext)
 
             ' Decodes as ASCII. Any non-ASCII character was already turned into "?" when it was

@@ -132,7 +132,7 @@ Partial Public Class form4_projeton
         Dim retv As String
         Dim spath100 As String
         Dim smodulo As String
-        Dim smili As String
+        Dim editarm As String
         Dim qtdabas As Integer
         ' spathprojeto keeps the project config path because spath1 is reassigned to config1.ini
         ' further down. Every per-project read below must use spathprojeto, and every "section"
@@ -182,11 +182,11 @@ Partial Public Class form4_projeton
 
         TextBox38.Text = INIRead(spathprojeto, projeto, "ulimite", "", False, False)
 
-        smili = (INIRead(spath1, "section", "editarmanual", "False", False, False))
-        If smili = "sim" Then smili = "True"
+        editarm = (INIRead(spath1, "section", "editarmanual", "False", False, False))
+        If editarm = "sim" Then editarm = "True"
         ' Assigning a string to Checked goes through VB's Boolean conversion, which accepts
         ' "True"/"False" but throws on "sim". The older "sim" value is therefore mapped first.
-        CheckBox38.Checked = smili
+        CheckBox38.Checked = editarm
 
         ComboBox2.Items.Clear()
         ComboBox2.Items.Add(acha_idioma("Customizada", Nothing, 0))

@@ -65,9 +65,9 @@ Partial Public Class form4_projeton
     ''' The notice is not shown when the command line contains "novoprojeto", in any letter case.
     ''' </summary>
     Sub cria_atalho(txt As String)
-        Dim bastim As String = "quavino.exe"
+        Dim exe As String = "quavino.exe"
 
-        If isweb Then bastim = "quavinocubo.exe"
+        If isweb Then exe = "quavinocubo.exe"
         Try
         Catch ex As Exception
 

@@ -92,9 +92,9 @@ Partial Public Class form4_projeton
     End Sub
 
     Private Sub SalvarComoToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles SalvarComoToolStripMenuItem1.Click
-        Dim projankn, ss, oldfile, disfile, projeto1, pasta1, x() As String
+        Dim projetoantigo, ss, oldfile, disfile, projeto1, pasta1, x() As String
         Dim i, zz As Integer
-        projankn = projeto
+        projetoantigo = projeto
         Dim novoprojeto = InputBox("Novo projeto (nome interno, sem espacos e acentos):")
         If Trim(novoprojeto) = "" Then
             MessageBox.Show(Form.ActiveForm, "Nome inválido. Projeto não foi salvo.")
@@ -134,27 +134,27 @@ Partial Public Class form4_projeton
             ss = InputBox("Nome do projeto:", "", TextBox4.Text)
             If Trim(ss) = "" Then Exit Sub
         Loop
-        ' projeto and pasta hold the new name while the copy runs and are set back to projankn at
+        ' projeto and pasta hold the new name while the copy runs and are set back to projetoantigo at
         ' the end.
         projeto = novoprojeto
         pasta = projeto
-        oldfile = pastaprojeto & "\Configs\config_" & projankn & ".ini"
-        Dim tpags As String = INIRead(oldfile, projankn, "tabpages", "", False, False)
+        oldfile = pastaprojeto & "\Configs\config_" & projetoantigo & ".ini"
+        Dim tpags As String = INIRead(oldfile, projetoantigo, "tabpages", "", False, False)
         Directory.CreateDirectory(pastaprojeto & "\" & pasta)
         Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini")
         ' Val of an empty "tabpages" value is 0, so no tab pages are copied.
         For zz = 1 To Val(tpags)
             ' Only tab pages that have a layout.ini are copied.
-            If File.Exists(pastaprojeto & "\" & projankn & "\ini\TabPage" & Trim(zz) & "\layout.ini") Then
+            If File.Exists(pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz) & "\layout.ini") Then
                 Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(zz))
-                Dim configDirectory = pastaprojeto & "\" & projankn & "\ini\TabPage" & Trim(zz)
+                Dim configDirectory = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz)
                 For Each configFile In Directory.GetFiles(configDirectory)
                     Try
                         ' Replace changes every occurrence of the old name in the path. For
                         ' example, "vendas" to "vendas2" turns ...\vendas\ini\TabPage1\layout.ini
                         ' into ...\vendas2\ini\TabPage1\layout.ini. Copy errors such as an
                         ' existing target are ignored.
-                        File.Copy(configFile, configFile.Replace(projankn, projeto))
+                        File.Copy(configFile, configFile.Replace(projetoantigo, projeto))
                     Catch ex As Exception
                     End Try
                 Next
@@ -162,7 +162,7 @@ Partial Public Class form4_projeton
                     Dim bioldfile, binewfile As String
                     ' This copy stays inside the new folder: <old>.xml is duplicated as <new>.xml,
                     ' overwriting it.
-                    bioldfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(zz) & "\" & projankn & ".xml"
+                    bioldfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(zz) & "\" & projetoantigo & ".xml"
                     binewfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(zz) & "\" & projeto & ".xml"
                     If File.Exists(bioldfile) Then
                         File.Copy(bioldfile, binewfile, True)
@@ -173,7 +173,7 @@ Partial Public Class form4_projeton
                 Try
                     Dim cenariooldfile, cenarionewfile As String
                     cenariooldfile = pastaprojeto & "\cenarios\" & projeto
-                    cenarionewfile = pastaprojeto & "\cenarios\" & projankn
+                    cenarionewfile = pastaprojeto & "\cenarios\" & projetoantigo
                     If File.Exists(cenariooldfile) Then
                         File.Copy(cenariooldfile, cenarionewfile, True)
                     End If
@@ -181,7 +181,7 @@ Partial Public Class form4_projeton
 
                 End Try
                 Try
-                    disfile = pastaprojeto & "\" & projankn & "\ini\TabPage" & Trim(zz) & "\layout.ini"
+                    disfile = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz) & "\layout.ini"
                     Dim sdis As Object = File.ReadAllLines(disfile)
                     Dim posit As Integer = -1
                     For i = 0 To UBound(sdis) - 1
@@ -223,19 +223,19 @@ Partial Public Class form4_projeton
             End If
         Next
         Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\Templates")
-        For Each configFile1 In Directory.GetFiles(pastaprojeto & "\" & projankn & "\Templates")
+        For Each configFile1 In Directory.GetFiles(pastaprojeto & "\" & projetoantigo & "\Templates")
             ' This copy has no Try, so an existing target or a missing Templates folder ends the
             ' handler with an exception.
-            File.Copy(configFile1, configFile1.Replace(projankn, projeto))
+            File.Copy(configFile1, configFile1.Replace(projetoantigo, projeto))
         Next
-        File.Copy(pastaprojeto & "\Configs\config_" & projankn & ".ini", pastaprojeto & "\Configs\config_" & pasta & ".ini", True)
+        File.Copy(pastaprojeto & "\Configs\config_" & projetoantigo & ".ini", pastaprojeto & "\Configs\config_" & pasta & ".ini", True)
         x = System.IO.File.ReadAllLines(pastaprojeto & "\Configs\config_" & projeto & ".ini", Encoding.Default)
         ' The first line of the config file is taken to be the section header and is renamed to
         ' the new project.
         x(0) = "[" & projeto & "]"
         System.IO.File.WriteAllLines(pastaprojeto & "\Configs\config_" & projeto & ".ini", x, Encoding.Default)
 
-        projeto1 = pastaprojeto & "\Configs\config_" & projankn & ".ini"
+        projeto1 = pastaprojeto & "\Configs\config_" & projetoantigo & ".ini"
         pasta1 = pastaprojeto & "\Configs\config_" & pasta & ".ini"
         Dim projetoa = File.ReadAllLines(projeto1, Encoding.Default)
         projetoa(0) = "[" & pasta & "]"
@@ -243,12 +243,12 @@ Partial Public Class form4_projeton
         ' The caption entered above is stored in the new config.
         INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "caption", ss, False)
         If Not Directory.Exists(pastaprojeto & "\Datasources\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\Datasources\" & pasta)
-        form1.CopyDirectory(pastaprojeto & "\Datasources\" & projankn, pastaprojeto & "\Datasources\" & projeto, False, False)
+        form1.CopyDirectory(pastaprojeto & "\Datasources\" & projetoantigo, pastaprojeto & "\Datasources\" & projeto, False, False)
         If Not Directory.Exists(pastaprojeto & "\TXTs\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\TXTs\" & pasta)
-        form1.CopyDirectory(pastaprojeto & "\TXTs\" & projankn, pastaprojeto & "\TXTs\" & projeto, False, False)
-        If Directory.Exists(pastaprojeto & "\cenarios\" & projankn) Then
+        form1.CopyDirectory(pastaprojeto & "\TXTs\" & projetoantigo, pastaprojeto & "\TXTs\" & projeto, False, False)
+        If Directory.Exists(pastaprojeto & "\cenarios\" & projetoantigo) Then
             If Not Directory.Exists(pastaprojeto & "\cenarios\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\cenarios\" & pasta)
-            form1.CopyDirectory(pastaprojeto & "\cenarios\" & projankn, pastaprojeto & "\cenarios\" & projeto, False, False)
+            form1.CopyDirectory(pastaprojeto & "\cenarios\" & projetoantigo, pastaprojeto & "\cenarios\" & projeto, False, False)
         End If
         Dim posis, posid As Integer
         posid = 0
@@ -280,7 +280,7 @@ Partial Public Class form4_projeton
         MessageBox.Show(Form.ActiveForm, "Projeto novo criado. Voce deve FECHAR e abrir com o novo nome!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' The current session keeps the old project; the new one takes effect only after
         ' reopening.
-        projeto = projankn
+        projeto = projetoantigo
         pasta = projeto
 
     End Sub

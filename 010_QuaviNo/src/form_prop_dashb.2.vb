@@ -485,14 +485,14 @@ Partial Public Class form_prop_dashb
     End Sub
 
     Private Sub ToggleSwitch11_Toggled(sender As Object, e As EventArgs) Handles ToggleSwitch11.Toggled
-        Dim ilago As String
+        Dim scrollvolta As String
 
-        ilago = "nao"
-        If ToggleSwitch11.IsOn Then ilago = "sim"
+        scrollvolta = "nao"
+        If ToggleSwitch11.IsOn Then scrollvolta = "sim"
 
         ' "sim" makes the scroll start over after reaching the end.
-        INI.INIWrite(vpath, itemName, "scrollvolta", ilago)
-        If ilago = "sim" Then
+        INI.INIWrite(vpath, itemName, "scrollvolta", scrollvolta)
+        If scrollvolta = "sim" Then
             status.Text = "Rodízio de scroll ativado."
 
         Else

@@ -338,9 +338,9 @@ Public Class fusuarios
                         usuar = text2.Text
                     Else
                         Dim ja As Boolean = False
-                        Dim ujas() As String = Split(usuar, ",")
-                        For i2 = 0 To UBound(ujas)
-                            If Trim(ujas(i2)) = Trim(text2.Text) Then
+                        Dim usuarios() As String = Split(usuar, ",")
+                        For i2 = 0 To UBound(usuarios)
+                            If Trim(usuarios(i2)) = Trim(text2.Text) Then
                                 ja = True
                                 Exit For
                             End If
@@ -352,13 +352,13 @@ Public Class fusuarios
                 Else
                     Dim tirar As Boolean = False
                     Dim usuar2 As String = ""
-                    Dim ujas() As String = Split(usuar, ",")
-                    For i2 = 0 To UBound(ujas)
+                    Dim usuarios() As String = Split(usuar, ",")
+                    For i2 = 0 To UBound(usuarios)
                         If Not Trim(usuar2) = "" Then usuar2 = usuar2 & ","
-                        If Trim(ujas(i2)) = Trim(text2.Text) Then
+                        If Trim(usuarios(i2)) = Trim(text2.Text) Then
                             tirar = True
                         Else
-                            usuar2 = usuar2 & ujas(i2)
+                            usuar2 = usuar2 & usuarios(i2)
                         End If
                     Next
                     If tirar = True Then
