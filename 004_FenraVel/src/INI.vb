@@ -258,10 +258,9 @@ Module INI
     End Sub
 
     Sub INIDelete(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String)
-        Dim KeyName1 As String = Nothing
         ' A null value makes WritePrivateProfileString delete the key. Outside layout files, the
         ' cache is reloaded from pconfig.
-        WritePrivateProfileString(SectionName, KeyName, KeyName1, INIPath)
+        WritePrivateProfileString(SectionName, KeyName, Nothing, INIPath)
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             lines = File.ReadAllLines(INIPath, System.Text.Encoding.Default)
             slines = INIPath
@@ -271,11 +270,9 @@ Module INI
     End Sub
 
     Sub INIDeleteSec(ByVal INIPath As String, ByVal SectionName As String)
-        Dim KeyName1 As String = Nothing
-
         ' A null key makes WritePrivateProfileString remove the whole section, so all caches are
         ' dropped.
-        WritePrivateProfileString(SectionName, KeyName1, Nothing, INIPath)
+        WritePrivateProfileString(SectionName, Nothing, Nothing, INIPath)
         lines = Nothing : slines = "" : clines = Nothing
     End Sub
     ''' <summary>

@@ -187,7 +187,6 @@ Module INI
     End Function
     Public Sub INIWrite(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal TheValue As String, Optional ByVal cif As Boolean = False)
         Try
-            Dim teste As String
             ' cif always encrypts; stringodbc keys in config_ files are redirected when dconexao
             ' is set but encrypted only with cif.
             If (cif Or InStr(LCase(KeyName), "stringodbc") > 0 And InStr(LCase(INIPath), "config_") > 0) And InStr(LCase(INIPath), "layout.ini") = 0 Then
@@ -198,21 +197,17 @@ Module INI
                         INIPath = Mid(INIPath, 1, Len(INIPath) - 4) & "_conexao.ini"
                     End If
                     If cif Then
-                        teste = cifrar(TheValue)
-                        Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+                        Call WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
                     Else
                         Call WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
                     End If
                 Else
-                    teste = cifrar(TheValue)
-                    Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+                    Call WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
                 End If
             ElseIf cif Then
-                teste = cifrar(TheValue)
-                Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+                Call WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
             Else
-                teste = TheValue
-                Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+                Call WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
             End If
 
 
@@ -230,12 +225,8 @@ Module INI
         End Try
     End Sub
     Public Sub INIDelete(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String)
-        Dim teste As String
-
-        teste = Nothing
-
         ' A null value makes the API delete the key.
-        Call WritePrivateProfileString(SectionName, KeyName, teste, INIPath)
+        Call WritePrivateProfileString(SectionName, KeyName, Nothing, INIPath)
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once; for other files it is reread from form1.pconfig
@@ -249,14 +240,8 @@ Module INI
     End Sub
     Public Sub INIDeleteSec(ByVal INIPath As String, ByVal SectionName As String)
 
-        Dim teste As String
-        Dim teste2 As String
-
-        teste = Nothing
-        teste2 = Nothing
-
         ' A null key makes the API delete the whole section.
-        Call WritePrivateProfileString(SectionName, teste, teste2, INIPath)
+        Call WritePrivateProfileString(SectionName, Nothing, Nothing, INIPath)
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             form1.lines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)

@@ -210,24 +210,19 @@ Module INI
                         ' write creates it.
                         INIPath = Mid(INIPath, 1, Len(INIPath) - 4) & "_conexao.ini"
                     End If
-                    Dim zime As String
                     If cif Then
-                        zime = cifrar(TheValue)
-                        WritePrivateProfileString(SectionName, KeyName, zime, INIPath)
+                        WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
                     Else
                         WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
                     End If
                 Else
-                    Dim zime As String = cifrar(TheValue)
-                    WritePrivateProfileString(SectionName, KeyName, zime, INIPath)
+                    WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
                 End If
             Else
                 If cif Then
-                    Dim zime As String = cifrar(TheValue)
-                    WritePrivateProfileString(SectionName, KeyName, zime, INIPath)
+                    WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
                 Else
-                    Dim zime As String = TheValue
-                    WritePrivateProfileString(SectionName, KeyName, zime, INIPath)
+                    WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
                 End If
             End If
             ' The matching cache is cleared so the next INIRead rereads the file and sees this
@@ -244,9 +239,8 @@ Module INI
     End Sub
 
     Public Sub INIDelete(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String)
-        Dim ss As String = Nothing
         ' A null value makes WritePrivateProfileString delete the key.
-        WritePrivateProfileString(SectionName, KeyName, ss, INIPath)
+        WritePrivateProfileString(SectionName, KeyName, Nothing, INIPath)
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once. File.ReadAllLines throws if the file does not exist.
             lines = File.ReadAllLines(INIPath, Encoding.Default)
@@ -258,11 +252,8 @@ Module INI
     End Sub
 
     Public Sub INIDeleteSec(ByVal INIPath As String, ByVal SectionName As String)
-        Dim ss, kk As String
-        ss = Nothing
-        kk = Nothing
         ' A null key makes WritePrivateProfileString delete the whole section.
-        WritePrivateProfileString(SectionName, ss, kk, INIPath)
+        WritePrivateProfileString(SectionName, Nothing, Nothing, INIPath)
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             lines = File.ReadAllLines(INIPath, Encoding.Default)
             slines = INIPath
