@@ -187,11 +187,9 @@ Public Class form_dicn
         Try
 
 
-            Dim xixi As String = TextBox1.Text
-
             ' The test runs the text after placeholder substitution, and txt shows exactly what
             ' was sent, not the raw text in TextBox1.
-            txt.Text = nform.repc(nform.repq(xixi), "", Nothing, Nothing)
+            txt.Text = nform.repc(nform.repq(TextBox1.Text), "", Nothing, Nothing)
             ' An empty connection falls back to xstring(""), and the result is kept in conexao, so
             ' later test runs reuse it.
             If Trim(conexao) = "" Then conexao = xstring("")

@@ -8,7 +8,7 @@ Partial Public Class form_tfiltron
             frmespera.Show()
             Try
                 Dim sqlt As String, conne As String, tipoc As String
-                Dim fonte As String = Trim(Me.ComboBox2.Text), caminho As String, conteudo As String, n As String, sruby As String, Sr As System.IO.StreamReader
+                Dim fonte As String = Trim(Me.ComboBox2.Text), caminho As String, conteudo As String, n As String, Sr As System.IO.StreamReader
                 sqlt = ""
                 conne = ""
                 tipoc = INI.INIRead(sPath, projeto, fonte + "_nomeconexao")
@@ -40,8 +40,7 @@ Partial Public Class form_tfiltron
                     If Trim(sqlt) = "" Then
                         sqlt = connstring()
                     End If
-                    sruby = conne
-                    tipoc = acha_tipoc(sruby)
+                    tipoc = acha_tipoc(conne)
                     conteudo = My.Forms.form1.repc(My.Forms.form1.repq(conteudo), "", Nothing, Nothing)
                     Dim dt As New DataTable
                     ' For json connections the checklist is neither cleared nor refilled, so it
