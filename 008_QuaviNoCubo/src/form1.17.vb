@@ -60,8 +60,8 @@ Partial Public Class form1
                         If File.Exists(pastaprojeto & "\images\" & logo2) Then FileCopy(pastaprojeto & "\images\" & logo2, caminho & "\" & projeto & "_" & datahora & "\images\" & extrai_path(logo2))
 
                         Dim logo1 = INIRead(spath, projeto, "logo1", "", False, False)
-                        If File.Exists(logo1) Then FileCopy(logo1, caminho & "\" & projeto & "_" & datahora & "\" & extrai_path(CType(logo1, String)))
-                        If File.Exists(pastaprojeto & "\images\" & logo1) Then FileCopy(pastaprojeto & "\images\" & logo1, caminho & "\" & projeto & "_" & datahora & "\images\" & extrai_path(CType(logo1, String)))
+                        If File.Exists(logo1) Then FileCopy(logo1, caminho & "\" & projeto & "_" & datahora & "\" & extrai_path(logo1))
+                        If File.Exists(pastaprojeto & "\images\" & logo1) Then FileCopy(pastaprojeto & "\images\" & logo1, caminho & "\" & projeto & "_" & datahora & "\images\" & extrai_path(logo1))
 
                         If Directory.Exists(pastaprojeto & "\Datasources\" & projeto) Then CopyDirectory(pastaprojeto & "\Datasources\" & projeto, caminho.ToString & "\" & projeto & "_" & datahora & "\Datasources\" & projeto, False, False)
                         If Directory.Exists(pastaprojeto & "\TXTs\" & projeto) Then CopyDirectory(pastaprojeto & "\TXTs\" & projeto, caminho.ToString & "\" & projeto & "_" & datahora & "\TXTs\" & projeto, False, False)
