@@ -132,31 +132,31 @@ Public Class Publicar
             pbProgresso.Value = 0
 
             Dim rz = raiz.Text
-            Dim vazou As String
+            Dim subpasta As String
             ' Takes the first folder below the root. Example: raiz "C:\inetpub\wwwroot" with path
             ' "C:\inetpub\wwwroot\biweb_dados\p\cockpit" gives "\biweb_dados". Mid starts at
             ' Len(raiz)+2 to skip the separator, so the path is expected to begin with raiz plus
             ' one separator.
-            vazou = Mid(txtCaminhoPubSa.Text, Len(raiz.Text) + 2)
-            If InStr(vazou, "\") > 0 Then
-                vazou = "\" & Mid(vazou, 1, InStr(vazou, "\") - 1)
+            subpasta = Mid(txtCaminhoPubSa.Text, Len(raiz.Text) + 2)
+            If InStr(subpasta, "\") > 0 Then
+                subpasta = "\" & Mid(subpasta, 1, InStr(subpasta, "\") - 1)
             End If
-            If InStr(vazou, "/") > 0 Then
-                vazou = "\" & Mid(vazou, 1, InStr(vazou, "\") - 1)
+            If InStr(subpasta, "/") > 0 Then
+                subpasta = "\" & Mid(subpasta, 1, InStr(subpasta, "\") - 1)
             End If
 
 
             'INTRANET
             If Not Directory.Exists(raiz.Text & "\intranet") Then
-                Directory.CreateDirectory(rz & vazou & "\intranet")
+                Directory.CreateDirectory(rz & subpasta & "\intranet")
             End If
 
             If Not Directory.Exists(raiz.Text & "\intranet\" & projeto) Then
-                Directory.CreateDirectory(rz & vazou & "\intranet\" & projeto)
+                Directory.CreateDirectory(rz & subpasta & "\intranet\" & projeto)
             End If
 
             If Not Directory.Exists(raiz.Text & "\intranet\" & projeto) Then
-                Directory.CreateDirectory(rz & vazou & "\intranet\" & projeto & "\DashboardWeb")
+                Directory.CreateDirectory(rz & subpasta & "\intranet\" & projeto & "\DashboardWeb")
             End If
 
 
@@ -164,7 +164,7 @@ Public Class Publicar
             Dim xfinal = CInt(Val(INIRead(sPath, projeto, "tabpages", "", False, False)))
             ' If the DashboardWeb folder is absent, neither the tab XMLs nor formatacao.ini are
             ' copied.
-            If Directory.Exists(rz & vazou & "\intranet\" & projeto & "\DashboardWeb") Then
+            If Directory.Exists(rz & subpasta & "\intranet\" & projeto & "\DashboardWeb") Then
                 For x = 1 To xfinal
                     ' Tabs that contain BI are skipped. The jump to prx9 moves on to the next tab.
                     If INIRead(sPath, projeto, "tabpages" & Trim(x) & "_contemBI") = "True" Then
@@ -178,7 +178,7 @@ Public Class Publicar
                     If File.Exists(lx & "\" & projeto & ".xml") Then
                         ' Example: Tabpage3\<projeto>.xml becomes <projeto>_3.xml, overwriting any
                         ' earlier copy.
-                        File.Copy(lx & "\" & projeto & ".xml", rz & vazou & "\intranet\" & projeto & "\dashboardweb\" & projeto & "_" & Trim(x) & ".xml", True)
+                        File.Copy(lx & "\" & projeto & ".xml", rz & subpasta & "\intranet\" & projeto & "\dashboardweb\" & projeto & "_" & Trim(x) & ".xml", True)
                     End If
 prx9:
 
@@ -187,21 +187,21 @@ prx9:
                 'formatacao
                 Dim ff As String = pastaprojeto & "\TXTs\" & projeto & "\formatacao.ini"
                 If File.Exists(ff) Then
-                    File.Copy(ff, rz & vazou & "\intranet\" & projeto & "\formatacao.ini", True)
+                    File.Copy(ff, rz & subpasta & "\intranet\" & projeto & "\formatacao.ini", True)
                 End If
             End If
 
-            If Not Directory.Exists(rz & vazou & "\TXTs") Then
-                Directory.CreateDirectory(rz & vazou & "\TXTs")
+            If Not Directory.Exists(rz & subpasta & "\TXTs") Then
+                Directory.CreateDirectory(rz & subpasta & "\TXTs")
             End If
 
 
-            If Not Directory.Exists(rz & vazou & "\datasources") Then
-                Directory.CreateDirectory(rz & vazou & "\datasources")
+            If Not Directory.Exists(rz & subpasta & "\datasources") Then
+                Directory.CreateDirectory(rz & subpasta & "\datasources")
             End If
 
-            If Not Directory.Exists(rz & vazou & "\datasources\" & pasta) Then
-                Directory.CreateDirectory(rz & vazou & "\datasources\" & pasta)
+            If Not Directory.Exists(rz & subpasta & "\datasources\" & pasta) Then
+                Directory.CreateDirectory(rz & subpasta & "\datasources\" & pasta)
             End If
 
             Try
@@ -252,7 +252,7 @@ prx9:
                 ' = Data Sources =
                 ' ==============
                 pbProgresso.Value = 50
-                PastaDestino = rz & vazou & "\datasources\" & pasta
+                PastaDestino = rz & subpasta & "\datasources\" & pasta
                 If Trim(PastaDestino) <> "" Then
                     nform.CopyDirectory(pastaprojeto & "\datasources\" & pasta, PastaDestino, True, False)
                 End If
@@ -269,7 +269,7 @@ prx9:
                 ' ==============
                 ' = TXTs =
                 ' ==============
-                PastaDestino = rz & vazou & "\TXTs"
+                PastaDestino = rz & subpasta & "\TXTs"
                 If Trim(PastaDestino) <> "" Then
                     nform.CopyDirectory(pastaprojeto & "\TXTs", PastaDestino, True, False)
                 End If

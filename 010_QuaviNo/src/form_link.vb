@@ -106,7 +106,7 @@ Public Class form_link
     Sub roda_query()
         ListBox2.Items.Clear()
         Try
-            Dim dtScanme As DataTable
+            Dim dt1 As DataTable
             Dim sdatasource As String
             Dim query As String = ""
             Dim global1, global2, global3, global4, global5 As String
@@ -173,9 +173,9 @@ Public Class form_link
                 Dim tQuery = New TextBox
                 tQuery.Text = query
                 ' Only the column names of the result are used here.
-                dtScanme = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
-                For coll = 0 To dtScanme.Columns.Count - 1
-                    ListBox2.Items.Add(dtScanme.Columns(coll).ColumnName)
+                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
+                For coll = 0 To dt1.Columns.Count - 1
+                    ListBox2.Items.Add(dt1.Columns(coll).ColumnName)
                 Next
             End If
             sdatasource = pastaprojeto & "\Datasources\" & projeto & "\" & nomedatasource & "_recurso.memo"
@@ -196,9 +196,9 @@ Public Class form_link
             If Not Trim(query) = "" Then
                 Dim tQuery = New TextBox
                 tQuery.Text = query
-                dtScanme = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
-                For coll = 0 To dtScanme.Columns.Count - 1
-                    ListBox2.Items.Add(dtScanme.Columns(coll).ColumnName)
+                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
+                For coll = 0 To dt1.Columns.Count - 1
+                    ListBox2.Items.Add(dt1.Columns(coll).ColumnName)
                 Next
             End If
         Catch ex As Exception
