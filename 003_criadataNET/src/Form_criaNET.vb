@@ -171,7 +171,7 @@ Public Class Form_criaNET
 
 
                 If winc = "sim" Then
-                    modulo = "bi\" & comandos(4)
+                    modulo = "bi\" & moduloN
                 End If
 
 
@@ -390,7 +390,7 @@ Public Class Form_criaNET
                         seg = Split(txt3, ",")
 
                         'separa e limpa espacos 
-                        For i1 = 0 To UBound(seg) - 1
+                        For i1 = 0 To UBound(seg)
                             seg(i1) = Trim(seg(i1))
                         Next
 
@@ -579,7 +579,7 @@ Public Class Form_criaNET
 
                                 If disin = "Data" And consultas = "True" Then
                                     If passa = True Then
-                                        dcube1.Cube.Dims.Add(Trim(seg(0)), Trim(seg(0)), TxOLAPFieldType.xoft_DateTime, Val(seg(2))).MoveTo(posicao, -1)
+                                        dcube1.Cube.Dims.Add(Trim(seg(0)), Trim(seg(0)), TxOLAPFieldType.xoft_DateTime, Val(seg(2))).MoveTo(Val(seg(2)), -1)
 
                                     Else
                                         dcube1.Cube.Dims.Add(Trim(seg(0)), Trim(seg(0)), TxOLAPFieldType.xoft_DateTime, xda_invisible)
@@ -690,7 +690,7 @@ Public Class Form_criaNET
                                     Else
                                         ncol = ncol + 1
                                         dcube1.Cube.Dims.Add(Trim(seg(0)), Trim(seg(0)), TxOLAPFieldType.xoft_None, Val(seg(2))).MoveTo(Val(seg(2)), -1)
-                                        dcube1.Cube.Dims(ncol).Caption = Trim(seg(1))
+                                        dcube1.Cube.Dims(Trim(seg(0))).Caption = Trim(seg(1))
                                     End If
 
                                 End If
@@ -843,7 +843,9 @@ Public Class Form_criaNET
 
                 dcube1.Enabled = True
 
-                strSQLx = "Select * from " & Trim(modulo)
+                If UBound(comandos) > 3 Or Not System.IO.File.Exists(Application.StartupPath & "\" & modulo & "\query.memo") Then
+                    strSQLx = "Select * from " & Trim(modulo)
+                End If
 
                 Dim cah1 As String = ""
                 Dim cah2 As String = ""
@@ -870,25 +872,25 @@ Public Class Form_criaNET
                         txt2 = sr.ReadLine
 
                         If Len(strSQLx) < 500 Then
-                            strSQLx = strSQLx & txt2
+                            strSQLx = strSQLx & " " & txt2
 
                         ElseIf Len(strSQL) < 500 Then
-                            strSQL = strSQL & txt2
+                            strSQL = strSQL & " " & txt2
 
                         ElseIf Len(strSQL1) < 500 Then
-                            strSQL1 = strSQL1 & txt2
+                            strSQL1 = strSQL1 & " " & txt2
 
                         ElseIf Len(cah1) < 500 Then
-                            cah1 = cah1 & txt2
+                            cah1 = cah1 & " " & txt2
 
                         ElseIf Len(cah2) < 500 Then
-                            cah2 = cah2 & txt2
+                            cah2 = cah2 & " " & txt2
 
                         ElseIf Len(cah3) < 500 Then
-                            cah3 = cah3 & txt2
+                            cah3 = cah3 & " " & txt2
 
-                        ElseIf Len(cah4) < 500 Then
-                            cah4 = cah4 & txt2
+                        Else
+                            cah4 = cah4 & " " & txt2
 
                         End If
 
@@ -961,7 +963,7 @@ Public Class Form_criaNET
                 Else
 
                     filename = Application.StartupPath & "\log\" & vempresa & ".html"
-                    Dim sw As New System.IO.StreamWriter(filename, False, System.Text.Encoding.GetEncoding("UTF-8"))
+                    Dim sw As New System.IO.StreamWriter(filename, True, System.Text.Encoding.GetEncoding("UTF-8"))
                     sw.WriteLine()
                     sw.Close()
                 End If
@@ -1055,7 +1057,9 @@ Public Class Form_criaNET
 
                             End If
 
-                            If rs.EOF = False Then
+                            If rs Is Nothing Then
+                                Exit Sub
+                            ElseIf rs.EOF = False Then
                                 dcube1.Cube.Active = False
 
                                 dcube1.Cube.Open(rs, -1)
