@@ -123,8 +123,8 @@ Partial Public Class admin
             Dim sPathx As String
             ' The per-project settings file and its INI section are both named after the project
             ' part of the command line.
-            sPathx = pastaprojeto & "\Configs\config_" & x2(1) & ".ini"
-            Dim cversao As String = INIRead(sPathx, x2(1), "caption", "", False, False)
+            sPathx = pastaprojeto & "\Configs\config_" & pprojeto & ".ini"
+            Dim cversao As String = INIRead(sPathx, pprojeto, "caption", "", False, False)
             ' The splash is skipped only when nserp reads exactly "True" after trimming.
             If Trim(INIRead(spathg, "geral", "nserp", "", False, False)) <> "True" Then
                 SplashScreenManager.ShowSkinSplashScreen(mostrasplash(pprojeto), cversao, "", "", "Iniciando...", frm2, True, True, True, DevExpress.XtraSplashScreen.SplashFormStartPosition.Default, Nothing)
