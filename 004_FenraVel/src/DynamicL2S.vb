@@ -48,11 +48,11 @@ Public Class DynamicL2S
             ' Non-string value types that allow nulls become System.Nullable<T>; String
             ' already accepts null. For example, a nullable System.Int32 gives "private
             ' System.Nullable<System.Int32> _Qty;".
-            If dr("AllowDBNull").ToString() = "True" And dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" And DirectCast(dr("DataType"), Type).IsValueType Then
                 declaration.Append("System.Nullable<")
             End If
             declaration.Append(dr("DataType").ToString())
-            If dr("AllowDBNull").ToString() = "True" And dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" And DirectCast(dr("DataType"), Type).IsValueType Then
                 declaration.Append(">")
             End If
             declaration.Append(" _")
@@ -64,11 +64,11 @@ Public Class DynamicL2S
             changing.Append("partial void On")
             changing.Append(dr("ColumnName").ToString())
             changing.Append("Changing(")
-            If dr("AllowDBNull").ToString() = "True" And dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" And DirectCast(dr("DataType"), Type).IsValueType Then
                 changing.Append("System.Nullable<")
             End If
             changing.Append(dr("DataType").ToString())
-            If dr("AllowDBNull").ToString() = "True" And dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" And DirectCast(dr("DataType"), Type).IsValueType Then
                 changing.Append(">")
             End If
             changing.Append(" value);" & vbCrLf)
@@ -97,11 +97,11 @@ Public Class DynamicL2S
             End If
             sb.Append(")]" & vbCrLf)
             sb.Append("public ")
-            If dr("AllowDBNull").ToString() = "True" AndAlso dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" AndAlso DirectCast(dr("DataType"), Type).IsValueType Then
                 sb.Append("System.Nullable<")
             End If
             sb.Append(dr("DataType").ToString())
-            If dr("AllowDBNull").ToString() = "True" AndAlso dr("DataType").ToString() <> "System.String" Then
+            If dr("AllowDBNull").ToString() = "True" AndAlso DirectCast(dr("DataType"), Type).IsValueType Then
                 sb.Append(">")
             End If
             sb.Append(" ")
@@ -263,6 +263,7 @@ Public Class DynamicL2S
         Dim schemaTable As DataTable = Nothing
 
         oconn.Open()
+        Try
         Using ocmd As IDbCommand = oconn.CreateCommand()
             ocmd.CommandType = CommandType.Text
             ocmd.CommandText = query
@@ -272,7 +273,9 @@ Public Class DynamicL2S
                 reader.Close()
             End Using
         End Using
+        Finally
         oconn.Close()
+        End Try
         Return schemaTable
     End Function
 End Class
