@@ -49,7 +49,7 @@ Partial Public Class EditDash
 
     Private Sub EditDash_FormClosing(sender As Object, e As FormClosingEventArgs)
 
-        ' Answering No, or a missing folder, still lets the form close, and the changes are lost.
+        ' Answering No still lets the form close, and the changes are lost; a missing folder keeps it open.
         If MsgBox("Deseja salvar as alterações?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' For example, pastaprojeto "C:\P", pasta "A" and tabpag "B" give "C:\P\A\ini\B".
             Dim dirdes As String = pastaprojeto + "\" + pasta + "\ini\" & tabpag
@@ -64,6 +64,7 @@ Partial Public Class EditDash
             Else
 
                 MessageBox.Show("Diretório não existente, " + dirdes)
+                e.Cancel = True
 
             End If
 
