@@ -94,10 +94,10 @@ Public Class Form10
                 End If
 
             Catch ex As Exception
-                vt = 1
+                If TypeOf ChartControl1.Diagram Is XYDiagram3D Then vt = 1
             End Try
 
-            ' vt is 1 only after the cast to XYDiagram threw above. From then on, every axis-label
+            ' vt is 1 only when the loaded diagram is an XYDiagram3D. From then on, every axis-label
             ' edit casts the diagram to XYDiagram3D instead.
             If vt = 1 Then
                 Try
