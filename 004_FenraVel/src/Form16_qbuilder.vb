@@ -285,10 +285,10 @@ Public Class Form16_qbuilder
 
     Function odataadapter(ByVal commandx As Object, Optional ByVal tipo As String = "", Optional ByVal conx As String = "", Optional ByVal tipo2 As String = "")
         Try
-            ' SqlDataAdapter is used when the INI flag "sqlclient" is True or tipo2 is
+            ' SqlDataAdapter is used when the INI flag "sqlclient" is True and tipo2 is
             ' "sqlclient", tipo is not "x" and conx has no "driver". tipo "x" always forces the
             ' other chain, whose order differs from oconexao.
-            If (INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" And (tipo2 = "" Or tipo2 <> "sqlclient")) Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
+            If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo2 <> "sqlclient" Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
                 If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo2 = "" Or tipo2 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
                     odataadapter = New OleDbDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo2 = "mysqlclient" Then
