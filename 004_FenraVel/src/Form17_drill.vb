@@ -67,7 +67,7 @@ Public Class Form17_drill
                     If Trim(iatxt(1)) = "Monetario" Then
                         DataGridView1.Columns(d).DefaultCellStyle.Format = "C"
                     ElseIf Trim(iatxt(1)) = "Milhar" Then
-                        DataGridView1.Columns(d).DefaultCellStyle.Format = "###,###,##0.2"
+                        DataGridView1.Columns(d).DefaultCellStyle.Format = "###,###,##0.00"
                     Else
                         If IsNumeric(iatxt(1)) Then
                             ' A digit count sets the decimals: "2" gives "########0.00", so 1234.5
