@@ -20,17 +20,17 @@ Public Class Form18
             Try
                 Dim tabpage As String = INIRead(Module1.sPath, projeto, "tabpages", "", False, False)
                 Dim pags As Integer = Val(tabpage)
-                For i As Integer = 1 To tabpage
+                For i As Integer = 1 To pags
                     pag = TextEdit1.Text & "\ini\TabPage" & Trim(i)
 
                     If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
-                        CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True)
+                        If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True) Then Exit Sub
                     Else
                         nform.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True, False)
                     End If
                 Next
                 If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
-                    CopyDirectoryftp(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True)
+                    If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True) Then Exit Sub
                 Else
                     nform.CopyDirectory(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True, False)
                 End If
@@ -73,13 +73,14 @@ Public Class Form18
             Dim uploadContent() As Byte = File.ReadAllBytes(path)
 
             '' Upload file to FTP
-            Dim requestStream As Stream = request.GetRequestStream()
-            requestStream.Write(uploadContent, 0, uploadContent.Length)
-            requestStream.Close()
-            requestStream.Dispose()
+            Using requestStream As Stream = request.GetRequestStream()
+                requestStream.Write(uploadContent, 0, uploadContent.Length)
+            End Using
+            Using response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+            End Using
         Catch ex As Exception
             MessageBox.Show(ActiveForm, "ftp= " & ex.Message)
-            Me.Close()
+            Throw
         End Try
     End Sub
 
@@ -102,7 +103,7 @@ Public Class Form18
 
             For Each strFile In astr
                 If Directory.Exists(strFile) Then
-                    CopyDirectoryftp(strFile, Dest & "\" & System.IO.Path.GetFileName(strFile), False)
+                    If Not CopyDirectoryftp(strFile, Dest & "\" & System.IO.Path.GetFileName(strFile), False) Then Return False
                 Else
                     If InStr(LCase(Dest), "ftp") > 0 Then
                         CreateDirectoryftp(Dest)
@@ -121,6 +122,8 @@ Public Class Form18
         Me.Icon = nform.Icon
         Me.Text = nform.Text
         TextEdit1.Text = INIRead(sPath, projeto, "publicar_pasta")
+        loginftp.Text = INIRead(sPath, projeto, "login_ftp")
+        senhaftp.Text = INIRead(sPath, projeto, "senha_ftp")
 
         Dim aut As String = INIRead(sPath, projeto, "publicar_automatico")
         Try
