@@ -281,7 +281,7 @@ Partial Public Class Form4f
     ''' the rows read are discarded.
     ''' </summary>
     Sub testar(ByVal queryf As String)
-        Dim Conexao As String = INIRead(sPath, projeto, "conexao_filtros", "", False, False)
+        Dim Conexao As String = INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "conexao_filtros", "", False, False)
         Dim tcon As String = ""
         Dim stringconx As String = ""
         ' A blank value or the "Conexão do Projeto" entry means the project's own connection; any
