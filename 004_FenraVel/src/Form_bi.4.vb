@@ -65,6 +65,7 @@ Partial Public Class Form_bi
         stringconx = Replace(stringconx, "path", pastaprojeto)
         grava_log("roda query: ", queryr, "", "")
         If queryr <> "" AndAlso Trim(queryr) <> "" Then
+            Dim command As Object = Nothing
             Try
                 campo.Items.Clear()
                 Dim vtipoc = ""
@@ -106,7 +107,7 @@ Partial Public Class Form_bi
                 grava_log("rodar query: ", stringconx, vtipoc, "")
 
                 Dim ocon = oconexao(stringconx, "x", vtipoc, "", "")
-                Dim command = ocommand("", ocon, "x", "", vtipoc, "")
+                command = ocommand("", ocon, "x", "", vtipoc, "")
                 command.CommandTimeout = 5000
                 command.Connection.Open()
                 Dim ocon2 = oconexao(stringconx, "", vtipoc, "", "")
@@ -196,6 +197,7 @@ Partial Public Class Form_bi
 
                     readertabelarev.close()
                     ocon11.close()
+                    commandrev.Connection.close()
                 End If
 
                 ' The columns stay in query order only when CheckBox13 is checked and naoordenar
@@ -337,7 +339,7 @@ Partial Public Class Form_bi
                 Dim arquivo = pastaprojeto & "\" & pasta & "\ini\" & tabpag & "\" & vgauge & "_formula.ini"
                 If File.Exists(arquivo) Then
                     ' Encoding.Default reads the file in the system ANSI code page.
-                    Dim objReader As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
+                    Using objReader As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
                     Do While objReader.Peek() <> -1
                         ' Field 0 is ignored. Fields 1 and 2 are required, and a shorter line
                         ' throws into the outer Catch.
@@ -357,13 +359,14 @@ Partial Public Class Form_bi
                         Dim row = New String() {Trim(linha(1)), Trim(linha(2)), n4, n5, n6, n7}
                         GridView2.Rows.Add(row)
                     Loop
-                    objReader.Close()
+                    End Using
                 Else
                     Dim ver = New String() {"", "", "", "false", "", "", "False"}
                     GridView2.Rows.Add(ver)
                 End If
             Catch ex As Exception
                 MessageBox.Show(Form.ActiveForm, ex.Message)
+                If command IsNot Nothing Then command.Connection.close()
             End Try
         End If
     End Function
