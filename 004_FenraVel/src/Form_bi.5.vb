@@ -71,7 +71,7 @@ Partial Public Class Form_bi
             ' These indexes depend on the column order built in monta_grid, where 11 is the
             ' "formatar" link and 12 the "expandir" link. Reordering columns there changes which
             ' clicks land here.
-            If e.ColumnIndex = 11 Or e.ColumnIndex = 9 Then 'formatar condicional
+            If e.ColumnIndex = 11 Then 'formatar condicional
                 ' Only "Valor" rows qualify, and "ValorLinha" does not. The field is looked up in
                 ' pivot1, so nothing opens before a pivot exists.
                 If DirectCast(GridView1.Rows(y).Cells("tipo"), DataGridViewComboBoxCell).Value = "Valor" And pivot1 IsNot Nothing Then
@@ -91,7 +91,7 @@ Partial Public Class Form_bi
                     MessageBox.Show(Form.ActiveForm, acha_idioma("Formatação condicional apenas em campos de valores!"), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
-            If e.ColumnIndex = 10 Or e.ColumnIndex = 12 Then 'expandir data
+            If e.ColumnIndex = 12 Then 'expandir data
                 If DirectCast(GridView1.Rows(y).Cells("tipo"), DataGridViewComboBoxCell).Value = "Data" Then
                     Try
                         Dim conversor As New frmData()
@@ -202,7 +202,7 @@ Partial Public Class Form_bi
         TabControl1.Width = Me.Width - 50
         GridView2.Columns.Add("tooltip", acha_idioma("Tooltip"))
         GridView2.Columns.Add("tam", acha_idioma("Tamanho"))
-        GridView2.Columns(GridView1.Columns.Count() - 1).Width = 400
+        GridView2.Columns("tooltip").Width = 400
         GridView2.Width = TabControl1.Width - 50
         GridView2.ScrollBars = ScrollBars.Horizontal
 
@@ -421,7 +421,7 @@ Partial Public Class Form_bi
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim filen As String = Open1.SafeFileName
 
             ' On a name clash in the project folder, "_1" is inserted before the first dot, e.g.
@@ -436,11 +436,10 @@ Partial Public Class Form_bi
 
             End If
             Try
-                ' A failed copy is ignored, and the INI entry below is still written with the
-                ' target path.
+                ' A failed copy is reported, and the INI entry below is not written.
                 File.Copy(Open1.FileName, pastaprojeto & "\" & filen, True)
             Catch ex As Exception
-
+                Throw
             End Try
             ' Stores the image path under the vgauge section, key "imagem", in the file at vPath.
             INI.INIWrite(vPath, vgauge, "imagem", pastaprojeto & "\" & filen, False)
