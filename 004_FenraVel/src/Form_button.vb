@@ -33,11 +33,12 @@ Public Class Form_button
             Dim objReader As New System.IO.StreamReader(vpmm)
             Dim sline As String = ""
             Do While objReader.Peek() <> -1
-                ' Every line read back gets a leading space and a trailing CrLf before it reaches
-                ' the memo.
-                sline = sline & " " & objReader.ReadLine & vbCrLf
+                ' Lines read back are joined with CrLf. The one CrLf that WriteLine adds at the end
+                ' is removed before the text reaches the memo.
+                sline = sline & objReader.ReadLine & vbCrLf
             Loop
             objReader.Close()
+            If sline.EndsWith(vbCrLf) Then sline = sline.Substring(0, sline.Length - 2)
             textbox1.Text = sline
         Else
             vc = INIRead(vpi, nform.cbutton.Name, "value", "", False, False)
@@ -217,7 +218,7 @@ Public Class Form_button
     End Sub
     Private Sub SalvarESairToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SalvarESairToolStripMenuItem.Click
         salvar()
-        Me.Close()
+        If status.Text = "Layout salvo." Then Me.Close()
     End Sub
 
     Private Sub CorDasLetrasToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CorDasLetrasToolStripMenuItem.Click
