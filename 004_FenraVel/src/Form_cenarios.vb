@@ -96,6 +96,7 @@ Public Class form_cenarios
 
         'Get the info from the drive
         Dim dir As New DirectoryInfo(pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid)
+        Dim vnomesdisco As New System.Collections.Generic.List(Of String)
         dir.Create()
         Dim fileList = From f In dir.EnumerateFiles(vgauge & "_*.ini")
 
@@ -114,6 +115,7 @@ Public Class form_cenarios
                 Dim vp = InStr(vv1, ".")
                 If vp > 0 Then
                     vv1 = Mid(vv1, 1, vp - 1)
+                    vnomesdisco.Add(vv1)
                     Dim anArray2 = New String() {vv1}
                     Dim privado As Boolean = False
                     If 1 = 1 Or modo <> "desenv" Then
@@ -175,19 +177,19 @@ Public Class form_cenarios
         Next
         ' A startup slot whose name was not found among the listed rows is deleted from the INI.
         ' The grid holds only the views this user may see, so a slot naming a view hidden from
-        ' this user is cleared as well.
-        If ap = False And Trim(cen_a) <> "" Then
+        ' this user is kept while a view file of that name exists.
+        If ap = False And Trim(cen_a) <> "" And Not vnomesdisco.Contains(cen_a) Then
             INIDelete(vpath, vgauge, "cen_abrir")
         End If
-        If an = False And Trim(cen_a2) <> "" Then
+        If an = False And Trim(cen_a2) <> "" And Not vnomesdisco.Contains(cen_a2) Then
             INIDelete(vpath, vgauge, "cen_abrir2")
         End If
 
-        If ai = False And Trim(cen_a3) <> "" Then
+        If ai = False And Trim(cen_a3) <> "" And Not vnomesdisco.Contains(cen_a3) Then
             INIDelete(vpath, vgauge, "cen_abrir3")
         End If
 
-        If ai4 = False And Trim(cen_a4) <> "" Then
+        If ai4 = False And Trim(cen_a4) <> "" And Not vnomesdisco.Contains(cen_a4) Then
             INIDelete(vpath, vgauge, "cen_abrir4")
         End If
         If Trim(nform.xlogin) <> "" Then
@@ -197,9 +199,10 @@ Public Class form_cenarios
             RadioButton2.Visible = True
             Button1.Visible = True
             List6.Items.Clear()
+            Dim conu As Object = Nothing
+            Dim sqlus As Object = Nothing
             Try
-                Dim conu = oconexao(conexaou, "", tipou, "", "")
-                Dim sqlus As Object = Nothing
+                conu = oconexao(conexaou, "", tipou, "", "")
                 ' The user query is stored enciphered. Without it, every row of sqlu is read in
                 ' usuario order, and only the first column is taken, deciphered.
                 Dim sqlcampo As String = decifrar(INIRead(sPath1, "section", "queryuc", "", False, False))
@@ -214,6 +217,9 @@ Public Class form_cenarios
                 conu.Close()
             Catch ex As Exception
                 MessageBox.Show(Form.ActiveForm, ex.Message)
+            Finally
+                If sqlus IsNot Nothing Then sqlus.Close()
+                If conu IsNot Nothing Then conu.Close()
             End Try
         Else
             ' Without a login the permission controls stay hidden and the grid takes the freed
@@ -253,7 +259,9 @@ Public Class form_cenarios
         End If
         ' Toggles the startup mark. Unmarking writes an empty value to the matching slot rather
         ' than deleting the key.
-        If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Then
+        Dim vnomeatual As String = grid1.CurrentRow.Cells(0).Value
+        Dim vslot As String = qualcenario(vnomeatual, "e")
+        If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Or (Trim(vnomeatual) <> "" AndAlso vslot IsNot Nothing AndAlso Trim(INIRead(vpath, vgauge, vslot, "", False, False)) = Trim(vnomeatual)) Then
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.White
             INIWrite(vpath, vgauge, qualcenario(grid1.CurrentRow.Cells(0).Value, "e"), "", False)
         Else
@@ -547,6 +555,7 @@ Public Class form_cenarios
 
     Private Sub grid1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
         cen.Text = grid1.CurrentCell.Value
+        List6.ClearSelected()
         Dim tem_privado As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(cen.Text) & "_privado", "", False, False))
         If tem_privado = "True" Then
             RadioButton2.Checked = True
@@ -699,8 +708,7 @@ Public Class form_cenarios
         Dim nn = InputBox("Novo nome: ")
         Dim vnovonome As String = ""
         If Trim(nn) <> "" Then
-            ' The active view name is set to nn before the file is moved.
-            nform.cenario(nform.tabpp, nform.tabpi) = nn
+            Dim vantigo As String = grid1.CurrentCell.Value
             If TypeOf obj Is PivotGridControl Then
                 vcan = obj.Name
                 txt = pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & grid1.CurrentCell.Value & ".ini"
@@ -710,15 +718,32 @@ Public Class form_cenarios
                 txt = pastaprojeto & "\BI\" & nomeinterno & "\" & grid1.CurrentCell.Value & ".lt"
                 vnovonome = pastaprojeto & "\BI\" & nomeinterno & "\" & nn & ".lt"
             End If
+            If File.Exists(vnovonome) And LCase(txt) <> LCase(vnovonome) Then
+                MsgBox(acha_idioma("Cenário já existe!", Nothing, 0))
+                Exit Sub
+            End If
+            ' The active view name is set to nn before the file is moved, when the renamed row is
+            ' the active view.
+            If Trim(nform.cenario(nform.tabpp, nform.tabpi)) = Trim(vantigo) Then
+                nform.cenario(nform.tabpp, nform.tabpi) = nn
+            End If
             grid1.CurrentCell.Value = nn
             cen.Text = nn
 
-            ' Only the grid cell, the active name and the file change here. The list file is
+            ' Only the grid cell, the active name, the file and the view's permission keys change
+            ' here. The list file is
             ' rewritten on the next salvar, and startup slots holding the old name are cleared at
             ' the next load.
             If File.Exists(txt) Then
                 File.Move(txt, vnovonome)
             End If
+            For Each vsufixo As String In New String() {"_privado", "_permissao", "_dono"}
+                Dim vvalor As String = INIRead(vpath, projeto & "_" & vgauge, Trim(vantigo) & vsufixo, "", False, False)
+                If Trim(vvalor) <> "" And LCase(Trim(vantigo)) <> LCase(Trim(nn)) Then
+                    INIWrite(vpath, projeto & "_" & vgauge, Trim(nn) & vsufixo, vvalor, False)
+                    INIDelete(vpath, projeto & "_" & vgauge, Trim(vantigo) & vsufixo)
+                End If
+            Next
         End If
     End Sub
 
@@ -769,6 +794,7 @@ Public Class form_cenarios
         End If
     End Sub
     Private Sub grid1_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles grid1.UserDeletingRow
+        e.Cancel = True
         excluir()
     End Sub
 
@@ -777,8 +803,30 @@ Public Class form_cenarios
 
     Private Sub ExcluirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExcluirToolStripMenuItem.Click
         If MsgBox("Confirma exclusão?", MsgBoxStyle.YesNo) = vbYes Then
-            ' Removes the row of the first selected cell without touching its file; the following
+            ' Removes the row of the first selected cell and its file; the following
             ' salvar drops it from the list.
+            If obj IsNot Nothing Then
+                Dim vnome As String = grid1.Rows(grid1.SelectedCells.Item(0).RowIndex).Cells(0).Value
+                Dim vcan As String = ""
+                If TypeOf obj Is PivotGridControl Then
+                    vcan = obj.Name
+                Else
+                    vcan = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
+                End If
+                Dim vtabid As String = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
+                Try
+                    Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
+                    If vtabnum > 0 Then
+                        vtabid = "Tabpage" & Trim(vtabnum)
+                    End If
+                Catch ex As Exception
+
+                End Try
+                Dim varq As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & vnome & ".ini"
+                If File.Exists(varq) Then
+                    File.Delete(varq)
+                End If
+            End If
             grid1.Rows.Remove(grid1.Rows(grid1.SelectedCells.Item(0).RowIndex))
             salvar()
         End If
