@@ -22,7 +22,7 @@ Public Class Form_dashblinke
 
     Private Sub AdicionarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AdicionarToolStripMenuItem.Click
         ' Duplicates are not checked, so adding the same data source twice saves it twice.
-        Me.ListBox5.Items.Add(Me.ComboBox3.SelectedItem)
+        If Me.ComboBox3.SelectedItem IsNot Nothing Then Me.ListBox5.Items.Add(Me.ComboBox3.SelectedItem)
     End Sub
 
     Private Sub ExcluirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExcluirToolStripMenuItem.Click
@@ -104,8 +104,14 @@ Public Class Form_dashblinke
         '        LE O NOME DOS dashs CONECTADOS
         If Trim(INIRead(sPath, projeto, Me.Label2.Text & "_linkdashb")) = "" Then
             ' ListBox5 is filled from the _vindashb key only when _linkdashb is blank. When
-            ' _linkdashb holds a value, the list opens empty.
+            ' _linkdashb holds a value, the list is filled from _linkdashb.
             Dim conect = Split(INIRead(sPath, projeto, Me.Label2.Text & "_vindashb"), ",")
+            Me.ListBox5.Items.Clear()
+            For I = 0 To UBound(conect)
+                If Trim(conect(I)) <> "" Then Me.ListBox5.Items.Add(Trim(conect(I)))
+            Next
+        Else
+            Dim conect = Split(INIRead(sPath, projeto, Me.Label2.Text & "_linkdashb"), ",")
             Me.ListBox5.Items.Clear()
             For I = 0 To UBound(conect)
                 If Trim(conect(I)) <> "" Then Me.ListBox5.Items.Add(Trim(conect(I)))
@@ -187,6 +193,7 @@ Public Class Form_dashblinke
             Catch ex As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & ex.Message)
                 Me.ListBox1.Items.Clear()
+                Me.ListBox2.Items.Clear()
             End Try
             ' Restoring the saved selection runs even after the query failed. In that case it only
             ' matches whatever items are still in the lists.
