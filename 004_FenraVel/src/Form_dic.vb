@@ -219,7 +219,7 @@ Public Class Form_dic
 
                         If System.IO.File.Exists(pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(x) & "\layout.ini") Then
 
-                            Dim objReader As StreamReader = System.IO.File.OpenText(arquivo_ini)
+                            Using objReader As StreamReader = System.IO.File.OpenText(arquivo_ini)
                             While objReader.Peek <> -1
 
                                 linha = objReader.ReadLine
@@ -248,6 +248,7 @@ Public Class Form_dic
                                 End If
                             End While
                             objReader.Close()
+                            End Using
 
                         End If
                     Next
