@@ -56,7 +56,7 @@ Public Class Form_email
                         End If
                     Next
                 End If
-                Dim Mens As New Mail.MailMessage(origem, destino, titulo, msg)
+                Using Mens As New Mail.MailMessage(origem, destino, titulo, msg)
                 If UBound(SemiPonto) > 0 Then
                     For x = 0 To UBound(SemiPonto)
                         If x > 0 Then
@@ -75,10 +75,11 @@ Public Class Form_email
 
                 ' With no server configured nothing is sent and no message is shown.
                 If Trim(servidor) <> "" Then
-                    Dim cliente As New Mail.SmtpClient(servidor)
+                    Using cliente As New Mail.SmtpClient(servidor)
                     If Trim(INI.INIRead(config, projeto, "login", "", True, False)) <> "" Then
                         Dim login_servidor As New System.Net.NetworkCredential(INI.INIRead(config, projeto, "login", "", True, False), INI.INIRead(config, projeto, "senha", "", True, False))
                         cliente.Credentials = login_servidor
+                        If Trim(INI.INIRead(config, projeto, "ssl", "False", False, False)) = "True" Then cliente.EnableSsl = True
                     End If
 
                     For Each Row As DataGridViewRow In GridView1.Rows
@@ -96,11 +97,13 @@ Public Class Form_email
                     ' Fields are cleared only after Send returns, so a failed send keeps the
                     ' user's input.
                     TextBox1.Text = ""
-                    TextBox2.Text = ""
+                    TextBox2.Text = INI.INIRead(config, projeto, "origem", "", False, False)
                     TextBox3.Text = ""
                     GridView1.Rows.Clear()
                     ComboBox1.Text = ""
+                    End Using
                 End If
+                End Using
             End If
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, "EXCEPTION " & ex.Message & vbNewLine)
