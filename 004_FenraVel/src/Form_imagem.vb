@@ -31,7 +31,7 @@ Public Class Form_imagem
 
         ' Fallback folder from the tab index. A positive result from acha_tabn replaces it, and a
         ' failure keeps it.
-        Dim xaba As String = "Tabpage" & Trim(TabControl1.SelectedIndex + 1)
+        Dim xaba As String = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
         Try
             Dim n As Integer = Trim(acha_tabn(tabp.Text))
             If n > 0 Then
@@ -101,7 +101,7 @@ Public Class Form_imagem
         Try
             Dim rmed As String = pastaprojeto & "\" & pasta & "\ini\" & xaba & "\" & vgauge & "_sinal.ini"
             If File.Exists(rmed) = True Then
-                Dim objReader As New StreamReader(rmed)
+                Using objReader As New StreamReader(rmed)
                 ' Only the first rule whose range holds the figure is used. Any exception in this
                 ' scan stops it, and the image saved under "value" is shown instead.
                 Do While objReader.Peek() <> -1
@@ -128,6 +128,7 @@ Public Class Form_imagem
                     End If
                 Loop
                 objReader.Close()
+                End Using
             End If
 
         Catch ex As Exception
@@ -139,7 +140,7 @@ Public Class Form_imagem
         If Trim(tcondicional) = "" Then
             tvalor = INI.INIRead(tic, iClabell.Name, "value", "", False, False)
         End If
-        If Trim(tvalor) <> "" And File.Exists(".\imagens\" & tvalor) = True Then
+        If Trim(tvalor) <> "" And File.Exists(Path.Combine(".\imagens", tvalor)) = True Then
             ' Checked "Não Esticar" shows the image at its real size. Unchecked, it is scaled
             ' inside the box keeping its proportions.
             If CheckBox2.Checked Then
@@ -147,10 +148,10 @@ Public Class Form_imagem
             Else
                 PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
             End If
-            PictureBox1.Load(".\imagens\" & tvalor)
+            PictureBox1.Load(Path.Combine(".\imagens", tvalor))
             Label2.Text = tvalor
-            PictureBox1.Width = TextBox3.Text
-            PictureBox1.Height = TextBox5.Text
+            If IsNumeric(TextBox3.Text) Then PictureBox1.Width = TextBox3.Text
+            If IsNumeric(TextBox5.Text) Then PictureBox1.Height = TextBox5.Text
 
         Else
             ' The placeholder path goes into Label2, so saving after this writes it as the image
@@ -177,22 +178,27 @@ Public Class Form_imagem
         Try
             ' Sets the initial file name text, not a Filter, so any file type can still be chosen.
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
             ' Only the file name is kept. The copy into .\imagens below is what lets testa_imagem
             ' find it again by that name.
+            Dim anterior As String = Label2.Text
             Label2.Text = Open1.SafeFileName
             If Trim(Label2.Text) <> "" And File.Exists(Open1.FileName) = True Then
                 Try
-                    ' Overwrites an image of the same name. If the copy fails, the preview still
-                    ' loads from the chosen file.
+                    ' Overwrites an image of the same name. If the copy fails and no image of that
+                    ' name is there, the previous name is kept.
                     File.Copy(Open1.FileName, ".\imagens\" & Label2.Text, True)
                 Catch ex As Exception
-
+                    If File.Exists(".\imagens\" & Label2.Text) = False Then
+                        Label2.Text = anterior
+                        MessageBox.Show(ActiveForm, ex.Message)
+                        Return
+                    End If
                 End Try
                 If CheckBox2.Checked Then
-                    PictureBox1.BackgroundImageLayout = ImageLayout.None
+                    PictureBox1.SizeMode = PictureBoxSizeMode.Normal
                 Else
-                    PictureBox1.BackgroundImageLayout = ImageLayout.Stretch
+                    PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
                 End If
                 PictureBox1.Load(Open1.FileName)
                 PictureBox1.Visible = True
@@ -209,9 +215,9 @@ Public Class Form_imagem
 
     Private Sub CheckBox2_CheckedChanged_1(sender As System.Object, e As System.EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked Then
-            PictureBox1.BackgroundImageLayout = ImageLayout.None
+            PictureBox1.SizeMode = PictureBoxSizeMode.Normal
         Else
-            PictureBox1.BackgroundImageLayout = ImageLayout.Stretch
+            PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
         End If
 
     End Sub
@@ -300,15 +306,15 @@ Public Class Form_imagem
         For Each row As DataGridViewRow In gridview2.Rows
             xxxx = ""
             For x = 0 To gridview2.ColumnCount - 1
-                ' A separator is added only after non-blank text, so a blank first cell moves the
-                ' later fields one place left in the saved line.
-                If Trim(xxxx) <> "" Then
+                ' A separator goes before every field after the first, so blank cells keep their
+                ' place in the saved line.
+                If x > 0 Then
                     xxxx = xxxx & ";"
                 End If
                 xxxx = xxxx & row.Cells(x).Value
             Next
-            ' The grid's empty new-entry row builds an empty line and is not written.
-            If xxxx <> "" Then
+            ' The grid's empty new-entry row builds a line of separators only and is not written.
+            If Trim(Replace(xxxx, ";", "")) <> "" Then
                 objWriter.WriteLine(xxxx)
             End If
         Next
