@@ -98,7 +98,7 @@ Module INI
                     Dim i1 As Integer
                     Dim s As String
                     s = Space(1024)
-                    i1 = GetPrivateProfileString(SectionName, KeyName, DefaultValue, s, s.Length, INIPath)
+                    i1 = GetPrivateProfileString(SectionName, KeyName, "", s, s.Length, INIPath)
                     If i1 > 0 Then
                         INIRead = s.Substring(0, i1)
                         INIRead = decifrar(INIRead)
@@ -110,8 +110,8 @@ Module INI
                 End If
             End If
 
-            ' And binds tighter than Or, so utf forces a UTF-8 reread whatever the cache holds.
-            If (clines Is Nothing Or cclines <> INIPath) And File.Exists(INIPath) Or utf Then
+            ' utf forces a UTF-8 reread whatever the cache holds, provided the file exists.
+            If ((clines Is Nothing Or cclines <> INIPath) Or utf) And File.Exists(INIPath) Then
                 If Not utf Then
                     clines = File.ReadAllLines(INIPath, System.Text.Encoding.Default)
                     cclines = INIPath
@@ -120,6 +120,8 @@ Module INI
                     cclines = INIPath
                 End If
 
+            ElseIf Not File.Exists(INIPath) Then
+                Return DefaultValue
             End If
 
             If Not clines Is Nothing Then
@@ -265,7 +267,7 @@ Module INI
             lines = File.ReadAllLines(INIPath, System.Text.Encoding.Default)
             slines = INIPath
         Else
-            If File.Exists(pconfig) Then clines = File.ReadAllLines(pconfig, System.Text.Encoding.Default)
+            If File.Exists(pconfig) Then clines = File.ReadAllLines(pconfig, System.Text.Encoding.Default) : cclines = pconfig
         End If
     End Sub
 
