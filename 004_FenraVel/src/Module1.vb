@@ -342,9 +342,11 @@ Partial Module Module1
         Dim v As Boolean = True
         If InStr(LCase(sql), "select") <> 0 Then
             If Trim(Replace(Replace(sql, Chr(10), ""), Chr(13), "")) <> "" Then
+                Dim conn As Object = Nothing
+                Dim dr As Object = Nothing
                 Try
-                    Dim conn = oconexao(xstring(""), "", acha_conexao(""))
-                    Dim dr = ExecutaSQLDataReader(nform.repc(nform.repq(sql), "", Nothing, Nothing), xstring(""), acha_conexao(""), True, conn, "")
+                    conn = oconexao(xstring(""), "", acha_conexao(""))
+                    dr = ExecutaSQLDataReader(nform.repc(nform.repq(sql), "", Nothing, Nothing), xstring(""), acha_conexao(""), True, conn, "")
                     Dim rowsss As DataTable = dr.GetSchemaTable
                     ' The schema table is taken before the reader and connection are closed, since
                     ' ExecutaSQLDataReader leaves closing to its caller.
@@ -361,6 +363,8 @@ Partial Module Module1
                         End If
                     End If
                 Catch ex As Exception
+                    If dr IsNot Nothing Then dr.close()
+                    If conn IsNot Nothing Then conn.close()
                 End Try
             End If
         End If
@@ -1207,8 +1211,11 @@ Partial Module Module1
                 ' The command does not open its connection, so it is opened here and closed after
                 ' the insert.
                 conn.Open()
-                comm.ExecuteNonQuery()
-                conn.Close()
+                Try
+                    comm.ExecuteNonQuery()
+                Finally
+                    conn.Close()
+                End Try
             End If
         End If
     End Sub
@@ -1272,7 +1279,7 @@ Partial Module Module1
                 Dim lw As String = File.GetLastWriteTime(pastaprojeto & "\log\log_" & projeto & ".txt")
                 If IsDate(lw) Then
                     ' The log covers one day. When the file was last written before today, it is
-                    ' recreated with this entry ahead of the append below.
+                    ' recreated with this entry.
                     If CDate(lw) < Now.Date Then
                         limpa = "limpa"
                     End If
@@ -1282,10 +1289,11 @@ Partial Module Module1
                 Dim sw1 As TextWriter = TextWriter.Synchronized(File.CreateText(pastaprojeto & "\log\log_" & projeto & ".txt"))
                 sw1.WriteLine(Now & " " & "Nome= " & name & " " & x1 & x2)
                 sw1.Close()
+            Else
+                Dim sw As TextWriter = TextWriter.Synchronized(File.AppendText(pastaprojeto & "\log\log_" & projeto & ".txt"))
+                sw.WriteLine(Now & " " & "Nome= " & name & " " & x1 & x2)
+                sw.Close()
             End If
-            Dim sw As TextWriter = TextWriter.Synchronized(File.AppendText(pastaprojeto & "\log\log_" & projeto & ".txt"))
-            sw.WriteLine(Now & " " & "Nome= " & name & " " & x1 & x2)
-            sw.Close()
         End If
     End Sub
     Public Sub grava_log_inicial(ByVal name As String, x1 As String, x2 As String, Optional ByVal limpa As String = "")
