@@ -103,9 +103,9 @@ Partial Public Class SchedulerUserControl
 
             If isWorkDay Then
                 ' The darker border marks the end of an hour.
-                borderColor = If(viewInfo.EndOfHour, SchedulerControl1.ResourceColorSchemas(0).CellBorderDark, SchedulerControl1.ResourceColorSchemas(0).CellBorder)
-            Else
                 borderColor = If(viewInfo.EndOfHour, SchedulerControl1.ResourceColorSchemas(0).CellLightBorderDark, SchedulerControl1.ResourceColorSchemas(0).CellLightBorder)
+            Else
+                borderColor = If(viewInfo.EndOfHour, SchedulerControl1.ResourceColorSchemas(0).CellBorderDark, SchedulerControl1.ResourceColorSchemas(0).CellBorder)
             End If
 
             viewInfo.Cache.FillRectangle(viewInfo.Cache.GetSolidBrush(borderColor), viewInfo.BottomBorderBounds)
@@ -221,10 +221,11 @@ Partial Public Class SchedulerUserControl
             Me.SchedulerControl1.GanttView.AppointmentDisplayOptions.EndTimeVisibility = AppointmentTimeVisibility.Never
             Me.SchedulerControl1.OptionsCustomization.AllowAppointmentCreate = UsedAppointmentType.None
             BindSchedulerStorageToData()
-            Me.SchedulerControl1.EndUpdate()
         Catch ex As Exception
             MsgBox("Erro ao popular: " & ex.Message)
             Exit Sub
+        Finally
+            Me.SchedulerControl1.EndUpdate()
         End Try
 
     End Sub
@@ -327,9 +328,9 @@ Partial Public Class SchedulerUserControl
         End If
         Dim filename As String = pastaprojeto & "\Datasources\" & projeto & "\" & nomedatasource & "_corlabel.memo"
         If Not System.IO.File.Exists(filename) Then
-            ' With no project-specific label file, this falls back to the main query file in the
+            ' With no project-specific label file, this falls back to the label query file in the
             ' shared datasources folder.
-            filename = pastaprojeto & "\datasources\" & nomedatasource & ".memo"
+            filename = pastaprojeto & "\datasources\" & nomedatasource & "_corlabel.memo"
         End If
         Dim linha_cmd As String = ""
         If (File.Exists(filename)) Then
@@ -385,6 +386,7 @@ Partial Public Class SchedulerUserControl
             Dim tx As TextBox = New TextBox
             tx.Text = linha_cmd
             Dim result As System.Data.DataTable = nform.ExecutaSQLDataTable(tx, Trim(nomeodbc), tipoc, False, "", "")
+            If result Is Nothing Then Exit Sub
 
             ' Labels are cleared first, so each run holds only the labels from the latest result.
             Me.SchedulerStorage1.Appointments.Labels.Clear()
