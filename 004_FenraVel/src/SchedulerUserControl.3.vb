@@ -108,8 +108,8 @@ Partial Public Class SchedulerUserControl
                             ' Color.FromName does not know gives 0.
                             resultsr.Rows(i)(rcor) = Color.FromName(resultsr.Rows(i)(rcor)).ToArgb
                         Next
-                        ' resultsr is assigned before this line, so the image handler, which reads
-                        ' it by row index, sees the new table.
+                        ' The image handler then reads each resource's image from its ResourceImage
+                        ' field, mapped to the rimagem column.
                         SchedulerStorage1.Resources.DataSource = resultsr
                     End If
                 End If
@@ -476,13 +476,16 @@ Partial Public Class SchedulerUserControl
             ' Iterar sobre todos os recursos do SchedulerStorage1
             For i = 0 To SchedulerStorage1.Resources.Count - 1
                 ' Obter o caminho da imagem do recurso
-                Dim vimagem = snull(resultsr.Rows(i)(rimagem))
+                Dim vimagem = Convert.ToString(SchedulerStorage1.Resources(i).CustomFields("ResourceImage"))
 
                 ' Verificar se o campo de imagem possui um valor
                 If Trim(vimagem) <> "" Then
                     ' Abrir o arquivo de imagem e converter para Image
-                    Dim st As FileStream = New FileStream("./images/" & vimagem, FileMode.Open, FileAccess.Read)
-                    SchedulerStorage1.Resources(i).SetImage(Image.FromStream(st))
+                    Using st As FileStream = New FileStream("./images/" & vimagem, FileMode.Open, FileAccess.Read)
+                        Using img As Image = Image.FromStream(st)
+                            SchedulerStorage1.Resources(i).SetImage(New Bitmap(img))
+                        End Using
+                    End Using
 
 
                 End If
