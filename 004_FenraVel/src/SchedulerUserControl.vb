@@ -142,7 +142,9 @@ Partial Public Class SchedulerUserControl
         If Trim(cor) <> "" Then
             Try
 
-                r.SetColor(Color.FromName(cor))
+                Dim namedColor As Color = Color.FromName(cor)
+                If Not namedColor.IsKnownColor Then Throw New ArgumentException(cor)
+                r.SetColor(namedColor)
 
             Catch ex As Exception
 
