@@ -11,7 +11,7 @@ Public Class SuperControl
     ''' </summary>
     Public Shared Sub MakeItSupercontrol(ByVal cont As Control)
         For Each SupCont As SuperControl In SuperControls
-            If SupCont.Control.Parent IsNot Nothing AndAlso (SupCont.Control.Name = cont.Name And SupCont.Control.Parent.Name = cont.Parent.Name) Then
+            If SupCont.Control.Parent IsNot Nothing AndAlso cont.Parent IsNot Nothing AndAlso (SupCont.Control.Name = cont.Name And SupCont.Control.Parent.Name = cont.Parent.Name) Then
                 Exit Sub
             End If
         Next
