@@ -195,6 +195,10 @@ Partial Public Class admin
     End Sub
     Sub abre(pproj As String, dproj As String, Optional texto As String = "")
         Dim s As String
+        If Not System.IO.File.Exists(pastaprojeto + "\configs\config_" + pproj + ".ini") Then
+            MsgBox("Projeto " + pproj + " não existe!")
+            Exit Sub
+        End If
 
         pprojeto = pproj
         dprojeto = dproj
@@ -221,7 +225,9 @@ Partial Public Class admin
             Exit Sub
         End If
         If FluentDesignFormContainer1.Controls.Count > 0 Then
+            Dim velho = FluentDesignFormContainer1.Controls.Item(0)
             FluentDesignFormContainer1.Controls.RemoveAt(0)
+            velho.Dispose()
         End If
         If Not System.IO.File.Exists(pastaprojeto + "\configs\config_" + pproj + ".ini") Then
             MsgBox("Projeto " + pproj + " não existe!")
