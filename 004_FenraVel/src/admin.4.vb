@@ -77,6 +77,7 @@ Partial Public Class admin
             If Not xx Is Nothing Then
                 Dim drx As Object
                 drx = ExecutaSQLDataReader(xsql, xxstring, "sqlite", False, xx, "")
+                Try
                 Do While drx.read()
                     t = New AccordionControlElement
                     ' Column 1 is shown as the caption and column 0 kept in Tag for the click
@@ -89,7 +90,9 @@ Partial Public Class admin
                     mfavoritos.Elements.Add(t)
                     AddHandler t.Click, AddressOf clique
                 Loop
-                drx.close()
+                Finally
+                    drx.close()
+                End Try
             Else
                 MsgBox("Erro ao listar projetos favoritos!")
             End If
@@ -292,7 +295,7 @@ Partial Public Class admin
 
         ' Menu commands always act on the first control in the container, which must be a form1
         ' dashboard.
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.criaimagem(0, "")
         End If
@@ -390,7 +393,7 @@ Partial Public Class admin
     Private Sub matualizar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles matualizar.Click
 
 
-        Dim f As form1 = FluentDesignFormContainer1.Controls(0)
+        Dim f As form1 = If(FluentDesignFormContainer1.Controls.Count > 0, FluentDesignFormContainer1.Controls(0), Nothing)
         If Not f Is Nothing Then
             ' iniciando is cleared before refreshing. The menu refresh also updates the extract
             ' data source, while F5 only calls atualizar.
@@ -402,7 +405,7 @@ Partial Public Class admin
 
     Private Sub form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 Then
-            Dim f As form1 = FluentDesignFormContainer1.Controls(0)
+            Dim f As form1 = If(FluentDesignFormContainer1.Controls.Count > 0, FluentDesignFormContainer1.Controls(0), Nothing)
             If Not f Is Nothing Then
                 f.iniciando = False
                 f.atualizar(True, True)
@@ -538,7 +541,7 @@ Partial Public Class admin
     Private Sub mconfiguracoes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mconfiguracoes.Click
 
 
-        Dim f As form1 = FluentDesignFormContainer1.Controls(0)
+        Dim f As form1 = If(FluentDesignFormContainer1.Controls.Count > 0, FluentDesignFormContainer1.Controls(0), Nothing)
         If Not f Is Nothing Then
 
             ' Both dashboard timers are stopped while the settings dialog is modal.
@@ -563,7 +566,9 @@ Partial Public Class admin
                 np.Tag = ""
 
                 If FluentDesignFormContainer1.Controls.Count > 0 Then
+                    Dim rc As Control = FluentDesignFormContainer1.Controls(0)
                     FluentDesignFormContainer1.Controls.RemoveAt(0)
+                    rc.Dispose()
 
                 End If
 
