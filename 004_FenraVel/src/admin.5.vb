@@ -439,7 +439,7 @@ Partial Public Class admin
             INI.INIWrite(sPath, modo, "isweb", nn.CheckBox1.Checked, False)
             INI.INIWrite(sPath, modo, "grupo", nn.textbox6.Text, False)
 
-            Dim mmenu As New AccordionControlElement()
+            Dim mmenu As AccordionControlElement = Nothing
             Dim grupo As String = nn.textbox6.Text
             ' An empty group places the project under the "Selecione o Projeto" element.
             If grupo = "" Then
@@ -454,6 +454,12 @@ Partial Public Class admin
                         Exit For
                     End If
                 Next
+                If mmenu Is Nothing Then
+                    mmenu = New AccordionControlElement()
+                    mmenu.Text = grupo
+                    mmenu.Style = ElementStyle.Group
+                    mprojetos.Elements.Add(mmenu)
+                End If
 
                 Dim ne As New AccordionControlElement()
                 ne.Text = tit1
@@ -509,8 +515,8 @@ Partial Public Class admin
         ' fico("") is the fallback icon. It is replaced only when icone_padrao names a file that
         ' exists in the images folder.
         Dim ic1 As Icon = fico("")
-        If Trim(iicone) <> "" And File.Exists(Application.StartupPath & "\images\" & iicone) Then
-            ic1 = New Icon(Application.StartupPath & "\images\" & iicone)
+        If Trim(iicone) <> "" And File.Exists(pastaprojeto & "\images\" & iicone) Then
+            ic1 = New Icon(pastaprojeto & "\images\" & iicone)
         End If
 
         Dim ic As Icon = ic1
@@ -571,14 +577,16 @@ Partial Public Class admin
     End Sub
 
     Private Sub AccordionControlElement32_Click(sender As Object, e As EventArgs) Handles AccordionControlElement32.Click
-        ' The culture is written to the open project's config. idiomam runs whether or not a
-        ' restart is accepted.
+        ' The culture is written to the open project's config. idiomam runs only when the
+        ' restart is declined.
         INI.INIWrite(sPath, projeto, "culture", "PT-BR", False)
         If MsgBox("Idioma alterado para português. Deseja reiniciar o sistema agora?", vbYesNo) = vbYes Then
             Dim proc As New Process()
             proc.StartInfo.WorkingDirectory = Application.StartupPath
             proc.StartInfo.FileName = fenravel
             proc.Start()
+            Me.Close()
+            Exit Sub
         End If
         idiomam()
     End Sub
