@@ -161,7 +161,7 @@ Partial Public Class admin
         If MsgBox("Deseja atualizar a IA com os dados atuais? (consome tempo e créditos, ou responda não caso queira utilizar com dados carregados previamente em: " & farquivo() & ")", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The first control in the container is taken as the loaded form1. iniciando is
             ' cleared before gerardados regenerates the data.
-            Dim formulario = CType(FluentDesignFormContainer1.Controls(0), form1)
+            Dim formulario = If(FluentDesignFormContainer1.Controls.Count > 0, TryCast(FluentDesignFormContainer1.Controls(0), form1), Nothing)
             If formulario IsNot Nothing Then
                 formulario.iniciando = False
                 formulario.gerardados()
