@@ -10,20 +10,21 @@ Public Class fcadalerta
         Dim dr As Data.DataRow
         Dim arq As String = pastaprojeto + "\TXTs\alerta.txt"
         If IO.File.Exists(arq) Then
-            Dim sr0 As New IO.StreamReader(arq)
-            ' Each line must hold "name;email". A line without ";" makes res(1) throw, and fields
-            ' after the second are ignored.
+            Using sr0 As New IO.StreamReader(arq)
+            ' Each line must hold "name;email". A line without ";" gets an empty e-mail, blank lines
+            ' are skipped, and fields after the second are ignored.
             Do While sr0.Peek <> -1
                 Dim str As String = sr0.ReadLine
+                If Trim(str) = "" Then Continue Do
 
                 Dim res() As String = Split(str, ";")
 
                 dr = tbl.NewRow
                 dr("nome") = Trim(res(0))
-                dr("email") = Trim(res(1))
+                dr("email") = If(res.Length > 1, Trim(res(1)), "")
                 tbl.Rows.Add(dr)
             Loop
-            sr0.Close()
+            End Using
         End If
 
         ' Mono's DataGridView bound to a DataTable loses the rows typed into its new row (it adds a
