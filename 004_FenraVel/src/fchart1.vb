@@ -87,11 +87,15 @@ Public Class fchart1
             End If
             ' The share is this point's first value over the sum of first values in the hovered
             ' series only. For example, 25 out of a total of 200 shows "(12.50%)".
-            hitInfoItem.Text = hitInfoItem.Text & " (" & FormatNumber(vr / total * 100, 2) & "%)"
+            If total <> 0 Then
+                hitInfoItem.Text = hitInfoItem.Text & " (" & FormatNumber(vr / total * 100, 2) & "%)"
+            End If
             info.Items.Add(hitInfoItem)
             tipArgs.SuperTip = info
             tipArgs.ToolTipType = DevExpress.Utils.ToolTipType.SuperTip
             ToolTipController1.ShowHint(tipArgs, Control.MousePosition)
+        Else
+            Me.Chartcontrol1.Cursor = Cursors.Default
         End If
     End Sub
 
