@@ -23,6 +23,7 @@ Public Class feditor
             GridView1.EndEdit()
             If RadioButton1.Checked Then
                 For y As Integer = 0 To GridView1.Rows.Count - 1
+                    If GridView1.Rows(y).IsNewRow Then Continue For
                     ' Column order follows querys: 0 tabpage, 1 field name (the INI section), 2
                     ' description (saved as id), 3 query (saved as value), 4 memo reference.
                     Dim tab As String = Trim(GridView1.Rows(y).Cells(1).Value)
@@ -46,6 +47,7 @@ Public Class feditor
                 Next
             ElseIf RadioButton2.Checked Then
                 For y As Integer = 0 To GridView1.Rows.Count - 1
+                    If GridView1.Rows(y).IsNewRow Then Continue For
                     Dim tab As String = Trim(GridView1.Rows(y).Cells(1).Value)
                     Dim desc As String = Trim(GridView1.Rows(y).Cells(3).Value)
                     Dim ids As String = Trim(GridView1.Rows(y).Cells(2).Value)
@@ -80,7 +82,7 @@ Public Class feditor
                         End If
                     Next
                 Catch ex As Exception
-
+                    Throw
                 Finally
                     SR1.Close()
                 End Try
@@ -88,6 +90,7 @@ Public Class feditor
             End If
         Catch ex As Exception
             MessageBox.Show(ActiveForm, ex.Message)
+            Exit Sub
         End Try
         MessageBox.Show(ActiveForm, "Dados gravados com sucesso.")
     End Sub
@@ -111,12 +114,13 @@ Public Class feditor
                 Dim arquivopath1 As String = pastaprojeto & "\" & pasta & "\ini\" & "tabpage" & Trim(i) & "\layout.ini"
                 If System.IO.File.Exists(arquivopath1) Then
                     Dim Sr As System.IO.StreamReader = System.IO.File.OpenText(arquivopath1)
+                    Try
                     While Sr.Peek <> -1
                         linha = Sr.ReadLine
                         If Mid(linha, 1, 1) = "[" Then
                             ' For "[abc]", I1 = 5 and Mid(linha, 2, 3) gives "abc". A header
-                            ' without "]" makes Mid throw, and the Catch then stops the remaining
-                            ' tabs.
+                            ' without "]" makes Mid throw, and the Catch then skips the rest of
+                            ' that tab.
                             I1 = InStr(linha, "]")
                             var = Trim(Mid(linha, 2, I1 - 2))
                             ' Only sections with a non-empty value are listed. Sections without
@@ -149,7 +153,11 @@ Public Class feditor
                             End If
                         End If
                     End While
-                    Sr.Close()
+                    Catch ex As Exception
+                        MessageBox.Show(ActiveForm, ex.Message)
+                    Finally
+                        Sr.Close()
+                    End Try
 
                 End If
             Next
@@ -295,10 +303,10 @@ Public Class feditor
                 Dim nome As String = Trim(st1(0))
                 Dim newrow As DataRow = DT.NewRow
                 newrow.Item("nome") = Trim(nome)
-                ' The group is taken only from a fourth field. The datasource column stays empty
-                ' for loaded rows.
-                If UBound(st1) >= 3 Then
-                    newrow.Item("grupo") = Trim(st1(3))
+                ' The datasource is taken from the second field and the group from the third.
+                newrow.Item("query") = If(UBound(st1) >= 1, Trim(st1(1)), "")
+                If UBound(st1) >= 2 Then
+                    newrow.Item("grupo") = Trim(st1(2))
                 End If
                 DT.Rows.Add(newrow)
             End While
@@ -322,12 +330,13 @@ Public Class feditor
     End Sub
 
     Private Sub DicionárioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DicionárioToolStripMenuItem.Click
-        Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(3).Value)
+        Dim col As Integer = If(RadioButton3.Checked, 2, If(RadioButton2.Checked, 4, 3))
+        Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(col).Value)
         Form16_qbuilder.ShowDialog()
         ' An empty Tag after the dialog leaves the cell unchanged. Nothing also compares equal to
         ' "" in VB.
         If Form16_qbuilder.Tag <> "" Then
-            GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(3).Value = Form16_qbuilder.Tag
+            GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(col).Value = Form16_qbuilder.Tag
         End If
     End Sub
 
@@ -337,8 +346,8 @@ Public Class feditor
     ''' </summary>
     Private Sub GridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridView1.CellContentDoubleClick
         If RadioButton3.Checked Then
-            ' The datasource cell holds DBNull for rows loaded from the file, so it is mapped to
-            ' "" before being passed on.
+            ' The datasource cell holds DBNull for a row typed in, so it is mapped to "" before
+            ' being passed on.
             Form16_qbuilder.Tag = IIf(IsDBNull(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(2).Value), "", GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(2).Value)
         ElseIf RadioButton2.Checked Then
             Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(4).Value)
@@ -392,7 +401,7 @@ Public Class feditor
         If RadioButton3.Checked Then
             If e.ColumnIndex = 3 Then
                 Dim nomecrappy As Object = GridView1.Rows(e.RowIndex).Cells(2).Value
-                Dim n1 As Boolean = True
+                Dim n1 As Boolean = False
                 ' Defaults to the tab selected in form1, counted from 1. A positive acha_tabn
                 ' result replaces it, and any failure there keeps the default.
                 Dim tabpage As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
@@ -436,8 +445,10 @@ Public Class feditor
                 ' Connection settings live in TXTs\<name>_<project>.ini, under the project
                 ' section, with keys prefixed by the datasource name.
                 Dim arquivoini As String = pastaprojeto & "\TXTs\" & nomecrappy & "_" & projeto & ".ini"
-                conn = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexao", String.Empty, False, False))
-                connw = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexaoweb", String.Empty, False, False))
+                If System.IO.File.Exists(arquivoini) Then
+                    conn = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexao", String.Empty, False, False))
+                    connw = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexaoweb", String.Empty, False, False))
+                End If
                 tp = INIRead(arquivoini, projeto, nomecrappy & "_tpconexao", String.Empty, False, False)
                 nomeconn = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_nomeconexao", String.Empty, False, False))
                 nomeconnw = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_nomeconexaoweb", String.Empty, False, False))
@@ -506,8 +517,8 @@ Public Class feditor
                         End If
                     End If
                 Loop
-                ' Takes the name from the dialog back into the grid, and moves the query file to
-                ' ini\<tabpage>\<name>.memo.
+                ' A new datasource takes the name from the dialog back into the grid, and its query
+                ' goes to ini\<tabpage>\<name>.memo.
                 If n1 = True Then
                     nomecrappy = form_dashb.textbox1.Text
                     GridView1.Rows(e.RowIndex).Cells(2).Value = nomecrappy
@@ -522,6 +533,7 @@ Public Class feditor
                 SW1.Close()
 
                 conn = form_dashb.textbox2.Text
+                connw = form_dashb.textbox3.Text
 
                 ' The stored string is converted to Boolean, with "False" used when the key is
                 ' missing.
