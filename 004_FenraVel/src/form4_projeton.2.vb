@@ -68,7 +68,7 @@ Partial Public Class form4_projeton
                     Next
                     If existe = False Then
                         Dim teste As String = ""
-                        If neditart <> "" Then
+                        If Trim(neditart) <> "" Then
                             If i <= xt.Length - 1 Then
                                 teste = xt(i)
                             End If
