@@ -111,6 +111,8 @@ Partial Class form4_projeton
         ' Every read through h therefore still hits config_<projeto>.ini.
         Dim h As String = spath1
 
+        ComboBoxEdit4.Properties.Items.Clear()
+        ComboBoxEdit1.Properties.Items.Clear()
         For Each ff As FontFamily In FontFamily.Families
             ComboBoxEdit4.Properties.Items.Add(ff.Name)
             ComboBoxEdit1.Properties.Items.Add(ff.Name)
@@ -235,10 +237,12 @@ Partial Class form4_projeton
             Dim objReader As New System.IO.StreamReader(arquivo)
             Dim shortline As String()
             Do While objReader.Peek() <> -1
-                ' Each alerta.txt line needs at least one ";". The second field is the recipient,
-                ' and a line without a separator throws on shortline(1).
+                ' The second field of each alerta.txt line is the recipient. A line without a ";"
+                ' is skipped.
                 shortline = Split(objReader.ReadLine(), ";")
-                textbox7.Items.Add(Trim(shortline(1)))
+                If UBound(shortline) >= 1 Then
+                    textbox7.Items.Add(Trim(shortline(1)))
+                End If
             Loop
             objReader.Close()
         Else
@@ -430,7 +434,9 @@ Partial Class form4_projeton
             Dim shortline As String()
             Do While objReader.Peek() <> -1
                 shortline = Split(objReader.ReadLine(), ";")
-                ListBox2.Items.Add(Trim(shortline(1)))
+                If UBound(shortline) >= 1 Then
+                    ListBox2.Items.Add(Trim(shortline(1)))
+                End If
             Loop
             objReader.Close()
         Else
@@ -470,6 +476,8 @@ Partial Class form4_projeton
                 Dim fnome As String = pastaprojeto & "\" & pasta & "\ini\" & ListBox7.Items.Item(ik) & "\" & projeto & ".xml"
                 If File.Exists(fnome) Then
                     mDash.LoadFromXml(fnome)
+                Else
+                    mDash.Items.Clear()
                 End If
                 Dim il As Integer
                 For il = 0 To mDash.Items.Count - 1
