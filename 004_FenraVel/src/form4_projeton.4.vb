@@ -20,15 +20,16 @@ Partial Public Class form4_projeton
         TextBox7.Items.Clear()
         Dim file As String = pastaprojeto & "\TXTs\alerta.txt"
         If IO.File.Exists(file) Then
-            Dim oRead1 As System.IO.StreamReader = New System.IO.StreamReader(file)
+            Using oRead1 As System.IO.StreamReader = New System.IO.StreamReader(file)
             Do While oRead1.Peek <> -1  ' -1 quando não há mais linhas a serem lidas
                 ' Each line needs at least one ';'. The address is the text after the first one,
-                ' and a line without it throws here, with no Try around it.
+                ' and a line without it is skipped.
                 Dim texto() As String = Split(oRead1.ReadLine(), ";")
-                TextBox7.Items.Add(Trim(texto(1)))
+                If texto.Length > 1 Then TextBox7.Items.Add(Trim(texto(1)))
             Loop
 
             oRead1.Close()
+            End Using
         Else
             ' With no alert file, the list holds the single "destino" value from the project
             ' settings.
@@ -39,14 +40,15 @@ Partial Public Class form4_projeton
         Dim TextBox1 As String
         TextBox1 = pastaprojeto & "\TXTs\alerta.txt"
         If IO.File.Exists(TextBox1) Then
-            Dim oRead2 As System.IO.StreamReader = New System.IO.StreamReader(TextBox1)
+            Using oRead2 As System.IO.StreamReader = New System.IO.StreamReader(TextBox1)
 
             Do While oRead2.Peek <> -1  ' -1 quando não há mais linhas a serem lidas
                 Dim texto() As String = Split(oRead2.ReadLine(), ";")
-                Listbox2.Items.Add(Trim(texto(1)))
+                If texto.Length > 1 Then Listbox2.Items.Add(Trim(texto(1)))
             Loop
 
             oRead2.Close()
+            End Using
 
         Else
             Listbox2.Items.Add(Trim(INI.INIRead(vpath, projeto, "destino", "", False, False)))
@@ -66,13 +68,13 @@ Partial Public Class form4_projeton
             Dim body As String = Trim("Teste de email: " & projeto)
 
             ' Cria mensagem de e-mail
-            Dim mail As New System.Net.Mail.MailMessage(smtpFrom, smtpTo, subject, body)
+            Using mail As New System.Net.Mail.MailMessage(smtpFrom, smtpTo, subject, body)
             mail.IsBodyHtml = True
             mail.Priority = System.Net.Mail.MailPriority.Normal
             ' Configura cliente SMTP
 
             Dim smtpServer As String = TextBox9.Text
-            Dim smtpClient As New System.Net.Mail.SmtpClient(smtpServer)
+            Using smtpClient As New System.Net.Mail.SmtpClient(smtpServer)
             ' CInt throws on an empty or non-numeric port, which is reported by the Catch.
             smtpClient.Port = CInt(TextBox13.Text)
             smtpClient.UseDefaultCredentials = False
@@ -94,6 +96,8 @@ Partial Public Class form4_projeton
             End If
 
             smtpClient.Send(mail)
+            End Using
+            End Using
 
             MessageBox.Show(Form.ActiveForm, "Teste realizado com sucesso.", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
@@ -109,10 +113,12 @@ Partial Public Class form4_projeton
             If result = Windows.Forms.DialogResult.OK Then
                 Label3.Text = Open1.SafeFileName
                 Try
-                    ' An existing image with the same name is overwritten. A copy failure is
-                    ' ignored here, and the previews still load from the chosen file.
+                    ' An existing image with the same name is overwritten. A failed copy that
+                    ' leaves no image of that name there is reported by the outer Catch, and
+                    ' nothing is loaded or written.
                     IO.File.Copy(Open1.FileName, pastaprojeto & "\images\" & Label3.Text, True)
                 Catch ex As Exception
+                    If Not File.Exists(pastaprojeto & "\images\" & Label3.Text) Then Throw
                 End Try
                 PictureBox2.Load(Open1.FileName)
                 PictureBox1.Load(Open1.FileName)
@@ -141,10 +147,11 @@ Partial Public Class form4_projeton
                 Dim fileName As String = Open1.SafeFileName
 
                 Try
-                    ' A failed copy is ignored here, but the next Load reads the copy. The outer
-                    ' Catch then reports the error, and logo1 is not written.
+                    ' A failed copy that leaves no image of that name there is passed on here.
+                    ' The outer Catch then reports the error, and logo1 is not written.
                     IO.File.Copy(Open1.FileName, pastaprojeto & "\images\" & fileName, True)
                 Catch ex As Exception
+                    If Not File.Exists(pastaprojeto & "\images\" & fileName) Then Throw
                 End Try
 
                 PictureBox1.Load(pastaprojeto & "\images\" & fileName)
@@ -159,13 +166,13 @@ Partial Public Class form4_projeton
 
                         ' Removes any project-named image and its "fill" variant in all three
                         ' formats. The first failing delete skips the remaining ones silently.
-                        If File.Exists(pastaprojeto & "\images\" & projeto & ".bmp") Then
+                        If File.Exists(pastaprojeto & "\images\" & projeto & ".bmp") AndAlso Not String.Equals(projeto & ".bmp", Label3.Text, StringComparison.OrdinalIgnoreCase) Then
                             File.Delete(pastaprojeto & "\images\" & projeto & ".bmp")
                         End If
-                        If File.Exists(pastaprojeto & "\images\" & projeto & ".jpg") Then
+                        If File.Exists(pastaprojeto & "\images\" & projeto & ".jpg") AndAlso Not String.Equals(projeto & ".jpg", Label3.Text, StringComparison.OrdinalIgnoreCase) Then
                             File.Delete(pastaprojeto & "\images\" & projeto & ".jpg")
                         End If
-                        If File.Exists(pastaprojeto & "\images\" & projeto & ".png") Then
+                        If File.Exists(pastaprojeto & "\images\" & projeto & ".png") AndAlso Not String.Equals(projeto & ".png", Label3.Text, StringComparison.OrdinalIgnoreCase) Then
                             File.Delete(pastaprojeto & "\images\" & projeto & ".png")
                         End If
                         If File.Exists(pastaprojeto & "\images\" & projeto & "fill.bmp") Then
