@@ -170,15 +170,15 @@ Partial Public Class form4_projeton
             Dim campos As String = ""
             Dim camposteste As String = ""
             ' Column 0 and column 1 are joined into two parallel comma lists, e.g. rows
-            ' (a,x),(b,y) give "a,b" and "x,y". A blank cell adds no comma while its list is still
-            ' empty, so the two lists can end up with different positions. A comma inside a cell
+            ' (a,x),(b,y) give "a,b" and "x,y". Every row after the first adds a comma, so the
+            ' two lists keep the same positions. A comma inside a cell
             ' cannot be told apart from a separator.
             For Each row As DataGridViewRow In GridView2.Rows
-                If Trim(campos) <> "" Then
+                If row.Index > 0 Then
                     campos = campos + ","
                 End If
                 campos = campos & row.Cells(0).Value
-                If Trim(camposteste) <> "" Then
+                If row.Index > 0 Then
                     camposteste = camposteste + ","
                 End If
                 camposteste = camposteste & row.Cells(1).Value
