@@ -65,11 +65,12 @@ terminar:
         xhoras.Text = ""
         xminutos.Text = ""
         xsegundos.Text = ""
-        ' Asks only when vmenu is False and nnovo is empty. isweb is only ever set to True here,
-        ' never reset.
+        ' Asks only when vmenu is False and nnovo is empty, and sets isweb from the answer.
         If vmenu = False And nnovo = "" Then
             If MsgBox(acha_idioma("O novo Projeto é para usar o BI Cubo?"), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 isweb = True
+            Else
+                isweb = False
             End If
         End If
     End Sub
@@ -122,6 +123,12 @@ terminar:
             MessageBox.Show(form1.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
+        For i = 0 To 500
+            If Trim(INIRead(pastaprojeto + "\configs\menubi_config.ini", "panel" + Trim(i), "modulo")) = Trim(nprojeto) Then
+                MsgBox("Nome de projeto já existente!")
+                Exit Sub
+            End If
+        Next
         ' isweb is stored under the old project's section before the caption prompt, so it is
         ' saved even if the user cancels there.
         INIWrite(sPath, oldp, "isweb", isweb)
@@ -154,11 +161,10 @@ terminar:
                 filess = Directory.GetFiles(pastaprojeto + "\" + oldp + "\ini\TabPage" + Trim(ik))
                 For Each arq In filess
                     Try
-                        ' Replace changes every occurrence of the old name in the full path,
-                        ' folder segment included, which is what sends each copy into the new
-                        ' project's TabPage folder. A file that fails to copy, for example because
+                        ' Each copy goes into the new project's TabPage folder, with the old name
+                        ' in the file name replaced by the new one. A file that fails to copy, for example because
                         ' the target already exists, is skipped silently.
-                        File.Copy(arq, arq.Replace(oldp, projeto))
+                        File.Copy(arq, pastaprojeto + "\" + pasta + "\ini\TabPage" + Trim(ik) + "\" + Path.GetFileName(arq).Replace(oldp, projeto))
                     Catch ex As Exception
 
                     End Try
@@ -175,8 +181,8 @@ terminar:
                 End Try
                 Try
                     Dim cen1 As String, cen2 As String
-                    cen1 = pastaprojeto + "\cenarios\" + projeto
-                    cen2 = pastaprojeto + "\cenarios\" + oldp
+                    cen1 = pastaprojeto + "\cenarios\" + oldp
+                    cen2 = pastaprojeto + "\cenarios\" + projeto
                     If File.Exists(cen1) Then
                         File.Copy(cen1, cen2, True)
                     End If
@@ -189,7 +195,7 @@ terminar:
                     Dim ultimo As Integer
                     ultimo = -1
                     Dim il As Integer
-                    For il = 0 To UBound(linhas) - 1
+                    For il = 0 To UBound(linhas)
                         Dim pos As Integer
                         pos = InStr(linhas(il), "nomeinterno")
                         ' Mid starts at pos + 12, the first character after the 12-character
@@ -202,7 +208,7 @@ terminar:
                             ' The line is lowercased and then its value is replaced by the new
                             ' project name, so the layout points at the new BI folder created on
                             ' the next line.
-                            linhas(il) = Replace(LCase(linhas(il)), nomeBI, projeto)
+                            linhas(il) = Replace(LCase(linhas(il)), LCase(nomeBI), projeto)
                             Directory.CreateDirectory(Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", ""))
                             Dim arqsBI() As String, arqBI As String
                             arqsBI = Directory.GetFiles(origemBI)
@@ -233,11 +239,11 @@ terminar:
         'copia templates
         Dim templates As String()
         Directory.CreateDirectory(pastaprojeto + "\" + pasta + "\Templates")
-        templates = Directory.GetFiles(pastaprojeto + "\" + oldp + "\Templates")
+        templates = If(Directory.Exists(pastaprojeto + "\" + oldp + "\Templates"), Directory.GetFiles(pastaprojeto + "\" + oldp + "\Templates"), New String() {})
         Dim templ As String
         For Each templ In templates
             ' File.Copy without overwrite throws if the target exists, and nothing here catches
-            ' it. GetFiles above also throws if the old project has no Templates folder.
+            ' it. An old project without a Templates folder gives an empty list above.
             File.Copy(templ, templ.Replace(oldp, projeto))
         Next
 
@@ -276,8 +282,7 @@ terminar:
             Dim ss As String
             ss = INIRead(fl, "panel" + Trim(i), "modulo")
             If Trim(ss) <> "" Then m = i
-            ' This runs after all files are copied, so leaving here keeps the copied folders, and
-            ' projeto and pasta keep the new name.
+            ' The same check ran before anything was copied, so a clash is refused there.
             If Trim(ss) = Trim(projeto) Then
                 MsgBox("Nome de projeto já existente!")
                 Exit Sub
