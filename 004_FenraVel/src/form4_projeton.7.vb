@@ -83,8 +83,9 @@ Partial Class form4_projeton
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim h As New form4fn
-        h.ShowDialog()
+        Using h As New form4fn
+            h.ShowDialog()
+        End Using
     End Sub
 
 
@@ -176,14 +177,14 @@ Partial Class form4_projeton
 
         Dim arquivo As String = pastaprojeto & "\TXTs\" & projeto & "\" & email
 
+        TextBox39.Text = ""
         If System.IO.File.Exists(arquivo) Then
 
             Dim leitor As System.IO.StreamReader = New System.IO.StreamReader(arquivo)
-            TextBox39.Text = ""
             Dim df As String = ""
             Do While leitor.Peek() <> -1
                 df = leitor.ReadLine()
-                TextBox39.Text = TextBox39.Text & " " & df & vbCrLf
+                TextBox39.Text = TextBox39.Text & df & vbCrLf
 
             Loop
             leitor.Close()
@@ -237,6 +238,9 @@ Partial Class form4_projeton
             Next
 
 
+        Else
+            ListBox5.ClearSelected()
+            ListBox6.ClearSelected()
         End If
 
     End Sub
@@ -255,7 +259,7 @@ Partial Class form4_projeton
         Dim arquivo As String = pastaprojeto & "\TXTs\" & projeto & "\" & email
         ' The body text file is overwritten every time the script is saved.
         Dim objWriter As New System.IO.StreamWriter(arquivo, False)
-        objWriter.WriteLine(TextBox39.Text)
+        objWriter.Write(TextBox39.Text)
         objWriter.Close()
 
         Dim us As String = ""
@@ -511,7 +515,7 @@ Partial Class form4_projeton
     Private Sub Label57_Click(sender As Object, e As EventArgs) Handles Label57.Click
         Dim que As String = fquemm(ComboBox8.SelectedIndex)
 
-        INIDelete(sPath, "imagens", que)
+        INIDelete(spathg, "imagens", que)
         imagex.Image = Nothing
 
     End Sub
