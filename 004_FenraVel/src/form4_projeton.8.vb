@@ -222,14 +222,15 @@ Partial Public Class form4_projeton
             components = components & relatorios & "|" & (Replace(ListBox6.SelectedItems(pp), ListBox3.SelectedItem & "/", ""))
         Next
 
-        ' This only warns; the e-mail is still sent below.
+        ' This warns and stops; the e-mail is not sent.
         If (components <> "" AndAlso ListBox3.SelectedItems.Count > 1) Then
             MsgBox("Apenas 1 aba por componentes de cada vez é permitido para exportação com items!")
+            Exit Sub
         End If
 
         Dim tp As String = "="
         If (CheckBox44.Checked = True) Then
-            tp = "imagem"
+            tp = "=imagem"
         End If
 
         Dim ts As String = "="
@@ -298,7 +299,7 @@ Partial Public Class form4_projeton
         ' Skips the 7 letters of "retorno" plus 2 more characters, then reads 5 characters and
         ' compares them, trimmed and lower-cased, with "false".
         If Trim(LCase(Mid(dadosxml, resp + 9, 5))) = "false" Then
-            errorretorno_texto = InStr(errorretorno, dadosxml, "]")
+            errorretorno_texto = If(errorretorno > 0, InStr(errorretorno, dadosxml, "]"), 0)
             ' Message text runs from 9 characters after "error" to the character before the next
             ' "]". With error = 100 and "]" = 130, that is Mid(dadosxml, 109, 20).
             If (errorretorno_texto - errorretorno - 10 > 0) Then
@@ -310,6 +311,10 @@ Partial Public Class form4_projeton
             Exit Sub
         End If
         Dim contraAchada As Integer
+        If contra = 0 Then
+            MsgBox("Erro de Parâmetros de Webservice.")
+            Exit Sub
+        End If
         contraAchada = InStr(contra, dadosxml, ",")
 
         ' Reads the value that starts 14 characters after "contraChave" and ends one character
@@ -357,7 +362,7 @@ Partial Public Class form4_projeton
             panel_nome = "panel" & Trim(achado + 1)
             INIWrite(inipath2, panel_nome, "image", System.Windows.Forms.Application.StartupPath & "\images\" & imagem_nova)
             INIWrite(inipath2, panel_nome, "titulo", titulo)
-            INIWrite(inipath2, panel_nome, "produto", "Dashboard")
+            INIWrite(inipath2, panel_nome, "produto", If(Trim(produto) <> "", produto, "Dashboard"))
             INIWrite(inipath2, panel_nome, "modulo", modulo_nome)
             Dim form3_p As New Form3_panels
             form3_p.Label3.Text = panel_nome
