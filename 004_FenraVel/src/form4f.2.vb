@@ -109,13 +109,13 @@ Partial Public Class Form4f
         ' ReadAllLines throws if sPath does not exist. Encoding.Default is the system ANSI code
         ' page on .NET Framework.
         Dim slines() As String = IO.File.ReadAllLines(sPath, System.Text.Encoding.Default)
-        ' Lines are scanned from the first up to the second-to-last. A match is any line that
+        ' Lines are scanned from the first to the last. A match is any line that
         ' contains "nome_stringODBC" anywhere.
-        For i = 0 To UBound(slines) - 1
+        For i = 0 To UBound(slines)
             If InStr(slines(i), "nome_stringODBC") > 0 Then
                 Dim linha_atual As String = ""
                 Dim posf As Integer = 0
-                For j = i - 1 To 1 Step -1
+                For j = i - 1 To 0 Step -1
                     posf = InStr(slines(j), "]")
                     If posf > 0 Then
                         linha_atual = slines(j)
@@ -149,11 +149,11 @@ Partial Public Class Form4f
         Dim slinesg() As String = IO.File.ReadAllLines(spathg, System.Text.Encoding.Default)
         ' The shared file is scanned the same way, but its names go only into the
         ' project-connection pickers, never into a web picker.
-        For i = 0 To UBound(slinesg) - 1
+        For i = 0 To UBound(slinesg)
             If InStr(slinesg(i), "nome_stringODBC") > 0 Then
                 Dim linha_atual As String = ""
                 Dim posf As Integer = 0
-                For j = i - 1 To 1 Step -1
+                For j = i - 1 To 0 Step -1
                     posf = InStr(slinesg(j), "]")
                     If posf > 0 Then
                         linha_atual = slinesg(j)
