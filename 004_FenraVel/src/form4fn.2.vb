@@ -111,14 +111,14 @@ Partial Public Class form4fn
         Dim connstr1 As String = INIRead(spath2, projeto, "conexao_filtros_web", "", False, False)
 
         Dim lines() As String = System.IO.File.ReadAllLines(sPath, System.Text.Encoding.Default)
-        For i As Integer = 0 To UBound(lines) - 1
+        For i As Integer = 0 To UBound(lines)
             If InStr(lines(i), "nome_stringODBC") > 0 Then
                 Dim s As String = ""
                 Dim p As Integer = 0
                 ' Walks back from the matching line to the nearest earlier line that contains "]",
                 ' and takes that line as the connection's section header. For "[Vendas]", p is 8
                 ' and Mid(s, 2, 6) gives "Vendas".
-                For i1 As Integer = i - 1 To 1 Step -1
+                For i1 As Integer = i - 1 To 0 Step -1
                     p = InStr(lines(i1), "]")
                     If p > 0 Then
                         s = lines(i1)
@@ -151,11 +151,11 @@ Partial Public Class form4fn
         ' Connections from the second file go only into the desktop lists. Neither loop removes
         ' duplicates, so a name present in both files appears twice.
         Dim lines1() As String = System.IO.File.ReadAllLines(spathg, System.Text.Encoding.Default)
-        For i As Integer = 0 To UBound(lines1) - 1
+        For i As Integer = 0 To UBound(lines1)
             If InStr(lines1(i), "nome_stringODBC") > 0 Then
                 Dim s As String = ""
                 Dim p As Integer = 0
-                For i1 As Integer = i - 1 To 1 Step -1
+                For i1 As Integer = i - 1 To 0 Step -1
                     p = InStr(lines1(i1), "]")
                     If p > 0 Then
                         s = lines1(i1)
