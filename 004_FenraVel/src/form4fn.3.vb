@@ -236,7 +236,7 @@ Partial Public Class form4fn
     Public Sub testar(ByVal queryf As String)
         Dim conss As String
         Dim conect, connect As String
-        conss = INIRead(sPath, projeto, "conexao_filtros", "", False, False)
+        conss = INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "conexao_filtros", "", False, False)
         conect = ""
         connect = ""
         ' A blank name or the literal "Conexão do Projeto" means the project's own connection. Any
