@@ -96,16 +96,22 @@ Partial Public Class form5n_abas
                     Dim liatabs As String = INI.INIRead(arqini, projeto, "tabpages")
                     ' e.g. deleting "tabpages3" starts the shift at 4.
                     Dim vinicio As Integer = Mid(Trim(str), 9) + 1
+                    Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_headerforecolor", "_icone", "_iconew", "_iconeh", "_abririniciar", "_invisivel", "_ismobile", "_width", "_refresh", "_ababackcolor", "_cfonte", "_cfonteweb", "_cfontemobile", "_iconewmob", "_iconehmob", "_ftexto", "_itexto", "_tabelaedicao", "_transp", "_caminhorelatorio"}
                     ' The count is read as text. If it is blank or not a number, the conversion
-                    ' throws and the whole renumbering is skipped without a message.
+                    ' throws and the whole renumbering is skipped with an error message.
                     For x As Integer = vinicio To liatabs
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1), INI.INIRead(arqini, projeto, "tabpages" & Trim(x)), False)
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & "_backcolor", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_backcolor"), False)
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & "_drilldown", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_drilldown"), False)
-                        INI.INIWrite(pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_usuarios"), False)
+                        INI.INIWrite(pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios", INI.INIRead(pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios"), False)
+                        INI.INIWrite(pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios1", INI.INIRead(pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios1"), False)
+                        INI.INIWrite(pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios2", INI.INIRead(pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios2"), False)
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & "_email", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_email"), False)
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & "_sms", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_sms"), False)
                         INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & "_fator", INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & "_fator"), False)
+                        For Each suf As String In sufixos
+                            INI.INIWrite(arqini, projeto, "tabpages" & Trim(x - 1) & suf, INI.INIRead(arqini, projeto, "tabpages" & Trim(x) & suf), False)
+                        Next
                         ' Each folder move is caught on its own, so one failed move does not stop
                         ' the others from shifting.
                         Try
@@ -120,13 +126,18 @@ Partial Public Class form5n_abas
                     INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & "_backcolor")
                     INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & "_drilldown")
                     INI.INIDelete(pconfigp(), projeto, "tabpages" & Trim(liatabs) & "_usuarios")
+                    INI.INIDelete(pconfigp(), projeto, "tabpages" & Trim(liatabs) & "_usuarios1")
+                    INI.INIDelete(pconfigp(), projeto, "tabpages" & Trim(liatabs) & "_usuarios2")
                     INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & "_email")
                     INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & "_sms")
                     INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & "_fator")
+                    For Each suf As String In sufixos
+                        INI.INIDelete(arqini, projeto, "tabpages" & Trim(liatabs) & suf)
+                    Next
                     INI.INIWrite(arqini, projeto, "tabpages", Trim(nform.TabControl1.TabPages.Count - 1), False)
                     MessageBox.Show(Form.ActiveForm, "Exclusão concluida!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
-
+                    MsgBox("Erro ao excluir: " & ex.Message)
                 End Try
             End If
         End If
@@ -160,7 +171,9 @@ Partial Public Class form5n_abas
             If Trim(caminho) <> "" Then
                 fd.SelectedPath = caminho
             End If
-            fd.ShowDialog()
+            If fd.ShowDialog() <> DialogResult.OK Then
+                Return
+            End If
 
             Dim impPath As String = fd.SelectedPath
             If Trim(impPath) <> "" Then
@@ -197,7 +210,7 @@ Partial Public Class form5n_abas
                 MessageBox.Show(Form.ActiveForm, "Aba exportada com sucesso em: " & impPath)
             End If
         Catch ex As Exception
-
+            MsgBox("Erro ao exportar: " & ex.Message)
         End Try
     End Sub
 
