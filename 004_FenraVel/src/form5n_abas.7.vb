@@ -41,6 +41,7 @@ Partial Public Class form5n_abas
                 File.WriteAllLines(arquivol, strArraymenu1, [Default])
             End If
         Catch ex As Exception
+            MessageBox.Show(System.Windows.Forms.Form.ActiveForm, ex.Message)
         End Try
 
         Try
@@ -63,6 +64,7 @@ Partial Public Class form5n_abas
                 File.WriteAllLines(arquivol, strArraymenu1, [Default])
             End If
         Catch ex As Exception
+            MessageBox.Show(System.Windows.Forms.Form.ActiveForm, ex.Message)
         End Try
 
     End Sub
@@ -71,7 +73,7 @@ Partial Public Class form5n_abas
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png; *.ico"
 
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             Label12.Text = Open1.SafeFileName
             ' Copies only when no file of that name is already in the project's TXTs folder, so an
             ' existing image is never overwritten. Label12 keeps just the file name.
