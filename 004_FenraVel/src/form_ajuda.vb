@@ -19,11 +19,11 @@ Public Class form_ajuda
     End Function
 
     ''' <summary>
-    ''' In Idioma mode the file name also needs the language, so the grid is reloaded from ComboBox3
-    ''' instead of here.
+    ''' In Idioma mode the file name also needs the language, so the grid is reloaded here only once
+    ''' a language is chosen; otherwise ComboBox3 reloads it.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        If ComboBox3.Visible = False Then
+        If ComboBox3.Visible = False OrElse Trim(ComboBox3.Text) <> "" Then
             seleciona()
         End If
     End Sub
@@ -355,8 +355,8 @@ Public Class form_ajuda
                 Dim I As Integer = 0
                 ' The n-th non-blank line goes to the n-th grid row. Rows with a blank column 0
                 ' still consume a line. If the file has more non-blank lines than the grid has
-                ' rows, Rows(I) throws.
-                Do While objReader.Peek() <> -1
+                ' rows, the extra lines are ignored.
+                Do While objReader.Peek() <> -1 AndAlso I < GridView2.Rows.Count
                     Dim texto As String = objReader.ReadLine()
                     If Trim(texto) <> "" Then
                         Dim linha As DataGridViewRow = GridView2.Rows(I)
