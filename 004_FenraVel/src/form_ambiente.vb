@@ -33,8 +33,8 @@ Public Class form_ambiente
         ' With the empty default the path names the folder itself, which File.Exists reports as
         ' false.
         imagem = INIRead(conf, "Section", "icone_padrao", "", False, False)
-        If IO.File.Exists(Application.StartupPath + "\images\" + imagem) Then
-            PictureBox4.Load(Application.StartupPath + "\images\" + imagem)
+        If IO.File.Exists(pastaprojeto + "\images\" + imagem) Then
+            PictureBox4.Load(pastaprojeto + "\images\" + imagem)
         End If
     End Sub
 
@@ -45,6 +45,9 @@ Public Class form_ambiente
                 Exit Sub
             End If
 
+            ' Icon throws for a file that is not a valid icon. The outer Catch reports it before
+            ' any entry is written.
+            Dim ic As Icon = New Icon(Open1.FileName)
             INIWrite(pastaprojeto + "\configs\config1.ini", "Section", "icone_padrao", Open1.SafeFileName, False)
             Try
                 ' A failed copy is ignored. The INI entry is already written and the icon is still
@@ -56,9 +59,6 @@ Public Class form_ambiente
 
             PictureBox4.Load(Open1.FileName)
 
-            ' Icon throws for a file that is not a valid icon. The outer Catch reports it, but the
-            ' entry written above stays.
-            Dim ic As Icon = New Icon(Open1.FileName)
             form1.Icon = ic
             form1.NotifyIcon1.Icon = ic
             Me.Icon = ic
