@@ -138,6 +138,7 @@ Partial Public Class Form_bi
     End Sub
 
     Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        If GridView2.CurrentRow Is Nothing Then Exit Sub
         Dim row = GridView2.CurrentRow.Index
         Dim camponome As String = GridView2(0, row).Value
         Dim vcolumns As New Q392033.View
