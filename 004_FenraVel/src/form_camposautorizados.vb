@@ -10,6 +10,7 @@ Public Class form_camposautorizados
         If Trim(form_tfiltron.ComboBox2.Text) = "" Then
             MsgBox("Selecione a fonte de dados nos filtros dinamicos primeiro!")
             Me.Close()
+            Exit Sub
         End If
         Me.Checked1.Properties.Items.Clear()
         For i = 0 To form_tfiltron.ComboBox3.Items.Count - 1
@@ -19,8 +20,12 @@ Public Class form_camposautorizados
         Dim autorizados As String = INI.INIRead(sPath, form_tfiltron.ComboBox2.Text, "camposautorizados")
         Dim arr As String() = Split(autorizados, ",")
         ' The stored comma-separated list is applied as the edit value, checking the matching
-        ' items.
-        Me.Checked1.SetEditValue(autorizados)
+        ' items. An empty stored value means every item is authorized.
+        If Trim(autorizados) = "" Then
+            Me.Checked1.CheckAll()
+        Else
+            Me.Checked1.SetEditValue(autorizados)
+        End If
     End Sub
 
     Private Sub SalvarESairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarESairToolStripMenuItem.Click
