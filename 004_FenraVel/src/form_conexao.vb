@@ -49,7 +49,7 @@ Public Class form_conexao
             If InStr(arquivo(i), "nome_stringODBC") > 0 Then
                 Dim comando As String = ""
                 Dim pos As Integer = 0
-                For a = i - 1 To 1 Step -1
+                For a = i - 1 To 0 Step -1
                     pos = InStr(arquivo(a), "]")
                     If pos > 0 Then
                         comando = arquivo(a)
@@ -70,7 +70,7 @@ Public Class form_conexao
 
         ' Names found in several files are added once per file, and achan selects the first copy.
         Dim aconex As String() = File.ReadAllLines(spathg, System.Text.Encoding.Default)
-        For i As Integer = 0 To UBound(aconex) - 1
+        For i As Integer = 0 To UBound(aconex)
             If InStr(aconex(i), "nome_stringODBC") > 0 Then
                 Dim comando As String = ""
                 Dim pos As Integer = 0
@@ -96,7 +96,7 @@ Public Class form_conexao
             ' "C:\p\vendas.ini" becomes "C:\p\vendas_conexao.ini".
             Dim csubpasta As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
             Dim arq() As String = File.ReadAllLines(csubpasta, System.Text.Encoding.Default)
-            For i As Integer = 0 To UBound(arq) - 1
+            For i As Integer = 0 To UBound(arq)
                 If InStr(arq(i), "nome_stringODBC") > 0 Then
                     Dim comando As String = ""
                     Dim pos As Integer = 0
@@ -313,11 +313,11 @@ Public Class form_conexao
         exemplos.AppendText("SQLite" & Environment.NewLine)
         exemplos.AppendText("Provider=SQLite;Data Source = path\TABELA.db;Version=3;" & Environment.NewLine)
         exemplos.AppendText("Sybase" & Environment.NewLine)
-        exemplos.AppendText("Host=server:porta;Server=nomebanco;User ID=xxx;Password=xxx;DBN=databasename")
+        exemplos.AppendText("Host=server:porta;Server=nomebanco;User ID=xxx;Password=xxx;DBN=databasename" & Environment.NewLine)
         exemplos.AppendText("HIVE" & Environment.NewLine)
-        exemplos.AppendText("Cache Location=C:\\cache.db;Cache MetaData=True;Server=127.0.0.1;Port=10000;TransportMode=BINARY")
+        exemplos.AppendText("Cache Location=C:\\cache.db;Cache MetaData=True;Server=127.0.0.1;Port=10000;TransportMode=BINARY" & Environment.NewLine)
         exemplos.AppendText("csv" & Environment.NewLine)
-        exemplos.AppendText("e:\bases\arquiv.csv")
+        exemplos.AppendText("e:\bases\arquiv.csv" & Environment.NewLine)
         exemplos.AppendText("Hana:" & Environment.NewLine)
         exemplos.AppendText("Provider Name = ODBC; Server = <your DSN>; User ID = myUsername; Password = ***" & Environment.NewLine)
 
@@ -420,10 +420,15 @@ Public Class form_conexao
             CheckBox27.Checked = Trim(INIRead(spath, projeto, "dconexao", "False"))
             CheckBox1.Checked = Trim(INIRead(spathg, "geral", "conexgeral", "False"))
 
+            Dim csec As String = acha_idioma(ComboBox1.Text)
+            Dim csuf As String = ""
             If acha_idioma(ComboBox1.Text) = "Conexão do Projeto" Then
+                csec = projeto
                 TextBox3.Text = INIRead(spath, projeto, "stringODBC", "")
                 ComboBox5.SetSelected(achai(acha_conexao(ComboBox1.Text)), True)
             ElseIf acha_idioma(ComboBox1.Text) = "Conexão do Projeto Web" Then
+                csec = projeto
+                csuf = "_web"
                 TextBox3.Text = INIRead(spath, projeto, "stringODBC_web", "")
                 ComboBox5.SetSelected(achai(acha_conexao(ComboBox1.Text)), True)
             Else
@@ -442,12 +447,12 @@ Public Class form_conexao
             TextBox8.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "delimiter_csv")
             TextBox9.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "linhainicial_csv")
 
-            TextBox1.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "usuario_json")
-            TextBox7.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "token_json")
-            TextBox2.Text = decifrar(INIRead(spath, acha_idioma(ComboBox1.Text), "senha_json"))
-            TextBox4.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "separador_json")
-            TextBox5.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "decimais_json")
-            TextBox6.Text = INIRead(spath, acha_idioma(ComboBox1.Text), "milhares_json")
+            TextBox1.Text = INIRead(spath, csec, "usuario_json" & csuf)
+            TextBox7.Text = INIRead(spath, csec, "token_json" & csuf)
+            TextBox2.Text = decifrar(INIRead(spath, csec, "senha_json" & csuf))
+            TextBox4.Text = INIRead(spath, csec, "separador_json" & csuf)
+            TextBox5.Text = INIRead(spath, csec, "decimais_json" & csuf)
+            TextBox6.Text = INIRead(spath, csec, "milhares_json" & csuf)
         End If
     End Sub
     ''' <summary>
@@ -495,8 +500,11 @@ Public Class form_conexao
                 webc.open
                 ' GetSchema makes a real round trip to the server after Open. The table list
                 ' itself is not used.
-                Dim pdt As DataTable = webc.GetSchema("Tables")
-                webc.close
+                Try
+                    Dim pdt As DataTable = webc.GetSchema("Tables")
+                Finally
+                    webc.close
+                End Try
                 MessageBox.Show(ActiveForm, "Teste realizado com sucesso!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 MessageBox.Show(ActiveForm, "Erro ao testar: " & ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -522,11 +530,12 @@ Public Class form_conexao
             INIDelete(spathg, "geral", "hive")
             INIDelete(spathg, "geral", "advantageclient")
             INIDelete(spathg, "geral", "oledb")
+            INIDelete(spathg, "geral", "odbc")
 
             INIDelete(spathg, acha_idioma(ComboBox1.Text), "nome_stringODBC")
             INIDelete(spathg, acha_idioma(ComboBox1.Text), "tipo_stringODBC")
 
-            INIWrite(spathg, projeto, "conexgeral", "False")
+            INIWrite(spathg, "geral", "conexgeral", "False")
             MsgBox(acha_idioma("Conexão geral limpa!"))
         End If
 
@@ -543,7 +552,7 @@ Public Class form_conexao
                     TextBox3.Text = "Provider Name = ODBC; Server = <your DSN>; User ID = myUsername; Password = ***'"
                 End If
             Case "OLEDB"
-                If Trim(TextBox3.Text) = "" Then
+                If Trim(TextBox3.Text) = "" And nform.versao = "32" Then
                     TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\mydatabase.mdb;User Id=admin;Password=;"
                 End If
                 If nform.versao = "32" Then
