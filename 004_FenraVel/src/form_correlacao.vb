@@ -140,7 +140,7 @@ Public Class form_correlacao
                         ' v1 = 1,2,3 and v2 = 2,4,6: a = 3*28 - 12*6 = 12 and b =
                         ' sqrt(42-36)*sqrt(168-144) = 12, so r = 1.
                         Dim a As Double = (x * XtY - YtY * j)
-                        Dim b As Double = (Math.Sqrt(Math.Abs(x * JtJ - j ^ 2)) * Math.Sqrt(x * XtX - YtY ^ 2))
+                        Dim b As Double = (Math.Sqrt(Math.Abs(x * JtJ - j ^ 2)) * Math.Sqrt(Math.Max(0.0, x * XtX - YtY ^ 2)))
                         Dim r As Double = 0
                         ' A constant measure in the group makes b zero, and r then stays 0.
                         If b <> 0 Then
@@ -192,7 +192,7 @@ Public Class form_correlacao
         ' The last group never meets a key change inside the loop, so it is emitted here.
         If x >= 3 Then
             Dim a As Double = (x * XtY - YtY * j)
-            Dim b As Double = (Math.Sqrt(Math.Abs(x * JtJ - j ^ 2)) * Math.Sqrt(x * XtX - YtY ^ 2))
+            Dim b As Double = (Math.Sqrt(Math.Abs(x * JtJ - j ^ 2)) * Math.Sqrt(Math.Max(0.0, x * XtX - YtY ^ 2)))
             Dim r As Double = 0
             If b <> 0 Then
                 r = a / b
@@ -214,10 +214,10 @@ Public Class form_correlacao
             linh(1) = FormatNumber(r, 2)
             linh(2) = intens(r)
             Grid1.Rows.Add(linh)
-        Else
+        ElseIf val1 <> "" Then
 
             Dim linh(2) As String
-            linh(0) = Trim(val1 & ";" & val2 & ";" & val3)
+            linh(0) = Trim(val1 & If(val2 <> "", ";" & val2, "") & If(val3 <> "", ";" & val3, ""))
             linh(1) = ""
             linh(2) = ""
             Grid1.Rows.Add(linh)
@@ -273,7 +273,7 @@ Public Class form_correlacao
         'positiva ou negativa
         If angulo > 0 Then
             intens = intens & " positiva"
-        Else
+        ElseIf angulo < 0 Then
             intens = intens & " negativa"
         End If
     End Function
