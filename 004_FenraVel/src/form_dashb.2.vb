@@ -14,7 +14,10 @@ Imports DevExpress.XtraEditors.Repository
 Partial Public Class form_dashb
     Inherits Form
 
+    Private salvoOk As Boolean
+
     Public Sub salvar()
+        salvoOk = False
 
 
         Trim(textbox5.Text)
@@ -231,6 +234,7 @@ Partial Public Class form_dashb
         Dim vpathd = pastaprojeto & "\datasources\" & pasta & "\" & dss & "_dimension.ini"
 
         ToolStripTextBox1.Text = "Datasource salvo."
+        salvoOk = True
 
     End Sub
 
@@ -444,7 +448,7 @@ Partial Public Class form_dashb
         Next ii
         enviaraalerta = Trim(INIRead(sPath, projeto, ss & "_emailalerta", ""))
         If Trim(enviaraalerta) <> "" Then
-            combobox3.Properties.SeparatorChar = CChar(";")
+            combobox3.Properties.SeparatorChar = CChar(",")
             combobox3.SetEditValue(Trim(enviaraalerta))
         End If
         For ii = 0 To ComboBox4.Properties.Items.Count - 1
@@ -452,7 +456,7 @@ Partial Public Class form_dashb
         Next ii
         enviaraalerta = Trim(INIRead(sPath, projeto, ss & "_etls", ""))
         If Trim(enviaraalerta) <> "" Then
-            ComboBox4.Properties.SeparatorChar = CChar(";")
+            ComboBox4.Properties.SeparatorChar = CChar(",")
             ComboBox4.SetEditValue(Trim(enviaraalerta))
         End If
 
@@ -520,6 +524,7 @@ Partial Public Class form_dashb
         End If
 
         salvar()
+        If Not salvoOk Then Exit Sub
         ' Tag is set after salvar so the caller sees "novo" once the form closes.
         Me.Tag = "novo"
 
