@@ -233,9 +233,9 @@ Partial Public Class form_dashb
             Me.tabela_etl.Enabled = False
             Me.GroupBox1.Enabled = False
         Else
-            Me.conexao_etl.Enabled = False
-            Me.tabela_etl.Enabled = False
-            Me.GroupBox1.Enabled = False
+            Me.conexao_etl.Enabled = True
+            Me.tabela_etl.Enabled = True
+            Me.GroupBox1.Enabled = True
         End If
     End Sub
     Private Sub SimpleButton15_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -339,7 +339,6 @@ Partial Public Class form_dashb
                 dbc = decifrar(INIRead(sPath, rtipo, "nome_stringODBC", String.Empty, False, False))
                 tipoc = decifrar(INIRead(sPath, rtipo, "tipo_stringODBC", String.Empty, False, False))
             End If
-            dbc = Replace(dbc, "path", pparceiro(pastaprojeto, ""))
             If InStr(LCase(tipoc), "postgre") > 0 And InStr(LCase(dbc), "provider=") = 0 Then
                 dbc = dbc & ";provider=postgreSQL"
                 If rtipo = "Conexão do Projeto" Then
@@ -357,6 +356,7 @@ Partial Public Class form_dashb
                     End If
                 End If
             End If
+            dbc = Replace(dbc, "path", pparceiro(pastaprojeto, ""))
             Dim tpc As String = acha_tipoc(tipoc)
             Dim qq As New TextBox
             ' ExecutaSQLDataTable takes a TextBox, so a detached one carries the expanded query
