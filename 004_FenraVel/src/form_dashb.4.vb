@@ -134,6 +134,7 @@ Partial Public Class form_dashb
                 tipoconexao = acha_tipoc(decifrar(INI.INIRead(sPath, nomeconexaoE, "tipo_stringODBC", "", False, False)))
                 connectionString = decifrar(INI.INIRead(sPath, nomeconexaoE, "nome_stringODBC", "", False, False))
             End If
+            connectionString = Replace(connectionString, "propath", propath)
             connectionString = Replace(connectionString, "path", pparceiro(pastaprojeto, ""))
             ' ExecutaSQLScalar takes its SQL in a TextBox, so a throwaway one carries each
             ' statement.
