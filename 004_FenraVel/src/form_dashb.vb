@@ -148,7 +148,7 @@ Partial Public Class form_dashb
         t = System.IO.File.ReadAllLines(sPath, System.Text.Encoding.Default) 'LÊ TODAS LINHAS DA TABELA INIS
 
 
-        For i As Integer = 0 To UBound(t) - 1
+        For i As Integer = 0 To UBound(t)
 
             Dim txt As String = t(i)
             Dim x As Integer, z As String
@@ -207,7 +207,7 @@ Partial Public Class form_dashb
 
         Dim r() As String 'le arquivo e adiciona tudo o que ja existe nos combos
         r = System.IO.File.ReadAllLines(spathg, System.Text.Encoding.Default) 'LÊ TODAS LINHAS DA TABELA INIS
-        For i As Integer = 0 To UBound(r) - 1
+        For i As Integer = 0 To UBound(r)
 
             Dim txt As String = r(i)
             Dim x As Integer, z As String
@@ -264,7 +264,7 @@ Partial Public Class form_dashb
             Dim r3() As String 'le arquivo e adiciona tudo o que ja existe nos combos
             ' This file must exist when dconexao is True, because ReadAllLines throws otherwise.
             r3 = System.IO.File.ReadAllLines(Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini", System.Text.Encoding.Default) 'LÊ TODAS LINHAS DA TABELA INIS
-            For i As Integer = 0 To UBound(r3) - 1
+            For i As Integer = 0 To UBound(r3)
 
                 Dim txt As String = r3(i)
                 Dim x As Integer, z As String
