@@ -144,6 +144,8 @@ Public Class form_dashblink
             Catch ex As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ") & ex.Message)
                 ListBox1.Items.Clear()
+                ListBox2.Items.Clear()
+                ListBox6.Items.Clear()
             End Try
             ' Selection restore runs even after a query error. It only matches names against
             ' whatever the lists hold.
@@ -240,7 +242,7 @@ Public Class form_dashblink
             End If
             qy = decifrar(Trim(Replace(Replace(qy, Chr(10), ""), Chr(13), "")))
             qy = nform.repc(nform.repq(qy), "", Nothing, Nothing)
-            grava_log("popula", sconn, tpconex)
+            grava_log("popula", "conexao: ", tpconex)
             grava_log("popula", "datasource: ", oa)
             Dim data1 As New TextBox
             data1.Text = qy
