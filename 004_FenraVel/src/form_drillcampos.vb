@@ -115,7 +115,7 @@ Public Class form_drillcampos
                                 Exit Function
                             End If
                         Else
-                            If dgrd.Cells(4).Value < 0 Or dgrd.Cells(4).Value > 6 Then
+                            If dgrd.Cells(4).Value < 0 Or dgrd.Cells(4).Value > 6 Or CDbl(decim) <> Fix(CDbl(decim)) Then
                                 MsgBox("Digite decimais em: " & dgrd.Cells(0).Value & " entre 0 e 6 casas!")
                                 salva = False
                                 Exit Function
@@ -137,6 +137,8 @@ Public Class form_drillcampos
                 INI.INIWrite(vpath, Label2.Text, "drillcampos", camp, False)
                 MsgBox("Salvo com sucesso.")
             End If
+        Else
+            INI.INIWrite(vpath, Label2.Text, "datasource_retro", combobox18.Text, False)
         End If
 
     End Function
