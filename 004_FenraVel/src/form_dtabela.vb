@@ -19,11 +19,11 @@ Public Class form_dtabela
         ' Each line holding "nome_stringODBC" names a connection; its name is taken from the
         ' nearest earlier line containing "]". For "[Vendas]", k is 8 and Mid(titulo, 2, 6) gives
         ' "Vendas".
-        For i = 0 To UBound(listaG) - 1
+        For i = 0 To UBound(listaG)
             If InStr(listaG(i), "nome_stringODBC") > 0 Then
                 Dim titulo As String = ""
                 Dim k As Integer = 0
-                For co = i - 1 To 1 Step -1
+                For co = i - 1 To 0 Step -1
                     k = InStr(listaG(co), "]")
                     If k > 0 Then
                         titulo = listaG(co)
@@ -69,7 +69,7 @@ Public Class form_dtabela
         Dim tipo_strODBC As String = ""
         ' An empty choice, or the fixed first entry, uses the project's own connection string,
         ' with its type from acha_conexao.
-        If nconex = "Conexão do Projeto" Or Trim(nconex) = "" Then
+        If nconex = "Conexão do Projeto" Or nconex = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(nconex) = "" Then
             stringODBC = INIRead(sPath, projeto, "stringODBC")
             tipo_strODBC = acha_conexao()
         Else
@@ -101,6 +101,7 @@ Public Class form_dtabela
         Try
             Dim oconecta = oconexao(stringODBC, "", tipo_strODBC, "", "")
             oconecta.Open()
+            Try
             Dim dt As DataTable = oconecta.getschema("Tables")
             Dim dv As DataView = New DataView(dt)
             dv.Sort = " TABLE_NAME"
@@ -114,7 +115,9 @@ Public Class form_dtabela
                     ComboBox7.Items.Add(dr("TABLE_NAME").ToString)
                 End If
             Next dr
-            oconecta.close()
+            Finally
+                oconecta.close()
+            End Try
             ComboBox7.Text = nome
             If modo <> "desenv" Then
                 DataGridView1.Dock = DockStyle.Fill
@@ -192,7 +195,7 @@ Public Class form_dtabela
 
     End Sub
     Sub popular()
-        Dim nome As String = decifrar(INIRead(sPath, projeto, "table_permis"))
+        Dim nome As String = decifrar(INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "table_permis"))
 
         ' With no authorized table the grid is emptied.
         If Trim(nome) <> "" Then
