@@ -26,11 +26,11 @@ Public Class form_edit
         ComboBox2.Properties.Items.Add(acha_idioma("Conexão do Projeto", Nothing, 0))
         Dim config() As String = File.ReadAllLines(sPath, System.Text.Encoding.Default)
 
-        For i As Integer = 0 To UBound(config) - 1
+        For i As Integer = 0 To UBound(config)
             If InStr(config(i), "nome_stringODBC") > 0 Then
                 Dim linhaante As String = ""
                 Dim pla As Integer = 0
-                For j As Integer = i - 1 To 1 Step -1
+                For j As Integer = i - 1 To 0 Step -1
                     pla = InStr(config(j), "]")
                     If pla > 0 Then
                         linhaante = config(j)
@@ -117,10 +117,10 @@ Public Class form_edit
             For Each column As DevExpress.XtraGrid.Columns.GridColumn In GridView1.Columns
                 column.OptionsColumn.FixedWidth = False
                 column.OptionsFilter.AllowFilter = True
-                If bmens.Contains(column.FieldName) Then
+                If Array.IndexOf(Split(bmens, ","), column.FieldName) >= 0 Then
                     column.OptionsColumn.AllowEdit = False
                 End If
-                If omens.Contains(column.FieldName) Then
+                If Array.IndexOf(Split(omens, ","), column.FieldName) >= 0 Then
                     column.Width = 0
                     column.Visible = False
                 End If
@@ -244,12 +244,13 @@ Public Class form_edit
             Dim all_tables_dt As DataTable
             Dim oco = oconexao(TextBox1.Text, "", acha_tipoc(TextBox2.Text), "", "")
             oco.Open()
+            Try
             all_tables_dt = oco.getschema(All_Tables)
             Dim dtView As New DataView(all_tables_dt)
             If TextBox2.Text <> "MySQL" Then
                 dtView.Sort = " TABLE_NAME"
             End If
-            dtView.ToTable()
+            all_tables_dt = dtView.ToTable()
             For Each row1 As DataRow In all_tables_dt.Rows
                 If modo = "desenv" Then
                     If TextBox2.Text = "SQL" Then
@@ -261,7 +262,9 @@ Public Class form_edit
                 End If
 
             Next
-            oco.close()
+            Finally
+                oco.close()
+            End Try
             ComboBox7.Text = decifrar(Trim(INIRead(config_projeto, projeto, "dtabela")))
 
             Dim idioma1 = "Tabpages" + Trim(Trim(si + 1))
@@ -492,10 +495,10 @@ Public Class form_edit
                 Case "firebirdclient"
                     Dim odatadap = da
                     Return New Devart.Data.Universal.UniCommandBuilder(odatadap)
-                Case "OracleClient"
+                Case "oracleclient"
                     Dim odatadap = da
                     Return New Devart.Data.Universal.UniCommandBuilder(odatadap)
-                Case "Sybase"
+                Case "sybase"
                     Dim odatadap = da
                     Return New Sap.Data.SQLAnywhere.SACommandBuilder(odatadap)
 
@@ -704,16 +707,19 @@ Public Class form_edit
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
         If modo = "desenv" Then
             salvar()
-            MsgBox("Salvo com sucesso! Necessário popular novamente!")
-        Else
-            MsgBox("Salvo com sucesso!")
         End If
         Try
             bs.EndEdit()
 
             da.Update(table)
+            If modo = "desenv" Then
+                MsgBox("Salvo com sucesso! Necessário popular novamente!")
+            Else
+                MsgBox("Salvo com sucesso!")
+            End If
 
         Catch ex As Exception
+            MsgBox("Erro ao salvar: " & ex.Message)
         End Try
     End Sub
 
