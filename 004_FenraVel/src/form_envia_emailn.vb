@@ -25,17 +25,18 @@ Public Class form_envia_emailn
             Dim arquivo1 As String
             arquivo1 = pastaprojeto + "\TXTs\alerta.txt"
             If File.Exists(arquivo1) Then
-                Dim objTextStreamReader As New StreamReader(arquivo1)
+                Using objTextStreamReader As New StreamReader(arquivo1)
                 Do While objTextStreamReader.Peek <> -1
                     Dim linha = objTextStreamReader.ReadLine
                     If Trim(linha) <> "" Then
                         Dim alertaarray() As String
                         alertaarray = Split(linha, ";")
                         ' Each non-blank line of alerta.txt is split on ";" and only its second
-                        ' field, trimmed, is offered as an address.
-                        ListBox2.Items.Add(Trim(alertaarray(1)))
+                        ' field, trimmed, is offered as an address; a line without ";" is skipped.
+                        If UBound(alertaarray) >= 1 Then ListBox2.Items.Add(Trim(alertaarray(1)))
                     End If
                 Loop
+                End Using
             End If
             'SELECIONA O EMAIL DESTE LOGIN
             Dim xemails = INIRead(sPath, secao, "emails")
@@ -43,7 +44,7 @@ Public Class form_envia_emailn
                 Dim mailarray() As String
                 mailarray = Split(xemails, ";")
                 For x = 0 To UBound(mailarray)
-                    ListBox2.Items.Add(mailarray(x))
+                    If Not ListBox2.Items.Contains(mailarray(x)) Then ListBox2.Items.Add(mailarray(x))
                 Next
 
 
