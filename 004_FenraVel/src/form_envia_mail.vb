@@ -21,19 +21,19 @@ Public Class Form_envia_mail
             ListBox2.Items.Clear()
             Dim arquivo As String = pastaprojeto & "\TXTs\alerta.txt"
             If IO.File.Exists(arquivo) Then
-                Dim objReader As New IO.StreamReader(arquivo)
+                Using objReader As New IO.StreamReader(arquivo)
 
                 Do While objReader.Peek() <> -1
                     Dim linha As String
                     linha = objReader.ReadLine()
                     If Trim(linha) <> "" Then
                         Dim jj() = Split(linha, ";")
-                        ' Each non-blank line must have at least two ';'-separated fields, and the
-                        ' second one is the address. A line without ';' throws, and the Catch then
-                        ' skips the rest of loading.
-                        ListBox2.Items.Add(Trim(jj(1)))
+                        ' The second ';'-separated field of each non-blank line is the address; a
+                        ' line without ';' is skipped.
+                        If UBound(jj) >= 1 Then ListBox2.Items.Add(Trim(jj(1)))
                     End If
                 Loop
+                End Using
 
 
             End If
@@ -95,12 +95,18 @@ Public Class Form_envia_mail
                             ' doubled so they stay inside the SQL literal.
                             Dim sqln As String = "Select * from " & xsqlup & " where tabpages='" & Trim(ii) & "' and projeto='" & Replace(projeto, "'", "''") & "'"
                             Dim conexao As Object = oconexao(conexaou, "", tipou, "", "")
-                            Dim readern As Object = ExecutaSQLDataReader(sqln, conexaou, tipou, False, conexao, "")
-                            If readern.read Then
-                                usuarios1 = readern("usuarios")
-                            End If
-                            readern.close()
-                            conexao.close()
+                            Try
+                                Dim readern As Object = ExecutaSQLDataReader(sqln, conexaou, tipou, False, conexao, "")
+                                Try
+                                    If readern.read Then
+                                        usuarios1 = readern("usuarios")
+                                    End If
+                                Finally
+                                    readern.close()
+                                End Try
+                            Finally
+                                conexao.close()
+                            End Try
                         Else
                             usuarios1 = Trim(INIRead(sPath, projeto, "tabpages" & Trim(ii) & "_usuarios"))
                             If Trim(usuarios1) <> "" Then
