@@ -1,5 +1,5 @@
 Public Class form_filtropadrao
-    Private dt As New DataTable
+    Private dt As DataTable
 
     Public Sub New()
         InitializeComponent()
@@ -132,7 +132,7 @@ Public Class form_filtropadrao
                     For t4 = 0 To ListBox1.Items.Count - 1
                         ' Both sides are trimmed, so values with surrounding spaces still match
                         ' the saved ones.
-                        If Trim(linhas(t1)) = Trim(ListBox1.Items(t4)) Then
+                        If Trim(linhas(t1)) = Trim(ListBox1.Items(t4).ToString()) Then
                             Try
                                 ListBox1.SetSelected(t4, True)
                             Catch ex As Exception
