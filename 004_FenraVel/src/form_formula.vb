@@ -24,6 +24,7 @@ Public Class form_formula
                 nform.dash.SelectedDataSource.CalculatedFields.Add(m_expr, m_name)
             Catch ex As Exception
                 MsgBox("Erro ao adicionar: " & ex.Message)
+                Exit Sub
             End Try
             MsgBox("Fórmula adicionada ao datasource corrente!")
         End If
@@ -86,6 +87,11 @@ Public Class form_formula
                     Exit For
                 End If
             Next
+
+            If TextBox2.Text.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Or InStr(TextBox2.Text, "\") > 0 Then
+                MsgBox("Nome de fórmula inválido!")
+                Exit Sub
+            End If
 
             ' The name becomes the file name, and the file holds the expression.
             Dim arquivo As String = pastaprojeto & "\TXTs\formulas\" & ComboBox1.Text & "\" & TextBox2.Text & ".ini"
