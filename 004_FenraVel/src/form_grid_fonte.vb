@@ -172,7 +172,7 @@ Public Class form_grid_fonte
         Dim fntcfonte As Drawing.Font
         fntcfonte = Button6.Font
         Dim fntcfonte1 As Drawing.Font
-        fntcfonte1 = Button6.Font
+        fntcfonte1 = Button5.Font
         ' temscroll is "True" exactly when the time is positive, so it agrees with whether
         ' temposcroll is kept.
         Dim temscroll As String = "False"
@@ -416,6 +416,8 @@ Public Class form_grid_fonte
         linha3(1) = "Belo Horizonte"
         tb1.Rows.Add(linha3)
         Gridview1.DataSource = tb1
+        RemoveHandler GridView.CustomDrawColumnHeader, AddressOf form1.GridView1_CustomDrawColumnHeader
+        RemoveHandler GridView.CustomDrawFooterCell, AddressOf form1.GridView1_CustomDrawFooterCell
         AddHandler GridView.CustomDrawColumnHeader, AddressOf form1.GridView1_CustomDrawColumnHeader
         AddHandler GridView.CustomDrawFooterCell, AddressOf form1.GridView1_CustomDrawFooterCell
         GridView.Appearance.HeaderPanel.TextOptions.WordWrap = DevExpress.Utils.WordWrap.NoWrap
