@@ -70,7 +70,7 @@ Public Class form_ia
             ' service before a new one. The delete response is not checked, so a failed delete
             ' does not stop the upload.
             If fileid = "" Then
-                Dim fileidold As Object = decifrar(INI.INIRead(sPath & "\config.ini", nome_arquivo & "_" & "fileidold"))  'apaga da OpenIA
+                Dim fileidold As Object = decifrar(INI.INIRead(sPath, "Section", nome_arquivo & "_" & "fileidold"))  'apaga da OpenIA
                 If fileidold <> "" Then
                     Dim clientx As RestSharp.RestClient
                     clientx = New RestSharp.RestClient("https://api.openai.com/v1/")
@@ -412,7 +412,7 @@ Public Class form_ia
                         ' own question, is skipped.
                         For i As Integer = resposta.data.Count - 1 To 0 Step -1
                             For j As Integer = resposta.data(i).content.Count - 1 To 0 Step -1
-                                If resposta.data(i).content(j).GetType.ToString <> "image_file" Then
+                                If resposta.data(i).content(j).text IsNot Nothing Then
                                     Dim texto As String = resposta.data(i).content(j).text.value & Environment.NewLine
                                     Dim linhas = resultnx.Split(ControlChars.Lf).Length + 1
                                     If i <> (resposta.data.Count - 1) Then
