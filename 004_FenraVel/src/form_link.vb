@@ -5,8 +5,8 @@ Public Class form_link
     ''' </summary>
     Public tipo As String = "sch_"
     ''' <summary>
-    ''' Base name of the query files. It stays empty until one of the datasource buttons loads it
-    ''' from layout.ini.
+    ''' Base name of the query files. If it is empty when the form opens, it is loaded from
+    ''' layout.ini, as the datasource buttons do.
     ''' </summary>
     Public nomedatasource As String = ""
 
@@ -43,6 +43,14 @@ Public Class form_link
         ListBox1.Items.Add("idr")
 
         Label8.Text = "Campos que SÃO obrigatórios: id, nome, datainicial, datafinal, apontamento, idr"
+
+        If Trim(nomedatasource) = "" Then
+            Dim nomearquivolp As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
+            nomedatasource = INI.INIRead(nomearquivolp, projeto, "nomedatasource", "LinhaDoTempo", False, False)
+            If Trim(nomedatasource) = "" Then
+                nomedatasource = "LinhaDoTempo"
+            End If
+        End If
 
         ' Columns are loaded on open, so selecting a field can highlight its saved column right
         ' away.
