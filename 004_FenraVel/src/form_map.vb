@@ -65,7 +65,7 @@ Public Class form_map
         Dim linhas() As String
         linhas = File.ReadAllLines(sPath, System.Text.ASCIIEncoding.Default)
 
-        For i As Integer = 0 To UBound(linhas) - 1
+        For i As Integer = 0 To UBound(linhas)
             Dim linha As String
             linha = linhas(i)
             ' The section name found for this entry is not used to fill the list. Only
