@@ -9,7 +9,9 @@ Public Class form_paleta
         ComboBox1.Items.Clear()
         vpaletas = Split(paletas, ",")
         For n As Integer = 0 To vpaletas.Length - 1
-            ComboBox1.Items.Add(Trim(vpaletas(n)))
+            If Trim(vpaletas(n)) <> "" Then
+                ComboBox1.Items.Add(Trim(vpaletas(n)))
+            End If
         Next
         ' The link is stored per dashboard under the key "<Label3 text>_paleta" in the project
         ' section.
@@ -24,6 +26,9 @@ Public Class form_paleta
 
     Private Sub NovaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NovaToolStripMenuItem.Click
         Dim nova_paleta As String = InputBox("Nome da paleta: ")
+        If Trim(nova_paleta) = "" Then
+            Exit Sub
+        End If
         For n As Integer = 0 To ComboBox1.Items.Count - 1
             If (ComboBox1.Items(n) = nova_paleta) Then
                 MsgBox("Nome já existe!")
@@ -85,6 +90,9 @@ Public Class form_paleta
         Next
         ' Colours are written under whatever name ComboBox1 shows, which becomes the INI section.
         INIWrite(spathg, ComboBox1.Text, "paleta", valor_paleta, False)
+        If Trim(ComboBox1.Text) <> "" AndAlso Not ComboBox1.Items.Contains(ComboBox1.Text) Then
+            ComboBox1.Items.Add(ComboBox1.Text)
+        End If
         salva_paletas()
         MsgBox("Salvo com sucesso!")
     End Sub
