@@ -375,11 +375,11 @@ Partial Public Class form_prop_dashb
         ' This is paired with salva_custom after OK, using the same key and item.
         form_grid_fonte.monta_custom("groupcolor", itemName, dlg)
 
-        ' A hex form with "#" prefixed is tried first, then a colour name. If both fail, the
+        ' A hex form, with "#" prefixed when missing, is tried first, then a colour name. If both fail, the
         ' dialog keeps its default.
         If fonte <> "" Then
             Try
-                dlg.Color = ColorTranslator.FromHtml("#" & fonte)
+                dlg.Color = ColorTranslator.FromHtml(If(fonte.StartsWith("#"), fonte, "#" & fonte))
 
             Catch ex As Exception
                 Try
@@ -414,7 +414,7 @@ Partial Public Class form_prop_dashb
 
         If fonte <> "" Then
             Try
-                dlg.Color = ColorTranslator.FromHtml("#" & fonte)
+                dlg.Color = ColorTranslator.FromHtml(If(fonte.StartsWith("#"), fonte, "#" & fonte))
 
             Catch ex As Exception
                 Try
