@@ -597,7 +597,7 @@ Partial Public Class form_prop_dashb
         ' A blank or missing path skips loading and leaves the current scheme untouched.
         If Trim(padrao) <> "" And File.Exists(padrao) Then
             Try
-                Dim novoDashboard1 As DashboardDesigner = New DashboardDesigner()
+                Using novoDashboard1 As DashboardDesigner = New DashboardDesigner()
                 novoDashboard1.LoadDashboard(padrao)
                 ' The current scheme is cleared before copying. If the loaded file has no scheme,
                 ' the dashboard is left with none.
@@ -615,6 +615,7 @@ Partial Public Class form_prop_dashb
                     status.Text = "Não existe esquema de cores criado!"
 
                 End If
+                End Using
 
             Catch ex As Exception
                 MsgBox("Erro ao criar esquema de cores: " & ex.Message)
