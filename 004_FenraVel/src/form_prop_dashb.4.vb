@@ -467,7 +467,7 @@ analiseTendenciaSegundoCampoValorCorrelacao As String,
                 ' The path argument is replaced here, but dashboard is used as passed. To reach
                 ' the section the save method writes, dashboard must equal projeto, since that
                 ' method always builds the section name from projeto.
-                path = pastaprojeto & "\TXTs"
+                path = pastaprojeto & "\TXTs\" & projeto
 
                 ' Writing False or an empty string keeps each key present in the file, unlike the
                 ' minimum-scale handler, which removes its key.
