@@ -9,12 +9,12 @@ Public Class form_scheduler
         recarrega()
     End Sub
     Sub recarrega()
-        ' An empty NomesAlarmes key still splits into one empty element, so the list then holds a
-        ' single blank item.
+        ' An empty NomesAlarmes key still splits into one empty element, which is skipped below
+        ' together with any other blank element.
         Dim alarmes() As String = Split(INIRead(pastaprojeto & "\Configs\config_agendador.ini", "NomesAlarmes", "NomesAlarmes", "", False, False), ",")
         Me.ComboBox1.Items.Clear()
         For i As Integer = 0 To UBound(alarmes)
-            Me.ComboBox1.Items.Add((Trim(alarmes(i))))
+            If Trim(alarmes(i)) <> "" Then Me.ComboBox1.Items.Add((Trim(alarmes(i))))
         Next
     End Sub
 
@@ -34,12 +34,13 @@ Public Class form_scheduler
         INIWrite(inif, Me.ComboBox1.Text, "alarmeaguardar", Me.CheckBox1.Checked, False)
         lista2 = INIRead(lista, "NomesAlarmes", "NomesAlarmes", "", False, False)
         Dim alarmes() As String = Split(lista2, ",")
+        Dim nome As String = Me.ComboBox1.Text
         Me.ComboBox1.Items.Clear()
         Dim existe As Boolean = False
         ' Names are compared trimmed, so saving an existing job only rewrites its keys and never
         ' adds it to NomesAlarmes twice.
         For i As Integer = 0 To UBound(alarmes)
-            If Trim(alarmes(i)) = Trim(Me.ComboBox1.Text) Then
+            If Trim(alarmes(i)) = Trim(nome) Then
                 existe = True : Exit For
 
             End If
@@ -47,9 +48,11 @@ Public Class form_scheduler
         If Not existe Then
             ' Names are appended with a trailing comma, e.g. "a," becomes "a,b,".
             If Trim(lista2) <> "" AndAlso Not lista2.EndsWith(",") Then lista2 = lista2 & ","
-            lista2 = lista2 & Me.ComboBox1.Text & ","
+            lista2 = lista2 & nome & ","
             INIWrite(lista, "NomesAlarmes", "NomesAlarmes", lista2, False)
         End If
+        recarrega()
+        Me.ComboBox1.Text = nome
         MsgBox("Salvo com sucesso!")
     End Sub
 
@@ -77,6 +80,7 @@ Public Class form_scheduler
             Dim lista As String = inif
 
 
+            Dim nome As String = Me.ComboBox1.Text
             Me.ComboBox1.Items.RemoveAt(Me.ComboBox1.SelectedIndex)
             Dim lista2 As String = ""
             ' The list is rebuilt from the remaining items as "a,b", without a trailing comma.
@@ -86,10 +90,12 @@ Public Class form_scheduler
             Next
 
             INIWrite(lista, "NomesAlarmes", "NomesAlarmes", lista2, False)
-            INIDelete(inif, Me.ComboBox1.Text, "alarmdate")
-            INIDelete(inif, Me.ComboBox1.Text, "alarmenabled")
-            INIDelete(inif, Me.ComboBox1.Text, "programa")
-            INIDelete(inif, Me.ComboBox1.Text, "parametros")
+            INIDelete(inif, nome, "alarmdate")
+            INIDelete(inif, nome, "alarmenabled")
+            INIDelete(inif, nome, "programa")
+            INIDelete(inif, nome, "parametros")
+            INIDelete(inif, nome, "umavez")
+            INIDelete(inif, nome, "alarmeaguardar")
             MsgBox("Agendamento excluído!")
             recarrega()
         End If
@@ -109,6 +115,7 @@ Public Class form_scheduler
 
     Private Sub AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem.Click
         Dim exe As String = InputBox("Confirme o caminho do agendador: ", , Application.StartupPath & "\agendador.exe")
+        If exe = "" Then Exit Sub
         ' CreateSubKey opens the key if it already exists. The Run key under the current user
         ' starts the program at that user's logon.
         Dim objRegKey As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
@@ -116,6 +123,7 @@ Public Class form_scheduler
 
         ' The fixed value name means a second confirmation replaces the stored path.
         objRegKey.SetValue("Agendador", exe)
+        objRegKey.Close()
         MsgBox("Agendador ativado ao iniciar windows!")
     End Sub
 End Class
