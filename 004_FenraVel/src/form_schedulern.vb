@@ -53,6 +53,7 @@ Public Class form_schedulern
             nomealarmes = nomealarmes & ComboBox1.Text & ","
             INI.INIWrite(inipath, "NomesAlarmes", "NomesAlarmes", nomealarmes, False)
         End If
+        recarrega()
         MsgBox("Salvo com sucesso!")
     End Sub
     ''' <summary>
@@ -62,7 +63,10 @@ Public Class form_schedulern
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim inipath = pastaprojeto & "\Configs\config_agendador.ini"
-        AlarmDateTimePicker.Value = INI.INIRead(inipath, ComboBox1.Text, "alarmdate", "", False, False)
+        Dim alarmdate As String = INI.INIRead(inipath, ComboBox1.Text, "alarmdate", "", False, False)
+        If Trim(alarmdate) <> "" Then
+            AlarmDateTimePicker.Value = alarmdate
+        End If
         programa.Text = INI.INIRead(inipath, ComboBox1.Text, "programa", "", False, False)
         parametros.Text = INI.INIRead(inipath, ComboBox1.Text, "parametros", "", False, False)
         AlarmEnabledCheckBox.Checked = INI.INIRead(inipath, ComboBox1.Text, "alarmenabled", "False", False, False)
@@ -77,6 +81,7 @@ Public Class form_schedulern
         If ComboBox1.SelectedIndex >= 0 Then
             If MsgBox("Deseja excluir agendamento: " & ComboBox1.Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim inipath = pastaprojeto & "\Configs\config_agendador.ini"
+                Dim nomejob As String = ComboBox1.Text
                 ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
                 Dim nomes As String = ""
                 For x As Integer = 0 To ComboBox1.Items.Count - 1
@@ -86,10 +91,12 @@ Public Class form_schedulern
                     nomes = nomes & ComboBox1.Items(x)
                 Next
                 INI.INIWrite(inipath, "NomesAlarmes", "NomesAlarmes", nomes, False)
-                INI.INIDelete(inipath, ComboBox1.Text, "alarmdate")
-                INI.INIDelete(inipath, ComboBox1.Text, "alarmenabled")
-                INI.INIDelete(inipath, ComboBox1.Text, "programa")
-                INI.INIDelete(inipath, ComboBox1.Text, "parametros")
+                INI.INIDelete(inipath, nomejob, "alarmdate")
+                INI.INIDelete(inipath, nomejob, "alarmenabled")
+                INI.INIDelete(inipath, nomejob, "programa")
+                INI.INIDelete(inipath, nomejob, "parametros")
+                INI.INIDelete(inipath, nomejob, "umavez")
+                INI.INIDelete(inipath, nomejob, "alarmeaguardar")
                 MsgBox("Agendamento excluído!")
                 recarrega()
             End If
@@ -115,6 +122,7 @@ Public Class form_schedulern
     ''' </summary>
     Private Sub AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem.Click
         Dim agendamentoPath = InputBox("Confirme o caminho do agendador: ", "", Application.StartupPath & "\agendador.exe")
+        If agendamentoPath = "" Then Exit Sub
         Dim RKey As Microsoft.Win32.RegistryKey
         'effectue une clé dans le rep Run du registre Windows
         RKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
@@ -122,6 +130,7 @@ Public Class form_schedulern
         RKey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
         ' A fixed value name means running this again replaces the stored path.
         RKey.SetValue("Agendador", agendamentoPath)
+        RKey.Close()
         MsgBox("Agendador ativado ao iniciar windows!")
     End Sub
 
