@@ -51,7 +51,7 @@ Public Class form_sobre
                 Open1.FileName = "*.bmp; *.jpg; *.png"
                 If Open1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     Dim adata As String = Open1.SafeFileName
-                    If File.Exists(pastaprojeto + "\" + Open1.SafeFileName) Then
+                    If File.Exists(pastaprojeto + "\images\" + Open1.SafeFileName) Then
                         Dim pontopos As Integer = InStr(Open1.SafeFileName, ".")
                         If pontopos > 0 Then
                             ' Splits at the first dot, so "a.b.png" becomes "a_1.b.png"; an
@@ -59,14 +59,15 @@ Public Class form_sobre
                             adata = Mid(Open1.SafeFileName, 1, pontopos - 1) + "_1." + Mid(Open1.SafeFileName, pontopos + 1)
                         End If
                     End If
-                    ' If the copy fails, Load throws into the outer handler, so logo2 is left
+                    ' If the copy fails, the error goes to the outer handler, so logo2 is left
                     ' unchanged.
                     Try
-                        File.Copy(Open1.FileName, pastaprojeto + "\" + adata, True)
+                        Directory.CreateDirectory(pastaprojeto + "\images")
+                        File.Copy(Open1.FileName, pastaprojeto + "\images\" + adata, True)
                     Catch ex As Exception
-
+                        Throw
                     End Try
-                    PictureBox1.Load(pastaprojeto + "\" + adata)
+                    PictureBox1.Load(pastaprojeto + "\images\" + adata)
                     INI.INIWrite(pastaprojeto + "\Configs\config_" + projeto + ".ini", projeto, "logo2", adata, False)
                 End If
             Catch ex As Exception
