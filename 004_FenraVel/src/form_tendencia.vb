@@ -195,12 +195,12 @@ Public Class form_tendencia
                         ' UBound(d) - 1 skips the empty element left by cd's trailing tab.
                         For izz As Integer = 0 To UBound(d) - 1
                             Dim ltotal As Double = 0
-                            ' e(0) holds the row-field value, so period izz is read from e(izz +
-                            ' 1). Non-numeric entries count as 0 in both the total and the dttx
-                            ' row.
-                            If IsNumeric(e(izz + 1)) Then
-                                total = total + e(izz + 1)
-                                ltotal = e(izz + 1)
+                            ' e(0) to e(ubd) hold the row-field values, so period izz is read from
+                            ' e(izz + ubd + 1). Non-numeric entries count as 0 in both the total
+                            ' and the dttx row.
+                            If IsNumeric(e(izz + ubd + 1)) Then
+                                total = total + e(izz + ubd + 1)
+                                ltotal = e(izz + ubd + 1)
                             Else
                                 ltotal = 0
                             End If
@@ -222,7 +222,7 @@ Public Class form_tendencia
                             If Not Trim(allname) = "" Then
                                 allname = allname + " || "
                             End If
-                            allname = allname + Trim(Replace(snull(e(iz), ""), "'", "''"))
+                            allname = allname + Trim(snull(e(iz), ""))
                         Next
                         ' At this point dtt has only linha0 and ltotal, so index 1 is ltotal.
                         horizdt(0) = allname
@@ -324,9 +324,6 @@ Public Class form_tendencia
                     Dim A2 As Double = 0
                     If divisor > 0 Then
                         A = (B) / divisor
-                    End If
-                    If somaA < 0 Then
-                        A = A * -1
                     End If
                     ' contt is declared Integer, so the intercept (Σy − slope·Σx)/n is rounded to
                     ' a whole number when stored. In the example it is (100 − 10·10)/4 = 0, and
