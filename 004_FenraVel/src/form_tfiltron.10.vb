@@ -175,7 +175,7 @@ Partial Public Class form_tfiltron
         campos(8, 0) = "315"
         campos(8, 1) = "302"
         ' campos_v starts with "0" only when the first field is visible. Otherwise it starts with
-        ' a comma, so Split returns an empty first element, which the loop skips.
+        ' a comma, which is trimmed before Split.
         campos_v = ""
         ultf = 1
         If tfiltro.Visible Then
@@ -233,10 +233,9 @@ Partial Public Class form_tfiltron
             ultf = 9
         End If
         Dim n As Integer = 0
-        Dim arr() = Split(campos_v, ",")
-        ' Nothing is moved when Split returns 9 elements. That happens when all nine rows are
-        ' visible, and also when only the first row is hidden, because of the leading empty
-        ' element.
+        Dim arr() = Split(campos_v.TrimStart(","c), ",")
+        ' Nothing is moved when Split returns 9 elements. That happens only when all nine rows
+        ' are visible.
         If arr.Length < 9 Then
             For i = 0 To arr.Length - 1
                 If Trim(arr(i)) <> "" Then
@@ -355,7 +354,7 @@ Partial Public Class form_tfiltron
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        If Trim(ComboBox2.Text) = "" And Trim(ComboBox3.Text) = "" And Trim(Checked1.EditValue) = "" Then
+        If Trim(ComboBox2.Text) = "" Or Trim(ComboBox3.Text) = "" Or Trim(Checked1.EditValue) = "" Then
             MsgBox("Selecione os 3 campos para criar o filtro livre..")
         Else
             If Button1.Text = "Alterar Filtro" Then
@@ -471,7 +470,7 @@ Partial Public Class form_tfiltron
                 Next
             Catch ex As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & ex.Message)
-                Me.ListBox1.Items.Clear()
+                Me.ComboBox3.Items.Clear()
             Finally
                 ' The wait dialog is closed in Finally, so it also closes when the query fails.
                 xwait.Close()
