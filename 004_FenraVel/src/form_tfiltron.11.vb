@@ -63,7 +63,7 @@ Partial Public Class form_tfiltron
                             ' Sorting first collects the values in ascending order.
                             oTable.DefaultView.Sort = ComboBox3.Text & " ASC"
                             oTable = oTable.DefaultView.ToTable
-                            Dim conteudos = From dr In oTable Select dr(Trim(ComboBox3.Text))
+                            Dim conteudos = From dr In oTable Where Not dr.IsNull(Trim(ComboBox3.Text)) Select dr(Trim(ComboBox3.Text))
                             Dim unicos = conteudos.Distinct()
                             Checked1.Properties.Items.Clear()
                             For Each s As String In unicos
