@@ -22,12 +22,14 @@ Partial Public Class form_tfiltron
     End Sub
 
     ''' <summary>
-    ''' Closing is always cancelled and the form only hidden, so the same instance is reused and
+    ''' Closing by the user is cancelled and the form only hidden, so the same instance is reused and
     ''' Load does not run again on later shows.
     ''' </summary>
     Private Sub form_tfiltro_onclosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub Form_tfiltro_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -357,9 +359,9 @@ Partial Public Class form_tfiltron
     Private Sub ListBox2_Validated(sender As Object, e As EventArgs) Handles ListBox2.Validated
 
         Dim caminho As String = pconfig()
-        ' Reads the path from pconfig() rather than sPath. Values are compared as read, without
-        ' LCase or Trim.
-        If INIRead(caminho, projeto, "formatdate", "", False, False) <> "integer" AndAlso INIRead(caminho, projeto, "formatdate", "", False, False) <> "string" AndAlso Not IsDate(ListBox2.Text) Then
+        ' Reads the path from pconfig() rather than sPath. Values are compared in lower case,
+        ' without Trim.
+        If LCase(INIRead(caminho, projeto, "formatdate", "", False, False)) <> "integer" AndAlso LCase(INIRead(caminho, projeto, "formatdate", "", False, False)) <> "string" AndAlso Not IsDate(ListBox2.Text) Then
             MessageBox.Show(Form.ActiveForm, acha_idioma("Você deve digitar uma data válida!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Hand)
             ' Validated cannot cancel, so focus is moved back by hand.
             ListBox2.Focus()
@@ -373,7 +375,7 @@ Partial Public Class form_tfiltron
         ' The date is copied as short-date text unless formatdate is string. emcarga stays True
         ' only during the copy and is reset before monta_status.
         If Trim(LCase(INIRead(sPath, projeto, "formatdate", "", False, False))) <> "string" Then
-            ListBox1.Text = pick1.EditValue.ToShortDateString
+            ListBox1.Text = If(pick1.EditValue Is Nothing, "", pick1.EditValue.ToShortDateString)
         End If
 
         nform.emcarga = False
