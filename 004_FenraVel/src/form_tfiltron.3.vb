@@ -148,7 +148,7 @@ Partial Public Class form_tfiltron
         tfiltroa.Text = INIRead(sPath, projeto, "nome_filtroa", "", False, False)
 
         ' An empty result leaves the filter disabled, and its visibility is not changed.
-        If CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
+        If listbox3a.Properties.DataSource IsNot Nothing AndAlso CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
             tfiltroa.Visible = True
             listbox3a.Visible = True
         Else
