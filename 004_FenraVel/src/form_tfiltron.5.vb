@@ -23,7 +23,7 @@ Partial Public Class form_tfiltron
                     Dim d As Integer = DateAndTime.Day(Now)
                     Dim x = wd - Weekday(Now, vbSunday)
                     pick1.EditValue = DateAdd(DateInterval.Day, wd - Weekday(Now, vbSunday) - wd + 1, Now)
-                    pick2.EditValue = DateAdd(DateInterval.Day, x + 1, Now)
+                    pick2.EditValue = DateAdd(DateInterval.Day, x, Now)
                 Case 3
                     Dim ano As Integer
                     Dim validator4 As String
@@ -35,6 +35,7 @@ Partial Public Class form_tfiltron
                     End If
                     Dim arrMeses() = {31, ano, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                     validator4 = DateSerial(Year(Now), Month(Now), arrMeses(Month(Now) - 1))
+                    pick2.EditValue = FormatDateTime(validator4, DateFormat.ShortDate)
                     Dim menor As String = DateSerial(Year(Now), Month(Now), "01")
                     pick1.EditValue = FormatDateTime(menor, DateFormat.ShortDate)
                 Case 4
