@@ -58,6 +58,12 @@ Partial Public Class form_tfiltron
                 If InStr(LCase(vfil(i)), "tfiltro7") > 0 Then
                     fil7 = Mid(Trim(vfil(i)), 10)
                 End If
+                If InStr(LCase(vfil(i)), "tfiltro8") > 0 Then
+                    fil8 = Mid(Trim(vfil(i)), 10)
+                End If
+                If InStr(LCase(vfil(i)), "tfiltro9") > 0 Then
+                    fil9 = Mid(Trim(vfil(i)), 10)
+                End If
 
             Next
         End If
