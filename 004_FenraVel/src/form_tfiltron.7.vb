@@ -167,10 +167,13 @@ Partial Class form_tfiltron
                     Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
                     ' nform.iniciando is True only for the duration of the carrega_sql call,
                     ' marking the reload as coming from here.
-                    nform.iniciando = True
-                    nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    nform.iniciando = False
-                    wait.Close()
+                    Try
+                        nform.iniciando = True
+                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
+                    Finally
+                        nform.iniciando = False
+                        wait.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -184,10 +187,13 @@ Partial Class form_tfiltron
                 vtfiltrof = listbox3f.Text
                 If Trim(INIRead(sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
                     Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    nform.iniciando = True
-                    nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    nform.iniciando = False
-                    wait.Close()
+                    Try
+                        nform.iniciando = True
+                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
+                    Finally
+                        nform.iniciando = False
+                        wait.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -201,10 +207,13 @@ Partial Class form_tfiltron
                 vtfiltroi = listbox3i.Text
                 If Trim(INIRead(sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
                     Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    nform.iniciando = True
-                    nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    nform.iniciando = False
-                    wait.Close()
+                    Try
+                        nform.iniciando = True
+                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
+                    Finally
+                        nform.iniciando = False
+                        wait.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -218,10 +227,13 @@ Partial Class form_tfiltron
                 vtfiltroj = listbox3j.Text
                 If Trim(INIRead(sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
                     Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    nform.iniciando = True
-                    nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    nform.iniciando = False
-                    wait.Close()
+                    Try
+                        nform.iniciando = True
+                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
+                    Finally
+                        nform.iniciando = False
+                        wait.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -238,7 +250,7 @@ Partial Class form_tfiltron
         ' Weekday gives D's position in its week, 1 to 7. Stepping back that many days minus one
         ' lands on position 1. With FirstWeekday 1 (Sunday), a Wednesday gives 4, so the result is
         ' D - 3, the Sunday before. A D that already falls on the first day is returned as is.
-        PrimeiroDiaDaSemana = D - Weekday(CDate(D), FirstWeekday) + 1
+        PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
 
 End Class
