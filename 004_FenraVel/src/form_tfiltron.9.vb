@@ -258,9 +258,10 @@ Partial Public Class form_tfiltron
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim nfiltro As New form4fn
+        Using nfiltro As New form4fn
 
-        nfiltro.ShowDialog()
+            nfiltro.ShowDialog()
+        End Using
         ' Filters are reloaded only after the modal dialog closes.
         nform.recarrega_filtros(0)
     End Sub
