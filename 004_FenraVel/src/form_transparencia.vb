@@ -14,9 +14,13 @@ Public Class form_transparencia
         Dim imgPath As String = INIRead(sPath, projeto, "tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
         ' The image is reloaded from file each time so transparency is applied to the original
         ' rather than stacking on the last result.
-        Dim img1 As New Bitmap(imgPath)
-        img1 = form1.GetImgTransparent(img1, TrackBar1.Value / 10)
-        nform.TabControl1.TabPages(nform.TabControl1.TabPages.Count - 1).BackgroundImage = CType(img1, Bitmap)
+        Dim src As New Bitmap(imgPath)
+        Dim img1 As Bitmap = form1.GetImgTransparent(src, TrackBar1.Value / 10)
+        If img1 IsNot src Then src.Dispose()
+        Dim page = nform.TabControl1.TabPages(nform.TabControl1.SelectedTabPageIndex)
+        Dim oldImg As Image = page.BackgroundImage
+        page.BackgroundImage = CType(img1, Bitmap)
+        If oldImg IsNot Nothing AndAlso oldImg IsNot img1 Then oldImg.Dispose()
         ' Slider steps are tenths, e.g. 7 gives 0.7; the text follows the current culture,
         ' matching CDbl on load.
         Dim transp As String = TrackBar1.Value / 10
