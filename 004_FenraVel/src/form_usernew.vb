@@ -29,13 +29,13 @@ Public Class form_usernew
             If File.Exists(spath) Then
                 lines = System.IO.File.ReadAllLines(spath, System.Text.Encoding.Default)
                 ComboBox1.Items.Clear()
-                For i = 0 To UBound(lines) - 1
+                For i = 0 To UBound(lines)
                     If InStr(lines(i), "nome_stringODBC") > 0 Then
                         Dim nomeconf, nome1 As String
                         Dim ii As Integer
                         nome1 = ""
                         ii = 0
-                        For j = i - 1 To 1 Step -1
+                        For j = i - 1 To 0 Step -1
                             ii = InStr(lines(j), "]")
                             If ii > 0 Then
                                 nome1 = lines(j)
@@ -127,6 +127,16 @@ Public Class form_usernew
                     Text1.Text = decifrar(dread.Item("senha"))
                     SimpleButton1.Visible = False
                     sori = Text1.Text
+                    CheckBox1.Checked = False
+                    gptplus.Checked = False
+                    gptkey.Text = ""
+                    ComboBox1.Text = ""
+                    CheckBox15.Checked = False
+                    CheckBox17.Checked = False
+                    CheckBox2.Checked = False
+                    CheckBox10.Checked = False
+                    CheckBox5.Checked = False
+                    CheckBox8.Checked = False
                     Try
                         If CStr(IIf(IsDBNull(dread.Item("lerbase")), "False", dread.Item("lerbase"))) = "S" Then CheckBox1.Checked = True Else CheckBox1.Checked = False
                         gptplus.Checked = CBool(INIRead(spath, projeto, text2.Text + "_gptplus", "False"))
@@ -140,6 +150,7 @@ Public Class form_usernew
                         If CStr(IIf(IsDBNull(dread.Item("somenteorca")), "False", dread.Item("somenteorca"))) = "S" Then CheckBox5.Checked = True Else CheckBox5.Checked = False
                         If CStr(IIf(IsDBNull(dread.Item("potimizacao")), "False", dread.Item("potimizacao"))) = "S" Then CheckBox8.Checked = True Else CheckBox8.Checked = False
                     Catch ex As Exception
+                        MsgBox("Erro ao ler opções do usuário: " & ex.Message)
                     End Try
                 Else
                     limpa()
@@ -249,14 +260,17 @@ Public Class form_usernew
                 Dim domainController As String = dominio_ad1
                 Dim server As String = "LDAP://"
                 If domainController = "" Then domainController = System.Environment.UserDomainName
-                Dim rede As New DirectoryServices.DirectoryEntry(server & domainController)
-                Dim buscar As New DirectoryServices.DirectorySearcher(rede)
-                Dim retornos As DirectoryServices.SearchResultCollection = buscar.FindAll
-                For Each retorno As DirectoryServices.SearchResult In retornos
-                    If snull(retorno.GetDirectoryEntry.Properties("SAMAccountName").Value, "") <> "" Then
-                        text2.Items.Add(snull(retorno.GetDirectoryEntry.Properties("SAMAccountName").Value, ""))
-                    End If
-                Next
+                Using rede As New DirectoryServices.DirectoryEntry(server & domainController)
+                    Using buscar As New DirectoryServices.DirectorySearcher(rede)
+                        Using retornos As DirectoryServices.SearchResultCollection = buscar.FindAll
+                            For Each retorno As DirectoryServices.SearchResult In retornos
+                                If snull(retorno.GetDirectoryEntry.Properties("SAMAccountName").Value, "") <> "" Then
+                                    text2.Items.Add(snull(retorno.GetDirectoryEntry.Properties("SAMAccountName").Value, ""))
+                                End If
+                            Next
+                        End Using
+                    End Using
+                End Using
                 Exit Sub
             End If
             Dim sq As String
@@ -294,7 +308,7 @@ Public Class form_usernew
                     tipou = "sqlite"
                 End If
             End If
-            tipou = "sqlite"
+            If conu = "" Then tipou = "sqlite"
             Dim cone1 = oconexao(conexaou, "", tipou)
             If cone1 Is Nothing Then
 
@@ -302,7 +316,7 @@ Public Class form_usernew
                 Me.Close()
                 Exit Sub
             End If
-            Dim dread = ExecutaSQLDataReader(sq, conexaou, "sqlite", False, cone1)
+            Dim dread = ExecutaSQLDataReader(sq, conexaou, tipou, False, cone1)
             If dread Is Nothing Then
                 MsgBox("Erro de query externa ao cadastro do usuário!")
                 Me.Close()
@@ -314,6 +328,7 @@ Public Class form_usernew
                     text2.Items.Add(Trim(decifrar(dread.Item("usuario"))))
                 Loop
             Catch ex1 As Exception
+                MsgBox("Erro ao ler usuário: " & ex1.Message)
             Finally
                 dread.Close()
                 cone1.close()
@@ -381,14 +396,6 @@ Public Class form_usernew
             con1 = "Provider=SQLite; Data Source =" & pr_tip & ";Read Uncommitted=true;"
             pr_tip = "sqlite"
             Dim sq As New TextBox
-            sq.Text = "delete from projetos where usuario='" & sqltexto(text2.Text) & "' or usuario='" & sqltexto(cifrar(text2.Text)) & "'"
-            ExecutaSQLScalar(sq, con1, , pr_tip)
-            For i As Integer = 0 To CType(Listbox1, BaseListBoxControl).SelectedItems.Count - 1
-                sq = New TextBox
-                sq.Text = "Insert into projetos (usuario, nomeprojeto) values ('" & sqltexto(text2.Text) & "','" & sqltexto(CType(Listbox1, BaseListBoxControl).SelectedItems(i)) & "')"
-                ExecutaSQLScalar(sq, con1, , pr_tip)
-                grava_auditoria("", "", GlobalVariables.LoginName, "Permissões alteradas ou nao: usuario: " & text2.Text & " projeto: " & CType(Listbox1, BaseListBoxControl).SelectedItems(i))
-            Next
             pro1 = ""
             If Trim(Text1.Text) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
                 MessageBox.Show(Form.ActiveForm, "Senha obrigatória!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -439,6 +446,14 @@ Public Class form_usernew
                 dread.Close()
                 cone.close()
             End If
+            sq.Text = "delete from projetos where usuario='" & sqltexto(text2.Text) & "' or usuario='" & sqltexto(cifrar(text2.Text)) & "'"
+            ExecutaSQLScalar(sq, con1, , pr_tip)
+            For i As Integer = 0 To CType(Listbox1, BaseListBoxControl).SelectedItems.Count - 1
+                sq = New TextBox
+                sq.Text = "Insert into projetos (usuario, nomeprojeto) values ('" & sqltexto(text2.Text) & "','" & sqltexto(CType(Listbox1, BaseListBoxControl).SelectedItems(i)) & "')"
+                ExecutaSQLScalar(sq, con1, , pr_tip)
+                grava_auditoria("", "", GlobalVariables.LoginName, "Permissões alteradas ou nao: usuario: " & text2.Text & " projeto: " & CType(Listbox1, BaseListBoxControl).SelectedItems(i))
+            Next
             If Tag = "primm" Or Tag = "primeiro" Then
                 If Tag = "primeiro" Then
                     INIWrite(spath1, "section", "dprim_" & GlobalVariables.LoginName, Now)
@@ -568,8 +583,8 @@ Public Class form_usernew
                 Exit Function
             End If
             If connstring() <> "" And Trim(propath) <> "" Then
-                constring = Replace(LCase(constring), "path", propath)
-                constring = Replace(LCase(constring), "dirg", propath)
+                constring = Replace(constring, "path", propath, 1, -1, CompareMethod.Text)
+                constring = Replace(constring, "dirg", propath, 1, -1, CompareMethod.Text)
             Else
                 constring = Replace(constring, "path\", "")
             End If
@@ -586,15 +601,18 @@ Public Class form_usernew
             End If
             y.CommandTimeout = 100
             cone.Open()
-            dread = y.ExecuteScalar
-            If result = "noresult" Then
-                Exit Function
-            End If
-            ExecutaSQLScalar = dread
-            If IsDBNull(ExecutaSQLScalar) Then
-                ExecutaSQLScalar = 0
-            End If
-            cone.Close()
+            Try
+                dread = y.ExecuteScalar
+                If result = "noresult" Then
+                    Exit Function
+                End If
+                ExecutaSQLScalar = dread
+                If IsDBNull(ExecutaSQLScalar) Then
+                    ExecutaSQLScalar = 0
+                End If
+            Finally
+                cone.Close()
+            End Try
         Catch ex As Exception
             If Not isetl And etl = "" Then
                 If modo = "desenv" Then
@@ -677,7 +695,7 @@ Public Class form_usernew
                     saut = ja
                 End If
             End If
-            If Trim(sqlup) <> "" And Trim(saut) <> "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
+            If Trim(sqlup) <> "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
                 sq = "update " & sqlup & " set usuarios='" & sqltexto(saut.Replace(text2.Text, "")) & " ' where tabpages='" & Trim(ii) & "' and projeto='" & sqltexto(ComboBox2.SelectedItem) & "'"
                 Dim cone As New TextBox
                 cone.Text = sq
