@@ -44,7 +44,8 @@ Public Class frmData
 
             Next
         Catch ex As Exception
-
+            status.Text = "Erro ao salvar: " & ex.Message
+            Exit Sub
         Finally
             writer.Close()
         End Try
