@@ -390,7 +390,7 @@ Public Class frmStyle
                                 Dim N2 As Integer = InStr(n + 1, fonte, ",")
 
                                 Dim fontname As String = ""
-                                Dim fontsize As Integer = 0
+                                Dim fontsize As Single = 0
 
                                 If N2 > 0 Then fontname = Mid(fonte, n, N2 - n)
 
@@ -398,9 +398,9 @@ Public Class frmStyle
 
                                 N2 = InStr(n + 1, fonte, ",")
 
-                                ' CInt rounds the parsed size, so 8.25 becomes 8. A size of 0, or
+                                ' The parsed size keeps its fraction, so 8.25 stays 8.25. A size of 0, or
                                 ' one with no following comma, leaves the cell without a font.
-                                If N2 > 0 Then fontsize = CInt(Val(Mid(fonte, n, N2 - n)))
+                                If N2 > 0 Then fontsize = CSng(Val(Mid(fonte, n, N2 - n)))
 
                                 If fontsize > 0 Then
 
@@ -460,6 +460,7 @@ Public Class frmStyle
         ' The file is overwritten (append False). Rows removed from the grid disappear from the
         ' file.
         Dim objWriter As New System.IO.StreamWriter(path, False)
+        Try
 
         ' Commits the cell being edited, so its value is included in the file.
         GridView1.EndEdit()
@@ -497,15 +498,15 @@ Public Class frmStyle
 
                 Dim v1 As String = row.Cells(2).Value
 
-                ' Save divides by 100 whenever campox is non-empty, so a typed 15 is written as
-                ' 0.15.
-                If campox <> "" Then
+                ' Save divides a numeric value by 100 only when campox contains "_variation", as
+                ' load does, so a typed 15 is written as 0.15.
+                If InStr(LCase(campox), "_variation") > 0 AndAlso IsNumeric(v1) Then
                     v1 = v1 / 100
                 End If
 
                 Dim v2 As String = row.Cells(3).Value
 
-                If campox <> "" And Trim(v2) <> "" Then
+                If InStr(LCase(campox), "_variation") > 0 And Trim(v2) <> "" Then
                     v2 = v2 / 100
                 End If
 
@@ -531,7 +532,9 @@ Public Class frmStyle
             End If
         Next
 
-        objWriter.Close()
+        Finally
+            objWriter.Close()
+        End Try
 
         MsgBox(acha_idioma("Condição salva!", Nothing, 0), MsgBoxStyle.Information)
 
