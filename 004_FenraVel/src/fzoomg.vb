@@ -14,7 +14,7 @@ Public Class fzoomg
         If ChartControl1.Name = "ChartControl1" Then
             Exit Sub
         End If
-        Dim vPath As String = vpathf(0)
+        vPath = vpathf(0)
 
         Try
             If ChartControl1.Series.Count > 0 Then
@@ -34,11 +34,11 @@ Public Class fzoomg
                     With CType(ChartControl1.Diagram, XYDiagram)
                         'Painel
                         .Panes.Clear()
-                        ' Starting at 1 leaves the first series in the default pane. Only one
-                        ' extra pane is ever added, and every later series is moved into it.
+                        ' Starting at 1 leaves the first series in the default pane. Each later
+                        ' series gets a pane of its own, as in the tab's chart.
                         For Ic = 1 To ChartControl1.Series.Count - 1 ' paineis
                             Dim pane As New XYDiagramPane("The Pane's Name")
-                            If .Panes.Count = 0 Then
+                            If .Panes.Count < Ic Then
                                 .Panes.Add(pane)
                             End If
                             CType(ChartControl1.Series(Ic).View, XYDiagramSeriesViewBase).Pane = pane
