@@ -178,7 +178,9 @@ Public NotInheritable Class SplashScreen
 
 		PictureBox.Refresh()
 		Me.Refresh()
-		abrir()
+		If Not update Then
+			abrir()
+		End If
 
 	End Sub
 
@@ -213,8 +215,13 @@ Public NotInheritable Class SplashScreen
 		If Type.GetType("Mono.Runtime") IsNot Nothing Then proc.StartInfo.Arguments = proc.StartInfo.Arguments.Replace("\", "\\") ' Mono's Process.Start drops single backslashes
 		proc.Start()
 
-		System.Threading.Thread.Sleep(15000)
-		Me.Close()
+		Dim fechar As New System.Windows.Forms.Timer With {.Interval = 15000}
+		AddHandler fechar.Tick, Sub(s, a)
+									fechar.Stop()
+									fechar.Dispose()
+									Me.Close()
+								End Sub
+		fechar.Start()
 	End Sub
 
 
@@ -319,7 +326,7 @@ Public NotInheritable Class SplashScreen
 				Download.DownloadFile(lastupdate, pastaprojeto & "\" & "update.rar")
 				Dim filedestino As String = pastaprojeto
 				Dim fileorigem As String = pastaprojeto & "\" & "update.rar"
-				Dim archive = ArchiveFactory.Open(fileorigem)
+				Using archive = ArchiveFactory.Open(fileorigem)
 				For Each entry In archive.Entries
 					If Not entry.IsDirectory Then
 						If entry.Key = "quavino.exe" Then
@@ -332,6 +339,7 @@ Public NotInheritable Class SplashScreen
 						End If
 					End If
 				Next
+				End Using
 
 				files = Array.FindAll(Directory.GetFiles(Application.StartupPath, "*.dll"), Function(f) LCase(Path.GetFileName(f)) Like "devexpress*.dll") ' Mono: names are case-sensitive
 				For i As Integer = 0 To files.Length - 1
@@ -348,6 +356,7 @@ Public NotInheritable Class SplashScreen
 
 		Catch ex As Exception
 			MsgBox("Erro ao baixar arquivos, versão não atualizada: " & ex.Message & vbCr & "O arquivo update.rar pode ser extraído na pasta raiz manualmente!")
+			abrir()
 			Return
 		End Try
 
@@ -358,7 +367,13 @@ Public NotInheritable Class SplashScreen
 			WaitDiaglo.Refresh()
 
 			lastupdate = update & "/" & projeto & ".zip"
-			Download.DownloadFile(lastupdate, pastaprojeto & "\" & projeto & ".zip")
+			Try
+				Download.DownloadFile(lastupdate, pastaprojeto & "\" & projeto & ".zip")
+			Catch ex As Exception
+				MsgBox("Erro ao baixar arquivos, versão não atualizada: " & ex.Message)
+				abrir()
+				Return
+			End Try
 			Dim filedestino As String = pastaprojeto
 
 			If Not System.IO.Directory.Exists(pastaprojeto & "\" & projeto) Then
