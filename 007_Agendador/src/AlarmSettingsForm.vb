@@ -20,6 +20,7 @@ Public Class AlarmSettingsForm
     Private alarmEnabled(100) As Boolean
     Private alarmParametros(100) As String
     Dim alarmes As String
+    Private ultimoTick As Date
 
 
     Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" _
@@ -60,6 +61,7 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
         For i = 0 To UBound(val)
             Me.ComboBox1.Items.Add(Trim(val(i)))
         Next
+        Array.Clear(nomesalarmes, 0, nomesalarmes.Length)
         For i = 0 To UBound(val)
             If Trim(val(i)) <> "" Then
                 nomesalarmes(i) = Trim(val(i))
@@ -85,6 +87,9 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
     Private Sub AlarmTimer_Tick(sender As System.Object, e As System.EventArgs) Handles AlarmTimer.Tick
 
         Dim culture As New System.Globalization.CultureInfo("pt-BR")
+        Dim agora As Date = Date.Now
+        Dim anterior As Date = If(ultimoTick = Date.MinValue, agora.AddMilliseconds(-AlarmTimer.Interval), ultimoTick)
+        ultimoTick = agora
 
         For i = 0 To 99
             If Trim(nomesalarmes(i)) <> "" Then
@@ -94,10 +99,11 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
                     If IsDate(cdatae) Then
                         Dim [cdate] As Date = cdatae
                         If alarmEnabled(i) = "True" Then
-                            ' Only hour, minute and second are compared, so the date saved with
-                            ' each time is ignored. With a 1000 ms timer, a run fires only when a
-                            ' tick lands inside that exact second.
-                            If Date.Now.Hour = [cdate].Hour And Date.Now.Minute = [cdate].Minute And Date.Now.Second = [cdate].Second Then
+                            ' Only the time of day is used, so the date saved with each time is
+                            ' ignored. A run fires on the first tick at or after that time.
+                            Dim alvo As Date = agora.Date.Add([cdate].TimeOfDay)
+                            If alvo > agora Then alvo = alvo.AddDays(-1)
+                            If alvo > anterior And alvo <= agora Then
                                 ' The first time in the list resets the log, so the repeat times
                                 ' of the same cycle append to it.
                                 If j = 0 Then
@@ -133,15 +139,15 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
         Me.AlarmNotifyIcon.BalloonTipText = "Executando..." & Trim(nomesalarmes(v))
         Me.AlarmNotifyIcon.BalloonTipTitle = "Agendador"
         Me.AlarmNotifyIcon.ShowBalloonTip(60000)
-        ' Only the INI entry is disabled here. The in-memory flag keeps its value until recarrega
-        ' reads the file again.
+        ' The INI entry and the in-memory flag are both disabled here.
         If umavez(v) = "True" Then
             Dim d As String = pconfig()
             INIWrite(d, Trim(nomesalarmes(v)), "alarmenabled", "False", 0)
+            alarmEnabled(v) = False
         End If
         grava_log("executando...", nomesalarmes(v), Now)
         Try
-            Dim p As New Process
+            Using p As New Process
             p.StartInfo.WorkingDirectory = Application.StartupPath
             p.StartInfo.Arguments = alarmParametros(v)
             p.StartInfo.CreateNoWindow = True
@@ -149,16 +155,18 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
             p.StartInfo.FileName = "FenraVel.exe"
             p.StartInfo.RedirectStandardInput = False
             p.StartInfo.RedirectStandardOutput = False
-            p.StartInfo.RedirectStandardError = True
+            p.StartInfo.RedirectStandardError = False
             p.Start()
             p.StartInfo.WindowStyle = ProcessWindowStyle.Minimized
             If aguardar(v) = "True" Then
                 ' This blocks the UI thread, so timer ticks are not handled and times that pass
                 ' during the wait do not fire.
                 p.WaitForExit()
+                ultimoTick = Date.Now
             End If
+            End Using
         Catch ex As Exception
-
+            grava_log("erro ao executar: " & ex.Message, nomesalarmes(v), Now)
         End Try
     End Sub
 
@@ -166,14 +174,15 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
 
 
         If limpa = "limpa" Then
-            ' The log file name comes from the current ComboBox1 text, not from x1.
-            If IO.File.Exists(Application.StartupPath & "\log\log_" & Me.ComboBox1.Text & ".txt") = True Then
-                IO.File.Delete(Application.StartupPath & "\log\log_" & Me.ComboBox1.Text & ".txt")
+            ' The log file name comes from x1.
+            If IO.File.Exists(Application.StartupPath & "\log\log_" & x1 & ".txt") = True Then
+                IO.File.Delete(Application.StartupPath & "\log\log_" & x1 & ".txt")
             End If
         Else
 
-            ' The log folder is not created here, and AppendText throws if it is missing.
-            Dim objWriter As TextWriter = TextWriter.Synchronized(IO.File.AppendText(Application.StartupPath & "\log\log_" & Me.ComboBox1.Text & ".txt"))
+            ' The log folder is created here if it is missing.
+            IO.Directory.CreateDirectory(Application.StartupPath & "\log")
+            Dim objWriter As TextWriter = TextWriter.Synchronized(IO.File.AppendText(Application.StartupPath & "\log\log_" & x1 & ".txt"))
 
             objWriter.WriteLine(Now & " Nome= " & name & " " & x1 & " " & x2)
             objWriter.Close()
@@ -280,6 +289,7 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
     Private Sub AlarmNotifyIcon_DoubleClick(sender As Object, e As EventArgs) Handles AlarmNotifyIcon.DoubleClick
         ' No schedule fires while the form is open this way. Minimizar turns the timer back on.
         AlarmTimer.Enabled = False
+        ultimoTick = Date.MinValue
         Me.Show()
 
     End Sub
@@ -399,13 +409,16 @@ ByVal KeyName As String)
         Dim Path As String
         Dim reg As Microsoft.Win32.RegistryKey
         Path = InputBox("Confirme o caminho do agendador: ", , Application.StartupPath & "\agendador.exe")
+        If Path = "" Then Exit Sub
         ' CreateSubKey opens the per-user Run key or creates it. The value stored there starts the
         ' path at logon.
         reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         With reg
-            .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            Dim runKey As Microsoft.Win32.RegistryKey = .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            If runKey IsNot Nothing Then runKey.Close()
             .SetValue("Agendador", Path)
         End With
+        reg.Close()
         reg = Nothing
         MsgBox("Agendador ativado ao iniciar windows!")
     End Sub
