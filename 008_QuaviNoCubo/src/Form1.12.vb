@@ -32,8 +32,8 @@ Partial Public Class form1
             If InStr(LCase(x), "#variavel#") > 0 Then
                 For w = 0 To dtv.Rows.Count - 1
                     If dtv.Rows(w)("valor") = -999999 Then
-                        x = x.Replace("#variavel#", dtv.Rows(w)("variavel"))
-                        x = x.Replace("#variavel1#", dtv.Rows(w)("variavel1"))
+                        x = Replace(x, "#variavel#", dtv.Rows(w)("variavel"), 1, -1, CompareMethod.Text)
+                        x = Replace(x, "#variavel1#", dtv.Rows(w)("variavel1"), 1, -1, CompareMethod.Text)
                         x = x.Replace("v_", "")
                         Exit For
 
@@ -335,7 +335,7 @@ Partial Public Class form1
                             End If
 
 
-                            acha_controle(ctabpage, TabControl1.TabPages(indextab))
+                            x = x.Replace("#" & cont6 & "#", acha_controle(ctabpage, TabControl1.TabPages(indextab)).Text)
 
                             Dim arquivo As String = pastaprojeto & "\" & pasta & "\ini\" & "tabpage" & Trim(indextab + 1) & "\" & "layout.ini"
 
@@ -345,7 +345,7 @@ Partial Public Class form1
 
                             grava_log("Erro-x-repc-4a= " & x, "name1= " & name1 & " " & ex.Message, "", "")
 
-                            Exit Function
+                            Return x
 
                         End Try
 
