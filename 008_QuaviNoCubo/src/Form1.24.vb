@@ -34,10 +34,12 @@ Partial Public Class form1
         Dim fsramarq As FileStream = New FileStream(".\temp\log_" & projeto & ".html", FileMode.Create, FileAccess.Write)
         ' Written as ISO-8859-1 so the accented Portuguese labels survive.
         Dim stowriter As StreamWriter = New StreamWriter(fsramarq, System.Text.Encoding.GetEncoding("ISO-8859-1"))
+        Try
 
         If System.IO.File.Exists(sarq) Then
-            Dim imageDrawing As Bitmap = New Bitmap(sarq)
-            imageDrawing.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using imageDrawing As Bitmap = New Bitmap(sarq)
+                imageDrawing.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             Dim imageBytes As Byte() = ms.ToArray()
 
             base64String = Convert.ToBase64String(imageBytes)
@@ -110,7 +112,7 @@ Partial Public Class form1
                                     ' If the tab's start line is not followed directly by its end
                                     ' marker, the gap up to the next line is reported as the
                                     ' "Inicio" row.
-                                    If InStr(LCase(log(i + 1)), "fim atualizacao aba " & LCase(vtab)) = 0 Then
+                                    If i < log.length - 1 AndAlso InStr(LCase(log(i + 1)), "fim atualizacao aba " & LCase(vtab)) = 0 Then
                                         dat2 = Mid(CStr(log(i + 1)), 1, 19)
                                         qtd = DateDiff(DateInterval.Second, CDate(dat1), CDate(dat2))
                                         stowriter.WriteLine("<tr><td></td>")
@@ -127,7 +129,7 @@ Partial Public Class form1
                                             ' The component name is the first word of the message.
                                             Dim pb As Integer = InStr(xscript, " ")
                                             Dim qtdant As Long = 0
-                                            If pb > 0 Then
+                                            If pb > 0 AndAlso i < log.length - 1 Then
                                                 Dim script As String = Mid(CStr(log(i + 1)), 27)
                                                 ' If the next line starts with the same word, the
                                                 ' two lines are treated as a pair. The seconds
@@ -146,8 +148,8 @@ Partial Public Class form1
 
                                                 End If
                                             End If
-                                            ' Guard so that log(i + 1) exists.
-                                            If i < log.length - 1 Then
+                                            ' Guard so that log(i + 1) exists, and log(i + 2) when it is needed.
+                                            If i < log.length - 1 AndAlso (i < log.length - 2 OrElse Trim(Mid(CStr(log(i + 1)), 1, 19)) <> "") Then
                                                 dat2 = Mid(CStr(log(i + 1)), 1, 19)
                                                 ' If the next line has a blank timestamp, the line
                                                 ' after it is used instead.
@@ -175,7 +177,9 @@ Partial Public Class form1
 
         stowriter.WriteLine("</table></tr></table>")
         ' Closing flushes the file before the report is opened by its default handler.
-        stowriter.Close()
+        Finally
+            stowriter.Close()
+        End Try
         Dim proc As System.Diagnostics.Process = New System.Diagnostics.Process()
         proc.StartInfo.FileName = ".\temp\log_" & projeto & ".html"
         proc.Start()
