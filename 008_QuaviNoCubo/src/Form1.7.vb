@@ -33,6 +33,8 @@ Partial Public Class form1
                 Dim perm As String = dr3(0)
                 If Trim(dr3(0)) = Trim(INI.INIRead(spath, projeto, "perm_result", "", False, False)) Then
                     Dim perm_mens = Trim(INI.INIRead(spath, projeto, "perm_msg", "", False, False))
+                    dr3.close()
+                    conn.close()
                     If Trim(perm_mens) = "" Then
                         Exit Sub
                     Else
@@ -42,6 +44,9 @@ Partial Public Class form1
                 Else
                     conn.close()
                 End If
+            Else
+                dr3.close()
+                conn.close()
             End If
         End If
         ' Tab indexes are zero-based and section names one-based: index 0 reads "Tabpage1".
@@ -250,10 +255,12 @@ Partial Public Class form1
                         Dim sqlfiltro = 0
 
                         If Trim(INI.INIRead(spath, projeto, "mfiltro", "", False, False)) <> "True" Or modo = "desenv" Then
+                            Dim cmes = Form_tfiltro.ListBox1.Text
                             Dim indice As Integer = Form_tfiltro.ListBox1.SelectedIndex
                             For p = indice To Form_tfiltro.ListBox1.Items.Count - 1
                                 Dim Rw As DataRow = dtve.NewRow
                                 Rw.Item("periodo") = Form_tfiltro.ListBox1.Items(p).ToString()
+                                Form_tfiltro.ListBox1.SelectedIndex = p
 
                                 Dim lsql As String = repc(repq(Trim(lcl(1))), "")
                                 If InStr(LCase(lsql), "select") > 0 Then
@@ -271,6 +278,7 @@ Partial Public Class form1
                                     End If
                                 End If
                             Next
+                            Form_tfiltro.ListBox1.Text = cmes
                         End If
                         executadataini = dtve
                     Else
@@ -278,6 +286,10 @@ Partial Public Class form1
                     End If
                 End If
             Loop
+            leitor.Close()
+            If dtve.Columns.Count > 0 Then
+                Return dtve
+            End If
         End If
         dtve.Columns.Add("periodo")
         dtve.Columns.Add("valor", GetType(Double))
@@ -312,6 +324,7 @@ Partial Public Class form1
         End If
     End Function
     Public Function ExecutaSQLScalar(ByVal sql As String, ByVal constring As String, Optional ByVal result As String = "", Optional ByVal tipo1 As String = "", Optional ByVal gauge As Object = Nothing)
+        Dim conn = Nothing
         Try
             sql = Trim(sql)
             If Trim(sql) = "" Then
@@ -368,11 +381,10 @@ Partial Public Class form1
                 Return verri
             End If
 
-            Dim conn
-            ' The whole string is lowercased before "path" and "dirg" are replaced with propath.
+            ' "path" and "dirg" are replaced with propath regardless of case.
             If Module1.connstring <> "" And Trim(Me.propath) <> "" Then
-                constring = Replace(LCase(constring), "path", Me.propath)
-                constring = Replace(LCase(constring), "dirg", Me.propath)
+                constring = Replace(constring, "path", Me.propath, 1, -1, CompareMethod.Text)
+                constring = Replace(constring, "dirg", Me.propath, 1, -1, CompareMethod.Text)
             Else
                 constring = Replace(constring, "path\", "")
             End If
@@ -395,6 +407,7 @@ Partial Public Class form1
             End If
             conn.Close()
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             If modo = "desenv" Then
                 MessageBox.Show(Form.ActiveForm, "Erro(1scalar): " & ex.Message & vbCr & " query: " & sql & " conexao= " & constring)
             Else
