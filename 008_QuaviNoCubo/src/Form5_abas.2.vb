@@ -151,6 +151,8 @@ Partial Public Class Form5_abas
             If List6.Visible = True Then
                 List6.Items.Clear()
                 Dim t As String
+                Dim conu As Object = Nothing
+                Dim datareaderu As Object = Nothing
                 Try
                     Dim conuse As Boolean = False
                     Dim queryu As String = decifrar(INI.INIRead(spath1, "section", "queryuc"))
@@ -170,9 +172,9 @@ Partial Public Class Form5_abas
                     Dim patus As String = pastaprojeto & "\user.mdb"
                     ' The user.mdb path replaces the "MDBPath" placeholder in the connection
                     ' string.
-                    Dim conu As Object = oconexao(Replace(conexaou, "MDBPath", patus), "", tipocon)
+                    conu = oconexao(Replace(conexaou, "MDBPath", patus), "", tipocon)
                     conu.Open()
-                    Dim datareaderu = odatareader(ocommand(queryu, conu, "", "", tipocon), tipocon)
+                    datareaderu = odatareader(ocommand(queryu, conu, "", "", tipocon), tipocon)
                     While datareaderu.Read()
                         List6.Items.Add(datareaderu(0))
                     End While
@@ -180,6 +182,9 @@ Partial Public Class Form5_abas
 
                 Catch ex As Exception
                     MessageBox.Show(ActiveForm, ex.Message)
+                Finally
+                    If datareaderu IsNot Nothing Then datareaderu.Close()
+                    If conu IsNot Nothing Then conu.Close()
                 End Try
 
                 ' Allowed users are read from pconfigp, not from the pconfig file used for the
@@ -211,10 +216,8 @@ Partial Public Class Form5_abas
             Open1.FileName = "*.bmp; *.jpg; *.png"
 
 
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             Label12.Text = Open1.SafeFileName
-            ' If the dialog is cancelled, FileName keeps the filter pattern, which File.Exists
-            ' rejects, so nothing is copied or loaded.
             If (Trim(Label12.Text) <> "") And File.Exists(Open1.FileName) Then
                 Try
                     ' The copy goes to the application folder under the same file name and
@@ -248,7 +251,7 @@ Partial Public Class Form5_abas
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         ' textbox1 is read in the same "Tabpages<n>" form as the combo, and its digits give the
         ' target position.
-        Dim num As Integer = Mid(textbox1.Text, 9)
+        Dim num As String = Mid(textbox1.Text, 9)
         If IsNumeric(num) Then
             If Val(Mid(ComboBox1.Text, 9)) = Val(num) Then
                 MsgBox("Você não pode mover para a mesma aba!", vbCritical)
@@ -373,8 +376,7 @@ Partial Public Class Form5_abas
                         Dim alterou As Boolean = False
                         For b As Integer = 0 To lines1.Length - 1
                             If InStr(LCase(lines1(b)), "tabpages" & Trim(o) & "_") > 0 Or InStr(LCase(lines1(b)), "tabpages" & Trim(o) & "=") > 0 Then
-                                lines1(b) = Replace(lines1(b), "Tabpage" & Trim(Trim(o)), "Tabpage" & Trim(d))
-                                lines1(b) = Replace(lines1(b), "tabpage" & Trim(Trim(o)), "tabpage" & Trim(d))
+                                lines1(b) = System.Text.RegularExpressions.Regex.Replace(lines1(b), "(?i)(tabpages)" & Trim(o) & "(?=[_=])", "${1}" & Trim(d))
                                 alterou = True
                             End If
                         Next
