@@ -10,8 +10,8 @@ Partial Public Class Form5_abas
     ''' <summary>
     ''' Renames tab folder g to gh, then rewrites the keys that name it. The first move is outside
     ''' any Try, so if it fails (source missing or target already present) the exception propagates
-    ''' and no file is touched. The scenario folder and the two INI rewrites are optional and fail
-    ''' silently.
+    ''' and no file is touched. The scenario folder is optional and fails silently; a failed INI
+    ''' rewrite is shown.
     ''' </summary>
     Public Sub amove(g As Integer, gh As Integer)
         ' Str puts a leading space before a non-negative number, and Trim removes it: 3 gives
@@ -48,7 +48,7 @@ Partial Public Class Form5_abas
                 File.WriteAllLines(fnome, allLines, System.Text.Encoding.Default)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message)
         End Try
 
         Try
@@ -78,7 +78,7 @@ Partial Public Class Form5_abas
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message)
         End Try
 
 
@@ -174,7 +174,7 @@ Partial Public Class Form5_abas
             INIWrite(arq, projeto, Trim(ComboBox1.Text) & "_ttip", TextBox8.Text, False)
 
             If ComboBox1.SelectedIndex >= 0 Then
-                form1.TabControl1.TabIndex = ComboBox1.SelectedIndex
+                form1.TabControl1.SelectedTabPageIndex = ComboBox1.SelectedIndex
             End If
             ' Tab folders are numbered from 1: SelectedIndex 0 maps to TabPage1. A missing folder
             ' is taken to mean a new tab, which is added to the main window. form1 and the demo project
@@ -194,11 +194,11 @@ Partial Public Class Form5_abas
                 ssib = Replace(ssib, "<BR>", vbCr)
                 sti.Text = ssib
                 st.Items.Add(sti)
-                form1.TabControl1.TabPages(itab).SuperTip = st
 
                 ' The settings below are applied only when the index is within the current tab
                 ' count.
-                If itab < count Then
+                If itab >= 0 AndAlso itab < count Then
+                    form1.TabControl1.TabPages(itab).SuperTip = st
                     form1.TabControl1.TabPages(itab).Text = form1.repc(form1.repq(TextBox2.Text), "")
                     If CheckBox8.Checked = True Then
                         form1.TabControl1.TabPages(itab).Text = ""
@@ -248,6 +248,8 @@ Partial Public Class Form5_abas
                         Dim img As New System.Drawing.Bitmap(15, 15)
                         Dim ig As Graphics = Graphics.FromImage(img)
                         ig.DrawImage(imageDataSource, 0, 0, img.Width + 1, img.Height + 1)
+                        ig.Dispose()
+                        imageDataSource.Dispose()
 
                         form1.TabControl1.TabPages(itab).Image = img
 
