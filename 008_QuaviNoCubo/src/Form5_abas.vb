@@ -75,13 +75,17 @@ Partial Public Class Form5_abas
 
 							Dim sqln As String = "Select * from " & sqlup & " where tabpages='" & Trim(nt) & "' and projeto='" & projeto & "'"
 							Dim con As Object = oconexao(conexaou, "", tipou, "")
-							Dim dr As Object = ExecutaSQLDataReader(sqln, conexaou, tipou, False, con)
-							' Only the first matching row is read.
-							If dr.read Then
-								ptabx = dr("usuarios")
-							End If
-							dr.close()
-							con.close()
+							Dim dr As Object = Nothing
+							Try
+								dr = ExecutaSQLDataReader(sqln, conexaou, tipou, False, con)
+								' Only the first matching row is read.
+								If dr.read Then
+									ptabx = dr("usuarios")
+								End If
+							Finally
+								If dr IsNot Nothing Then dr.close()
+								con.close()
+							End Try
 						Else
 							Dim lgintabx As String = Trim(INI.INIRead(form1.pconfigp(), projeto, "tabpages" & Trim(nt) & "_usuarios"))
 							' A list not yet moved to pconfigp stands in spath (see project.carrega).
