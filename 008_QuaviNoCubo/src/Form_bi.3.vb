@@ -344,11 +344,13 @@ Partial Public Class Form_bi
                 ' Both checks leave before tipo.txt, formula.txt and the status text are written.
                 If vachou = False Then
                     MsgBox("Ao menos um campo deve conter valor visivel!")
+                    salva_chart = False
                     Exit Function
                 End If
 
                 If linha = False Then
                     MsgBox("Ao menos um campo deve estar na LINHA ou COLUNA!")
+                    salva_chart = False
                     Exit Function
 
                 End If
