@@ -48,6 +48,8 @@ Partial Public Class Form_bi
         If Trim(queryr) = "" Then
             Exit Sub
         End If
+        Dim ocmd As Object = Nothing
+        Dim ocon1 As Object = Nothing
         Try
             Dim vTypecon As String
             vTypecon = ""
@@ -60,11 +62,9 @@ Partial Public Class Form_bi
             End If
             Dim ocon
             ocon = oconexao(vWildf, "x", vTypecon, "")
-            Dim ocmd As Object = Nothing
             ocmd = ocommand("", ocon, "x", "", vTypecon, "")
             ocmd.CommandTimeout = 5000
             ocmd.Connection.Open()
-            Dim ocon1
             ocon1 = oconexao(vWildf, "", vTypecon, "")
             Dim abc = ExecutaSQLDataReader(queryr, vWildf, vTypecon, False, ocon1)
             ' Only the schema is used: the reader is closed right after GetSchemaTable, without
@@ -358,7 +358,7 @@ Partial Public Class Form_bi
             If Trim(TextBox7.Text) = "" Then
                 Dim arqcarga As String = Application.StartupPath & "\" & pasta & "\ini\" & tabeax & "\" & vgauge & "_formula.ini"
                 If IO.File.Exists(arqcarga) Then
-                    Dim sr1000 As New StreamReader(arqcarga, Encoding.Default)
+                    Using sr1000 As New StreamReader(arqcarga, Encoding.Default)
                     Do While sr1000.Peek <> -1
                         Dim linha20 As String = sr1000.ReadLine()
                         ' Formula lines are comma-separated. Field 0 is ignored, and fields 1 and
@@ -383,7 +383,7 @@ Partial Public Class Form_bi
                         Dim rowArray1 As String() = New String() {Trim(strngu(1)), Trim(strngu(2)), valrepr, rep6, rep7}
                         Me.GridView2.Rows.Add(rowArray1)
                     Loop
-                    sr1000.Close()
+                    End Using
                 Else
                     ' Without a saved file, this mode still gets one empty formula row; the
                     ' TextBox7 mode below adds nothing when its file is missing.
@@ -393,7 +393,7 @@ Partial Public Class Form_bi
             Else
                 Dim arqcarga11 As String = form1.caminhocubo & "\" & TextBox7.Text & "\formula.txt"
                 If IO.File.Exists(arqcarga11) Then
-                    Dim sr1000s As New StreamReader(arqcarga11, Encoding.Default)
+                    Using sr1000s As New StreamReader(arqcarga11, Encoding.Default)
                     Do While sr1000s.Peek <> -1
                         Dim linha20 As String = sr1000s.ReadLine()
                         Dim strngu() As String = Split(linha20, ",")
@@ -408,11 +408,14 @@ Partial Public Class Form_bi
                         ' Mono throws on values beyond the grid's columns (cube mode has three); .NET drops them.
                         Me.GridView2.Rows.Add(rowArray1.Take(GridView2.Columns.Count).ToArray())
                     Loop
-                    sr1000s.Close()
+                    End Using
                 End If
             End If
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, ex.Message)
+        Finally
+            If ocmd IsNot Nothing AndAlso ocmd.Connection IsNot Nothing Then ocmd.Connection.Close()
+            If ocon1 IsNot Nothing Then ocon1.Close()
         End Try
     End Sub
     Private Sub Open1_FileOk(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Open1.FileOk
