@@ -81,7 +81,7 @@ Partial Public Class Form_bi
         If Trim(TextBox7.Text) = "" Then
             GridView2.Columns.Add("tooltip", acha_idioma("Tooltip", Nothing, 0))
             GridView2.Columns.Add("tam", acha_idioma("Tamanho", Nothing, 0))
-            GridView2.Columns(GridView1.Columns.Count - 1).Width = 400
+            GridView2.Columns("tooltip").Width = 400
             GridView2.Width = TabControl1.Width - 50
             GridView2.ScrollBars = ScrollBars.Horizontal
 
@@ -268,7 +268,9 @@ Partial Public Class Form_bi
         GridView1.Columns(9).Width = Math.Max(0, GridView1.Columns(9).MinimumWidth)
         GridView1.Columns(1).Width = 200
         GridView1.Columns(0).Width = 150
-        GridView1.AllowUserToResizeColumns = False
+        If Trim(TextBox7.Text) = "" Then
+            GridView1.AllowUserToResizeColumns = False
+        End If
         GridView1.AllowUserToResizeRows = False
 
     End Sub
@@ -345,7 +347,9 @@ Partial Public Class Form_bi
 
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then
+                Exit Sub
+            End If
             Dim vtmp As String = Open1.SafeFileName
             ' The check looks only at the bare file name inside pastaprojeto. On a clash, "_1" is
             ' inserted before the first dot, so "logo.png" becomes "logo_1.png" and "a.b.png"
@@ -362,7 +366,8 @@ Partial Public Class Form_bi
                 ' earlier "logo_1.png", is replaced.
                 File.Copy(Open1.FileName, pastaprojeto & "\" & vtmp, True)
             Catch ex2 As Exception
-
+                MessageBox.Show(ActiveForm, ex2.Message)
+                Exit Sub
             End Try
 
             'Define variavel "Imagem" no arquivo INI
