@@ -111,7 +111,7 @@ Partial Public Class Form_bi
             processo.StartInfo.FileName = schtasksPath
 
             ' Definir os argumentos do comando
-            processo.StartInfo.Arguments = "/create /tn """ & TextBox7.Text.Replace("""", "") & """ /TR '" & Application.StartupPath & "\quavinoapp.exe " & "' '" & "cliente/" + Trim(projeto) & "/criacubo:" & Trim("tabpage" & form1.TabControl1.SelectedTabPageIndex + 1) & "/" & Trim(vgauge) & "'"
+            processo.StartInfo.Arguments = "/create /tn """ & TextBox7.Text.Replace("""", "") & """ /TR ""\""" & Application.StartupPath & "\quavinoapp.exe\"" \""" & "cliente/" + Trim(projeto) & "/criacubo:" & Trim("tabpage" & form1.TabControl1.SelectedTabPageIndex + 1) & "/" & Trim(vgauge) & "\"""""
 
 
             ' Iniciar o processo
@@ -139,7 +139,7 @@ Partial Public Class Form_bi
 
                         forms_data.ShowDialog()
                     Catch ex As Exception
-
+                        MessageBox.Show(Me, ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 Else
                     MessageBox.Show(ActiveForm, acha_idioma("Formatação de Data apenas em campos de Data!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
