@@ -355,12 +355,14 @@ Partial Public Class Form_bi
 
         If InStr(LCase(vstring), "_memo") > 0 Then
             Dim vcaminho = Application.StartupPath & "\" & pasta & "\ini\" & tabv & "\" & vgauge & ".memo"
-            Dim sr As StreamReader = New StreamReader(vcaminho, System.Text.Encoding.Default)
-            vstring = ""
-            Do While sr.Peek() <> -1
-                vstring = vstring & " " & sr.ReadLine()
-            Loop
-            sr.Close()
+            If File.Exists(vcaminho) Then
+                Dim sr As StreamReader = New StreamReader(vcaminho, System.Text.Encoding.Default)
+                vstring = ""
+                Do While sr.Peek() <> -1
+                    vstring = vstring & " " & sr.ReadLine()
+                Loop
+                sr.Close()
+            End If
         End If
         ' Every lowercase "path" in the project's ODBC string is replaced with the startup folder
         ' before pparceiro gets it.
@@ -394,7 +396,7 @@ Partial Public Class Form_bi
             ' measure listed there is typed ValorLinha instead of Valor.
             Dim svalorlinha = Trim(INIRead(vpath, vgauge, "valorlinha", "", False, False))
             If File.Exists(spath2) Then
-                Dim sr As StreamReader = New StreamReader(spath2, System.Text.Encoding.Default)
+                Using sr As StreamReader = New StreamReader(spath2, System.Text.Encoding.Default)
                 Dim st, st1 As String
                 Do While sr.Peek() <> -1
                     st = sr.ReadLine()
@@ -442,8 +444,8 @@ Partial Public Class Form_bi
                             Dim n1 = 0
                             Dim n2 = 0
                             ' In per-widget mode comp is field 1, read once the split has at least
-                            ' 2 fields. In cube mode it is read after the split has at least 5
-                            ' fields.
+                            ' 2 fields. In cube mode it is field 5, read after the split has at
+                            ' least 6 fields.
                             If Trim(TextBox7.Text) = "" Then
                                 n1 = 1
                                 n2 = 0
@@ -454,7 +456,7 @@ Partial Public Class Form_bi
                             If UBound(xsplit1) >= n1 And Trim(TextBox7.Text) <> "" Then
                                 subtot = Trim(xsplit1(4))
                             End If
-                            If UBound(xsplit1) >= n1 Then
+                            If UBound(xsplit1) >= n2 + 1 Then
                                 comp = Trim(xsplit1(n2 + 1))
                             End If
                             If UBound(xsplit1) >= 2 And Trim(TextBox7.Text) = "" Then
@@ -625,6 +627,7 @@ Partial Public Class Form_bi
                     End If
                 Loop
                 sr.Close()
+                End Using
 
             End If
 
