@@ -46,7 +46,7 @@ Partial Public Class Form_ccubex
     End Sub
 
     Private Sub dcube1a_AfterMoveDimension(sender As Object, e As EventArgs)
-        If dcube1a.Tag <> "" And dcube1.Tag <> "reordena" Then
+        If dcube1a.Tag <> "" And dcube1a.Tag <> "reordena" Then
             dcube1a.Cube.Dims(dcube1a.Tag).MoveTo(TxDimAxis.xda_outside, -1)
             dcube1a.Tag = ""
         Else
@@ -60,8 +60,8 @@ Partial Public Class Form_ccubex
     End Sub
 
     Private Sub dcube1b_AfterMoveDimension(sender As Object, e As EventArgs)
-        If dcube1b.Tag <> "" And dcube1.Tag <> "reordena" Then
-            dcube1b.Cube.Dims(dcube1a.Tag).MoveTo(TxDimAxis.xda_outside, -1)
+        If dcube1b.Tag <> "" And dcube1b.Tag <> "reordena" Then
+            dcube1b.Cube.Dims(dcube1b.Tag).MoveTo(TxDimAxis.xda_outside, -1)
             dcube1b.Tag = ""
         Else
             If Trim(INIRead(pastaprojeto + "\Configs\setup.ini", "Default", "reordena")) = "reordena" And dcube1b.Tag <> "reordena" And dcube1b.Cube.GetAxisDims(TxDimAxis.xda_outside).Count - 1 > 0 Then
@@ -74,8 +74,8 @@ Partial Public Class Form_ccubex
     End Sub
 
     Private Sub dcube1c_AfterMoveDimension(sender As Object, e As EventArgs)
-        If dcube1c.Tag <> "" And dcube1.Tag <> "reordena" Then
-            dcube1c.Cube.Dims(dcube1a.Tag).MoveTo(TxDimAxis.xda_outside, -1)
+        If dcube1c.Tag <> "" And dcube1c.Tag <> "reordena" Then
+            dcube1c.Cube.Dims(dcube1c.Tag).MoveTo(TxDimAxis.xda_outside, -1)
             dcube1c.Tag = ""
         Else
             If Trim(INIRead(pastaprojeto + "\Configs\setup.ini", "Default", "reordena")) = "reordena" And dcube1c.Tag <> "reordena" And dcube1c.Cube.GetAxisDims(TxDimAxis.xda_outside).Count - 1 > 0 Then
@@ -90,7 +90,6 @@ Partial Public Class Form_ccubex
     Private Sub dcube1_OnFiltered(sender As Object, e As EventArgs)
         ' Any filter change on this cube refreshes the active-filter display on form1.
         form1.mostra_filtro()
-        MsgBox(e.ToString)
     End Sub
 
     Private Sub dcube1a_OnFiltered(sender As Object, e As EventArgs)
