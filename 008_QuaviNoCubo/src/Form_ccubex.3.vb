@@ -36,7 +36,7 @@ Partial Public Class Form_ccubex
                         ' percentage of its own percentage.
                         If Mid(f.Name, 1, 5) <> "Perc_" Then
                             If ToolStripButton4.Checked Then
-                                If Not .Cube.Facts.Exists("_P_" & f.Name) Then
+                                If Not .Cube.Facts.Exists("Perc_" & f.Name) Then
                                     Try
                                         ' The formula for fact "Valor" is named "Perc_Valor" and
                                         ' computes "Valor/%Total(Valor)". An exception from
@@ -44,6 +44,7 @@ Partial Public Class Form_ccubex
                                         ' next fact.
                                         .Cube.Facts.AddFormula("Perc_" & f.Name, f.Name & "/%Total(" & f.Name & ")").Active = True
                                     Catch ex As Exception
+                                        Continue For
                                     End Try
                                 End If
                                 If .Facts(f.Name).Visible Then
