@@ -141,6 +141,7 @@ Partial Public Class Form_ccubex
             End If
 
             layoutRs.Open(ltFile, , CursorTypeEnum.adOpenUnspecified, LockTypeEnum.adLockUnspecified)
+            Try
 
             With dcube1
 
@@ -267,6 +268,10 @@ Partial Public Class Form_ccubex
                     Next
                 End If
             End With
+
+            Finally
+                layoutRs.Close()
+            End Try
 
         End If
 
