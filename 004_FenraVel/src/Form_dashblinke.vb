@@ -234,7 +234,7 @@ Public Class Form_dashblinke
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
-        Me.ListBox5.Items.Add(Me.ComboBox3.SelectedItem)
+        If Me.ComboBox3.SelectedItem IsNot Nothing Then Me.ListBox5.Items.Add(Me.ComboBox3.SelectedItem)
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
