@@ -23,7 +23,7 @@ Public Class Form_dashblinke
     Private Sub AdicionarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AdicionarToolStripMenuItem.Click
         ' There is no duplicate check, so the same datasource can be added and saved more than
         ' once.
-        ListBox5.Items.Add(ComboBox3.SelectedItem)
+        If ComboBox3.SelectedItem IsNot Nothing Then ListBox5.Items.Add(ComboBox3.SelectedItem)
     End Sub
 
     Private Sub ExcluirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExcluirToolStripMenuItem.Click
@@ -110,10 +110,11 @@ Public Class Form_dashblinke
 
         Dim s1 As String = INI.INIRead(sPath, projeto, Label2.Text & "_linkdashb")
 
-        ' The list is filled from the _vindashb key only when _linkdashb is empty; blank entries
-        ' are dropped.
+        ' The list is filled from _linkdashb, or from the _vindashb key when _linkdashb is empty;
+        ' blank entries are dropped.
         If Trim(s1) = "" Then
             s1 = INI.INIRead(sPath, projeto, Label2.Text & "_vindashb")
+        End If
             Dim sS() As String
             sS = Split(s1, ",")
             Dim cont As Integer
@@ -124,8 +125,6 @@ Public Class Form_dashblinke
                     ListBox5.Items.Add(Trim(sS(cont)))
                 End If
             Next
-
-        End If
 
     End Sub
 
@@ -217,11 +216,12 @@ Public Class Form_dashblinke
             Catch ex As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & ex.Message)
                 ListBox1.Items.Clear()
+                ListBox2.Items.Clear()
 
             End Try
 
-            ' Restoring saved selections runs even when the query failed, so it may find an empty
-            ' or stale list.
+            ' Restoring saved selections runs even when the query failed, so it may find empty
+            ' lists.
             Dim s3 As String = INI.INIRead(sPath, projeto, Label2.Text & "_linklink")
             Dim s2 As String = INI.INIRead(sPath, projeto, Label2.Text & "_linkcampos")
             If Trim(s2) <> "" Then
@@ -261,7 +261,7 @@ Public Class Form_dashblinke
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
-        ListBox5.Items.Add(ComboBox3.SelectedItem)
+        If ComboBox3.SelectedItem IsNot Nothing Then ListBox5.Items.Add(ComboBox3.SelectedItem)
     End Sub
 
     ''' <summary>
