@@ -167,6 +167,8 @@ Public Class form_dashblink
             Catch ex As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & ex.Message)
                 ListBox1.Items.Clear()
+                ListBox2.Items.Clear()
+                ListBox6.Items.Clear()
 
 
             End Try
