@@ -102,7 +102,7 @@ Partial Public Class form_dashb
         Dim j3 As Integer
         Dim datas As String
         Dim pp3 As String
-        For i3 = 0 To UBound(parts) - 1
+        For i3 = 0 To UBound(parts)
             parte3 = parts(i3)
             If InStr(parte3, "nome_stringODBC") > 0 Then
                 pp3 = ""
@@ -164,7 +164,7 @@ Partial Public Class form_dashb
         Dim j3g As Integer
         Dim datasg As String
         Dim pp3g As String
-        For i3g = 0 To UBound(partsg) - 1
+        For i3g = 0 To UBound(partsg)
             parte3g = partsg(i3g)
             If InStr(parte3g, "nome_stringODBC") > 0 Then
                 pp3g = ""
