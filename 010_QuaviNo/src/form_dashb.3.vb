@@ -12,7 +12,10 @@ Imports DevExpress.XtraPrintingLinks
 Partial Public Class form_dashb
     Inherits System.Windows.Forms.Form
 
+    Private salvoOk As Boolean
+
     Sub salvar()
+        salvoOk = False
 
 
         If query_deletar.Text <> "" Then
@@ -246,6 +249,7 @@ Partial Public Class form_dashb
         varquivo_etl = pastaprojeto & "\datasources\" + pasta + "\" & nometabela + "_valores.ini"
         varquivo_filtros = pastaprojeto & "\datasources\" + pasta + "\" & nometabela + "_dimension.ini"
         ToolStripTextBox1.Text = "Datasource salvo."
+        salvoOk = True
 
 
     End Sub
@@ -467,9 +471,8 @@ Partial Public Class form_dashb
         alertas = Trim(INIRead(sPath, projeto, nometabela & "_emailalerta", "", False, False))
 
         If Trim(alertas) <> "" Then
-            ' The saved value is applied with ";" as the separator. salvar writes this key joined
-            ' with ",".
-            combobox3.Properties.SeparatorChar = ";"c
+            ' The saved value is applied with "," as the separator, as salvar joins this key.
+            combobox3.Properties.SeparatorChar = ","c
             combobox3.SetEditValue(Trim(alertas))
 
         End If
@@ -484,7 +487,7 @@ Partial Public Class form_dashb
         etls = Trim(INIRead(sPath, projeto, nometabela & "_etls", "", False, False))
 
         If Trim(etls) <> "" Then
-            ComboBox4.Properties.SeparatorChar = ";"c
+            ComboBox4.Properties.SeparatorChar = ","c
             ComboBox4.SetEditValue(Trim(etls))
 
         End If
@@ -560,8 +563,9 @@ Partial Public Class form_dashb
         End If
 
         salvar()
+        If Not salvoOk Then Exit Sub
 
-        ' The form closes even when salvar stopped on a validation message.
+        ' The form closes only when salvar got past its validation messages.
         Me.Tag = "novo"
         Me.Close()
 
