@@ -384,7 +384,6 @@ Partial Public Class form_dashb
                 vconexao = decifrar(INI.INIRead(sPath, nomeconexaos, "nome_stringODBC"))
                 ptipo = decifrar(INI.INIRead(sPath, nomeconexaos, "tipo_stringODBC"))
             End If
-            vconexao = Replace(vconexao, "path", pparceiro(pastaprojeto))
 
             If InStr(LCase(ptipo), "postgre") > 0 And InStr(LCase(vconexao), "provider=") = 0 Then
                 vconexao = vconexao + ";provider=postgreSQL"
@@ -401,6 +400,7 @@ Partial Public Class form_dashb
                     INI.INIWrite(sPath, nomeconexaos, "nome_stringODBC", cifrar(vconexao), False)
                 End If
             End If
+            vconexao = Replace(vconexao, "path", pparceiro(pastaprojeto))
             Dim tipo2 As String = acha_tipoc(ptipo)
 
             'ponto 1
