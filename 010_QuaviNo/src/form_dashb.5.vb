@@ -185,6 +185,7 @@ Partial Public Class form_dashb
                 tipo_conex = decifrar(INIRead(sPath, conexao_etl, "nome_stringODBC", String.Empty, False, False))
             End If
 
+            tipo_conex = Replace(tipo_conex, "propath", propath)
             tipo_conex = Replace(tipo_conex, "path", pparceiro(pastaprojeto, ""))
 
             ' The drop must run before the create statement. Its result is not checked, so the
