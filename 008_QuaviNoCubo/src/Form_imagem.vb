@@ -26,7 +26,7 @@ Public Class Form_imagem
 
         ' The folder defaults to "Tabpage" plus the selected index plus one, so index 0 gives
         ' "Tabpage1". A positive acha_tabn result overrides it, and a failure keeps the default.
-        Dim tabn As String = "Tabpage" & Trim(TabControl1.SelectedIndex + 1)
+        Dim tabn As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
 
         Dim indicep As Integer
 
@@ -106,7 +106,7 @@ Public Class Form_imagem
             If System.IO.File.Exists(pathsinal) = True Then
 
 
-                Dim objReader As New System.IO.StreamReader(pathsinal)
+                Using objReader As New System.IO.StreamReader(pathsinal)
 
                 Do While objReader.Peek <> -1
                     Dim linha As String = objReader.ReadLine
@@ -132,6 +132,7 @@ Public Class Form_imagem
                 Loop
 
                 objReader.Close()
+                End Using
 
             End If
 
@@ -152,10 +153,10 @@ Public Class Form_imagem
             End If
             PictureBox1.Load(vload)
             Label2.Text = vload
-            ' Width and height text converts implicitly to Integer, so empty or non-numeric text
-            ' raises a conversion error.
-            PictureBox1.Width = TextBox3.Text
-            PictureBox1.Height = TextBox5.Text
+            ' Width and height text converts implicitly to Integer; empty or non-numeric text
+            ' keeps the box's size.
+            If IsNumeric(TextBox3.Text) Then PictureBox1.Width = TextBox3.Text
+            If IsNumeric(TextBox5.Text) Then PictureBox1.Height = TextBox5.Text
         Else
 
             ' This is a relative name, so it resolves against the current working directory.
@@ -170,25 +171,31 @@ Public Class Form_imagem
         Try
             ' This sets the initial file name shown in the dialog, not a filter.
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Return
 
             ' Only the bare file name is kept, and salvar stores that name as "value".
+            Dim anterior As String = Label2.Text
             Label2.Text = Open1.SafeFileName
             If Trim(Label2.Text) <> "" And System.IO.File.Exists(Open1.FileName) Then
                 Try
                     ' The picked file is copied into the startup folder under that name, replacing
-                    ' any file already there.
+                    ' any file already there. If the copy fails and no file of that name is there,
+                    ' the previous name is kept.
                     System.IO.File.Copy(Open1.FileName, Application.StartupPath & "\" & Label2.Text, True)
                 Catch Ex As Exception
-
+                    If System.IO.File.Exists(Application.StartupPath & "\" & Label2.Text) = False Then
+                        Label2.Text = anterior
+                        MessageBox.Show(ActiveForm, Ex.Message)
+                        Return
+                    End If
                 End Try
 
 
                 If CheckBox2.Checked = True Then
-                    PictureBox1.BackgroundImageLayout = ImageLayout.None
+                    PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
                 Else
-                    PictureBox1.BackgroundImageLayout = ImageLayout.Stretch
+                    PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
 
 
                 End If
@@ -208,10 +215,10 @@ Public Class Form_imagem
 
     Private Sub CheckBox2_CheckedChanged_1(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked = True Then
-            PictureBox1.BackgroundImageLayout = ImageLayout.None
+            PictureBox1.SizeMode = PictureBoxSizeMode.Normal
 
         Else
-            PictureBox1.BackgroundImageLayout = ImageLayout.Stretch
+            PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
 
 
         End If
@@ -305,16 +312,16 @@ Public Class Form_imagem
             linha2 = ""
 
             For i As Integer = 0 To gridview2.ColumnCount - 1
-                ' A separator is added only after non-blank text. Cells "", "1", "5", "a.png" give
-                ' "1;5;a.png", which has three fields.
-                If Trim(linha2) <> "" Then
+                ' A separator goes before every field after the first. Cells "", "1", "5", "a.png"
+                ' give ";1;5;a.png", which keeps its four fields.
+                If i > 0 Then
                     linha2 = linha2 & ";"
                 End If
                 linha2 = linha2 & Row.Cells(i).Value
             Next
 
-            ' The grid's empty new-entry row yields "" and is not written.
-            If linha2 <> "" Then
+            ' The grid's empty new-entry row yields separators only and is not written.
+            If Trim(Replace(linha2, ";", "")) <> "" Then
                 objWriter.WriteLine(linha2)
             End If
         Next
