@@ -20,7 +20,7 @@ Public Class form_envia_emailn
             var = pastaprojeto + "\TXTs\alerta.txt"
 
             If System.IO.File.Exists(var) = True Then
-                Dim objReader As New System.IO.StreamReader(var)
+                Using objReader As New System.IO.StreamReader(var)
 
                 Do While objReader.Peek() <> -1
                     Dim msg = objReader.ReadLine()
@@ -31,14 +31,15 @@ Public Class form_envia_emailn
                         ListBox2.Items.Add(Trim(m(1)))
                     End If
                 Loop
+                End Using
             End If
-            ' Saved addresses are appended after the alert list, so an address found in both
-            ' appears twice. The loop below selects every matching copy.
+            ' Saved addresses missing from the alert list are appended after it, so they can be
+            ' shown as selected.
             n = INI.INIRead(sPath, sessao, "emails")
             If Trim(n) <> "" Then
                 Dim ns() As String = Split(n, ";")
                 For i = 0 To UBound(ns)
-                    ListBox2.Items.Add(ns(i))
+                    If Not ListBox2.Items.Contains(ns(i)) Then ListBox2.Items.Add(ns(i))
                 Next
 
                 For i = 0 To ListBox2.Items.Count - 1
@@ -73,10 +74,16 @@ Public Class form_envia_emailn
                         If Trim(sup) <> "" Then
                             Dim sSql = "Select * from " & sup & " where tabpages='" + Trim(jj) + "' and projeto='" & Replace(projeto, "'", "''") & "'"
                             Dim ObjConn = oconexao(conexaou, "", tipou, "")
-                            Dim oReader = ExecutaSQLDataReader(sSql, conexaou, tipou, False, ObjConn)
-                            If oReader.read Then secsql = oReader("usuarios")
-                            oReader.close()
-                            ObjConn.close()
+                            Try
+                                Dim oReader = ExecutaSQLDataReader(sSql, conexaou, tipou, False, ObjConn)
+                                Try
+                                    If oReader.read Then secsql = oReader("usuarios")
+                                Finally
+                                    oReader.close()
+                                End Try
+                            Finally
+                                ObjConn.close()
+                            End Try
                         Else
                             ' A list still stored in sPath is moved to the pconfigp() file and
                             ' removed from sPath on first read.
