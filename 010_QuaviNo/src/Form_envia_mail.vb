@@ -20,7 +20,7 @@ Public Class Form_envia_mail
             Dim fname As String = form1.pastaprojeto & "\TXTs\alerta.txt"
             Dim login As String
             If File.Exists(fname) Then
-                Dim objReader As New System.IO.StreamReader(fname)
+                Using objReader As New System.IO.StreamReader(fname)
                 Do While objReader.Peek() <> -1
                     login = objReader.ReadLine()
                     If Trim(login) <> "" Then
@@ -30,6 +30,7 @@ Public Class Form_envia_mail
                         ListBox2.Items.Add(Trim(result(1)))
                     End If
                 Loop
+                End Using
             End If
             Dim emails As String
             emails = INIRead(form1.sPath, btabr, "emails")
@@ -38,9 +39,8 @@ Public Class Form_envia_mail
                 Dim res2 As String()
                 res2 = Split(emails, ";")
                 For i1 = 0 To UBound(res2)
-                    ' Saved addresses are added even when alerta.txt already lists them, so an
-                    ' address can appear twice. The loop below selects every matching copy.
-                    ListBox2.Items.Add(res2(i1))
+                    ' Saved addresses that alerta.txt already lists are not added again.
+                    If Not ListBox2.Items.Contains(res2(i1)) Then ListBox2.Items.Add(res2(i1))
                 Next
                 For i1 = 0 To ListBox2.Items.Count - 1
                     For i3 = 0 To UBound(res2)
