@@ -22,8 +22,7 @@ Public Class Form_envia_mail
         If Not File.Exists(arquig) Then
             GoTo pula
         End If
-        Dim sR As StreamReader
-        sR = New StreamReader(arquig)
+        Using sR As New StreamReader(arquig)
         While sR.Peek <> -1
             Dim tstrLine = sR.ReadLine
             If Trim(tstrLine) = "" Then GoTo salta
@@ -34,6 +33,7 @@ Public Class Form_envia_mail
 salta:
         End While
         sR.Close()
+        End Using
 
 pula:
         Dim tempes As String = INIRead(spath, cabe, "emails")
@@ -41,7 +41,7 @@ pula:
         If Trim(tempes) <> "" Then
             Dim res() = Split(tempes, ";")
             For i = 0 To UBound(res)
-                ListBox2.Items.Add(res(i))
+                If Not ListBox2.Items.Contains(res(i)) Then ListBox2.Items.Add(res(i))
             Next
             For ii = 0 To ListBox2.Items.Count - 1
                 For i = 0 To UBound(res)
@@ -75,12 +75,18 @@ pula:
                         Dim SQL = "Select * from " + sqlup + " where tabpages='" + Trim(y) + "' and projeto='" + Replace(projeto, "'", "''") + "'"
                         Dim conex = oconexao(conexaou, "", tipou, "")
 
-                        Dim rsx = ExecutaSQLDataReader(SQL, conexaou, tipou, False, conex)
-                        If rsx.read Then
-                            tempou = rsx("usuarios")
-                        End If
-                        rsx.close()
-                        conex.close()
+                        Try
+                            Dim rsx = ExecutaSQLDataReader(SQL, conexaou, tipou, False, conex)
+                            Try
+                                If rsx.read Then
+                                    tempou = rsx("usuarios")
+                                End If
+                            Finally
+                                rsx.close()
+                            End Try
+                        Finally
+                            conex.close()
+                        End Try
                     Else
                         tempou = Trim(INIRead(spath, projeto, "tabpages" + Trim(y) + "_usuarios"))
                     End If
