@@ -269,6 +269,36 @@ Public Class TabEditorDictionarySchedulerTests
     End Sub
 
     ''' <summary>
+    ''' Fonte de Dados, Salvar e Sair on a query that salvar refuses (a "--" comment): the message is
+    ''' shown and the form stays open with the query typed, so it can be put right and saved.
+    ''' </summary>
+    <Fact>
+    Public Sub DataSource_SaveAndExitRefused_KeepsTheFormOpen()
+        Dim a = AbreDemo()
+        Dim ds As form_dashb = Nothing
+        Dim fechou As Boolean = True
+        Dim consulta As String = ""
+        Dim textos = Answer(DialogResult.OK, Sub() Aciona(a, "mfontededados_Click"),
+               Function(dlg)
+                   If dlg.Text = "Nome novo" Then dlg.Controls.OfType(Of TextBox)().First().Text = "coment_ds"
+                   If Not TypeOf dlg Is form_dashb OrElse ds IsNot Nothing Then Return TypeOf dlg Is form_dashb
+                   ds = CType(dlg, form_dashb)
+                   ds.BeginInvoke(Sub()
+                                      ds.NovoToolStripMenuItem1.PerformClick()
+                                      ds.textbox5.Text = "select * from vendas -- todas"
+                                      ds.SalvarESairToolStripMenuItem.PerformClick()
+                                      fechou = ds.DialogResult <> DialogResult.None OrElse Not ds.Visible
+                                      consulta = ds.textbox5.Text
+                                      ds.Close()
+                                  End Sub)
+                   Return True
+               End Function)
+        Assert.Contains(textos, Function(t) t.Contains("Comentários não permitidos!"))
+        Assert.False(fechou)
+        Assert.Equal("select * from vendas -- todas", consulta)
+    End Sub
+
+    ''' <summary>
     ''' Dados > Campos Calculados lists the formulas saved in Fórmulas padrão as "category : name : expression";
     ''' Adicionar no datasource corrente adds the one picked to the dashboard's current data source, once.
     ''' </summary>
