@@ -74,7 +74,7 @@ Public Class form_conexao
             If InStr(aconex(i), "nome_stringODBC") > 0 Then
                 Dim comando As String = ""
                 Dim pos As Integer = 0
-                For a = i - 1 To 1 Step -1
+                For a = i - 1 To 0 Step -1
                     pos = InStr(aconex(a), "]")
                     If pos > 0 Then
                         comando = aconex(a)
@@ -100,7 +100,7 @@ Public Class form_conexao
                 If InStr(arq(i), "nome_stringODBC") > 0 Then
                     Dim comando As String = ""
                     Dim pos As Integer = 0
-                    For a = i - 1 To 1 Step -1
+                    For a = i - 1 To 0 Step -1
                         pos = InStr(arq(a), "]")
                         If pos > 0 Then
                             comando = arq(a)
