@@ -411,7 +411,7 @@ Public Class form_edit
 
             If tmens <> "" Then
                 For i As Integer = 0 To table.Columns.Count - 1
-                    If tmens.Contains(table.Columns(i).ColumnName) Then
+                    If Array.IndexOf(Split(tmens, ","), table.Columns(i).ColumnName) >= 0 Then
                         List1.SetSelected(i, True)
                     Else
                         List1.SetSelected(i, False)
@@ -437,7 +437,7 @@ Public Class form_edit
             If bmens <> "" Then
 
                 For i As Integer = 0 To table.Columns.Count - 1
-                    If bmens.Contains(table.Columns(i).ColumnName) Then
+                    If Array.IndexOf(Split(bmens, ","), table.Columns(i).ColumnName) >= 0 Then
                         list2.SetSelected(i, True)
                     Else
                         list2.SetSelected(i, False)
@@ -447,7 +447,7 @@ Public Class form_edit
             End If
             If omens <> "" Then
                 For i As Integer = 0 To table.Columns.Count - 1
-                    If omens.Contains(table.Columns(i).ColumnName) Then
+                    If Array.IndexOf(Split(omens, ","), table.Columns(i).ColumnName) >= 0 Then
                         list3.SetSelected(i, True)
                     Else
                         list3.SetSelected(i, False)
@@ -675,7 +675,7 @@ Public Class form_edit
 
         If tmens <> "" Then
             For i As Integer = 0 To table.Columns.Count - 1
-                If tmens.Contains(table.Columns(i).ColumnName) Then
+                If Array.IndexOf(Split(tmens, ","), table.Columns(i).ColumnName) >= 0 Then
                     List1.SetSelected(i, True)
                 Else
                     List1.SetSelected(i, False)
@@ -685,7 +685,7 @@ Public Class form_edit
         If bmens <> "" Then
 
             For i As Integer = 0 To table.Columns.Count - 1
-                If bmens.Contains(table.Columns(i).ColumnName) Then
+                If Array.IndexOf(Split(bmens, ","), table.Columns(i).ColumnName) >= 0 Then
                     list2.SetSelected(i, True)
                 Else
                     list2.SetSelected(i, False)
@@ -695,7 +695,7 @@ Public Class form_edit
         End If
         If omens <> "" Then
             For i As Integer = 0 To table.Columns.Count - 1
-                If omens.Contains(table.Columns(i).ColumnName) Then
+                If Array.IndexOf(Split(omens, ","), table.Columns(i).ColumnName) >= 0 Then
                     list3.SetSelected(i, True)
                 Else
                     list3.SetSelected(i, False)
