@@ -11,6 +11,7 @@ Public Class form_camposautorizados
         If Trim(form_tfiltron.ComboBox2.Text) = "" Then
             MsgBox("Selecione a fonte de dados nos filtros dinamicos primeiro!")
             Me.Close()
+            Exit Sub
         End If
 
         Checked1.Properties.Items.Clear()
@@ -25,8 +26,13 @@ Public Class form_camposautorizados
         Dim vn() As String
         vn = Split(sn, ",")
 
-        ' The comma list checks the matching items.
-        Checked1.SetEditValue(sn)
+        ' The comma list checks the matching items. An empty stored value means every item is
+        ' authorized.
+        If Trim(sn) = "" Then
+            Checked1.CheckAll()
+        Else
+            Checked1.SetEditValue(sn)
+        End If
     End Sub
 
     Private Sub SalvarESairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarESairToolStripMenuItem.Click
