@@ -28,12 +28,12 @@ Public Class form_conexao
         ' Each key containing "nome_stringODBC" marks a named connection. The code walks back to
         ' the nearest line holding "]" to find the section that owns the key. The match is by
         ' substring, so "_web" keys are picked up too.
-        For cl = 0 To UBound(linhas) - 1
+        For cl = 0 To UBound(linhas)
             Dim linha As String = linhas(cl)
             If InStr(linha, "nome_stringODBC") > 0 Then
                 Dim seca As String = ""
                 Dim positionb As Integer = 0
-                For ca = cl - 1 To 1 Step -1
+                For ca = cl - 1 To 0 Step -1
                     positionb = InStr(linhas(ca), "]")
                     If positionb > 0 Then
                         seca = linhas(ca)
@@ -55,12 +55,12 @@ Public Class form_conexao
             End If
         Next
         Dim linhasg As String() = System.IO.File.ReadAllLines(spathg, System.Text.Encoding.Default)
-        For cl = 0 To UBound(linhasg) - 1
+        For cl = 0 To UBound(linhasg)
             Dim linha As String = linhasg(cl)
             If InStr(linha, "nome_stringODBC") > 0 Then
                 Dim seca As String = ""
                 Dim positionb As Integer = 0
-                For ca = cl - 1 To 1 Step -1
+                For ca = cl - 1 To 0 Step -1
                     positionb = InStr(linhasg(ca), "]")
                     If positionb > 0 Then
                         seca = linhasg(ca)
@@ -336,10 +336,15 @@ Public Class form_conexao
         ' (case-insensitive) or numeric text converts; anything else throws InvalidCastException.
         CheckBox27.Checked = Trim(INIRead(spath, projeto, "dconexao", "False", False, False))
         CheckBox1.Checked = Trim(INIRead(spathg, "geral", "conexgeral", "False", False, False))
+        Dim csec As String = acha_idioma(ComboBox1.Text, Nothing, 0)
+        Dim csuf As String = ""
         If acha_idioma(ComboBox1.Text, Nothing, 0) = "Conexão do Projeto" Then
+            csec = projeto
             TextBox3.Text = INIRead(spath, projeto, "stringODBC", "", False, False)
             ComboBox5.SetSelected(achai(acha_conexao(ComboBox1.Text)), True)
         ElseIf acha_idioma(ComboBox1.Text, Nothing, 0) = "Conexão do Projeto Web" Then
+            csec = projeto
+            csuf = "_web"
             TextBox3.Text = INIRead(spath, projeto, "stringODBC_web", "", False, False)
             ComboBox5.SetSelected(achai(acha_conexao(ComboBox1.Text)), True)
         Else
@@ -351,12 +356,12 @@ Public Class form_conexao
             If CheckBox27.Checked Then INIWrite(spcon, ComboBox1.Text, "nome_stringODBC", TextBox3.Text, True)
         End If
         TextBox8.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "delimiter_csv")
-        TextBox1.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "usuario_json")
-        TextBox7.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "token_json")
-        TextBox2.Text = decifrar(INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "senha_json"))
-        TextBox4.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "separador_json")
-        TextBox5.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "decimais_json")
-        TextBox6.Text = INIRead(spath, acha_idioma(ComboBox1.Text, Nothing, 0), "milhares_json")
+        TextBox1.Text = INIRead(spath, csec, "usuario_json" & csuf)
+        TextBox7.Text = INIRead(spath, csec, "token_json" & csuf)
+        TextBox2.Text = decifrar(INIRead(spath, csec, "senha_json" & csuf))
+        TextBox4.Text = INIRead(spath, csec, "separador_json" & csuf)
+        TextBox5.Text = INIRead(spath, csec, "decimais_json" & csuf)
+        TextBox6.Text = INIRead(spath, csec, "milhares_json" & csuf)
     End Sub
 
     ''' <summary>
@@ -394,8 +399,11 @@ Public Class form_conexao
             myOleDbConnection1.open()
             ' Reading the table schema checks more than the login: the provider must also answer a
             ' metadata query.
-            Dim tables As DataTable = myOleDbConnection1.GetSchema("Tables")
-            myOleDbConnection1.close()
+            Try
+                Dim tables As DataTable = myOleDbConnection1.GetSchema("Tables")
+            Finally
+                myOleDbConnection1.close()
+            End Try
             MessageBox.Show(Form.ActiveForm, "Teste realizado com sucesso!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, "Erro ao testar: " & ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -419,9 +427,10 @@ Public Class form_conexao
             INIDelete(spathg, "geral", "hive")
             INIDelete(spathg, "geral", "advantageclient")
             INIDelete(spathg, "geral", "oledb")
+            INIDelete(spathg, "geral", "odbc")
             INIDelete(spathg, acha_idioma(ComboBox1.Text, Nothing, 0), "nome_stringODBC")
             INIDelete(spathg, acha_idioma(ComboBox1.Text, Nothing, 0), "tipo_stringODBC")
-            INIWrite(spathg, projeto, "conexgeral", "False", False)
+            INIWrite(spathg, "geral", "conexgeral", "False", False)
             MsgBox(acha_idioma("Conexão geral limpa!", Nothing, 0))
         End If
     End Sub
@@ -433,7 +442,7 @@ Public Class form_conexao
     Private Sub ComboBox5_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ComboBox5.SelectedIndexChanged
         Select Case ComboBox5.Text
             Case "OLEDB"
-                If Trim(TextBox3.Text) = "" Then TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\mydatabase.mdb;User Id=admin;Password=;"
+                If Trim(TextBox3.Text) = "" And form1.versao = "32" Then TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\mydatabase.mdb;User Id=admin;Password=;"
                 If form1.versao <> "32" Then
                     If Trim(TextBox3.Text) = "" Then TextBox3.Text = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=path\database.accdb"
                 End If
