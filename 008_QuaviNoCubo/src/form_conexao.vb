@@ -287,6 +287,7 @@ Public Class form_conexao
         INIDelete(spathg, "geral", "firebirdclient")
         INIDelete(spathg, "geral", "advantageclient")
         INIDelete(spathg, "geral", "oledb")
+        INIDelete(spathg, "geral", "odbc")
         INIDelete(spathg, acha_idioma(ComboBox1.Text), "nome_stringODBC")
         INIDelete(spathg, acha_idioma(ComboBox1.Text), "tipo_stringODBC")
         INIWrite(spathg, "geral", "conexgeral", "False")
