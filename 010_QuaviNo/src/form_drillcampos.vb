@@ -127,7 +127,7 @@ Public Class form_drillcampos
                     drillcampos_tipo = drillcampos_tipo & snull(row.Cells(4).Value, "") & ","
                     Dim decimais$ = snull(row.Cells(4).Value, "")
                     ' An empty type is allowed. Otherwise it must be exactly "M", exactly "D", or
-                    ' a number from 0 to 6.
+                    ' a whole number from 0 to 6.
                     If decimais$ <> "" Then
                         If Not IsNumeric(decimais$) Then
                             If row.Cells(4).Value <> "M" And row.Cells(4).Value <> "D" Then
@@ -136,7 +136,7 @@ Public Class form_drillcampos
                                 Exit Function
                             End If
                         Else
-                            If row.Cells(4).Value < 0 Or row.Cells(4).Value > 6 Then
+                            If row.Cells(4).Value < 0 Or row.Cells(4).Value > 6 Or CDbl(decimais$) <> Fix(CDbl(decimais$)) Then
                                 MsgBox("Digite decimais em: " & row.Cells(0).Value & " entre 0 e 6 casas!")
                                 salva = False
                                 Exit Function
@@ -155,6 +155,8 @@ Public Class form_drillcampos
                 Call INIWrite(vpath, Me.Label2.Text, "drillcampos", drillcampos, False)
                 MsgBox("Salvo com sucesso.")
             End If
+        Else
+            Call INIWrite(vpath, Me.Label2.Text, "datasource_retro", combobox18.Text, False)
         End If
 
     End Function
