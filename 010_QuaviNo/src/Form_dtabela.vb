@@ -41,14 +41,12 @@ Public Class form_dtabela
         Dim posi As Integer
         sLine = File.ReadAllLines(sPath, System.Text.Encoding.Default)
 
-        ' The last line of the file is not scanned, and the backward header search stops before
-        ' index 0.
-        For i As Integer = 0 To UBound(sLine) - 1
+        For i As Integer = 0 To UBound(sLine)
             conteudo = sLine(i)
             If InStr(conteudo, "nome_stringODBC") > 0 Then
                 posi = 0
                 Dim nome As String = ""
-                For o As Integer = i - 1 To 1 Step -1
+                For o As Integer = i - 1 To 0 Step -1
 
                     posi = InStr(sLine(o), "]")
                     If posi > 0 Then
@@ -107,7 +105,7 @@ Public Class form_dtabela
         srtconex = ""
         tpconexc = ""
 
-        If conexao = "Conexão do Projeto" Or Trim(conexao) = "" Then
+        If conexao = "Conexão do Projeto" Or conexao = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(conexao) = "" Then
             srtconex = INIRead(sPath, projeto, "stringODBC")
             tpconexc = acha_conexao()
 
@@ -141,6 +139,7 @@ Public Class form_dtabela
         Try
             Dim cn As Object = oconexao(srtconex, "", tpconexc, "")
             cn.Open()
+            Try
             Dim dt As DataTable = cn.getschema("Tables")
 
             Dim view_tabela As New DataView(dt)
@@ -158,7 +157,9 @@ Public Class form_dtabela
                 End If
             Next
 
-            cn.close()
+            Finally
+                cn.close()
+            End Try
             ComboBox7.Text = tabes
             If modo <> "desenv" Then
                 DataGridView1.Dock = DockStyle.Fill
@@ -253,9 +254,7 @@ Public Class form_dtabela
     Sub popular()
 
 
-        ' The authorized table is read from sPath, while Button2 and carrega write and read
-        ' table_permis in the per-project config file.
-        Dim tabes As String = decifrar(INIRead(sPath, projeto, "table_permis"))
+        Dim tabes As String = decifrar(INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "table_permis"))
 
         Dim sql As String
 
