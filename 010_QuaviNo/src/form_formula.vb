@@ -24,6 +24,7 @@ Public Class form_formula
                 form1.dash.SelectedDataSource.CalculatedFields.Add(fml, nome)
             Catch ex As Exception
                 MsgBox("Erro ao adicionar: " + ex.Message)
+                Exit Sub
             End Try
             MsgBox("Fórmula adicionada ao datasource corrente!")
         End If
@@ -93,6 +94,10 @@ Public Class form_formula
                     Exit For
                 End If
             Next
+            If TextBox2.Text.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Or InStr(TextBox2.Text, "\") > 0 Then
+                MsgBox("Nome de fórmula inválido!")
+                Exit Sub
+            End If
             arquivo = pastaprojeto + "\TXTs\formulas\" + ComboBox1.Text + "\" + TextBox2.Text + ".ini"
             ' Opened with append False, so saving under an existing name replaces both the formula
             ' file and its description file.
