@@ -68,7 +68,7 @@ Public Class form_map
         Dim itens2() As String
         itens2 = System.IO.File.ReadAllLines(sPath, System.Text.Encoding.Default)
         Dim i As Integer
-        For i = 0 To UBound(itens2) - 1
+        For i = 0 To UBound(itens2)
             Dim strTempText As String
             strTempText = itens2(i)
             If InStr(strTempText, "nome_stringODBC") > 0 Then
