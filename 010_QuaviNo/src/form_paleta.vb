@@ -13,7 +13,9 @@ Public Class form_paleta
         vpaletas = Split(paletas, ",")
 
         For i = 0 To vpaletas.Length - 1
-            ComboBox1.Items.Add(Trim(vpaletas(i)))
+            If Trim(vpaletas(i)) <> "" Then
+                ComboBox1.Items.Add(Trim(vpaletas(i)))
+            End If
         Next i
 
         ' The key is built from Label3's text, so Label3 should hold the dashboard name before the
@@ -29,6 +31,9 @@ Public Class form_paleta
 
     Private Sub NovaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NovaToolStripMenuItem.Click
         Dim vpaleta As String = InputBox("Nome da paleta: ")
+        If Trim(vpaleta) = "" Then
+            Exit Sub
+        End If
 
         For i = 0 To ComboBox1.Items.Count - 1
             If ComboBox1.Items(i) = vpaleta Then
@@ -92,6 +97,9 @@ Public Class form_paleta
         ' Replaces the palette's colours with exactly what the list shows now, so an empty list
         ' stores an empty value.
         INIWrite(spathg, ComboBox1.Text, "paleta", valor, False)
+        If Trim(ComboBox1.Text) <> "" AndAlso Not ComboBox1.Items.Contains(ComboBox1.Text) Then
+            ComboBox1.Items.Add(ComboBox1.Text)
+        End If
         salva_paletas()
         MsgBox("Salvo com sucesso!")
     End Sub
