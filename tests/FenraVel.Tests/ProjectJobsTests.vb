@@ -191,6 +191,24 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub Connections_ClearGeneral_TurnsTheGeneralConnectionOff()
+        ' A general connection saved before: every data source of the project goes through it.
+        Dim geral As String = Path.Combine(pasta, "configs", "config_geral.ini")
+        INI.INIWrite(geral, "geral", "conexgeral", "True")
+        Dim feito As Boolean = False
+        Dim marcada As Boolean = True
+        Answer(DialogResult.Yes, Sub() Invoke(AdminWith("demo"), "mconexoes_Click"),
+               Function(dlg) Em(Of form_conexao)(dlg, feito,
+                                                Sub(c)
+                                                    c.LimparConexãoGeralToolStripMenuItem.PerformClick()
+                                                    c.changed()
+                                                    marcada = c.CheckBox1.Checked
+                                                End Sub))
+        Assert.Equal("False", INI.INIRead(geral, "geral", "conexgeral", "", False, False))
+        Assert.False(marcada)
+    End Sub
+
+    <Fact>
     Public Sub ProjectSettings_Expiry_IsStoredCipheredInTheProjectLicenceFile()
         Dim dll As String = Path.Combine(pasta, "Configs", "config_demo.dll")
         File.Delete(dll)
