@@ -376,4 +376,27 @@ Public Class TabEditorDictionarySchedulerTests
             Directory.Delete(Path.Combine(pasta, "TXTs", "formulas"), True)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Dados > Fórmulas: Salvar with a name that is no file name (a folder separator in it) says so and
+    ''' writes nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub StandardFormulas_NameWithASeparatorIsRefused()
+        AbreDemo()
+        Dim ff As New form_formula
+        vistos.Add(ff)
+        ff.Show()
+        ff.ComboBox1.SelectedIndex = 0
+        Dim tipo = Path.Combine(pasta, "TXTs", "formulas", "Matemática")
+        Try
+            ff.TextBox2.Text = "valor/quantidade"
+            ff.TextBox1.Text = "[valor]/[quantidade]"
+            Dim textos = Answer(DialogResult.OK, Sub() ff.SalvarToolStripMenuItem.PerformClick())
+            Assert.Contains(textos, Function(t) t.Contains("Nome de fórmula inválido!"))
+            Assert.Empty(Directory.GetFileSystemEntries(tipo))
+        Finally
+            Directory.Delete(Path.Combine(pasta, "TXTs", "formulas"), True)
+        End Try
+    End Sub
 End Class
