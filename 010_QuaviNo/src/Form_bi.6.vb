@@ -182,6 +182,7 @@ Partial Public Class Form_bi
     End Sub
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+        If GridView2.CurrentRow Is Nothing Then Exit Sub
         Dim y As Integer
         y = GridView2.CurrentRow.Index
         Dim resultado As System.Data.DataTable
