@@ -51,7 +51,7 @@ Public Class form_edit
         Dim ey1 As String = ComboBox2.Text
         Dim nomeodbc As String = ""
         Dim tipoodbc As String = ""
-        If ey1 = "Conexão do Projeto" Or Trim(ey1) = "" Then
+        If ey1 = "Conexão do Projeto" Or ey1 = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(ey1) = "" Then
             nomeodbc = INIRead(sPath, projeto, "stringODBC")
             tipoodbc = acha_conexao()
         Else
@@ -219,7 +219,7 @@ Public Class form_edit
         Dim ey As String = ComboBox2.Text
         Dim nomeodbc As String = ""
         Dim tipoodbc As String = ""
-        If ey = "Conexão do Projeto" Or Trim(ey) = "" Then
+        If ey = "Conexão do Projeto" Or ey = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(ey) = "" Then
             nomeodbc = INIRead(sPath, projeto, "stringODBC")
             tipoodbc = acha_conexao()
         Else
