@@ -222,13 +222,13 @@ Public Class form_tendencia
                     Dim mat2() As String = Split(l, vbTab)
                     Dim smat() As String = Split(iq, vbTab)
                     Dim tmat As Double = 0
-                    ' UBound − 1 skips the empty element after the last tab. smat is offset by 1
-                    ' because smat(0) holds the row label.
+                    ' UBound − 1 skips the empty element after the last tab. smat is offset by
+                    ' UBound(mat) + 1 because smat(0) to smat(UBound(mat)) hold the row labels.
                     For i2 As Integer = 0 To UBound(mat2) - 1
                         Dim vl As Double = 0
-                        If IsNumeric(smat(i2 + 1)) Then
-                            tmat = tmat + CDbl(smat(i2 + 1))
-                            vl = CDbl(smat(i2 + 1))
+                        If IsNumeric(smat(i2 + UBound(mat) + 1)) Then
+                            tmat = tmat + CDbl(smat(i2 + UBound(mat) + 1))
+                            vl = CDbl(smat(i2 + UBound(mat) + 1))
                         Else
                             vl = 0
                         End If
@@ -247,7 +247,7 @@ Public Class form_tendencia
                         If Trim(slin) <> "" Then
                             slin &= " || "
                         End If
-                        slin = slin & Trim(Replace(snull(smat(i), ""), "'", "''"))
+                        slin = slin & Trim(snull(smat(i), ""))
                     Next
                     rw0(0) = slin
                     rw0(1) = tmat
@@ -352,10 +352,6 @@ Public Class form_tendencia
                 ' stays 0.
                 If disc > 0 Then
                     ang = inc / disc
-                End If
-                ' When the weighted sum is negative, the sign of the slope is flipped.
-                If totlin < 0 Then
-                    ang = ang * (-1)
                 End If
                 ' Intercept b = (Σy − aΣx)/n. ssx is an Integer, so b is rounded to a whole number
                 ' before the forecast. In the example b = (100 − 10·10)/4 = 0.
