@@ -278,10 +278,6 @@ Public Class form_tendenciacubo
                     a1 = soma_xy_anterior / soma_xx_anterior
                 End If
 
-                If ultimo < 0 Then
-                    a1 = a1 * -1
-                End If
-
                 ' Intercept (Σy − slope·Σx) / n. In the 2, 4, 6, 8 example this is (20 − 2·10) / 4
                 ' = 0, and the forecast at x = n + 1 = 5 is 10.
                 a0 = (valor_r_t - (a1 * soma_xx)) / n
