@@ -25,13 +25,17 @@ Public Class form_transparencia
 
         Dim img_fundo = INIRead(spath, projeto, "tabpages" & Trim(form1.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
 
-        Dim bm As New System.Drawing.Bitmap(img_fundo)
+        Dim src As New System.Drawing.Bitmap(img_fundo)
 
         ' TrackBar1 keeps its default range of 0 to 10, so position 7 gives 0.7.
-        bm = form1.GetImgTransparent(bm, TrackBar1.Value / 10)
-        ' The image goes to the last tab page, while the INI keys use the selected tab's number
-        ' (index 0 gives tabpages1).
-        form1.TabControl1.TabPages(form1.TabControl1.TabPages.Count - 1).BackgroundImage = bm
+        Dim bm = form1.GetImgTransparent(src, TrackBar1.Value / 10)
+        src.Dispose()
+        ' The image goes to the selected tab page, whose number the INI keys use (index 0 gives
+        ' tabpages1). The image it replaces is released.
+        Dim page = form1.TabControl1.TabPages(form1.TabControl1.SelectedTabPageIndex)
+        Dim oldImg = page.BackgroundImage
+        page.BackgroundImage = bm
+        If oldImg IsNot Nothing AndAlso oldImg IsNot bm Then oldImg.Dispose()
 
         INIWrite(spath, projeto, "tabpages" & Trim(form1.TabControl1.SelectedTabPageIndex + 1) & "_transp", TrackBar1.Value / 10, False)
 
