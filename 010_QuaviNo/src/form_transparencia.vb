@@ -5,9 +5,13 @@ Public Class form_transparencia
 
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
         Dim img_fundo = INI.INIRead(Module1.sPath, projeto, "tabpages" & Trim(My.Forms.form1.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
-        Dim bmpImage As New Bitmap(img_fundo)
-        bmpImage = form1.GetImgTransparent(bmpImage, TrackBar1.Value / 10)
-        My.Forms.form1.TabControl1.TabPages(My.Forms.form1.TabControl1.TabPages.Count - 1).BackgroundImage = bmpImage
+        Dim src As New Bitmap(img_fundo)
+        Dim bmpImage = form1.GetImgTransparent(src, TrackBar1.Value / 10)
+        src.Dispose()
+        Dim page = My.Forms.form1.TabControl1.TabPages(My.Forms.form1.TabControl1.SelectedTabPageIndex)
+        Dim oldImg = page.BackgroundImage
+        page.BackgroundImage = bmpImage
+        If oldImg IsNot Nothing AndAlso oldImg IsNot bmpImage Then oldImg.Dispose()
         ' The key is the 1-based tab number, so tab index 0 gives "tabpages1_transp". The value is
         ' stored as Value/10, e.g. 7 becomes 0.7.
         Call INI.INIWrite(Module1.sPath, Module1.projeto, "tabpages" & Trim(My.Forms.form1.TabControl1.SelectedTabPageIndex + 1) & "_transp", TrackBar1.Value / 10, False)
