@@ -11,9 +11,9 @@ Partial Public Class form1
 
 
             If connstring() <> "" And Trim(propath) <> "" Then
-                ' Each LCase lowers the whole string, including the propath text already inserted.
-                constring = Replace(LCase(constring), "path", propath)
-                constring = Replace(LCase(constring), "dirg", propath)
+                ' The tokens are matched in any case; the rest of the string keeps its case.
+                constring = Replace(constring, "path", propath, 1, -1, CompareMethod.Text)
+                constring = Replace(constring, "dirg", propath, 1, -1, CompareMethod.Text)
             End If
 
             Dim oconnection
