@@ -41,6 +41,8 @@ Public Class frmData
                 End If
             Next
         Catch ex As Exception
+            status.Text = "Erro ao salvar: " & ex.Message
+            Exit Sub
         Finally
             objWriter.Close()
         End Try
