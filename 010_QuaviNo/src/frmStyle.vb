@@ -15,8 +15,8 @@ Public Class frmStyle
     Dim regra As Integer = 0
     ''' <summary>
     ''' campo1 names the field and the rules file. A non-empty campo2 switches to value-field mode,
-    ''' which hides the total and rule columns and scales values by 100. gridviewy is the grid whose
-    ''' rows are offered when replicating a rule.
+    ''' which hides the total and rule columns; a "_variation" campo2 also scales values by 100.
+    ''' gridviewy is the grid whose rows are offered when replicating a rule.
     ''' </summary>
     Public Sub New(ByVal campo1 As String, Optional ByVal campo2 As String = "", Optional ByVal gridviewy As DataGridView = Nothing)
 
@@ -358,7 +358,7 @@ Public Class frmStyle
 
                         Dim diviva As Object = 1
                         ' Stored values are fractions for "_variation" fields: 0.15 on disk shows
-                        ' as 15. Save divides by 100 whenever campox is non-empty.
+                        ' as 15. Save divides by 100 on the same condition.
                         If InStr(LCase(campox), "_variation") > 0 Then
                             diviva = 100
                         End If
@@ -411,14 +411,14 @@ Public Class frmStyle
                                 Dim ii1 As Integer = InStr(objetovb, "Name=") + 5
                                 Dim ii2 As Integer = InStr(ii1 + 1, objetovb, ",")
                                 Dim nomefont As String = ""
-                                Dim sizefont As Integer = 0
+                                Dim sizefont As Single = 0
                                 If ii2 > 0 Then
                                     nomefont = Mid(objetovb, ii1, ii2 - ii1)
                                 End If
                                 ii1 = InStr(objetovb, "Size=") + 5
                                 ii2 = InStr(ii1 + 1, objetovb, ",")
                                 If ii2 > 0 Then
-                                    ' Val reads "8.25" as 8.25, and the Integer keeps 8. Only the
+                                    ' Val reads "8.25" as 8.25, and the size keeps it. Only the
                                     ' name and a positive size are read back, and the font is
                                     ' rebuilt as Regular.
                                     sizefont = Val(Mid(objetovb, ii1, ii2 - ii1))
@@ -474,6 +474,7 @@ Public Class frmStyle
         ' file. The folder must already exist.
         Dim arqui As String = pastaprojeto & "\" & pasta & "\ini\" & nome_tabela & "\" & campo & "_formatcondition.ini"
         Dim sw As New StreamWriter(arqui, False)
+        Try
         Dim ok As String
         Dim ri As String
         Dim vb As String
@@ -521,13 +522,13 @@ Public Class frmStyle
 
                 ri = row.Cells(2).Value
 
-                If campox <> "" Then
+                If InStr(LCase(campox), "_variation") > 0 AndAlso IsNumeric(ri) Then
                     ' Grid values are multiplied back to fractions: 15 is saved as 0.15. A
-                    ' non-numeric value 1 throws here and nothing after it is written.
+                    ' non-numeric value 1 is written as it is, as load reads it.
                     ri = ri / 100
                 End If
                 vb = row.Cells(3).Value
-                If campox <> "" And Trim(vb) <> "" Then
+                If InStr(LCase(campox), "_variation") > 0 And Trim(vb) <> "" Then
                     vb = vb / 100
                 End If
 
@@ -546,7 +547,9 @@ Public Class frmStyle
             End If
         Next
 
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
         MsgBox(acha_idioma("Condição salva!", Nothing, 0), MsgBoxStyle.Information)
     End Sub
 
