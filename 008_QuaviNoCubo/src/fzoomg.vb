@@ -51,6 +51,7 @@ Public Class fzoomg
         ' section for every setting read below.
         If ChartControl1.Name = "ChartControl1" Then Exit Sub
         Dim vpathf = form1.vpathf(0)
+        vPath = vpathf
         Try
             If ChartControl1.Series.Count > 0 Then 'é maior que 0s0 depois do dataBind
                 Dim vpainel As Boolean = False 'dois pontos geram diferença na soma porque não das pros pontos da previsão o xval de saida. a previsão fica com o xvaldo ultimo da serie. ampliando mais o gráfico poderia até chegar junto, mas vai pegar pontos que não tem dadod e irá fechar em 0
@@ -66,11 +67,11 @@ Public Class fzoomg
                 If vpainel = True And ChartControl1.Diagram.ToString = "(XYDiagram)" Then
                     With TryCast(ChartControl1.Diagram, XYDiagram)
                         .Panes.Clear() 'para nao dar pane duplicada
-                        ' The loop starts at 1, so series 0 stays in the default pane. Only the
-                        ' first new pane is added to the diagram.
+                        ' The loop starts at 1, so series 0 stays in the default pane. Each later
+                        ' series gets a pane of its own, as in the tab's chart.
                         For ii As Integer = 1 To ChartControl1.Series.Count - 1
                             Dim pane2 As New XYDiagramPane("The Pane's Name")
-                            If .Panes.Count = 0 Then .Panes.Add(pane2)
+                            If .Panes.Count < ii Then .Panes.Add(pane2)
                             TryCast(ChartControl1.Series(ii).View, XYDiagramSeriesViewBase).Pane = pane2 'só da prblema duplicando quando são menos de dois séries.. se der problema no reload.. é pq alguma serie não tem pane. O xydiagram pane não serve
                         Next
                     End With
