@@ -265,7 +265,7 @@ Partial Public Class form_tfiltron
 
                         ' The label and list are shown only when the query returned rows. An empty
                         ' result leaves the list disabled.
-                        If CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
+                        If listbox3a.Properties.DataSource IsNot Nothing AndAlso CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
                             tfiltroa.Visible = True
                             listbox3a.Visible = True
                         Else
