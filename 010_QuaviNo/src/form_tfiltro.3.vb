@@ -219,7 +219,7 @@ Partial Public Class Form_tfiltro
                         ' This assumes monta_list set an IListSource such as a DataTable as the
                         ' data source. An empty result disables the box but leaves its visibility
                         ' unchanged.
-                        If CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
+                        If listbox3a.Properties.DataSource IsNot Nothing AndAlso CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
                             tfiltroa.Visible = True
                             listbox3a.Visible = True
                         Else
