@@ -81,7 +81,7 @@ Partial Public Class Form_tfiltro
                     monta_list(listbox3a, pq, "", "a", "", tfiltroa)
                     tfiltroa.Text = INIRead(spath, projeto, "nome_filtroa", "", False, False)
                     ' With no rows the box is disabled, but its visibility is left as it was.
-                    If CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
+                    If listbox3a.Properties.DataSource IsNot Nothing AndAlso CType(listbox3a.Properties.DataSource, System.ComponentModel.IListSource).GetList.Count > 0 Then
                         tfiltroa.Visible = True
                         listbox3a.Visible = True
                     Else
