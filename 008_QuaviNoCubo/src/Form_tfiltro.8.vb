@@ -120,7 +120,7 @@ Partial Public Class Form_tfiltro
     ''' FirstDayOfWeek.System uses the system's first weekday.
     ''' </summary>
     Function PrimeiroDiaDaSemana(ByVal D As Object, Optional ByVal FirstWeekday As FirstDayOfWeek = FirstDayOfWeek.System)
-        PrimeiroDiaDaSemana = D - Weekday(D, FirstWeekday) + 1
+        PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
 
 End Class
