@@ -179,6 +179,6 @@ Partial Public Class form_tfiltron
     ''' with a Sunday start gives 4, so D - 4 + 1 = D - 3, the Sunday.
     ''' </summary>
     Public Function PrimeiroDiaDaSemana(D As Object, Optional FirstWeekday As Integer = 0) As Object
-        PrimeiroDiaDaSemana = D - Weekday(CDate(D), FirstWeekday) + 1
+        PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
 End Class
