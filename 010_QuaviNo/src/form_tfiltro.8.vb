@@ -211,7 +211,7 @@ Partial Public Class Form_tfiltro
 
         ' Weekday returns 1 to 7, counted from FirstWeekday. With vbSunday, a Wednesday gives 4,
         ' so D - 4 + 1 = D - 3, the Sunday before. A Sunday gives 1 and returns D itself.
-        a = D - Weekday(D, FirstWeekday) + 1
+        a = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
 
         PrimeiroDiaDaSemana = a
 
