@@ -82,10 +82,12 @@ Partial Public Class Form_tfiltro
     End Sub
 
     Private Sub form_tfiltro_onclosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close is cancelled, whatever the CloseReason, so the instance and its chosen
-        ' filters survive until it is shown again.
-        e.Cancel = True
-        Me.Hide()
+        ' A close by the user is cancelled, so the instance and its chosen filters survive until
+        ' it is shown again; an application exit or shutdown closes it.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub DateTimePicker_Enter(sender As Object, e As EventArgs) Handles pick2.Enter, pick1.Enter
