@@ -18,10 +18,12 @@ Partial Public Class form_tfiltron
 
     End Sub
     Private Sub form_tfiltro_onclosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is always cancelled and the form is only hidden, so this instance and the values
-        ' picked in it stay alive for the next time it is shown.
-        e.Cancel = True
-        Me.Hide()
+        ' Closing by the user is cancelled and the form is only hidden, so this instance and the
+        ' values picked in it stay alive for the next time it is shown.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
 
     End Sub
     Private Sub DateTimePicker_Enter(sender As Object, e As EventArgs) Handles pick1.Enter, pick2.Enter
