@@ -13,11 +13,14 @@ Partial Public Class Form_tfiltro
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the form, so its control values survive until it is shown again.
+    ''' Closing by the user only hides the form, so its control values survive until it is shown
+    ''' again.
     ''' </summary>
     Private Sub form_tfiltro_onclosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
     Private Sub Form_tfiltro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = form1.Icon
