@@ -432,7 +432,7 @@ Partial Public Class form_tfiltron
             Next
         Catch ex As Exception
             MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) + ex.Message)
-            ListBox1.Items.Clear()
+            ComboBox3.Items.Clear()
         Finally
             ' The wait dialog closes here, so it also closes when the query fails.
             xw.Close()
