@@ -481,7 +481,7 @@ Partial Public Class Form_tfiltro
                 Next
             Catch oErr As Exception
                 MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & oErr.Message)
-                ListBox1.Items.Clear()
+                ComboBox3.Items.Clear()
             Finally
                 ' The wait dialog closes on success and on error alike.
                 waguarde.Close()
