@@ -175,13 +175,13 @@ Partial Public Class form_tfiltron
         If Label4.Visible Or listbox3j.Visible Then wltf = wltf & ",8" : i = 9 Else ultf = 9
 
         onde = 0
-        Dim campos() As String = Split(wltf, ",")
+        Dim campos() As String = Split(wltf.TrimStart(","c), ",")
 
         If campos.Length < 9 Then
 
             For j = 0 To campos.Length - 1
-                ' When tfiltro is hidden, wltf starts with a comma. The empty entry this leaves is
-                ' skipped here, so it uses no display row.
+                ' When tfiltro is hidden, wltf starts with a comma, which is trimmed before Split,
+                ' so no empty entry takes a display row.
                 If Trim(campos(j)) <> "" Then
                     Select Case Trim(campos(j))
                         Case 0
