@@ -155,8 +155,7 @@ Partial Public Class Form_tfiltro
         ultf = 1
 
         ' wseq lists the indexes of the visible groups. When tfiltro is hidden it starts with a
-        ' comma, so Split yields a leading empty entry that the loop skips but aw.Length still
-        ' counts.
+        ' comma, which is trimmed before Split.
         If tfiltro.Visible Then
             wseq = "0"
             w = 1
@@ -214,7 +213,7 @@ Partial Public Class Form_tfiltro
         ' label at 43.
         i = 0
         Dim aw As String()
-        aw = Split(wseq, ",")
+        aw = Split(wseq.TrimStart(","c), ",")
         ' With nine entries in aw, the loop is skipped, the designer positions stay and ultf is 9.
         If aw.Length < 9 Then
 
