@@ -61,7 +61,7 @@ Partial Public Class Form_tfiltro
 
                             ' The table is sorted first and Distinct keeps first-seen order, so
                             ' the list comes out ascending.
-                            Dim lista = (From dr As DataRow In dt_fil Let List As Object = dr(Trim(ComboBox3.Text)) Select List).Distinct
+                            Dim lista = (From dr As DataRow In dt_fil Where Not dr.IsNull(Trim(ComboBox3.Text)) Let List As Object = dr(Trim(ComboBox3.Text)) Select List).Distinct
                             Checked1.Properties.Items.Clear()
                             For Each item As String In lista
                                 Checked1.Properties.Items.Add(item)
