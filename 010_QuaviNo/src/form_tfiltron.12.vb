@@ -56,7 +56,7 @@ Partial Public Class form_tfiltron
                             dt = dt.DefaultView.ToTable
                             ' Distinct keeps the first-seen order, so the sort above is what puts
                             ' the checklist in ascending order.
-                            Dim valores As Object = (From dr As DataRow In dt Select dr.Item(Trim(Me.ComboBox3.Text))).Distinct
+                            Dim valores As Object = (From dr As DataRow In dt Where Not dr.IsNull(Trim(Me.ComboBox3.Text)) Select dr.Item(Trim(Me.ComboBox3.Text))).Distinct
                             Me.Checked1.Properties.Items.Clear()
                             For Each itm As String In valores
                                 Me.Checked1.Properties.Items.Add(itm)
