@@ -277,7 +277,7 @@ Partial Class Form_tfiltro
 
                             allData = allData.DefaultView.ToTable()
 
-                            Dim query = From d In allData Select New With {
+                            Dim query = From d In allData Where Not d.IsNull(Trim(ComboBox3.Text)) Select New With {
                                                    .id = d.Item(Trim(ComboBox3.Text))
                                                    }
 
@@ -287,8 +287,6 @@ Partial Class Form_tfiltro
                             ' the previous list stays.
                             Checked1.Properties.Items.Clear()
 
-                            ' A DBNull value fails the conversion to String and ends in the Catch
-                            ' message.
                             For Each Str As String In distinctSet
                                 Checked1.Properties.Items.Add(Str)
 
