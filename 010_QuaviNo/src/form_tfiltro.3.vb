@@ -5,8 +5,8 @@ Partial Public Class Form_tfiltro
         Dim cfg As String = form1.pconfig()
         ' In integer or string format the text is not expected to be a date, so it is not
         ' validated.
-        If INIRead(cfg, projeto, "formatdate") = "integer" Then Exit Sub
-        If INIRead(cfg, projeto, "formatdate") = "string" Then Exit Sub
+        If LCase(INIRead(cfg, projeto, "formatdate")) = "integer" Then Exit Sub
+        If LCase(INIRead(cfg, projeto, "formatdate")) = "string" Then Exit Sub
         Dim L_data As String = ""
         L_data = ListBox2.Text
         If IsDate(L_data) = False Then
