@@ -20,9 +20,9 @@ Partial Public Class form_tfiltron
 
         pformatdate = pconfig()
 
-        If INIRead(pformatdate, projeto, "formatdate", "") = "integer" Then
+        If LCase(INIRead(pformatdate, projeto, "formatdate", "")) = "integer" Then
 
-        ElseIf INIRead(pformatdate, projeto, "formatdate", "") = "string" Then
+        ElseIf LCase(INIRead(pformatdate, projeto, "formatdate", "")) = "string" Then
 
         Else
             data = ListBox2.Text
