@@ -263,13 +263,13 @@ Partial Public Class Form_tfiltro
     End Sub
 
     ''' <summary>
-    ''' Unlike monta_pick, this reads form1.pconfig() and compares without lowercasing, so only
-    ''' exact "integer" or "string" skips the date check. Validated cannot cancel, so focus is sent
-    ''' back instead.
+    ''' Unlike monta_pick, this reads form1.pconfig(); like it, it compares in lower case, so
+    ''' "integer" or "string" in any case skips the date check. Validated cannot cancel, so focus is
+    ''' sent back instead.
     ''' </summary>
     Private Sub ListBox2_Validated(sender As Object, e As EventArgs) Handles ListBox2.Validated
         Dim pconfig As String = form1.pconfig()
-        Dim fdate As String = INIRead(pconfig, projeto, "formatdate", "", False, False)
+        Dim fdate As String = LCase(INIRead(pconfig, projeto, "formatdate", "", False, False))
         If fdate <> "integer" And fdate <> "string" Then
             If Not IsDate(ListBox2.Text) Then
                 MessageBox.Show(ActiveForm, acha_idioma("Você deve digitar uma data válida!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
