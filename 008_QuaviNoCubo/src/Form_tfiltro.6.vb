@@ -24,7 +24,7 @@ Partial Public Class Form_tfiltro
                     Dim label2_Text As Object = label3_Text - Weekday(Now, FirstDayOfWeek.Sunday)
 
                     pick1.Value = DateAdd(DateInterval.Day, ((label3_Text - Weekday(Now, FirstDayOfWeek.Sunday)) - (label3_Text)) + 1, Now)
-                    Dim t As DateTime = DateAdd(DateInterval.Day, label2_Text + 1, Now)
+                    Dim t As DateTime = DateAdd(DateInterval.Day, label2_Text, Now)
                     If t > pick2.MaxDate Then t = pick2.MaxDate
                     pick2.Value = t
                 Case 3
