@@ -32,9 +32,9 @@ Partial Public Class form_tfiltron
                     ' the today and yesterday presets.
                     pick1.Value = DateAdd(DateInterval.Day, maxlim - Weekday(Now, FirstDayOfWeek.Sunday) - maxlim + 1, Now)
                     Dim ff As Date
-                    ' The end date is Now plus numdias + 1 days. On a Wednesday, numdias is 3, so
-                    ' the end is 4 days after today.
-                    ff = DateAdd(DateInterval.Day, numdias + 1, Now)
+                    ' The end date is Now plus numdias days. On a Wednesday, numdias is 3, so
+                    ' the end is that week's Saturday.
+                    ff = DateAdd(DateInterval.Day, numdias, Now)
                     ' DateTimePicker throws if Value is set outside MinDate..MaxDate, so each
                     ' preset clamps its dates to the picker limits before assigning.
                     If ff > pick2.MaxDate Then
