@@ -28,7 +28,7 @@ Partial Public Class Form_tfiltro
 
                         pick1.Value = DateAdd(DateInterval.Day, i - Weekday(Now, FirstDayOfWeek.Sunday) - i + 1, Now)
 
-                        da = DateAdd(DateInterval.Day, ini + 1, Now)
+                        da = DateAdd(DateInterval.Day, ini, Now)
                         If da > pick2.MaxDate Then
                             da = pick2.MaxDate
                         End If
