@@ -43,6 +43,12 @@ Partial Public Class form_tfiltron
                 If InStr(LCase(s(i)), "tfiltro7") > 0 Then
                     sv7 = Mid(Trim(s(i)), 10)
                 End If
+                If InStr(LCase(s(i)), "tfiltro8") > 0 Then
+                    sV10 = Mid(Trim(s(i)), 10)
+                End If
+                If InStr(LCase(s(i)), "tfiltro9") > 0 Then
+                    sv9 = Mid(Trim(s(i)), 10)
+                End If
 
             Next
         End If
