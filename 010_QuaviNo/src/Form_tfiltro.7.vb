@@ -56,6 +56,12 @@ Partial Public Class Form_tfiltro
                 If InStr(LCase(x(tx)), "tfiltro7") > 0 Then
                     cfiltro7 = Mid(Trim(x(tx)), 10)
                 End If
+                If InStr(LCase(x(tx)), "tfiltro8") > 0 Then
+                    cfiltro8 = Mid(Trim(x(tx)), 10)
+                End If
+                If InStr(LCase(x(tx)), "tfiltro9") > 0 Then
+                    cfiltro9 = Mid(Trim(x(tx)), 10)
+                End If
 
             Next
         End If
