@@ -116,10 +116,13 @@ Partial Public Class form_tfiltron
             If Trim(INIRead(sPath, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3e" Then
                 Dim loader As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
                 ' iniciando is True only for the duration of the reload call.
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                loader.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    loader.Close()
+                End Try
             End If
         Catch ex As Exception
         End Try
@@ -132,10 +135,13 @@ Partial Public Class form_tfiltron
             vtfiltrof = listbox3f.Text
             If Trim(INIRead(sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
                 Dim loader As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                loader.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    loader.Close()
+                End Try
             End If
         Catch ex As Exception
         End Try
@@ -148,10 +154,13 @@ Partial Public Class form_tfiltron
             vtfiltroi = listbox3i.Text
             If Trim(INIRead(sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
                 Dim loader As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                loader.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    loader.Close()
+                End Try
             End If
         Catch ex As Exception
         End Try
@@ -164,10 +173,13 @@ Partial Public Class form_tfiltron
             vtfiltroj = listbox3j.Text
             If Trim(INIRead(sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
                 Dim loader As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                loader.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    loader.Close()
+                End Try
             End If
         Catch ex As Exception
         End Try
