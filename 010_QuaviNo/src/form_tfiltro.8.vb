@@ -125,10 +125,13 @@ Partial Public Class Form_tfiltro
 
                 Dim w2 = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
                 ' iniciando is set only for the duration of the carrega_sql call.
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                w2.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    w2.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -146,10 +149,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(form1.sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
 
                 Dim w2 = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                w2.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    w2.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -166,10 +172,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(form1.sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
 
                 Dim w2 = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                w2.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    w2.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -186,10 +195,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(form1.sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
 
                 Dim w2 = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "", "", False)
-                form1.iniciando = False
-                w2.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "", "", False)
+                Finally
+                    form1.iniciando = False
+                    w2.Close()
+                End Try
             End If
 
         Catch ex As Exception
