@@ -24,10 +24,13 @@ Partial Public Class Form_tfiltro
                     Me.Hide()
                     Dim waitform = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
                     ' iniciando is raised only for the duration of the reload.
-                    form1.iniciando = True
-                    form1.carrega_sql("sim", "", "", False, "", "")
-                    form1.iniciando = False
-                    waitform.Close()
+                    Try
+                        form1.iniciando = True
+                        form1.carrega_sql("sim", "", "", False, "", "")
+                    Finally
+                        form1.iniciando = False
+                        waitform.Close()
+                    End Try
 
                 End If
 
@@ -47,10 +50,13 @@ Partial Public Class Form_tfiltro
 
                     Me.Hide()
                     Dim waitform = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    form1.iniciando = True
-                    form1.carrega_sql("sim", "", "", False, "", "")
-                    form1.iniciando = False
-                    waitform.Close()
+                    Try
+                        form1.iniciando = True
+                        form1.carrega_sql("sim", "", "", False, "", "")
+                    Finally
+                        form1.iniciando = False
+                        waitform.Close()
+                    End Try
 
                 End If
 
