@@ -357,10 +357,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(spath, projeto, "refresh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3" Then
                 Me.Hide()
                 Dim wt As New WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "")
-                form1.iniciando = False
-                wt.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "")
+                Finally
+                    form1.iniciando = False
+                    wt.Close()
+                End Try
             End If
 
             AddHandler listbox3a.EditValueChanged, AddressOf listbox3a_EditValueChanged
@@ -381,10 +384,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(spath, projeto, "refresha", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3a" Then
                 Me.Hide()
                 Dim wt As New WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "")
-                form1.iniciando = False
-                wt.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "")
+                Finally
+                    form1.iniciando = False
+                    wt.Close()
+                End Try
             End If
 
         Catch ex As Exception
@@ -401,10 +407,13 @@ Partial Public Class Form_tfiltro
             If Trim(INIRead(spath, projeto, "refreshb", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3b" Then
                 Me.Hide()
                 Dim wt As New WaitDialogForm("", "Atualizando dados..")
-                form1.iniciando = True
-                form1.carrega_sql("sim", "", "", False, "", "")
-                form1.iniciando = False
-                wt.Close()
+                Try
+                    form1.iniciando = True
+                    form1.carrega_sql("sim", "", "", False, "", "")
+                Finally
+                    form1.iniciando = False
+                    wt.Close()
+                End Try
             End If
 
         Catch ex As Exception
