@@ -240,9 +240,10 @@ Partial Public Class form_tfiltron
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim form4f = New form4fn
-        ' recarrega_filtros runs after the modal dialog closes, however it was closed.
-        form4f.ShowDialog()
+        Using form4f = New form4fn
+            ' recarrega_filtros runs after the modal dialog closes, however it was closed.
+            form4f.ShowDialog()
+        End Using
         form1.recarrega_filtros()
     End Sub
 
