@@ -207,9 +207,10 @@ Partial Public Class Form_tfiltro
         Hide()
     End Sub
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim form4f = New Form4f
-        ' The dialog is modal, so the filters are reloaded only after Form4f closes.
-        form4f.ShowDialog()
+        Using form4f = New Form4f
+            ' The dialog is modal, so the filters are reloaded only after Form4f closes.
+            form4f.ShowDialog()
+        End Using
         form1.recarrega_filtros()
     End Sub
 
