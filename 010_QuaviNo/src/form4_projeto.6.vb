@@ -142,8 +142,9 @@ Partial Public Class form4_projeto
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim f4f As New Form4f
-        f4f.ShowDialog()
+        Using f4f As New Form4f
+            f4f.ShowDialog()
+        End Using
     End Sub
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
         form_conexao.ShowDialog()
