@@ -71,8 +71,9 @@ Partial Public Class form4_projeton
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim fs As New form4fn
-        fs.ShowDialog()
+        Using fs As New form4fn
+            fs.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles RadioButton5.Click
