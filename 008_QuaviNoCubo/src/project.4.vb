@@ -400,8 +400,9 @@ Partial Public Class project
     End Sub
 
     Private Sub FiltrosAdicionaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiltrosAdicionaisToolStripMenuItem.Click
-        Dim f4 As New Form4f
-        f4.ShowDialog()
+        Using f4 As New Form4f
+            f4.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
