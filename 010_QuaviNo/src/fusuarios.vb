@@ -91,6 +91,12 @@ Public Class fusuarios
                     Text1.Text = decifrar(query("senha"))
                     SimpleButton1.Visible = False
                     sori = Text1.Text
+                    CheckBox1.Checked = False
+                    CheckBox15.Checked = False
+                    CheckBox17.Checked = False
+                    CheckBox10.Checked = False
+                    CheckBox5.Checked = False
+                    CheckBox8.Checked = False
                     Try
                         Dim lerbase As String
                         lerbase = IIf(IsDBNull(query("lerbase")) = True, "False", query("lerbase"))
@@ -113,6 +119,7 @@ Public Class fusuarios
                         If optm = "S" Then : CheckBox8.Checked = True
                         Else : CheckBox8.Checked = False : End If
                     Catch ex As Exception
+                        MsgBox("Erro ao ler opções do usuário: " & ex.Message)
                     End Try
                 Else
                     limpa()
@@ -240,7 +247,8 @@ Public Class fusuarios
                 While query1.read
                     text2.Items.Add(Trim(decifrar(query1("usuario"))))
                 End While
-            Catch
+            Catch ex1 As Exception
+                MsgBox("Erro ao ler usuário: " & ex1.Message)
             Finally
                 query1.close()
                 oconexao1.close()
@@ -314,6 +322,11 @@ Public Class fusuarios
                 CheckBox5.Enabled = True
                 CheckBox16.Enabled = True
             End If
+            If Trim(Text1.Text) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
+                MessageBox.Show(Form.ActiveForm, "Senha obrigatória!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Text1.Focus()
+                Exit Sub
+            End If
             sbancousuario = INIRead(spath1, "section", "sqlup", "")
             For i = 0 To List6.Items.Count - 1
                 ' form1 holds the tab names (Module1's vnometab stays empty), as 008's copy of this form reads them
@@ -365,7 +378,7 @@ Public Class fusuarios
                         usuar = usuar2
                     End If
                 End If
-                If Not Trim(sbancousuario) = "" And Not Trim(usuar) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
+                If Not Trim(sbancousuario) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
                     Dim update = "update " & sbancousuario & " set usuarios='" & sqlvalor(usuar.Replace(text2.Text, "")) & " ' where tabpages='" & sqlvalor(Trim(tabn)) & "' and projeto='" & sqlvalor(projeto) & "'"
                     form1.ExecutaSQLScalar(New TextBox With {.Text = update}, conexaou, "", tipou, Nothing, "")
                     Dim query As Object
@@ -404,11 +417,6 @@ Public Class fusuarios
 
             usuar = ""
             Dim upd = ""
-            If Trim(Text1.Text) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
-                MessageBox.Show(Form.ActiveForm, "Senha obrigatória!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Text1.Focus()
-                Exit Sub
-            End If
             Dim lm As String
             lm = usuar
             If Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
