@@ -123,6 +123,10 @@ Public Class fusuarios
 
 
                     sori = Text1.Text
+                    CheckBox1.Checked = False
+                    CheckBox2.Checked = False
+                    CheckBox5.Checked = False
+                    CheckBox3.Checked = False
 
                     Try
                         rtipo = IIf(IsDBNull(oreader("lerbase")), "False", oreader("lerbase"))
@@ -149,7 +153,8 @@ Public Class fusuarios
                         Else
                             CheckBox3.Checked = False
                         End If
-                    Catch
+                    Catch ex1 As Exception
+                        MsgBox("Erro ao ler opções do usuário: " & ex1.Message)
                     End Try
                 Else
                     limpa()
@@ -343,6 +348,11 @@ Public Class fusuarios
             CheckBox16.Enabled = True
 
         End If
+        If Trim(Text1.Text) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
+            MessageBox.Show(Form.ActiveForm, "Senha obrigatória!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Text1.Focus()
+            Exit Sub
+        End If
         se = INIRead(spath1, "section", "sqlup", "")
 
 
@@ -400,7 +410,7 @@ Public Class fusuarios
                 End If
             End If
 
-            If Trim(se) <> "" And Trim(s) <> "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
+            If Trim(se) <> "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
                 s1 = "update " & se & " set usuarios='" & sqlstr(s.Replace(text2.Text, "")) & " ' where tabpages='" & sqlstr(Trim(tb)) & "' and projeto='" & sqlstr(projeto) & "'"
                 form1.ExecutaSQLScalar(s1, form1.conexaou, "oledb")
                 s1 = "Select * from " & se & " where tabpages='" & sqlstr(Trim(tb)) & "' and projeto='" & sqlstr(projeto) & "'"
@@ -432,11 +442,6 @@ Public Class fusuarios
 
         ss = ""
         s22 = ""
-        If Trim(Text1.Text) = "" And Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
-            MessageBox.Show(Form.ActiveForm, "Senha obrigatória!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Text1.Focus()
-            Exit Sub
-        End If
         s222 = ss
         If Trim(decifrar(INIRead(spath1, "section", "queryuc", ""))) = "" Then
 
