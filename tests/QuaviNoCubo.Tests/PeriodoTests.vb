@@ -34,4 +34,15 @@ Public Class PeriodoTests
         Assert.Empty(ProjetoDemo.Dialogos)
         Assert.False(t.Visible)
     End Sub
+
+    ''' <summary>"Semana Atual" of the period list takes the current week, Sunday to Saturday.</summary>
+    <Fact>
+    Public Sub PeriodList_CurrentWeek_RunsFromSundayToSaturday()
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.Form_tfiltro
+        t.Show()
+        t.ComboBox1.SelectedIndex = 2
+        Assert.Equal(DayOfWeek.Sunday, t.pick1.Value.DayOfWeek)
+        Assert.Equal(DayOfWeek.Saturday, t.pick2.Value.DayOfWeek)
+        Assert.Equal(6, (t.pick2.Value.Date - t.pick1.Value.Date).Days)
+    End Sub
 End Class
