@@ -68,6 +68,24 @@ Public Class Form_criaNETTests
     End Sub
 
     <Fact>
+    Public Sub MontaSql_QueryOverTwoLinesBuildsTheCube()
+        ' a cube "linhas": the sample's definition, with its query written over two lines
+        Dim linhas As String = Path.Combine(exe, "bi", "linhas")
+        Directory.CreateDirectory(linhas)
+        For Each f In Directory.GetFiles(Path.Combine(exe, "bi", "vendas"), "*.t*")
+            File.Copy(f, Path.Combine(linhas, Path.GetFileName(f)), True)
+        Next
+        File.WriteAllText(Path.Combine(linhas, "sql.txt"), "select data, produto, regiao, vendedor, quantidade, valor" & vbLf & "from vendas" & vbLf)
+        File.Delete(Path.Combine(saida, "linhas.cub"))
+
+        Dim rc = Roda("/u/p/criadatacubo/linhas/linhas/" & Conexao & "/" & saida.Replace("/", "\") & "\//sim", True)
+
+        Assert.Equal(0, rc)
+        Assert.Contains("2024-07-04 00:00:00" & vbTab & "Notebook" & vbTab & "Sul" & vbTab & "Bruno", File.ReadAllText(Path.Combine(saida, "linhas.cub")))
+        Assert.Equal("ok", File.ReadAllText(Path.Combine(linhas, "final.txt")).Trim(ChrW(&HFEFF), ChrW(13), ChrW(10)))
+    End Sub
+
+    <Fact>
     Public Sub MontaSql_BadConnectionStringLogsTheError()
         Dim rc = Roda("/u/p/criadatacubo/vendas/vendas/" & Conexao.Replace("3306", "1") & "/" & saida.Replace("/", "\") & "\//sim", True)
 
