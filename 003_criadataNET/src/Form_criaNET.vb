@@ -337,7 +337,7 @@ Public Class Form_criaNET
                         strSQLx = ""
 
                         Do Until Not sr3.Peek <> -1
-                            strSQLx = strSQLx + sr3.ReadLine
+                            strSQLx = strSQLx + " " + sr3.ReadLine
                         Loop
                         sr3.Close()
 
@@ -1040,7 +1040,7 @@ Public Class Form_criaNET
                                 strSQLx = ""
                                 Do Until Not sr13.Peek <> -1
                                     Dim linec As String = sr13.ReadLine
-                                    strSQLx = strSQLx + linec
+                                    strSQLx = strSQLx + " " + linec
                                 Loop
                                 sr13.Close()
                             End If
