@@ -155,4 +155,13 @@ Public Class SplashScreenTests
         Assert.False(Directory.Exists(Path.Combine(pasta, "demo")))
         Assert.Equal({"quavinoapp.exe cliente/demo/update=sim/isquavino=True/isprojeto=True/versao=32"}, Started())
     End Sub
+
+    <Fact>
+    Public Sub Update_MissingProjectZip_StopsUpdateAndStartsApp()
+        ServeUpdates()
+        File.Delete(Path.Combine(servidor, "demo.zip"))
+        RunQuavino("cliente/demo/update=sim/isprojeto=True/versao=32")
+        Assert.False(Directory.Exists(Path.Combine(pasta, "demo")))
+        Assert.Equal({"quavinoapp.exe cliente/demo/update=sim/isprojeto=True/versao=32"}, Started())
+    End Sub
 End Class
