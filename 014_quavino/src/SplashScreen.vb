@@ -140,7 +140,7 @@ Public NotInheritable Class SplashScreen
                 webClient.DownloadFile(zipUrl, pastaprojeto + "\MelleTecBI_Atualizacao\FenraVel Atualizacao Desktop.zip")
 
                 Dim filename As String = pastaprojeto + "\MelleTecBI_Atualizacao"
-                Dim archive As IArchive = ArchiveFactory.Open(pastaprojeto + "\MelleTecBI_Atualizacao\FenraVel Atualizacao Desktop.zip")
+                Using archive As IArchive = ArchiveFactory.Open(pastaprojeto + "\MelleTecBI_Atualizacao\FenraVel Atualizacao Desktop.zip")
                 For Each entry As IArchiveEntry In archive.Entries
                     If Not entry.IsDirectory AndAlso Not entry.FilePath = "FenraVel.exe" Then
 
@@ -153,6 +153,7 @@ Public NotInheritable Class SplashScreen
 
 
                 Next
+                End Using
 
                 Dim dt As Date
 
@@ -185,7 +186,12 @@ Public NotInheritable Class SplashScreen
         If isprojeto = True Then
 
             zipUrl = link + "/" + projeto + ".zip"
-            webClient.DownloadFile(zipUrl, pastaprojeto + "\" + projeto + ".zip")
+            Try
+                webClient.DownloadFile(zipUrl, pastaprojeto + "\" + projeto + ".zip")
+            Catch ex As Exception
+                MsgBox("Erro ao baixar arquivos, versão não atualizada: " + ex.Message)
+                abrir()
+            End Try
             Dim proc As Process
             Dim srcpath As String = pastaprojeto
             'primeira vez que abre o projeto fazer de novo no local final
