@@ -244,7 +244,7 @@ terminar:
         For Each templ In templates
             ' File.Copy without overwrite throws if the target exists, and nothing here catches
             ' it. An old project without a Templates folder gives an empty list above.
-            File.Copy(templ, templ.Replace(oldp, projeto))
+            File.Copy(templ, pastaprojeto + "\" + pasta + "\Templates\" + Path.GetFileName(templ).Replace(oldp, projeto))
         Next
 
         'copy file to new project
