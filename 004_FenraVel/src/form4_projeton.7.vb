@@ -370,11 +370,10 @@ Partial Class form4_projeton
             End If
         End If
 
-        ' The default "=" adds an empty field. When the box is checked, "imagem" is appended
-        ' directly after the script name instead.
+        ' The default "=" adds an empty field. When the box is checked, that field holds "imagem".
         Dim imagemss As String = "="
 
-        If CheckBox44.Checked = True Then imagemss = "imagem"
+        If CheckBox44.Checked = True Then imagemss = "=imagem"
 
 
         Dim somenteanexos As String = "="
