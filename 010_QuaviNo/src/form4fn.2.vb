@@ -99,17 +99,16 @@ Partial Public Class form4fn
         Dim conex$ = INIRead(pfg, projeto, "conexao_filtros", "", False, False)
         Dim conexw$ = INIRead(pfg, projeto, "conexao_filtros_web", "", False, False)
 
-        ' Encoding.Default reads the file in the system ANSI code page. The loop stops one line
-        ' before the end, so the final line is never tested. An empty file gives UBound -1 and the
-        ' loop does not run.
+        ' Encoding.Default reads the file in the system ANSI code page. An empty file gives UBound
+        ' -1 and the loop does not run.
         Dim fs = ReadAllLines(sPath, Encoding.Default)
-        For i = 0 To UBound(fs) - 1
+        For i = 0 To UBound(fs)
             str = fs(i)
             ' A line holding nome_stringODBC marks a named connection. Its name is taken from the
             ' nearest line above that contains "]".
             If InStr(str, "nome_stringODBC") > 0 Then
                 Dim str4 = "", p = 0
-                For i4 = i - 1 To 1 Step -1
+                For i4 = i - 1 To 0 Step -1
                     p = InStr(fs(i4), "]")
                     If p > 0 Then
                         str4 = fs(i4)
@@ -143,11 +142,11 @@ Partial Public Class form4fn
         ' The second file is parsed the same way. Its connections go only to the eight non-web
         ' boxes, not to ComboBox1. A name found in both files is listed twice.
         Dim fs2 = ReadAllLines(spathg, Encoding.Default)
-        For i = 0 To UBound(fs2) - 1
+        For i = 0 To UBound(fs2)
             str = fs2(i)
             If InStr(str, "nome_stringODBC") > 0 Then
                 Dim str4 = "", p = 0
-                For i4 = i - 1 To 1 Step -1
+                For i4 = i - 1 To 0 Step -1
                     p = InStr(fs2(i4), "]")
                     If p > 0 Then
                         str4 = fs2(i4)
