@@ -72,7 +72,7 @@ Partial Public Class Form_bi
 
             ' In the order monta_grid builds GridView1, index 11 is the "formatar" link column.
             ' Moving or inserting columns shifts these indexes.
-            If e.ColumnIndex = 11 Or e.ColumnIndex = 9 Then
+            If e.ColumnIndex = 11 Then
 
                 ' Conditional formatting opens only for rows typed "Valor" and only after a pivot
                 ' exists. Otherwise the information message is shown.
@@ -101,7 +101,7 @@ Partial Public Class Form_bi
 
             ' In the order monta_grid builds GridView1, index 12 is the "expandir" link column.
             ' The date options dialog opens only for rows typed "Data".
-            If e.ColumnIndex = 10 Or e.ColumnIndex = 12 Then
+            If e.ColumnIndex = 12 Then
                 If CType(GridView1.Rows(e.RowIndex).Cells("tipo"), DataGridViewComboBoxCell).Value = "Data" Then
                     Try
                         Dim fd As New frmData()
@@ -216,7 +216,7 @@ Partial Public Class Form_bi
 
         GridView2.Columns.Add("tam", acha_idioma("Tamanho", Nothing, 0))
 
-        GridView2.Columns(GridView1.Columns.Count - 1).Width = 400
+        GridView2.Columns("tooltip").Width = 400
         GridView2.Width = TabControl1.Width - 50
 
         GridView2.ScrollBars = ScrollBars.Horizontal
