@@ -277,6 +277,7 @@ Partial Public Class Form_bi
                         Next
                         readerlink.close()
                         conexaolink.close()
+                        scommlink.Connection.close()
                     End If
 
                     ' Sorting runs unless CheckBox13 is ticked and the gauge's naoordenar is
@@ -528,6 +529,8 @@ Partial Public Class Form_bi
                     ' Any failure while loading is shown as a message, and rows already added
                     ' to the grids are kept.
                     MessageBox.Show(Form.ActiveForm, erro.Message)
+                    If scomm IsNot Nothing Then scomm.Connection.close()
+                    If resquivo IsNot Nothing Then resquivo.Close()
                 End Try
             End If
         End If
