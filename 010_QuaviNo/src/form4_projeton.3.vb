@@ -140,6 +140,8 @@ Partial Public Class form4_projeton
         Dim spathprojeto As String = spath1
 
 
+        ComboBoxEdit4.Properties.Items.Clear()
+        ComboBoxEdit1.Properties.Items.Clear()
         For Each ff1 In FontFamily.Families
             ComboBoxEdit4.Properties.Items.Add(ff1.Name)
             ComboBoxEdit1.Properties.Items.Add(ff1.Name)
@@ -303,10 +305,9 @@ Partial Public Class form4_projeton
 
                 line230 = sReader230.ReadLine()
                 words230 = Split(line230, ";")
-                ' Every line of alerta.txt needs at least one ";". The text after the first one is
-                ' the destination, and a line without it, including a blank line, raises an index
-                ' error.
-                textbox7.Items.Add(Trim(words230(1)))
+                ' The text after the first ";" of each alerta.txt line is the destination. A line
+                ' without it, including a blank line, is skipped.
+                If UBound(words230) >= 1 Then textbox7.Items.Add(Trim(words230(1)))
 
 
             Loop
@@ -536,7 +537,7 @@ Partial Public Class form4_projeton
                 words2301 = Split(line2301, ";")
                 ' Same format rule as the alerta.txt read for textbox7: the second field of each
                 ' line is taken.
-                ListBox2.Items.Add(Trim(words2301(1)))
+                If UBound(words2301) >= 1 Then ListBox2.Items.Add(Trim(words2301(1)))
 
 
             Loop
@@ -678,6 +679,8 @@ Partial Public Class form4_projeton
 
                 myDashboard.LoadFromXml(spath100xml)
 
+            Else
+                myDashboard.Items.Clear()
             End If
             For kk1 As Integer = 0 To myDashboard.Items.Count - 1
 
