@@ -91,9 +91,9 @@ Partial Public Class form4_projeton
                 Dim txt As String
                 txt = Reader1.ReadLine
                 Dim parts() As String
-                ' Each line needs at least one ";"; the text after the first one is the address.
+                ' The text after the first ";" is the address; a line without one is skipped.
                 parts = Split(txt, ";")
-                textbox7.Items.Add(Trim(parts(1)))
+                If UBound(parts) >= 1 Then textbox7.Items.Add(Trim(parts(1)))
             End While
             Reader1.Close()
         Else
@@ -111,7 +111,7 @@ Partial Public Class form4_projeton
                 txt = Reader1.ReadLine
                 Dim parts() As String
                 parts = Split(txt, ";")
-                ListBox2.Items.Add(Trim(parts(1)))
+                If UBound(parts) >= 1 Then ListBox2.Items.Add(Trim(parts(1)))
 
             End While
             Reader1.Close()
@@ -182,11 +182,11 @@ Partial Public Class form4_projeton
             If Open1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Label3.Text = Open1.SafeFileName
                 Try
-                    ' Copy failures are ignored; the preview below still loads from the source
-                    ' file.
+                    ' A failed copy that leaves no image of that name there is reported by the
+                    ' outer Catch, and nothing is loaded or written.
                     File.Copy(Open1.FileName, pastaprojeto & "\images\" & Label3.Text, True)
                 Catch ex As Exception
-
+                    If Not File.Exists(pastaprojeto & "\images\" & Label3.Text) Then Throw
                 End Try
                 PictureBox2.Load(Open1.FileName)
                 ' The main form's picture is updated too, so the change shows there at once.
@@ -213,10 +213,11 @@ Partial Public Class form4_projeton
                 Try
                     File.Copy(Open1.FileName, pastaprojeto & "\images\" & logotipo, True)
                 Catch ex As Exception
-
+                    If Not File.Exists(pastaprojeto & "\images\" & logotipo) Then Throw
                 End Try
 
-                ' Loads the copy, so if the copy failed this throws and logo1 is not written.
+                ' Loads the copy. A failed copy that left no image there was reported, and logo1
+                ' is not written.
                 PictureBox1.Load(pastaprojeto & "\images\" & logotipo)
 
                 Dim configfile As String
