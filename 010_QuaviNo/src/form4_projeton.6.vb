@@ -68,9 +68,8 @@ Partial Public Class form4_projeton
         TextBox20.Text = ""
         TextBox21.Text = ""
         TextBox22.Text = ""
-        ' isweb is only ever set to True here, never reset, and only when vmenu is False and the
-        ' user answers Yes.
-        If Not vmenu Then If MsgBox(acha_idioma("O novo Projeto é para usar o BI Cubo?", Nothing, 0), vbYesNo) = vbYes Then isweb = True
+        ' Only when vmenu is False, isweb is set from the user's answer.
+        If Not vmenu Then isweb = (MsgBox(acha_idioma("O novo Projeto é para usar o BI Cubo?", Nothing, 0), vbYesNo) = vbYes)
 
     End Sub
 
@@ -126,6 +125,12 @@ Partial Public Class form4_projeton
             MessageBox.Show(Form.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
+        For i = 0 To 500
+            If Trim(INIRead(pastaprojeto & "\configs\menubi_config.ini", "panel" & Trim(i), "modulo", "", False, False)) = Trim(novoprojeto) Then
+                MsgBox("Nome de projeto já existente!")
+                Exit Sub
+            End If
+        Next
         ' isweb is stored under the current project's section, before projeto is switched below.
         INIWrite(sPath, projeto, "isweb", isweb, False)
         ss = ""
@@ -150,11 +155,10 @@ Partial Public Class form4_projeton
                 Dim configDirectory = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz)
                 For Each configFile In Directory.GetFiles(configDirectory)
                     Try
-                        ' Replace changes every occurrence of the old name in the path. For
-                        ' example, "vendas" to "vendas2" turns ...\vendas\ini\TabPage1\layout.ini
-                        ' into ...\vendas2\ini\TabPage1\layout.ini. Copy errors such as an
+                        ' Each copy goes into the new project's TabPage folder, with the old name
+                        ' in the file name replaced by the new one. Copy errors such as an
                         ' existing target are ignored.
-                        File.Copy(configFile, configFile.Replace(projetoantigo, projeto))
+                        File.Copy(configFile, pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(zz) & "\" & Path.GetFileName(configFile).Replace(projetoantigo, projeto))
                     Catch ex As Exception
                     End Try
                 Next
@@ -172,8 +176,8 @@ Partial Public Class form4_projeton
                 End Try
                 Try
                     Dim cenariooldfile, cenarionewfile As String
-                    cenariooldfile = pastaprojeto & "\cenarios\" & projeto
-                    cenarionewfile = pastaprojeto & "\cenarios\" & projetoantigo
+                    cenariooldfile = pastaprojeto & "\cenarios\" & projetoantigo
+                    cenarionewfile = pastaprojeto & "\cenarios\" & projeto
                     If File.Exists(cenariooldfile) Then
                         File.Copy(cenariooldfile, cenarionewfile, True)
                     End If
@@ -184,7 +188,7 @@ Partial Public Class form4_projeton
                     disfile = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz) & "\layout.ini"
                     Dim sdis As Object = File.ReadAllLines(disfile)
                     Dim posit As Integer = -1
-                    For i = 0 To UBound(sdis) - 1
+                    For i = 0 To UBound(sdis)
                         Dim z As Integer = InStr(sdis(i), "nomeinterno")
                         If z > 0 Then
                             ' "nomeinterno" is 11 characters, so z + 12 also skips the "=". With
@@ -197,7 +201,7 @@ Partial Public Class form4_projeton
                                 ' name.
                                 Dim bioldfolder As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
                                 Dim binewfolder As String = Replace(sdis(i), "nomeinterno=", "")
-                                sdis(i) = Replace(LCase(sdis(i)), binewfolder, projeto)
+                                sdis(i) = Replace(LCase(sdis(i)), LCase(binewfolder), projeto)
                                 Dim binewpath As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
                                 Directory.CreateDirectory(binewpath)
                                 For Each configFile1 In Directory.GetFiles(bioldfolder)
@@ -223,10 +227,10 @@ Partial Public Class form4_projeton
             End If
         Next
         Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\Templates")
-        For Each configFile1 In Directory.GetFiles(pastaprojeto & "\" & projetoantigo & "\Templates")
-            ' This copy has no Try, so an existing target or a missing Templates folder ends the
-            ' handler with an exception.
-            File.Copy(configFile1, configFile1.Replace(projetoantigo, projeto))
+        For Each configFile1 In If(Directory.Exists(pastaprojeto & "\" & projetoantigo & "\Templates"), Directory.GetFiles(pastaprojeto & "\" & projetoantigo & "\Templates"), New String() {})
+            ' This copy has no Try, so an existing target ends the handler with an exception. A
+            ' missing Templates folder gives an empty list.
+            File.Copy(configFile1, pastaprojeto & "\" & pasta & "\Templates\" & Path.GetFileName(configFile1).Replace(projetoantigo, projeto))
         Next
         File.Copy(pastaprojeto & "\Configs\config_" & projetoantigo & ".ini", pastaprojeto & "\Configs\config_" & pasta & ".ini", True)
         x = System.IO.File.ReadAllLines(pastaprojeto & "\Configs\config_" & projeto & ".ini", Encoding.Default)
