@@ -149,20 +149,18 @@ Partial Public Class form4_projeton
         Dim itens1() As String
 
         caminho = pastaprojeto & "\TXTs\" & projeto & "\" + retorno
+        Me.TextBox39.Text = ""
         If IO.File.Exists(caminho) = True Then
             Dim Arquivo As StreamReader
             Dim conteudo As String
 
             Arquivo = New StreamReader(caminho)
-            Me.TextBox39.Text = ""
 
             conteudo = ""
 
             While Arquivo.Peek() <> -1
                 conteudo = Arquivo.ReadLine()
-                ' Each stored line is read back with a leading space and a trailing newline, so
-                ' the text is not returned exactly as it was saved.
-                Me.TextBox39.Text = Me.TextBox39.Text & " " & conteudo & vbNewLine
+                Me.TextBox39.Text = Me.TextBox39.Text & conteudo & vbNewLine
             End While
 
             Arquivo.Close()
@@ -198,7 +196,7 @@ Partial Public Class form4_projeton
         itens = INIRead(sPath, retorno, "itens")
 
         ' Item selections are restored only when the script has tabs; with no tabs, ListBox5 and
-        ' ListBox6 keep their previous selection.
+        ' ListBox6 are cleared.
         If Trim(abas) <> "" Then
             itens1 = Split(itens, ";")
 
@@ -218,6 +216,9 @@ Partial Public Class form4_projeton
                     End If
                 Next
             Next
+        Else
+            Me.ListBox5.ClearSelected()
+            Me.ListBox6.ClearSelected()
         End If
     End Sub
 
@@ -241,7 +242,7 @@ Partial Public Class form4_projeton
         Dim caminho = pastaprojeto & "\TXTs\" & projeto & "\" + retorno
 
         Arquivo = New StreamWriter(caminho, False)
-        Arquivo.WriteLine(Me.TextBox39.Text)
+        Arquivo.Write(Me.TextBox39.Text)
         Arquivo.Close()
 
         itens = ""
@@ -499,7 +500,7 @@ Partial Public Class form4_projeton
 
         retorno = fquemm(Me.ComboBox8.SelectedIndex)
 
-        INIDelete(sPath, "imagens", retorno)
+        INIDelete(spathg, "imagens", retorno)
 
         Me.imagex.Image = Nothing
     End Sub
