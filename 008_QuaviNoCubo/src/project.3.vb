@@ -89,10 +89,9 @@ Partial Public Class project
             Dim objReader As New System.IO.StreamReader(fpath)
             Do While objReader.Peek() <> -1
                 Dim txt As String = objReader.ReadLine()
-                ' Every line must contain a ";", because the second field is the address and a
-                ' line without one throws.
+                ' The second field is the address; a line without a ";" is skipped.
                 Dim w() = Split(txt, ";")
-                textbox7.Items.Add(Trim(w(1)))
+                If UBound(w) > 0 Then textbox7.Items.Add(Trim(w(1)))
             Loop
             objReader.Close()
         Else
@@ -151,10 +150,11 @@ Partial Public Class project
 
                 Label3.Text = Open1.SafeFileName
                 Try
-                    ' A failed copy is ignored. Both previews still load from the chosen file.
+                    ' A failed copy that leaves no image of that name there is reported by the
+                    ' outer Catch, and nothing is loaded or written.
                     System.IO.File.Copy(Open1.FileName, Application.StartupPath & "\images\" & Label3.Text, True)
                 Catch ex As Exception
-
+                    If Not System.IO.File.Exists(Application.StartupPath & "\images\" & Label3.Text) Then Throw
                 End Try
 
                 PictureBox2.Load(Open1.FileName)
@@ -191,10 +191,10 @@ Partial Public Class project
                 Try
                     System.IO.File.Copy(Open1.FileName, Application.StartupPath & "\images\" & s, True)
                 Catch ex As Exception
-
+                    If Not System.IO.File.Exists(Application.StartupPath & "\images\" & s) Then Throw
                 End Try
-                ' Loads the copy in images, so a copy failure ignored above shows up here as an
-                ' error.
+                ' Loads the copy in images. A failed copy that left no image there was reported
+                ' above, and logo1 is not written.
                 PictureBox1.Load(Application.StartupPath & "\images\" & s)
                 INI.INIWrite(Application.StartupPath & "\Configs\config_" & (projeto) & ".ini", TextBox1.Text, "logo1", s, False)
                 Try
