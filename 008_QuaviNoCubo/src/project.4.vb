@@ -143,11 +143,10 @@ Partial Public Class project
 
                 For Each afile As String In Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\ini\Tabpage" & Trim(i))
                     Try
-                        ' The source path contains the old name as a folder, so Replace points the
-                        ' copy at the new project's folder. Every occurrence is replaced,
-                        ' including in file names. Copy errors, such as an existing target, are
-                        ' ignored.
-                        File.Copy(afile, afile.Replace(nome_interno_antigo, projeto))
+                        ' Each copy goes into the new project's tab folder, with the old name in
+                        ' the file name replaced by the new one. Copy errors, such as an existing
+                        ' target, are ignored.
+                        File.Copy(afile, Application.StartupPath & "\" & pasta & "\ini\Tabpage" & Trim(i) & "\" & Path.GetFileName(afile).Replace(nome_interno_antigo, projeto))
                     Catch ex As Exception
                     End Try
                 Next
@@ -167,7 +166,7 @@ Partial Public Class project
                 Try
                     Dim aut = File.ReadAllLines(Application.StartupPath & "\" & nome_interno_antigo & "\ini\Tabpage" & Trim(i) & "\layout.ini")
                     Dim ux As Integer = -1
-                    For n As Integer = 0 To UBound(aut) - 1
+                    For n As Integer = 0 To UBound(aut)
                         Dim t = InStr(aut(n), "nomeinterno")
                         If t > 0 Then
                             ' "nomeinterno" is 11 characters plus "=", so t + 12 is the first
@@ -181,7 +180,7 @@ Partial Public Class project
                                 Dim nomeinterno As String = Replace(aut(n), "nomeinterno=", "")
                                 ' The layout line is rewritten so the chart points at a folder
                                 ' named after the new project.
-                                aut(n) = Replace(LCase(aut(n)), nomeinterno, projeto)
+                                aut(n) = Replace(LCase(aut(n)), LCase(nomeinterno), projeto)
 
                                 IO.Directory.CreateDirectory(Replace(form1.caminhocubo & "\" & aut(n), "nomeinterno=", ""))
 
@@ -212,10 +211,10 @@ Partial Public Class project
             End If
         Next
         IO.Directory.CreateDirectory(Application.StartupPath & "\" & pasta & "\Templates")
-        ' Directory.GetFiles throws if the old project has no Templates folder. File.Copy here
-        ' does not overwrite, so an existing target file also throws.
-        For Each tfile As String In Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\Templates")
-            File.Copy(tfile, tfile.Replace(nome_interno_antigo, projeto))
+        ' An old project without a Templates folder gives an empty list. File.Copy here does not
+        ' overwrite, so an existing target file throws.
+        For Each tfile As String In If(Directory.Exists(Application.StartupPath & "\" & nome_interno_antigo & "\Templates"), Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\Templates"), New String() {})
+            File.Copy(tfile, Application.StartupPath & "\" & pasta & "\Templates\" & Path.GetFileName(tfile).Replace(nome_interno_antigo, projeto))
         Next
 
         File.Copy(Application.StartupPath & "\Configs\config_" & nome_interno_antigo & ".ini", Application.StartupPath & "\Configs\config_" & pasta & ".ini", True)
