@@ -21,20 +21,17 @@ Partial Public Class project
 
 
         ' The body file has no extension and sits at StartupPath\TXTs\<projeto>\<script>_email.
-        ' SimpleButton3 writes to the same path. If the file is missing, TextBox39 keeps whatever
-        ' text it already had.
+        ' SimpleButton3 writes to the same path. If the file is missing, TextBox39 is left empty.
         Dim arquivo As String = Application.StartupPath & "\TXTs\" & projeto & "\" & email
+        TextBox39.Text = ""
         If File.Exists(arquivo) = True Then
 
             ' Cria uma instância de StreamReader para ler de um arquivo.
             Dim sr As StreamReader = New StreamReader(arquivo)
-            TextBox39.Text = ""
             Dim aba As String = ""
             While sr.Peek <> -1
                 aba = sr.ReadLine()
-                ' Each line is rebuilt with a leading space and a CrLf, so a stored line "a" shows
-                ' as " a" followed by a line break.
-                TextBox39.Text = TextBox39.Text & " " & aba & vbCrLf
+                TextBox39.Text = TextBox39.Text & aba & vbCrLf
             End While
 
             sr.Close()
@@ -85,7 +82,7 @@ Partial Public Class project
         INIWrite(spath, email, "titulo", TextBox17.Text, False)
         Dim arquivo As String = Application.StartupPath & "\TXTs\" & projeto & "\" & email
         Dim sw As New StreamWriter(arquivo, False)
-        sw.WriteLine(TextBox39.Text)
+        sw.Write(TextBox39.Text)
         sw.Close()
         Dim rel As String = ""
         For cont = 0 To ListBox2.SelectedItems.Count - 1
@@ -276,7 +273,7 @@ Partial Public Class project
     Private Sub Label57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label57.Click
 
         Dim que As String = fquemm(ComboBox8.SelectedIndex)
-        INIDelete(spath, "imagens", que)
+        INIDelete(spathg, "imagens", que)
 
         ' Only the preview is cleared. The form1 menu icons keep their current image.
         imagex.Image = Nothing
