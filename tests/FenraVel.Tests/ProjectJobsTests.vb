@@ -157,6 +157,52 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub ProjectSettings_SaveAs_CopiesTheDemoProjectUnderANewName()
+        ' The demo project has no Templates folder.
+        Dim novo As String = "copia" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nomes As New Queue(Of String)({novo, "Cópia"})
+        Dim config As Byte() = File.ReadAllBytes(Path.Combine(pasta, "Configs", "config_demo.ini"))
+        Dim erro As Exception = Nothing
+        Dim feito As Boolean = False
+        Dim a As admin = AdminWith("demo")
+        Try
+            Dim shown = Answer(DialogResult.OK, Sub()
+                                                    Try
+                                                        Invoke(a, "mconfiguracoes_Click")
+                                                    Catch ex As Reflection.TargetInvocationException
+                                                    End Try
+                                                End Sub,
+                               Function(dlg)
+                                   If Em(Of form4_projeton)(dlg, feito, Sub(p)
+                                                                            Try
+                                                                                p.SalvarComoToolStripMenuItem1.PerformClick()
+                                                                            Catch ex As Exception
+                                                                                erro = ex
+                                                                            End Try
+                                                                        End Sub) Then Return True
+                                   ' The two InputBoxes: the new internal name, then the caption.
+                                   For Each t In dlg.Controls.OfType(Of TextBox)()
+                                       t.Text = nomes.Dequeue()
+                                   Next
+                                   Return False
+                               End Function)
+            Assert.Null(erro)
+            Assert.Contains(shown, Function(x) x.Contains("Projeto novo criado"))
+            Assert.True(File.Exists(Path.Combine(pasta, novo, "ini", "TabPage1", "layout.ini")))
+            Assert.True(Directory.Exists(Path.Combine(pasta, novo, "Templates")))
+            Assert.Equal("Cópia", INI.INIRead(Path.Combine(pasta, "Configs", "config_" & novo & ".ini"), novo, "caption", "", False, False))
+            ' The open project stays the demo.
+            Assert.Equal("demo", Module1.projeto)
+        Finally
+            File.WriteAllBytes(Path.Combine(pasta, "Configs", "config_demo.ini"), config)
+            File.Delete(Path.Combine(pasta, "Configs", "config_" & novo & ".ini"))
+            For Each d In {novo, "Datasources/" & novo, "TXTs/" & novo}
+                If Directory.Exists(Path.Combine(pasta, d)) Then Directory.Delete(Path.Combine(pasta, d), True)
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProjectSettings_WebServiceKeys_AreCheckedByTheService()
         Dim script As String = Path.GetFullPath(Path.Combine(pasta, "..", "..", "..", "..", "stubs", "FenraVelWebService", "wsgate.py"))
         Dim port As Integer = FreePort()
