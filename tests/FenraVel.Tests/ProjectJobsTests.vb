@@ -157,6 +157,27 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub ProjectSettings_EmailTest_ListsTheRecipientsPastABlankLine()
+        Dim alerta As String = Path.Combine(pasta, "TXTs", "alerta.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(alerta))
+        File.WriteAllText(alerta, "ana;ana@example.org" & vbCrLf & vbCrLf & "rui;rui@example.org" & vbCrLf)
+        Dim destinos As New List(Of String)
+        Dim abas As New List(Of String)
+        Try
+            Settings(AdminWith("demo"), DialogResult.OK,
+                     Sub(p)
+                         destinos.AddRange(p.textbox7.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
+                         abas.AddRange(p.ListBox3.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
+                     End Sub)
+            Assert.Equal({"ana@example.org", "rui@example.org"}, destinos)
+            ' The settings read after the recipients are loaded too: the project's tabs.
+            Assert.Equal({"Aba 1"}, abas)
+        Finally
+            File.Delete(alerta)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProjectSettings_SaveAs_CopiesTheDemoProjectUnderANewName()
         ' The demo project has no Templates folder.
         Dim novo As String = "copia" & Guid.NewGuid().ToString("N").Substring(0, 6)
