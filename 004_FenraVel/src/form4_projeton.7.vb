@@ -322,9 +322,6 @@ Partial Class form4_projeton
 
         Dim arquivo As String = pastaprojeto & "\BATs\" & ListBox1.SelectedItem & ".bat"
 
-        ' Encoding.Default writes the batch file in the system ANSI code page.
-        Dim objWriter As New System.IO.StreamWriter(arquivo, False, System.Text.Encoding.Default)
-
         Dim us As String = ""
         For i = 0 To ListBox2.SelectedItems.Count - 1
             If Trim(us) <> "" Then
@@ -364,9 +361,10 @@ Partial Class form4_projeton
         Next
 
         If ui <> "" Then
-            ' This is only a warning. The batch file is still written with every selected tab.
+            ' This warns and stops; no batch file is written.
             If ListBox3.SelectedItems.Count > 1 Then
                 MsgBox("Apenas 1 aba por componentes de cada vez é permitido para exportação com items!")
+                Exit Sub
             End If
         End If
 
@@ -385,6 +383,8 @@ Partial Class form4_projeton
             porlogin = "/login=" & nform.xlogin
         End If
 
+        ' Encoding.Default writes the batch file in the system ANSI code page.
+        Dim objWriter As New System.IO.StreamWriter(arquivo, False, System.Text.Encoding.Default)
         ' Fields are separated by "=" and lists by ";", so a title or name that contains either
         ' character shifts the fields that follow. The last field is written as "True" or "False".
         objWriter.WriteLine("..\" & fenravel & " cliente/" & projeto & porlogin & "/enviaemail:=" & itens & "=" & us & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & imagemss & "=" & somenteanexos & "=" & ui & "=" & CheckBox4.Checked)
