@@ -35,11 +35,12 @@ Public Class form_schedulern
 
         nomealarmes = INI.INIRead(inipath, "NomesAlarmes", "NomesAlarmes", "", False, False)
         Dim nomealarmesArray() = Split(nomealarmes, ",")
+        Dim nomejob As String = ComboBox1.Text
 
         ComboBox1.Items.Clear()
         Dim achou As Boolean = False
         For x As Integer = 0 To UBound(nomealarmesArray)
-            If Trim(nomealarmesArray(x)) = Trim(ComboBox1.Text) Then
+            If Trim(nomealarmesArray(x)) = Trim(nomejob) Then
                 achou = True
                 Exit For
             End If
@@ -50,10 +51,11 @@ Public Class form_schedulern
             If Len(nomealarmes) > 0 AndAlso Not nomealarmes.EndsWith(",") Then
                 nomealarmes = nomealarmes & ","
             End If
-            nomealarmes = nomealarmes & ComboBox1.Text & ","
+            nomealarmes = nomealarmes & nomejob & ","
             INI.INIWrite(inipath, "NomesAlarmes", "NomesAlarmes", nomealarmes, False)
         End If
         recarrega()
+        ComboBox1.Text = nomejob
         MsgBox("Salvo com sucesso!")
     End Sub
     ''' <summary>
