@@ -78,7 +78,7 @@ Module INI
                         INIPath = Mid(INIPath, 1, Len(INIPath) - 4) & "_conexao.ini"
                         Dim ret As Integer
                         Dim inf As New String(Space(1024))
-                        ret = GetPrivateProfileString(SectionName, KeyName, DefaultValue, inf, inf.Length, INIPath)
+                        ret = GetPrivateProfileString(SectionName, KeyName, "", inf, inf.Length, INIPath)
                         If ret > 0 Then
                             inf = inf.Substring(0, ret)
                             inf = decifrar(inf)
@@ -89,9 +89,9 @@ Module INI
                     End If
                 End If
             End If
-            ' And binds tighter than Or here, so utf True rereads the file as UTF-8 on every call,
-            ' ignoring the cached path.
-            If (form1.clines Is Nothing Or form1.cclines <> INIPath) And File.Exists(INIPath) Or utf Then
+            ' utf True rereads the file as UTF-8 on every call, ignoring the cached path, provided
+            ' the file exists.
+            If ((form1.clines Is Nothing Or form1.cclines <> INIPath) Or utf) And File.Exists(INIPath) Then
                 If Not utf Then
                     form1.clines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)
                     form1.cclines = INIPath
@@ -99,6 +99,8 @@ Module INI
                     form1.clines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.UTF8)
                     form1.cclines = INIPath
                 End If
+            ElseIf Not File.Exists(INIPath) Then
+                Return DefaultValue
             End If
             If Not form1.clines Is Nothing Then
                 If form1.clines.Length > 0 Then
@@ -230,11 +232,11 @@ Module INI
 
         If InStr(LCase(INIPath), "layout.ini") > 0 Then
             ' The cache is reloaded at once; for other files it is reread from form1.pconfig
-            ' whatever INIPath was, and cclines is left unchanged.
+            ' whatever INIPath was, and tagged with that path.
             form1.lines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)
             form1.slines = INIPath
         Else
-            form1.clines = System.IO.File.ReadAllLines(form1.pconfig, System.Text.Encoding.Default)
+            form1.clines = System.IO.File.ReadAllLines(form1.pconfig, System.Text.Encoding.Default) : form1.cclines = form1.pconfig
         End If
 
     End Sub
