@@ -82,7 +82,7 @@ Module INI
                 If dconexao = True And File.Exists(Mid(INIPath, 1, Len(INIPath) - 4) & "_conexao.ini") Then
                     INIPath = Mid(INIPath, 1, Len(INIPath) - 4) & "_conexao.ini"
                     Dim z As String = Space(1024)
-                    Dim size As Integer = [GetPrivateProfileString](SectionName, KeyName, DefaultValue, z, z.Length, INIPath)
+                    Dim size As Integer = [GetPrivateProfileString](SectionName, KeyName, "", z, z.Length, INIPath)
                     If size > 0 Then
                         zInfo = z.Substring(0, size)
                         zInfo = decifrar(zInfo)
@@ -96,8 +96,8 @@ Module INI
                 End If
             End If
             ' clines caches config_ files, keyed by cclines. utf forces a fresh UTF-8 read on
-            ' every call, even when the path already matches.
-            If (((clines Is Nothing) Or (cclines <> INIPath)) And File.Exists(INIPath)) Or utf Then
+            ' every call, even when the path already matches, provided the file exists.
+            If (((clines Is Nothing) Or (cclines <> INIPath)) Or utf) And File.Exists(INIPath) Then
                 If utf = False Then
                     clines = File.ReadAllLines(INIPath, Encoding.Default)
                     cclines = INIPath
@@ -105,6 +105,8 @@ Module INI
                     clines = File.ReadAllLines(INIPath, Encoding.UTF8)
                     cclines = INIPath
                 End If
+            ElseIf Not File.Exists(INIPath) Then
+                Return (DefaultValue)
             End If
 
             If Not clines Is Nothing Then
@@ -246,8 +248,8 @@ Module INI
             lines = File.ReadAllLines(INIPath, Encoding.Default)
             slines = INIPath
         Else
-            ' clines is refilled from pconfig whatever INIPath is, and cclines is left unchanged.
-            clines = File.ReadAllLines(pconfig, Encoding.Default)
+            ' clines is refilled from pconfig whatever INIPath is, and tagged with that path.
+            clines = File.ReadAllLines(pconfig, Encoding.Default) : cclines = pconfig
         End If
     End Sub
 
