@@ -353,10 +353,12 @@ Module Module1
             Exit Function
         End If
 
+        Dim co As Object = Nothing
+        Dim leb As Object = Nothing
         Try
-            Dim co As Object = oconexao(xstring(""), "", acha_conexao())
+            co = oconexao(xstring(""), "", acha_conexao())
 
-            Dim leb As Object = ExecutaSQLDataReader(form1.repc(form1.repq(sql), "", Nothing, Nothing), xstring(""), acha_conexao(), True, co)
+            leb = ExecutaSQLDataReader(form1.repc(form1.repq(sql), "", Nothing, Nothing), xstring(""), acha_conexao(), True, co)
 
             ' GetSchemaTable has one row per result column, so Rows.Count is the column count.
             ' With conteudo 2 and numeros 3, six columns trigger the warning.
@@ -377,6 +379,8 @@ Module Module1
             End If
 
         Catch ex As Exception
+            If leb IsNot Nothing Then leb.close()
+            If co IsNot Nothing Then co.close()
             Exit Function
 
         End Try
@@ -1414,8 +1418,11 @@ Module Module1
                 ' The timeout is in seconds: 99999999 is about 1157 days.
                 scmdauditoria.CommandTimeout = 99999999
                 conx.Open()
-                scmdauditoria.ExecuteNonQuery()
-                conx.Close()
+                Try
+                    scmdauditoria.ExecuteNonQuery()
+                Finally
+                    conx.Close()
+                End Try
             End If
         End If
     End Sub
