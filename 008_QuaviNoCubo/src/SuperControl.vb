@@ -23,10 +23,10 @@ Public Class SuperControl
     '------------------FUNCTIONS------------------------------------------------
 
     Public Shared Sub MakeItSupercontrol(cont As Control)
-        ' A control counts as registered when its Name and its parent's Name both match. cont must
-        ' have a parent whenever any registered control has one.
+        ' A control counts as registered when its Name and its parent's Name both match; one
+        ' without a parent matches none.
         For Each supercontrol As SuperControl In SuperControls
-            If supercontrol.Control.Parent IsNot Nothing Then
+            If supercontrol.Control.Parent IsNot Nothing AndAlso cont.Parent IsNot Nothing Then
                 If supercontrol.Control.Name = cont.Name And supercontrol.Control.Parent.Name = cont.Parent.Name Then
                     Return
                 End If
