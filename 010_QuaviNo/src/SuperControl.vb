@@ -15,9 +15,9 @@ Public Class SuperControl
 
     Public Shared Sub MakeItSupercontrol(cont As Control)
         For Each supercont As SuperControl In SuperControl.SuperControls
-            If supercont.Control.Parent IsNot Nothing Then
-                ' Duplicates match by control name plus parent name. cont must have a parent once
-                ' any registered control has one.
+            If supercont.Control.Parent IsNot Nothing AndAlso cont.Parent IsNot Nothing Then
+                ' Duplicates match by control name plus parent name; a control without a parent
+                ' matches none.
                 If supercont.Control.Name = cont.Name And supercont.Control.Parent.Name = cont.Parent.Name Then Exit Sub
             End If
         Next
