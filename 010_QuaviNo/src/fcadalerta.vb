@@ -19,23 +19,24 @@ Public Class fcadalerta
         arquivo = pastaprojeto & "\TXTs\alerta.txt"
         '
         If File.Exists(arquivo) Then
-            Dim objReader As New System.IO.StreamReader(arquivo)
+            Using objReader As New System.IO.StreamReader(arquivo)
             '
             Do While objReader.Peek() <> -1
                 linha = objReader.ReadLine()
-                ' Each line must be "nome;email". A line without ';' makes klinha(1) throw, and
-                ' text after a second ';' is dropped. Example: " user1 ; u1@host" gives "user1"
-                ' and "u1@host".
+                ' Each line is "nome;email". A line without ';' gets an empty e-mail, blank lines
+                ' are skipped, and text after a second ';' is dropped. Example: " user1 ; u1@host"
+                ' gives "user1" and "u1@host".
+                If Trim(linha) = "" Then Continue Do
                 klinha = Split(linha, ";")
 
                 drow = dtTable.NewRow()
 
                 drow("nome") = Trim(klinha(0))
-                drow("email") = Trim(klinha(1))
+                drow("email") = If(klinha.Length > 1, Trim(klinha(1)), "")
                 dtTable.Rows.Add(drow)
 
             Loop
-            objReader.Close()
+            End Using
         End If
         '
         GridView1.DataSource = dtTable
