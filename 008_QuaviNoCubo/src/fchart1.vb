@@ -123,12 +123,16 @@ Public Class fchart1
             Else
                 ttret.Text = e.HitInfo.SeriesPoint.Argument.ToString & " , " & ttret.Text
             End If
-            ttret.Text = ttret.Text & " (" & FormatNumber(((newv1 / total_p) * 100), 2) & "%)"
+            If total_p <> 0 Then
+                ttret.Text = ttret.Text & " (" & FormatNumber(((newv1 / total_p) * 100), 2) & "%)"
+            End If
 
             st.Items.Add(ttret)
             args.SuperTip = st
             args.ToolTipType = ToolTipType.SuperTip
             ToolTipController1.ShowHint(args, System.Windows.Forms.Control.MousePosition)
+        Else
+            Chartcontrol1.Cursor = Cursors.Default
         End If
     End Sub
 
