@@ -86,12 +86,16 @@ Public Class fchart1
             Else
                 toolTipItem.Text = e.HitInfo.SeriesPoint.Argument.ToString & " , " & toolTipItem.Text
             End If
-            toolTipItem.Text = toolTipItem.Text & " (" & FormatNumber(((val / total) * 100), 2) & "%)"
+            If total <> 0 Then
+                toolTipItem.Text = toolTipItem.Text & " (" & FormatNumber(((val / total) * 100), 2) & "%)"
+            End If
 
             superTip1.Items.Add(CType(toolTipItem, DevExpress.Utils.BaseToolTipItem))
             eArgs.SuperTip = superTip1
             eArgs.ToolTipType = DevExpress.Utils.ToolTipType.SuperTip
             ToolTipController1.ShowHint(eArgs, MousePosition)
+        Else
+            Chartcontrol1.Cursor = Cursors.Default
         End If
     End Sub
 
