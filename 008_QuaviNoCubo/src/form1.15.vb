@@ -328,8 +328,9 @@ Partial Public Class form1
 
                 End If
                 Dim nptotal As String = " (" & FormatNumber(valor / total * 100, 2) & "%)"
-                ' Setting "npercent" to "True" drops the percentage from the tooltip.
-                If Trim(INI.INIRead(arquivo, gaugexch.Name, "npercent")) = "True" Then
+                ' Setting "npercent" to "True", or a series summing to zero, drops the percentage
+                ' from the tooltip.
+                If Trim(INI.INIRead(arquivo, gaugexch.Name, "npercent")) = "True" Or total = 0 Then
                     nptotal = ""
                 End If
                 info.Text = info.Text & nptotal
