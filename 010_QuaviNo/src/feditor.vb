@@ -34,6 +34,7 @@ Public Class feditor
 
 
                 For i = 0 To GridView1.Rows.Count - 1
+                    If GridView1.Rows(i).IsNewRow Then Continue For
                     Dim key As String
                     Dim keyvalue As String
                     Dim keyid As String
@@ -61,6 +62,7 @@ Public Class feditor
                 Next
             ElseIf RadioButton2.Checked Then
                 For i = 0 To GridView1.Rows.Count - 1
+                    If GridView1.Rows(i).IsNewRow Then Continue For
                     Dim key As String
                     Dim keyvalue As String
                     Dim keyid As String
@@ -81,8 +83,8 @@ Public Class feditor
                 Next
             ElseIf RadioButton3.Checked Then
                 ' Opening with append False truncates the file at once. Errors inside the loop are
-                ' caught silently and Finally closes the writer, so a failure leaves only the
-                ' lines written so far.
+                ' passed on after Finally closes the writer, so a failure leaves only the lines
+                ' written so far and is reported.
                 Dim objWriter As New System.IO.StreamWriter(form1.pastaprojeto & "\TXTs\variaveis_" & projeto & ".txt", False)
                 Try
                     ' Count - 2 leaves out the last grid row, the empty row the grid keeps for new
@@ -103,12 +105,14 @@ Public Class feditor
                         End If
                     Next
                 Catch ex As Exception
+                    Throw
                 Finally
                     objWriter.Close()
                 End Try
             End If
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, ex.Message)
+            Exit Sub
         End Try
         MessageBox.Show(Form.ActiveForm, "Dados gravados com sucesso.")
     End Sub
@@ -142,13 +146,14 @@ Public Class feditor
                 If File.Exists(form1.pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(nTabp) & "\layout.ini") Then
                     Dim objReader As StreamReader
                     objReader = File.OpenText(sFileName)
+                    Try
                     Do While objReader.Peek() <> -1
                         [cChar] = objReader.ReadLine()
                         If Mid([cChar], 1, 1) = "[" Then
                             ipos = InStr([cChar], "]")
                             ' "[campo1]" gives ipos 8 and section "campo1". A "[" line without "]"
-                            ' makes ipos 0, so Mid gets a negative length and throws, which ends
-                            ' loading through the Catch.
+                            ' makes ipos 0, so Mid gets a negative length and throws, and the
+                            ' Catch then skips the rest of that tab.
                             currentSec = Trim(Mid([cChar], 2, ipos - 2))
                             ' data table
                             If Trim(INI.INIRead(sFileName, currentSec, "value", "", False, False)) <> "" Then
@@ -178,7 +183,11 @@ Public Class feditor
                         End If
 
                     Loop
-                    objReader.Close()
+                    Catch Ex As Exception
+                        MessageBox.Show(Form.ActiveForm, Ex.Message)
+                    Finally
+                        objReader.Close()
+                    End Try
 
                 End If
             Next
@@ -240,6 +249,7 @@ Public Class feditor
                 If File.Exists(form1.pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(nTabp) & "\layout.ini") Then
                     Dim objReader As StreamReader
                     objReader = File.OpenText(sFileName)
+                    Try
                     Do While objReader.Peek() <> -1
                         [cChar] = objReader.ReadLine()
                         If Mid([cChar], 1, 1) = "[" Then
@@ -274,8 +284,8 @@ Public Class feditor
                                         Dim Result As String() = Split(temp, "_")
                                         coluna = Trim(Result(0))
                                         ' A key without "_" leaves Result with one element, so
-                                        ' this throws. The outer Catch then stops loading, and the
-                                        ' grid shows only the rows read so far.
+                                        ' this throws. The Catch then skips the rest of that tab,
+                                        ' and the grid shows the rows read so far.
                                         row = Trim(Result(1))
                                         par2 = InStr(str, "=")
                                         query = decifrar(Trim(Mid(str, par2 + 1)))
@@ -302,7 +312,11 @@ Public Class feditor
                             End If
                         End If
                     Loop
-                    objReader.Close()
+                    Catch Ex As Exception
+                        MessageBox.Show(Form.ActiveForm, Ex.Message)
+                    Finally
+                        objReader.Close()
+                    End Try
 
                 End If
             Next
@@ -345,8 +359,10 @@ Public Class feditor
                 Dim object_name As String = Trim(matches(0))
                 dr = dt.NewRow()
                 dr("nome") = Trim(object_name)
-                If UBound(matches) >= 3 Then
-                    dr("grupo") = Trim(matches(3))
+                ' The datasource is taken from the second field and the group from the third.
+                dr("query") = If(UBound(matches) >= 1, Trim(matches(1)), "")
+                If UBound(matches) >= 2 Then
+                    dr("grupo") = Trim(matches(2))
                 End If
                 dt.Rows.Add(dr)
             Loop
@@ -372,12 +388,13 @@ Public Class feditor
     End Sub
 
     Private Sub DicionárioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DicionárioToolStripMenuItem.Click
-        Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(3).Value))
+        Dim col As Integer = If(RadioButton3.Checked, 2, If(RadioButton2.Checked, 4, 3))
+        Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(col).Value))
         Form16_qbuilder.ShowDialog()
         ' The dialog hands its result back in Tag. A Tag of Nothing or "" leaves the cell
         ' unchanged. A current cell is required; with an empty grid CurrentCell is Nothing.
         If (Form16_qbuilder.Tag <> "") Then
-            GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(3).Value = Form16_qbuilder.Tag
+            GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(col).Value = Form16_qbuilder.Tag
         End If
     End Sub
 
@@ -387,8 +404,7 @@ Public Class feditor
     ''' </summary>
     Private Sub GridView1_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridView1.CellContentDoubleClick
         If RadioButton3.Checked Then
-            ' Datasource cells start as DBNull because variaveis() never fills them; IIf turns
-            ' that into "".
+            ' The datasource cell of a row typed in holds DBNull; IIf turns that into "".
             Form16_qbuilder.Tag = IIf(IsDBNull(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(2).Value), "", GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(2).Value)
         ElseIf RadioButton2.Checked Then
             Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(4).Value))
@@ -446,7 +462,7 @@ Public Class feditor
                 Dim querySucess As Object
                 Dim datafromquery As DataTable
                 ' verifica se no inni a pagina inteira foi definia na outra conexao
-                Dim menuatrelado As Boolean = True
+                Dim menuatrelado As Boolean = False
                 ' SelectedTabPageIndex is zero-based while the folders are numbered from 1, so
                 ' index 0 gives "Tabpage1". A positive acha_tabn result replaces it; any error
                 ' there keeps this default.
@@ -489,10 +505,12 @@ Public Class feditor
                 End If
                 ' verifica se existe conexao alternativa
                 Dim dataSourceF As String = form1.pastaprojeto & "\TXTs\" & objetoName & "_" & projeto & ".ini"
-                ' These keys are read after the defaults above and replace them. The connections
+                ' When the file exists, its connections replace the defaults above. The connections
                 ' and both names pass through decifrar; the type does not.
-                datasourceajustado = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_conexao", String.Empty, False, False))
-                datasourceajustadoWeb = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_conexaoweb", String.Empty, False, False))
+                If File.Exists(dataSourceF) Then
+                    datasourceajustado = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_conexao", String.Empty, False, False))
+                    datasourceajustadoWeb = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_conexaoweb", String.Empty, False, False))
+                End If
                 tipoconexao = INI.INIRead(dataSourceF, projeto, objetoName & "_tpconexao", String.Empty, False, False)
                 nomeconexao = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_nomeconexao", String.Empty, False, False))
                 conexaoWeb = decifrar(INI.INIRead(dataSourceF, projeto, objetoName & "_nomeconexaoweb", String.Empty, False, False))
@@ -561,9 +579,8 @@ Public Class feditor
 
                 Loop
 
-                ' The name may be changed in the dialog. The cell takes the new name, and the
-                ' query goes to a .memo file in the current tab's ini folder instead of the TXTs
-                ' file.
+                ' For a new datasource the name may be changed in the dialog. The cell takes the new
+                ' name, and the query goes to a .memo file in the current tab's ini folder.
                 If menuatrelado Then
                     objetoName = form_dashb.textbox1.Text
                     GridView1.Rows.Item(e.RowIndex).Cells(2).Value = objetoName
@@ -574,6 +591,7 @@ Public Class feditor
                 objWriter.WriteLine(query)
                 objWriter.Close()
                 datasourceajustado = form_dashb.TextBox2.Text
+                datasourceajustadoWeb = form_dashb.TextBox3.Text
                 ' "gravarsem" defaults to "False"; text that CBool cannot convert throws here,
                 ' outside any Try. Its negation is the last INIWrite argument for the two
                 ' connection strings only; all other keys pass False.
