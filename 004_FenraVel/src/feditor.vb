@@ -209,6 +209,7 @@ Public Class feditor
                 Dim arquivopath1 As String = pastaprojeto & "\" & pasta & "\ini\" & "tabpage" & Trim(i) & "\layout.ini"
                 If System.IO.File.Exists(arquivopath1) Then
                     Dim Sr As System.IO.StreamReader = System.IO.File.OpenText(arquivopath1)
+                    Try
                     While Sr.Peek <> -1
                         linha = Sr.ReadLine
                         If Mid(linha, 1, 1) = "[" Then
@@ -236,7 +237,7 @@ Public Class feditor
                                     ' position 3 to skip the prefix. For example, "v_B_5=..."
                                     ' gives a1 = 6, Mid(line, 3, 3) = "B_5", so the column is "B"
                                     ' and the row is "5". A key without "_" makes splitresult(1)
-                                    ' throw, which ends the load through the outer Catch.
+                                    ' throw, and the Catch then skips the rest of that tab.
                                     Dim a1 As Integer = InStr(3, line, "=")
                                     If a1 > 0 Then
                                         Dim splitresult() As String = Split(Mid(Trim(line), 3, a1 - 3), "_")
@@ -268,7 +269,11 @@ Public Class feditor
                             End If
                         End If
                     End While
-                    Sr.Close()
+                    Catch ex As Exception
+                        MessageBox.Show(ActiveForm, ex.Message)
+                    Finally
+                        Sr.Close()
+                    End Try
                 End If
             Next
         Catch ex As Exception
