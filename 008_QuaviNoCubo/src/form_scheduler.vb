@@ -12,7 +12,7 @@ Public Class form_scheduler
 
         ComboBox1.Items.Clear()
         For i As Integer = 0 To UBound(lista) Step 1
-            ComboBox1.Items.Add(Trim(lista(i)))
+            If Trim(lista(i)) <> "" Then ComboBox1.Items.Add(Trim(lista(i)))
         Next
 
     End Sub
@@ -39,13 +39,14 @@ Public Class form_scheduler
         Dim lista() As String = Split(nomes, ",")
 
         'avaliar se já existe este nome na combo de seleção; se não existir, então inserir
+        Dim nome As String = ComboBox1.Text
         ComboBox1.Items.Clear()
 
         Dim temnomerepetido As Boolean = False
         For i As Integer = 0 To UBound(lista) Step 1
             ' Both sides are trimmed, so " vendas" and "vendas" count as the same job and no
             ' duplicate name is appended.
-            If Trim(lista(i)) = Trim(ComboBox1.Text) Then
+            If Trim(lista(i)) = Trim(nome) Then
                 temnomerepetido = True
                 Exit For
             End If
@@ -53,11 +54,13 @@ Public Class form_scheduler
 
         If temnomerepetido = False Then
             ' Names are stored with a trailing comma, so "a,b," splits into "a", "b" and an empty
-            ' entry; the form load adds that empty entry to the combo too.
-            nomes = nomes & ComboBox1.Text & ","
+            ' entry, which the form load skips.
+            nomes = nomes & nome & ","
             INI.INIWrite(RetornoNomes, "NomesAlarmes", "NomesAlarmes", nomes, False)
 
         End If
+        form_scheduler_Load(sender, e)
+        ComboBox1.Text = nome
 
         MsgBox("Salvo com sucesso!")
 
