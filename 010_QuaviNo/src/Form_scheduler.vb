@@ -12,12 +12,12 @@ Public Class form_scheduler
         Dim arquivoini As String = pastaprojeto & "\Configs\config_agendador.ini"
         Dim dados As String = INI.INIRead(arquivoini, "NomesAlarmes", "NomesAlarmes",
            "", False, False)
-        ' Saved lists end with a comma, so "A,B," splits into "A", "B" and "", and the combo gets
-        ' a trailing empty entry; an empty key gives one empty entry.
+        ' Saved lists end with a comma, so "A,B," splits into "A", "B" and "", and an empty key
+        ' gives one empty entry; empty entries are skipped.
         Dim alarmNames() As String = Split(dados, ",")
         ComboBox1.Items.Clear()
         For x As Integer = 0 To UBound(alarmNames)
-            ComboBox1.Items.Add(Trim(alarmNames(x)))
+            If Trim(alarmNames(x)) <> "" Then ComboBox1.Items.Add(Trim(alarmNames(x)))
         Next
     End Sub
     Private Sub salvar()
@@ -32,20 +32,23 @@ Public Class form_scheduler
         INI.INIWrite(arquivoini, ComboBox1.Text, "alarmeaguardar", CheckBox1.Checked, False)
         dados = INI.INIRead(arquivoini, "NomesAlarmes", "NomesAlarmes", "", False, False)
         Dim alarmNames() As String = Split(dados, ",")
+        Dim nome As String = ComboBox1.Text
         ComboBox1.Items.Clear()
         Dim achou As Boolean = False
         For x As Integer = 0 To UBound(alarmNames)
             ' Both sides are trimmed, so " A" matches "A" and is not appended twice.
-            If Trim(alarmNames(x)) = Trim(ComboBox1.Text) Then
+            If Trim(alarmNames(x)) = Trim(nome) Then
                 achou = True
                 Exit For
             End If
         Next
         If Not achou Then
             ' New names are appended with a trailing comma, the format recarrega splits on.
-            dados = dados & ComboBox1.Text & ","
+            dados = dados & nome & ","
             INI.INIWrite(arquivoini, "NomesAlarmes", "NomesAlarmes", dados, False)
         End If
+        Call recarrega()
+        ComboBox1.Text = nome
         MsgBox("Salvo com sucesso!")
     End Sub
 
@@ -72,6 +75,7 @@ Public Class form_scheduler
         If ComboBox1.SelectedIndex >= 0 Then
             If MsgBox("Deseja excluir agendamento: " & ComboBox1.Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim arquivoini As String = pastaprojeto & "\Configs\config_agendador.ini"
+                Dim nome As String = ComboBox1.Text
                 ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
                 Dim nomes As String = ""
                 ' The rebuilt list is joined without a trailing comma.
@@ -80,10 +84,12 @@ Public Class form_scheduler
                     nomes = nomes & ComboBox1.Items(x)
                 Next
                 INI.INIWrite(arquivoini, "NomesAlarmes", "NomesAlarmes", nomes, False)
-                INI.INIDelete(arquivoini, ComboBox1.Text, "alarmdate")
-                INI.INIDelete(arquivoini, ComboBox1.Text, "alarmenabled")
-                INI.INIDelete(arquivoini, ComboBox1.Text, "programa")
-                INI.INIDelete(arquivoini, ComboBox1.Text, "parametros")
+                INI.INIDelete(arquivoini, nome, "alarmdate")
+                INI.INIDelete(arquivoini, nome, "alarmenabled")
+                INI.INIDelete(arquivoini, nome, "programa")
+                INI.INIDelete(arquivoini, nome, "parametros")
+                INI.INIDelete(arquivoini, nome, "umavez")
+                INI.INIDelete(arquivoini, nome, "alarmeaguardar")
                 MsgBox("Agendamento excluído!")
                 Call recarrega()
             Else
@@ -107,8 +113,9 @@ Public Class form_scheduler
 
     Private Sub AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem.Click
         Dim ee As String
-        ' Cancelling the prompt returns an empty string, which is still stored.
+        ' Cancelling the prompt returns an empty string, and nothing is stored.
         ee = InputBox("Confirme o caminho do agendador: ", "", Application.StartupPath + "\agendador.exe")
+        If ee = "" Then Exit Sub
         ' The HKCU Run key starts the path for the current user at logon; running this again
         ' replaces the "Agendador" value.
         Dim StartUpApps As RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
@@ -116,6 +123,7 @@ Public Class form_scheduler
             .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             .SetValue("Agendador", ee)
         End With
+        StartUpApps.Close()
         MsgBox("Agendador ativado ao iniciar windows!")
     End Sub
 
