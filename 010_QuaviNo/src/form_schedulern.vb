@@ -56,13 +56,14 @@ Public Class form_schedulern
         lista = INI.INIRead(iniFilename, "NomesAlarmes", "NomesAlarmes", "", False, False)
 
         Dim listav() As String = Split(lista, ",")
+        Dim nome As String = ComboBox1.Text
         ComboBox1.Items.Clear()
 
         jaestavalista = False
         ' Both sides are trimmed, so spacing differences do not add a second entry for the same
         ' name.
         For i As Integer = 0 To UBound(listav)
-            If Trim(listav(i)) = Trim(ComboBox1.Text) Then
+            If Trim(listav(i)) = Trim(nome) Then
                 jaestavalista = True
                 Exit For
             End If
@@ -70,17 +71,23 @@ Public Class form_schedulern
 
         If jaestavalista = False Then
             ' Names appended here keep a trailing comma after them.
-            lista = lista & ComboBox1.Text & ","
+            lista = lista & nome & ","
             INI.INIWrite(iniFilename, "NomesAlarmes", "NomesAlarmes", lista, False)
         End If
+        Call recarrega()
+        ComboBox1.Text = nome
 
         MsgBox("Salvo com sucesso!")
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim IniFile As String = pastaprojeto & "\Configs\config_agendador.ini"
-        ' Relies on implicit conversion, so the stored value must parse as a date.
-        AlarmDateTimePicker.Value = INI.INIRead(IniFile, ComboBox1.Text, "alarmdate", "", False, False)
+        ' Relies on implicit conversion, so the stored value must parse as a date; an empty one
+        ' leaves the date as it is.
+        Dim alarmdate As String = INI.INIRead(IniFile, ComboBox1.Text, "alarmdate", "", False, False)
+        If Trim(alarmdate) <> "" Then
+            AlarmDateTimePicker.Value = alarmdate
+        End If
         programa.Text = INI.INIRead(IniFile, ComboBox1.Text, "programa", "", False, False)
         parametros.Text = INI.INIRead(IniFile, ComboBox1.Text, "parametros", "", False, False)
         ' The "False" default makes a missing key convert to unchecked.
@@ -96,6 +103,7 @@ Public Class form_schedulern
             Dim lista As String
             Dim IniFile As String = pastaprojeto & "\Configs\config_agendador.ini"
             Dim iniFilename As String = IniFile
+            Dim nome As String = ComboBox1.Text
             ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
             lista = ""
             ' Joins the remaining items with no trailing comma; removing "b" from a, b, c writes
@@ -108,10 +116,12 @@ Public Class form_schedulern
             Next
             INI.INIWrite(iniFilename, "NomesAlarmes", "NomesAlarmes", lista, False)
 
-            INI.INIDelete(IniFile, ComboBox1.Text, "alarmdate")
-            INI.INIDelete(IniFile, ComboBox1.Text, "alarmenabled")
-            INI.INIDelete(IniFile, ComboBox1.Text, "programa")
-            INI.INIDelete(IniFile, ComboBox1.Text, "parametros")
+            INI.INIDelete(IniFile, nome, "alarmdate")
+            INI.INIDelete(IniFile, nome, "alarmenabled")
+            INI.INIDelete(IniFile, nome, "programa")
+            INI.INIDelete(IniFile, nome, "parametros")
+            INI.INIDelete(IniFile, nome, "umavez")
+            INI.INIDelete(IniFile, nome, "alarmeaguardar")
 
             MsgBox("Agendamento excluído!")
             Call recarrega()
@@ -132,6 +142,7 @@ Public Class form_schedulern
 
     Private Sub AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem.Click
         Dim valor = InputBox("Confirme o caminho do agendador: ", , Application.StartupPath & "\agendador.exe")
+        If valor = "" Then Exit Sub
 
         ' Per-user Run key, so the scheduler starts only at this user's logon. The fixed value
         ' name "Agendador" replaces any earlier path.
@@ -141,6 +152,7 @@ Public Class form_schedulern
 
             .SetValue("Agendador", valor)
         End With
+        rk.Close()
 
 
         MsgBox("Agendador ativado ao iniciar windows!")
