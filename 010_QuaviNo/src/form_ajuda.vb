@@ -28,9 +28,9 @@ Public Class form_ajuda
     End Function
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' While the language combo is visible (Idioma), changing the screen does not reload the
-        ' grid. ComboBox3_SelectedIndexChanged does the reload instead.
-        If Me.ComboBox3.Visible = False Then
+        ' While the language combo is visible (Idioma), changing the screen reloads the grid only
+        ' once a language is chosen; otherwise ComboBox3_SelectedIndexChanged does the reload.
+        If Me.ComboBox3.Visible = False OrElse Trim(Me.ComboBox3.Text) <> "" Then
             seleciona()
         End If
     End Sub
@@ -402,10 +402,10 @@ Public Class form_ajuda
                 ' Each non-blank line goes to the next grid row. Blank lines are skipped without
                 ' advancing. A row with an empty first cell still consumes a line but is left
                 ' unchanged.
-                While arquivoimp.Peek() <> -1
+                ' Lines past the grid's last row are ignored.
+                While arquivoimp.Peek() <> -1 AndAlso contlinha < GridView2.Rows.Count
                     Dim linha As String = arquivoimp.ReadLine
                     If Trim(linha) <> "" Then
-                        ' A file with more non-blank lines than the grid has rows fails here.
                         Dim dr As DataGridViewRow = GridView2.Rows(contlinha)
                         If Trim(dr.Cells(0).Value) <> "" Then
                             ' Tutorial has no Campo column, so the text replaces column 0. The
