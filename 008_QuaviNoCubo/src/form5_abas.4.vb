@@ -55,6 +55,7 @@ Partial Public Class Form5_abas
                 End Try
                 Try
                     Dim qtd As String = INIRead(arquvo, projeto, "tabpages")
+                    Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_headerforecolor", "_icone", "_iconew", "_iconeh", "_abririniciar", "_invisivel", "_ismobile", "_width", "_refresh", "_ababackcolor", "_cfonte", "_cfonteweb", "_cfontemobile", "_iconewmob", "_iconehmob", "_ftexto", "_itexto", "_ttip", "_tabelaedicao", "_transp", "_caminhorelatorio"}
                     ' Characters from position 9 on are the tab number, since "tabpages" has 8
                     ' letters. For example, "tabpages3" gives 3. The loop shifts every later tab
                     ' down by one: deleting tabpages2 with qtd = 4 copies 3 to 2 and then 4 to 3.
@@ -63,10 +64,15 @@ Partial Public Class Form5_abas
                         INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & "_backcolor", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_backcolor"), False)
 
                         INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & "_drilldown", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_drilldown"), False)
-                        INIWrite(form1.pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_usuarios"), False)
+                        INIWrite(form1.pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios", INIRead(form1.pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios"), False)
+                        INIWrite(form1.pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios1", INIRead(form1.pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios1"), False)
+                        INIWrite(form1.pconfigp(), projeto, "tabpages" & Trim(x - 1) & "_usuarios2", INIRead(form1.pconfigp(), projeto, "tabpages" & Trim(x) & "_usuarios2"), False)
                         INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & "_email", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_email"), False)
                         INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & "_sms", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_sms"), False)
                         INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & "_fator", INIRead(arquvo, projeto, "tabpages" & Trim(x) & "_fator"), False)
+                        For Each suf As String In sufixos
+                            INIWrite(arquvo, projeto, "tabpages" & Trim(x - 1) & suf, INIRead(arquvo, projeto, "tabpages" & Trim(x) & suf), False)
+                        Next
 
                         ' The ascending order matters, because each move targets the folder that
                         ' was just deleted or vacated. Going downwards would find the target
@@ -80,14 +86,19 @@ Partial Public Class Form5_abas
                     INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & "_backcolor")
                     INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & "_drilldown")
                     INIDelete(form1.pconfigp(), projeto, "tabpages" & Trim(qtd) & "_usuarios")
+                    INIDelete(form1.pconfigp(), projeto, "tabpages" & Trim(qtd) & "_usuarios1")
+                    INIDelete(form1.pconfigp(), projeto, "tabpages" & Trim(qtd) & "_usuarios2")
                     INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & "_email")
                     INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & "_sms")
                     INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & "_fator")
+                    For Each suf As String In sufixos
+                        INIDelete(arquvo, projeto, "tabpages" & Trim(qtd) & suf)
+                    Next
                     ' The count is taken from the tab control after removal, not from qtd - 1.
                     INIWrite(arquvo, projeto, "tabpages", Trim(form1.TabControl1.TabPages.Count), False)
                     MessageBox.Show(ActiveForm, "Exclusão concluida!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
-
+                    MsgBox("Erro ao excluir: " & ex.Message)
                 End Try
             End If
         End If
@@ -140,6 +151,7 @@ Partial Public Class Form5_abas
                 MessageBox.Show(ActiveForm, "Aba exportada com sucesso em: " & fed)
             End If
         Catch ex As Exception
+            MsgBox("Erro ao exportar: " & ex.Message)
         End Try
 
     End Sub
