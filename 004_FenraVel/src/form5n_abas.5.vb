@@ -346,7 +346,7 @@ Partial Public Class form5n_abas
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png; *.ico"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             ' Only the file name is kept, which matches how the "_icone" key is stored and
             ' resolved.
