@@ -24,7 +24,7 @@ Partial Public Class Form5_abas
     Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png; *.ico"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Label9.Text = Open1.SafeFileName
 
             ' Both parts must hold: a non-blank name and a source file that exists.
