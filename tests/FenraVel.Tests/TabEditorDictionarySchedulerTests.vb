@@ -92,6 +92,47 @@ Public Class TabEditorDictionarySchedulerTests
         Assert.Contains("Metas", abas)
         Assert.Contains("Vendas 2", abas)
     End Sub
+    ''' <summary>
+    ''' Editar abas > Excluir of a tab that has one after it: that one moves down with its own
+    ''' settings, its "Período inicial" in config_demo.ini and its users in configp_demo.ini.
+    ''' </summary>
+    <Fact>
+    Public Sub EditTabs_DeleteATab_TheNextOneMovesDownWithItsSettings()
+        Dim a = AbreDemo()
+        Dim editor As form5n_abas = Nothing
+        Answer(DialogResult.Yes, Sub() Aciona(a, "editarabas_Click"),
+               Function(dlg)
+                   If TypeOf dlg Is form5n_abas AndAlso editor Is Nothing Then
+                       editor = CType(dlg, form5n_abas)
+                       editor.BeginInvoke(Sub()
+                                              editor.NovaToolStripMenuItem1.PerformClick()
+                                              editor.TextBox2.Text = "Metas"
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              editor.NovaToolStripMenuItem1.PerformClick()
+                                              editor.TextBox2.Text = "Custos"
+                                              editor.CheckBox1.Checked = True
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              ' The users the tab is allowed to (Usuários).
+                                              INI.INIWrite(configp, "demo", "tabpages3_usuarios", "admin", False)
+                                              editor.ComboBox1.SelectedIndex = 1
+                                              editor.ExcluirToolStripMenuItem1.PerformClick()
+                                          End Sub)
+                       Return True
+                   End If
+                   If TypeOf dlg Is form5n_abas Then Return True
+                   ' The backup it offers first (Deseja fazer uma cópia...): No.
+                   Dim campos = dlg.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(dlg)))
+                   If campos.Any(Function(s) s IsNot Nothing AndAlso s.Contains("cópia")) Then
+                       dlg.DialogResult = DialogResult.No
+                       Return True
+                   End If
+                   Return False
+               End Function)
+        Assert.NotNull(editor)
+        Assert.Equal("Custos", INI.INIRead(config, "demo", "tabpages2"))
+        Assert.Equal("True", INI.INIRead(config, "demo", "tabpages2_pinicial"))
+        Assert.Equal("admin", INI.INIRead(configp, "demo", "tabpages2_usuarios"))
+    End Sub
     ''' <summary>The dictionary (Desenvolvimento > Dicionário) tests the demo query, lists its fields and exports them to TXTs\demo.txt.</summary>
     <Fact>
     Public Sub Dictionary_ListsTheQueryFieldsAndExportsThem()
