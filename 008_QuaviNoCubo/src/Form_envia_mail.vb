@@ -28,8 +28,9 @@ Public Class Form_envia_mail
             If Trim(tstrLine) = "" Then GoTo salta
             Dim res() = Split(tstrLine, ";")
 
-            ' Only the second ";" field of each non-blank line is listed.
-            ListBox2.Items.Add(Trim(res(1)))
+            ' Only the second ";" field of each non-blank line is listed; a line without one is
+            ' skipped.
+            If UBound(res) >= 1 Then ListBox2.Items.Add(Trim(res(1)))
 salta:
         End While
         sR.Close()
