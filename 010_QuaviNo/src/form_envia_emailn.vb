@@ -27,8 +27,8 @@ Public Class form_envia_emailn
                     If Trim(msg) <> "" Then
                         Dim m() As String = Split(msg, ";")
                         ' Each non-blank line is split on ";" and its second field is the address.
-                        ' A non-blank line without ";" raises an error that ends the whole load.
-                        ListBox2.Items.Add(Trim(m(1)))
+                        ' A non-blank line without ";" is skipped.
+                        If UBound(m) >= 1 Then ListBox2.Items.Add(Trim(m(1)))
                     End If
                 Loop
                 End Using
