@@ -53,12 +53,11 @@ Partial Public Class form_dashb
             Dim filestr As String = Nothing
             While leitor.Peek <> -1
                 filestr = leitor.ReadLine()
-                ' Each line needs at least one ";". The alert name is the second field, so a line
-                ' without ";" throws.
+                ' The alert name is the second ";" field, so a line without ";" is skipped.
                 Dim datae = Split(filestr, ";")
                 ' All alerts start unchecked, so nothing is selected until the saved state is
                 ' applied.
-                Me.combobox3.Properties.Items.Add(Trim(datae(1)), CheckState.Unchecked, True)
+                If UBound(datae) >= 1 Then Me.combobox3.Properties.Items.Add(Trim(datae(1)), CheckState.Unchecked, True)
 
             End While
             leitor.Close()
