@@ -25,9 +25,9 @@ Public Class Form_envia_mail
                     login = objReader.ReadLine()
                     If Trim(login) <> "" Then
                         Dim result As String() = Split(login, ";")
-                        ' Each non-blank line of alerta.txt needs at least two ";" fields. A line
-                        ' without one throws, and the Catch below ends the whole load.
-                        ListBox2.Items.Add(Trim(result(1)))
+                        ' The second ";" field of each non-blank line of alerta.txt is listed; a
+                        ' line without one is skipped.
+                        If UBound(result) >= 1 Then ListBox2.Items.Add(Trim(result(1)))
                     End If
                 Loop
                 End Using
