@@ -299,14 +299,14 @@ Partial Public Class form4_projeto
         Dim k, line, texto() As String
         k = form1.pastaprojeto & "\TXTs\alerta.txt"
 
-        ' Each alerta.txt line must contain at least one ";", and the second field is listed:
-        ' "x;y" adds "y". A line with no ";" throws IndexOutOfRangeException.
+        ' The second ";" field of each alerta.txt line is listed: "x;y" adds "y". A line with no
+        ' ";" is skipped.
         If File.Exists(k) Then
             Dim sr As New StreamReader(k)
             While sr.Peek <> -1
                 line = sr.ReadLine()
                 texto = Split(line, ";")
-                textbox7.Items.Add(Trim(texto(1)))
+                If UBound(texto) >= 1 Then textbox7.Items.Add(Trim(texto(1)))
 
             End While
             sr.Close()
@@ -532,7 +532,7 @@ Partial Public Class form4_projeto
             While sr.Peek <> -1
                 line = sr.ReadLine()
                 texto = Split(line, ";")
-                ListBox2.Items.Add(Trim(texto(1)))
+                If UBound(texto) >= 1 Then ListBox2.Items.Add(Trim(texto(1)))
 
             End While
             sr.Close()
