@@ -126,10 +126,9 @@ Partial Public Class form4_projeto
                 Dim Pastas As String
                 Pastas = objReader.ReadLine
                 colunas = Split(Pastas, ";")
-                ' Each line of alerta.txt must hold at least two ';'-separated fields; the second,
-                ' trimmed, is the recipient listed. A line with no ';' throws here, and this
-                ' handler has no Try.
-                textbox7.Items.Add(Trim(colunas(1)))
+                ' The second ';'-separated field of each line of alerta.txt, trimmed, is the
+                ' recipient listed. A line with no ';' is skipped.
+                If UBound(colunas) >= 1 Then textbox7.Items.Add(Trim(colunas(1)))
             Loop
             objReader.Close()
         Else
@@ -150,7 +149,7 @@ Partial Public Class form4_projeto
                 Dim Pastas As String
                 Pastas = objReader.ReadLine
                 colunas = Split(Pastas, ";")
-                ListBox2.Items.Add(Trim(colunas(1)))
+                If UBound(colunas) >= 1 Then ListBox2.Items.Add(Trim(colunas(1)))
             Loop
             objReader.Close()
         Else
