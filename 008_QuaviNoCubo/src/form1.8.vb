@@ -5,6 +5,7 @@ Partial Public Class form1
     ''' Runs a statement that returns no rows. Blank sql does nothing.
     ''' </summary>
     Public Sub ExecutaSQLnoquery(ByVal sql As String, ByVal constring As String, Optional ByVal result As String = "", Optional ByVal tipo1 As String = "")
+        Dim oconnection = Nothing
         Try
             sql = Trim(sql)
             If Trim(sql) = "" Then Exit Sub
@@ -16,7 +17,6 @@ Partial Public Class form1
                 constring = Replace(constring, "dirg", propath, 1, -1, CompareMethod.Text)
             End If
 
-            Dim oconnection
             ' "x" is passed only when a connection string was given.
             oconnection = oconexao(constring, IIf(Trim(constring) <> "", "x", ""), tipo1, "")
             Dim ocomand = ocommand(sql, oconnection, IIf(Trim(constring) <> "", "x", ""), "", tipo1, "")
@@ -30,6 +30,7 @@ Partial Public Class form1
             oconnection.Close()
 
         Catch ex As Exception
+            If oconnection IsNot Nothing Then oconnection.Close()
             ' Errors are shown and logged, not rethrown, so callers cannot tell that the statement
             ' failed.
             MessageBox.Show(ActiveForm, "Erro(1noquery): " + ex.Message + Chr(13) + " query: " + sql + Chr(13) + " conexao= " + constring)
