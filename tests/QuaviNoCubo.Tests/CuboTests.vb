@@ -219,6 +219,49 @@ Public Class CuboTests
         Assert.Contains("Preço médio", colunas) ' the cube's formula
     End Sub
 
+    ''' <summary>Form_bi's Salvar e Sair on the cube tile with no fact left "Valor visivel": the message, and Form_bi stays open.</summary>
+    <Fact>
+    Public Sub TabMenuEditar_SalvarESairWithNoVisibleFactKeepsFormBiOpen()
+        Dim feito = False, fechou = False
+        ' Form_bi writes the tile's files in the program's folder (Application.StartupPath): they are put back after the job
+        Dim programa = Path.Combine(Application.StartupPath, "demo", "ini", "Tabpage1")
+        Dim guardados = Directory.GetFiles(programa).ToDictionary(Function(a) a, Function(a) File.ReadAllBytes(a))
+        File.Copy(p.layout, Path.Combine(programa, "layout.ini"), True)
+        Directory.CreateDirectory(Path.Combine(p.pasta, "TXTs")) ' the project's TXTs folder, where salvar writes
+        ProjetoDemo.Dialogos.Clear()
+        Try
+            ProjetoDemo.Responde(DialogResult.OK, Sub() f.ToolStripMenuItem16.PerformClick(),
+                                 usuario:=Function(d)
+                                              Dim b = TryCast(d, Form_bi)
+                                              If b Is Nothing Then Return False
+                                              If feito Then Return True ' answered once; it closes itself
+                                              feito = True
+                                              b.BeginInvoke(New Action(Sub()
+                                                                           b.SimpleButton1.PerformClick() ' Rodar query
+                                                                           b.TextBox8.Text = "Vendas" ' Titulo do projeto (salva_chart asks for it first)
+                                                                           For Each r As DataGridViewRow In b.GridView1.Rows
+                                                                               If CStr(r.Cells("tipo").Value) = "Valor" Then r.Cells("posicao").Value = "Fora do cubo"
+                                                                           Next
+                                                                           Dim fecha As FormClosingEventHandler = Sub() fechou = True
+                                                                           AddHandler b.FormClosing, fecha
+                                                                           b.SalvarESairToolStripMenuItem.PerformClick()
+                                                                           RemoveHandler b.FormClosing, fecha
+                                                                           b.Close()
+                                                                       End Sub))
+                                              Return True
+                                          End Function)
+        Finally
+            For Each a In Directory.GetFiles(programa).Except(guardados.Keys)
+                File.Delete(a)
+            Next
+            For Each a In guardados
+                File.WriteAllBytes(a.Key, a.Value)
+            Next
+        End Try
+        Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("Ao menos um campo deve conter valor visivel!"))
+        Assert.False(fechou)
+    End Sub
+
     ''' <summary>The dimension filter (mfiltro, opened from a dimension's title).</summary>
     <Fact>
     Public Sub DimensionFilter_KeepsOnlyTheCheckedValuesInTheGrid()
