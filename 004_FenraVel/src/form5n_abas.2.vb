@@ -99,7 +99,7 @@ Partial Public Class form5n_abas
         Catch ex As Exception
 
         End Try
-        If ComboBox1.SelectedIndex >= 0 Then nform.TabControl1.TabIndex = ComboBox1.SelectedIndex
+        If ComboBox1.SelectedIndex >= 0 Then nform.TabControl1.SelectedTabPageIndex = ComboBox1.SelectedIndex
         ' The folder for tab index i is "ini\Tabpage(i+1)", e.g. SelectedIndex 2 gives
         ' "ini\Tabpage3". A missing folder is taken as a new tab and a page is added to the main
         ' window. An existing folder means the page already there is updated.
