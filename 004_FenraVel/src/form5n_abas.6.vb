@@ -318,8 +318,7 @@ Partial Public Class form5n_abas
                         Dim xupd As Boolean = False
                         For ii = 0 To datas1.Length - 1
                             If InStr(LCase(datas1(ii)), "tabpages" & Trim(ot) & "_") > 0 Or InStr(LCase(datas1(ii)), "tabpages" & Trim(ot) & "=") > 0 Then
-                                datas1(ii) = Replace(datas1(ii), "Tabpage" & Trim(Trim(ot)), "Tabpage" & Trim(nd))
-                                datas1(ii) = Replace(datas1(ii), "tabpage" & Trim(Trim(ot)), "tabpage" & Trim(nd))
+                                datas1(ii) = System.Text.RegularExpressions.Regex.Replace(datas1(ii), "(?i)(tabpages)" & Trim(ot) & "(?=[_=])", "${1}" & Trim(nd))
 
                                 xupd = True
                             End If
