@@ -167,8 +167,7 @@ Partial Public Class Form5_abas
 
                         For i = 0 To lil.Length - 1
                             If InStr(LCase(lil(i)), "tabpages" & Trim(push) & "_") > 0 Or InStr(LCase(lil(i)), "tabpages" & Trim(push) & "=") > 0 Then
-                                lil(i) = Replace(lil(i), "Tabpage" & Trim(Trim(push)), "Tabpage" & Trim(pull))
-                                lil(i) = Replace(lil(i), "tabpage" & Trim(Trim(push)), "tabpage" & Trim(pull))
+                                lil(i) = System.Text.RegularExpressions.Regex.Replace(lil(i), "(?i)(tabpages)" & Trim(push) & "(?=[_=])", "${1}" & Trim(pull))
                                 truefalse = True
                             End If
                         Next
