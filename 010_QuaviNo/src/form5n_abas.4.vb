@@ -181,8 +181,7 @@ Partial Class form5n_abas
                         For x = 0 To linhas.Length - 1
                             If InStr(LCase(linhas(x)), "tabpages" & Trim(destino) & "_") > 0 Or InStr(LCase(linhas(x)), "tabpages" & Trim(destino) & "=") > 0 Then
 
-                                linhas(x) = Replace(linhas(x), "Tabpage" & Trim(Trim(destino)), "Tabpage" & Trim(destinoint))
-                                linhas(x) = Replace(linhas(x), "tabpage" & Trim(Trim(destino)), "tabpage" & Trim(destinoint))
+                                linhas(x) = System.Text.RegularExpressions.Regex.Replace(linhas(x), "(?i)(tabpages)" & Trim(destino) & "(?=[_=])", "${1}" & Trim(destinoint))
                                 alterado = True
                             End If
                         Next
