@@ -38,7 +38,7 @@ Partial Public Class Form5_abas
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         ' The text after the first 8 characters is taken as the page number. For example,
         ' "Tabpages3" gives 3.
-        Dim cd As Integer = Mid(textbox1.Text, 9)
+        Dim cd As String = Mid(textbox1.Text, 9)
         If IsNumeric(cd) = True Then
             If Val(Mid(ComboBox1.Text, 9)) = Val(cd) Then
                 MsgBox("Você não pode mover para a mesma aba!", MsgBoxStyle.Critical)
