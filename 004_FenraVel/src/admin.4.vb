@@ -306,7 +306,7 @@ Partial Public Class admin
 
         Dim f As form1
 
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.Refresh()
             f.html()
@@ -318,7 +318,7 @@ Partial Public Class admin
 
         Dim f As form1
 
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.imprimir()
         End If
@@ -328,7 +328,7 @@ Partial Public Class admin
 
         Dim f As form1
 
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.email(-1, "", "")
         End If
@@ -354,7 +354,7 @@ Partial Public Class admin
 
         Dim f As form1
 
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.exportar_ppt()
         End If
@@ -362,7 +362,7 @@ Partial Public Class admin
 
     Private Sub pdfaba_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pdfaba.Click
         'pdf aba
-        Dim f As form1 = FluentDesignFormContainer1.Controls(0)
+        Dim f As form1 = If(FluentDesignFormContainer1.Controls.Count > 0, FluentDesignFormContainer1.Controls(0), Nothing)
         If Not f Is Nothing Then
             ' An empty first argument exports the current tab; "all" in pdftodas exports every
             ' tab.
@@ -372,7 +372,7 @@ Partial Public Class admin
 
     Private Sub pdftodas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pdftodas.Click
         'pdf todas abas
-        Dim f As form1 = FluentDesignFormContainer1.Controls(0)
+        Dim f As form1 = If(FluentDesignFormContainer1.Controls.Count > 0, FluentDesignFormContainer1.Controls(0), Nothing)
         If Not f Is Nothing Then
             f.pdf("all", 0, Nothing, False, "", "", "", "")
         End If
@@ -382,7 +382,7 @@ Partial Public Class admin
 
         Dim f As form1
 
-        f = FluentDesignFormContainer1.Controls(0)
+        If FluentDesignFormContainer1.Controls.Count > 0 Then f = FluentDesignFormContainer1.Controls(0)
         If Not f Is Nothing Then
             f.retro()
         End If
