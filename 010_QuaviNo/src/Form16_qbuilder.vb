@@ -292,10 +292,9 @@ Public Class Form16_qbuilder
 
     Public Function odataadapter(ByVal commandx As Object, Optional tipo As String = "", Optional conx As String = "", Optional tipo2 As String = "")
         Try
-            ' And binds tighter than Or. SqlDataAdapter is used when the INI "sqlclient" flag is
-            ' "True" or tipo2 is "sqlclient", unless tipo is "x" or the string has "driver". This
-            ' rule is looser than the one in oconexao.
-            If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" And (tipo2 = "" Or tipo2 <> "sqlclient") Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
+            ' SqlDataAdapter is used when the INI "sqlclient" flag is "True" and tipo2 is
+            ' "sqlclient", unless tipo is "x" or the string has "driver", as in oconexao.
+            If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo2 <> "sqlclient" Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
                 If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo2 = "" Or tipo2 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
                     Return New OleDbDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo2 = "mysqlclient" Then
