@@ -80,7 +80,7 @@ Public Class Form17_drill
                     Else
 
                         If Trim(strvet1(1)) = "Milhar" Then
-                            DataGridView1.Columns(i).DefaultCellStyle.Format = "###,###,##0.2"
+                            DataGridView1.Columns(i).DefaultCellStyle.Format = "###,###,##0.00"
                         Else
                             If IsNumeric(strvet1(1)) Then
                                 Dim dec1 As Integer = strvet1(1)
