@@ -51,11 +51,12 @@ Public Class Form_button
             objStreamReader1 = New StreamReader(vfilez)
             temp = ""
             While objStreamReader1.Peek() <> -1
-                ' Each line is rebuilt with a leading space and CRLF, so a stored line "abc" shows
-                ' as " abc" followed by CRLF.
-                temp = temp & " " & objStreamReader1.ReadLine() & ChrW(13) & ChrW(10)
+                ' Lines read back are joined with CRLF. The one CRLF that WriteLine adds at the end
+                ' is removed before the text reaches the memo.
+                temp = temp & objStreamReader1.ReadLine() & ChrW(13) & ChrW(10)
             End While
             objStreamReader1.Close()
+            If temp.EndsWith(vbCrLf) Then temp = temp.Substring(0, temp.Length - 2)
             Me.textbox1.Text = temp
         Else
             Me.textbox1.Text = INIRead(vfile, form1.cbutton.Name, "value", "", False, False)
@@ -216,10 +217,9 @@ Public Class Form_button
 
     End Sub
     Private Sub SalvarESairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarESairToolStripMenuItem.Click
-        ' salvar returns nothing, so the window closes even when a validation check stopped the
-        ' save.
+        ' The window closes only when salvar got through its checks and saved.
         Call salvar()
-        Me.Close()
+        If status.Text = "Layout salvo." Then Me.Close()
     End Sub
     Private Sub CorDasLetrasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CorDasLetrasToolStripMenuItem.Click
         ColorDialog1.Color = Me.Label1.ForeColor
