@@ -161,9 +161,8 @@ Public Class Form_dic
                         ' A tab with no layout.ini is skipped.
                         If System.IO.File.Exists(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(ntab) & "\layout.ini") Then
                             'vamos ler todas as relacoes
-                            Dim objRead As IO.StreamReader
                             Dim xtext As String
-                            objRead = System.IO.File.OpenText(arquivo)
+                            Using objRead As IO.StreamReader = System.IO.File.OpenText(arquivo)
                             Do While objRead.Peek <> -1
                                 strLine = objRead.ReadLine
                                 ' Only section header lines "[name]" are used, and each section
@@ -189,6 +188,7 @@ Public Class Form_dic
                                 End If
                             Loop
                             objRead.Close()
+                            End Using
                         End If
                     Next
                     DataGridView1.DataSource = dt_analises
