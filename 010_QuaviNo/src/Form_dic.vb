@@ -184,6 +184,7 @@ Public Class Form_dic
                         psalvar = form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(php) + "\layout.ini"
                         If System.IO.File.Exists(form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(php) + "\layout.ini") Then
                             arq = System.IO.File.OpenText(psalvar)
+                            Using arq
                             While arq.Peek <> -1
                                 linha = arq.ReadLine()
                                 ' Only section header lines are used. For "[Gauge1]" InStr gives
@@ -205,6 +206,7 @@ Public Class Form_dic
                                 End If
                             End While
                             arq.Close()
+                            End Using
                         End If
                     Next
 
