@@ -32,18 +32,22 @@ Public Class Form18
             Try
                 txt = INI.INIRead(sPath, projeto, "tabpages", "", False, False)
                 total_menu = Val(txt)
-                For xtd = 1 To txt
+                For xtd = 1 To total_menu
 
                     tabpages = TextEdit1.Text & "\ini\TabPage" & Trim(xtd)
 
                     If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
 
-                        CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(xtd), tabpages, True)
+                        If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(xtd), tabpages, True) Then Exit Sub
                     Else
                         form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(xtd), tabpages, True, False)
                     End If
                 Next
-                form1.CopyDirectory(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True, False)
+                If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
+                    If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True) Then Exit Sub
+                Else
+                    form1.CopyDirectory(pastaprojeto & "\" & pasta & "\templates", TextEdit1.Text & "\templates", True, False)
+                End If
 
 
                 status.Text = "Indicadores publicados com sucesso."
@@ -68,14 +72,15 @@ Public Class Form18
             request.Credentials = New NetworkCredential(loginftp.Text, senhaftp.Text)
             request.Method = WebRequestMethods.Ftp.UploadFile
             Dim b() As Byte = System.IO.File.ReadAllBytes(path)
-            Dim s As IO.Stream = request.GetRequestStream()
-            s.Write(b, 0, b.Length)
-            s.Close()
-            s.Dispose()
+            Using s As IO.Stream = request.GetRequestStream()
+                s.Write(b, 0, b.Length)
+            End Using
+            Using response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, "ftp= " & ex.Message)
-            Me.Close()
+            Throw
         End Try
 
     End Sub
@@ -104,7 +109,7 @@ Public Class Form18
             ' perform the file copy
             For Each fName In subDirs
                 If System.IO.Directory.Exists(fName) Then
-                    CopyDirectoryftp(fName, Dest & "\" & System.IO.Path.GetFileName(fName), False)
+                    If Not CopyDirectoryftp(fName, Dest & "\" & System.IO.Path.GetFileName(fName), False) Then Return False
                 Else
                     If InStr(LCase(Dest), "ftp") > 0 Then
                         CreateDirectoryftp(Dest)
@@ -126,6 +131,8 @@ Public Class Form18
         Me.Icon = form1.Icon
         Me.Text = form1.Text
         TextEdit1.Text = INI.INIRead(sPath, projeto, "publicar_pasta")
+        loginftp.Text = INI.INIRead(sPath, projeto, "login_ftp")
+        senhaftp.Text = INI.INIRead(sPath, projeto, "senha_ftp")
         Dim txt As String
         txt = INI.INIRead(sPath, projeto, "publicar_automatico")
         Try
