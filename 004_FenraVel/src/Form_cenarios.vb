@@ -482,16 +482,18 @@ Public Class form_cenarios
                     grid1.Rows(i).DefaultCellStyle.BackColor = Color.Yellow
                 End If
             Next
-            If ap = False And Trim(cen_a) <> "" Then
+            ' As at load, a slot naming a view hidden from this user is kept while its file exists.
+            Dim vpastacen As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vgauge & "_"
+            If ap = False And Trim(cen_a) <> "" And Not File.Exists(vpastacen & cen_a & ".ini") Then
                 INIDelete(vpath, vgauge, "cen_abrir")
             End If
-            If an = False And Trim(cen_a2) <> "" Then
+            If an = False And Trim(cen_a2) <> "" And Not File.Exists(vpastacen & cen_a2 & ".ini") Then
                 INIDelete(vpath, vgauge, "cen_abrir2")
             End If
-            If ai = False And Trim(cen_a3) <> "" Then
+            If ai = False And Trim(cen_a3) <> "" And Not File.Exists(vpastacen & cen_a3 & ".ini") Then
                 INIDelete(vpath, vgauge, "cen_abrir3")
             End If
-            If ai4 = False And Trim(cen_a4) <> "" Then
+            If ai4 = False And Trim(cen_a4) <> "" And Not File.Exists(vpastacen & cen_a4 & ".ini") Then
                 INIDelete(vpath, vgauge, "cen_abrir4")
             End If
 
