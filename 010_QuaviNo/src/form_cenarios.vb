@@ -65,6 +65,7 @@ Public Class form_cenarios
         '----------lista acrescentando outros arquivos INI
         Dim reportFolder As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & s
         System.IO.Directory.CreateDirectory(reportFolder)
+        Dim nomesdisco As New System.Collections.Generic.List(Of String)
         Dim filesfolder = From f In New System.IO.DirectoryInfo(reportFolder).EnumerateFiles(vgauge & "_" & "*.ini")
         For Each f In filesfolder
             If InStr(LCase((f.Name)), "_filter") = 0 And InStr(LCase((f.Name)), "_padrao") = 0 And InStr(LCase((f.Name)), "_cenarios") = 0 Then
@@ -73,6 +74,7 @@ Public Class form_cenarios
                 Dim s2 As Integer = InStr(scen, ".")
                 If s2 > 0 Then
                     scen = Mid(scen, 1, s2 - 1)
+                    nomesdisco.Add(scen)
                     Dim addc As Boolean = False
                     Dim row4() As String = New String() {scen}
                     If 1 = 1 Or modo <> "desenv" Then
@@ -129,16 +131,17 @@ Public Class form_cenarios
                 grid1.Rows(i).DefaultCellStyle.BackColor = Color.Yellow
             End If
         Next
-        If rodape = False And Trim(c) <> "" Then
+        ' A slot naming a view hidden from this user is kept while a view file of that name exists.
+        If rodape = False And Trim(c) <> "" And Not nomesdisco.Contains(c) Then
             INIDelete(vpath, vgauge, "cen_abrir")
         End If
-        If ceni = False And Trim(c2) <> "" Then
+        If ceni = False And Trim(c2) <> "" And Not nomesdisco.Contains(c2) Then
             INIDelete(vpath, vgauge, "cen_abrir2")
         End If
-        If ceni2 = False And Trim(c3) <> "" Then
+        If ceni2 = False And Trim(c3) <> "" And Not nomesdisco.Contains(c3) Then
             INIDelete(vpath, vgauge, "cen_abrir3")
         End If
-        If ceni3 = False And Trim(c4) <> "" Then
+        If ceni3 = False And Trim(c4) <> "" And Not nomesdisco.Contains(c4) Then
             INIDelete(vpath, vgauge, "cen_abrir4")
         End If
         If Trim(form1.xlogin) <> "" Then
@@ -147,7 +150,8 @@ Public Class form_cenarios
             RadioButton1.Visible = True
             RadioButton2.Visible = True
             Button1.Visible = True
-            Dim myTableAdapter As Object
+            Dim myTableAdapter As Object = Nothing
+            Dim rusuario As Object = Nothing
             List6.Items.Clear()
             Try
 
@@ -158,13 +162,16 @@ Public Class form_cenarios
                     queryu = "Select * from " & sqlu & " order by usuario"
                 End If
                 grava_log("cenario", queryu, conexaou & "/" & tipou)
-                Dim rusuario As Object = ExecutaSQLDataReader(queryu, conexaou, tipou, False, myTableAdapter)
+                rusuario = ExecutaSQLDataReader(queryu, conexaou, tipou, False, myTableAdapter)
                 Do While rusuario.Read
                     List6.Items.Add(decifrar(rusuario(0)))
                 Loop
                 myTableAdapter.Close()
             Catch ex As Exception
                 Windows.Forms.MessageBox.Show(Form.ActiveForm, ex.Message)
+            Finally
+                If rusuario IsNot Nothing Then rusuario.Close()
+                If myTableAdapter IsNot Nothing Then myTableAdapter.Close()
             End Try
         Else
             grid1.Width = Me.Width - 50
@@ -197,7 +204,9 @@ Public Class form_cenarios
         End If
         'campo selecao
 
-        If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Then
+        Dim nomeatual As String = grid1.CurrentRow.Cells(0).Value
+        Dim slot As String = qualcenario(nomeatual, "e")
+        If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Or (Trim(nomeatual) <> "" AndAlso slot IsNot Nothing AndAlso Trim(INIRead(vpath, vgauge, slot)) = Trim(nomeatual)) Then
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.White
             INIWrite(vpath, vgauge, qualcenario(grid1.CurrentRow.Cells(0).Value, "e"), "")
 
@@ -404,16 +413,18 @@ Public Class form_cenarios
                 grid1.Rows(i).DefaultCellStyle.BackColor = Color.Yellow
             End If
         Next
-        If rodape = False And Trim(c) <> "" Then
+        ' As at load, a slot naming a view hidden from this user is kept while its file exists.
+        Dim pastacen As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & vgauge & "_"
+        If rodape = False And Trim(c) <> "" And Not File.Exists(pastacen & c & ".ini") Then
             INIDelete(vpath, vgauge, "cen_abrir")
         End If
-        If ceni = False And Trim(c2) <> "" Then
+        If ceni = False And Trim(c2) <> "" And Not File.Exists(pastacen & c2 & ".ini") Then
             INIDelete(vpath, vgauge, "cen_abrir2")
         End If
-        If ceni2 = False And Trim(c3) <> "" Then
+        If ceni2 = False And Trim(c3) <> "" And Not File.Exists(pastacen & c3 & ".ini") Then
             INIDelete(vpath, vgauge, "cen_abrir3")
         End If
-        If ceni3 = False And Trim(c4) <> "" Then
+        If ceni3 = False And Trim(c4) <> "" And Not File.Exists(pastacen & c4 & ".ini") Then
             INIDelete(vpath, vgauge, "cen_abrir4")
         End If
         cen.Text = ""
@@ -484,6 +495,7 @@ Public Class form_cenarios
 
     Private Sub grid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         cen.Text = grid1.CurrentCell.Value
+        List6.ClearSelected()
         Dim privado As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(cen.Text) & "_privado"))
         If privado = "True" Then
             RadioButton2.Checked = True
@@ -618,7 +630,7 @@ Public Class form_cenarios
         If Trim(c) = "" Then
             Exit Sub
         End If
-        form1.cenario(form1.tabpp, form1.tabpi) = c
+        Dim antigo As String = grid1.CurrentCell.Value
 
         If TypeOf obj Is DevExpress.XtraPivotGrid.PivotGridControl Then
             Dim p As DevExpress.XtraPivotGrid.PivotGridControl = obj
@@ -630,11 +642,27 @@ Public Class form_cenarios
             pasta2 = pastaprojeto & "\BI\" & vpastanv & "\" & grid1.CurrentCell.Value & ".lt"
             novo = pastaprojeto & "\BI\" & vpastanv & "\" & c & ".lt"
         End If
+        If File.Exists(novo) And LCase(pasta2) <> LCase(novo) Then
+            MsgBox(acha_idioma("Cenário já existe!", Nothing))
+            Exit Sub
+        End If
+        ' The active view takes the new name only when it is the row renamed.
+        If Trim(form1.cenario(form1.tabpp, form1.tabpi)) = Trim(antigo) Then
+            form1.cenario(form1.tabpp, form1.tabpi) = c
+        End If
         grid1.CurrentCell.Value = c
         cen.Text = c
         If File.Exists(pasta2) Then
             File.Move(pasta2, novo)
         End If
+        ' The view's privacy and permission keys follow it to the new name.
+        For Each sufixo As String In New String() {"_privado", "_permissao", "_dono"}
+            Dim valor As String = INIRead(vpath, projeto & "_" & vgauge, Trim(antigo) & sufixo)
+            If Trim(valor) <> "" And LCase(Trim(antigo)) <> LCase(Trim(c)) Then
+                INIWrite(vpath, projeto & "_" & vgauge, Trim(c) & sufixo, valor)
+                INIDelete(vpath, projeto & "_" & vgauge, Trim(antigo) & sufixo)
+            End If
+        Next
     End Sub
 
     Private Sub SalvarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarToolStripMenuItem.Click
@@ -679,6 +707,7 @@ Public Class form_cenarios
     End Sub
 
     Private Sub grid1_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles grid1.UserDeletingRow
+        e.Cancel = True
         excluir()
     End Sub
 
@@ -688,7 +717,27 @@ Public Class form_cenarios
 
     Private Sub ExcluirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExcluirToolStripMenuItem.Click
         If MsgBox("Confirma exclusão?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-
+            ' The view's file goes too, as excluir does, or the load would list it again.
+            If obj IsNot Nothing Then
+                Dim cen As String = grid1.Rows(grid1.SelectedCells(0).RowIndex).Cells(0).Value
+                Dim nome As String = ""
+                If TypeOf obj Is DevExpress.XtraPivotGrid.PivotGridControl Then
+                    nome = obj.Name
+                Else
+                    nome = INIRead(vpath, obj.Name, "nomeinterno")
+                End If
+                Dim s As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+                Try
+                    Dim i As Integer = Trim(acha_tabn(tabp.Text))
+                    If i > 0 Then
+                        s = "Tabpage" & Trim(i)
+                    End If
+                Catch ex As Exception
+                End Try
+                If File.Exists(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini") Then
+                    File.Delete(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini")
+                End If
+            End If
             grid1.Rows.Remove(grid1.Rows(grid1.SelectedCells(0).RowIndex))
             salvar()
         End If
