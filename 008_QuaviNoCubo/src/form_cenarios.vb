@@ -66,11 +66,13 @@ Public Class form_cenarios
         ' pastaprojeto\pasta\ini\TabpageN\<vgauge>_cenarios.ini.
         Dim arquivo As String = pastaprojeto & "\" & pasta & "\ini\" & tabp1 & "\" & vgauge & "_cenarios.ini"
 
+        Dim nomeslista As New System.Collections.Generic.List(Of String)
         If File.Exists(arquivo) Then
             Dim sr As StreamReader = New StreamReader(arquivo)
             Do While sr.Peek() <> -1
                 Dim txt(0 To 0) As String
                 txt(0) = sr.ReadLine()
+                nomeslista.Add(txt(0))
                 Dim incluir As Boolean = False
                 If True Or modo <> "desenv" Then
                     ' A private view is listed only when its _permissao value is exactly the
@@ -125,18 +127,18 @@ Public Class form_cenarios
             End If
         Next
         ' A startup slot whose view did not end up in the grid is deleted. The grid holds only the
-        ' views this login may see, so a slot pointing at a view hidden from this user is dropped
-        ' as well.
-        If ac = False And Trim(a) <> "" Then
+        ' views this login may see, so a slot pointing at a view hidden from this user is kept
+        ' while the list file names it.
+        If ac = False And Trim(a) <> "" And Not nomeslista.Contains(a) Then
             INIDelete(vpath, vgauge, "cen_abrir")
         End If
-        If bc = False And Trim(b) <> "" Then
+        If bc = False And Trim(b) <> "" And Not nomeslista.Contains(b) Then
             INIDelete(vpath, vgauge, "cen_abrir2")
         End If
-        If cc = False And Trim(c) <> "" Then
+        If cc = False And Trim(c) <> "" And Not nomeslista.Contains(c) Then
             INIDelete(vpath, vgauge, "cen_abrir3")
         End If
-        If dc = False And Trim(d) <> "" Then
+        If dc = False And Trim(d) <> "" And Not nomeslista.Contains(d) Then
             INIDelete(vpath, vgauge, "cen_abrir4")
         End If
         ' Permission controls appear only for a logged-in user. Users are read from user.mdb in
@@ -148,10 +150,12 @@ Public Class form_cenarios
             RadioButton2.Visible = True
             Button1.Visible = True
             List6.Items.Clear()
+            Dim connector As Object = Nothing
+            Dim dr As Object = Nothing
             Try
-                Dim comando, dr As Object
+                Dim comando As Object
                 Dim base As String = System.Windows.Forms.Application.StartupPath & "\user.mdb"
-                Dim connector As Object = oconexao(Replace(conexaou, "MDBPath", base), "", "", "")
+                connector = oconexao(Replace(conexaou, "MDBPath", base), "", "", "")
                 connector.Open()
                 comando = ocommand("Select usuario from " & sqlu, connector, "oledb", "", "", "")
                 dr = odatareader(comando, "")
@@ -161,6 +165,9 @@ Public Class form_cenarios
                 connector.Close()
             Catch ex As Exception
                 MessageBox.Show(ActiveForm, ex.Message)
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                If connector IsNot Nothing Then connector.Close()
             End Try
         Else
             ' Without login, the permission panel stays hidden, so the grid takes its width.
@@ -504,6 +511,7 @@ Public Class form_cenarios
 
     Private Sub grid1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
         cen.Text = grid1.CurrentCell.Value
+        List6.ClearSelected()
         ' Restores the privacy choice and preselects listed users. Users are preselected only when
         ' a _privado value exists for the view.
         Dim privado As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(cen.Text) & "_privado", "", False, False))
@@ -660,15 +668,31 @@ Public Class form_cenarios
         If Trim(novonome) <> "" Then
             ' The list file is rewritten only by salvar, so the new name reaches it on the next
             ' save. The .lt file is moved only if it exists.
-            form1.cenario(form1.tabpp, form1.tabpi) = novonome
+            Dim antigo As String = grid1.CurrentCell.Value
             Dim inome As String = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
             caminho = form1.caminhocubo & "\" & inome & "\" & grid1.CurrentCell.Value & ".lt"
             novocaminho = form1.caminhocubo & "\" & inome & "\" + novonome + ".lt"
+            If File.Exists(novocaminho) And LCase(caminho) <> LCase(novocaminho) Then
+                MsgBox(acha_idioma("Cenário já existe!", Nothing, 0))
+                Exit Sub
+            End If
+            ' The active view takes the new name only when it is the row renamed.
+            If Trim(form1.cenario(form1.tabpp, form1.tabpi)) = Trim(antigo) Then
+                form1.cenario(form1.tabpp, form1.tabpi) = novonome
+            End If
             grid1.CurrentCell.Value = novonome
             cen.Text = novonome
             If File.Exists(caminho) Then
                 File.Move(caminho, novocaminho)
             End If
+            ' The view's privacy and permission keys follow it to the new name.
+            For Each sufixo As String In New String() {"_privado", "_permissao", "_dono"}
+                Dim valor As String = INIRead(vpath, projeto & "_" & vgauge, Trim(antigo) & sufixo, "", False, False)
+                If Trim(valor) <> "" And LCase(Trim(antigo)) <> LCase(Trim(novonome)) Then
+                    INIWrite(vpath, projeto & "_" & vgauge, Trim(novonome) & sufixo, valor, False)
+                    INIDelete(vpath, projeto & "_" & vgauge, Trim(antigo) & sufixo)
+                End If
+            Next
         End If
     End Sub
 
