@@ -30,4 +30,27 @@ Public Class CenariosTests
         End Using
         Assert.Equal({"mensal"}, File.ReadAllLines(Path.Combine(cenarios, "demo", "ini", "Tabpage1", "bi_1_cenarios.ini")))
     End Sub
+
+    <Fact>
+    Public Sub StartupScenario_OfAnotherUsersPrivateScenario_IsKeptWhenTheFormOpens()
+        AbreDemo()
+        nform.vpathf()
+        vgauge = "bi_1"
+        ' maria's private scenario, marked to open at start: this user does not see it in the list.
+        Dim aba As String = Path.Combine(cenarios, "demo", "ini", "Tabpage1")
+        Directory.CreateDirectory(aba)
+        File.WriteAllText(Path.Combine(aba, "bi_1_diario.ini"), "")
+        INI.INIWrite(vpath, "bi_1", "cen_abrir", "diario")
+        INI.INIWrite(vpath, "demo_bi_1", "diario_privado", "True")
+        INI.INIWrite(vpath, "demo_bi_1", "diario_permissao", "maria")
+        Try
+            Using c As New form_cenarios(Nothing)
+                c.Show()
+            End Using
+            Assert.Equal("diario", INI.INIRead(vpath, "bi_1", "cen_abrir", "", False, False))
+        Finally
+            INI.INIDelete(vpath, "bi_1", "cen_abrir")
+            INI.INIDeleteSec(vpath, "demo_bi_1")
+        End Try
+    End Sub
 End Class
