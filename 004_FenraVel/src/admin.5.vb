@@ -372,7 +372,9 @@ Partial Public Class admin
         If nn.TextBox2.Text <> "" Then
             ' The open project is removed from the container before the new one is built.
             If FluentDesignFormContainer1.Controls.Count > 0 Then
+                Dim velho = FluentDesignFormContainer1.Controls.Item(0)
                 FluentDesignFormContainer1.Controls.RemoveAt(0)
+                velho.Dispose()
             End If
             Dim tit As String = nn.TextBox2.Text
             Dim tit1 As String = nn.TextBox1.Text
