@@ -99,8 +99,8 @@ Public Class Form10
             For Each item In v
                 ComboBox1.Items.Add(item)
             Next
-            ' The cast to XYDiagram throws for a 3D diagram. The catch records that in vt, and the
-            ' block below reads the same label settings from XYDiagram3D instead.
+            ' The cast to XYDiagram throws for a 3D diagram. The catch records that in vt when the
+            ' diagram is an XYDiagram3D, and the block below reads the same label settings from it.
             Try
 
 
@@ -113,7 +113,7 @@ Public Class Form10
                 If tbc.Value >= 179 Then tbc.Value = 30
 
             Catch ex As Exception
-                vt = 1
+                If TypeOf ChartControl1.Diagram Is XYDiagram3D Then vt = 1
             End Try
             If vt = 1 Then
 
