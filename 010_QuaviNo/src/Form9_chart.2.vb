@@ -356,8 +356,8 @@ Partial Public Class Form9_chart
                 ComboBox2.Items.Add(fonte.Name)
             Next
             Try
-                ' The cast throws for any diagram that is not an XYDiagram. The Catch uses vt = 1
-                ' to retry the axis settings as XYDiagram3D.
+                ' The cast throws for any diagram that is not an XYDiagram. For an XYDiagram3D the
+                ' Catch uses vt = 1 to retry the axis settings as XYDiagram3D.
                 Dim diagram As DevExpress.XtraCharts.XYDiagram = CType(Me.ChartControl1.Diagram, DevExpress.XtraCharts.XYDiagram)
                 ComboBox2.Text = CType(diagram.AxisX.Label, DevExpress.XtraCharts.AxisLabel).Font.FontFamily.Name
                 CheckBox8.Visible = True
@@ -370,12 +370,11 @@ Partial Public Class Form9_chart
                 tbcfontev.Text = INIRead(vp2, vgauge, "tbcfontev", "8", False, False)
                 tbcfonteg.Text = INIRead(vp2, vgauge, "title_size", "8", False, False)
                 ' Track2.Value is converted from the tborda string here, so a non-numeric value
-                ' falls into the Catch below. That hides CheckBox8 and sends an XY chart down the
-                ' 3D path, where the cast fails silently.
+                ' falls into the Catch below, which hides CheckBox8.
                 Track2.Value = INIRead(vp2, vgauge, "tborda", "1", False, False)
             Catch ex As Exception
                 CheckBox8.Visible = False
-                vt = 1
+                If TypeOf Me.ChartControl1.Diagram Is DevExpress.XtraCharts.XYDiagram3D Then vt = 1
             End Try
             If vt = 1 Then
                 Try
