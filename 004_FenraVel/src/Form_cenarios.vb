@@ -75,7 +75,7 @@ Public Class form_cenarios
         Dim vtabid As String = ""
         ' The folder id defaults to the selected tab index plus one, for example index 0 gives
         ' "Tabpage1". A positive number from acha_tabn replaces it, and any failure keeps the
-        ' index-based id. The same block appears in salvar, renaming and excluir, and all four
+        ' index-based id. The same block appears in salvar, renaming and arquivo_cenario, and all four
         ' must agree or they resolve different folders.
         vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
         Try
@@ -764,27 +764,9 @@ Public Class form_cenarios
             If MsgBox("Tem certeza de excluir o cenario: " & grid1.CurrentRow.Cells(0).Value & " ?", MsgBoxStyle.YesNo) = vbYes Then
 
                 Dim txt As String = grid1.CurrentRow.Cells(0).Value
-                Dim vcan As String = ""
-                If TypeOf obj Is PivotGridControl Then
-                    vcan = obj.Name
-                Else
-                    vcan = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
-                End If
-
-                Dim vtabid As String = ""
-                vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-                Try
-                    Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-                    If vtabnum > 0 Then
-                        vtabid = "Tabpage" & Trim(vtabnum)
-                    End If
-                Catch ex As Exception
-
-                End Try
-                ' The .ini file is named after obj.Name for a pivot grid, or after nomeinterno
-                ' otherwise.
-                If System.IO.File.Exists(pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & grid1.CurrentCell.Value & ".ini") Then
-                    System.IO.File.Delete(pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & grid1.CurrentCell.Value & ".ini")
+                Dim varq As String = arquivo_cenario(grid1.CurrentCell.Value)
+                If System.IO.File.Exists(varq) Then
+                    System.IO.File.Delete(varq)
                 End If
 
                 grid1.Rows.Remove(grid1.CurrentRow)
@@ -795,6 +777,30 @@ Public Class form_cenarios
             End If
         End If
     End Sub
+    ''' <summary>
+    ''' The .ini file of view cen in the tab's folder, named after obj.Name for a pivot grid, or after
+    ''' nomeinterno otherwise.
+    ''' </summary>
+    Private Function arquivo_cenario(cen As String) As String
+        Dim vcan As String = ""
+        If TypeOf obj Is PivotGridControl Then
+            vcan = obj.Name
+        Else
+            vcan = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
+        End If
+
+        Dim vtabid As String = ""
+        vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
+        Try
+            Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
+            If vtabnum > 0 Then
+                vtabid = "Tabpage" & Trim(vtabnum)
+            End If
+        Catch ex As Exception
+
+        End Try
+        Return pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & cen & ".ini"
+    End Function
     Private Sub grid1_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles grid1.UserDeletingRow
         e.Cancel = True
         excluir()
@@ -808,23 +814,7 @@ Public Class form_cenarios
             ' Removes the row of the first selected cell and its file; the following
             ' salvar drops it from the list.
             If obj IsNot Nothing Then
-                Dim vnome As String = grid1.Rows(grid1.SelectedCells.Item(0).RowIndex).Cells(0).Value
-                Dim vcan As String = ""
-                If TypeOf obj Is PivotGridControl Then
-                    vcan = obj.Name
-                Else
-                    vcan = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
-                End If
-                Dim vtabid As String = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-                Try
-                    Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-                    If vtabnum > 0 Then
-                        vtabid = "Tabpage" & Trim(vtabnum)
-                    End If
-                Catch ex As Exception
-
-                End Try
-                Dim varq As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & vnome & ".ini"
+                Dim varq As String = arquivo_cenario(grid1.Rows(grid1.SelectedCells.Item(0).RowIndex).Cells(0).Value)
                 If File.Exists(varq) Then
                     File.Delete(varq)
                 End If

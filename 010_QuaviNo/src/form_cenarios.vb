@@ -680,23 +680,9 @@ Public Class form_cenarios
             If MsgBox("Tem certeza de excluir o cenario: " & (grid1.CurrentRow.Cells(0).Value) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim cen As String = grid1.CurrentRow.Cells.Item(0).Value
 
-                Dim nome As String = ""
-                If TypeOf obj Is DevExpress.XtraPivotGrid.PivotGridControl Then
-                    Dim p As DevExpress.XtraPivotGrid.PivotGridControl = obj
-                    nome = p.Name
-                Else
-                    nome = INIRead(vpath, obj.Name, "nomeinterno")
-                End If
-                Dim s As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
-                Try
-                    Dim i As Integer = Trim(acha_tabn(tabp.Text))
-                    If i > 0 Then
-                        s = "Tabpage" & Trim(i)
-                    End If
-                Catch ex As Exception
-                End Try
-                If File.Exists(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & grid1.CurrentCell.Value & ".ini") Then
-                    File.Delete(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & grid1.CurrentCell.Value & ".ini")
+                Dim arquivo As String = arquivo_cenario(grid1.CurrentCell.Value)
+                If File.Exists(arquivo) Then
+                    File.Delete(arquivo)
                 End If
                 grid1.Rows.Remove(grid1.CurrentRow)
                 MsgBox("Cenário excluído!")
@@ -705,6 +691,28 @@ Public Class form_cenarios
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' The .ini file of view cen in the tab's folder, named after the pivot grid or after nomeinterno.
+    ''' </summary>
+    Private Function arquivo_cenario(cen As String) As String
+        Dim nome As String = ""
+        If TypeOf obj Is DevExpress.XtraPivotGrid.PivotGridControl Then
+            Dim p As DevExpress.XtraPivotGrid.PivotGridControl = obj
+            nome = p.Name
+        Else
+            nome = INIRead(vpath, obj.Name, "nomeinterno")
+        End If
+        Dim s As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+        Try
+            Dim i As Integer = Trim(acha_tabn(tabp.Text))
+            If i > 0 Then
+                s = "Tabpage" & Trim(i)
+            End If
+        Catch ex As Exception
+        End Try
+        Return pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini"
+    End Function
 
     Private Sub grid1_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles grid1.UserDeletingRow
         e.Cancel = True
@@ -719,23 +727,9 @@ Public Class form_cenarios
         If MsgBox("Confirma exclusão?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The view's file goes too, as excluir does, or the load would list it again.
             If obj IsNot Nothing Then
-                Dim cen As String = grid1.Rows(grid1.SelectedCells(0).RowIndex).Cells(0).Value
-                Dim nome As String = ""
-                If TypeOf obj Is DevExpress.XtraPivotGrid.PivotGridControl Then
-                    nome = obj.Name
-                Else
-                    nome = INIRead(vpath, obj.Name, "nomeinterno")
-                End If
-                Dim s As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
-                Try
-                    Dim i As Integer = Trim(acha_tabn(tabp.Text))
-                    If i > 0 Then
-                        s = "Tabpage" & Trim(i)
-                    End If
-                Catch ex As Exception
-                End Try
-                If File.Exists(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini") Then
-                    File.Delete(pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini")
+                Dim arquivo As String = arquivo_cenario(grid1.Rows(grid1.SelectedCells(0).RowIndex).Cells(0).Value)
+                If File.Exists(arquivo) Then
+                    File.Delete(arquivo)
                 End If
             End If
             grid1.Rows.Remove(grid1.Rows(grid1.SelectedCells(0).RowIndex))
