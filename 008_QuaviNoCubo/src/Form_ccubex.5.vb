@@ -86,7 +86,7 @@ Partial Public Class Form_ccubex
                     Dim b As Byte = CByte("&H" & Mid(cor_hex, 7, 2))
                     Select Case local
                         Case "dimativas"             '' na celula tem borda, no pivot não tem.
-                            dcube1n(Me).DimValueStyle.FontColor = RGB(r, g, b)
+                            dcube1n(Me).DimTitleStyle.FontColor = RGB(r, g, b)
                         Case "diminativas"
                             dcube1n(Me).DimTitleInactiveStyle.FontColor = RGB(r, g, b)
                         Case "titulo"
@@ -169,9 +169,8 @@ Partial Public Class Form_ccubex
         frm = form1.TabControl1.TabPages(form1.tabpp).Controls.Item("form_ccubex")
         Dim numpage = 0
         Dim num As Integer
-        ' The count of visible pages is then used as the index of the next page to show. This
-        ' assumes the visible pages are exactly 0 to numpage - 1. Example: pages 0 and 1 visible
-        ' gives numpage = 2, and page 2 is shown.
+        ' The count of visible pages is checked against the limit, then the first hidden page is
+        ' the next page to show. Example: pages 0 and 2 visible gives page 1.
         For num = 0 To frm.TabControl1.TabPages.Count - 1
             If frm.TabControl1.TabPages(num).PageVisible Then
                 numpage = numpage + 1
@@ -182,10 +181,16 @@ Partial Public Class Form_ccubex
             MsgBox("Atenção, máximo de 4 páginas ativas atingido, não é possivel criar nova página!")
             Exit Sub
         End If
+        For num = 0 To frm.TabControl1.TabPages.Count - 1
+            If Not frm.TabControl1.TabPages(num).PageVisible Then
+                numpage = num
+                Exit For
+            End If
+        Next
         frm.TabControl1.TabPages(numpage).PageVisible = True
         frm.TabControl1.SelectedTabPageIndex = numpage
-        ' dcube1n reads the selected page of the form passed in, here Me.
-        Dim objcubo As AxCCubeX4.AxContourCubeX = frm.dcube1n(Me)
+        ' dcube1n reads the selected page of the form passed in, here frm.
+        Dim objcubo As AxCCubeX4.AxContourCubeX = frm.dcube1n(frm)
         Dim objnome = objcubo.Name
         Dim ni As String = INI.INIRead(vpath, objnome, "nomeinterno", "", False, False)
         ' The path is built from the cube's internal name in the settings. Example: "vendas" gives
@@ -208,7 +213,11 @@ Partial Public Class Form_ccubex
     Private Sub ToolStripMenuItem202_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem202.Click, removerToolStripMenuItem.Click
         ' Only hides the page. Its cube is not unloaded here, and a later novaaba may show the
         ' page again and load into it.
-        TabControl1.TabPages(TabControl1.SelectedTabPageIndex).PageVisible = False
+        Dim visiveis As Integer = 0
+        For Each pg As XtraTabPage In TabControl1.TabPages
+            If pg.PageVisible Then visiveis += 1
+        Next
+        If visiveis > 1 Then TabControl1.TabPages(TabControl1.SelectedTabPageIndex).PageVisible = False
     End Sub
 
     Private Sub ToolStripMenuItem62_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem62.Click
@@ -216,7 +225,7 @@ Partial Public Class Form_ccubex
     End Sub
 
     Private Sub ToolStripMenuItem63_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem63.Click
-        TabControl1.TabPages(TabControl1.SelectedTabPageIndex).PageVisible = False
+        ToolStripMenuItem202_Click(sender, e)
     End Sub
 
     Private Sub ToolStripMenuItem117_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem117.Click
@@ -224,7 +233,7 @@ Partial Public Class Form_ccubex
     End Sub
 
     Private Sub ToolStripMenuItem118_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem118.Click
-        TabControl1.TabPages(TabControl1.SelectedTabPageIndex).PageVisible = False
+        ToolStripMenuItem202_Click(sender, e)
     End Sub
 
 
