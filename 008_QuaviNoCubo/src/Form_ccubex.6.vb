@@ -230,7 +230,7 @@ Partial Public Class Form_ccubex
                         dim1 = dim1 & db1.HAxis.Dims(x1).Name
                     Next
 
-                    wbook.Application.Cells(1, col2) = dim1
+                    wbook.Application.Cells(1, 1) = dim1
 
                     colt = col2
                     For Each vitem As IGridFact In db1.VisibleFacts
@@ -305,10 +305,13 @@ Partial Public Class Form_ccubex
             If InStr(arquivo, ".") = 0 Then arquivo = arquivo & ".xls"
 
             Try
-                ' A failed save is ignored, and the success prompt below is still shown.
+                ' A failed save shows the error, closes Excel and ends the export without the success prompt.
                 wsheet.SaveAs(arquivo)
             Catch ex As Exception
-
+                wbook.Application.DisplayAlerts = False
+                wbook.Quit()
+                MessageBox.Show(ActiveForm, ex.Message, projeto)
+                Exit Sub
             End Try
             ' Alerts are turned off so that closing the window with False discards the workbook
             ' without Excel asking to save it.
@@ -323,6 +326,9 @@ Partial Public Class Form_ccubex
                 myProcess.StartInfo.FileName = arquivo
                 myProcess.Start()
             End If
+        Else
+            wbook.Application.DisplayAlerts = False
+            wbook.Quit()
         End If
         wsheet = Nothing
         wbook = Nothing
