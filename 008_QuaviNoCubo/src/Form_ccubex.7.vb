@@ -54,6 +54,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem70.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                FavoritosToolStripMenuItem.Image.Dispose()
                 FavoritosToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -72,6 +73,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem65.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                inverteToolStripMenuItem.Image.Dispose()
                 inverteToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -88,6 +90,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem66.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                AgregaToolStripMenuItem.Image.Dispose()
                 AgregaToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -122,6 +125,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem68.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                PercentualToolStripMenuItem.Image.Dispose()
                 PercentualToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -138,6 +142,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem73.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                OrdenarporLinhaToolStripMenuItem.Image.Dispose()
                 OrdenarporLinhaToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -154,6 +159,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem74.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                OrdenarporColunaToolStripMenuItem.Image.Dispose()
                 OrdenarporColunaToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -170,6 +176,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem69.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu de grid
+                ImprimirToolStripMenuItem.Image.Dispose()
                 ImprimirToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -191,6 +198,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem77.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                ExportarToolStripMenuItem.Image.Dispose()
                 ExportarToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -214,6 +222,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem78.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                HTMLToolStripMenuItem.Image.Dispose()
                 HTMLToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -235,6 +244,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem80.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                PDFToolStripMenuItem.Image.Dispose()
                 PDFToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -254,6 +264,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem79.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                WordToolStripMenuItem.Image.Dispose()
                 WordToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -273,6 +284,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem81.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                ExcelToolStripMenuItem.Image.Dispose()
                 ExcelToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -292,6 +304,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem82.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                ExcelmanualToolStripMenuItem.Image.Dispose()
                 ExcelmanualToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -311,6 +324,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem83.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                CSVToolStripMenuItem.Image.Dispose()
                 CSVToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -330,6 +344,7 @@ Partial Public Class Form_ccubex
                 'menu de grid
                 ToolStripMenuItem84.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 'menu dentro do grid
+                TextoToolStripMenuItem.Image.Dispose()
                 TextoToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
             End If
 
@@ -454,6 +469,7 @@ Partial Public Class Form_ccubex
             icone = INI.INIRead(spath, projeto, "imcuboabasnova", "", False, False)
             If Trim(icone) <> "" Then
                 NovaToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
+                NovaToolStripMenuItem.Image.Dispose()
                 NovaToolStripMenuItem.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 ToolStripMenuItem62.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
                 ToolStripMenuItem117.Image = Image.FromFile(pastaprojeto + "\images\" + icone)
