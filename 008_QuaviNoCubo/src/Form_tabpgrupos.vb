@@ -90,6 +90,10 @@ Public Class Form_tabpgrupos
             conc = conc & ListBox1.SelectedItems.Item(i).ToString
         Next
         nomegr = ListBox2.SelectedItem
+        If nomegr.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then
+            MessageBox.Show("Nome de grupo inválido para arquivo", "Agrupamento", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         If MsgBox("Confirma associação das abas: " & conc & " ao grupo " & nomegr & "?", vbYesNo) = vbYes Then
             ' Each group's file is named after the group and is overwritten. Linking a group again
             ' replaces its tab list rather than adding to it.
@@ -97,6 +101,7 @@ Public Class Form_tabpgrupos
             Dim sw1 As New StreamWriter(nomegr, False)
             sw1.WriteLine(conc)
             sw1.Close()
+            ComboBox1.Items.Clear()
             For i = 0 To ListBox1.SelectedItems.Count - 1
                 ComboBox1.Items.Add(ListBox1.SelectedItems.Item(i))
             Next
