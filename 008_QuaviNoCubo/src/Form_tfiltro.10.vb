@@ -81,7 +81,7 @@ Partial Public Class Form_tfiltro
             End If
             ' The other lists appear in the status only when their stored value is neither empty
             ' nor the "Selecione.." placeholder. listbox3 has no such check.
-            If tfiltroa.Visible And vtfiltroa <> "" Then
+            If tfiltroa.Visible And vtfiltroa <> "" And vtfiltroa <> "Selecione.." Then
                 Dim x = Split(snull((listbox3a.Text), ""), ",")
                 Dim xcont = listbox3a.Properties.Items.Count
                 If (xcont = x.Count) And xcont > 0 Then
