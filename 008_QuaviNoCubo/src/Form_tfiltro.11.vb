@@ -183,7 +183,7 @@ Partial Class Form_tfiltro
 
         Catch ex As Exception
             MsgBox(acha_idioma("Erro ao executar query: ", Nothing, 0) & ex.Message)
-            ListBox1.Items.Clear()
+            ComboBox3.Items.Clear()
             Exit Sub
         Finally
             form_espera.Close()
@@ -203,8 +203,8 @@ Partial Class Form_tfiltro
             Dim arr = Split(ListBox4.SelectedItem, "|")
             ComboBox2.Text = Trim(arr(0))
             ComboBox3.Text = Trim(arr(1))
-            ' The third field keeps the quotes added in Button1_Click.
-            Checked1.Text = Trim(arr(2))
+            ' The third field keeps the quotes added in Button1_Click; they are removed here.
+            Checked1.Text = Replace(Mid(Trim(arr(2)), 2, Len(Trim(arr(2))) - 2), "','", ",")
             ComboBox4.Text = Trim(arr(3))
             ' Puts Button1 in edit mode, so the next click replaces this line.
             Button1.Text = "Alterar Filtro"
@@ -227,14 +227,30 @@ Partial Class Form_tfiltro
                 Dim c As String = ""
                 Dim tc As String = ""
 
-                ' The connection is resolved from spath only. The dconexao and conexgeral
-                ' overrides used when listing columns are not applied here.
+                ' The connection is resolved the same way as when listing columns, including the
+                ' dconexao and conexgeral overrides.
+                Dim ArquivoIni As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
                 If INIRead(spath, projeto, nc & "_nomeconexao") = "Conexão do Projeto" Then
                     c = INIRead(spath, projeto, "stringODBC")
                     tc = form1.acha_conexao
+                    If form1.dconexao Then
+                        c = INIRead(ArquivoIni, projeto, "stringODBC")
+                        tc = form1.acha_conexao
+                    End If
                 Else
                     c = decifrar(INIRead(spath, nc, "nome_stringODBC", String.Empty, False, False))
                     tc = decifrar(INIRead(spath, nc, "tipo_stringODBC", String.Empty, False, False))
+                    If form1.dconexao Then
+                        c = decifrar(INIRead(ArquivoIni, nc, "nome_stringODBC", String.Empty, False, False))
+                        tc = form1.acha_conexao
+                    End If
+                End If
+
+                Dim connGeral = INIRead(spathg, "geral", "conexgeral", "", False, False)
+
+                If Trim(connGeral) = "True" Then
+                    c = decifrar(INIRead(spathg, nc, "nome_stringODBC", String.Empty, False, False))
+                    tc = decifrar(INIRead(spathg, nc, "tipo_stringODBC", String.Empty, False, False))
                 End If
 
                 c = Replace(c, "path", form1.pparceiro(pastaprojeto, ""))
