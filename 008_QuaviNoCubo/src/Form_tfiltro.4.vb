@@ -103,7 +103,7 @@ Partial Public Class Form_tfiltro
                                     If vvitem <> "" Then
                                         Dim rD1 As DataRow = lDT.NewRow()
                                         rD1(lDT.Columns(0).ColumnName) = vvitem
-                                        If odr2.fieldcount > 1 Then rD1(lDT.Columns(1).ColumnName) = acha_idioma("Todos", Nothing, 0) 'Todos"
+                                        If odr2.fieldcount > 1 Then rD1(lDT.Columns(1).ColumnName) = vvitem
                                         lDT.Rows.Add(rD1)
                                         ' When saved items exist, the caret starts at 1 instead of
                                         ' 0.
