@@ -83,11 +83,14 @@ Partial Public Class Form_tfiltro
                 ' Trim.
                 If Trim(INI.INIRead(spath$, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3e" Then
                     Dim waitdialog2 As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    ' Form1.iniciando stays True only while carrega_sql runs.
-                    Form1.iniciando = True
-                    Form1.carrega_sql("sim", "", "", False, "", "")
-                    Form1.iniciando = False
-                    DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
+                    Try
+                        ' Form1.iniciando stays True only while carrega_sql runs.
+                        Form1.iniciando = True
+                        Form1.carrega_sql("sim", "", "", False, "", "")
+                    Finally
+                        Form1.iniciando = False
+                        DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
+                    End Try
                 End If
             Catch ex As Exception
             End Try
@@ -101,11 +104,13 @@ Partial Public Class Form_tfiltro
                 ' This handler reads the "refreshh" key, not "refreshf".
                 If Trim(INI.INIRead(spath$, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3f" Then
                     Dim waitdialog2 As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-
-                    Form1.iniciando = True
-                    Form1.carrega_sql("sim", "", "", False, "", "")
-                    Form1.iniciando = False
-                    DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
+                    Try
+                        Form1.iniciando = True
+                        Form1.carrega_sql("sim", "", "", False, "", "")
+                    Finally
+                        Form1.iniciando = False
+                        DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
+                    End Try
 
                 End If
             Catch ex As Exception
