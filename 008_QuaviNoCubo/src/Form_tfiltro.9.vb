@@ -66,14 +66,14 @@ Partial Public Class Form_tfiltro
                         If InStr(argumentos(0), "now") > 0 Then
                             ' The text after "now" is a signed day offset. "now-30" gives today
                             ' minus 30 days, formatted as a short date.
-                            form1.xanomes1 = FormatDateTime(CDate(Now).AddDays(CDbl(Mid(argumentos(0), 4))), vbShortDate)
+                            form1.xanomes1 = FormatDateTime(CDate(Now).AddDays(Val(Mid(argumentos(0), 4))), vbShortDate)
                         Else
                             form1.xanomes1 = argumentos(0)
                         End If
                     End If
                     If UBound(argumentos) >= 1 Then
                         If InStr(argumentos(1), "now") > 0 Then
-                            form1.xanomes2 = FormatDateTime(CDate(Now).AddDays(CDbl(Mid(argumentos(1), 4))), vbShortDate)
+                            form1.xanomes2 = FormatDateTime(CDate(Now).AddDays(Val(Mid(argumentos(1), 4))), vbShortDate)
                         Else
                             form1.xanomes2 = argumentos(1)
                         End If
@@ -144,6 +144,7 @@ Partial Public Class Form_tfiltro
                                 End If
                             Catch ex As Exception
                                 MessageBox.Show(ActiveForm, ex.Message)
+                                Continue While
                             End Try
                             ListBox1.Items.Add(data)
                         End While
@@ -202,8 +203,10 @@ Partial Public Class Form_tfiltro
                                 adate = DateAdd("d", -1, adate)
                             End If
                         Loop
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
                     Dim ndias As String
                     ndias = INI.INIRead(spath, projeto, "ndias", "", False, False)
@@ -227,8 +230,10 @@ Partial Public Class Form_tfiltro
                             End If
                         Loop
 
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
                     ' For real dates the list text follows the pickers' current values.
                     If Trim(fomat_date) <> "string" Then
@@ -360,8 +365,8 @@ Partial Public Class Form_tfiltro
                         End If
                     End If
                 Else
-                    pick1.MinDate = Nothing
-                    pick2.MinDate = Nothing
+                    pick1.MinDate = DateTimePicker.MinimumDateTime
+                    pick2.MinDate = DateTimePicker.MinimumDateTime
                 End If
             End If
             '=========================================================================================================
