@@ -71,6 +71,11 @@ Public NotInheritable Class SplashScreen
                     If System.IO.File.Exists(pastaprojeto & "\logonovo.bmp") = True Then
                         path = form1.move_images("logonovo.bmp")
                     End If
+                    If System.IO.File.Exists(pastaprojeto & "\images\logonovo.bmp") = True Then
+                        arquivoLogo = pastaprojeto & "\images\logonovo.bmp"
+                    End If
+                Else
+                    arquivoLogo = pastaprojeto & "\" & Logo
                 End If
 
                 ' Copy failures are ignored, so a logo problem never aborts the splash.
