@@ -50,8 +50,8 @@ Public Class SuperControl
 
             If TypeOf (Control.Parent) Is DevExpress.XtraTab.XtraTabPage Then
                 Dim tabPage As DevExpress.XtraTab.XtraTabPage = CType(Control.Parent, DevExpress.XtraTab.XtraTabPage)
-                _xScroll = tabp.HorizontalScroll.Value
-                _yScroll = tabp.VerticalScroll.Value
+                _xScroll = tabPage.HorizontalScroll.Value
+                _yScroll = tabPage.VerticalScroll.Value
             End If
         End If
     End Sub
