@@ -6,7 +6,7 @@ Public Class fexcel
 
         Me.Text = form1.Text
         Me.Icon = form1.Icon
-        caminho = INIRead(Application.StartupPath & "\Configs\setup.ini", "Default", "excel_caminho")
+        caminho = INIRead(pastaprojeto & "\Configs\setup.ini", "Default", "excel_caminho")
 
         Dim ppasta As String = Trim(INIRead(pastaprojeto & "\Configs\setup.ini", "Default", "excel_ppasta"))
 
@@ -48,6 +48,7 @@ Public Class fexcel
                 Combo1.Items.Add(mywb.Sheets(i).name)
             Next
             myxl.Workbooks.Close()
+            myxl.Quit()
             mywb = Nothing
             myxl = Nothing
 
@@ -72,7 +73,7 @@ Public Class fexcel
                 If IsNumeric(vstr) Then
                     ton = vstr
                 Else
-                    ton = Replace(str, ".", "", 1, -1)
+                    ton = 0
                 End If
                 Exit For
             End If
@@ -172,8 +173,10 @@ Public Class fexcel
         Dim mywb As Microsoft.Office.Interop.Excel.Workbook
 
         myxl = New Microsoft.Office.Interop.Excel.Application
-        ' Application.Cells writes to the active sheet of this new workbook.
-        mywb = myxl.Workbooks.Add
+        Try
+        ' Application.Cells writes to the active sheet of the chosen workbook.
+        mywb = myxl.Workbooks.Open(caminho)
+        mywb.Sheets(Trim(Combo1.Text)).Activate()
 
         Dim frm1 As New Form_ccubex
         Dim dcube1 As AxCCubeX4.AxContourCubeX
@@ -201,7 +204,7 @@ Public Class fexcel
                 ini2 = 2
             End If
         Else
-            ini1 = 1
+            ini2 = 1
         End If
 
         fim_linha = dcube1.VAxis.Length - ini2
@@ -316,6 +319,13 @@ Public Class fexcel
             linha = linha + 1
         Next
 
+        Catch
+            sw.Close()
+            myxl.DisplayAlerts = False
+            myxl.Quit()
+            Throw
+        End Try
+
         Label3.Text = Label3.Text & vbCr & "Finalizando..."
         sw.WriteLine("Finalizando...")
         sw.Close()
@@ -323,6 +333,7 @@ Public Class fexcel
         ' Alerts are turned off so that closing without saving does not prompt.
         myxl.Application.DisplayAlerts = False
         myxl.IgnoreRemoteRequests = True
+        mywb.Save()
 
         myxl.ActiveWindow.Close(False)
         myxl.Quit()
