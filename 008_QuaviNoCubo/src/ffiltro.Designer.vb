@@ -25,8 +25,8 @@ Partial Class ffiltro
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.cbNoSort = New System.Windows.Forms.RadioButton()
-        Me.cbInverse = New System.Windows.Forms.RadioButton()
+        Me.cbNoSort = New System.Windows.Forms.CheckBox()
+        Me.cbInverse = New System.Windows.Forms.CheckBox()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.rdValue = New System.Windows.Forms.RadioButton()
         Me.rdPercent = New System.Windows.Forms.RadioButton()
@@ -202,8 +202,8 @@ Partial Class ffiltro
     Friend WithEvents rdValue As RadioButton
     Friend WithEvents rdPercent As RadioButton
     Friend WithEvents GroupBox2 As GroupBox
-    Friend WithEvents cbNoSort As RadioButton
-    Friend WithEvents cbInverse As RadioButton
+    Friend WithEvents cbNoSort As CheckBox
+    Friend WithEvents cbInverse As CheckBox
     Friend WithEvents Button1 As Button
     Friend WithEvents check1 As CheckBox
     Friend WithEvents Button2 As Button
