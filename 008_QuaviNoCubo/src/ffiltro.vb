@@ -78,9 +78,7 @@ Partial Public Class ffiltro
             Exit Sub
         End If
 
-        If check1.Checked Then
-            salvaclick()
-        End If
+        salvaclick()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Try
@@ -116,8 +114,14 @@ Partial Public Class ffiltro
             n = Val(TextBox1.Text)
             Dim v As Integer = dcube1.VAxis.Dims.Count - 1
             Dim vd As IGridDim = dcube1.VAxis.Dims(v)
-            ' Filters by the last row dimension, on the column of the current cell.
-            dcube1.FilterGridByFact(vd, dcube1.CurrentCell.Col, 0, n, flag)
+            ' Filters by the last row dimension, on the column of the current cell, or on the
+            ' saved column when the saved filter is reapplied.
+            Dim col As Integer = dcube1.CurrentCell.Col
+            If tp = 1 Then
+                Dim savedCol As String = Trim(INIRead(vpath, vgauge, "currentcol_" & tb1))
+                If savedCol <> "" Then col = CInt(Val(savedCol))
+            End If
+            dcube1.FilterGridByFact(vd, col, 0, n, flag)
         Catch ex As Exception
         End Try
     End Sub
@@ -140,7 +144,7 @@ Partial Public Class ffiltro
             End If
             If rdPercent.Checked = True Then
                 flag = 2
-                Label.Text = IIf(inverse, "Menor que %", "Maior que")
+                Label.Text = IIf(inverse, "Menor que %", "Maior que %")
             End If
 
             ' Base 1, 2 or 4, plus 128 for Inverso and 64 for Sem Ordenar. Primeiros with Inverso
