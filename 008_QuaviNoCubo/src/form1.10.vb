@@ -69,10 +69,10 @@ Partial Public Class form1
 
             For Each series As Series In chart1.Series
                 For i As Integer = 0 To series.Points.Count - 1
-                    ' If more than one point is already exploded before anything is added, all are
+                    ' If any point is already exploded before anything is added, all are
                     ' cleared and the call ends. Otherwise every point of the first series is
                     ' exploded in each series. So repeated calls switch between the two states.
-                    If Not added And CType(series.View, PieSeriesViewBase).ExplodedPoints.Count > 1 Then
+                    If Not added And CType(series.View, PieSeriesViewBase).ExplodedPoints.Count > 0 Then
                         CType(series.View, PieSeriesViewBase).ExplodedPoints.Clear()
                         Exit Sub
                     End If
