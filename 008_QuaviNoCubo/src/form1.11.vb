@@ -56,6 +56,9 @@ Partial Public Class form1
                 ' In "integer" format only the slashes are removed, e.g. "01/05/2024" becomes
                 ' "01052024".
                 texto = Form_tfiltro.ListBox1.Text.Replace("/", "")
+                If IsDate(Form_tfiltro.ListBox1.Text) Then
+                    vdata = CDate(Form_tfiltro.ListBox1.Text)
+                End If
             Else
                 texto = Form_tfiltro.ListBox1.Text
                 If Trim(txtformatdata) = "brasileiro" Or Trim(txtformatdata) = "date" Then
@@ -135,7 +138,7 @@ Partial Public Class form1
                             dost = "28/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
                         End If
                         If LCase(INIRead(arqconfig, projeto, "formatbd", "", False, False)) = "date" Then
-                            If Trim(txtformatdata) <> "brasileiro" And Trim(txtformatdata) <> "string" Then
+                            If Trim(txtformatdata) <> "brasileiro" Then
                                 dost = Mid(dost, 4, 3) + Mid(dost, 1, 3) + Mid(dost, 7, 4)
                             End If
                         End If
