@@ -118,7 +118,7 @@ Partial Public Class form1
                 Dim spoint As SeriesPoint = CType(e.AdditionalObject, SeriesPoint)
                 ep.ToggleExplodedState(spoint)
                 ' If more than one point ends up exploded, all are cleared.
-                If DirectCast(series.View, PieSeriesViewBase).ExplodedPoints.Count > 1 Then DirectCast(series.View, PieSeriesViewBase).ExplodedPoints.Clear() Else DirectCast(series.View, PieSeriesViewBase).ExplodedPoints.Add(spoint)
+                If DirectCast(series.View, PieSeriesViewBase).ExplodedPoints.Count > 1 Then DirectCast(series.View, PieSeriesViewBase).ExplodedPoints.Clear()
             End If
             ' Cancels the selection when the hit object is not a series.
             e.Cancel = series Is Nothing
@@ -252,6 +252,7 @@ Partial Public Class form1
         Dim w As WaitDialogForm
         vajustado = 0
         w = New WaitDialogForm("", " ")
+        Try
         If tabp.Controls.Count > 0 Then
             ' The per-tab key is numbered from 1, so the first tab reads "tabpages1_refresh".
             If Trim(INIRead(spath, projeto, "tabpages" & Trim(Trim(TabControl1.SelectedTabPageIndex + 1)) & "_refresh", "", False, False)) = "True" Then
@@ -284,6 +285,9 @@ Partial Public Class form1
         carrega_sql("sim", "", "sim", vcombo, "", "")
         le_timer()
         w.Hide()
+        Finally
+            w.Dispose()
+        End Try
     End Sub
     Private Sub ToolStripComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         ' Stores the translated item text under rtimer before the timers are re-read.
@@ -298,22 +302,22 @@ Partial Public Class form1
             Exit Function
         End If
         le_timer = False
-        If Not IsNumeric(ToolStripTextBox1.Text) Or modo = "desenv" Then
+        If Not IsNumeric(ToolStripTextBox1.Text) OrElse Val(ToolStripTextBox1.Text) * 1000 < 1 Or modo = "desenv" Then
             Timer2.Stop()
             Timer2.Enabled = False
         End If
-        If IsNumeric(ToolStripTextBox1.Text) And modo <> "desenv" Then
+        If IsNumeric(ToolStripTextBox1.Text) AndAlso Val(ToolStripTextBox1.Text) * 1000 >= 1 And modo <> "desenv" Then
             ' Seconds to milliseconds, so "30" gives 30000. Timer.Interval must be positive, so
-            ' "0" throws ArgumentOutOfRangeException.
+            ' only values of at least one millisecond start the timer.
             Timer2.Interval = Val(ToolStripTextBox1.Text) * 1000
             Timer2.Start()
             le_timer = True
         End If
 
         If IsNumeric(ToolStripComboBox1.Text) Then
-            ' Minutes to milliseconds, so "5" gives 300000.
-            Timer1.Interval = Val(ToolStripComboBox1.Text) * 60000
-            Timer1.Start()
+            ' Minutes to milliseconds, so "5" gives 300000; 0 or less stops the timer.
+            Timer1.Stop()
+            If Val(ToolStripComboBox1.Text) * 60000 >= 1 Then Timer1.Interval = Val(ToolStripComboBox1.Text) * 60000 : Timer1.Start()
             le_timer = True
         ElseIf Not IsNumeric(ToolStripComboBox1.Text) And Trim(ToolStripComboBox1.Text) <> "" And InStr(ToolStripComboBox1.Text, ":") > 0 Then
             'hora
@@ -321,7 +325,7 @@ Partial Public Class form1
             If x1 > 0 Then
                 Dim xhora As String = Mid(ToolStripComboBox1.Text, 1, x1 - 1)
                 Dim xminuto As String = Mid(ToolStripComboBox1.Text, x1 + 1)
-                Timer1.Interval = ((CDbl(xhora) * 60000) + (CDbl(xminuto) * 600))
+                Timer1.Interval = ((CDbl(xhora) * 3600000) + (CDbl(xminuto) * 60000))
                 Timer1.Start()
                 le_timer = True
             End If
