@@ -63,6 +63,8 @@ Partial Public Class form1
             Dim ms As New IO.MemoryStream()
             bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
             Dim byteImage As Byte() = ms.ToArray()
+            ms.Dispose()
+            bmp.Dispose()
             ' The image is embedded as a base64 data URI, so the HTML file needs no separate image
             ' file.
             Dim SigBase64 As String = Convert.ToBase64String(byteImage)
@@ -103,6 +105,7 @@ Partial Public Class form1
         ' ends up in the image.
         ' The block stays within the screen: Mono's X11 copy fails for one reaching past it (Windows clips it).
         objGraphics.CopyFromScreen(tabp.PointToScreen(New Point(0, 0)).X, tabp.PointToScreen(New Point(0, 0)).Y, 0, 0, Rectangle.Intersect(Screen.PrimaryScreen.Bounds, New Rectangle(tabp.PointToScreen(New Point(0, 0)), Screen.PrimaryScreen.WorkingArea.Size)).Size, CopyPixelOperation.SourceCopy)
+        objGraphics.Dispose()
         Return bmp
     End Function
 
@@ -198,6 +201,7 @@ Partial Public Class form1
                     End If
 
                 End If
+                b.Dispose()
 
             Else
 
@@ -207,6 +211,7 @@ Partial Public Class form1
 
                 If CheckDirectoryAccess(".\" & "\temp") = False Then
                     MessageBox.Show(acha_idioma("Parece que você não tem permissão de escrita no diretório do software, abortando", Nothing, 0))
+                    ExportarTelaToolStripMenuItem.Visible = True
                     Exit Sub
                 End If
 
@@ -223,6 +228,7 @@ Partial Public Class form1
                     End If
                 Catch ex As Exception
                     MessageBox.Show(acha_idioma("Ocorreu um erro ao deletar um arquivo temporário, verifique se o mesmo não está aberto", Nothing, 0))
+                    ExportarTelaToolStripMenuItem.Visible = True
                     Exit Sub
                 Finally
                 End Try
@@ -239,12 +245,14 @@ Partial Public Class form1
                 ' The content is always JPEG, whatever extension spath has. The path goes with the
                 ' system's separator: Mono's libgdiplus takes it as written.
                 b.Save(Replace(spath, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                b.Dispose()
 
             End If
-            ' The menu item is shown again only when the export finishes without an exception.
+            ' The menu item is shown again here, and also on the early exits and after an exception.
             ExportarTelaToolStripMenuItem.Visible = True
             es_exportar()
         Catch ex As System.Exception
+            ExportarTelaToolStripMenuItem.Visible = True
             MsgBox(acha_idioma("Erro ao gerar imagem: ", Nothing, 0) & ex.Message)
 
         End Try
@@ -321,9 +329,8 @@ Partial Public Class form1
             For Each column As DataGridViewColumn In dgvName.Columns
 
 
-                ' A ';' is added only after non-blank content. A leading empty value therefore
-                ' adds no separator, and the later fields move one column left.
-                If Trim(line) <> "" Then line = line & ";"
+                ' A ';' is added before every field except the first one.
+                If column.Index > 0 Then line = line & ";"
 
                 line = line & column.HeaderText
 
@@ -338,7 +345,7 @@ Partial Public Class form1
                 line = ""
                 For Each column As DataGridViewCell In row.Cells
 
-                    If Trim(line) <> "" Then line = line & ";"
+                    If column.ColumnIndex > 0 Then line = line & ";"
 
                     line = line & column.Value
 
@@ -431,7 +438,7 @@ Partial Public Class form1
             control_.Show()
             control_.Refresh()
             carrega_sql("sim", "", "", False, "", "")
-            control_.Hide()
+            control_.Dispose()
         End If
 
     End Sub
@@ -458,9 +465,9 @@ Partial Public Class form1
             ProcessCommand = result
 
         Catch
-            ' If the expression does not parse, the text itself is returned as the result and
-            ' converted to Double.
-            ProcessCommand = txt
+            ' If the expression does not parse, numeric text is returned as the result and
+            ' converted to Double; other text leaves the result at 0.
+            If IsNumeric(txt) Then ProcessCommand = txt
 
         End Try
 
@@ -596,7 +603,7 @@ Partial Public Class form1
             Dim objReader As New System.IO.StreamReader(pastaprojeto & "\" & "TXTs\as_" & projeto & ".txt")
             Do While objReader.Peek() <> -1
                 strArray = Split(objReader.ReadLine(), "|")
-                If Trim(strArray(0)) = Trim(txt) Then
+                If UBound(strArray) >= 1 AndAlso Trim(strArray(0)) = Trim(txt) Then
                     tr = Trim(strArray(1))
                     objReader.Close()
                     Return tr
