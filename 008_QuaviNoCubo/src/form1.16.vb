@@ -131,7 +131,7 @@ Partial Public Class form1
     Public Sub editar()
         If tabp.Controls.Count > 0 Then
             Try
-                If TypeOf tabp.Controls(0) Is Form_ccubex Then rightcontrol = Nothing
+                If TypeOf tabp.Controls(0) Is Form_ccubex Then rightcontrol = tabp.Controls(0)
             Catch ex As Exception
 
             End Try
@@ -287,8 +287,8 @@ proxx:
 
     Private Sub AlternarPainéisToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AlternarPainéisToolStripMenuItem1.Click
         AlternarPainéisToolStripMenuItem1.Checked = Not AlternarPainéisToolStripMenuItem1.Checked
-        If AlternarPainéisToolStripMenuItem1.Checked Then INI.INIWrite(vpath, gaugexch.Name, "paineis", "sim", False) Else INI.INIWrite(vpath, gaugexch.Name, "paineis", "nao", False)
         gaugexch = rightcontrol
+        If AlternarPainéisToolStripMenuItem1.Checked Then INI.INIWrite(vpath, gaugexch.Name, "paineis", "sim", False) Else INI.INIWrite(vpath, gaugexch.Name, "paineis", "nao", False)
         load_chart(gaugexch, gaugexch, True, "", "", "", "", "", "", "")
     End Sub
 
