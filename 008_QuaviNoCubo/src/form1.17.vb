@@ -14,8 +14,8 @@ Partial Public Class form1
             End If
             If n = 1 Or n = 5 Or resultadobackup = DialogResult.Yes Then
                 Dim fld As New FolderBrowserDialog With {.Description = acha_idioma("Selecione um caminho para salvar sua cópia ou exportar:", Nothing, 0), .SelectedPath = pastaprojeto & "\temp"} ' Windows read ".\temp" after the folder as its temp; Linux, a sibling "<folder>."
-                fld.ShowDialog()
-                Dim caminho As String = fld.SelectedPath
+                Dim caminho As String = ""
+                If fld.ShowDialog() = DialogResult.OK Then caminho = fld.SelectedPath
                 Dim diretorio = ""
                 ' In mode 5 the project config is read from the project root. Otherwise it comes
                 ' from the Configs subfolder.
@@ -87,7 +87,7 @@ Partial Public Class form1
                                         Dim pbicaminho As String = caminhocubo & "\" & pbinome & "\" & pbinome & ".cub"
                                         If File.Exists(pbicaminho) Then
                                             If Not Directory.Exists(caminho & "\" & projeto & "_" & datahora & "\" & caminhocubo & "\" & pbinome) Then Directory.CreateDirectory(caminho & "\" & projeto & "_" & datahora & "\" & caminhocubo & "\" & pbinome)
-                                            File.Copy(pbicaminho, caminho & "\" & projeto & "_" & datahora & "\" & caminhocubo & "\" & pbinome & "\" & pbinome & ".cub")
+                                            File.Copy(pbicaminho, caminho & "\" & projeto & "_" & datahora & "\" & caminhocubo & "\" & pbinome & "\" & pbinome & ".cub", True)
                                         End If
                                     End If
                                     pbi += 1
@@ -206,11 +206,11 @@ Partial Public Class form1
                             arquivo = Mid(Open1.SafeFileName, 1, p - 1) & "_1." & Mid(Open1.SafeFileName, p + 1)
                         End If
                     End If
-                    ' A failed copy is ignored here. If the file is then missing, the Load below
-                    ' throws and the outer handler shows the message.
+                    ' A failed copy is passed on, and the outer handler shows the message.
                     Try
                         System.IO.File.Copy(Open1.FileName, pastaprojeto & "\" & arquivo, True)
                     Catch ex As Exception
+                        Throw
                     End Try
                     PictureBox1.Load(pastaprojeto & "\" & arquivo)
                     INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "logo2", arquivo, False)

@@ -314,7 +314,13 @@ Public Class FenraVelTests
         ' The folder dialog starts at the program folder's temp, where the copy goes when kept.
         Dim destino As String = Path.Combine(pasta, "temp")
         If Directory.Exists(destino) Then Directory.Delete(destino, True)
-        Dim shown = Answer(DialogResult.Yes, Sub() Invoke(a, "AccordionControlElement19_Click"))
+        Dim shown = Answer(DialogResult.Yes, Sub() Invoke(a, "AccordionControlElement19_Click"),
+                           Function(dlg)
+                               ' the folder dialog: OK on the folder it opens at
+                               If TypeOf dlg.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(dlg) IsNot FolderBrowserDialog Then Return False
+                               dlg.DialogResult = DialogResult.OK
+                               Return True
+                           End Function)
         Dim copia As String = Directory.GetDirectories(destino, "demo_*").Single()
         Assert.True(File.Exists(Path.Combine(copia, "configs", "config_demo.ini")))
         Assert.True(Directory.Exists(Path.Combine(copia, "demo", "ini", "TabPage1")))
