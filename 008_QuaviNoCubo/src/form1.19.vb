@@ -108,10 +108,10 @@ Partial Public Class form1
                 If InStr(LCase(vtu1), "select") = 0 Then
                     ptabtitulo = vtu1
                 Else
-                    vtu1 = repc(repq(ExecutaSQLScalar(vtu1, xstring(""), "", "", Nothing)), "")
+                    ptabtitulo = repc(repq(ExecutaSQLScalar(vtu1, xstring(""), "", "", Nothing)), "")
                 End If
-                If Trim(INIRead(spath, projeto, "tabpages" & Trim(Trim(TabControl1.SelectedTabPageIndex + 1)) & "_pnome")) = "True" Then
-                    vtu1 = ""
+                If Trim(INIRead(spath, projeto, "tabpages" & Trim(vrownum) & "_pnome")) = "True" Then
+                    ptabtitulo = ""
                 End If
                 ' The first visible tab reuses the designer's page 0, so the control needs at
                 ' least one page; a single-tab reload (xx >= 0) always appends a new page.
@@ -135,6 +135,8 @@ Partial Public Class form1
                     ' Drawing one pixel past the target size, e.g. 16x16 into a 15x15 bitmap,
                     ' keeps GDI+ edge interpolation from leaving a faded right and bottom border.
                     g.DrawImage(bmp, 0, 0, bmp_output.Width + 1, bmp_output.Height + 1)
+                    g.Dispose()
+                    bmp.Dispose()
                     TabControl1.TabPages(TabControl1.TabPages.Count - 1).Image = bmp_output
                     ' The title is cleared for an icon-only header only when the icon file was
                     ' found.
@@ -163,7 +165,7 @@ Partial Public Class form1
                     ' under the project's TXTs folder.
                     If File.Exists(tcorimg) And Trim(tcorimg) <> "" Then
                         If Trim(INIRead(spath, projeto, "tabpages" & Trim(vrownum) & "_back")) <> "True" Or modo <> "desenv" Then
-                            TabControl1.TabPages.Item(vrownum - 1).BackColor = Nothing
+                            TabControl1.TabPages(TabControl1.TabPages.Count - 1).BackColor = Nothing
                             If vrownum = 1 Then
                                 ' PageClient.Image is shared by all pages, so only row 1 sets or
                                 ' clears it.
@@ -422,6 +424,7 @@ Partial Public Class form1
         tabp.DrawToBitmap(bmpp, tabp.ClientRectangle)
 
         attx.Dispose()
+        graph.Dispose()
 
         Return bmpTransp
     End Function
