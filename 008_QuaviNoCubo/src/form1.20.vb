@@ -46,8 +46,7 @@ Partial Public Class form1
             Try
                 Dim camcfg = pastaprojeto + "\" + pasta + "\ini\" + tv + "\" + nome + "_sinal.ini"
                 If System.IO.File.Exists(camcfg) Then
-                    Dim fichario As System.IO.StreamReader
-                    fichario = New System.IO.StreamReader(camcfg)
+                    Using fichario As New System.IO.StreamReader(camcfg)
                     While fichario.Peek() <> -1
                         mens = fichario.ReadLine
                         ' Each line is query;min;max;imagepath, and lines with fewer fields throw
@@ -79,6 +78,7 @@ Partial Public Class form1
                     End While
 saida:
                     fichario.Close()
+                    End Using
                 End If
             Catch ex As Exception
 
@@ -139,6 +139,8 @@ saida:
             vgauge = tabp2.dcube1n(tabp2).Name
             Dim conf1 As New Form_bi
             conf1.ShowDialog()
+            conf1.Dispose()
+            tabp1.Dispose()
             ' The dialog sets indelete to ask for the tab's controls to be cleared.
             If indelete = True Then
                 tabp.Controls.Clear()
