@@ -83,7 +83,7 @@ Partial Class form1
 
                     ' Encoding.Default is the system ANSI code page, so these files must be saved
                     ' in it for accented captions to read correctly.
-                    Dim sr3 As StreamReader = New StreamReader(facts, System.Text.Encoding.Default)
+                    Using sr3 As StreamReader = New StreamReader(facts, System.Text.Encoding.Default)
                     Dim formato As String = ""
                     Do While sr3.Peek() <> -1
                         arquivo_local3 = sr3.ReadLine()
@@ -93,7 +93,7 @@ Partial Class form1
                             ' visibility, 5 the format and 6 the aggregation. A line needs at
                             ' least five fields to add a fact.
                             Dim procx As String() = Split(arquivo_local3, ",")
-                            For localscont2 = 0 To UBound(procx) - 1
+                            For localscont2 = 0 To UBound(procx)
                                 procx(localscont2) = Trim(procx(localscont2))
                             Next
 
@@ -192,6 +192,7 @@ Partial Class form1
 
                     Loop
                     sr3.Close()
+                    End Using
 
                 End If
 
@@ -206,7 +207,7 @@ Partial Class form1
                 Dim dimensoes As String = caminhocubo + "\" + vnomeinterno + "\" + "dimension.txt"
                 If File.Exists(dimensoes) Then
 
-                    Dim sr3 As StreamReader = New StreamReader(dimensoes, System.Text.Encoding.Default)
+                    Using sr3 As StreamReader = New StreamReader(dimensoes, System.Text.Encoding.Default)
                     Dim dimVisible As Integer = 0
                     Dim arquivo_local As String
                     indexf = -1
@@ -226,7 +227,7 @@ Partial Class form1
                                 Dim wdoptimize = ""
                                 If UBound(proc) >= 9 Then
                                     If Trim(proc(9)) = "Data" Then
-                                        wdoptimize = proc(9)
+                                        wdoptimize = Trim(proc(9))
                                     End If
                                 End If
 
@@ -405,6 +406,7 @@ Partial Class form1
                         End If
                     Loop
                     sr3.Close()
+                    End Using
 
                 End If
 
@@ -428,12 +430,13 @@ Partial Class form1
                 ' say.
                 If contadores Or contador1 Or contador2 Or contador3 Then
 
+                    ' RecCount must exist before the second and third counters, because they
+                    ' name it as their source. The base fact counts source rows and the SUM
+                    ' fact adds those counts up, so a cell shows how many rows fall under it.
+                    dcube1.Cube.BaseFacts.Add("RecCount", "").SourceAggregator = CCubeX4.TxDatasetAggrID.xdsa_COUNT
+
                     If contadores Or contador1 Then
 
-                        ' RecCount must exist before the second and third counters, because they
-                        ' name it as their source. The base fact counts source rows and the SUM
-                        ' fact adds those counts up, so a cell shows how many rows fall under it.
-                        dcube1.Cube.BaseFacts.Add("RecCount", "").SourceAggregator = CCubeX4.TxDatasetAggrID.xdsa_COUNT
                         dcube1.Cube.Facts.Add("RecCount", "RecCount", TxFactAlgorithm.xfaa_SUM)
 
 
@@ -470,7 +473,7 @@ Partial Class form1
                         End If
 
                         ' Counts the child members under each cell, using the RecCount base fact
-                        ' from the first counter block as its source.
+                        ' added above as its source.
                         dcube1.Cube.Facts.Add("GroupMembersCount", "RecCount", TxFactAlgorithm.xfam_COUNT).CountLevel = TxFactCountLevel.xfcnt_CHILDCOUNT
                         dcube1.Cube.Facts(dcube1.Cube.Facts.Count - 1).Caption = contador2nivel
                         dcube1.Facts(dcube1.Cube.Facts.Count - 1).Appearance.Format = New String("0", 1) + "." + New String("0", 0)
