@@ -154,7 +154,7 @@ Partial Public Class form1
                     Next
                 End If
 
-                Dim mailMsg As New System.Net.Mail.MailMessage(remetente, emaild1, titulo, texto)
+                Using mailMsg As New System.Net.Mail.MailMessage(remetente, emaild1, titulo, texto)
                 mailMsg.IsBodyHtml = True
                 mailMsg.Priority = System.Net.Mail.MailPriority.Normal
                 Dim htmlBody As System.Net.Mail.AlternateView = System.Net.Mail.AlternateView.CreateAlternateViewFromString(repc(repq(texto), "") & "<br/><br/><img src=cid:companylogo>", Nothing, "text/html")
@@ -172,14 +172,14 @@ Partial Public Class form1
 
                 Dim cserver As String = INIRead(spath0, projeto, "servidor", "", True, False)
 
-                ' Sending happens only when a server name is set. The confirmation and close
-                ' steps below run either way.
+                ' Sending happens only when a server name is set. The close steps below run
+                ' either way.
                 If Trim(cserver) <> "" Then
 
                     ' Checkpoints pos2 to pos4 are logged only in unattended modes, to show
                     ' how far a send got.
                     If n <> -1 Then grava_log("envia_email", "pos2", "", "")
-                    Dim smp As New System.Net.Mail.SmtpClient(cserver) With {
+                    Using smp As New System.Net.Mail.SmtpClient(cserver) With {
                         .UseDefaultCredentials = False,
                         .Port = CInt(Trim(INIRead(spath0, projeto, "porta", "587", True, False)))
                     }
@@ -210,10 +210,11 @@ Partial Public Class form1
 
                     End If
                     If n <> -1 Then grava_log("envia_email", "pos4", "", "")
+                    End Using
 
                 End If
 
-                If n = -1 Then
+                If n = -1 And Trim(cserver) <> "" Then
                     MessageBox.Show(Form.ActiveForm, acha_idioma("E-mail enviado com sucesso!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
@@ -230,6 +231,7 @@ Partial Public Class form1
 
                 End If
 
+                End Using
             End If
 
         Catch ex As Exception
@@ -256,8 +258,8 @@ Partial Public Class form1
         wiz.UnregisterGroup(wiz.Groups(1))
         wiz.Groups(0).UnregisterPage(wiz.Groups(0).Pages(3))
 
-        ' Any dialog result other than zero is treated as confirmed.
-        Dim opcao = wiz.ShowDialog <> 0
+        ' Only an OK dialog result is treated as confirmed.
+        Dim opcao = wiz.ShowDialog = System.Windows.Forms.DialogResult.OK
         ' The default is the 1-based selected tab. A positive number from acha_tabn overrides
         ' it, and a failed lookup keeps the default.
         Dim stab = "Tabpage" & Trim(TabControl1.SelectedTabPageIndex + 1)
@@ -502,11 +504,12 @@ Partial Public Class form1
             ElseIf InStr(Trim(LCase(line)), Trim(LCase(str))) > 0 And p <> "" Then
 
                 Dim d0 = Mid(line, 1, 19)
+                If cont + 1 > lines.Length - 1 Then Exit Function
                 Dim d1 = Mid(lines(cont + 1), 1, 19)
 
                 ' With p set, the result is the seconds between this line's stamp and the next
-                ' line's. For 10:00:05 then 10:00:17 it is "12". The matching line must have a
-                ' following line.
+                ' line's. For 10:00:05 then 10:00:17 it is "12". Without a following line the
+                ' result is Nothing.
                 acha_log1 = DateDiff(DateInterval.Second, CDate(d0), CDate(d1))
                 Exit Function
 
