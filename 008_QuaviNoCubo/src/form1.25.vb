@@ -93,7 +93,9 @@ Partial Public Class form1
                             TabControl1.TabPages(TabControl1.SelectedTabPageIndex).BackColor = Nothing
                             ' The image is set on the control-wide page appearance, not on this
                             ' page, so every path that shows no image must clear it again.
+                            Dim imgant As Image = TabControl1.AppearancePage.PageClient.Image
                             TabControl1.AppearancePage.PageClient.Image = Image.FromFile(nomeimg)
+                            If imgant IsNot Nothing Then imgant.Dispose()
                             If Trim(INIRead(spath, projeto, "tabpages" & Trim(CStr(TabControl1.SelectedTabPageIndex + 1)) & "_stret", "", False, False)) <> "True" Then
                                 TabControl1.TabPages(TabControl1.SelectedTabPageIndex).BackgroundImageLayout = ImageLayout.Stretch
                             Else
@@ -297,13 +299,15 @@ Partial Public Class form1
 
 
                         ' carrega_filtros runs while the filter form is shown. An exception is
-                        ' swallowed and skips Hide, leaving the form on screen.
+                        ' logged and the form is hidden in the Catch.
                         Form_tfiltro.Show()
                         Form_tfiltro.Panel1.Visible = True
                         Form_tfiltro.carrega_filtros()
                         Form_tfiltro.Hide()
 
                     Catch ex As Exception
+                        grava_log("filtros= ", ex.Message, "", "")
+                        Form_tfiltro.Hide()
                     End Try
                 End If
 
@@ -320,14 +324,16 @@ Partial Public Class form1
                     End If
                 End If
 
-                ' No Try here: an exception in carrega_sql leaves iniciando True and the wait
-                ' dialog open.
+                ' If carrega_sql throws, iniciando is still reset and the wait dialog closed.
                 If Trim(INIRead(spath, projeto, "tabpages" & Trim(Trim(CStr(TabControl1.SelectedTabPageIndex + 1))) & "_refresh", "", False, False)) = "True" Then
                     Dim WaitFormObject As WaitDialogForm = New WaitDialogForm(acha_idioma("Processando Informações..", Nothing, Nothing), acha_idioma("Aguarde", Nothing, Nothing))
                     iniciando = True
-                    carrega_sql("sim", "", "", False, "", "")
-                    iniciando = False
-                    WaitFormObject.Close()
+                    Try
+                        carrega_sql("sim", "", "", False, "", "")
+                    Finally
+                        iniciando = False
+                        WaitFormObject.Close()
+                    End Try
                 Else
                     If tabp.Controls.Count = 0 Then
                         iniciando = True
