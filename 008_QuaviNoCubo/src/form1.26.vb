@@ -204,7 +204,7 @@ Partial Public Class form1
         Dim fbrowser As New FolderBrowserDialog
         fbrowser.Description = "Pasta para gerar o instalador:"
         fbrowser.SelectedPath = "c:\windows\temp"
-        fbrowser.ShowDialog()
+        If fbrowser.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim pastagerar = fbrowser.SelectedPath
         Dim nomeinstalador As String
         Dim nomepasta As String
@@ -258,14 +258,15 @@ Partial Public Class form1
             ' Encoding.Default keeps the file in the system ANSI code page both when reading and
             ' when writing.
             File.WriteAllLines(cif, lines, Encoding.Default)
-            Dim test = New Process()
+            Using test = New Process()
 
-            test.StartInfo.WorkingDirectory = Application.StartupPath & "\Instalador\CreateInstall Free"
-            test.StartInfo.FileName = "cif.exe"
-            test.StartInfo.Arguments = pastaprojeto & "\Instalador\fenravel.ci"
-            ' The packager is started without waiting, so this handler returns before the
-            ' installer is built.
-            test.Start()
+                test.StartInfo.WorkingDirectory = Application.StartupPath & "\Instalador\CreateInstall Free"
+                test.StartInfo.FileName = "cif.exe"
+                test.StartInfo.Arguments = Chr(34) & pastaprojeto & "\Instalador\fenravel.ci" & Chr(34)
+                ' The packager is started without waiting, so this handler returns before the
+                ' installer is built.
+                test.Start()
+            End Using
 
         End If
 
@@ -538,11 +539,15 @@ Partial Public Class form1
         Dim pAtual As Process = Process.GetCurrentProcess()
         Dim pProcessos As Process() = Process.GetProcessesByName(pAtual.ProcessName)
         For i = 0 To pProcessos.Length - 1
-            ' Returns True at the first other process with the same name, provided the assembly
-            ' location matches this process's main module path.
-            If (pProcessos(i).Id <> pAtual.Id) AndAlso Reflection.Assembly.GetExecutingAssembly.Location.Replace("/", "\") = pAtual.MainModule.FileName Then
-                Return True
-            End If
+            ' Returns True at the first other process with the same name whose main module path
+            ' is this assembly's location. A process whose modules cannot be read (another user's)
+            ' is skipped.
+            Try
+                If (pProcessos(i).Id <> pAtual.Id) AndAlso Reflection.Assembly.GetExecutingAssembly.Location.Replace("/", "\") = pProcessos(i).MainModule.FileName Then
+                    Return True
+                End If
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
         Next
 
         Return False
