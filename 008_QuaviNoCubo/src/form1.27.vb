@@ -194,8 +194,7 @@ Partial Public Class form1
         Dim wtexto As String
         Dim wteste As String
 
-        ' All three prompts read the same key, wher_texto, so once it is set they show identical
-        ' text. Only the defaults differ.
+        ' Each prompt reads its own key: wher_texto, wher_texto2 and wher_texto3.
         wteste = INIRead(spath, projeto, "wher_texto", "Conteudo para condição Wher: ")
         wtexto = Trim(wteste)
         ' InputBox returns an empty string on Cancel, so cancelling clears the condition and, when
@@ -209,7 +208,7 @@ Partial Public Class form1
             INIWrite(spath, projeto, "wher_ultdata", Now)
         End If
 
-        wteste = INIRead(spath, projeto, "wher_texto", "Conteudo para condição Wher2: ")
+        wteste = INIRead(spath, projeto, "wher_texto2", "Conteudo para condição Wher2: ")
         wtexto = Trim(wteste)
         wher2 = InputBox(acha_idioma(wtexto, Nothing), , wher2)
         If Trim(INIRead(spath, projeto, "wher_salvar")) = "True" Then
@@ -217,7 +216,7 @@ Partial Public Class form1
             INIWrite(spath, projeto, "wher_ultdata", Now)
         End If
 
-        wteste = INIRead(spath, projeto, "wher_texto", "Conteudo para condição Wher3: ")
+        wteste = INIRead(spath, projeto, "wher_texto3", "Conteudo para condição Wher3: ")
         wtexto = Trim(wteste)
         wher3 = InputBox(acha_idioma(wtexto, Nothing), , wher3)
         If Trim(INIRead(spath, projeto, "wher_salvar")) = "True" Then
