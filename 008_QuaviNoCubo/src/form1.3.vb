@@ -300,6 +300,7 @@ Partial Public Class form1
         Me.EditarTítuloDaCélulaToolStripMenuItem6.Text = "Editar título da célula..."
         Me.ExcluirTileToolStripMenuItem6.Name = "ExcluirTileToolStripMenuItem6"
         Me.ExcluirTileToolStripMenuItem6.Size = New System.Drawing.Size(194, 22)
+        Me.ExcluirTileToolStripMenuItem6.Text = "Excluir Tile..."
         Me.ExcluirToolStripMenuItem6.Name = "ExcluirToolStripMenuItem6"
         Me.ExcluirToolStripMenuItem6.Size = New System.Drawing.Size(194, 22)
         Me.ExcluirToolStripMenuItem6.Text = "Excluir"
