@@ -487,7 +487,7 @@ Partial Public Class form1
                 Else
                     wher = Trim(Mid(commandline, ipos1 + 5, ipos2 - (ipos1 + 5)))
                 End If
-                wher = Trim(INIRead(spath, projeto, "wher_conteudo", "", False, False))
+                If Trim(wher) = "" Then wher = Trim(INIRead(spath, projeto, "wher_conteudo", "", False, False))
                 If Trim(INIRead(spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                     INIWrite(spath, projeto, "wher_conteudo", wher, False)
                 End If
@@ -501,7 +501,7 @@ Partial Public Class form1
                 Else
                     wher2 = Trim(Mid(commandline, ipos1 + 6, ipos2 - (ipos1 + 6)))
                 End If
-                wher2 = Trim(INIRead(spath, projeto, "wher_conteudo2", "", False, False))
+                If Trim(wher2) = "" Then wher2 = Trim(INIRead(spath, projeto, "wher_conteudo2", "", False, False))
                 If Trim(INIRead(spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                     INIWrite(spath, projeto, "wher_conteudo2", wher2, False)
                 End If
@@ -515,7 +515,7 @@ Partial Public Class form1
                 Else
                     wher3 = Trim(Mid(commandline, ipos1 + 6, ipos2 - (ipos1 + 6)))
                 End If
-                wher3 = Trim(INIRead(spath, projeto, "wher_conteudo3", "", False, False))
+                If Trim(wher3) = "" Then wher3 = Trim(INIRead(spath, projeto, "wher_conteudo3", "", False, False))
                 If Trim(INIRead(spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                     INIWrite(spath, projeto, "wher_conteudo3", wher3, False)
                 End If
@@ -951,7 +951,9 @@ Partial Public Class form1
                     th.Hide()
                     LoginForm.ShowDialog()
                     If Not GlobalVariables.Logged Then
+                        th.Close()
                         Close()
+                        Exit Sub
                     End If
                     th.Show()
                 End If
