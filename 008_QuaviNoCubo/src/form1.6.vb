@@ -269,16 +269,16 @@ Partial Public Class form1
                                 Form_tfiltro.ListBox2.Visible = False
                             End If
                         End If
-                        If Form_tfiltro.ListBox1.Tag <> "" Then
+                        If Form_tfiltro.ListBox1.Tag = "True" Then
                             Form_tfiltro.ListBox1.Visible = True
                         End If
-                        If Form_tfiltro.ListBox2.Tag <> "" Then
+                        If Form_tfiltro.ListBox2.Tag = "True" Then
                             Form_tfiltro.ListBox2.Visible = True
                         End If
-                        If Form_tfiltro.pick1.Tag <> "" Then
+                        If Form_tfiltro.pick1.Tag = "True" Then
                             Form_tfiltro.pick1.Visible = True
                         End If
-                        If Form_tfiltro.pick2.Tag <> "" Then
+                        If Form_tfiltro.pick2.Tag = "True" Then
                             Form_tfiltro.pick2.Visible = True
                         End If
                     End If
@@ -317,7 +317,7 @@ Partial Public Class form1
     Public Function pegasql(txt As String) As String
         Dim x As String = ""
 
-        If System.IO.File.Exists(txt) Then
+        If System.IO.File.Exists(pastaprojeto & "\" & txt) Then
             Dim file As New System.IO.StreamReader(pastaprojeto & "\" & txt, System.Text.Encoding.GetEncoding("UTF-8"))
             Dim line As String = ""
 
