@@ -339,6 +339,7 @@ Partial Public Class form1
                                 If (File.Exists(arq4)) Then
                                     ' Read with the system ANSI code page, not UTF-8.
                                     Dim MyFile1 As System.IO.StreamReader = New StreamReader(arq4, System.Text.Encoding.Default)
+                                    Try
                                     Dim txt As String = ""
                                     Do While MyFile1.Peek <> -1
                                         txt = MyFile1.ReadLine()
@@ -384,7 +385,9 @@ Partial Public Class form1
                                             End If
                                         End If
                                     Loop
-                                    MyFile1.Close()
+                                    Finally
+                                        MyFile1.Close()
+                                    End Try
                                 End If
                             End If
                         End If
