@@ -757,7 +757,7 @@ Partial Class form1
         '
         Me.FiltrosAdicionaisToolStripMenuItem.Image = CType(resources.GetObject("FiltrosAdicionaisToolStripMenuItem.Image"), System.Drawing.Image)
         Me.FiltrosAdicionaisToolStripMenuItem.Name = "FiltrosAdicionaisToolStripMenuItem"
-        Me.FiltrosAdicionaisToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.FiltrosAdicionaisToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.FiltrosAdicionaisToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
         Me.FiltrosAdicionaisToolStripMenuItem.Text = "&Filtros adicionais"
         '
