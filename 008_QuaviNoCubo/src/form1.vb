@@ -119,7 +119,7 @@ Partial Public Class form1
     ''' the handle of the previous parent, and on failure it returns zero. Because of Declare Auto,
     ''' the marshaller picks the Unicode or ANSI entry point to suit the platform.
     ''' </summary>
-    Public Declare Auto Function SetParent Lib "user32.dll" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As Long
+    Public Declare Auto Function SetParent Lib "user32.dll" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As IntPtr
     ''' <summary>
     ''' Builds a rounded-rectangle region in device units. X1,Y1 is the upper-left corner, X2,Y2 the
     ''' lower-right, and X3,Y3 the width and height of the ellipse that rounds each corner. For
@@ -135,5 +135,5 @@ Partial Public Class form1
     ''' is a Win32 SW_ value, for example 1 for SW_SHOWNORMAL. Any return above 32 means success,
     ''' and 32 or less is an error code, such as 2 when the file is not found.
     ''' </summary>
-    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Long, ByVal lpszOp As String, ByVal lpszFile As String, ByVal lpszParams As String, ByVal lpszDir As String, ByVal FsShowCmd As Long) As Long
+    Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpszOp As String, ByVal lpszFile As String, ByVal lpszParams As String, ByVal lpszDir As String, ByVal FsShowCmd As Integer) As Long
 End Class
