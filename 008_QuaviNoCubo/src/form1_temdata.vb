@@ -21,7 +21,7 @@ Partial Public Class form1
 
         If System.IO.File.Exists(enderecoopcoes) Then
 
-            Dim arquivo As System.IO.StreamReader = New System.IO.StreamReader(enderecoopcoes, System.Text.Encoding.Default)
+            Using arquivo As System.IO.StreamReader = New System.IO.StreamReader(enderecoopcoes, System.Text.Encoding.Default)
 
             While arquivo.Peek() <> -1
 
@@ -52,6 +52,7 @@ Partial Public Class form1
             End While
 
             arquivo.Close()
+            End Using
 
         Else
             retorno = ""
