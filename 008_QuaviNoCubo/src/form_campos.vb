@@ -77,6 +77,8 @@ Public Class form_campos
 
             End While
 
+            objReaderd.Close()
+
         End If
 
     End Sub
@@ -116,7 +118,9 @@ Public Class form_campos
 
         ListBox2.ClearSelected()
         ' Mirrors the pick into ListBox2 so the key at the same index is what gets returned.
-        ListBox2.SetSelected(ListBox1.SelectedIndex, True)
+        If ListBox1.SelectedIndex >= 0 Then
+            ListBox2.SetSelected(ListBox1.SelectedIndex, True)
+        End If
 
     End Sub
 End Class
