@@ -308,7 +308,7 @@ Partial Class form_conexao
         Me.TextBox16.Name = "TextBox16"
         Me.TextBox16.Size = New System.Drawing.Size(640, 20)
         Me.TextBox16.TabIndex = 125
-        Me.TextBox16.Text = vbCrLf & vbCrLf & "Server=myServerAddress;Database=myDataBase;Uid=myUsername;Pwd=myPassword;" &
+        Me.TextBox16.Text = "Server=myServerAddress;Database=myDataBase;Uid=myUsername;Pwd=myPassword;" &
     "Provider=MySQL;Direct=True"
         '
         'Label25
