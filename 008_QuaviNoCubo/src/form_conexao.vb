@@ -55,7 +55,7 @@ Public Class form_conexao
         If INIRead(spath, projeto, "firebirdclient", "") = "True" Then Return "Firebird"
         If INIRead(spath, projeto, "advantageclient", "") = "True" Then Return "Advantage"
         If INIRead(spath, projeto, "oracleclient", "") = "True" Then Return "Oracle"
-        If INIRead(spath, projeto, "oracleclient", "") = "True" Then Return "Oracle"
+        If INIRead(spath, projeto, "sqlite", "") = "True" Then Return "SQLite"
         Return "ODBC"
     End Function
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -235,6 +235,7 @@ Public Class form_conexao
                 oc.close()
                 MessageBox.Show(Form.ActiveForm, "Teste realizado com sucesso!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
+                oc.Close()
                 MessageBox.Show(Form.ActiveForm, ex.Message)
             End Try
         Else
@@ -309,12 +310,12 @@ Public Class form_conexao
                 INIDelete(spathg, acha_idioma(ComboBox1.Text), "nome_stringODBC")
                 INIDelete(spathg, acha_idioma(ComboBox1.Text), "tipo_stringODBC")
             End If
+            ComboBox1.Items.Remove(ComboBox1.SelectedItem)
+            ComboBox1.Text = ""
+            ComboBox5.Text = ""
+            TextBox3.Text = ""
+            MsgBox(acha_idioma("Conexão excluída!"))
         End If
-        ComboBox1.Items.Remove(ComboBox1.SelectedItem)
-        ComboBox1.Text = ""
-        ComboBox5.Text = ""
-        TextBox3.Text = ""
-        MsgBox(acha_idioma("Conexão excluída!"))
     End Sub
 
     Private Sub NovaConexãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NovaConexãoToolStripMenuItem.Click
