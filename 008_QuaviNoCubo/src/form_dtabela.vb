@@ -109,19 +109,20 @@ Public Class form_dtabela
         End If
         com = ocommand(sql, Nothing, "", "", "", "")
         com.commandtext = sql
-        da = odataadapter(com, "", "", "")
-        da.selectCommand.Connection = oconexao("", "", "", "")
+        Dim nda = odataadapter(com, "", "", "")
+        nda.selectCommand.Connection = oconexao("", "", "", "")
         Try
             ' Building commands fails without a primary key. With a given query there is nothing
             ' else to pick, so the form closes.
-            da.updateCommand = ocommandBuilder(da).getupdatecommand
-            da.insertCommand = ocommandBuilder(da).getinsertcommand
-            da.deleteCommand = ocommandBuilder(da).getdeletecommand
+            nda.updateCommand = ocommandBuilder(nda).getupdatecommand
+            nda.insertCommand = ocommandBuilder(nda).getinsertcommand
+            nda.deleteCommand = ocommandBuilder(nda).getdeletecommand
         Catch ex As InvalidOperationException
             MessageBox.Show("Erro ao popular grid, tabela provavelmente não tem chave primária definida")
             If Trim(dsql) <> "" Then Me.Close()
             Exit Sub
         End Try
+        da = nda
         table = New DataTable
         da.Fill(table)
         bs = New BindingSource
