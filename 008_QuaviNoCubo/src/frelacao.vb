@@ -25,10 +25,15 @@ Public Class frelacao
         Dim iZero As Object
         If axCCubeX1.HAxis.Dims(0).NoTotals Then iZero = 0 Else iZero = 1
         Dim jZero As Object
+        If axCCubeX1.VAxis.Dims.Count = 0 Then
+            MsgBox("Obrigatório haver um campo na LINHA!")
+            Me.Close()
+            Return
+        End If
         If axCCubeX1.VAxis.Dims(0).NoTotals Then jZero = 0 Else jZero = 1
         ' Row 1 holds the column headers, column 1 holds the row label, and values start at (2,
         ' 2).
-        Dim myArray(1000, 20) As String
+        Dim myArray(1002, 43) As String
         Dim pos1 As Object = 2
         Dim n As Integer = 0
         'verifica tamanho do eixo vertical(linhas)
@@ -129,9 +134,10 @@ Public Class frelacao
             qt_linha = n + 1
 
             Try
-                For h As Integer = 2 To pos1
+                For h As Integer = 2 To pos1 - 1
 
-                    Dim tot_col1, tot_col2, soma_prod, dt_col1, dt_col2, prod_col1, prod_col2 As Double
+                    Dim tot_col1, tot_col2, soma_prod, dt_col1, dt_col2, prod_col1, prod_col2, qt_par As Double
+                    qt_par = 0
                     tot_col1 = 0
                     tot_col2 = 0
                     soma_prod = 0
@@ -142,6 +148,7 @@ Public Class frelacao
                     ' Step 2 walks the pairs: p holds the first measure and p+1 holds the second.
                     For p As Integer = 2 To qt_linha Step 2
                         If IsNumeric(myArray(h, p)) Then
+                            qt_par = qt_par + 1
                             tot_col1 = tot_col1 + CDbl(myArray(h, p))
                             tot_col2 = tot_col2 + CDbl(myArray(h, p + 1))
                             prod_col1 = prod_col1 + CDbl(myArray(h, p) ^ 2)
@@ -151,11 +158,11 @@ Public Class frelacao
 
                     Next
                     Dim num, den As Double
-                    ' Pearson's r = (nΣxy − ΣxΣy) / √((nΣy² − (Σy)²)(nΣx² − (Σx)²)), with limiteVX
+                    ' Pearson's r = (nΣxy − ΣxΣy) / √((nΣy² − (Σy)²)(nΣx² − (Σx)²)), with qt_par
                     ' as n. For x = 1,2,3 and y = 2,4,6: num = 3·28 − 6·12 = 12 and den = √24·√6 =
                     ' 12, so r = 1.
-                    num = (limiteVX * (soma_prod)) - (tot_col1 * tot_col2) ' numerador
-                    den = (Math.Sqrt(Math.Abs(((limiteVX * prod_col2) - (tot_col2) ^ 2)))) * (Math.Sqrt((limiteVX * prod_col1) - (tot_col1) ^ 2)) ' denominador
+                    num = (qt_par * (soma_prod)) - (tot_col1 * tot_col2) ' numerador
+                    den = (Math.Sqrt(Math.Abs(((qt_par * prod_col2) - (tot_col2) ^ 2)))) * (Math.Sqrt((qt_par * prod_col1) - (tot_col1) ^ 2)) ' denominador
                     Dim angulo As Double = 0
                     ' When den is zero, for example a measure constant across the columns, r stays
                     ' 0, which intens reports as "Fraca negativa".
