@@ -39,11 +39,11 @@ Partial Public Class project
                 mySmtp.Port = TextBox13.Text '587
                 mySmtp.Host = TextBox9.Text ' "smtp-mail.outlook.com"
 
+                mySmtp.UseDefaultCredentials = False
                 If Trim(TextBox10.Text) <> "" Then
                     Dim myCred As New NetworkCredential(TextBox10.Text, TextBox11.Text)
                     mySmtp.Credentials = myCred
                 End If
-                mySmtp.UseDefaultCredentials = False
                 Try
                     mySmtp.Send(message)
                     ' The send has its own handler so a delivery error gets its own message. Setup
@@ -86,14 +86,14 @@ Partial Public Class project
         textbox7.Items.Clear()
         Dim fpath As String = Application.StartupPath & "\TXTs\alerta.txt"
         If System.IO.File.Exists(fpath) Then
-            Dim objReader As New System.IO.StreamReader(fpath)
+            Using objReader As New System.IO.StreamReader(fpath)
             Do While objReader.Peek() <> -1
                 Dim txt As String = objReader.ReadLine()
                 ' The second field is the address; a line without a ";" is skipped.
                 Dim w() = Split(txt, ";")
                 If UBound(w) > 0 Then textbox7.Items.Add(Trim(w(1)))
             Loop
-            objReader.Close()
+            End Using
         Else
             ' Without alerta.txt, the list falls back to the saved "destino" value.
             textbox7.Items.Add(Trim(INI.INIRead(vpath, projeto, "destino", "", False, False)))
