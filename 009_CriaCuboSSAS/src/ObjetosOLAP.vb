@@ -180,7 +180,11 @@ Public Class ObjetosOLAP
             EsquemaDados = AdicionaColuna(EsquemaDados, strCnn, NmTabelaFatos)
 
             ' Relations refer to columns, so this must run after AdicionaColuna.
-            EsquemaDados = CriaRelacionamentosTabelas(EsquemaDados, NmTabelaFatos)
+            If flgTabelaFixa = False Then
+                EsquemaDados = CriaRelacionamentosTabelas(EsquemaDados, "MelleTec" & "_" & NmTabelaFatos)
+            Else
+                EsquemaDados = CriaRelacionamentosTabelas(EsquemaDados, NmTabelaFatos)
+            End If
 
             Return EsquemaDados
         Catch ex As Exception
@@ -475,7 +479,7 @@ Public Class ObjetosOLAP
                 instMedida = instGrupoMedida.Measures.Add(strString(1))
                 instMedida.Name = strString(1)
 
-                If UBound(strString) > 0 Then
+                If UBound(strString) > 1 Then
                     If strString(2).ToUpper() = "MONETARIO".ToUpper Or strString(2).ToUpper() = "MONETÁRIO".ToUpper Then
                         strTypeOLE = MeasureDataType.Currency
                     Else
@@ -716,13 +720,13 @@ Public Class ObjetosOLAP
 
         Dim lstOLTPlr As New List(Of String)
         Dim lstOLTPTp As New List(Of String)
+        Dim cnnDest As New SqlClient.SqlConnection(strCnnDest)
 
         Try
 
             Dim bkpCopy As SqlBulkCopy
             Dim Col As DataColumn
 
-            Dim cnnDest As New SqlClient.SqlConnection(strCnnDest)
             Dim cmdOLTP As New SqlClient.SqlCommand
             Dim i As Int16
 
@@ -776,9 +780,9 @@ Public Class ObjetosOLAP
                 End If
             Next
 
-            ' Int32, Int64 and Single all become Int. Any other .NET type name stays as written
-            ' and must also be a SQL Server type name, such as DateTime or Decimal.
-            strSentenca = strSentenca.Replace("[String]", "[Varchar]").Replace("[Double]", "[Float]").Replace("[Int32]", "Int").Replace("[Int64]", "Int").Replace("[Single]", "Int")
+            ' Int32 becomes Int, Int64 BigInt, Single Real and Decimal Float. Any other .NET type
+            ' name stays as written and must also be a SQL Server type name, such as DateTime.
+            strSentenca = strSentenca.Replace("[String]", "[Varchar]").Replace("[Double]", "[Float]").Replace("[Int32]", "Int").Replace("[Int64]", "BigInt").Replace("[Single]", "Real").Replace("[Decimal]", "[Float]")
 
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("--- criando tabela.", "")
@@ -812,6 +816,7 @@ Public Class ObjetosOLAP
 
 
         Catch ex As Exception
+            cnnDest.Close()
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("Popula fatos, erro: " & ex.Message, "")
             Else
@@ -834,11 +839,11 @@ Public Class ObjetosOLAP
         End If
 
 
+        Dim cnnSource As New SqlClient.SqlConnection(strCnn)
         Try
             Dim ArrDimensao() As String
             Dim strDimensao As String
             Dim objTipo As Object
-            Dim cnnSource As New SqlClient.SqlConnection(strCnn)
             Dim cmdOLTP As New SqlClient.SqlCommand
             Dim strModel As String
             Dim strFatos As String = nmTabelaFatos.Replace("]", "]]")
@@ -852,7 +857,7 @@ Public Class ObjetosOLAP
                 ' Doubling "]" keeps the name valid inside the brackets.
                 Dim strColuna As String = ArrDimensao(0).Replace("]", "]]")
                 If Microsoft.VisualBasic.Command() <> "" Then
-                    FrmPrincipal.grava_log("... populando dimensão: " & ArrDimensao(1), "")
+                    FrmPrincipal.grava_log("... populando dimensão: " & ArrDimensao(UBound(ArrDimensao)), "")
                 End If
 
                 'Exclui a tabela do BD
@@ -862,7 +867,7 @@ Public Class ObjetosOLAP
                 cmdOLTP.Parameters.AddWithValue("@tabela", "MelleTec_" & ArrDimensao(0))
                 cmdOLTP.ExecuteNonQuery()
 
-                strModel = "SELECT isnull(' ', t.name) as tipo " & _
+                strModel = "SELECT isnull(t.name, ' ') as tipo " & _
                     " FROM sys.columns c JOIN sys.types t ON c.user_type_id = t.user_type_id " & _
                     " WHERE c.name = @coluna and c.object_id = "
 
@@ -875,8 +880,8 @@ Public Class ObjetosOLAP
                     cmdOLTP.Parameters.AddWithValue("@tabela", "MelleTec_" & nmTabelaFatos)
                     objTipo = cmdOLTP.ExecuteScalar()
                     If objTipo = Nothing Then objTipo = " "
-                    If objTipo.ToUpper.IndexOf("Char") > -1 Then
-                        strQuery = " select distinct [" & strColuna & "] Collate SQL_Latin1_General_Cp1253_CI_AI) as [" & _
+                    If objTipo.ToUpper.IndexOf("CHAR") > -1 Then
+                        strQuery = " select distinct [" & strColuna & "] Collate SQL_Latin1_General_Cp1253_CI_AI as [" & _
                             strColuna & "] into [MelleTec_" & strColuna & "] from [MelleTec_" & _
                             strFatos & "]"
                     Else
@@ -891,7 +896,7 @@ Public Class ObjetosOLAP
                     objTipo = cmdOLTP.ExecuteScalar()
                     If objTipo = Nothing Then objTipo = " "
                     If objTipo.ToUpper.IndexOf("CHAR") > -1 Then
-                        strQuery = " select distinct [" & strColuna & "] Collate SQL_Latin1_General_Cp1253_CI_AI) as [" & _
+                        strQuery = " select distinct [" & strColuna & "] Collate SQL_Latin1_General_Cp1253_CI_AI as [" & _
                             strColuna & "] into [MelleTec_" & strColuna & "] from [" & _
                             strFatos & "]"
                     Else
@@ -913,6 +918,7 @@ Public Class ObjetosOLAP
             Return True
 
         Catch ex As Exception
+            cnnSource.Close()
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("Ocorreu um erro ao popular dimensões: " & ex.Message, "")
                 Return False
@@ -947,8 +953,8 @@ Public Class ObjetosOLAP
     Public Sub DeletaAuxiliares(ByVal instEsquema As DataSet, ByVal strCnnDest As String)
 
         Dim i As Integer = 0
+        Dim cnnDest As New SqlClient.SqlConnection(strCnnDest)
         Try
-            Dim cnnDest As New SqlClient.SqlConnection(strCnnDest)
             Dim cmdDest As New SqlClient.SqlCommand
 
             'Abre a conexão
@@ -976,7 +982,10 @@ Public Class ObjetosOLAP
                 End If
             Next
 
+            cnnDest.Close()
+
         Catch ex As Exception
+            cnnDest.Close()
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("*** Erro ao Deletar as Tabelas Auxiliares " & ex.Message, "")
             Else
@@ -989,13 +998,13 @@ Public Class ObjetosOLAP
 
     Public Function DadosDoCubo(ByVal NmServidor As String, ByVal NmProvider As String, ByVal NmBancoDados As String, ByVal NmCubo As String) As String
 
+        Dim instServidor As New Server
         Try
             Dim strData As String
             Dim strDtProcessado As Date
             Dim instCubo As Cube
             Dim instDataBase As Database
             Dim strConexao As String
-            Dim instServidor As New Server
 
             strConexao = "Data Source=" & NmServidor & ";" & "Provider=" & NmProvider & "; Integrated Security=SSPI;Persist Security Info=False;"
 
@@ -1022,13 +1031,16 @@ Public Class ObjetosOLAP
             End If
 
             Return Nothing
+        Finally
+            If instServidor.Connected Then instServidor.Disconnect()
+            instServidor.Dispose()
         End Try
 
     End Function
 
     Public Function GeraArquivoCubo(ByVal InstServidor As Server, ByVal InstBancoDados As Database, ByVal InstCubo As Cube, ByVal Caminho As String) As Boolean
+        Dim cnnCubo As Microsoft.AnalysisServices.AdomdClient.AdomdConnection = Nothing
         Try
-            Dim cnnCubo As Microsoft.AnalysisServices.AdomdClient.AdomdConnection
             Dim cmdCubo As Microsoft.AnalysisServices.AdomdClient.AdomdCommand
             Dim strStringConexao As String
             Dim instGrupoMedida As MeasureGroup
@@ -1099,6 +1111,8 @@ Public Class ObjetosOLAP
             End If
             ' Waits five seconds after a failure before the button is shown again.
             Threading.Thread.Sleep(5000)
+        Finally
+            If cnnCubo IsNot Nothing AndAlso cnnCubo.State = ConnectionState.Open Then cnnCubo.Close()
         End Try
 
         ' Only reached after a failure, because success returns earlier. The function then returns
