@@ -57,9 +57,9 @@ Public Class DynamicL2S
             field.Append("private ")
             ' String is left unwrapped because Nullable<T> only takes value types. A nullable
             ' System.Decimal column Total gives "private System.Nullable<System.Decimal> _Total;".
-            If r("AllowDBNull").ToString = "True" And r("DataType").ToString <> "System.String" Then field.Append("System.Nullable<")
+            If r("AllowDBNull").ToString = "True" And CType(r("DataType"), Type).IsValueType Then field.Append("System.Nullable<")
             field.Append(r("DataType").ToString)
-            If r("AllowDBNull").ToString = "True" And r("DataType").ToString <> "System.String" Then field.Append(">")
+            If r("AllowDBNull").ToString = "True" And CType(r("DataType"), Type).IsValueType Then field.Append(">")
             field.Append(" _")
             field.Append(r("ColumnName").ToString)
             field.Append(";" & vbCrLf)
@@ -76,9 +76,9 @@ Public Class DynamicL2S
             changing.Append("partial void On")
             changing.Append(r("ColumnName").ToString)
             changing.Append("Changing(")
-            If r("AllowDBNull").ToString = "True" And r("DataType").ToString <> "System.String" Then changing.Append("System.Nullable<")
+            If r("AllowDBNull").ToString = "True" And CType(r("DataType"), Type).IsValueType Then changing.Append("System.Nullable<")
             changing.Append(r("DataType").ToString)
-            If r("AllowDBNull").ToString = "True" And r("DataType").ToString <> "System.String" Then changing.Append(">")
+            If r("AllowDBNull").ToString = "True" And CType(r("DataType"), Type).IsValueType Then changing.Append(">")
             changing.Append(" value);" & vbCrLf)
             eventos.Append(changing.ToString)
 
@@ -106,9 +106,9 @@ Public Class DynamicL2S
 
             ' Public property
             prop.Append("public ")
-            If r("AllowDBNull").ToString = "True" AndAlso r("DataType").ToString <> "System.String" Then prop.Append("System.Nullable<")
+            If r("AllowDBNull").ToString = "True" AndAlso CType(r("DataType"), Type).IsValueType Then prop.Append("System.Nullable<")
             prop.Append(r("DataType").ToString)
-            If r("AllowDBNull").ToString = "True" AndAlso r("DataType").ToString <> "System.String" Then prop.Append(">")
+            If r("AllowDBNull").ToString = "True" AndAlso CType(r("DataType"), Type).IsValueType Then prop.Append(">")
             prop.Append(" ")
             prop.Append(r("ColumnName").ToString)
             prop.Append(vbCrLf)
@@ -295,6 +295,7 @@ Public Class DynamicL2S
 
         oconn.Open()
 
+        Try
         Using ocmd As IDbCommand = oconn.CreateCommand
             ocmd.CommandType = CommandType.Text
             ocmd.CommandText = query
@@ -302,13 +303,14 @@ Public Class DynamicL2S
             ' KeyInfo makes the schema table report key columns in IsKey.
             Using reader As IDataReader = ocmd.ExecuteReader(CommandBehavior.KeyInfo)
                 ' DataType holds a Type whose ToString is the full name, e.g. "System.Int32". The
-                ' comparisons with "System.String" depend on that.
+                ' IsValueType checks and the generated type names depend on that.
                 [structure] = reader.GetSchemaTable
                 reader.Close()
             End Using
         End Using
-
+        Finally
         oconn.Close()
+        End Try
 
         GetStructure = [structure]
 
