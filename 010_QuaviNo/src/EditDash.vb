@@ -68,8 +68,8 @@ Partial Public Class EditDash
             ' Example: pastaprojeto "C:\p", pasta "A", tabpag "T1" gives "C:\p\A\ini\T1", and the
             ' layout is written to "C:\p\A\ini\T1\" & projeto & ".xml".
             path = pastaprojeto & "\" & pasta & "\ini\" & tabpag
-            ' The folder is never created here; the message is shown, the close is not cancelled,
-            ' and the edits are not written.
+            ' The folder is created when missing, so the layout can be written.
+            Directory.CreateDirectory(path)
             If Directory.Exists(path) Then
                 xml = path & "\" & projeto & ".xml"
                 Me.DashboardDesigner1.Dashboard.SaveToXml(xml)
