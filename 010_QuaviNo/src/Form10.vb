@@ -14,8 +14,8 @@ Imports DevExpress.DataAccess
 Public Class Form10
 
     ''' <summary>
-    ''' Set only in Load. 0 means the diagram is a 2D XYDiagram. 1 means that cast failed, so every
-    ''' later handler treats the diagram as XYDiagram3D.
+    ''' Set in Load and again after the view type changes. 0 means the diagram is a 2D XYDiagram.
+    ''' 1 means it is not, so every later handler treats the diagram as XYDiagram3D.
     ''' </summary>
     Dim vt As Integer = 0
     Private Sub Form10_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -196,6 +196,7 @@ Public Class Form10
             End If
 
         End If
+        vt = If(TypeOf ChartControl1.Diagram Is XYDiagram, 0, 1)
     End Sub
 
     Private Sub DropDownList12_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DropDownList12.SelectedIndexChanged
@@ -305,6 +306,7 @@ Public Class Form10
             ChartControl1.Titles.Add(titulo)
             grava_log(vgauge, vgroup, "5= " & Now(), "")
 
+            vt = If(TypeOf ChartControl1.Diagram Is XYDiagram, 0, 1)
             ' The rebuilt series and view may not carry the trackbar angle, so it is applied again
             ' here.
             Try
@@ -396,10 +398,18 @@ Public Class Form10
     End Sub
 
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
-        salva_chart()
+        Try
+            salva_chart()
+        Catch ex As Exception
+            MessageBox.Show(Form.ActiveForm, ex.Message)
+        End Try
     End Sub
 
     Private Sub TestarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TestarToolStripMenuItem.Click
-        testa_chart()
+        Try
+            testa_chart()
+        Catch ex As Exception
+            MessageBox.Show(Form.ActiveForm, ex.Message)
+        End Try
     End Sub
 End Class
