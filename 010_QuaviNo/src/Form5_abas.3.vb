@@ -138,6 +138,7 @@ Partial Public Class Form5_abas
             pc1.Start()
             End
         Catch ex As Exception
+            MsgBox("Erro ao excluir: " & ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -178,7 +179,7 @@ Partial Public Class Form5_abas
             If Trim(strinipasta) <> "" Then
                 FBD.SelectedPath = strinipasta
             End If
-            FBD.ShowDialog()
+            If FBD.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim newpath As String = (FBD.SelectedPath)
             If Trim(newpath) <> "" Then
                 INIWrite(form1.sPath, projeto, "pastabackup", newpath, False)
@@ -213,7 +214,7 @@ Partial Public Class Form5_abas
             End If
 
         Catch ex As Exception
-
+            MsgBox("Erro ao exportar: " & ex.Message)
         End Try
     End Sub
 
@@ -221,7 +222,7 @@ Partial Public Class Form5_abas
         ' Keeps the new slot selected while its name is being entered.
         ComboBox1.Enabled = False
         ComboBox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
-        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
+        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count))
         ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
         Button1.Tag = "nova"
         TextBox2.Text = ""
