@@ -224,6 +224,7 @@ poss:
                 ' CRLF. When the file is absent the tooltip box is cleared, so the INI value is
                 ' not kept. Encoding.Default is the system ANSI code page.
                 Dim q = New StreamReader(arquivomemo, System.Text.Encoding.Default)
+                TextBox8.Text = ""
                 While q.Peek <> -1
                     If Trim(TextBox8.Text) <> "" Then
                         TextBox8.Text += " " & vbCrLf
@@ -295,13 +296,17 @@ poss:
                     ' The MDBPath token in conexaou is replaced by the project's user.mdb path.
                     Dim oconn = form1.oconexao(Replace(form1.conexaou, "MDBPath", existuser), "", ctipo, "")
                     oconn.Open()
-                    Dim cmd = form1.ocommand(quser, oconn, "", "", ctipo, "")
-                    Dim dr = form1.odatareader(cmd, ctipo)
-                    Do While dr.Read
-                        ' Only the first column of each row is listed.
-                        List6.Items.Add(dr(0))
-                    Loop
-                    oconn.Close()
+                    Try
+                        Dim cmd = form1.ocommand(quser, oconn, "", "", ctipo, "")
+                        Dim dr = form1.odatareader(cmd, ctipo)
+                        Do While dr.Read
+                            ' Only the first column of each row is listed.
+                            List6.Items.Add(dr(0))
+                        Loop
+                        dr.Close()
+                    Finally
+                        oconn.Close()
+                    End Try
 
                 Catch ex As Exception
                     ' A failure here is only shown, and the saved user selection below still runs
