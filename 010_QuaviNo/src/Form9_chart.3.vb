@@ -413,6 +413,9 @@ Partial Public Class Form9_chart
         Dim newf As Font = New Font(ComboBox3.Text, CSng(tbcfonteg.Text))
         Dim t As ChartTitle = New ChartTitle()
         t.Font = newf
+        If ChartControl1.Titles.Count > 0 Then
+            ChartControl1.Titles.Item(0).Font = newf
+        End If
 
     End Sub
 
@@ -427,6 +430,7 @@ Partial Public Class Form9_chart
             ' code uses the 3D diagram and the rotate option is hidden.
             Dim xyd As XYDiagram = ChartControl1.Diagram
 
+            vt = 0
             CheckBox8.Visible = True
         Catch ex As Exception
 
