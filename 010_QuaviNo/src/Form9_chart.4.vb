@@ -112,14 +112,15 @@ fi:
                     ' (25.00%)", in the current culture's number format.
                     e1.LabelText = " (" & FormatNumber(CDbl(e1.LabelText) / soma * 100, 2) & "%)"
                 Else
-                    If CheckBox9.Checked = True Then
-                        e1.LabelText = "R$ " & e1.LabelText
-                    End If
+                    Dim pct As String = " (" & FormatNumber(CDbl(e1.LabelText) / soma * 100, 2) & "%)"
                     If CheckBox7.Checked = True Then
                         e1.LabelText = FormatNumber(e1.LabelText, 2)
                     End If
+                    If CheckBox9.Checked = True Then
+                        e1.LabelText = "R$ " & e1.LabelText
+                    End If
 
-                    e1.LabelText = e1.LabelText & " (" & FormatNumber(CDbl(e1.LabelText) / soma * 100, 2) & "%)"
+                    e1.LabelText = e1.LabelText & pct
                 End If
             Else
                 If CheckBox2.Checked = False Then
@@ -377,7 +378,7 @@ fi:
                 With CType(ChartControl1.Diagram, XYDiagram)
                     .AxisX.Label.Font = New Font(ComboBox2.Text, .AxisX.Label.Font.Size)
                 End With
-                ChartControl1.Legend.Font = New Font(ComboBox2.Text, CSng(Text))
+                ChartControl1.Legend.Font = New Font(ComboBox2.Text, ChartControl1.Legend.Font.Size)
                 ' Label fonts use the axis font family just set and take their size from
                 ' tbcfontev. Text there that is not a number makes the whole change silently
                 ' skipped.
@@ -390,7 +391,7 @@ fi:
                 With CType(ChartControl1.Diagram, XYDiagram3D)
                     .AxisX.Label.Font = New Font(ComboBox2.Text, .AxisX.Label.Font.Size)
                 End With
-                ChartControl1.Legend.Font = New Font(ComboBox2.Text, CSng(Text))
+                ChartControl1.Legend.Font = New Font(ComboBox2.Text, ChartControl1.Legend.Font.Size)
                 ChartControl1.SeriesTemplate.Label.Font = New Font(CType(ChartControl1.Diagram, XYDiagram3D).AxisX.Label.Font.FontFamily, CSng(tbcfontev.Text))
                 For Each serie As Series In ChartControl1.Series
                     serie.Label.Font = New Font(CType(ChartControl1.Diagram, XYDiagram3D).AxisX.Label.Font.FontFamily, CSng(tbcfontev.Text))
