@@ -100,6 +100,7 @@ Partial Public Class Form9_chart
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
 
+        If Me.ChartControl1.Titles.Count = 0 Then Exit Sub
         Dim title As ChartTitle = Me.ChartControl1.Titles(0)
         ' Uses its own dialog, so ColorDialog1 keeps the last colour chosen through the other
         ' links.
@@ -202,13 +203,13 @@ Partial Public Class Form9_chart
             ' order would turn "propath" into "pro" followed by the project folder.
             stringconn = Replace(stringconn, "propath", form1.propath)
             stringconn = Replace(stringconn, "path", form1.pastaprojeto)
+            Dim conn As Object = Nothing
+            Dim reader As Object = Nothing
+            Dim cmd As Object = Nothing
             Try
 
                 Dim sql As String
 
-                Dim conn As Object = Nothing
-                Dim reader As Object = Nothing
-                Dim cmd As Object = Nothing
                 Dim row1 As DataRow = Nothing
                 Dim resq As String
                 Dim fmt_col As String
@@ -229,7 +230,6 @@ Partial Public Class Form9_chart
                 cmd = form1.ocommand(resq, conn, "x", "", "", "")
                 cmd.CommandTimeout = 5000
                 cmd.Connection.Open()
-                reader = form1.odatareader1(resq, stringconn, "", False)
 
 
                 reader = cmd.ExecuteReader()
@@ -303,6 +303,17 @@ Partial Public Class Form9_chart
 
             Catch ex As Exception
 
+            Finally
+                Try
+                    If reader IsNot Nothing Then reader.Close()
+                Catch ex As Exception
+
+                End Try
+                Try
+                    If cmd IsNot Nothing AndAlso cmd.Connection IsNot Nothing Then cmd.Connection.Close()
+                Catch ex As Exception
+
+                End Try
             End Try
         End If
 
@@ -400,7 +411,7 @@ Partial Public Class Form9_chart
             Case "Verve"
                 'this style in English language
             Case "Light" : ret = "Luzes"
-            Case "Gray" : ret = "Cinza"
+            Case "Gray" : ret = "Cinza Claro"
             Case "Dark" : ret = "Escuro"
             Case "Dark Flat" : ret = "Escuro Flat"
         End Select
@@ -463,7 +474,7 @@ Partial Public Class Form9_chart
             Case "Verve"
                 'this style in English language
             Case "Luzes" : ret = "Light"
-            Case "Cinza" : ret = "Gray"
+            Case "Cinza Claro" : ret = "Gray"
             Case "Escuro" : ret = "Dark"
             Case "Escuro Flat" : ret = "Dark Flat"
         End Select
