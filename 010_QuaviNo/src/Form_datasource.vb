@@ -53,8 +53,7 @@ Public Class Form_datasource
             For z As Integer = 1 To CInt(Val(tbpage))
                 Dim arquivoLayout As String = Form1.pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(z) & "\layout.ini"
                 If System.IO.File.Exists(Form1.pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(z) & "\layout.ini") = True Then
-                    Dim objReader As System.IO.StreamReader
-                    objReader = System.IO.File.OpenText(arquivoLayout)
+                    Using objReader As System.IO.StreamReader = System.IO.File.OpenText(arquivoLayout)
                     Dim nomeDash As String = ""
                     pont = 0
                     Do While objReader.Peek() <> -1
@@ -81,11 +80,17 @@ Public Class Form_datasource
                             End If
                             ' Filling the tabpage and dashboard cells marks the row as belonging
                             ' to a tab, and salvar routes it to layout.ini by that cell.
-                            Dim Row = New String() {Trim(Mid(linha, 1, nrow - 1)), Trim(Mid(linha, nrow + 1)), "", "", versaoConexao, "", "", "tabpage" & Trim(z), nomeDash}
+                            Dim chave As String = Trim(Mid(linha, 1, nrow - 1))
+                            If chave.EndsWith("_conexaoweb") Then
+                                chave = chave.Substring(0, chave.Length - 11)
+                            ElseIf chave.EndsWith("_conexao") Then
+                                chave = chave.Substring(0, chave.Length - 8)
+                            End If
+                            Dim Row = New String() {chave, Trim(Mid(linha, nrow + 1)), "", "", versaoConexao, "", "", "tabpage" & Trim(z), nomeDash}
                             GridView1.Rows.Add(Row)
                         End If
                     Loop
-                    objReader.Close()
+                    End Using
                 End If
             Next
         Catch ex As Exception
