@@ -58,7 +58,7 @@ Public Class Form_email
                     Next
                 End If
 
-                Dim message As New MailMessage(fromAddress, toEmail, subject, body)
+                Using message As New MailMessage(fromAddress, toEmail, subject, body)
                 If UBound(arr) > 0 Then
                     For i = 0 To UBound(arr)
                         If i > 0 Then
@@ -77,7 +77,8 @@ Public Class Form_email
 
                 ' With a blank server nothing is sent and no message is shown.
                 If Trim(mySmtpServer) <> "" Then
-                    Dim client As New SmtpClient(mySmtpServer)
+                    Using client As New SmtpClient(mySmtpServer)
+                    client.UseDefaultCredentials = False
 
                     If Trim(INIRead(config, projeto, "login", "", True, False)) <> "" Then
                         userName = INIRead(config, projeto, "login", "", True, False)
@@ -95,7 +96,6 @@ Public Class Form_email
                         message.Attachments.Add(anexo)
                     Next
 
-                    client.UseDefaultCredentials = False
                     ' Falls back to port 587 when "porta" is missing. A non-numeric value makes
                     ' CInt throw, which the Catch reports.
                     client.Port = CInt(INIRead(config, projeto, "porta", "587", True, False))
@@ -105,14 +105,14 @@ Public Class Form_email
                     ' Fields are cleared only after Send returns, so a failure leaves them for a
                     ' retry.
                     TextBox1.Text = ""
-                    TextBox2.Text = ""
+                    TextBox2.Text = INIRead(config, projeto, "origem", "", False, False)
                     TextBox3.Text = ""
                     GridView1.Rows.Clear()
                     ComboBox1.Text = ""
 
-
+                    End Using
                 End If
-
+                End Using
 
             End If
 
