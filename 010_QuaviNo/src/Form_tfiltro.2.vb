@@ -246,11 +246,11 @@ Partial Public Class Form_tfiltro
                     ' block.
                     pick2.Value = ListBox2.Text
                     pick2.Visible = True
-                    Dim Wdias As Integer = INIRead(form1.sPath, projeto, "datef30", "0", False, False)
+                    Dim Wdias As String = INIRead(form1.sPath, projeto, "datef30", "0", False, False)
                     If IsNumeric(Wdias) Then
                         ' The end date is moved forward by datef30 days. The default of 0 keeps it
                         ' unchanged.
-                        ListBox2.Text = pick2.Value.AddDays(Wdias)
+                        ListBox2.Text = pick2.Value.AddDays(CInt(Wdias))
                         If INIRead(form1.sPath, projeto, "datelimite", "", False, False) <> "True" And Not Trim(INIRead(form1.sPath, projeto, "embranco", "", False, False)) = "True" Then
                         End If
                         pick2.Value = ListBox2.Text
