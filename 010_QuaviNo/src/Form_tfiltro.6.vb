@@ -36,19 +36,19 @@ Partial Public Class Form_tfiltro
                     sql = Form1.repc(Form1.repq(sql), "", Nothing, Nothing)
 
                     If Trim(sql) <> "" Then
-                        listbox3i.Enabled = True
-                        listbox3i.EditValue = ""
+                        listbox3j.Enabled = True
+                        listbox3j.EditValue = ""
 
 
-                        monta_list(listbox3i, sql, "", "j", "", tfiltroi)
+                        monta_list(listbox3j, sql, "", "j", "", tfiltroj)
 
-                        tfiltrof.Text = INI.INIRead(Form1.sPath, projeto, "nome_filtroj", "", False, False)
+                        tfiltroj.Text = INI.INIRead(Form1.sPath, projeto, "nome_filtroj", "", False, False)
 
-                        If CType(listbox3i.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
-                            tfiltroi.Visible = True
-                            listbox3i.Visible = True
+                        If CType(listbox3j.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
+                            tfiltroj.Visible = True
+                            listbox3j.Visible = True
                         Else
-                            listbox3i.Enabled = False
+                            listbox3j.Enabled = False
                         End If
 
                     End If
