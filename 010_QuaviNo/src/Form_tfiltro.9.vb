@@ -146,6 +146,7 @@ Partial Public Class Form_tfiltro
                                 End If
                             Catch ex As Exception
                                 MessageBox.Show(ActiveForm, ex.Message)
+                                Continue While
                             End Try
                             ListBox1.Items.Add(data_item)
                         End While
@@ -250,9 +251,9 @@ Partial Public Class Form_tfiltro
             ' then the xanomes1 default. Only the first flag set to "True" applies.
             Dim patual As String = INIRead(form1.sPath, projeto, "patual", "")
             If Trim(patual) = "True" Then
-                ' The start is built as a day-first string and needs a dd/mm culture. The end is
+                ' The start is the first day of the current month. The end is
                 ' the first day of next month minus one day, so June gives 01/06 to 30/06.
-                Dim dataic As Date = CDate("01/" & Month(Now()) & "/" & Year(Now()))
+                Dim dataic As Date = DateSerial(Year(Now()), Month(Now()), 1)
                 Dim datafc As Date = DateAdd("m", 1, DateSerial(Year(Now), Month(Now()), 1))
                 datafc = DateAdd("d", -1, datafc)
 
@@ -281,7 +282,7 @@ Partial Public Class Form_tfiltro
                 If Trim(panterior) = "True" Then
                     ' The year comes from the shifted date too, so in January this yields December
                     ' of the previous year.
-                    Dim dataic As Date = "01/" & Month(Now().AddMonths(-1)) & "/" & Year(Now().AddMonths(-1))
+                    Dim dataic As Date = DateSerial(Year(Now().AddMonths(-1)), Month(Now().AddMonths(-1)), 1)
                     Dim datafc As Date = DateAdd("m", 1, DateSerial(Year(Now().AddMonths(-1)), Month(Now().AddMonths(-1)), 1))
                     datafc = DateAdd("d", -1, datafc)
 
@@ -345,10 +346,10 @@ Partial Public Class Form_tfiltro
                     Else
                         Dim aatual As String = INIRead(form1.sPath, projeto, "aatual", "")
                         If Trim(aatual) = "True" Then
-                            ' Both strings are day-first, giving 01/01 to 31/12 of the current
+                            ' This gives 01/01 to 31/12 of the current
                             ' year.
-                            Dim dataic As Date = CDate("01/01/" & Year(Now()))
-                            Dim datafc As Date = CDate("31/12/" & Year(Now()))
+                            Dim dataic As Date = DateSerial(Year(Now()), 1, 1)
+                            Dim datafc As Date = DateSerial(Year(Now()), 12, 31)
 
                             If Trim(formato_date) = "string" Then
                                 Dim meses As String = Month(dataic)
