@@ -146,8 +146,9 @@ Public Class LoginForm
 
 
         conecta = form1.acha_tipoc(INIRead(sPath11, "section", "tipo_stringODBC", "odbc", False, False))
-        answerm = form1.ExecutaSQLDataReader(sqlstringua, form1.conexaou, conecta, False)
-
+        Dim conLogin As Object = form1.oconexao(form1.conexaou, "", conecta)
+        answerm = form1.ExecutaSQLDataReader(sqlstringua, form1.conexaou, conecta, False, conLogin)
+        Try
         If answerm.Read Then
 
             acha = True
@@ -159,6 +160,10 @@ Public Class LoginForm
             GlobalVariables.pot = Trim(IIf(IsDBNull(answerm(1)), "", answerm(1)))
 
         End If
+        Finally
+            If answerm IsNot Nothing Then answerm.Close()
+            conLogin.Close()
+        End Try
         acessar = acha
     End Function
     Private Sub LoginForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
