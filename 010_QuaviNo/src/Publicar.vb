@@ -16,7 +16,6 @@ Public Class Publicar
         ' When no profile name is chosen, salvar only shows a message and returns, so the publish
         ' still goes ahead.
         salvar()
-        grava_auditoria(projeto, "projeto", form1.login, "publicado")
         btnPublicar.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         Try
@@ -30,6 +29,7 @@ Public Class Publicar
             INIWrite(vpath, projeto, "viaftp", "False", False)
             If _radPubSistemaArquivos.Checked = True Then
                 publicar_via_Sa()
+                If falhouSa Then Return
                 INIWrite(vpath, projeto, "viasa", "True", False)
             ElseIf RadioButton1.Checked = True Then
                 publicar_via_web() 'pode nao funcionar - sem debug...
@@ -48,15 +48,20 @@ Public Class Publicar
                 form1.backup(11, "", False, False, False)
                 If File.Exists(Application.StartupPath & "\temp\versao.txt") Then
                     baix = File.ReadAllLines(Application.StartupPath & "\temp\versao.txt")
+                    Dim achou As Boolean = False
                     For lines = 0 To baix.Length - 1
                         sp = Split(baix(lines), ",")
                         ' The first field is trimmed and lowercased before it is compared with
-                        ' projeto. If no line matches, the file is rewritten unchanged and no
-                        ' entry is added.
-                        If Trim(LCase(sp(0))) = projeto Then
+                        ' projeto, also lowercased. If no line matches, a new entry is appended.
+                        If Trim(LCase(sp(0))) = LCase(projeto) Then
                             baix(lines) = projeto & "," & Now
+                            achou = True
                         End If
                     Next
+                    If Not achou Then
+                        ReDim Preserve baix(baix.Length)
+                        baix(baix.Length - 1) = projeto & "," & Now
+                    End If
                     File.WriteAllLines(Application.StartupPath & "\temp\versao.txt", baix)
                 ElseIf File.Exists(Application.StartupPath & "\versao.txt") Then
                     Dim lsitem As New StreamWriter(Application.StartupPath & "\temp\versao.txt", True)
@@ -72,6 +77,7 @@ Public Class Publicar
                        "- " & Application.StartupPath & "\temp\versao.txt" & vbCr &
                        "- " & Application.StartupPath & "\temp\" & projeto & ".zip")
             End If
+            grava_auditoria(projeto, "projeto", form1.login, "publicado")
             status.Text = "Publicado com sucesso!"
             status.ForeColor = Color.Red
             ' Finally still runs after Close and Exit Sub.
@@ -87,8 +93,12 @@ Public Class Publicar
     Public Sub publicar_via_web()
         form1.backup(10, "", CheckBox1.Checked, CheckBox2.Checked, False)
     End Sub
+    Private falhouSa As Boolean
     Public Sub publicar_via_Sa()
+        falhouSa = False
         If txtCaminhoPubSa.Text = "" Then
+            MsgBox("Informe o caminho de publicação!")
+            falhouSa = True
             Exit Sub
         End If
         If Not Directory.Exists(txtCaminhoPubSa.Text & "\ini") Then Directory.CreateDirectory(txtCaminhoPubSa.Text & "\ini")
@@ -107,6 +117,7 @@ Public Class Publicar
             If InStr(caminhosa2, "\", CompareMethod.Binary) > 0 Then caminhosa2 = "\" & Mid(caminhosa2, 1, InStr(caminhosa2, "\", CompareMethod.Binary) - 1) : Exit For
             If InStr(caminhosa2, "/", CompareMethod.Binary) > 0 Then caminhosa2 = "\" & Mid(caminhosa2, 1, InStr(caminhosa2, "/", CompareMethod.Binary) - 1) : Exit For
         Next
+        If caminhosa2 <> "" AndAlso Not caminhosa2.StartsWith("\") Then caminhosa2 = "\" & caminhosa2
         ' The TXTs and datasources folders go under root plus that first folder, not under the
         ' full publish path.
         If Not Directory.Exists(prj & caminhosa2 & "\TXTs") Then Directory.CreateDirectory(prj & caminhosa2 & "\TXTs")
@@ -164,6 +175,7 @@ Public Class Publicar
             MessageBox.Show(Form.ActiveForm, acha_idioma("Publicação efetuada com sucesso em: ", Nothing, 0) & txtCaminhoPubSa.Text)
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, "erro ao copiar para: " & strDestino, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            falhouSa = True
         Finally
             AtualizaStatus(False)
         End Try
@@ -293,15 +305,15 @@ Public Class Publicar
         inifile = pastaprojeto & "\Configs\ftp_" & projeto & ".ini"
 
         ' A name that already exists breaks out of the loop, and its settings are written. A new
-        ' name is placed in the first empty slot and the method returns, so on that first save no
-        ' settings file is written. When all ten slots are taken by other names, the settings are
+        ' name is placed in the first empty slot, and its settings are written as well. When all
+        ' ten slots are taken by other names, the settings are
         ' still written, but the name is not listed.
         For i = 1 To 10
             If Trim(INIRead(inifile, projeto, "nomes_publicar" & Trim(i))) = Trim(ComboBox1.Text) Then
                 Exit For
             ElseIf Trim(INIRead(inifile, projeto, "nomes_publicar" & Trim(i))) = "" Then
                 INIWrite(inifile, projeto, "nomes_publicar" & Trim(i), Trim(ComboBox1.Text), False)
-                Exit Sub
+                Exit For
             End If
         Next
         inifiledx = pastaprojeto & "\Configs\ftp_" & projeto & "_" & Trim(ComboBox1.Text) & ".ini"
@@ -336,6 +348,6 @@ Public Class Publicar
 
     Private Sub SalvarToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem1.Click
         salvar()
-        status.Text = "Configurações salvas."
+        If Trim(ComboBox1.Text) <> "" Then status.Text = "Configurações salvas."
     End Sub
 End Class
