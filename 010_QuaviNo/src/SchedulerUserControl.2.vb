@@ -109,9 +109,9 @@ Partial Public Class SchedulerUserControl
 
         Dim borderColor As Color
         If isWorkDay Then
-            borderColor = If(timeCell.EndOfHour, Me.SchedulerControl1.ResourceColorSchemas(0).CellBorderDark, Me.SchedulerControl1.ResourceColorSchemas(0).CellBorder)
-        Else
             borderColor = If(timeCell.EndOfHour, Me.SchedulerControl1.ResourceColorSchemas(0).CellLightBorderDark, Me.SchedulerControl1.ResourceColorSchemas(0).CellLightBorder)
+        Else
+            borderColor = If(timeCell.EndOfHour, Me.SchedulerControl1.ResourceColorSchemas(0).CellBorderDark, Me.SchedulerControl1.ResourceColorSchemas(0).CellBorder)
         End If
 
         ' Only the bottom, left and right borders are drawn. End-of-hour cells get the darker
@@ -142,9 +142,8 @@ Partial Public Class SchedulerUserControl
 
     Public Sub atualiza()
 
-        ' BeginUpdate is paired with the EndUpdate at 218, which runs only when everything between
-        ' succeeds.
-        SchedulerControl1.BeginUpdate()
+        ' BeginUpdate, at the start of the Try below, is paired with the EndUpdate in its Finally,
+        ' which runs whether or not the loading steps succeed.
 
         load_link()
 
@@ -153,6 +152,7 @@ Partial Public Class SchedulerUserControl
         BarEditItemAppointmentFilter.Caption = INIRead(pconfig(), projeto, "apontamentotext", "Filtro de Apontamento:", False, False)
 
         Try
+            SchedulerControl1.BeginUpdate()
             RibbonControl1.AllowMinimizeRibbon = True
 
             Dim preds As String = ""
@@ -232,10 +232,10 @@ Partial Public Class SchedulerUserControl
             SchedulerControl1.GanttView.AppointmentDisplayOptions.EndTimeVisibility = AppointmentTimeVisibility.Never
             SchedulerControl1.OptionsCustomization.AllowAppointmentCreate = UsedAppointmentType.None
             BindSchedulerStorageToData()
-
-            SchedulerControl1.EndUpdate()
         Catch ex As Exception
             MsgBox("Erro ao popular: " + ex.Message)
+        Finally
+            SchedulerControl1.EndUpdate()
         End Try
     End Sub
 
@@ -418,6 +418,9 @@ Partial Public Class SchedulerUserControl
             Dim ltBox As New TextBox
             ltBox.Text = queryStrdat
             Dim ltable As DataTable = form1.ExecutaSQLDataTable(ltBox, Trim(ODBCFinal), tipo, False, "")
+            If ltable Is Nothing Then
+                Exit Sub
+            End If
             ' Labels are cleared before refilling, so repeated refreshes do not pile up labels.
             SchedulerStorage1.Appointments.Labels.Clear()
             For r As Integer = 0 To ltable.Rows.Count - 1
