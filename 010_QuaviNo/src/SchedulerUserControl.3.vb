@@ -117,7 +117,7 @@ Partial Public Class SchedulerUserControl
                     ' Turns the colour name in the rcor column into an ARGB integer in place, to
                     ' match ColorSaving = ArgbColor in SetupMappings. A name that is not a known
                     ' colour gives 0.
-                    resultsr.Rows(results).Item(rcor) = Drawing.Color.FromName(CStr(resultsr.Rows(results).Item(rcor))).ToArgb
+                    resultsr.Rows(results).Item(rcor) = Drawing.Color.FromName(resultsr.Rows(results).Item(rcor).ToString()).ToArgb
                 Next
 
                 ' resultsr stays in the field because ResourceCollectionLoaded reads image names
@@ -179,14 +179,14 @@ Partial Public Class SchedulerUserControl
     End Sub
 
     Private Sub BarButtonItem1_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick
-        If File.Exists("resources.xml") Then
-            Dim slayoutresources As String
-            slayoutresources = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\" & projeto & "_resources.xml"
+        Dim slayoutresources As String
+        slayoutresources = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\" & projeto & "_resources.xml"
+        If File.Exists(slayoutresources) Then
             SchedulerControl1.Storage.Resources.LoadFromXml(slayoutresources)
         End If
-        If File.Exists("appointments.xml") Then
-            Dim slayoutapp As String
-            slayoutapp = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\" & projeto & "_appointments.xml"
+        Dim slayoutapp As String
+        slayoutapp = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\" & projeto & "_appointments.xml"
+        If File.Exists(slayoutapp) Then
             SchedulerControl1.Storage.Appointments.LoadFromXml(slayoutapp)
         End If
     End Sub
