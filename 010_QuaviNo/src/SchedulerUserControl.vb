@@ -142,15 +142,20 @@ Partial Public Class SchedulerUserControl
             End If
             ' Opening a missing file throws here. It is not caught in this method, so it
             ' reaches the caller. AddResourceHandler shows the message in a box.
-            Dim fs = New FileStream(imgPath, FileMode.Open, FileAccess.Read)
-            newres.SetImage(Image.FromStream(fs))
+            Using fs = New FileStream(imgPath, FileMode.Open, FileAccess.Read)
+                Using loaded = Image.FromStream(fs)
+                    newres.SetImage(New System.Drawing.Bitmap(loaded))
+                End Using
+            End Using
         End If
 
-        ' cor may be a colour name, or an integer ARGB value used when FromName throws. For
+        ' cor may be a colour name, or an integer ARGB value used when it is not a known colour name. For
         ' example, "-65536" is 0xFFFF0000, which is opaque red.
         If Trim(cor) <> "" Then
             Try
-                newres.SetColor(System.Drawing.Color.FromName(cor))
+                Dim namedColor = System.Drawing.Color.FromName(cor)
+                If Not namedColor.IsKnownColor AndAlso IsNumeric(cor) Then namedColor = System.Drawing.Color.FromArgb(CInt(cor))
+                newres.SetColor(namedColor)
             Catch ex As Exception
                 newres.SetColor(System.Drawing.Color.FromArgb(CInt(cor)))
             End Try
