@@ -33,8 +33,8 @@ Public Class SuperControl
             Me._yIni = e.Y
             If TypeOf Control.Parent Is XtraTab.XtraTabPage Then
                 Dim xtabpage As XtraTab.XtraTabPage = Control.Parent
-                _xScroll = tabp.HorizontalScroll.Value
-                _yScroll = tabp.VerticalScroll.Value
+                _xScroll = xtabpage.HorizontalScroll.Value
+                _yScroll = xtabpage.VerticalScroll.Value
             End If
             Return
         End If
