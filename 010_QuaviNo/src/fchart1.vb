@@ -105,9 +105,9 @@ Public Class fchart1
         ' Groups and pages are removed by position, not by name.
         wz.UnregisterGroup(wz.Groups(1))
         wz.Groups(0).UnregisterPage(wz.Groups(0).Pages(3))
-        ' Any result but None passes, including Cancel, so the template's current view is applied
-        ' to every series.
-        If wz.ShowDialog <> Windows.Forms.DialogResult.None Then
+        ' Any result but Cancel passes, so the template's current view is applied to every series
+        ' only when the wizard was not cancelled.
+        If wz.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             ' The chosen view is read back from the template's view class name, e.g.
             ' "DevExpress.XtraCharts.LineSeriesView" becomes "Line", so it can be parsed as a
             ' ViewType.
