@@ -5,7 +5,7 @@ Public Class Form10
 
     ''' <summary>
     ''' 0 means the diagram is handled as XYDiagram and 1 means it is handled as XYDiagram3D. Load
-    ''' sets it, and all later casts rely on it.
+    ''' sets it, a view change and the preview set it again, and all later casts rely on it.
     ''' </summary>
     Private vt As Integer = 0
 
@@ -170,6 +170,7 @@ Public Class Form10
         ElseIf ChartControl1.Series.Count > 1 Then
             ChartControl1.SeriesTemplate.ChangeView(CInt([Enum].Parse(GetType(ViewType), DropDownList7.Text, True)))
         End If
+        vt = If(TypeOf ChartControl1.Diagram Is XYDiagram, 0, 1)
     End Sub
 
     Private Sub DropDownList12_SelectedIndexChanged(sender As Object, e As EventArgs) Handles DropDownList12.SelectedIndexChanged
@@ -274,6 +275,7 @@ Public Class Form10
 
             grava_log(vgauge, vquery, "5= " & Now, "")
 
+            vt = If(TypeOf ChartControl1.Diagram Is XYDiagram, 0, 1)
             ' Rebuilding the series does not carry the track bar angle, so it is set again here.
             Try
                 If vt = 0 Then
@@ -359,11 +361,19 @@ Public Class Form10
     End Sub
 
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
-        salva_chart()
+        Try
+            salva_chart()
+        Catch ex As Exception
+            MessageBox.Show(ActiveForm, ex.Message)
+        End Try
     End Sub
 
     Private Sub TestarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TestarToolStripMenuItem.Click
-        testa_chart("")
+        Try
+            testa_chart("")
+        Catch ex As Exception
+            MessageBox.Show(ActiveForm, ex.Message)
+        End Try
     End Sub
 
 End Class
