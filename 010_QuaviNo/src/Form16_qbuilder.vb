@@ -58,14 +58,13 @@ Public Class Form16_qbuilder
     End Function
 
     ''' <summary>
-    ''' The choice rests only on tipo1, lowercased, and ignores the INI flags. An empty or unknown
-    ''' tipo1 gives the ODBC provider, so this must match what oconexao builds for the same
-    ''' arguments.
+    ''' The choice follows the same INI flags and tipo1 rules as oconexao. When none applies the
+    ''' ODBC provider is used, so this matches what oconexao builds for the same arguments.
     ''' </summary>
     Public Function ometa(conexao As String, Optional tipo As String = "", Optional tipo1 As String = "")
         Try
             Dim conx As String = IIf(Trim(conexao) = "", connstring(), conexao)
-            Select Case LCase(tipo1)
+            Select Case tipoconexao(conx, tipo1)
                 Case "oledb"
                     Return New OLEDBMetadataProvider()
                 Case "mysqlclient"
@@ -86,6 +85,26 @@ Public Class Form16_qbuilder
         Catch err As Exception
             MessageBox.Show(ActiveForm, err.Message)
         End Try
+    End Function
+
+    Private Function tipoconexao(conx As String, tipo1 As String) As String
+        If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conx), "driver") > 0 Then
+            If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
+                Return "oledb"
+            ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
+                Return "mysqlclient"
+            ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
+                Return "postgreclient"
+            ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
+                Return "firebirdclient"
+            ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
+                Return "sybase"
+            ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
+                Return "oracleclient"
+            End If
+            Return ""
+        End If
+        Return "sqlclient"
     End Function
 
     Private Sub Form16_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -293,20 +312,21 @@ Public Class Form16_qbuilder
     Public Function odataadapter(ByVal commandx As Object, Optional tipo As String = "", Optional conx As String = "", Optional tipo2 As String = "")
         Try
             ' SqlDataAdapter is used when the INI "sqlclient" flag is "True" and tipo2 is
-            ' "sqlclient", unless tipo is "x" or the string has "driver", as in oconexao.
+            ' "sqlclient", unless tipo is "x" or the string has "driver". The other branches
+            ' follow the same order as oconexao.
             If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo2 <> "sqlclient" Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
                 If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo2 = "" Or tipo2 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
                     Return New OleDbDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo2 = "mysqlclient" Then
                     Return New MySqlDataAdapter(commandx)
-                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo2 = "oracleclient" Then
-                    Return New OracleDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo2 = "postgreclient" Then
                     Return New NpgsqlDataAdapter(commandx)
-                ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo2 = "Sybase" Then
-                    Return New Sap.Data.SQLAnywhere.SADataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo2 = "firebirdclient" Then
                     Return New FirebirdSql.Data.FirebirdClient.FbDataAdapter(commandx)
+                ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo2 = "Sybase" Then
+                    Return New Sap.Data.SQLAnywhere.SADataAdapter(commandx)
+                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo2 = "oracleclient" Then
+                    Return New OracleDataAdapter(commandx)
                 Else
                     Return New Odbc.OdbcDataAdapter(commandx)
                 End If
