@@ -45,13 +45,13 @@ Public Class Form16_qbuilder
     End Function
 
     ''' <summary>
-    ''' The provider is chosen only by tipo1, ignoring case and INI flags. Empty or unknown values
-    ''' get the ODBC provider. On an exception the message is shown and Nothing is returned.
+    ''' The provider follows the same INI flags and tipo1 rules as oconexao; when none applies it is
+    ''' the ODBC provider. On an exception the message is shown and Nothing is returned.
     ''' </summary>
     Function ometa(ByVal conexao As String, Optional tipo As String = "", Optional tipo1 As String = "")
         Try
             Dim conn As String = IIf(Trim(conexao) = "", connstring(), conexao)
-            Select Case LCase(tipo1)
+            Select Case tipoconexao(conn, tipo1)
                 Case "oledb"
                     ometa = New ActiveQueryBuilder.Core.OLEDBMetadataProvider
                 Case "mysqlclient"
@@ -72,6 +72,26 @@ Public Class Form16_qbuilder
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, ex.Message)
         End Try
+    End Function
+
+    Private Function tipoconexao(conn As String, tipo1 As String) As String
+        If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conn), "driver") > 0 Then
+            If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conn), "driver") = 0 Then
+                Return "oledb"
+            ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
+                Return "mysqlclient"
+            ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
+                Return "postgreclient"
+            ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
+                Return "firebirdclient"
+            ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
+                Return "sybase"
+            ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
+                Return "oracleclient"
+            End If
+            Return ""
+        End If
+        Return "sqlclient"
     End Function
 
     Private Sub Form16_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -287,22 +307,20 @@ Public Class Form16_qbuilder
         Try
             ' SqlDataAdapter is used when the INI flag "sqlclient" is True and tipo2 is
             ' "sqlclient", tipo is not "x" and conx has no "driver". tipo "x" always forces the
-            ' other chain, whose order differs from oconexao.
+            ' other chain, in the same order as oconexao.
             If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo2 <> "sqlclient" Or tipo = "x" Or InStr(LCase(conx), "driver") > 0 Then
                 If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo2 = "" Or tipo2 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
                     odataadapter = New OleDbDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo2 = "mysqlclient" Then
                     odataadapter = New MySql.Data.MySqlClient.MySqlDataAdapter(commandx)
-                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo2 = "oracleclient" Then
-                    odataadapter = New OracleDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo2 = "postgreclient" Then
                     odataadapter = New Npgsql.NpgsqlDataAdapter(commandx)
-                ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo2 = "Sybase" Then
-                    odataadapter = New Sap.Data.SQLAnywhere.SADataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo2 = "firebirdclient" Then
                     odataadapter = New FirebirdSql.Data.FirebirdClient.FbDataAdapter(commandx)
                 ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo2 = "Sybase" Then
                     odataadapter = New Sap.Data.SQLAnywhere.SADataAdapter(commandx)
+                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo2 = "oracleclient" Then
+                    odataadapter = New OracleDataAdapter(commandx)
                 Else
                     odataadapter = New OdbcDataAdapter(commandx)
                 End If
