@@ -63,6 +63,11 @@ Public Class Form18
         Dim request As FtpWebRequest = WebRequest.Create(Replace(Dir, "\", "/"))
         request.Credentials = New NetworkCredential(loginftp.Text, senhaftp.Text)
         request.Method = WebRequestMethods.Ftp.MakeDirectory
+        Try
+            request.GetResponse().Close()
+        Catch ex As WebException
+            Return False
+        End Try
         Return True
     End Function
     Public Sub copyftp(ByVal txt As String, ByVal path As String)
