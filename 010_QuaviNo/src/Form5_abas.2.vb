@@ -43,6 +43,9 @@ Partial Public Class Form5_abas
             If Val(Mid(ComboBox1.Text, 9)) = Val(cd) Then
                 MsgBox("Você não pode mover para a mesma aba!", MsgBoxStyle.Critical)
                 Exit Sub
+            ElseIf Not Directory.Exists(form1.pastaprojeto & "\" & projeto & "\ini\Tabpage" & Val(cd)) Then
+                MsgBox("A aba de destino não existe!", MsgBoxStyle.Critical)
+                Exit Sub
             Else
                 If MsgBox("Atenção, você moverá a tabpage: " & TextBox2.Text & " para a posição " & textbox1.Text & ", confirma? (um backup será realizado e após o procedimento, o projeto será reaberto!)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' The backup is taken before any folder or settings file is touched.
@@ -151,6 +154,7 @@ Partial Public Class Form5_abas
         ' The page count comes from the main settings file and is converted to an integer for the
         ' loop bound.
         Dim tabpages As String = INI.INIRead(form1.sPath, projeto, "tabpages")
+        Dim falhou As Boolean = False
 
         For k As Integer = 1 To tabpages
             Try
@@ -178,12 +182,14 @@ Partial Public Class Form5_abas
                     Next
                 End If
             Catch ex As Exception
-
-
+                falhou = True
+                MsgBox("Erro ao alterar referências da Tabpage" & Trim(k) & ": " & ex.Message)
             End Try
         Next
 
-        MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", MsgBoxStyle.Information)
+        If Not falhou Then
+            MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", MsgBoxStyle.Information)
+        End If
 
     End Sub
 
