@@ -257,6 +257,10 @@ Partial Public Class Form5_abas
                 MsgBox("Você não pode mover para a mesma aba!", vbCritical)
                 Exit Sub
             End If
+            If Not Directory.Exists(pastaprojeto & "\" & projeto & "\ini\Tabpage" & Val(num)) Then
+                MsgBox("A aba de destino não existe!", vbCritical)
+                Exit Sub
+            End If
             Dim x = MsgBox("Atenção, você moverá a tabpage: " & TextBox2.Text & " para a posição " & textbox1.Text & ", confirma? (um backup será realizado e após o procedimento, o projeto será reaberto!)", vbYesNo)
             If x = vbYes Then
                 ' A backup is taken before any folder or key is renamed. The designer is then
@@ -365,8 +369,9 @@ Partial Public Class Form5_abas
         End Try
 
         ' Tab d is skipped, so references are rewritten only in the other tabs' files. A tab
-        ' folder that cannot be read is skipped without stopping the loop.
+        ' folder that cannot be read is reported without stopping the loop.
         Dim maxab As Integer = INI.INIRead(spath, projeto, "tabpages")
+        Dim falhou As Boolean = False
         For a As Integer = 1 To maxab
             Try
                 If Not a = d Then
@@ -386,11 +391,12 @@ Partial Public Class Form5_abas
                     Next
                 End If
             Catch ex As Exception
-
+                falhou = True
+                MsgBox("Erro ao alterar referências da Tabpage" & Trim(a) & ": " & ex.Message)
             End Try
         Next
 
-        MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", vbInformation)
+        If Not falhou Then MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", vbInformation)
 
     End Sub
 
