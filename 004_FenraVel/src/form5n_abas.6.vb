@@ -204,6 +204,10 @@ Partial Public Class form5n_abas
                 MsgBox("Você não pode mover para a mesma aba!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            If Not Directory.Exists(pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(yn)) Then
+                MsgBox("A aba de destino não existe!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
             If MsgBox("Atenção, você moverá a tabpage: " & TextBox2.Text & " para a posição " & textbox1.Text & ", confirma? (um backup será realizado e você deverá reabrir o projeto!)", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The backup is taken before any folder or key is renamed.
@@ -307,6 +311,7 @@ Partial Public Class form5n_abas
 
         ' References to the moved page are rewritten in the files of every other page; the
         ' destination page is skipped.
+        Dim falhou As Boolean = False
         For i As Integer = 1 To INIRead(sPath, projeto, "tabpages")
             Try
                 If i <> nd Then
@@ -327,12 +332,13 @@ Partial Public Class form5n_abas
                     Next
                 End If
             Catch ex As Exception
-
+                falhou = True
+                MsgBox("Erro ao alterar referências da Tabpage" & Trim(i) & ": " & ex.Message)
             End Try
 
         Next
 
-        MsgBox("Procedimento concluído com sucesso, o projeto será fechado.", MsgBoxStyle.Information)
+        If Not falhou Then MsgBox("Procedimento concluído com sucesso, o projeto será fechado.", MsgBoxStyle.Information)
 
 
     End Sub
