@@ -46,6 +46,10 @@ Partial Class form5n_abas
                 MsgBox("Você não pode mover para a mesma aba!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
+            If Not Directory.Exists(pastaprojeto & "\" & projeto & "\ini\Tabpage" & Val(destino)) Then
+                MsgBox("A aba de destino não existe!", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
 
             'movendo para frente, proxima tabpage...
@@ -169,7 +173,8 @@ Partial Class form5n_abas
         'agora irei todos os arquivozinhos:
         Dim numtabpages = INI.INIRead(sPath, projeto, "tabpages")
         ' References to the moved tab inside the other tabs' files are renumbered. Errors for one
-        ' tab, such as a missing folder, are swallowed so the rest still run.
+        ' tab, such as a missing folder, are shown and the rest still run.
+        Dim falhou As Boolean = False
         For i As Integer = 1 To numtabpages
             Try
                 If i <> destinoint Then
@@ -194,10 +199,11 @@ Partial Class form5n_abas
                 End If
 
             Catch ex As Exception
-
+                falhou = True
+                MsgBox("Erro ao alterar referências da Tabpage" & Trim(i) & ": " & ex.Message)
             End Try
         Next
-        MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", MsgBoxStyle.Information)
+        If Not falhou Then MsgBox("Procedimento concluído com sucesso, o projeto será reaberto", MsgBoxStyle.Information)
     End Sub
 
     ''' <summary>
@@ -258,7 +264,7 @@ Partial Class form5n_abas
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png; *.ico"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Label12.Text = Open1.SafeFileName
             ' The image is copied into the project's TXTs folder only when no file of that name is
             ' there yet, so an existing file is kept.
