@@ -193,7 +193,7 @@ Partial Public Class form5n_abas
     Public Sub nova()
         ComboBox1.Enabled = False
         ComboBox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
-        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
+        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count))
         ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
         Button1.Tag = "nova"
         TextBox2.Text = ""
