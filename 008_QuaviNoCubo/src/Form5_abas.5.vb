@@ -6,7 +6,7 @@ Partial Class Form5_abas
         ' Keeps the new slot selected while its name is being entered.
         ComboBox1.Enabled = False
         ComboBox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
-        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
+        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count))
         ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
         Button1.Tag = "nova"
         TextBox2.Text = ""
