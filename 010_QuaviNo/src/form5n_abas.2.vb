@@ -179,7 +179,7 @@ Partial Public Class form5n_abas
             If Trim(caminho) <> "" Then
                 FolderDialog.SelectedPath = caminho
             End If
-            FolderDialog.ShowDialog()
+            If FolderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim selectpath As String = FolderDialog.SelectedPath
             ' An empty path exports nothing. A chosen path is remembered as the next default.
             If Trim(selectpath) <> "" Then
@@ -215,6 +215,7 @@ Partial Public Class form5n_abas
                 MessageBox.Show(Form.ActiveForm, "Aba exportada com sucesso em: " & selectpath)
             End If
         Catch ex As Exception
+            MsgBox("Erro ao exportar: " & ex.Message)
         End Try
     End Sub
 
@@ -222,7 +223,7 @@ Partial Public Class form5n_abas
         ' Disabling the combo keeps the selection on the new entry until it is saved.
         ComboBox1.Enabled = False
         ComboBox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
-        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count + 1))
+        textbox1.Items.Add("Tabpages" & Trim(ComboBox1.Items.Count))
         ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
         ' The Tag marks the pending save as a new tab rather than a rename.
         Button1.Tag = "nova"
