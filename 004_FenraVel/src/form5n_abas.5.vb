@@ -116,12 +116,12 @@ Partial Public Class form5n_abas
             ' The memo folder name is the raw tab name with every lowercase "s" removed and no
             ' trim. For example, "Vendas" maps to "ini\Venda\ttip.memo".
             Dim sttip As String = pastaprojeto & "\" & pasta & "\ini\" & ComboBox1.Text.Replace("s", "") & "\ttip.memo"
-            ' Memo lines are appended after the INI "_ttip" value, with " " plus CRLF between
-            ' entries. If no memo file exists, the box is cleared, so the INI "_ttip" value is
-            ' dropped.
+            ' Memo lines replace the INI "_ttip" value, with " " plus CRLF between entries. If
+            ' no memo file exists, the box is cleared, so the INI "_ttip" value is dropped.
             If File.Exists(sttip) Then 'Recupera tooltip
                 ' Encoding.Default reads the memo in the system ANSI code page, not UTF-8.
                 Dim REDIT As New StreamReader(sttip, System.Text.Encoding.Default)
+                TextBox8.Text = ""
                 Do While REDIT.Peek <> -1
                     If Trim(TextBox8.Text) <> "" Then
                         TextBox8.Text = TextBox8.Text & " " & vbCrLf
