@@ -91,11 +91,12 @@ Partial Public Class form5n_abas
 
             TextBox8.Text = INIRead(config, projeto, Trim(ComboBox1.Text) & "_ttip", "", False, False)
             ' Every "s" is removed from the tab name, so "Tabpages3" reads from the folder
-            ' "Tabpage3". If the memo file is absent, the tooltip is cleared, so the "_ttip" value
-            ' from the INI is kept only when the memo exists.
+            ' "Tabpage3". The memo's lines replace the "_ttip" value from the INI, and if the memo
+            ' file is absent the tooltip is cleared.
             Dim arquivo As String = pastaprojeto & "\" & pasta & "\ini\" & ComboBox1.Text.Replace("s", "") & "\ttip.memo"
             If IO.File.Exists(arquivo) Then
                 Dim arq1 As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
+                TextBox8.Text = ""
                 Do While arq1.Peek() <> -1
                     ' The separator is added only once the box has text, so the first memo line
                     ' gets no leading break.
@@ -249,7 +250,7 @@ Partial Public Class form5n_abas
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Try
             Open1.FileName = "*.bmp; *.jpg; *.png; *.ico"
-            Open1.ShowDialog()
+            If Open1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             ' Only the file name is kept; the icon is later looked up under the project's TXTs
             ' folder.
