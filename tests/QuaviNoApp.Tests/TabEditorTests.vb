@@ -55,6 +55,17 @@ Public Class TabEditorTests
         Assert.Equal("Regioes", abas(abas.Count - 1).Text)
     End Sub
 
+    ''' <summary>Nova lists the new tab's slot as a Mover target under the same number as in the tabs list.</summary>
+    <Fact>
+    Public Sub NewTab_IsListedAsMoveTargetUnderItsOwnNumber()
+        Using f As New Form5_abas
+            f.Show()
+            f.NovaToolStripMenuItem1.PerformClick()
+            Assert.Equal("Tabpages2", f.ComboBox1.Text)
+            Assert.Equal("Tabpages2", f.textbox1.Items(f.textbox1.Items.Count - 1))
+        End Using
+    End Sub
+
     ''' <summary>The dictionary (Desenvolvimento > Dicionário, Form_dic): a query run, then Exportar para Excel.</summary>
     <Fact>
     Public Sub Dictionary_ExportToExcel_TheWorkbookHoldsTheCells()
