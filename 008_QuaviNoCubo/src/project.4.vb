@@ -109,6 +109,7 @@ Partial Public Class project
 
         projeto = InputBox("Novo projeto (nome interno, sem espacos e acentos):", , nome_interno_antigo)
         If Trim(projeto) = "" Then
+            projeto = nome_interno_antigo
             System.Windows.Forms.MessageBox.Show(System.Windows.Forms.Form.ActiveForm, "Nome inválido. Projeto não foi salvo.")
             Return
         End If
@@ -211,10 +212,13 @@ Partial Public Class project
             End If
         Next
         IO.Directory.CreateDirectory(Application.StartupPath & "\" & pasta & "\Templates")
-        ' An old project without a Templates folder gives an empty list. File.Copy here does not
-        ' overwrite, so an existing target file throws.
+        ' An old project without a Templates folder gives an empty list. As above, copy errors,
+        ' such as an existing target, are ignored.
         For Each tfile As String In If(Directory.Exists(Application.StartupPath & "\" & nome_interno_antigo & "\Templates"), Directory.GetFiles(Application.StartupPath & "\" & nome_interno_antigo & "\Templates"), New String() {})
-            File.Copy(tfile, Application.StartupPath & "\" & pasta & "\Templates\" & Path.GetFileName(tfile).Replace(nome_interno_antigo, projeto))
+            Try
+                File.Copy(tfile, Application.StartupPath & "\" & pasta & "\Templates\" & Path.GetFileName(tfile).Replace(nome_interno_antigo, projeto))
+            Catch ex As Exception
+            End Try
         Next
 
         File.Copy(Application.StartupPath & "\Configs\config_" & nome_interno_antigo & ".ini", Application.StartupPath & "\Configs\config_" & pasta & ".ini", True)
