@@ -159,6 +159,7 @@ Public Class fusuarios
                 Else
                     limpa()
                 End If
+                oreader.close()
 
             End If
             CheckBox4.Checked = INIRead(form1.sPath, projeto, text2.Text & "_tabas", "False")
@@ -205,6 +206,7 @@ Public Class fusuarios
                     If oreader3.read Then
                         s = oreader3("usuarios")
                     End If
+                    oreader3.close()
                 Else
                     s = Trim(INIRead(form1.pconfig, projeto, "tabpages" & Trim(ss1 + 1) & "_usuarios"))
                     se1 = Trim(INIRead(form1.pconfig, projeto, "tabpages" & Trim(ss1 + 1) & "_usuarios1"))
@@ -290,6 +292,7 @@ Public Class fusuarios
         While oreader.Read()
             text2.Items.Add(Trim(oreader("usuario")))
         End While
+        oreader.close()
 
         srtipo = INIRead(spath, projeto, "ulimite", "")
         If IsNumeric(srtipo) Then
@@ -367,6 +370,7 @@ Public Class fusuarios
                 If oreader3.read Then
                     s = oreader3("usuarios")
                 End If
+                oreader3.close()
             Else
                 s = Trim(Trim(INIRead(form1.pconfig, projeto, "tabpages" & tb & "_usuarios", "")))
                 s1 = Trim(Trim(INIRead(form1.pconfig, projeto, "tabpages" & tb & "_usuarios1", "")))
@@ -395,12 +399,12 @@ Public Class fusuarios
                 Dim stemp As String = ""
                 arr = Split(s, ",")
                 For sj = 0 To UBound(arr)
-                    If Trim(stemp) <> "" Then
-                        stemp = stemp & ","
-                    End If
                     If Trim(arr(sj)) = Trim(text2.Text) Then
                         lachou1 = True
                     Else
+                        If Trim(stemp) <> "" Then
+                            stemp = stemp & ","
+                        End If
                         stemp = stemp & arr(sj)
                     End If
                 Next sj
@@ -422,6 +426,7 @@ Public Class fusuarios
                     s1 = "Insert into " & se & " (usuarios, tabpages, projeto) values('" & sqlstr(Trim(s)) & "','" & sqlstr(Trim(tb)) & "','" & sqlstr(projeto) & "')"
                     form1.ExecutaSQLScalar(s1, form1.conexaou, "oledb")
                 End If
+                osql.close()
             Else
                 Dim ss3, ss1 As String
                 ss3 = ""
@@ -457,6 +462,7 @@ Public Class fusuarios
 
                 If Me.Tag = "prim" Then
                     MessageBox.Show(Form.ActiveForm, "Login já existe, escolha outro nome.", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    oreader.close()
                     Exit Sub
                 End If
                 si = ""
