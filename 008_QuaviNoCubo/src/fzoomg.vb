@@ -19,15 +19,12 @@ Public Class fzoomg
 
         End Try
         ' The page-specific layout is used only when "modelo" is "novo" and that page's XML
-        ' exists; otherwise the shared template is loaded.
+        ' exists; otherwise the shared template is loaded, when it exists.
         If Trim(INI.INIRead(vpathf, vgauge, "modelo", "")) = "novo" And File.Exists(Application.StartupPath & "\" & pasta & "\ini\" & Vtabnome & "\" & vgauge & ".xml") Then 'não é para ler do template, usar o que está em cada página
             ChartControl1.LoadFromFile(Application.StartupPath & "\" & pasta & "\ini\" & Vtabnome & "\" & vgauge & ".xml")
-        Else
+        ElseIf File.Exists(Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml") Then
             ChartControl1.LoadFromFile(Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")
         End If
-        ' Whenever the template exists it is loaded again here, so its layout replaces whatever
-        ' was loaded above.
-        If File.Exists(Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml") Then ChartControl1.LoadFromFile(Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")
 
         form1.load_chart(form1.gaugexch, ChartControl1, True, "", "", "", "", "", "", "")
         ChartControl1.Left = 100
