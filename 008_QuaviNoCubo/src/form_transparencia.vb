@@ -24,6 +24,7 @@ Public Class form_transparencia
     Private Sub TrackBar1_Scroll(sender As System.Object, e As System.EventArgs) Handles TrackBar1.Scroll
 
         Dim img_fundo = INIRead(spath, projeto, "tabpages" & Trim(form1.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
+        If Trim(img_fundo) = "" Then Exit Sub
 
         Dim src As New System.Drawing.Bitmap(img_fundo)
 
