@@ -5,6 +5,7 @@ Public Class form_transparencia
 
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
         Dim img_fundo = INI.INIRead(Module1.sPath, projeto, "tabpages" & Trim(My.Forms.form1.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
+        If Trim(img_fundo) = "" Then Exit Sub
         Dim src As New Bitmap(img_fundo)
         Dim bmpImage = form1.GetImgTransparent(src, TrackBar1.Value / 10)
         src.Dispose()
