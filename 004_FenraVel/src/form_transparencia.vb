@@ -12,6 +12,7 @@ Public Class form_transparencia
 
     Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBar1.Scroll
         Dim imgPath As String = INIRead(sPath, projeto, "tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1) & "_fundo", "", False, False)
+        If Trim(imgPath) = "" Then Exit Sub
         ' The image is reloaded from file each time so transparency is applied to the original
         ' rather than stacking on the last result.
         Dim src As New Bitmap(imgPath)
