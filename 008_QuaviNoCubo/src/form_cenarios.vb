@@ -215,11 +215,13 @@ Public Class form_cenarios
 
     Private Sub SelecionarParaAbrirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SelecionarParaAbrirToolStripMenuItem.Click
         For i As Integer = 0 To grid1.Rows.Count - 1
-            ' Every slot now marked red is blanked before a free slot is looked up. This order
-            ' matters: afterwards qualcenario("i") returns "cen_abrir", and the chosen row becomes
-            ' the only startup view.
+            ' Every slot now marked red, or held by the yellow active row, is blanked before a free
+            ' slot is looked up. This order matters: afterwards qualcenario("i") returns
+            ' "cen_abrir", and the chosen row becomes the only startup view.
             If grid1.Rows(i).DefaultCellStyle.BackColor = Color.Red Then
                 grid1.Rows(i).DefaultCellStyle.BackColor = Color.White
+                INIWrite(vpath, vgauge, qualcenario(grid1.Rows(i).Cells(0).Value, "e"), "", False)
+            ElseIf grid1.Rows(i).DefaultCellStyle.BackColor = Color.Yellow AndAlso qualcenario(grid1.Rows(i).Cells(0).Value, "e") <> "" Then
                 INIWrite(vpath, vgauge, qualcenario(grid1.Rows(i).Cells(0).Value, "e"), "", False)
             End If
         Next
