@@ -45,9 +45,14 @@ Public Class form_tendenciacubo
             NegativoEmVermelhoToolStripMenuItem.Checked = INIRead(vpath, dcube1.Name, "nangulo", "False", False, False)
             Dim saida(3000, 50), saidatrain(3000, 50) As Object
             Dim de2, cont, pointa, ate As Integer
-            cont = 1
+            If dcube1.HAxis.Dims.Count > 0 AndAlso dcube1.HAxis.Dims(0).NoTotals = True Then
+                cont = 0
+            Else
+                cont = 1
+            End If
             de2 = 1
-            ' Length − 1 on each axis leaves one section out of every scan that follows.
+            ' Length − 1 leaves the totals section out of every scan that follows (on the
+            ' horizontal axis only when it has one).
             If dcube1.VAxis.Length - de2 > 3000 Or dcube1.HAxis.Length - cont > 3000 Then
                 MessageBox.Show(Form.ActiveForm, "Gráfico e auto-análise trabalham até 3000 linhas ou colunas.")
                 Exit Sub
@@ -127,9 +132,10 @@ Public Class form_tendenciacubo
                         largura_campo_horizontal = dcube1.HAxis.GetSection(j).CurrentWidth
                     End If
                 Next
-                If pointa > 3000 Or ate > 50 Then
+                If pointa > 3000 Or ate >= 50 Then
                     MessageBox.Show(Form.ActiveForm, "Atencao. Grafico excedeu limite de linhas ou colunas.")
                     Me.Close()
+                    Exit Sub
                 End If
 
                 'preenche o treinamento primecro titulo
@@ -194,7 +200,7 @@ Public Class form_tendenciacubo
 
             ' Columns with a blank header are skipped. valor_maximo_coluna_para_treinamento ends
             ' at the last filled header column.
-            For x = 2 To dcube1.HAxis.Length
+            For x = 2 To ate + 1
                 If Trim(saida(1, x)) <> "" Then
                     If soma_coluna <> "" Then
                         soma_coluna = soma_coluna & ","
@@ -226,22 +232,19 @@ Public Class form_tendenciacubo
             If n <= 3 Then
                 MessageBox.Show(Form.ActiveForm, "A Auto-Análise roda a partir de 3 períodos.")
                 Me.Close()
+                Exit Sub
             End If
             If n > 13 Then
                 MessageBox.Show(Form.ActiveForm, "A Auto-Análise roda até 13 períodos.")
                 Me.Close()
+                Exit Sub
             End If
 
             If dcube1.VisibleFacts.Count > 1 Then
                 MessageBox.Show(Form.ActiveForm, "Selecione apenas um valor para rodar a Auto-Análise.")
                 Me.Close()
+                Exit Sub
             End If
-            If dcube1.HAxis.Dims(0).NoTotals = True Then
-                cont = 0
-            Else
-                cont = 1
-            End If
-
             Dim Valor_R_Total, Previao_R_Total, indice_t As Object
 
             Valor_R_Total = 0
@@ -436,6 +439,7 @@ Public Class form_tendenciacubo
             Chart1.SeriesTemplate.View = New LineSeriesView
             CType(Chart1.SeriesTemplate.View, LineSeriesView).MarkerVisibility = DevExpress.Utils.DefaultBoolean.True
 
+            RemoveHandler Chart1.ObjectHotTracked, AddressOf Chart1_ObjectHotTracked
             AddHandler Chart1.ObjectHotTracked, AddressOf Chart1_ObjectHotTracked
 
             Chart1.SeriesTemplate.Label.Visible = False
@@ -451,9 +455,9 @@ Public Class form_tendenciacubo
             Chart1.SeriesTemplate.ValueDataMembers.Clear()
 
 
-            ' The argument comes from the second column of ds2, one series is made per value of
-            ' the first column, and the value comes from the last column, which is the fact.
-            Chart1.SeriesTemplate.ArgumentDataMember = ds2.Columns.Item(1).Caption
+            ' The argument comes from the column before the last in ds2 (the period), one series is
+            ' made per value of the first column, and the value comes from the last column, which is the fact.
+            Chart1.SeriesTemplate.ArgumentDataMember = ds2.Columns.Item(ds2.Columns.Count - 2).Caption
             Chart1.SeriesDataMember = ds2.Columns.Item(0).Caption
 
 
@@ -545,15 +549,14 @@ Public Class form_tendenciacubo
                             If IsDate(valor) = True Then
                                 Dim tValor As Date
                                 tValor = CType(valor, Date)
-                                ' Formatting to dd/MM/yyyy and parsing back drops the time of day.
-                                ' Parsing uses the current culture.
-                                tValor = CType(tValor.ToString("dd/MM/yyyy"), Date)
+                                ' Taking the date part drops the time of day.
+                                tValor = tValor.Date
                                 .Dims(label3).FilterValue(tValor, False)
                             Else
                                 .Dims(label3).FilterValue(Trim(valor), False)
                             End If
                         Catch ex As Exception
-
+                            Throw
                         End Try
 
                         .DimensionsFilter.Apply()
