@@ -76,8 +76,10 @@ Partial Public Class Form5_abas
 
                         ' The ascending order matters, because each move targets the folder that
                         ' was just deleted or vacated. Going downwards would find the target
-                        ' folder still present.
-                        IO.Directory.Move(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(x), Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(x - 1))
+                        ' folder still present. A tab without a folder has none to move.
+                        If IO.Directory.Exists(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(x)) Then
+                            IO.Directory.Move(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(x), Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(x - 1))
+                        End If
 
                     Next
                     ' After the shift, the highest number is a duplicate of the one below it, so
@@ -257,12 +259,10 @@ Partial Public Class Form5_abas
                         End If
                     Next
                     IO.File.WriteAllLines(xml, afilelines, System.Text.Encoding.Default)
-                    ' The combo entries and the success message appear only when layout.ini
-                    ' exists. The tab and its keys are added either way.
-                    ComboBox1.Items.Add("Tabpages" & Trim(totaltab))
-                    textbox1.Items.Add("Tabpages" & Trim(totaltab))
-                    MessageBox.Show(ActiveForm, "Aba importada com sucesso, na última posição.")
                 End If
+                ComboBox1.Items.Add("Tabpages" & Trim(totaltab))
+                textbox1.Items.Add("Tabpages" & Trim(totaltab))
+                MessageBox.Show(ActiveForm, "Aba importada com sucesso, na última posição.")
 
             End If
 
