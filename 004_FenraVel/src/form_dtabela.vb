@@ -212,6 +212,7 @@ Public Class form_dtabela
             End If
             com = ocommand(sql, Nothing, "", "", "", "")
             com.commandtext = sql
+            Dim da_ant = da
             da = odataadapter(com, "", "", "")
             ' The adapter's connection is rebuilt from the resolved string and type in TextBox1
             ' and TextBox2.
@@ -229,6 +230,7 @@ Public Class form_dtabela
                 DataGridView1.DataSource = bs
                 DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Aqua
             Catch ex As System.InvalidOperationException
+                da = da_ant ' the grid keeps the table loaded before, and its adapter
                 MessageBox.Show("Erro ao popular grid, tabela provavelmente não tem chave primária definida")
                 If Trim(dsql) <> "" Then Me.Close()
             End Try
