@@ -276,6 +276,7 @@ Public Class form_dtabela
             com = ocommand(sql, Nothing, "", "", "", "")
             com.commandtext = sql
 
+            Dim da_ant = da
             da = odataadapter(com, "", "", "")
 
             ' The connection comes from TextBox1 and TextBox2, so carrega must have filled them
@@ -301,6 +302,7 @@ Public Class form_dtabela
                 DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.Aqua
 
             Catch ex As InvalidOperationException
+                da = da_ant ' the grid keeps the table loaded before, and its adapter
                 MessageBox.Show("Erro ao popular grid, tabela provavelmente não tem chave primária definida")
                 ' Opened for a fixed query there is nothing else to edit, so the window closes.
                 If Trim(dsql) <> "" Then
