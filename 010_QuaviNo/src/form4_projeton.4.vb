@@ -42,11 +42,12 @@ Partial Public Class form4_projeton
                 ' 65535 throws and is reported by the outer Catch.
                 cliente_smtp.Port = TextBox13.Text
                 cliente_smtp.Host = TextBox9.Text
+                ' Before the credentials: setting UseDefaultCredentials clears them.
+                cliente_smtp.UseDefaultCredentials = False
                 If (Trim(TextBox10.Text) <> "") Then
                     Dim email As New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
                     cliente_smtp.Credentials = email
                 End If
-                cliente_smtp.UseDefaultCredentials = False
                 ' Send errors are caught here so the message is still disposed below.
                 Try
                     cliente_smtp.Send(mail)
