@@ -62,12 +62,12 @@ Partial Public Class form4_projeto
                 Smtp.Host = TextBox9.Text
 
                 ' Credentials are attached only when a user name is entered; otherwise the server
-                ' is contacted without authentication.
+                ' is contacted without authentication. Setting UseDefaultCredentials clears them, so it goes first.
+                Smtp.UseDefaultCredentials = False
                 If Trim(TextBox10.Text) <> "" Then
                     Dim Auth As New System.Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
                     Smtp.Credentials = Auth
                 End If
-                Smtp.UseDefaultCredentials = False
 
 
                 ' The inner Try lets a failed send be reported and still reach Dispose.
