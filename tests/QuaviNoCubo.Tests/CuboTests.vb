@@ -111,6 +111,21 @@ Public Class CuboTests
         Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
         Assert.True(r.grid1.Rows.Count > 0)
     End Sub
+    ''' <summary>The view has two row dimensions (produto, Mês): each point of a series is still a period of the columns.</summary>
+    <Fact>
+    Public Sub Trend_ChartsEachPeriodAsItsOwnPoint()
+        For Each fato In {"quantidade", "preco_medio", "RecCount"}
+            c.dcube1n(c).Facts(fato).Visible = False
+        Next
+        ProjetoDemo.Responde(DialogResult.OK, Sub() c.AnálisedetendênciaToolStripMenuItem.PerformClick())
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.form_tendenciacubo
+        Dim dados = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Cast(Of System.Data.DataRow)()
+        Dim serie = dados.First()(t.Chart1.SeriesDataMember)
+        Dim argumentos = dados.Where(Function(r) r(t.Chart1.SeriesDataMember).Equals(serie)).Select(Function(r) r(t.Chart1.SeriesTemplate.ArgumentDataMember)).ToList()
+        Assert.True(argumentos.Count > 3)
+        Assert.Equal(argumentos.Count, argumentos.Distinct().Count())
+    End Sub
+
     <Fact>
     Public Sub Chart_ShowsTheViewInFchart1()
         For Each fato In {"quantidade", "preco_medio", "RecCount"}
