@@ -126,6 +126,20 @@ Public Class CuboTests
         Assert.Equal(argumentos.Count, argumentos.Distinct().Count())
     End Sub
 
+    ''' <summary>Totals off on the column axis: the trend still takes every period of the view.</summary>
+    <Fact>
+    Public Sub Trend_WithColumnTotalsOffKeepsTheLastPeriod()
+        For Each fato In {"quantidade", "preco_medio", "RecCount"}
+            c.dcube1n(c).Facts(fato).Visible = False
+        Next
+        ProjetoDemo.Responde(DialogResult.OK, Sub() c.AnálisedetendênciaToolStripMenuItem.PerformClick())
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.form_tendenciacubo
+        Dim comTotais = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count
+        c.dcube1n(c).HAxis.Dims(0).NoTotals = True
+        t.loadx()
+        Assert.Equal(comTotais, CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub Chart_ShowsTheViewInFchart1()
         For Each fato In {"quantidade", "preco_medio", "RecCount"}
