@@ -112,6 +112,18 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
+    Public Sub SaveAs_WithNoNewNameKeepsTheOpenProject()
+        Projeto(Application.StartupPath)
+        Using p As New project
+            p.Show()
+            ' the user empties the new internal name: "Nome inválido. Projeto não foi salvo."
+            Responde(Sub() p.SalvarComoToolStripMenuItem1.PerformClick(), Nothing, "")
+        End Using
+        Assert.Contains(dialogos, Function(d) d.Contains("Nome inválido"))
+        Assert.Equal("demo", Module1.projeto)
+    End Sub
+
+    <Fact>
     Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
         File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
         Dim lista As New List(Of String)
