@@ -154,10 +154,10 @@ Partial Public Class form5n_abas
                         End If
                     Next
                     File.WriteAllLines(layoutini, configlayout, System.Text.Encoding.Default)
-                    ComboBox1.Items.Add("Tabpages" & Trim(ultimo))
-                    textbox1.Items.Add("Tabpages" & Trim(ultimo))
-                    MessageBox.Show(Form.ActiveForm, "Aba importada com sucesso, na última posição.")
                 End If
+                ComboBox1.Items.Add("Tabpages" & Trim(ultimo))
+                textbox1.Items.Add("Tabpages" & Trim(ultimo))
+                MessageBox.Show(Form.ActiveForm, "Aba importada com sucesso, na última posição.")
 
                 ' The counter is advanced only here. A failure before this line leaves it
                 ' unchanged.
