@@ -54,8 +54,7 @@ Public Class Form_datasource
                 linha = Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini"
                 If File.Exists(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini") Then
 
-                    Dim objReader As IO.StreamReader
-                    objReader = IO.File.OpenText(linha)
+                    Using objReader As IO.StreamReader = IO.File.OpenText(linha)
                     iDash = ""
                     Dim JJ As Integer = 0
                     While objReader.Peek <> -1
@@ -75,14 +74,20 @@ Public Class Form_datasource
                             If InStr(JjDash, "_conexaoweb") > 0 Then
                                 testando = "web"
                             End If
-                            Dim row As String() = New String() {Trim(Mid(JjDash, 1, ipt - 1)), Trim(Mid(JjDash, ipt + 1)), "", "", testando, "", "", "tabpage" & Trim(i), iDash}
+                            Dim chave As String = Trim(Mid(JjDash, 1, ipt - 1))
+                            If chave.EndsWith("_conexaoweb") Then
+                                chave = chave.Substring(0, chave.Length - 11)
+                            ElseIf chave.EndsWith("_conexao") Then
+                                chave = chave.Substring(0, chave.Length - 8)
+                            End If
+                            Dim row As String() = New String() {chave, Trim(Mid(JjDash, ipt + 1)), "", "", testando, "", "", "tabpage" & Trim(i), iDash}
                             With GridView1
                                 .Rows.Add(row)
                             End With
 
                         End If
                     End While
-                    objReader.Close()
+                    End Using
                 End If
             Next
 
