@@ -76,6 +76,7 @@ Public Class Form_email
                 ' With no server configured nothing is sent and no message is shown.
                 If Trim(servidor) <> "" Then
                     Using cliente As New Mail.SmtpClient(servidor)
+                    cliente.UseDefaultCredentials = False
                     If Trim(INI.INIRead(config, projeto, "login", "", True, False)) <> "" Then
                         Dim login_servidor As New System.Net.NetworkCredential(INI.INIRead(config, projeto, "login", "", True, False), INI.INIRead(config, projeto, "senha", "", True, False))
                         cliente.Credentials = login_servidor
@@ -89,7 +90,6 @@ Public Class Form_email
                         Mens.Attachments.Add(Anexado)
                     Next
 
-                    cliente.UseDefaultCredentials = False
                     ' A non-numeric port makes CInt throw, which also ends in the Catch.
                     cliente.Port = CInt(INI.INIRead(config, projeto, "porta", "587", True, False))
                     cliente.Send(Mens) 'método de envio 
