@@ -229,7 +229,7 @@ Partial Public Class Form_bi
                             Loop
                             leitorlink.Close()
                         End If
-                        querylink = Module1.decifrar(My.Forms.form1.repc(My.Forms.form1.repq(querylink), "", Nothing, Nothing))
+                        querylink = My.Forms.form1.repc(My.Forms.form1.repq(Module1.decifrar(querylink)), "", Nothing, Nothing)
                         nomeconexao = Module1.decifrar(INI.INIRead(Module1.sPath, Module1.projeto, nomeconexao & "_nomeconexao", String.Empty, False, False))
                         ' This section name selects the project's own stringODBC, which is
                         ' read without decifrar.
