@@ -139,8 +139,7 @@ Partial Public Class Form_bi
                         Loop
                         objReader.Close()
                     End If
-                    ' Here the replacements run before decryption, the reverse of the main query.
-                    tconex2 = decifrar(nform.repc(nform.repq(tconex2), "", Nothing, Nothing))
+                    tconex2 = nform.repc(nform.repq(decifrar(tconex2)), "", Nothing, Nothing)
                     Dim tcoi1 = decifrar(INIRead(sPath, projeto, tcoi2 & "_nomeconexao", String.Empty, False, False))
 
                     Dim a2string As String
