@@ -322,27 +322,26 @@ Public Class form_dtabela
     Function ocommandBuilder(ByVal da As IDataAdapter)
         Try
             Dim l_pconex As String = projeto
+            Dim l_spath As String = sPath
             If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                ' This overwrites the shared sPath, so every later read of sPath, including
-                ' table_permis in popular, goes to the general file.
-                sPath = spathg
+                l_spath = spathg
                 l_pconex = "geral"
             End If
-            If INIRead(sPath, l_pconex, "sqlclient", "", False, False) = "True" Then
+            If INIRead(l_spath, l_pconex, "sqlclient", "", False, False) = "True" Then
                 Return New SqlClient.SqlCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "oledb", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "oledb", "", False, False) = "True" Then
                 Return New OleDb.OleDbCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "mysqlclient", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "mysqlclient", "", False, False) = "True" Then
                 Return New Devart.Data.Universal.UniCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "oracleclient", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "oracleclient", "", False, False) = "True" Then
                 Return New Devart.Data.Universal.UniCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "postgreclient", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "postgreclient", "", False, False) = "True" Then
                 Return New Devart.Data.Universal.UniCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "firebirdclient", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "firebirdclient", "", False, False) = "True" Then
                 Return New Devart.Data.Universal.UniCommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "Sybase", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "Sybase", "", False, False) = "True" Then
                 Return New Sap.Data.SQLAnywhere.SACommandBuilder(da)
-            ElseIf INIRead(sPath, l_pconex, "advantageclient", "", False, False) = "True" Then
+            ElseIf INIRead(l_spath, l_pconex, "advantageclient", "", False, False) = "True" Then
                 Return DBNull.Value
             Else
                 Return New Odbc.OdbcCommandBuilder(da)
