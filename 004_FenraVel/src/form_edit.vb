@@ -475,10 +475,6 @@ Public Class form_edit
     Function ocommandBuilder(ByVal da As IDataAdapter, ByVal tipo As String)
         Dim tipoc = acha_tipoc(tipo)
         Try
-            Dim confg As String = spathg
-            If Trim(INIRead(confg, "geral", "conexgeral", "", False, False)) = "True" Then
-                sPath = spathg
-            End If
             Select Case LCase(tipoc)
                 Case "sqlclient"
                     Dim odatadap = da
