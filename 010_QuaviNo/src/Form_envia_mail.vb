@@ -80,10 +80,13 @@ Public Class Form_envia_mail
                         Dim slogin As String = INIRead(form1.sPath1, "section", "sqlup", "", False, False)
                         If Trim(slogin) <> "" Then
                             Dim bsql As String = "Select * from " & slogin & " where tabpages='" & Trim(i2) & "' and projeto='" & Replace(projeto, "'", "''") & "'"
-                            Dim drr2 As Object = form1.ExecutaSQLDataReader(bsql, form1.conexaou, "", False)
+                            Dim conex As Object = oconexao(conexaou, "", tipou, "")
+                            Dim drr2 As Object = form1.ExecutaSQLDataReader(bsql, form1.conexaou, tipou, False, conex)
                             If drr2.read Then
                                 login1 = drr2("usuarios")
                             End If
+                            drr2.Close()
+                            conex.Close()
                         Else
                             ' A per-tab list still in sPath is copied to pconfigp and deleted from
                             ' sPath, so this branch runs once per key.
