@@ -51,4 +51,24 @@ Public Class CuboTests
                      "  measure [vendas_cubo].[Quantidade],  measure [vendas_cubo].[Desconto],  measure [vendas_cubo].[Vendas]," &
                      " dimension [vendas_cubo].[produto], dimension [vendas_cubo].[regiao])", olap.strSentenca)
     End Sub
+
+    ''' <summary>A measure that no dimension line names keeps executar's two fields "column;size".</summary>
+    <Fact>
+    Public Sub CriaCubo_MeasureWithoutType_IsBigInt()
+        Dim olap As New ObjetosOLAP
+        Dim servidor = olap.ConectaSSAS("localhost", "MSOLAP")
+        Dim banco = olap.CriaBancoDados(servidor, "vendas_cubo")
+        Dim fonte = olap.CriaFonteDados(servidor, banco, UnattendedRunTests.Staging, "DSOvendas_cubo", "SQLNCLI11")
+        Dim esquema As New DataSet("DSEvendas_cubo")
+        esquema = olap.AdicionaTabela(esquema, Nothing, "Fatos", "Fatos", False)
+        esquema.Tables("MelleTec_Fatos").Columns.Add("quantidade")
+        Dim visao = olap.CriaVisaoFonteDados(banco, fonte, esquema, "DSVvendas_cubo")
+
+        Dim cubo = olap.CriaCubo(banco, fonte, visao, esquema, "vendas_cubo", "Fatos",
+                                 New List(Of String) From {"quantidade;quantidade"},
+                                 New List(Of Dimension), False, New List(Of String))
+
+        Assert.NotNull(cubo)
+        Assert.Equal(MeasureDataType.BigInt, CType(cubo.MeasureGroups(0).Measures("quantidade").Source.DataType, MeasureDataType))
+    End Sub
 End Class
