@@ -44,6 +44,7 @@ Public Class form_scheduler
         Next
         If Not achou Then
             ' New names are appended with a trailing comma, the format recarrega splits on.
+            If Trim(dados) <> "" AndAlso Not dados.EndsWith(",") Then dados = dados & ","
             dados = dados & nome & ","
             INI.INIWrite(arquivoini, "NomesAlarmes", "NomesAlarmes", dados, False)
         End If
@@ -54,10 +55,10 @@ Public Class form_scheduler
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim arquivoini As String = pastaprojeto & "\Configs\config_agendador.ini"
-        ' CDate throws if the section has no alarmdate value, since the default is an empty
-        ' string.
-        AlarmDateTimePicker.Value = CDate(INI.INIRead(arquivoini, ComboBox1.Text, "alarmdate",
-           "", False, False))
+        ' The date is only applied when the section has an alarmdate value (none while Excluir
+        ' removes the chosen job: Mono then clears the selection).
+        Dim dataalarme As String = INI.INIRead(arquivoini, ComboBox1.Text, "alarmdate", "", False, False)
+        If dataalarme <> "" Then AlarmDateTimePicker.Value = CDate(dataalarme)
         programa.Text = INI.INIRead(arquivoini, ComboBox1.Text, "programa",
            "", False, False)
         parametros.Text = INI.INIRead(arquivoini, ComboBox1.Text, "parametros",
