@@ -59,9 +59,10 @@ Public Class form_scheduler
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim inif As String = pastaprojeto & "\Configs\config_agendador.ini"
-        ' A section without alarmdate returns an empty string, which CDate rejects with an
-        ' exception.
-        Me.AlarmDateTimePicker.Value = CDate(INIRead(inif, Me.ComboBox1.Text, "alarmdate", "", False, False))
+        ' The date is only applied when the section has an alarmdate value (none while Excluir
+        ' removes the chosen job: Mono then clears the selection).
+        Dim dataalarme As String = INIRead(inif, Me.ComboBox1.Text, "alarmdate", "", False, False)
+        If dataalarme <> "" Then Me.AlarmDateTimePicker.Value = CDate(dataalarme)
         Me.programa.Text = INIRead(inif, Me.ComboBox1.Text, "programa", "", False, False)
         Me.parametros.Text = INIRead(inif, Me.ComboBox1.Text, "parametros", "", False, False)
 
