@@ -143,6 +143,25 @@ Public Class ProjectMenuTests
         Assert.Contains(dialogos, Function(d) d.Contains("Deseja fechar e abrir o projeto: Vendas Dois?"))
     End Sub
 
+    ''' <summary>Agendamento (form_scheduler): two jobs saved, one deleted (Excluir), then a new one saved.</summary>
+    <Fact>
+    Public Sub Scheduler_AJobSavedAfterADeleteIsListedBesideTheOthers()
+        Using s As New form_scheduler
+            s.Show()
+            Responde(Sub()
+                         For Each nome In {"diario", "semanal", "mensal"}
+                             s.ComboBox1.Text = nome
+                             s.SalvarToolStripMenuItem.PerformClick()
+                             If nome = "semanal" Then
+                                 s.ComboBox1.SelectedIndex = 1
+                                 s.ExcluirToolStripMenuItem.PerformClick() ' Deseja excluir? Yes
+                             End If
+                         Next
+                     End Sub, Nothing)
+            Assert.Equal({"diario", "mensal"}, s.ComboBox1.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Users_AddTwoWithATabRightAndDeleteOne()
         Dim u1 = "t19a" & Guid.NewGuid().ToString("N").Substring(0, 5), u2 = "t19b" & Guid.NewGuid().ToString("N").Substring(0, 5)
