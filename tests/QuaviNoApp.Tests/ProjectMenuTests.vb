@@ -162,6 +162,24 @@ Public Class ProjectMenuTests
         End Using
     End Sub
 
+    ''' <summary>The project's datasources (Form_datasource): a tab's connection loaded and saved again.</summary>
+    <Fact>
+    Public Sub Datasources_ATabsConnectionIsSavedUnderItsOwnKey()
+        ' the tab's folder as Form_datasource names it
+        Dim layout = Path.Combine(Directory.CreateDirectory(Path.Combine(pastaprojeto, "demo", "ini", "tabpage1")).FullName, "layout.ini")
+        File.WriteAllText(layout, "[dash_vendas]" & vbCrLf & "vendas_conexao=DSN=demo" & vbCrLf)
+        Principal()
+        Using d As New Form_datasource
+            Responde(Sub()
+                         d.Show()
+                         d.SalvarToolStripMenuItem.PerformClick()
+                     End Sub, Nothing)
+        End Using
+        Assert.Contains(dialogos, Function(x) x.Contains("Informações salvas!"))
+        Assert.Equal("DSN=demo", INIRead(layout, "dash_vendas", "vendas_conexao", ""))
+        Assert.Equal("", INIRead(layout, "dash_vendas", "vendas_conexao_conexao", ""))
+    End Sub
+
     <Fact>
     Public Sub Users_AddTwoWithATabRightAndDeleteOne()
         Dim u1 = "t19a" & Guid.NewGuid().ToString("N").Substring(0, 5), u2 = "t19b" & Guid.NewGuid().ToString("N").Substring(0, 5)
