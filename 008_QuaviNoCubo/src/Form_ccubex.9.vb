@@ -12,7 +12,7 @@ Partial Public Class Form_ccubex
         If fontDlg.ShowDialog = DialogResult.OK Then
             Select Case local
                 Case "dimativas"
-                    dcube1n(Me).DimValueStyle.Font = fontDlg.Font
+                    dcube1n(Me).DimTitleStyle.Font = fontDlg.Font
                 Case "diminativas"
                     dcube1n(Me).DimTitleInactiveStyle.Font = fontDlg.Font
                 Case "head"
