@@ -249,7 +249,7 @@ Module INI
             form1.lines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)
             form1.slines = INIPath
         Else
-            form1.clines = System.IO.File.ReadAllLines(form1.pconfig, System.Text.Encoding.Default)
+            form1.clines = System.IO.File.ReadAllLines(form1.pconfig, System.Text.Encoding.Default) : form1.cclines = form1.pconfig
         End If
     End Sub
     ''' <summary>
