@@ -129,6 +129,10 @@ Public Class Form_tabpgrupos
         Next i
 
         grupo = ListBox2.SelectedItem
+        If grupo.IndexOfAny(System.IO.Path.GetInvalidFileNameChars()) >= 0 Then
+            MessageBox.Show("Nome de grupo inválido para arquivo", "Agrupamento", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         If MsgBox("Confirma associação das abas: " & itens & " ao grupo " & grupo & "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Each group has its own file, named after the group, holding that single
             ' comma-separated line.
