@@ -25,7 +25,7 @@ namespace Microsoft.Office.Interop.Excel
         public Application() { Workbooks = new Workbooks(this); }
         public Workbooks Workbooks { get; }
         public Workbook ActiveWorkbook => Workbooks.Count > 0 ? Workbooks[Workbooks.Count] : null;
-        public Worksheet ActiveSheet => ActiveWorkbook?.Worksheets[1];
+        public Worksheet ActiveSheet => ActiveWorkbook?.Worksheets[ActiveWorkbook.active];
         public Range Cells => ActiveSheet.Cells;
         public bool DisplayAlerts { get; set; }
         public bool IgnoreRemoteRequests { get; set; }
@@ -71,6 +71,7 @@ namespace Microsoft.Office.Interop.Excel
         public Sheets Worksheets { get; }
         public Sheets Sheets => Worksheets;
         public string FullName { get; internal set; }
+        internal object active = 1; // the sheet Worksheet.Activate made active
         private string shown; // the file that stands for the workbook on the screen
         /// <summary>Writes the workbook (as .xlsx content) under the name given, whatever its extension (e.g. .xls).</summary>
         public void SaveAs(object file, params object[] rest) { Write(Convert.ToString(file)); FullName = Convert.ToString(file); }
@@ -103,6 +104,7 @@ namespace Microsoft.Office.Interop.Excel
         public string Name { get => sheet.Name; set { sheet.Name = value; book.Changed(); } }
         public Range Cells => new Range(sheet, null, book);
         public Columns Columns => new Columns(sheet, book);
+        public void Activate() { book.active = sheet.Name; }
     }
 
     public class Columns
