@@ -334,4 +334,11 @@ Public Class CuboTests
                                       End Function)
         Assert.Equal("Vendedor/vendedor", aberto)
     End Sub
+    ''' <summary>Abas > Remover on the cube's only page leaves it shown, with its grid.</summary>
+    <Fact>
+    Public Sub Abas_RemoverKeepsTheOnlyPage()
+        c.removerToolStripMenuItem.PerformClick()
+        Assert.True(c.TabControl1.TabPages(0).PageVisible)
+        Assert.Same(c.dcube1, c.dcube1n(c))
+    End Sub
 End Class
