@@ -341,4 +341,15 @@ Public Class CuboTests
         Assert.True(c.TabControl1.TabPages(0).PageVisible)
         Assert.Same(c.dcube1, c.dcube1n(c))
     End Sub
+    ''' <summary>Abas > Nova after a middle page was removed shows that page again and loads the cube into it.</summary>
+    <Fact>
+    Public Sub Abas_NovaShowsTheRemovedMiddlePage()
+        c.ToolStripMenuItem208.PerformClick()
+        c.ToolStripMenuItem208.PerformClick()
+        c.TabControl1.SelectedTabPageIndex = 1
+        c.removerToolStripMenuItem.PerformClick()
+        c.ToolStripMenuItem208.PerformClick()
+        Assert.True(c.TabControl1.TabPages(1).PageVisible)
+        Assert.Same(c.dcube1a, c.dcube1n(c))
+    End Sub
 End Class
