@@ -352,4 +352,13 @@ Public Class CuboTests
         Assert.True(c.TabControl1.TabPages(1).PageVisible)
         Assert.Same(c.dcube1a, c.dcube1n(c))
     End Sub
+    ''' <summary>Exportar > Excel (manual) names the column dimensions in the first cell, beside the row dimensions' captions.</summary>
+    <Fact>
+    Public Sub ExcelManual_NamesTheColumnDimensions()
+        Dim xls = Path.Combine(p.pasta, "vendas.xls")
+        ProjetoDemo.Responde(DialogResult.No, Sub() c.ExcelmanualToolStripMenuItem.PerformClick(), xls)
+        Using s = File.OpenRead(xls), book As New ClosedXML.Excel.XLWorkbook(s)
+            Assert.Equal(String.Join("/", c.dcube1n(c).HAxis.Dims.Select(Function(d) d.Name)), book.Worksheet(1).Cell(1, 1).GetString())
+        End Using
+    End Sub
 End Class
