@@ -103,7 +103,7 @@ Module INI
                     cclines = INIPath
                 Else
                     clines = File.ReadAllLines(INIPath, Encoding.UTF8)
-                    cclines = INIPath
+                    cclines = Nothing
                 End If
             ElseIf Not File.Exists(INIPath) Then
                 Return (DefaultValue)
@@ -260,7 +260,7 @@ Module INI
             lines = File.ReadAllLines(INIPath, Encoding.Default)
             slines = INIPath
         Else
-            clines = File.ReadAllLines(pconfig, Encoding.Default)
+            clines = File.ReadAllLines(pconfig, Encoding.Default) : cclines = pconfig
         End If
     End Sub
 
