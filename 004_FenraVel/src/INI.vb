@@ -117,7 +117,7 @@ Module INI
                     cclines = INIPath
                 Else
                     clines = File.ReadAllLines(INIPath, System.Text.Encoding.UTF8)
-                    cclines = INIPath
+                    cclines = Nothing
                 End If
 
             ElseIf Not File.Exists(INIPath) Then
