@@ -989,7 +989,7 @@ Module Module1
 
                         manual = System.IO.File.ReadAllLines(pastaprojeto _
                         & "\ajuda\INI\" & s_path & "_" & lingua & "_idioma.ini" _
-                        , System.Text.Encoding.Default)
+                        , System.Text.Encoding.UTF8)
 
 
                     End If
@@ -1009,7 +1009,7 @@ Module Module1
                             Dim vm() As String = Split(manual(j), "|")
 
                             If (Trim(LCase(vm(0))) = Trim(LCase(txt)) And n <> 2) _
-                            Or (Trim(LCase(vm(1))) = Trim(LCase(txt)) And n = 2) Then
+                            OrElse (n = 2 AndAlso UBound(vm) >= 1 AndAlso Trim(LCase(vm(1))) = Trim(LCase(txt))) Then
 
                                 If UBound(vm) >= 1 And n <> 2 Then
                                     acha_idioma = vm(1)
@@ -1378,7 +1378,7 @@ Module Module1
 
             Return decyptstring
         Catch ex As Exception
-            decyptstring = ex.Message
+            decyptstring = ""
             Return decyptstring
         End Try
     End Function
@@ -1510,6 +1510,7 @@ Module Module1
         Catch Exc As Exception
 
             grava_log("erro sqldatareader= ", sql, Exc.ToString)
+            conn.Close()
             If mostra = True Then
 
                 MessageBox.Show(acha_idioma("Erro ao rodar query: ") & Exc.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1999,6 +2000,11 @@ Module Module1
                 grava_log_etl("erro ao executar comando ETL: " & query1, "", ex.Message, etl)
                 form1.email(7, "Ocorreu erro ao executar comando ETL! " & query1 & " " & ex.Message, etl)
                 End
+            Else
+                If IsNumeric(form1.ToolStripTextBox1.Text) And modo <> "desenv" Then
+                Else
+                    MessageBox.Show(Form.ActiveForm, "Erro ocommand: " & ex.Message)
+                End If
             End If
         End Try
 
