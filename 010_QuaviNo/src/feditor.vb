@@ -101,7 +101,7 @@ Public Class feditor
                         End Try
                         If Trim(key) <> "" Then
                             ' Line layout is name|query cell|group, and blank names are dropped.
-                            objWriter.WriteLine(key & "|" & Trim(CStr(GridView1.Rows.Item(i).Cells(2).Value)) & "|" & keys)
+                            objWriter.WriteLine(key & "|" & Trim(Convert.ToString(GridView1.Rows.Item(i).Cells(2).Value)) & "|" & keys)
                         End If
                     Next
                 Catch ex As Exception
@@ -257,8 +257,7 @@ Public Class feditor
                             currentSec = Trim(Mid([cChar], 2, ipos - 2))
                             Dim planilha As String = form1.pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(nTabp) & "\layout_" & currentSec & ".ini"
                             If File.Exists(planilha) Then
-                                Dim objReader2 As StreamReader
-                                objReader2 = New StreamReader(planilha)
+                                Using objReader2 As StreamReader = New StreamReader(planilha)
                                 ' The first line of the sheet file is skipped; entries follow it.
                                 If objReader2.Peek() <> -1 Then
                                     objReader2.ReadLine()
@@ -309,6 +308,7 @@ Public Class feditor
                                     End If
                                 Loop
                                 objReader2.Close()
+                                End Using
                             End If
                         End If
                     Loop
@@ -389,7 +389,7 @@ Public Class feditor
 
     Private Sub DicionárioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DicionárioToolStripMenuItem.Click
         Dim col As Integer = If(RadioButton3.Checked, 2, If(RadioButton2.Checked, 4, 3))
-        Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(col).Value))
+        Form16_qbuilder.Tag = Trim(Convert.ToString(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(col).Value))
         Form16_qbuilder.ShowDialog()
         ' The dialog hands its result back in Tag. A Tag of Nothing or "" leaves the cell
         ' unchanged. A current cell is required; with an empty grid CurrentCell is Nothing.
@@ -429,7 +429,7 @@ Public Class feditor
 
     Private Sub QueryBuilderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QueryBuilderToolStripMenuItem.Click
         If RadioButton3.Checked Then
-            Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(2).Value))
+            Form16_qbuilder.Tag = Trim(Convert.ToString(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(2).Value))
         ElseIf RadioButton2.Checked Then
             Form16_qbuilder.Tag = Trim(CStr(GridView1.Rows.Item(GridView1.CurrentCell.RowIndex).Cells(4).Value))
         Else
@@ -457,7 +457,7 @@ Public Class feditor
     Private Sub GridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridView1.CellContentClick
         If RadioButton3.Checked Then
             If e.ColumnIndex = 3 Then 'create link
-                Dim objetoName = GridView1.Rows.Item(e.RowIndex).Cells(2).Value
+                Dim objetoName = Convert.ToString(GridView1.Rows.Item(e.RowIndex).Cells(2).Value)
                 Dim gravarSem As Boolean
                 Dim querySucess As Object
                 Dim datafromquery As DataTable
@@ -491,7 +491,7 @@ Public Class feditor
                     datasourceajustadoWeb = form1.connstring()
                     form_dashb.ComboBox1.Text = "Conexão do Projeto"
                     form_dashb.Text = "Novo Datasource"
-                    form_dashb.textbox1.Text = projeto
+                    If Trim(objetoName) = "" Then form_dashb.textbox1.Text = projeto
                     form_dashb.TextBox5.Focus()
                 Else
                     query = ""
