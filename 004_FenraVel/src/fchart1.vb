@@ -107,9 +107,8 @@ Public Class fchart1
         ' Only the first wizard group is kept, and its fourth page is removed.
         wiz.UnregisterGroup(wiz.Groups(1))
         wiz.Groups(0).UnregisterPage(wiz.Groups(0).Pages(3))
-        ' Every dialog result except None, Cancel included, goes on to reapply the template's
-        ' view.
-        If (wiz.ShowDialog <> Windows.Forms.DialogResult.None) Then
+        ' Every dialog result except Cancel goes on to reapply the template's view.
+        If (wiz.ShowDialog <> Windows.Forms.DialogResult.Cancel) Then
             Dim sv As String
             ' This turns the view class name into a ViewType name, e.g. "PieSeriesView" becomes
             ' "Pie". Side-by-side bars map to the member Bar.
