@@ -145,7 +145,7 @@ Public Class fchart1
         wizard.UnregisterGroup(wizard.Groups(1))
         wizard.Groups(0).UnregisterPage(wizard.Groups(0).Pages(3))
         Dim dr1 As DialogResult = wizard.ShowDialog()
-        If dr1 Then
+        If dr1 <> DialogResult.Cancel Then
             Dim novoserie As String
             ' The view name comes from the template's view type name, e.g.
             ' "DevExpress.XtraCharts.SideBySideBarSeriesView" becomes "SideBySideBar", which is
