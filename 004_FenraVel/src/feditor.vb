@@ -78,7 +78,7 @@ Public Class feditor
                         ' Rows with a blank name are not written and so drop out of the file.
                         If Trim(campo) <> "" Then
                             ' Each line is written as name|datasource|group.
-                            SR1.WriteLine(campo & "|" & Trim(GridView1.Rows(y).Cells(2).Value) & "|" & grupo)
+                            SR1.WriteLine(campo & "|" & Trim(Convert.ToString(GridView1.Rows(y).Cells(2).Value)) & "|" & grupo)
                         End If
                     Next
                 Catch ex As Exception
@@ -217,7 +217,7 @@ Public Class feditor
                             var = Trim(Mid(linha, 2, I1 - 2))
                             Dim arquivopath2 As String = pastaprojeto & "\" & pasta & "\ini\" & "tabpage" & Trim(i) & "\layout_" & var & ".ini"
                             If System.IO.File.Exists(arquivopath2) Then
-                                Dim SR2 As New System.IO.StreamReader(arquivopath2)
+                                Using SR2 As New System.IO.StreamReader(arquivopath2)
                                 ' Skips the first line, the [sheet] section header that the save
                                 ' writes through INIWrite under the same sheet name.
                                 If SR2.Peek <> -1 Then		'Check to see if this is the end of the file.
@@ -266,6 +266,7 @@ Public Class feditor
                                     End If
                                 End While
                                 SR2.Close()
+                                End Using
                             End If
                         End If
                     End While
@@ -336,7 +337,7 @@ Public Class feditor
 
     Private Sub DicionárioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DicionárioToolStripMenuItem.Click
         Dim col As Integer = If(RadioButton3.Checked, 2, If(RadioButton2.Checked, 4, 3))
-        Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(col).Value)
+        Form16_qbuilder.Tag = Trim(Convert.ToString(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(col).Value))
         Form16_qbuilder.ShowDialog()
         ' An empty Tag after the dialog leaves the cell unchanged. Nothing also compares equal to
         ' "" in VB.
@@ -379,7 +380,7 @@ Public Class feditor
 
     Private Sub QueryBuilderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QueryBuilderToolStripMenuItem.Click
         If RadioButton3.Checked Then
-            Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(2).Value)
+            Form16_qbuilder.Tag = Trim(Convert.ToString(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(2).Value))
         ElseIf RadioButton2.Checked Then
             Form16_qbuilder.Tag = Trim(GridView1.Rows(GridView1.CurrentCell.RowIndex).Cells(4).Value)
         Else
@@ -405,7 +406,7 @@ Public Class feditor
     Private Sub GridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridView1.CellContentClick
         If RadioButton3.Checked Then
             If e.ColumnIndex = 3 Then
-                Dim nomecrappy As Object = GridView1.Rows(e.RowIndex).Cells(2).Value
+                Dim nomecrappy As Object = Convert.ToString(GridView1.Rows(e.RowIndex).Cells(2).Value)
                 Dim n1 As Boolean = False
                 ' Defaults to the tab selected in form1, counted from 1. A positive acha_tabn
                 ' result replaces it, and any failure there keeps the default.
@@ -434,7 +435,7 @@ Public Class feditor
                     connw = connstring()
                     form_dashb.ComboBox1.Text = "Conexão do Projeto"
                     form_dashb.Text = "Novo Datasource"
-                    form_dashb.textbox1.Text = projeto
+                    If Trim(nomecrappy) = "" Then form_dashb.textbox1.Text = projeto
                     form_dashb.textbox5.Focus()
                 Else
                     query = ""
