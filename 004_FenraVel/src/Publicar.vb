@@ -24,9 +24,6 @@ Public Class Publicar
             Label4.Visible = True
         End If
 
-        grava_auditoria(projeto, "projeto", nform.login, "publicado")
-
-
         btnPublicar.Enabled = False
         Cursor = Cursors.WaitCursor
         Try
@@ -42,6 +39,7 @@ Public Class Publicar
 
             If radPubSistemaArquivos.Checked Then
                 publicar_via_Sa()
+                If falhouSa Then Exit Sub
                 INIWrite(vpath, projeto, "viasa", "True", False)
             ElseIf RadioButton1.Checked Then
                 'projeto inteiro
@@ -66,14 +64,20 @@ Public Class Publicar
                     arrLinhas = System.IO.File.ReadAllLines(Application.StartupPath & "\temp\versao.txt")
 
                     ' Each line is "project,timestamp". Only a matching line gets the current
-                    ' time, and if no line matches, the file is written back with no new entry.
+                    ' time, and if no line matches, a new entry is appended.
+                    Dim achou As Boolean = False
                     For x = 0 To arrLinhas.Length - 1
                         arrLinha = Split(arrLinhas(x), ",")
-                        If Trim(LCase(arrLinha(0))) = projeto Then
+                        If Trim(LCase(arrLinha(0))) = LCase(projeto) Then
                             arrLinhas(x) = projeto & "," & Now()
+                            achou = True
                         End If
 
                     Next
+                    If Not achou Then
+                        ReDim Preserve arrLinhas(arrLinhas.Length)
+                        arrLinhas(arrLinhas.Length - 1) = projeto & "," & Now()
+                    End If
                     System.IO.File.WriteAllLines(Application.StartupPath & "\temp\versao.txt", arrLinhas)
                 ElseIf File.Exists(Application.StartupPath & "\versao.txt") Then
                     Dim objWriter As New StreamWriter(Application.StartupPath & "\temp\versao.txt", True)
@@ -90,8 +94,8 @@ Public Class Publicar
             End If
 
 
-            ' This runs whenever no exception escapes. The copy steps in publicar_via_Sa show
-            ' their own errors and do not reach here as exceptions.
+            ' This runs whenever no exception escapes and publicar_via_Sa did not fail.
+            grava_auditoria(projeto, "projeto", nform.login, "publicado")
             status.Text = "Publicado com sucesso!"
             status.ForeColor = Color.Red
 
@@ -115,12 +119,15 @@ Public Class Publicar
         nform.backup(10, "", False, False, False)
     End Sub
 
+    Private falhouSa As Boolean
     Sub publicar_via_Sa()
         ' Variaveis 
         Dim PastaDestino As String
 
 
-        ' An empty publish path publishes nothing and shows no message.
+        ' An empty publish path publishes nothing and says so.
+        falhouSa = (txtCaminhoPubSa.Text = "")
+        If falhouSa Then MsgBox("Informe o caminho de publicação!")
         If txtCaminhoPubSa.Text <> "" Then
 
 
@@ -144,6 +151,7 @@ Public Class Publicar
             If InStr(subpasta, "/") > 0 Then
                 subpasta = "\" & Mid(subpasta, 1, InStr(subpasta, "\") - 1)
             End If
+            If subpasta <> "" AndAlso Not subpasta.StartsWith("\") Then subpasta = "\" & subpasta
 
 
             'INTRANET
@@ -294,6 +302,7 @@ prx9:
                 ' This names the last destination assigned, which is empty if the failure came
                 ' before the data sources step.
                 MessageBox.Show(ActiveForm, "erro ao copiar para: " & PastaDestino, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                falhouSa = True
             Finally
 
                 ' Runs on success and on failure, so the marquee and the message are always
@@ -521,7 +530,7 @@ prx9:
 
     Private Sub SalvarToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem1.Click
         salvar()
-        status.Text = "Configurações salvas."
+        If Trim(ComboBox1.Text) <> "" Then status.Text = "Configurações salvas."
     End Sub
 
     Private Sub SimpleButton1_Click_1(sender As Object, e As EventArgs) Handles SimpleButton1.Click
