@@ -342,4 +342,16 @@ Public Class ProjectMenuTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Publicar_SavingANewProfileWritesItsSettings()
+        Using p As New Publicar
+            p.ComboBox1.Text = "intranet"
+            p.txtCaminhoPubSa.Text = pasta & "\pub"
+            p.raiz.Text = pasta
+            p.salvar()
+        End Using
+        Assert.Equal("intranet", INIRead(pasta & "\Configs\ftp_demo.ini", "demo", "nomes_publicar1"))
+        Assert.Equal(pasta & "\pub", INIRead(pasta & "\Configs\ftp_demo_intranet.ini", "demo", "publicar_pasta"))
+    End Sub
 End Class
