@@ -354,4 +354,9 @@ Public Class ProjectMenuTests
         Assert.Equal("intranet", INIRead(pasta & "\Configs\ftp_demo.ini", "demo", "nomes_publicar1"))
         Assert.Equal(pasta & "\pub", INIRead(pasta & "\Configs\ftp_demo_intranet.ini", "demo", "publicar_pasta"))
     End Sub
+
+    <Fact>
+    Public Sub Idioma_ReverseLookupGoesPastALineWithoutSeparator()
+        Assert.Equal("Salvar", acha_idioma("Save", {"[menu]", "Salvar|Save"}, 2))
+    End Sub
 End Class
