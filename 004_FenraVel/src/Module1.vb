@@ -858,9 +858,8 @@ Partial Module Module1
                     Dim idioma1 As String = nform.idiomas
                     Dim tl1 As String = q(ii)
                     If File.Exists(pastaprojeto & "\ajuda\INI\" & tl1 & "_" & idioma1 & "_idioma.ini") Then
-                        ' Read with Encoding.Default, the system ANSI code page, whereas idioma
-                        ' reads UTF-8.
-                        manual = IO.File.ReadAllLines(pastaprojeto & "\ajuda\INI\" & tl1 & "_" & idioma1 & "_idioma.ini", System.Text.Encoding.Default)
+                        ' Read as UTF-8, as idioma reads it.
+                        manual = IO.File.ReadAllLines(pastaprojeto & "\ajuda\INI\" & tl1 & "_" & idioma1 & "_idioma.ini", System.Text.Encoding.UTF8)
                     End If
                 End If
                 strKey = If(n <> 1, txt, "")
@@ -869,10 +868,7 @@ Partial Module Module1
                     For i As Integer = 0 To manual.Length - 1
                         If Trim(manual(i)) <> "" Then
                             Dim pos As String() = Split(manual(i), "|")
-                            ' And does not short-circuit, so pos(1) is read on every line. A
-                            ' non-blank line without "|" raises, and the search ends with the
-                            ' value set so far.
-                            If (Trim(LCase(pos(0))) = Trim(LCase(txt)) And n <> 2) Or (Trim(LCase(pos(1))) = Trim(LCase(txt)) And n = 2) Then
+                            If (Trim(LCase(pos(0))) = Trim(LCase(txt)) And n <> 2) OrElse (n = 2 AndAlso UBound(pos) >= 1 AndAlso Trim(LCase(pos(1))) = Trim(LCase(txt))) Then
                                 If UBound(pos) >= 1 And n <> 2 Then
                                     strKey = pos(1)
                                 End If
@@ -1234,6 +1230,7 @@ Partial Module Module1
             Return dr
         Catch ex As Exception
             grava_log("erro sqldatareader= ", sql, ex.ToString)
+            If conn IsNot Nothing Then conn.Close()
             If mostra = True Then
                 MessageBox.Show(acha_idioma("Erro ao rodar query: ") & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -1621,12 +1618,14 @@ Partial Module Module1
             End Select
             Return Nothing
         Catch ex As Exception
-            ' Outside ETL mode an error returns Nothing silently. In ETL mode it is logged and
+            ' Outside ETL mode the error is shown and Nothing returned. In ETL mode it is logged and
             ' mailed, and End stops the process.
             If isetl Then
                 grava_log_etl("erro ao executar comando ETL: " & query1, "", ex.Message, etl)
                 nform.email(7, "Ocorreu erro ao executar comando ETL! " & query1 & " " & ex.Message, etl)
                 End
+            ElseIf Not (IsNumeric(temporodizio) And modo <> "desenv") Then
+                MessageBox.Show(Form.ActiveForm, "Erro ocommand: " & ex.Message)
             End If
         End Try
     End Function
