@@ -22,6 +22,14 @@ Public Class DireitosTests
     End Sub
 
     <Fact>
+    Public Sub TabTitle_AQueryGivesTheTitle()
+        INIWrite(sPath, projeto, "tabpages1", "select 'Resumo'")
+        Dim f As form1 = Global.QuaviNoCubo.My.MyProject.Forms.form1
+        f.carrega_tabpages()
+        Assert.Equal("Resumo", f.TabControl1.TabPages(0).Text)
+    End Sub
+
+    <Fact>
     Public Sub ScheduledEmail_WithALoginSendsThatUsersTab()
         ' quavinocubo.exe 'cliente/demo/login=demo/enviaemail:=<tabs>=<to>=<title>' run on the copy, as
         ' scheduled: tab 1 (Vendas, users demo and admin) holds the cube tile
