@@ -40,6 +40,13 @@ Public Class AtualizacaoTests
         Assert.Equal(30000, f.Timer2.Interval)
     End Sub
     <Fact>
+    Public Sub Refresh_HoursAndMinutesAreTimed()
+        f.ToolStripComboBox1.Text = "1:30"
+        SaiDe(f.ToolStripComboBox1)
+        Assert.Equal(5400000, f.Timer1.Interval)
+    End Sub
+
+    <Fact>
     Public Sub ExportScreen_SavesTheTabAsAJpegImage()
         Dim imagem = Path.Combine(p.pasta, "tela.jpg")
         ' Exportar Tela > Imagem: the file dialog, then "Mensagem exportada em ..., deseja abrir agora?" (No)
