@@ -47,6 +47,15 @@ Public Class AtualizacaoTests
     End Sub
 
     <Fact>
+    Public Sub TabRotation_ZeroSecondsStopsTheRotation()
+        f.ToolStripTextBox1.Text = "30"
+        SaiDe(f.ToolStripTextBox1)
+        f.ToolStripTextBox1.Text = "0"
+        SaiDe(f.ToolStripTextBox1)
+        Assert.False(f.Timer2.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub ExportScreen_SavesTheTabAsAJpegImage()
         Dim imagem = Path.Combine(p.pasta, "tela.jpg")
         ' Exportar Tela > Imagem: the file dialog, then "Mensagem exportada em ..., deseja abrir agora?" (No)
