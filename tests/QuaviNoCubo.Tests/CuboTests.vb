@@ -321,6 +321,21 @@ Public Class CuboTests
         Assert.Equal("Filtros: Produto", f.statusfiltros.Text)
     End Sub
 
+    ''' <summary>The filter/ranking dialog (ffiltro): Inverso and Sem Ordenar are flags of their own, each clicked on and off.</summary>
+    <Fact>
+    Public Sub FilterRanking_InversoAndSemOrdenarGoTogether()
+        Dim clica = Sub(x As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(x, {EventArgs.Empty})
+        vgauge = c.dcube1n(c).Name
+        Using d As New ffiltro(c.dcube1n(c), "Vendas")
+            d.Show()
+            clica(d.cbInverse)
+            clica(d.cbNoSort)
+            Assert.True(d.cbInverse.Checked AndAlso d.cbNoSort.Checked)
+            clica(d.cbInverse)
+            Assert.False(d.cbInverse.Checked)
+        End Using
+    End Sub
+
     ''' <summary>A double click on a dimension's title in the grid opens that dimension's filter (mfiltro).</summary>
     <Fact>
     Public Sub DimensionTitle_DoubleClickOpensItsFilter()
