@@ -55,10 +55,11 @@ namespace DevExpress.XtraTab
             get { return SelectedTab as XtraTabPage; }
             set { SelectedTab = value; }
         }
+        // The index in TabPages, hidden pages included
         public int SelectedTabPageIndex
         {
-            get { return SelectedIndex; }
-            set { SelectedIndex = value; }
+            get { return SelectedTabPage == null ? -1 : TabPages.IndexOf(SelectedTabPage); }
+            set { SelectedTab = value >= 0 && value < TabPages.Count ? TabPages[value] : null; }
         }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public AppearanceObject Appearance { get; } = new AppearanceObject();
