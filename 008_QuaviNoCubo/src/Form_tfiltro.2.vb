@@ -193,9 +193,9 @@ Partial Public Class Form_tfiltro
                     pick2.Visible = True
                     ' The end date becomes pick2 plus datef30 days, e.g. 1 March with datef30 = 15
                     ' gives 16 March; the default "0" leaves it unchanged.
-                    Dim sf As Integer = INIRead(spath, projeto, "datef30", "0", False, False)
+                    Dim sf As String = INIRead(spath, projeto, "datef30", "0", False, False)
                     If IsNumeric(sf) Then
-                        ListBox2.Text = pick2.Value.AddDays(sf)
+                        ListBox2.Text = pick2.Value.AddDays(CInt(sf))
                         Dim xxx1 As Boolean = INIRead(spath, projeto, "datelimite", "", False, False) <> "True" And Trim(INIRead(spath, projeto, "embranco", "", False, False)) <> "True"
                         pick2.Value = CDate(ListBox2.Text)
 
