@@ -244,9 +244,7 @@ Partial Public Class Form_tfiltro
             End If
 
             If Trim(INI.INIRead(spath, projeto, "patual", "", False, False)) = "True" Then
-                ' CDate reads this text as day/month/year only when the current culture puts the
-                ' day first. The same holds for "31/12/" below.
-                Dim pr_date As DateTime = CDate("01/" & Month(Date.Now) & "/" & Year(Now))
+                Dim pr_date As DateTime = DateSerial(Year(Now), Month(Date.Now), 1)
                 ' The first day of next month minus one day is the last day of this month. For
                 ' example, February 2024 gives 29/02/2024.
                 Dim prox_date As DateTime = DateAdd("m", 1, DateSerial(Year(Date.Now), Month(Date.Now), 1))
@@ -300,8 +298,8 @@ Partial Public Class Form_tfiltro
                     End If
                 Else
                     If Trim(INI.INIRead(spath, projeto, "aatual", "", False, False)) = "True" Then
-                        Dim spr_date = CDate("01/01/" & Year(Now))
-                        Dim sprox_date = CDate("31/12/" & Year(Now))
+                        Dim spr_date = DateSerial(Year(Now), 1, 1)
+                        Dim sprox_date = DateSerial(Year(Now), 12, 31)
                         If Trim(fomat_date) = "string" Then
                             Dim spr_date2 = CStr(Month(spr_date))
                             If Len(Trim(spr_date2)) < 2 Then spr_date2 = ("0" & spr_date2)
