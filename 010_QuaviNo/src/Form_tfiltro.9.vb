@@ -68,14 +68,14 @@ Partial Public Class Form_tfiltro
                     Dim strArr_default() As String = Split(Mid(strArr(local_default), 13), ",")
                     If UBound(strArr_default) >= 0 Then
                         If InStr(strArr_default(0), "now") > 0 Then
-                            form1.xanomes1 = FormatDateTime(Now.AddDays(Mid(strArr_default(0), 4)), DateFormat.ShortDate)
+                            form1.xanomes1 = FormatDateTime(Now.AddDays(Val(Mid(strArr_default(0), 4))), DateFormat.ShortDate)
                         Else
                             form1.xanomes1 = strArr_default(0)
                         End If
                     End If
                     If UBound(strArr_default) >= 1 Then
                         If InStr(strArr_default(1), "now") > 0 Then
-                            form1.xanomes2 = FormatDateTime(Now.AddDays(Mid(strArr_default(1), 4)), DateFormat.ShortDate)
+                            form1.xanomes2 = FormatDateTime(Now.AddDays(Val(Mid(strArr_default(1), 4))), DateFormat.ShortDate)
                         Else
                             form1.xanomes2 = strArr_default(1)
                         End If
@@ -207,8 +207,10 @@ Partial Public Class Form_tfiltro
                                 datai = DateAdd("d", -1, datai)
                             End If
                         End While
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
 
                     Dim ndias As String = INIRead(form1.sPath, projeto, "ndias", "")
@@ -235,8 +237,10 @@ Partial Public Class Form_tfiltro
                             End If
                         End While
 
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
                     ' For real dates, the lists start from the current picker values until a
                     ' preset overrides them.
@@ -416,8 +420,8 @@ Partial Public Class Form_tfiltro
                         End If
                     End If
                 Else
-                    pick1.MinDate = Nothing
-                    pick2.MinDate = Nothing
+                    pick1.MinDate = DateTimePicker.MinimumDateTime
+                    pick2.MinDate = DateTimePicker.MinimumDateTime
                 End If
             End If
 
