@@ -84,7 +84,7 @@ Partial Public Class Form_tfiltro
                 fn = fn & tfiltro.Text & valores(0) & "..."
             End If
         End If
-        If tfiltroa.Visible = True And vtfiltroa <> "" Then
+        If tfiltroa.Visible = True And vtfiltroa <> "" And vtfiltroa <> "Selecione.." Then
             Dim valores = Split(snull(listbox3a.Text, ""), ",")
             Dim a = listbox3a.Properties.Items.Count
             If (a = valores.Count) And a > 0 Then
@@ -94,7 +94,7 @@ Partial Public Class Form_tfiltro
                 fn = fn & tfiltroa.Text & valores(0) & "..."
             End If
         End If
-        ' Filters b through j are left out of the summary when their value is empty or the
+        ' Filters a through j are left out of the summary when their value is empty or the
         ' placeholder "Selecione..". The base filter does not test its value at all.
         If tfiltrob.Visible = True And vtfiltrob <> "" And vtfiltrob <> "Selecione.." Then
             Dim valores = Split(snull(listbox3b.Text, ""), ",")
