@@ -498,11 +498,11 @@ Partial Public Class Form_tfiltro
             Dim wtt As String = ListBox4.SelectedItem
             Dim v0 As String()
             ' Only the first four fields are copied back; the CheckBox1 state is not restored
-            ' here.
+            ' here. The quotes added in Button1_Click are removed from the values.
             v0 = Split(wtt, "|")
             ComboBox2.Text = Trim(v0(0))
             ComboBox3.Text = Trim(v0(1))
-            Checked1.Text = Trim(v0(2))
+            Checked1.Text = Replace(Mid(Trim(v0(2)), 2, Len(Trim(v0(2))) - 2), "','", ",")
             ComboBox4.Text = Trim(v0(3))
             Button1.Text = "Alterar Filtro"
         End If
