@@ -17,13 +17,25 @@ Partial Public Class Form_tfiltro
                 Dim consultaSQL As String = Trim(ComboBox2.Text)
 
                 nome_stringODBC = "" : tipo_stringODBC = ""
+                ' The connection is resolved as ComboBox2 lists the columns: the _conexao file
+                ' when dconexao is set, then the general file when conexgeral is "True".
+                Dim wini As String = Mid(form1.sPath, 1, Len(form1.sPath) - 4) & "_conexao.ini"
                 Dim nomeconexao As String = INIRead(form1.sPath, Module1.projeto, consultaSQL & "_nomeconexao")
                 If nomeconexao = "Conexão do Projeto" Then
                     nome_stringODBC = INIRead(form1.sPath, Module1.projeto, "stringODBC")
                     tipo_stringODBC = form1.acha_conexao()
+                    If form1.dconexao Then nome_stringODBC = INIRead(wini, Module1.projeto, "stringODBC")
                 Else
                     nome_stringODBC = Module1.decifrar(INIRead(form1.sPath, consultaSQL, "nome_stringODBC", String.Empty, False, False))
                     tipo_stringODBC = Module1.decifrar(INIRead(form1.sPath, consultaSQL, "tipo_stringODBC", String.Empty, False, False))
+                    If form1.dconexao Then
+                        nome_stringODBC = Module1.decifrar(INIRead(wini, consultaSQL, "nome_stringODBC", String.Empty, False, False))
+                        tipo_stringODBC = form1.acha_conexao()
+                    End If
+                End If
+                If Trim(INIRead(form1.spathg, "geral", "conexgeral", "", False, False)) = "True" Then
+                    nome_stringODBC = Module1.decifrar(INIRead(form1.spathg, consultaSQL, "nome_stringODBC", String.Empty, False, False))
+                    tipo_stringODBC = Module1.decifrar(INIRead(form1.spathg, consultaSQL, "tipo_stringODBC", String.Empty, False, False))
                 End If
                 ' Any "path" text in the connection string is replaced with the value from
                 ' form1.pparceiro for the project folder.
