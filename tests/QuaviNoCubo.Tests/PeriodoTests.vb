@@ -45,4 +45,14 @@ Public Class PeriodoTests
         Assert.Equal(DayOfWeek.Saturday, t.pick2.Value.DayOfWeek)
         Assert.Equal(6, (t.pick2.Value.Date - t.pick1.Value.Date).Days)
     End Sub
+
+    ''' <summary>"pdias=0" (no days ahead) leaves the day lists empty, and the period load runs to its end.</summary>
+    <Fact>
+    Public Sub PeriodLoad_WithNoDaysAhead_RunsWithoutError()
+        INIWrite(sPath, projeto, "pdias", "0")
+        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.Form_tfiltro
+        ProjetoDemo.Dialogos.Clear()
+        ProjetoDemo.Responde(DialogResult.OK, Sub() t.carrega_periodo())
+        Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro periodo"))
+    End Sub
 End Class
