@@ -1,0 +1,38 @@
+Imports System.Globalization
+Imports System.Threading
+
+''' <summary>The period presets of the global filter (Form_tfiltro.carrega_periodo) on a copy of the demo project.</summary>
+Public Class PeriodoTests
+    Implements IDisposable
+
+    Private ReadOnly pasta As String = Path.Combine(Path.GetTempPath(), "quavino_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Dim saida = Path.GetDirectoryName(New Uri(GetType(PeriodoTests).Assembly.CodeBase).LocalPath)
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(saida, "Configs"), Path.Combine(pasta, "Configs"))
+        pastaprojeto = pasta
+        projeto = "demo"
+        modo = "desenv"
+        sPath = pconfig()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = cultura
+        Global.QuaviNo.My.MyProject.Forms.Form_tfiltro.Dispose()
+        Global.QuaviNo.My.MyProject.Forms.Form_tfiltro = Nothing
+        Global.QuaviNo.My.MyProject.Forms.form1.Dispose()
+        Global.QuaviNo.My.MyProject.Forms.form1 = Nothing
+        Directory.Delete(pasta, True)
+    End Sub
+
+    ''' <summary>"patual" (this month) starts on the first day of the month on a month-first culture too.</summary>
+    <Fact>
+    Public Sub CurrentMonth_OnAMonthFirstCulture_StartsOnTheFirstDay()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        INIWrite(sPath, projeto, "patual", "True")
+        Dim t = Global.QuaviNo.My.MyProject.Forms.Form_tfiltro
+        t.carrega_periodo()
+        Assert.Equal(New Date(Now.Year, Now.Month, 1), t.pick1.Value.Date)
+    End Sub
+End Class
