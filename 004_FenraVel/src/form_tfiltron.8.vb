@@ -69,7 +69,7 @@ Partial Public Class form_tfiltron
                             ' A "now" value must carry a signed day offset after its first three
                             ' characters: "now-30" adds -30 days to today and stores the result as
                             ' a short date string.
-                            nform.xanomes1 = FormatDateTime(Now().AddDays(Mid(parametro_pop(0), 4)), DateFormat.ShortDate)
+                            nform.xanomes1 = FormatDateTime(Now().AddDays(Val(Mid(parametro_pop(0), 4))), DateFormat.ShortDate)
 
                         Else
                             nform.xanomes1 = parametro_pop(0)
@@ -77,7 +77,7 @@ Partial Public Class form_tfiltron
                     End If
                     If UBound(parametro_pop) >= 1 Then
                         If InStr(parametro_pop(1), "now") > 0 Then
-                            nform.xanomes2 = FormatDateTime(Now().AddDays(Mid(parametro_pop(1), 4)), DateFormat.ShortDate)
+                            nform.xanomes2 = FormatDateTime(Now().AddDays(Val(Mid(parametro_pop(1), 4))), DateFormat.ShortDate)
                         Else
                             nform.xanomes2 = parametro_pop(1)
                         End If
@@ -149,9 +149,10 @@ Partial Public Class form_tfiltron
                                     End If
                                 End If
                             Catch ex As Exception
-                                ' A row that fails to convert only shows its message; the loop
-                                ' goes on and Add still runs for that row.
+                                ' A row that fails to convert only shows its message and is
+                                ' left out; the loop goes on.
                                 MessageBox.Show(ActiveForm, ex.Message)
+                                Continue While
                             End Try
                             ListBox1.Items.Add(xanomes)
                         End While
@@ -223,8 +224,10 @@ Partial Public Class form_tfiltron
                                 anomes = DateAdd("d", -1, anomes)
                             End If
                         End While
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
 
                     ' With neither ndias nor a query, the list falls back to one entry: today, or
@@ -263,8 +266,10 @@ Partial Public Class form_tfiltron
 
                         ' The newest entry sits at index 0, so the end list selects today and the
                         ' start list the oldest date.
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = ListBox1.Items.Count - 1
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = ListBox1.Items.Count - 1
+                        End If
 
                     End If
                     If Trim(tipo_formato) <> "string" Then 'é formato data
@@ -279,9 +284,7 @@ Partial Public Class form_tfiltron
             '//////////////////tempoatual
             If Trim(INI.INIRead(sPath, projeto, "patual", "", False, False)) = "True" Then
                 Dim data2, data1 As Date
-                ' Day-first strings like this one are turned into a Date with the current culture,
-                ' so they read as day/month/year only where the culture puts the day first.
-                data1 = "01" & "/" & Month(Now()) & "/" & Year(Now())
+                data1 = DateSerial(Year(Now), Month(Now), 1)
                 ' The first of the month plus one month minus one day is the month's last day,
                 ' e.g. February 2024 gives 29/02/2024.
                 data2 = DateAdd("m", 1, DateSerial(Year(Now), Month(Now), 1))
@@ -362,7 +365,7 @@ Partial Public Class form_tfiltron
                 Dim data2, data1 As Date
                 ' AddMonths(-1) crosses year boundaries, so in January this yields December of the
                 ' previous year.
-                data1 = "01" & "/" & Month(Now.AddMonths(-1)) & "/" & Year(Now.AddMonths(-1))
+                data1 = DateSerial(Year(Now.AddMonths(-1)), Month(Now.AddMonths(-1)), 1)
                 data2 = DateAdd("m", 1, DateSerial(Year(Now.AddMonths(-1)), Month(Now.AddMonths(-1)), 1))
                 data2 = DateAdd("d", -1, data2)
 
@@ -433,8 +436,8 @@ Partial Public Class form_tfiltron
                 '//////////////////anoatual
             ElseIf Trim(INI.INIRead(sPath, projeto, "aatual", "", False, False)) = "True" Then
                 Dim data1, data2 As Date
-                data1 = "01/01/" & Year(Now)
-                data2 = "31/12/" & Year(Now)
+                data1 = DateSerial(Year(Now), 1, 1)
+                data2 = DateSerial(Year(Now), 12, 31)
 
                 If Trim(tipo_formato) = "string" Then
                     Dim xmes1 As String = Month(data1)
