@@ -70,16 +70,15 @@ Partial Public Class form_tfiltron
                     If UBound(probis) >= 0 Then
                         If InStr(probis(0), "now") > 0 Then
                             ' The day offset must follow the three letters of now directly, so
-                            ' "now-30" gives the short date 30 days ago. A bare "now" leaves an
-                            ' empty string, CDbl throws, and the outer handler shows the error.
-                            form1.xanomes1 = FormatDateTime(Now.AddDays(CDbl(Mid(probis(0), 4))), DateFormat.ShortDate)
+                            ' "now-30" gives the short date 30 days ago and a bare "now" today.
+                            form1.xanomes1 = FormatDateTime(Now.AddDays(Val(Mid(probis(0), 4))), DateFormat.ShortDate)
                         Else
                             form1.xanomes1 = probis(0)
                         End If
                     End If
                     If UBound(probis) >= 1 Then
                         If InStr(probis(1), "now") > 0 Then
-                            form1.xanomes2 = FormatDateTime(Now.AddDays(CDbl(Mid(probis(1), 4))), DateFormat.ShortDate)
+                            form1.xanomes2 = FormatDateTime(Now.AddDays(Val(Mid(probis(1), 4))), DateFormat.ShortDate)
                         Else
                             form1.xanomes2 = probis(1)
                         End If
@@ -148,9 +147,10 @@ Partial Public Class form_tfiltron
                                     End If
                                 End If
                             Catch ex As Exception
-                                ' A conversion error is reported for that row without leaving the
-                                ' loop, and the Add below still runs.
+                                ' A conversion error is reported for that row, which is left out,
+                                ' without leaving the loop.
                                 MessageBox.Show(Form.ActiveForm, ex.Message)
+                                Continue While
                             End Try
                             ListBox1.Items.Add(valor)
                         End While
@@ -229,8 +229,10 @@ Partial Public Class form_tfiltron
                                 data = DateAdd("d", -1, data)
                             End If
                         End While
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = 0
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = 0
+                        End If
                     End If
                     ' With neither a day count nor a query, ndias becomes "1" so the list still
                     ' holds today.
@@ -263,8 +265,10 @@ Partial Public Class form_tfiltron
                         ' Index 0 holds the newest entry and the last index the oldest, so the end
                         ' list gets the latest date and the start list the earliest. With pdias
                         ' rows present, the newest entry is a future date.
-                        ListBox2.SelectedIndex = 0
-                        ListBox1.SelectedIndex = ListBox1.Items.Count - 1
+                        If ListBox2.Items.Count > 0 Then
+                            ListBox2.SelectedIndex = 0
+                            ListBox1.SelectedIndex = ListBox1.Items.Count - 1
+                        End If
                     End If
                     If Trim(mtipodata) <> "string" Then
                         ListBox2.Text = pick2.Value.ToShortDateString
@@ -279,7 +283,7 @@ Partial Public Class form_tfiltron
 
             If Trim(patual) = "True" Then
                 'mes atual
-                Dim mes_ini As Date = "01/" & Month(Now) & "/" & Year(Now)
+                Dim mes_ini As Date = DateSerial(Year(Now), Month(Now), 1)
                 ' The last day of the month is the first of the next month minus one day, e.g.
                 ' February 2024 gives 29/02/2024.
                 Dim mes_fim = DateAdd("m", 1, DateSerial(Year(Now), Month(Now), 1))
@@ -362,7 +366,7 @@ Partial Public Class form_tfiltron
                     If Trim(panterior) = "True" Then
                         ' AddMonths rolls the year back, so in January 2025 the range is
                         ' 01/12/2024 to 31/12/2024.
-                        Dim mes_ini As Date = "01/" & Month(Now.AddMonths(-1)) & "/" & Year(Now.AddMonths(-1))
+                        Dim mes_ini As Date = DateSerial(Year(Now.AddMonths(-1)), Month(Now.AddMonths(-1)), 1)
                         Dim mes_fim = DateAdd("m", 1, DateSerial(Year(Now.AddMonths(-1)), Month(Now.AddMonths(-1)), 1))
                         mes_fim = DateAdd("d", -1, mes_fim)
                         If Trim(mtipodata) = "string" Then
@@ -428,8 +432,8 @@ Partial Public Class form_tfiltron
                         Else
                             Dim aatual = INI.INIRead(sPath, projeto, "aatual", "", False, False)
                             If Trim(aatual) = "True" Then
-                                Dim ano_ini As Date = "01/01/" & Year(Now)
-                                Dim ano_fim As Date = "31/12/" & Year(Now)
+                                Dim ano_ini As Date = DateSerial(Year(Now), 1, 1)
+                                Dim ano_fim As Date = DateSerial(Year(Now), 12, 31)
                                 If Trim(mtipodata) = "string" Then
                                     Dim anomes_ini As String
                                     Dim anomes_fim As String
@@ -512,8 +516,8 @@ Partial Public Class form_tfiltron
                         End If
                     End If
                 Else
-                    pick1.MinDate = vbNullString
-                    pick2.MinDate = vbNullString
+                    pick1.MinDate = DateTimePicker.MinimumDateTime
+                    pick2.MinDate = DateTimePicker.MinimumDateTime
 
                 End If
             End If
