@@ -94,9 +94,9 @@ Partial Public Class form_tfiltron
             End If
         End If
 
-        ' Filter a is skipped when vtfiltroa is empty. Filters b to j are also skipped on
-        ' "Selecione..". The base filter depends only on its label being visible.
-        If tfiltroa.Visible And vtfiltroa <> "" Then
+        ' Filters a to j are skipped when their value is empty or "Selecione..". The base
+        ' filter depends only on its label being visible.
+        If tfiltroa.Visible And vtfiltroa <> "" And vtfiltroa <> "Selecione.." Then
             Dim sarrayfiltro() = Split(snull(listbox3a.Text, ""), ",")
             Dim carray_filtro As Object = listbox3a.Properties.Items.Count
             Dim qtdecarray_filtro As Object = sarrayfiltro.Count
