@@ -109,9 +109,9 @@ Partial Public Class form_tfiltron
             End If
         End If
 
-        ' Unlike the first list, the later lists also need their vtfiltro value set, and from b
-        ' onward it must not be "Selecione..".
-        If tfiltroa.Visible And vtfiltroa <> "" Then
+        ' Unlike the first list, the later lists also need their vtfiltro value set, and it
+        ' must not be "Selecione..".
+        If tfiltroa.Visible And vtfiltroa <> "" And vtfiltroa <> "Selecione.." Then
             Dim w() As String
             w = Split(snull(listbox3a.Text, ""), ",")
             Dim mcount
