@@ -452,7 +452,7 @@ Partial Public Class form_tfiltron
             Dim linha As String() = Split(selectedItemText, "|")
             ComboBox2.Text = Trim(linha(0))
             ComboBox3.Text = Trim(linha(1))
-            Checked1.Text = Trim(linha(2))
+            Checked1.Text = Replace(Mid(Trim(linha(2)), 2, Len(Trim(linha(2))) - 2), "','", ",")
             ComboBox4.Text = Trim(linha(3))
             Button1.Text = "Alterar Filtro"
         End If
