@@ -485,12 +485,12 @@ Partial Public Class form_tfiltron
     Private Sub ListBox4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox4.SelectedIndexChanged
         Button2.Enabled = True
         If ListBox4.SelectedItem IsNot Nothing Then
-            ' Only the first four fields are read back here. The fifth field, the CheckBox1 state,
-            ' is not restored.
+            ' Only the first four fields are read back here, the values without the quotes that
+            ' Button1_Click added. The fifth field, the CheckBox1 state, is not restored.
             Dim arrc = Split(ListBox4.SelectedItem, "|")
             Me.ComboBox2.Text = Trim(arrc(0))
             Me.ComboBox3.Text = Trim(arrc(1))
-            Me.Checked1.Text = Trim(arrc(2))
+            Me.Checked1.Text = Replace(Mid(Trim(arrc(2)), 2, Len(Trim(arrc(2))) - 2), "','", ",")
             Me.ComboBox4.Text = Trim(arrc(3))
             Button1.Text = "Alterar Filtro"
         End If
