@@ -24,17 +24,17 @@ Inherits XtraForm
                     vsql = form1.repc(form1.repq(vsql), "", Nothing, Nothing)
 
                     If Trim(vsql) <> "" Then
-                        listbox3i.Enabled = True
-                        listbox3i.EditValue = ""
-                        monta_list(listbox3i, vsql, "", "j", "", tfiltroi)
+                        listbox3j.Enabled = True
+                        listbox3j.EditValue = ""
+                        monta_list(listbox3j, vsql, "", "j", "", tfiltroj)
 
-                        tfiltrof.Text = INIRead(sPath, projeto, "nome_filtroj", "", False, False)
+                        tfiltroj.Text = INIRead(sPath, projeto, "nome_filtroj", "", False, False)
 
-                        If CType(listbox3i.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
-                            tfiltroi.Visible = True
-                            listbox3i.Visible = True
+                        If CType(listbox3j.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
+                            tfiltroj.Visible = True
+                            listbox3j.Visible = True
                         Else
-                            listbox3i.Enabled = False
+                            listbox3j.Enabled = False
                         End If
 
                     End If
