@@ -368,21 +368,21 @@ Partial Public Class form_tfiltron
         Dim texto As String = CStr(listbox3.EditValue)
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
         If Trim(t) = "" Then Exit Sub
-        listbox3i.Enabled = True
+        listbox3j.Enabled = True
 
-        listbox3i.EditValue = ""
-
-
-        monta_list(listbox3i, t, "", "j", "", tfiltroi)
+        listbox3j.EditValue = ""
 
 
-        tfiltroi.Text = INIRead(sPath, projeto, "nome_filtroj", "", False, False)
+        monta_list(listbox3j, t, "", "j", "", tfiltroj)
 
-        If listbox3i.Properties.DataSource.GetList.Count > 0 Then
-            tfiltroi.Visible = True
-            listbox3i.Visible = True
+
+        tfiltroj.Text = INIRead(sPath, projeto, "nome_filtroj", "", False, False)
+
+        If listbox3j.Properties.DataSource.GetList.Count > 0 Then
+            tfiltroj.Visible = True
+            listbox3j.Visible = True
         Else
-            listbox3i.Enabled = False
+            listbox3j.Enabled = False
 
         End If
 
