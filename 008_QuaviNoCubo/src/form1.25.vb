@@ -288,12 +288,11 @@ Partial Public Class form1
                                     End If
                                 End If
                                 ' Tags are filled only by the _pinicial branch on an earlier tab
-                                ' change. A stored "False" is still non-empty, so any tagged
-                                ' control is made visible here.
-                                If Form_tfiltro.ListBox1.Tag <> "" Then Form_tfiltro.ListBox1.Visible = True
-                                If Form_tfiltro.ListBox2.Tag <> "" Then Form_tfiltro.ListBox2.Visible = True
-                                If Form_tfiltro.pick1.Tag <> "" Then Form_tfiltro.pick1.Visible = True
-                                If Form_tfiltro.pick2.Tag <> "" Then Form_tfiltro.pick2.Visible = True
+                                ' change. Only a control whose Tag is "True" is made visible here.
+                                If Form_tfiltro.ListBox1.Tag = "True" Then Form_tfiltro.ListBox1.Visible = True
+                                If Form_tfiltro.ListBox2.Tag = "True" Then Form_tfiltro.ListBox2.Visible = True
+                                If Form_tfiltro.pick1.Tag = "True" Then Form_tfiltro.pick1.Visible = True
+                                If Form_tfiltro.pick2.Tag = "True" Then Form_tfiltro.pick2.Visible = True
                             End If
                         End If
 
