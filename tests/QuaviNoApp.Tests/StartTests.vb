@@ -118,6 +118,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Login_SairEndsTheProgram()
+        ' an unregistered copy goes on after No; the login's Sair ends the program, start-up stops there
+        Assert.True(Inicia("No", "Sair"))
+    End Sub
+
+    <Fact>
     Public Sub Licence_RegistrationIsRefusedByTheLicenceServerAndTheTrialGoesOn()
         Dim raiz = Path.GetFullPath(Path.Combine(saida, "..", "..", "..", ".."))
         Dim psi As New ProcessStartInfo("python3", """" & Path.Combine(raiz, "stubs", "FenraVelLicServer", "licserver.py") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
