@@ -38,6 +38,17 @@ Public Class MoreJobsTests
         Assert.Equal("select distinct produto from vendas", File.ReadAllText(Path.Combine(p.pasta, "TXTs", "demo", "demo_filtro.memo")).Trim())
     End Sub
 
+    ''' <summary>A chart tile's Seletor de Estilos (the chart wizard) closed with Cancel.</summary>
+    <Fact>
+    Public Sub ChartStyles_CancelSavesNothing()
+        Dim c As New DevExpress.XtraCharts.ChartControl With {.Name = "chart_1"}
+        c.SeriesTemplate.View = New DevExpress.XtraCharts.PieSeriesView()
+        Module1.tabp.Controls.Add(c)
+        rightcontrol = c
+        ProjetoDemo.Responde(DialogResult.Cancel, Sub() f.SeletorDeEstilosToolStripMenuItem.PerformClick())
+        Assert.Equal("", INIRead(p.layout, "chart_1", "tipo", "", False, False))
+    End Sub
+
     ''' <summary>The tab editor (Abas > Editar abas, Form5_abas): Exportar aba into a folder the user picks.</summary>
     <Fact>
     Public Sub TabEditor_ExportTab_CopiesTheFolderAndWritesTheTabKeys()
