@@ -57,13 +57,16 @@ Public Class StartTests
         INIWrite(sPath1, "section", "tipo", tipo)
     End Sub
 
+    ''' <summary>More of the command line, after the project folder (e.g. "/wher=...").</summary>
+    Private maisArgumentos As String = ""
+
     ''' <summary>
     ''' Starts quavinoapp.exe on the copy, waits for the licence message (its caption is the
     ''' project), presses the buttons named, and tells whether the program then ended.
     ''' </summary>
     Private Function Inicia(ParamArray botoes() As String) As Boolean
         Dim exe = Path.Combine(saida, "quavinoapp.exe")
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & "'") With {.UseShellExecute = False}
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ 'desenv/demo/pastaprojeto=" & pasta.Replace("/", "\") & maisArgumentos & "'") With {.UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Using p = Process.Start(psi)
             Try
@@ -121,6 +124,15 @@ Public Class StartTests
     Public Sub Login_SairEndsTheProgram()
         ' an unregistered copy goes on after No; the login's Sair ends the program, start-up stops there
         Assert.True(Inicia("No", "Sair"))
+    End Sub
+
+    <Fact>
+    Public Sub CommandLine_WherIsTheConditionKept()
+        INIWrite(sPath, projeto, "wher_salvar", "True")
+        INIWrite(sPath, projeto, "wher_conteudo", "id>10")
+        maisArgumentos = "/wher=id>15"
+        Assert.False(Inicia("No")) ' the program goes on to the login
+        Assert.Equal("id>15", INIRead(sPath, projeto, "wher_conteudo", ""))
     End Sub
 
     <Fact>
