@@ -637,7 +637,7 @@ Partial Public Class Form_bi
             If Trim(TextBox7.Text) <> "" Then
                 Dim spath1filtros = form1.caminhocubo & "\" & TextBox7.Text & "\filtros.txt"
                 If File.Exists(spath1filtros) Then
-                    Dim sr As StreamReader = New StreamReader(spath1filtros, System.Text.Encoding.Default)
+                    Using sr As StreamReader = New StreamReader(spath1filtros, System.Text.Encoding.Default)
                     Do While sr.Peek() <> -1
                         Dim st = sr.ReadLine()
                         Dim xsplit = Split(st, ",")
@@ -647,7 +647,7 @@ Partial Public Class Form_bi
                             Gridfil.Rows.Add(c)
                         End If
                     Loop
-                    sr.Close()
+                    End Using
                 End If
                 If File.Exists(spath) Then
                     Dim sr As StreamReader = New StreamReader(spath, System.Text.Encoding.Default)
