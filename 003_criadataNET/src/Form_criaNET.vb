@@ -49,7 +49,7 @@ Public Class Form_criaNET
         temdata = ""
         If FileExists(Application.StartupPath & "\" & modulo & "\" & str & "_dataopcoes.ini") Then
             Dim sFile As String = Application.StartupPath & "\" & modulo & "\" & str & "_dataopcoes.ini"
-            Dim sr As New StreamReader(sFile, System.Text.Encoding.GetEncoding("UTF-8"))
+            Using sr As New StreamReader(sFile, System.Text.Encoding.GetEncoding("UTF-8"))
             Dim sLine As String = ""
 
             Do While sr.Peek <> -1
@@ -71,6 +71,7 @@ Public Class Form_criaNET
                 End If
             Loop
             sr.Close()
+            End Using
         Else
             temdata = "fora do cubo"
         End If
