@@ -51,47 +51,28 @@ Public Class Form16_qbuilder
     Function ometa(ByVal conexao As String, Optional tipo As String = "", Optional tipo1 As String = "")
         Try
             Dim conn As String = IIf(Trim(conexao) = "", connstring(), conexao)
-            Select Case tipoconexao(conn, tipo1)
-                Case "oledb"
+            If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conn), "driver") > 0 Then
+                If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conn), "driver") = 0 Then
                     ometa = New ActiveQueryBuilder.Core.OLEDBMetadataProvider
-                Case "mysqlclient"
+                ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
                     ometa = New ActiveQueryBuilder.Core.MySQLMetadataProvider
-                Case "postgreclient"
+                ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
                     ometa = New ActiveQueryBuilder.Core.PostgreSQLMetadataProvider
-                Case "firebirdclient"
+                ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
                     ometa = New ActiveQueryBuilder.Core.FirebirdMetadataProvider
-                Case "sybase"
+                ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
                     ometa = New ActiveQueryBuilder.Core.UniversalMetadataProvider 'sybase
-                Case "oracleclient"
+                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
                     ometa = New ActiveQueryBuilder.Core.OracleMetadataProvider
-                Case "sqlclient"
-                    ometa = New ActiveQueryBuilder.Core.MSSQLMetadataProvider
-                Case Else
+                Else
                     ometa = New ActiveQueryBuilder.Core.ODBCMetadataProvider
-            End Select
+                End If
+            Else
+                ometa = New ActiveQueryBuilder.Core.MSSQLMetadataProvider
+            End If
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, ex.Message)
         End Try
-    End Function
-
-    Private Function tipoconexao(conn As String, tipo1 As String) As String
-        If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conn), "driver") > 0 Then
-            If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conn), "driver") = 0 Then
-                Return "oledb"
-            ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
-                Return "mysqlclient"
-            ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
-                Return "postgreclient"
-            ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
-                Return "firebirdclient"
-            ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
-                Return "sybase"
-            ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
-                Return "oracleclient"
-            End If
-            Return ""
-        End If
-        Return "sqlclient"
     End Function
 
     Private Sub Form16_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

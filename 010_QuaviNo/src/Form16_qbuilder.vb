@@ -64,47 +64,28 @@ Public Class Form16_qbuilder
     Public Function ometa(conexao As String, Optional tipo As String = "", Optional tipo1 As String = "")
         Try
             Dim conx As String = IIf(Trim(conexao) = "", connstring(), conexao)
-            Select Case tipoconexao(conx, tipo1)
-                Case "oledb"
+            If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conx), "driver") > 0 Then
+                If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
                     Return New OLEDBMetadataProvider()
-                Case "mysqlclient"
+                ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
                     Return New MySQLMetadataProvider()
-                Case "postgreclient"
+                ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
                     Return New PostgreSQLMetadataProvider()
-                Case "firebirdclient"
+                ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
                     Return New FirebirdMetadataProvider()
-                Case "sybase"
+                ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
                     Return New UniversalMetadataProvider()
-                Case "oracleclient"
+                ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
                     Return New OracleMetadataProvider()
-                Case "sqlclient"
-                    Return New MSSQLMetadataProvider()
-                Case Else
+                Else
                     Return New ODBCMetadataProvider()
-            End Select
+                End If
+            Else
+                Return New MSSQLMetadataProvider()
+            End If
         Catch err As Exception
             MessageBox.Show(ActiveForm, err.Message)
         End Try
-    End Function
-
-    Private Function tipoconexao(conx As String, tipo1 As String) As String
-        If INIRead(sPath, projeto, "sqlclient", "", False, False) <> "True" Or tipo1 <> "sqlclient" Or InStr(LCase(conx), "driver") > 0 Then
-            If INIRead(sPath, projeto, "oledb", "", False, False) = "True" And (tipo1 = "" Or tipo1 = "oledb") And InStr(LCase(conx), "driver") = 0 Then
-                Return "oledb"
-            ElseIf INIRead(sPath, projeto, "mysqlclient", "", False, False) = "True" Or tipo1 = "mysqlclient" Then
-                Return "mysqlclient"
-            ElseIf INIRead(sPath, projeto, "postgreclient", "", False, False) = "True" Or tipo1 = "postgreclient" Then
-                Return "postgreclient"
-            ElseIf INIRead(sPath, projeto, "firebirdclient", "", False, False) = "True" Or tipo1 = "firebirdclient" Then
-                Return "firebirdclient"
-            ElseIf INIRead(sPath, projeto, "Sybase", "", False, False) = "True" Or tipo1 = "Sybase" Then
-                Return "sybase"
-            ElseIf INIRead(sPath, projeto, "oracleclient", "", False, False) = "True" Or tipo1 = "oracleclient" Then
-                Return "oracleclient"
-            End If
-            Return ""
-        End If
-        Return "sqlclient"
     End Function
 
     Private Sub Form16_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
