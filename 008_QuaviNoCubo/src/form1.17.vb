@@ -207,11 +207,7 @@ Partial Public Class form1
                         End If
                     End If
                     ' A failed copy is passed on, and the outer handler shows the message.
-                    Try
-                        System.IO.File.Copy(Open1.FileName, pastaprojeto & "\" & arquivo, True)
-                    Catch ex As Exception
-                        Throw
-                    End Try
+                    System.IO.File.Copy(Open1.FileName, pastaprojeto & "\" & arquivo, True)
                     PictureBox1.Load(pastaprojeto & "\" & arquivo)
                     INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "logo2", arquivo, False)
                 End If
