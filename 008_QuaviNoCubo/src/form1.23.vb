@@ -212,10 +212,10 @@ Partial Public Class form1
                     If n <> -1 Then grava_log("envia_email", "pos4", "", "")
                     End Using
 
-                End If
+                    If n = -1 Then
+                        MessageBox.Show(Form.ActiveForm, acha_idioma("E-mail enviado com sucesso!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
 
-                If n = -1 And Trim(cserver) <> "" Then
-                    MessageBox.Show(Form.ActiveForm, acha_idioma("E-mail enviado com sucesso!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 ' The scheduled run stays open. A command-line run closes the form after
