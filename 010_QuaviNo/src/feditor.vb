@@ -104,8 +104,6 @@ Public Class feditor
                             objWriter.WriteLine(key & "|" & Trim(Convert.ToString(GridView1.Rows.Item(i).Cells(2).Value)) & "|" & keys)
                         End If
                     Next
-                Catch ex As Exception
-                    Throw
                 Finally
                     objWriter.Close()
                 End Try
