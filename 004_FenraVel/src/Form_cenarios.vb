@@ -263,7 +263,7 @@ Public Class form_cenarios
         Dim vslot As String = qualcenario(vnomeatual, "e")
         If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Or (Trim(vnomeatual) <> "" AndAlso vslot IsNot Nothing AndAlso Trim(INIRead(vpath, vgauge, vslot, "", False, False)) = Trim(vnomeatual)) Then
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.White
-            INIWrite(vpath, vgauge, qualcenario(grid1.CurrentRow.Cells(0).Value, "e"), "", False)
+            INIWrite(vpath, vgauge, vslot, "", False)
         Else
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
             Dim txtt As String = qualcenario(grid1.CurrentRow.Cells(0).Value, "i")

@@ -208,7 +208,7 @@ Public Class form_cenarios
         Dim slot As String = qualcenario(nomeatual, "e")
         If grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red Or (Trim(nomeatual) <> "" AndAlso slot IsNot Nothing AndAlso Trim(INIRead(vpath, vgauge, slot)) = Trim(nomeatual)) Then
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.White
-            INIWrite(vpath, vgauge, qualcenario(grid1.CurrentRow.Cells(0).Value, "e"), "")
+            INIWrite(vpath, vgauge, slot, "")
 
         Else
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
