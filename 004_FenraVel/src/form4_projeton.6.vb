@@ -282,11 +282,6 @@ terminar:
             Dim ss As String
             ss = INIRead(fl, "panel" + Trim(i), "modulo")
             If Trim(ss) <> "" Then m = i
-            ' The same check ran before anything was copied, so a clash is refused there.
-            If Trim(ss) = Trim(projeto) Then
-                MsgBox("Nome de projeto já existente!")
-                Exit Sub
-            End If
         Next
         Dim zz, nome_img As String
         zz = "panel" + Trim(m + 1)

@@ -265,11 +265,6 @@ Partial Public Class form4_projeton
             If Trim(bi) <> "" Then
                 posid = posis
             End If
-            ' A module with the new name stops the handler before the menu entry is written.
-            If Trim(bi) = Trim(projeto) Then
-                MsgBox("Nome de projeto já existente!")
-                Exit Sub
-            End If
         Next
         Dim panel = "panel" & Trim(posid + 1)
         grava_log("menu", panel, "", "")
