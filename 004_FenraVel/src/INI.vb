@@ -111,7 +111,9 @@ Module INI
             End If
 
             ' utf forces a UTF-8 reread whatever the cache holds, provided the file exists.
-            If ((clines Is Nothing Or cclines <> INIPath) Or utf) And File.Exists(INIPath) Then
+            If Not File.Exists(INIPath) Then
+                Return DefaultValue
+            ElseIf (clines Is Nothing Or cclines <> INIPath) Or utf Then
                 If Not utf Then
                     clines = File.ReadAllLines(INIPath, System.Text.Encoding.Default)
                     cclines = INIPath
@@ -120,8 +122,6 @@ Module INI
                     cclines = Nothing
                 End If
 
-            ElseIf Not File.Exists(INIPath) Then
-                Return DefaultValue
             End If
 
             If Not clines Is Nothing Then
