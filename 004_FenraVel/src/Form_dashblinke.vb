@@ -102,21 +102,14 @@ Public Class Form_dashblinke
 
 
         '        LE O NOME DOS dashs CONECTADOS
-        If Trim(INIRead(sPath, projeto, Me.Label2.Text & "_linkdashb")) = "" Then
-            ' ListBox5 is filled from the _vindashb key only when _linkdashb is blank. When
-            ' _linkdashb holds a value, the list is filled from _linkdashb.
-            Dim conect = Split(INIRead(sPath, projeto, Me.Label2.Text & "_vindashb"), ",")
-            Me.ListBox5.Items.Clear()
-            For I = 0 To UBound(conect)
-                If Trim(conect(I)) <> "" Then Me.ListBox5.Items.Add(Trim(conect(I)))
-            Next
-        Else
-            Dim conect = Split(INIRead(sPath, projeto, Me.Label2.Text & "_linkdashb"), ",")
-            Me.ListBox5.Items.Clear()
-            For I = 0 To UBound(conect)
-                If Trim(conect(I)) <> "" Then Me.ListBox5.Items.Add(Trim(conect(I)))
-            Next
-        End If
+        ' ListBox5 is filled from the _vindashb key only when _linkdashb is blank. When
+        ' _linkdashb holds a value, the list is filled from _linkdashb.
+        Dim vlinkdashb As String = INIRead(sPath, projeto, Me.Label2.Text & "_linkdashb")
+        Dim conect = Split(If(Trim(vlinkdashb) = "", INIRead(sPath, projeto, Me.Label2.Text & "_vindashb"), vlinkdashb), ",")
+        Me.ListBox5.Items.Clear()
+        For I = 0 To UBound(conect)
+            If Trim(conect(I)) <> "" Then Me.ListBox5.Items.Add(Trim(conect(I)))
+        Next
     End Sub
 
     Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
