@@ -229,20 +229,15 @@ Partial Public Class admin
             FluentDesignFormContainer1.Controls.RemoveAt(0)
             velho.Dispose()
         End If
-        If Not System.IO.File.Exists(pastaprojeto + "\configs\config_" + pproj + ".ini") Then
-            MsgBox("Projeto " + pproj + " não existe!")
-            Exit Sub
-        Else
-            visivel()
-            opcoes(pproj)
-            If modo <> "desenv" Then
-                AccordionControl1.OptionsMinimizing.State = DevExpress.XtraBars.Navigation.AccordionControlState.Normal
-            End If
-            SplashScreenManager.ShowSkinSplashScreen(img, s1, "", "", "Iniciando...", frm, True, True, True)
-
-            FluentDesignFormContainer1.Controls.Add(frm)
-            FluentDesignFormContainer1.Controls.Item(0).Dock = System.Windows.Forms.DockStyle.Fill
+        visivel()
+        opcoes(pproj)
+        If modo <> "desenv" Then
+            AccordionControl1.OptionsMinimizing.State = DevExpress.XtraBars.Navigation.AccordionControlState.Normal
         End If
+        SplashScreenManager.ShowSkinSplashScreen(img, s1, "", "", "Iniciando...", frm, True, True, True)
+
+        FluentDesignFormContainer1.Controls.Add(frm)
+        FluentDesignFormContainer1.Controls.Item(0).Dock = System.Windows.Forms.DockStyle.Fill
 
     End Sub
     Private Sub clique2(ByVal sender As Object, ByVal e As EventArgs)
