@@ -552,10 +552,10 @@ Public Class form_conexao
                     TextBox3.Text = "Provider Name = ODBC; Server = <your DSN>; User ID = myUsername; Password = ***'"
                 End If
             Case "OLEDB"
-                If Trim(TextBox3.Text) = "" And nform.versao = "32" Then
-                    TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\mydatabase.mdb;User Id=admin;Password=;"
-                End If
                 If nform.versao = "32" Then
+                    If Trim(TextBox3.Text) = "" Then
+                        TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\mydatabase.mdb;User Id=admin;Password=;"
+                    End If
                 Else
                     If Trim(TextBox3.Text) = "" Then
                         TextBox3.Text = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=path\database.accdb"
