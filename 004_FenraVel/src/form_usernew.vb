@@ -307,8 +307,9 @@ Public Class form_usernew
                 Else
                     tipou = "sqlite"
                 End If
+            Else
+                tipou = "sqlite"
             End If
-            If conu = "" Then tipou = "sqlite"
             Dim cone1 = oconexao(conexaou, "", tipou)
             If cone1 Is Nothing Then
 
