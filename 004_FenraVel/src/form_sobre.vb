@@ -61,12 +61,8 @@ Public Class form_sobre
                     End If
                     ' If the copy fails, the error goes to the outer handler, so logo2 is left
                     ' unchanged.
-                    Try
-                        Directory.CreateDirectory(pastaprojeto + "\images")
-                        File.Copy(Open1.FileName, pastaprojeto + "\images\" + adata, True)
-                    Catch ex As Exception
-                        Throw
-                    End Try
+                    Directory.CreateDirectory(pastaprojeto + "\images")
+                    File.Copy(Open1.FileName, pastaprojeto + "\images\" + adata, True)
                     PictureBox1.Load(pastaprojeto + "\images\" + adata)
                     INI.INIWrite(pastaprojeto + "\Configs\config_" + projeto + ".ini", projeto, "logo2", adata, False)
                 End If
