@@ -195,7 +195,7 @@ Public Class form_dtabela
 
     End Sub
     Sub popular()
-        Dim nome As String = decifrar(INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "table_permis"))
+        Dim nome As String = decifrar(INIRead(pconfig(), projeto, "table_permis"))
 
         ' With no authorized table the grid is emptied.
         If Trim(nome) <> "" Then
