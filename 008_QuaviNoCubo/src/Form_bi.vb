@@ -626,7 +626,6 @@ Partial Public Class Form_bi
 
                     End If
                 Loop
-                sr.Close()
                 End Using
 
             End If

@@ -187,7 +187,6 @@ Public Class Form_dic
                                     End If
                                 End If
                             Loop
-                            objRead.Close()
                             End Using
                         End If
                     Next

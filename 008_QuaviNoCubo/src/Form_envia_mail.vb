@@ -33,7 +33,6 @@ Public Class Form_envia_mail
             If UBound(res) >= 1 Then ListBox2.Items.Add(Trim(res(1)))
 salta:
         End While
-        sR.Close()
         End Using
 
 pula:

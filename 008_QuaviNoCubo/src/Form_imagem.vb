@@ -131,7 +131,6 @@ Public Class Form_imagem
                     End If
                 Loop
 
-                objReader.Close()
                 End Using
 
             End If
