@@ -46,14 +46,9 @@ Public Class fchart1
                 End Try
                 ' The layout saved under ini is used only when the "modelo" key is "novo" and its
                 ' file exists.
-                Dim vsalvo As Boolean = False
                 If Trim(INIRead(pinif, vgauge, "modelo", "", False, False)) = "novo" And File.Exists(System.Windows.Forms.Application.StartupPath & "\" & pasta & "\ini\" & vtabp & "\" & vgauge & ".xml") Then
                     Chartcontrol1.LoadFromFile(System.Windows.Forms.Application.StartupPath & "\" & pasta & "\ini\" & vtabp & "\" & vgauge & ".xml")
-                    vsalvo = True
                 Else
-                    Chartcontrol1.LoadFromFile(System.Windows.Forms.Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")
-                End If
-                If Not vsalvo AndAlso (File.Exists(System.Windows.Forms.Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")) Then
                     Chartcontrol1.LoadFromFile(System.Windows.Forms.Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")
                 End If
                 form1.load_chart(form1.gaugexch, Chartcontrol1, True, "", "", "", "", "", "", "")
