@@ -91,7 +91,8 @@ Module INI
             End If
             ' utf True rereads the file as UTF-8 on every call, ignoring the cached path, provided
             ' the file exists.
-            If ((form1.clines Is Nothing Or form1.cclines <> INIPath) Or utf) And File.Exists(INIPath) Then
+            Dim existe As Boolean = File.Exists(INIPath)
+            If ((form1.clines Is Nothing Or form1.cclines <> INIPath) Or utf) And existe Then
                 If Not utf Then
                     form1.clines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.Default)
                     form1.cclines = INIPath
@@ -99,7 +100,7 @@ Module INI
                     form1.clines = System.IO.File.ReadAllLines(INIPath, System.Text.Encoding.UTF8)
                     form1.cclines = INIPath
                 End If
-            ElseIf Not File.Exists(INIPath) Then
+            ElseIf Not existe Then
                 Return DefaultValue
             End If
             If Not form1.clines Is Nothing Then
