@@ -97,7 +97,8 @@ Module INI
             End If
             ' clines caches config_ files, keyed by cclines. utf forces a fresh UTF-8 read on
             ' every call, even when the path already matches, provided the file exists.
-            If (((clines Is Nothing) Or (cclines <> INIPath)) Or utf) And File.Exists(INIPath) Then
+            Dim existe As Boolean = File.Exists(INIPath)
+            If (((clines Is Nothing) Or (cclines <> INIPath)) Or utf) And existe Then
                 If utf = False Then
                     clines = File.ReadAllLines(INIPath, Encoding.Default)
                     cclines = INIPath
@@ -105,7 +106,7 @@ Module INI
                     clines = File.ReadAllLines(INIPath, Encoding.UTF8)
                     cclines = Nothing
                 End If
-            ElseIf Not File.Exists(INIPath) Then
+            ElseIf Not existe Then
                 Return (DefaultValue)
             End If
 
