@@ -254,7 +254,7 @@ Public Class form_dtabela
     Sub popular()
 
 
-        Dim tabes As String = decifrar(INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "table_permis"))
+        Dim tabes As String = decifrar(INIRead(pconfig(), projeto, "table_permis"))
 
         Dim sql As String
 
