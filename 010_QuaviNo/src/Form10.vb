@@ -14,8 +14,9 @@ Imports DevExpress.DataAccess
 Public Class Form10
 
     ''' <summary>
-    ''' Set in Load and again after the view type changes. 0 means the diagram is a 2D XYDiagram.
-    ''' 1 means it is not, so every later handler treats the diagram as XYDiagram3D.
+    ''' Set in Load, where it is 1 only for an XYDiagram3D, and again after the view type changes
+    ''' or testa_chart rebuilds the chart, where it is 1 for any diagram that is not a 2D
+    ''' XYDiagram. With 1 every later handler treats the diagram as XYDiagram3D.
     ''' </summary>
     Dim vt As Integer = 0
     Private Sub Form10_Load(sender As Object, e As EventArgs) Handles MyBase.Load
