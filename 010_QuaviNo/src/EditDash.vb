@@ -70,12 +70,8 @@ Partial Public Class EditDash
             path = pastaprojeto & "\" & pasta & "\ini\" & tabpag
             ' The folder is created when missing, so the layout can be written.
             Directory.CreateDirectory(path)
-            If Directory.Exists(path) Then
-                xml = path & "\" & projeto & ".xml"
-                Me.DashboardDesigner1.Dashboard.SaveToXml(xml)
-            Else
-                MessageBox.Show("Diretório não existente, " & path)
-            End If
+            xml = path & "\" & projeto & ".xml"
+            Me.DashboardDesigner1.Dashboard.SaveToXml(xml)
         End If
 
     End Sub
