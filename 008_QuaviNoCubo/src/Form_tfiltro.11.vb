@@ -79,6 +79,38 @@ Partial Class Form_tfiltro
 
     End Sub
 
+    ' The connection of source nc, as the field lists read it: the project or per-source string
+    ' first, then the _conexao file when dconexao is set, then the general file when conexgeral
+    ' is "True"; later steps override earlier ones.
+    Private Sub conexao_fonte(nc As String, ByRef c As String, ByRef tc As String)
+        ' Replaces the last four characters of spath, so ...\proj.ini becomes
+        ' ...\proj_conexao.ini.
+        Dim ArquivoIni As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
+
+        If INIRead(spath, projeto, nc & "_nomeconexao") = "Conexão do Projeto" Then
+            c = INIRead(spath, projeto, "stringODBC")
+            tc = form1.acha_conexao
+            If form1.dconexao Then
+                c = INIRead(ArquivoIni, projeto, "stringODBC")
+                tc = form1.acha_conexao
+            End If
+        Else
+            c = decifrar(INIRead(spath, nc, "nome_stringODBC", String.Empty, False, False))
+            tc = decifrar(INIRead(spath, nc, "tipo_stringODBC", String.Empty, False, False))
+            If form1.dconexao Then
+                c = decifrar(INIRead(ArquivoIni, nc, "nome_stringODBC", String.Empty, False, False))
+                tc = form1.acha_conexao
+            End If
+        End If
+
+        Dim connGeral = INIRead(spathg, "geral", "conexgeral", "", False, False)
+
+        If Trim(connGeral) = "True" Then
+            c = decifrar(INIRead(spathg, nc, "nome_stringODBC", String.Empty, False, False))
+            tc = decifrar(INIRead(spathg, nc, "tipo_stringODBC", String.Empty, False, False))
+        End If
+    End Sub
+
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         'listar campos
 
@@ -95,35 +127,8 @@ Partial Class Form_tfiltro
             Dim nc = ComboBox2.Text
             Dim c As String
             Dim tc As String
-            ' Replaces the last four characters of spath, so ...\proj.ini becomes
-            ' ...\proj_conexao.ini.
-            Dim ArquivoIni As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
-
-            ' Later steps override earlier ones. The project or per-source string comes first,
-            ' then the _conexao file when dconexao is set, then the general file when conexgeral
-            ' is "True". connstring() is used only if all of these left it empty.
-            If INIRead(spath, projeto, nc & "_nomeconexao") = "Conexão do Projeto" Then
-                c = INIRead(spath, projeto, "stringODBC")
-                tc = form1.acha_conexao
-                If form1.dconexao Then
-                    c = INIRead(ArquivoIni, projeto, "stringODBC")
-                    tc = form1.acha_conexao
-                End If
-            Else
-                c = decifrar(INIRead(spath, nc, "nome_stringODBC", String.Empty, False, False))
-                tc = decifrar(INIRead(spath, nc, "tipo_stringODBC", String.Empty, False, False))
-                If form1.dconexao Then
-                    c = decifrar(INIRead(ArquivoIni, nc, "nome_stringODBC", String.Empty, False, False))
-                    tc = form1.acha_conexao
-                End If
-            End If
-
-            Dim connGeral = INIRead(spathg, "geral", "conexgeral", "", False, False)
-
-            If Trim(connGeral) = "True" Then
-                c = decifrar(INIRead(spathg, nc, "nome_stringODBC", String.Empty, False, False))
-                tc = decifrar(INIRead(spathg, nc, "tipo_stringODBC", String.Empty, False, False))
-            End If
+            ' connstring() is used only if conexao_fonte left the string empty.
+            conexao_fonte(nc, c, tc)
 
             If Trim(c) = "" Then
                 c = connstring()
@@ -229,29 +234,7 @@ Partial Class Form_tfiltro
 
                 ' The connection is resolved the same way as when listing columns, including the
                 ' dconexao and conexgeral overrides.
-                Dim ArquivoIni As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
-                If INIRead(spath, projeto, nc & "_nomeconexao") = "Conexão do Projeto" Then
-                    c = INIRead(spath, projeto, "stringODBC")
-                    tc = form1.acha_conexao
-                    If form1.dconexao Then
-                        c = INIRead(ArquivoIni, projeto, "stringODBC")
-                        tc = form1.acha_conexao
-                    End If
-                Else
-                    c = decifrar(INIRead(spath, nc, "nome_stringODBC", String.Empty, False, False))
-                    tc = decifrar(INIRead(spath, nc, "tipo_stringODBC", String.Empty, False, False))
-                    If form1.dconexao Then
-                        c = decifrar(INIRead(ArquivoIni, nc, "nome_stringODBC", String.Empty, False, False))
-                        tc = form1.acha_conexao
-                    End If
-                End If
-
-                Dim connGeral = INIRead(spathg, "geral", "conexgeral", "", False, False)
-
-                If Trim(connGeral) = "True" Then
-                    c = decifrar(INIRead(spathg, nc, "nome_stringODBC", String.Empty, False, False))
-                    tc = decifrar(INIRead(spathg, nc, "tipo_stringODBC", String.Empty, False, False))
-                End If
+                conexao_fonte(nc, c, tc)
 
                 c = Replace(c, "path", form1.pparceiro(pastaprojeto, ""))
 
