@@ -1055,12 +1055,11 @@ Public Class Form_criaNET
                             If rs Is Nothing Then
 
                                 Me.Close()
+                                Exit Sub
 
                             End If
 
-                            If rs Is Nothing Then
-                                Exit Sub
-                            ElseIf rs.EOF = False Then
+                            If rs.EOF = False Then
                                 dcube1.Cube.Active = False
 
                                 dcube1.Cube.Open(rs, -1)
