@@ -414,8 +414,6 @@ ByVal KeyName As String)
         ' path at logon.
         reg = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         With reg
-            Dim runKey As Microsoft.Win32.RegistryKey = .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            If runKey IsNot Nothing Then runKey.Close()
             .SetValue("Agendador", Path)
         End With
         reg.Close()
