@@ -22,13 +22,16 @@ Public Class AtualizacaoTests
         GetType(ToolStripControlHost).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
     End Sub
 
-    <Fact>
-    Public Sub Refresh_TypedIntervalIsKeptAndTimed()
-        f.ToolStripComboBox1.Text = "2"
+    ''' <summary>Minutes, or hours and minutes ("1:30").</summary>
+    <Theory>
+    <InlineData("2", 120000)>
+    <InlineData("1:30", 5400000)>
+    Public Sub Refresh_TypedIntervalIsKeptAndTimed(texto As String, intervalo As Integer)
+        f.ToolStripComboBox1.Text = texto
         SaiDe(f.ToolStripComboBox1)
-        Assert.Equal("2", INIRead(sPath, projeto, "rtimer", "", False, False))
+        Assert.Equal(texto, INIRead(sPath, projeto, "rtimer", "", False, False))
         Assert.True(f.Timer1.Enabled)
-        Assert.Equal(120000, f.Timer1.Interval)
+        Assert.Equal(intervalo, f.Timer1.Interval)
     End Sub
 
     <Fact>
@@ -39,13 +42,6 @@ Public Class AtualizacaoTests
         Assert.True(f.Timer2.Enabled)
         Assert.Equal(30000, f.Timer2.Interval)
     End Sub
-    <Fact>
-    Public Sub Refresh_HoursAndMinutesAreTimed()
-        f.ToolStripComboBox1.Text = "1:30"
-        SaiDe(f.ToolStripComboBox1)
-        Assert.Equal(5400000, f.Timer1.Interval)
-    End Sub
-
     <Fact>
     Public Sub TabRotation_ZeroSecondsStopsTheRotation()
         f.ToolStripTextBox1.Text = "30"
