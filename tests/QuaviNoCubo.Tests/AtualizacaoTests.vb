@@ -41,11 +41,7 @@ Public Class AtualizacaoTests
         Assert.Equal("30", INIRead(sPath, projeto, "rabas", "", False, False))
         Assert.True(f.Timer2.Enabled)
         Assert.Equal(30000, f.Timer2.Interval)
-    End Sub
-    <Fact>
-    Public Sub TabRotation_ZeroSecondsStopsTheRotation()
-        f.ToolStripTextBox1.Text = "30"
-        SaiDe(f.ToolStripTextBox1)
+        ' zero seconds stops the rotation
         f.ToolStripTextBox1.Text = "0"
         SaiDe(f.ToolStripTextBox1)
         Assert.False(f.Timer2.Enabled)
