@@ -97,6 +97,17 @@ Public Class CuboTests
         Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
         Assert.True(t.grid1.Rows.Count > 1)
         Assert.True(CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count > 0)
+        ' The view has two row dimensions (produto, Mês): each point of a series is still a period of the columns.
+        Dim dados = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Cast(Of System.Data.DataRow)()
+        Dim serie = dados.First()(t.Chart1.SeriesDataMember)
+        Dim argumentos = dados.Where(Function(r) r(t.Chart1.SeriesDataMember).Equals(serie)).Select(Function(r) r(t.Chart1.SeriesTemplate.ArgumentDataMember)).ToList()
+        Assert.True(argumentos.Count > 3)
+        Assert.Equal(argumentos.Count, argumentos.Distinct().Count())
+        ' Totals off on the column axis: the trend still takes every period of the view.
+        Dim comTotais = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count
+        c.dcube1n(c).HAxis.Dims(0).NoTotals = True
+        t.loadx()
+        Assert.Equal(comTotais, CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count)
     End Sub
 
     <Fact>
@@ -111,35 +122,6 @@ Public Class CuboTests
         Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
         Assert.True(r.grid1.Rows.Count > 0)
     End Sub
-    ''' <summary>The view has two row dimensions (produto, Mês): each point of a series is still a period of the columns.</summary>
-    <Fact>
-    Public Sub Trend_ChartsEachPeriodAsItsOwnPoint()
-        For Each fato In {"quantidade", "preco_medio", "RecCount"}
-            c.dcube1n(c).Facts(fato).Visible = False
-        Next
-        ProjetoDemo.Responde(DialogResult.OK, Sub() c.AnálisedetendênciaToolStripMenuItem.PerformClick())
-        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.form_tendenciacubo
-        Dim dados = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Cast(Of System.Data.DataRow)()
-        Dim serie = dados.First()(t.Chart1.SeriesDataMember)
-        Dim argumentos = dados.Where(Function(r) r(t.Chart1.SeriesDataMember).Equals(serie)).Select(Function(r) r(t.Chart1.SeriesTemplate.ArgumentDataMember)).ToList()
-        Assert.True(argumentos.Count > 3)
-        Assert.Equal(argumentos.Count, argumentos.Distinct().Count())
-    End Sub
-
-    ''' <summary>Totals off on the column axis: the trend still takes every period of the view.</summary>
-    <Fact>
-    Public Sub Trend_WithColumnTotalsOffKeepsTheLastPeriod()
-        For Each fato In {"quantidade", "preco_medio", "RecCount"}
-            c.dcube1n(c).Facts(fato).Visible = False
-        Next
-        ProjetoDemo.Responde(DialogResult.OK, Sub() c.AnálisedetendênciaToolStripMenuItem.PerformClick())
-        Dim t = Global.QuaviNoCubo.My.MyProject.Forms.form_tendenciacubo
-        Dim comTotais = CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count
-        c.dcube1n(c).HAxis.Dims(0).NoTotals = True
-        t.loadx()
-        Assert.Equal(comTotais, CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count)
-    End Sub
-
     <Fact>
     Public Sub Correlation_ListsEachRowOfTheViewOnce()
         For Each fato In {"preco_medio", "RecCount"}
