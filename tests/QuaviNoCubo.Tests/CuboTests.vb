@@ -121,19 +121,11 @@ Public Class CuboTests
         Dim r = Global.QuaviNoCubo.My.MyProject.Forms.frelacao
         Assert.DoesNotContain(ProjetoDemo.Dialogos, Function(d) d.Contains("Erro"))
         Assert.True(r.grid1.Rows.Count > 0)
-    End Sub
-    <Fact>
-    Public Sub Correlation_ListsEachRowOfTheViewOnce()
-        For Each fato In {"preco_medio", "RecCount"}
-            c.dcube1n(c).Facts(fato).Visible = False
-        Next
-        ProjetoDemo.Dialogos.Clear()
-        ProjetoDemo.Responde(DialogResult.OK, Sub() c.CorrelaçãoToolStripMenuItem.PerformClick())
-        Dim linhas = Global.QuaviNoCubo.My.MyProject.Forms.frelacao.grid1.Rows.Cast(Of DataGridViewRow)().Where(Function(l) Not l.IsNewRow).ToList()
+        ' each row of the view is listed once
+        Dim linhas = r.grid1.Rows.Cast(Of DataGridViewRow)().Where(Function(l) Not l.IsNewRow).ToList()
         Assert.NotEmpty(linhas)
         Assert.All(linhas, Sub(l) Assert.NotEqual("", Trim(CStr(l.Cells(0).Value))))
     End Sub
-
     <Fact>
     Public Sub Chart_ShowsTheViewInFchart1()
         For Each fato In {"quantidade", "preco_medio", "RecCount"}
