@@ -51,6 +51,8 @@ Public Class CuboTests
             Assert.Equal("Produto", folha.Cell(1, 2).GetString())
             Assert.Equal("Quantidade", folha.Cell(1, 4).GetString())
             Assert.Equal("Centro-Oeste/2024", folha.Cell(2, 4).GetString())
+            ' the first cell names the column dimensions, beside the row dimensions' captions
+            Assert.Equal(String.Join("/", c.dcube1n(c).HAxis.Dims.Select(Function(d) d.Name)), folha.Cell(1, 1).GetString())
         End Using
     End Sub
     ''' <summary>Exportar > Excel (manual) holds every row and column of the CSV export of the same view.</summary>
@@ -340,14 +342,5 @@ Public Class CuboTests
         c.ToolStripMenuItem208.PerformClick()
         Assert.True(c.TabControl1.TabPages(1).PageVisible)
         Assert.Same(c.dcube1a, c.dcube1n(c))
-    End Sub
-    ''' <summary>Exportar > Excel (manual) names the column dimensions in the first cell, beside the row dimensions' captions.</summary>
-    <Fact>
-    Public Sub ExcelManual_NamesTheColumnDimensions()
-        Dim xls = Path.Combine(p.pasta, "vendas.xls")
-        ProjetoDemo.Responde(DialogResult.No, Sub() c.ExcelmanualToolStripMenuItem.PerformClick(), xls)
-        Using s = File.OpenRead(xls), book As New ClosedXML.Excel.XLWorkbook(s)
-            Assert.Equal(String.Join("/", c.dcube1n(c).HAxis.Dims.Select(Function(d) d.Name)), book.Worksheet(1).Cell(1, 1).GetString())
-        End Using
     End Sub
 End Class
