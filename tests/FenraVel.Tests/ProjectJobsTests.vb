@@ -114,8 +114,8 @@ Public Class ProjectJobsTests
         Return a
     End Function
 
-    ''' <summary>Opens the project settings (Configurações) and runs the steps in the dialog.</summary>
-    Private Function Settings(a As admin, result As DialogResult, steps As Action(Of form4_projeton)) As List(Of String)
+    ''' <summary>Opens the project settings (Configurações) and runs the steps in the dialog; outros, when given, sees the other dialogs as Answer's fill does.</summary>
+    Private Function Settings(a As admin, result As DialogResult, steps As Action(Of form4_projeton), Optional outros As Func(Of Form, Boolean) = Nothing) As List(Of String)
         Dim feito As Boolean = False
         ' The form1 here was never shown, so reloading its filters after the dialog may fail; what
         ' the dialog did is what is checked.
@@ -125,7 +125,7 @@ Public Class ProjectJobsTests
                                   Catch ex As Reflection.TargetInvocationException
                                   End Try
                               End Sub,
-                      Function(dlg) Em(Of form4_projeton)(dlg, feito, steps))
+                      Function(dlg) Em(Of form4_projeton)(dlg, feito, steps) OrElse (outros IsNot Nothing AndAlso outros(dlg)))
     End Function
 
     <Fact>
@@ -184,29 +184,23 @@ Public Class ProjectJobsTests
         Dim nomes As New Queue(Of String)({novo, "Cópia"})
         Dim config As Byte() = File.ReadAllBytes(Path.Combine(pasta, "Configs", "config_demo.ini"))
         Dim erro As Exception = Nothing
-        Dim feito As Boolean = False
         Dim a As admin = AdminWith("demo")
         Try
-            Dim shown = Answer(DialogResult.OK, Sub()
-                                                    Try
-                                                        Invoke(a, "mconfiguracoes_Click")
-                                                    Catch ex As Reflection.TargetInvocationException
-                                                    End Try
-                                                End Sub,
-                               Function(dlg)
-                                   If Em(Of form4_projeton)(dlg, feito, Sub(p)
-                                                                            Try
-                                                                                p.SalvarComoToolStripMenuItem1.PerformClick()
-                                                                            Catch ex As Exception
-                                                                                erro = ex
-                                                                            End Try
-                                                                        End Sub) Then Return True
-                                   ' The two InputBoxes: the new internal name, then the caption.
-                                   For Each t In dlg.Controls.OfType(Of TextBox)()
-                                       t.Text = nomes.Dequeue()
-                                   Next
-                                   Return False
-                               End Function)
+            Dim shown = Settings(a, DialogResult.OK,
+                                 Sub(p)
+                                     Try
+                                         p.SalvarComoToolStripMenuItem1.PerformClick()
+                                     Catch ex As Exception
+                                         erro = ex
+                                     End Try
+                                 End Sub,
+                                 Function(dlg)
+                                     ' The two InputBoxes: the new internal name, then the caption.
+                                     For Each t In dlg.Controls.OfType(Of TextBox)()
+                                         t.Text = nomes.Dequeue()
+                                     Next
+                                     Return False
+                                 End Function)
             Assert.Null(erro)
             Assert.Contains(shown, Function(x) x.Contains("Projeto novo criado"))
             Assert.True(File.Exists(Path.Combine(pasta, novo, "ini", "TabPage1", "layout.ini")))
