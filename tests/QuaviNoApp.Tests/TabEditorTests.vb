@@ -44,6 +44,9 @@ Public Class TabEditorTests
             Assert.Equal("Vendas", f.TextBox2.Text)
             Assert.Contains("demo", f.List6.Items.Cast(Of Object).Select(Function(u) CStr(u)))
             f.NovaToolStripMenuItem1.PerformClick()
+            ' the new tab's slot is a Mover target under the same number as in the tabs list
+            Assert.Equal("Tabpages2", f.ComboBox1.Text)
+            Assert.Equal("Tabpages2", f.textbox1.Items(f.textbox1.Items.Count - 1))
             f.TextBox2.Text = "Regioes"
             f.SalvarToolStripMenuItem.PerformClick()
             Assert.Equal("Tabpage salva.", f.status.Text)
@@ -53,17 +56,6 @@ Public Class TabEditorTests
         Assert.True(Directory.Exists(novaPasta))
         Assert.Equal(antes + 1, abas.Count)
         Assert.Equal("Regioes", abas(abas.Count - 1).Text)
-    End Sub
-
-    ''' <summary>Nova lists the new tab's slot as a Mover target under the same number as in the tabs list.</summary>
-    <Fact>
-    Public Sub NewTab_IsListedAsMoveTargetUnderItsOwnNumber()
-        Using f As New Form5_abas
-            f.Show()
-            f.NovaToolStripMenuItem1.PerformClick()
-            Assert.Equal("Tabpages2", f.ComboBox1.Text)
-            Assert.Equal("Tabpages2", f.textbox1.Items(f.textbox1.Items.Count - 1))
-        End Using
     End Sub
 
     ''' <summary>The dictionary (Desenvolvimento > Dicionário, Form_dic): a query run, then Exportar para Excel.</summary>
