@@ -982,16 +982,15 @@ Public Class ObjetosOLAP
                 End If
             Next
 
-            cnnDest.Close()
-
         Catch ex As Exception
-            cnnDest.Close()
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("*** Erro ao Deletar as Tabelas Auxiliares " & ex.Message, "")
             Else
                 Throw New Exception("Ocorreu um erro ao Deletar as Tabelas Auxiliares " & ex.Message)
             End If
 
+        Finally
+            cnnDest.Close()
         End Try
 
     End Sub
