@@ -178,6 +178,7 @@ Public Class FenraVelTests
                    If n Is Nothing OrElse n.TextBox2.Text <> "" Then Exit Sub
                    n.TextBox2.Text = "vendas2"
                    n.TextBox1.Text = "Vendas 2"
+                   n.textbox6.Text = "Filiais"
                    n.SimpleButton1.PerformClick()
                End Sub)
         abertos.AddRange(a.FluentDesignFormContainer1.Controls.OfType(Of form1)())
@@ -185,32 +186,12 @@ Public Class FenraVelTests
         Dim cfg As String = Path.Combine(pasta, "Configs", "config_vendas2.ini")
         Assert.Equal("Vendas 2", INI.INIRead(cfg, "vendas2", "caption", "", False, False))
         Assert.Equal("vendas2", INI.INIRead(menu, "panel1", "modulo", "", False, False))
-        Directory.Delete(dir, True)
-        File.Delete(cfg)
-    End Sub
-
-    <Fact>
-    Public Sub NewProject_InANewGroup_IsListedUnderThatGroup()
-        Module1.modo = "desenv"
-        GlobalVariables.LoginName = "admin"
-        Dim dir As String = Path.Combine(pasta, "vendas3")
-        If Directory.Exists(dir) Then Directory.Delete(dir, True)
-        Dim a As admin = Criado(New admin)
-        Answer(DialogResult.No, Sub() Invoke(a, "AccordionControlElement29_Click"),
-               Sub(dlg)
-                   Dim n = TryCast(dlg, form_novoprojeto)
-                   If n Is Nothing OrElse n.TextBox2.Text <> "" Then Exit Sub
-                   n.TextBox2.Text = "vendas3"
-                   n.TextBox1.Text = "Vendas 3"
-                   n.textbox6.Text = "Filiais"
-                   n.SimpleButton1.PerformClick()
-               End Sub)
-        abertos.AddRange(a.FluentDesignFormContainer1.Controls.OfType(Of form1)())
+        ' A new group is listed with the project under it.
         Dim grupo = a.mprojetos.Elements.Cast(Of DevExpress.XtraBars.Navigation.AccordionControlElement)().SingleOrDefault(Function(x) x.Text = "Filiais")
         Assert.NotNull(grupo)
-        Assert.Contains(grupo.Elements.Cast(Of DevExpress.XtraBars.Navigation.AccordionControlElement)(), Function(x) CStr(x.Tag) = "vendas3")
+        Assert.Contains(grupo.Elements.Cast(Of DevExpress.XtraBars.Navigation.AccordionControlElement)(), Function(x) CStr(x.Tag) = "vendas2")
         Directory.Delete(dir, True)
-        File.Delete(Path.Combine(pasta, "Configs", "config_vendas3.ini"))
+        File.Delete(cfg)
         Fecha()
     End Sub
 
