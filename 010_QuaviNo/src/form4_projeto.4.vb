@@ -223,7 +223,7 @@ Partial Public Class form4_projeto
 
                 Dim ultima_modif As Date
                 ultima_modif = CDate(info.LastWriteTime.ToShortDateString())
-                form1.Text = form1.Text & " - " & TextBox48.Text
+                If Not form1.Text.EndsWith(" - " & TextBox48.Text) Then form1.Text = form1.Text & " - " & TextBox48.Text
 
             End If
 
