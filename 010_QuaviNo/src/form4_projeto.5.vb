@@ -93,10 +93,12 @@ Partial Public Class form4_projeto
         TextBox21.Text = ""
         TextBox22.Text = ""
 
-        ' isweb is only ever set to True here and is not cleared when the answer is No.
+        ' isweb is set from the answer here, True for Yes and False for No.
         If Not vmenu Then
             If MsgBox(acha_idioma("O novo Projeto é para usar o BI Cubo?"), vbYesNo) = vbYes Then
                 isweb = True
+            Else
+                isweb = False
             End If
         End If
 
@@ -165,8 +167,8 @@ Partial Public Class form4_projeto
         Next
 
 
-        ' Nothing has been written to disk yet. An existing project folder or config file stops
-        ' the handler before any copy starts.
+        ' Nothing has been written to disk yet. An existing project folder or config file, or a
+        ' menu panel that already uses the name, stops the handler before any copy starts.
         If Directory.Exists(form1.pastaprojeto & "\" & destino) Then
             MessageBox.Show(Form.ActiveForm, "Projeto já existe na pasta: " & form1.pastaprojeto & "\" & destino & " e não pode ser criado!")
             Exit Sub
@@ -179,6 +181,12 @@ Partial Public Class form4_projeto
             MessageBox.Show(Form.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
+        For T = 0 To 200
+            If Trim(INIRead(form1.pastaprojeto & "\configs\menubi_config.ini", "panel" & Trim(T), "modulo")) = Trim(destino) Then
+                MsgBox("Nome de projeto já existente!")
+                Exit Sub
+            End If
+        Next
 
         ' The isweb flag is stored for the current project before the copy, in form1.sPath under
         ' the old section name.
@@ -219,9 +227,10 @@ Partial Public Class form4_projeto
                 For Each fileConfig In filesConfig
 
                     Try
-                        ' The target path is the source path with the old name replaced by the new
-                        ' one. A file that cannot be copied is skipped and the loop goes on.
-                        File.Copy(fileConfig, fileConfig.Replace(anterior, projeto))
+                        ' The target is the same tab page folder of the new project, with the old
+                        ' name replaced by the new one in the file name. A file that cannot be
+                        ' copied is skipped and the loop goes on.
+                        File.Copy(fileConfig, form1.pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(T) & "\" & Path.GetFileName(fileConfig).Replace(anterior, projeto))
                     Catch ex As Exception
 
                     End Try
@@ -248,8 +257,8 @@ Partial Public Class form4_projeto
 
                 Try
 
-                    Dim i1 = form1.pastaprojeto & "\cenarios\" & projeto
-                    Dim i2 = form1.pastaprojeto & "\cenarios\" & anterior
+                    Dim i1 = form1.pastaprojeto & "\cenarios\" & anterior
+                    Dim i2 = form1.pastaprojeto & "\cenarios\" & projeto
 
                     If System.IO.File.Exists(i1) Then
                         System.IO.File.Copy(i1, i2, True)
@@ -271,7 +280,7 @@ Partial Public Class form4_projeto
                     ' A layout line such as "nomeinterno=vendas" gives InStr 1. Mid from position
                     ' 13 skips the 12 characters of "nomeinterno=" and yields "vendas", the BI
                     ' folder name.
-                    For i = 0 To UBound(input) - 1
+                    For i = 0 To UBound(input)
 
                         Dim inst = InStr(input(i), "nomeinterno")
                         If inst > 0 Then
@@ -285,7 +294,7 @@ Partial Public Class form4_projeto
                                 Dim bione = form1.pastaprojeto & "\BI\" & input(i)
                                 Dim bidois = Replace(bione, "nomeinterno=", "")
                                 Dim bitres = Replace(input(i), "nomeinterno=", "")
-                                input(i) = Replace(LCase(input(i)), bitres, projeto)
+                                input(i) = Replace(LCase(input(i)), LCase(bitres), projeto)
                                 Dim bitwo = form1.pastaprojeto & "\BI\" & Replace(input(i), "nomeinterno=", "")
                                 Directory.CreateDirectory(bitwo)
 
@@ -399,13 +408,6 @@ Partial Public Class form4_projeto
 
             If Trim(aux) <> "" Then
                 X = T
-            End If
-
-            ' A panel that already uses the new name stops the handler before the menu entry is
-            ' written.
-            If Trim(aux) = Trim(projeto) Then
-                MsgBox("Nome de projeto já existente!")
-                Exit Sub
             End If
 
         Next T
