@@ -414,7 +414,15 @@ Partial Public Class form4_projeto
             Dim strDataPost As String = "?chave=" & TextBox53.Text & "&chavepropria=" & TextBox54.Text
 
             Dim oWebClient As New System.Net.WebClient()
-            Dim strWebData As String = oWebClient.DownloadString(strUrl & strDataPost)
+            Dim strWebData As String = ""
+            Try
+                strWebData = oWebClient.DownloadString(strUrl & strDataPost)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            Finally
+                oWebClient.Dispose()
+            End Try
             Dim ini As Integer
             Dim fim As Integer
             Dim pos1 As Integer
@@ -428,7 +436,7 @@ Partial Public Class form4_projeto
             If Trim(LCase(Mid(strWebData, pos1 + 9, 5))) = "false" Then
                 ' The error text runs from fim + 9 up to the next "]". For error":["msg"], fim + 9
                 ' is the "m", and the length fim2 - fim - 10 leaves out the closing quote.
-                Dim fim2 As Object = InStr(fim, strWebData, "]")
+                Dim fim2 As Object = If(fim > 0, InStr(fim, strWebData, "]"), 0)
                 ' A zero or negative length means there is no usable message between the brackets,
                 ' so a generic error is shown.
                 If fim2 - fim - 10 > 0 Then
@@ -441,10 +449,10 @@ Partial Public Class form4_projeto
                 ' The returned counter-key runs from ini + 14 up to the next comma. For
                 ' contraChave":"abc", ini + 14 is the "a", and the length ini2 - ini - 15 leaves
                 ' out the closing quote.
-                Dim ini2 As Integer = InStr(ini, strWebData, ",")
+                Dim ini2 As Integer = If(ini > 0, InStr(ini, strWebData, ","), 0)
                 ' Access is reported as authorised only when this extracted value exactly equals
                 ' TextBox55.
-                If Mid(strWebData, ini + 14, ini2 - ini - 15) <> TextBox55.Text Then
+                If ini2 - ini - 15 < 0 OrElse Mid(strWebData, ini + 14, ini2 - ini - 15) <> TextBox55.Text Then
                     MsgBox("Erro de Parâmetros de Webservice.")
 
                 Else
