@@ -96,7 +96,7 @@ Partial Public Class form4_projeton
         If TextBox50.Text = "" And Not ComboBox3.Text = "" Then
             MsgBox(acha_idioma("Arquivo de licenciamento com expiração gerado no caminho: ", Nothing, 0) & spath1exp)
         End If
-        Call grava_auditoria(projeto, "projeto", form1.login, "novo")
+        If TextBox1.Enabled = True Then Call grava_auditoria(projeto, "projeto", form1.login, "novo")
         campos = ""
         If GridView2.Rows.Count > 0 Then
             ' EndEdit commits a cell still being edited, so its typed value is included in the
