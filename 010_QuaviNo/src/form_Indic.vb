@@ -223,6 +223,7 @@ Public Class form_Indic
         Dim ocon
         ocon = form1.oconexao(form1.xstring(""), "x", "", "")
         ocon.open()
+        Try
 
         For ite1 = asl To asf
             Dim perio, ano, mes As String
@@ -259,6 +260,7 @@ Public Class form_Indic
                         flag3 = False
 
                         word3 = ""
+                        htm = htm & " "
                         For i3 = 1 To Len(htm)
                             If (Asc(Mid(htm, i3, 1)) >= 65 And Asc(Mid(htm, i3, 1)) <= 90) Or (Asc(Mid(htm, i3, 1)) >= 48 And Asc(Mid(htm, i3, 1)) <= 57) Then
                                 word3 = word3 & Mid(htm, i3, 1)
@@ -279,11 +281,13 @@ Public Class form_Indic
                                             vxls = Nothing
                                             Exit For
                                         Else
-                                            vxls = Replace(vxls, word3, retvl)
+                                            vxls = Replace(vxls, word3, Replace(CStr(retvl), ",", "."))
                                             word3 = ""
                                         End If
 
 
+                                    Else
+                                        word3 = ""
                                     End If
 
                                 End If
@@ -312,7 +316,9 @@ Public Class form_Indic
                 Next
             Next
         Next
-        ocon.close()
+        Finally
+            ocon.close()
+        End Try
         Label1.Text = "Finalizado."
         MsgBox("Atualizado com sucesso!")
 
