@@ -29,6 +29,7 @@ Public Class form_calculated
                 form1.dash.SelectedDataSource.CalculatedFields.Add(formula, desc)
             Catch ex As Exception
                 MsgBox("Erro ao adicionar: " & ex.Message)
+                Exit Sub
             End Try
             MsgBox("Cálculo adicionado ao datasource corrente!")
         End If
