@@ -366,7 +366,7 @@ Public Class form_conexao
 
     ''' <summary>
     ''' Returns the index of the first match, or 0 (the default Integer result) when nothing
-    ''' matches. "Sybase" appears twice in ComboBox5, so it always resolves to the first one.
+    ''' matches.
     ''' </summary>
     Function achai(ByVal txt As String) As Integer
         For ca = 0 To ComboBox5.Items.Count - 1
