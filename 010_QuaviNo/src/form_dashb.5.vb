@@ -128,7 +128,9 @@ Partial Public Class form_dashb
             INIWrite(sPath, projeto, Me.nomedatasource & "_subjectemailetl", titulo_email_resultado, False)
             ' The title is appended with "=" after the email argument. Email "ops" and title
             ' "Daily" give "/emailetl=ops=Daily".
-            par_email = par_email & "=" & titulo_email_resultado
+            If par_email <> "" Then
+                par_email = par_email & "=" & titulo_email_resultado
+            End If
         End If
 
         Dim pasta_arquivo_bat, sComandoEnviar As String
