@@ -17,9 +17,9 @@ Public Class form_dashblinkcon
             ' pairing the same list with the same key.
             For i = 0 To ListBox1.Items.Count - 1
                 For j = 0 To UBound(vv)
-                    ' Only the list item is trimmed, so stored names must be saved without
-                    ' padding, as Save does.
-                    If Trim(ListBox1.Items(i)) = vv(j) Then
+                    ' Both the list item and the stored name are trimmed, so padding saved
+                    ' by Save does not prevent a match.
+                    If Trim(ListBox1.Items(i)) = Trim(vv(j)) Then
                         ListBox1.SetSelected(i, True)
                         Exit For
                     End If
@@ -31,7 +31,7 @@ Public Class form_dashblinkcon
             vv = Split(sconw, ",")
             For i = 0 To ListBox5.Items.Count - 1
                 For j = 0 To UBound(vv)
-                    If Trim(ListBox5.Items(i)) = vv(j) Then
+                    If Trim(ListBox5.Items(i)) = Trim(vv(j)) Then
                         ListBox5.SetSelected(i, True)
                         Exit For
                     End If
