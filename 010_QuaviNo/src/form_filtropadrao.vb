@@ -29,7 +29,7 @@ Public Class form_filtropadrao
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         atualiza()
     End Sub
-    Dim dt As New DataTable
+    Dim dt As DataTable
     ''' <summary>
     ''' Clears first so values of the previously chosen field don't remain when the field changes.
     ''' </summary>
