@@ -148,7 +148,7 @@ Public Class form_indic_vinculos
                         ' seleciona fills the next list from this selection, so levels must be
                         ' restored in ascending order or the lower lists are still empty.
                         seleciona(List1, 1)
-                        For i4 = 2 To 5
+                        For i4 = 2 To 6
                             linha = "Select estrutural from estrutura where (empresa='" & aspas(empresa) & "') and xls='" & aspas(x) & "' and nivel='" & Trim(i4) & "'"
                             drnivel = form1.odatareader1(linha, form1.xstring(""), "", False)
                             ' Only the first stored item of each level is reselected.
@@ -233,7 +233,6 @@ Public Class form_indic_vinculos
         Dim dr As Object, i As Integer
         ' The Integer converts to String here, so 1 becomes "1" and clears List2 to List6.
         limpa(num)
-        list.Items.Add("")
         list.Enabled = True
         x = ""
         For i = 0 To list.SelectedItems.Count - 1
@@ -299,14 +298,6 @@ Public Class form_indic_vinculos
             Exit For
         Next
         resp = False
-        dr = form1.odatareader1("Select * from estrutura where (empresa='" & aspas(empresa) & "') and xls='" & aspas(cconta) & "'", form1.xstring(""), "", False)
-        xnivel = 0
-        If dr.read Then
-            ' Earlier links for this key are deleted so the inserts below replace them; xnivel
-            ' only chooses the message.
-            dr = form1.odatareader1("delete from estrutura where (empresa='" & aspas(empresa) & "') and xls='" & aspas(cconta) & "'", form1.xstring(""), "", False)
-            xnivel = 1
-        End If
         nitem = 0
         ' nitem counts levels with more than one selection, e.g. three items in List2 and two in
         ' List4 give 2, and the save is refused.
@@ -331,6 +322,14 @@ Public Class form_indic_vinculos
         If nitem > 1 Then
             MsgBox("Somente um nível pode ter múltiplas seleções!", MsgBoxStyle.Critical)
             Exit Sub
+        End If
+        dr = form1.odatareader1("Select * from estrutura where (empresa='" & aspas(empresa) & "') and xls='" & aspas(cconta) & "'", form1.xstring(""), "", False)
+        xnivel = 0
+        If dr.read Then
+            ' Earlier links for this key are deleted so the inserts below replace them; xnivel
+            ' only chooses the message.
+            dr = form1.odatareader1("delete from estrutura where (empresa='" & aspas(empresa) & "') and xls='" & aspas(cconta) & "'", form1.xstring(""), "", False)
+            xnivel = 1
         End If
         For i = 6 To 1 Step -1
             Dim j As Integer
