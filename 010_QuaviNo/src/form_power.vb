@@ -165,6 +165,7 @@ Public Class form_power
         If open1.ShowDialog = DialogResult.OK Then
             Label2.Text = open1.FileName
             INI.INIWrite(sPath, projeto, "ppt", Label2.Text, False)
+            If GridView1.Columns.Count = 0 Then carrega_grid()
 
         End If
     End Sub
@@ -299,6 +300,7 @@ Public Class form_power
                             tabp.DrawToBitmap(bitmap, tabp.ClientRectangle)
                             arquivo = pastaprojeto + "\temp\" + sheetIndex + ".bmp"
                             bitmap.Save(arquivo, System.Drawing.Imaging.ImageFormat.Bmp)
+                            bitmap.Dispose()
 
                             ' An empty or non-numeric width or height falls back to the captured
                             ' control's pixel size.
@@ -326,6 +328,7 @@ Public Class form_power
                                     arquivo = pastaprojeto + "\temp\" + sheetIndex + "_" + texto + ".jpg"
 
                                     bitmap.Save(arquivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                    bitmap.Dispose()
                                 End If
 
                                 If Not IsNumeric(largura) Then largura = tabp.Controls(texto).Width
@@ -382,7 +385,7 @@ Public Class form_power
                         ' ###########################
 
                         Dim pictureInfo As Picture = Shape.CreatePicture()
-                        Dim stream As FileStream = New FileStream(arquivo, FileMode.Open, FileAccess.Read)
+                        Dim stream As Stream = New MemoryStream(File.ReadAllBytes(arquivo))
                         pictureInfo.FromStream(stream)
 
                         Dim boundsInfo As RectangleF = New RectangleF(CSng(esquerda), CSng(direita), CSng(largura), CSng(altura))
@@ -435,10 +438,14 @@ Public Class form_power
                 If File.Exists(nomeppt) Then File.Delete(nomeppt)
 
                 If File.Exists(modelo) Then
-                    exporter.Export(New FileStream(modelo, FileMode.Open), New FileStream(nomeppt, FileMode.Create), AddressOf DocumentCallBack)
+                    Using fsModelo As New FileStream(modelo, FileMode.Open), fsSaida As New FileStream(nomeppt, FileMode.Create)
+                        exporter.Export(fsModelo, fsSaida, AddressOf DocumentCallBack)
+                    End Using
                 Else
 
-                    doc.Save(ExportType.Pptx, New FileStream(nomeppt, FileMode.CreateNew, FileAccess.ReadWrite))
+                    Using fsSaida As New FileStream(nomeppt, FileMode.CreateNew, FileAccess.ReadWrite)
+                        doc.Save(ExportType.Pptx, fsSaida)
+                    End Using
                 End If
 
                 page = Nothing
