@@ -35,10 +35,10 @@ Partial Public Class form_prop_dashb
                 ' read without touching the open one.
                 dashboardDesigner1 = New DevExpress.DashboardWin.DashboardDesigner()
                 dashboardDesigner1.LoadDashboard(fullpath_arquivo)
-                ' The current scheme is cleared before the count check, so if the saved file has
-                ' no entries the open dashboard is left with none.
-                form1.dash.Dashboard.ColorScheme.Clear()
+                ' The current scheme is cleared only when the saved file has entries, so otherwise
+                ' the open dashboard keeps its own.
                 If dashboardDesigner1.Dashboard.ColorScheme.Count > 0 Then
+                    form1.dash.Dashboard.ColorScheme.Clear()
                     For i = 0 To dashboardDesigner1.Dashboard.ColorScheme.Count - 1
                         form1.dash.Dashboard.ColorScheme.Add(dashboardDesigner1.Dashboard.ColorScheme(i))
                     Next
@@ -49,6 +49,8 @@ Partial Public Class form_prop_dashb
 
             Catch ex As Exception
                 MsgBox("Erro ao criar esquema de cores: " & ex.Message)
+            Finally
+                If dashboardDesigner1 IsNot Nothing Then dashboardDesigner1.Dispose()
             End Try
         End If
     End Sub
@@ -67,6 +69,7 @@ Partial Public Class form_prop_dashb
         Dim w As Integer
         Dim String1 As String
         Chart = TryCast(dashboard.Items(form1.dash.SelectedDashboardItem.ComponentName), ChartDashboardItem)
+        If Chart Is Nothing Then Exit Sub
         form_coresvalores0.ComboBox1.Items.Clear()
         form_coresvalores0.ComboBox2.Items.Clear()
         ' Each measure adds its DataMember, and adds its display text too when that differs, so
