@@ -420,6 +420,7 @@ Partial Public Class form_prop_dashb
         Dim xvalor As String
         ' This re-reads the name from the current selection, and the local variable hides the
         ' itemName field.
+        If form1.dash.SelectedDashboardItem Is Nothing Then Exit Sub
         Dim itemName As String = form1.dash.SelectedDashboardItem.ComponentName
         xvalor = "nao"
         If ToggleSwitch1.IsOn Then
