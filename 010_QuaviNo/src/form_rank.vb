@@ -23,6 +23,7 @@ Public Class form_rank
         Me.Hide()
     End Sub
     Private Sub MenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
+        If e.ClickedItem Is ConfirmarToolStripMenuItem OrElse e.ClickedItem Is CancelarRankingToolStripMenuItem Then Return
         Me.Close()
     End Sub
 End Class
