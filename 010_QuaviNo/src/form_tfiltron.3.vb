@@ -186,7 +186,7 @@ Partial Public Class form_tfiltron
             verifica_filtro_j()
 
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub listbox3d_EditValueChanged(sender As Object, e As EventArgs) Handles listbox3d.EditValueChanged
@@ -205,7 +205,7 @@ Partial Public Class form_tfiltron
             verifica_filtro_j()
 
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
