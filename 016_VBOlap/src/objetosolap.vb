@@ -172,7 +172,7 @@ Public Class ObjetosOLAP
             ' syscolumns ends up with zero columns, and Columns.Item(0) in AdicionaColuna then
             ' throws.
             dsEsquema = AdicionaColuna(dsEsquema, strCnn, NmTabelaFatos)
-            dsEsquema = CriaRelacionamentosTabelas(dsEsquema, NmTabelaFatos)
+            dsEsquema = CriaRelacionamentosTabelas(dsEsquema, "MelleTec_" & NmTabelaFatos)
 
             Return dsEsquema
         Catch amo
@@ -534,10 +534,10 @@ Public Class ObjetosOLAP
                 If j < ListaCampos.Count - 1 Then strSentenca &= "," Else strSentenca &= ")"
             Next
             ' .NET type names are turned into SQL types after the whole statement is built. String
-            ' becomes Varchar(255), Double becomes Float, and Int32, Int64 and Single all become
-            ' Int. Example: a Double column "Valor" ends as "[Valor] [Float]". Any other type name
+            ' becomes Varchar(255), Double becomes Float, Int32 becomes Int, Int64 becomes BigInt
+            ' and Single becomes Real. Example: a Double column "Valor" ends as "[Valor] [Float]". Any other type name
             ' passes through as written, so it must also be a valid SQL Server type name.
-            strSentenca = strSentenca.Replace("[String]", "[Varchar]").Replace("[Double]", "[Float]").Replace("[Int32]", "Int").Replace("[Int64]", "Int").Replace("[Single]", "Int")
+            strSentenca = strSentenca.Replace("[String]", "[Varchar]").Replace("[Double]", "[Float]").Replace("[Int32]", "Int").Replace("[Int64]", "BigInt").Replace("[Single]", "Real")
             cmdDest = New SqlCommand(strSentenca, cnnDest)
             cmdDest.ExecuteNonQuery()
             ' 0 removes the time limit, so large tables are not stopped by the default 30-second
@@ -564,6 +564,8 @@ Public Class ObjetosOLAP
                 Throw New Exception("Popula fatos, Ocorreu um erro    " & ex.Message)
             End If
             Return ""
+        Finally
+            If cnnDest IsNot Nothing Then cnnDest.Close()
         End Try
     End Function
 
@@ -572,10 +574,11 @@ Public Class ObjetosOLAP
         If Command() <> "" Then
             frmPrincipal.grava_log("...Conectando OLTP " & strCnn, "")
         End If
+        Dim cnnOLTP As SqlClient.SqlConnection = Nothing
         Try ' para não dar erro na duplicidade de atributos   
 
             Dim arrDim() As String
-            Dim cnnOLTP As New SqlClient.SqlConnection(strCnn)
+            cnnOLTP = New SqlClient.SqlConnection(strCnn)
             Dim cmOLTP As New SqlClient.SqlCommand
             If cnnOLTP.State = ConnectionState.Closed Then cnnOLTP.Open()
             Dim Dim1 As String
@@ -606,6 +609,8 @@ Public Class ObjetosOLAP
             Else
                 Throw New Exception("Ocorreu um erro ao popular as Dimensões " & ex.Message)
             End If
+        Finally
+            If cnnOLTP IsNot Nothing Then cnnOLTP.Close()
         End Try
     End Sub
 
@@ -652,12 +657,14 @@ Public Class ObjetosOLAP
             Else
                 Throw New Exception("Ocorreu um erro ao Deletar as Tabelas Auxiliares " & amo.Message)
             End If
+        Finally
+            If cnnDest IsNot Nothing Then cnnDest.Close()
         End Try
     End Sub
     Public Function DadosDoCubo(ByVal NmServidor As String, ByVal NmProvider As String, ByVal NmBancoDados As String, ByVal NmCubo As String) As String
         Dim amo As AmoException
+        Dim instServidor As New Server
         Try
-            Dim instServidor As New Server
             Dim strCnnOLAP As String = "Data Source=" & NmServidor & ";Provider=" & NmProvider & "; Integrated Security=SSPI;Persist Security Info=False;"
             If instServidor.Connected Then
                 instServidor.Disconnect()
@@ -684,6 +691,9 @@ Public Class ObjetosOLAP
             Else
                 Throw New Exception("Erro ao Recuperar Dados do Cubo " & amo.Message)
             End If
+        Finally
+            If instServidor.Connected Then instServidor.Disconnect()
+            instServidor.Dispose()
         End Try
     End Function
     Public Function GeraArquivoCubo(ByVal InstServidor As Server, ByVal InstBancoDados As Microsoft.AnalysisServices.Database, ByVal InstCubo As Cube, ByVal Caminho As String) As Boolean
@@ -750,6 +760,8 @@ Public Class ObjetosOLAP
             ' the function returns False.
             System.Threading.Thread.Sleep(5000)
             GoTo fim
+        Finally
+            If cnnCubo IsNot Nothing Then cnnCubo.Dispose()
         End Try
 fim:    frmPrincipal.btnGeraArquivoCubo.Visible = True
         Return False
