@@ -89,7 +89,7 @@ Partial Public Class Form1
             Else
                 If InStr(LCase(Microsoft.VisualBasic.Command()), "versao=") > 0 Then
                     Dim xdev As Integer
-                    xdev = InStr(Microsoft.VisualBasic.Command(), "versao=")
+                    xdev = InStr(LCase(Microsoft.VisualBasic.Command()), "versao=")
                     If xdev > 0 Then
                         ' Only the three characters after "versao=" are read, so "versao=32" sets
                         ' versao32.
