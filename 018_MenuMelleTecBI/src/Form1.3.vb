@@ -192,7 +192,7 @@ Partial Public Class Form1
                     ' Image.FromFile keeps the file locked while the image is alive.
                     img1 = Image.FromFile(pimagem)
                 Else
-                    If Trim(imgpadrao) <> "" Then img1 = Image.FromFile(Application.StartupPath + "\images\" + imgpadrao)
+                    If Trim(imgpadrao) <> "" AndAlso File.Exists(Application.StartupPath + "\images\" + imgpadrao) Then img1 = Image.FromFile(Application.StartupPath + "\images\" + imgpadrao)
                 End If
 
                 Dim ncontrol As New PictureEdit
@@ -286,6 +286,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AddDocumentManager()
+        If view IsNot Nothing Then
+            Dim antigos As New System.Collections.Generic.List(Of Control)
+            For Each d As DevExpress.XtraBars.Docking2010.Views.BaseDocument In view.Documents
+                If d.Control IsNot Nothing Then antigos.Add(d.Control)
+            Next
+            If view.Manager IsNot Nothing Then view.Manager.Dispose()
+            For Each c As Control In antigos
+                Dim pe As PictureEdit = TryCast(c, PictureEdit)
+                Dim imgant As Image = Nothing
+                If pe IsNot Nothing Then imgant = pe.Image
+                c.Dispose()
+                If imgant IsNot Nothing Then imgant.Dispose()
+            Next
+        End If
         Dim Manager As DevExpress.XtraBars.Docking2010.DocumentManager = New DevExpress.XtraBars.Docking2010.DocumentManager()
         view = New WidgetView()
         Manager.View = view
@@ -333,7 +347,7 @@ Partial Public Class Form1
 
         Select Case colunas
             Case 1
-                view.StackGroups.AddRange(New StackGroup() {group1, group2, group3})
+                view.StackGroups.AddRange(New StackGroup() {group1})
             Case 2
                 view.StackGroups.AddRange(New StackGroup() {group1, group2})
             Case 3
@@ -432,7 +446,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The connection is opened here and never closed in this function. It stays open while the
-    ''' returned reader is used, and closing both is left to the caller.
+    ''' returned reader is used, and closing the reader also closes it.
     ''' </summary>
     Function ExecutaSQLDataReadero(sql As String, constring As String) As System.Data.OleDb.OleDbDataReader
         '02/09/2010
@@ -442,7 +456,7 @@ Partial Public Class Form1
         scm.CommandTimeout = 5000
         cnn.Open()
         Dim dr As Data.OleDb.OleDbDataReader
-        dr = scm.ExecuteReader
+        dr = scm.ExecuteReader(Data.CommandBehavior.CloseConnection)
         ExecutaSQLDataReadero = dr
 
     End Function

@@ -23,6 +23,7 @@ namespace DevExpress.XtraBars.Docking2010.Views
     {
         private ViewHost host;
         public BaseDocumentCollection Documents { get; } = new BaseDocumentCollection();
+        public DocumentManager Manager { get; internal set; }
         public DefaultBoolean AllowDocumentStateChangeAnimation { get; set; } = DefaultBoolean.Default;
 
         internal ViewHost Host

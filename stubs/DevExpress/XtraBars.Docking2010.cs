@@ -13,7 +13,8 @@ namespace DevExpress.XtraBars.Docking2010
         public DocumentManager() { }
         public DocumentManager(IContainer container) { container?.Add(this); }
 
-        public BaseView View { get; set; }
+        private BaseView view;
+        public BaseView View { get { return view; } set { view = value; if (value != null) value.Manager = this; } }
 
         public ContainerControl ContainerControl
         {
