@@ -346,7 +346,7 @@ Partial Public Class Form1
                 End If
 
             Else
-                Dim r As System.Data.SqlClient.SqlDataReader = ExecutaSQLDataReader(query, conex, 0)
+                Dim r As System.Data.SqlClient.SqlDataReader = ExecutaSQLDataReader(query, conex, n)
                 Return r
             End If
 
@@ -367,6 +367,7 @@ Partial Public Class Form1
         Try
             objVal = odatareader(comm)
         Catch ex As Exception
+            con.Close()
             If n = 0 Then
                 MsgBox(ex.Message)
             End If
@@ -487,9 +488,16 @@ Partial Public Class Form1
                 If INIRead(sPath, projeto, "firebirdclient", "") = "True" Then
                     '' firebird
                     If connx IsNot Nothing Then
-                        Exit Function
+
+                        Dim cmm = New UniCommand(query1, connx)
+
+                        Return cmm
+
                     Else
-                        Exit Function
+                        Dim cmm = New UniCommand
+
+                        Return cmm
+
                     End If
                 End If
 
