@@ -184,9 +184,11 @@ Partial Public Class Form1
 
 
                 ' Falls back to the default image when the panel has no image key or its file does
-                ' not exist. If imagem_padrao is also blank, img1 stays Nothing.
+                ' not exist; a bare name (as Form3_panels saves a picked image) is looked up in the images
+                ' folder. If imagem_padrao is also blank, img1 stays Nothing.
                 pimagem = INIRead(sPath, sspanel, "image", "")
                 If pimagem = "" Then pimagem = Application.StartupPath + "\images\" + imgpadrao
+                If Not File.Exists(pimagem) AndAlso File.Exists(Application.StartupPath + "\images\" + pimagem) Then pimagem = Application.StartupPath + "\images\" + pimagem
                 Dim img1 As Image
                 If File.Exists(pimagem) Then
                     ' Image.FromFile keeps the file locked while the image is alive.

@@ -40,11 +40,12 @@ Public Class Form3_panels
         descritivo.Text = ""
         If System.IO.File.Exists(file) Then
             Reader = New IO.StreamReader(file)
-            ' Each line gets a leading space, so lines "a" and "b" become " a b" and line breaks
-            ' are lost.
+            ' Lines are joined with line breaks, so the text reads back as it was written.
+            Dim lines As New List(Of String)
             Do While Reader.Peek <> -1
-                descritivo.Text = descritivo.Text & " " & Reader.ReadLine
+                lines.Add(Reader.ReadLine)
             Loop
+            descritivo.Text = String.Join(vbCrLf, lines.ToArray())
             Reader.Close()
         End If
 
@@ -97,13 +98,19 @@ Public Class Form3_panels
             Exit Sub
         End If
 
-        Label1.Text = Open1.SafeFileName
-
         Try
             ' Overwrites a file of the same name.
-            IO.File.Copy(Open1.FileName, Form1.pastaprojeto & "\" & Label1.Text, True)
+            ' A file picked in the images folder itself needs no copy (a file copied onto itself fails);
+            ' \ and / compare alike for Mono.
+            If LCase(IO.Path.GetFullPath(Open1.FileName).Replace("\", "/")) <> LCase(IO.Path.GetFullPath(Application.StartupPath & "\images\" & Open1.SafeFileName).Replace("\", "/")) Then
+                IO.File.Copy(Open1.FileName, Application.StartupPath & "\images\" & Open1.SafeFileName, True)
+            End If
         Catch ex As Exception
+            MsgBox("Erro ao copiar imagem: " & ex.Message)
+            Exit Sub
         End Try
+
+        Label1.Text = Open1.SafeFileName
 
         PictureBox1.Load(Open1.FileName)
 
@@ -179,16 +186,15 @@ Public Class Form3_panels
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' Indexes follow the order the items were added in Load, so 0 is Dashboard and 1 is Cubo
-        ' only when both were added.
-        If ComboBox1.SelectedIndex = 0 Then
+        ' The selected item is matched by its text, since which items exist depends on asistema.
+        If CStr(ComboBox1.SelectedItem) = "Dashboard" Then
             Label11.Text = "Todos principais componentes como: " & vbCr &
                 "- Dashboard (gráficos, cartões, grades, indicadores, etc);" & vbCr &
                 "- BI Online (tabela dinâmica online);" & vbCr &
                 "- Mapa de Vias;" & vbCr &
                 "- Linha do Tempo;" & vbCr &
                 "- e Relatório."
-        ElseIf ComboBox1.SelectedIndex = 1 Then
+        ElseIf CStr(ComboBox1.SelectedItem) = "Cubo" Then
             Label11.Text = "Projeto do tipo Cubo, com dados de acesso Offline, para grande volumes." & vbCr &
                 " (visualização semelhante uma tabela dinâmica - uso windows)."
         End If
