@@ -78,7 +78,7 @@ Public Class form_exportar
                         If n = 10 Then pbProgresso.Value = 5
                         'copia arquivos de configuração dos projeto e seus configs de ios
                         'config_projeto e configp_projeto
-                        If File.Exists(pastaprojeto & "\" & nome_projeto & "\config_" & nome_projeto & ".ini") Then File.Delete(pastaprojeto & "\" & nome_projeto & "\config_" & nome_projeto & ".ini")
+                        If File.Exists(xpath & "\" & nome_projeto & "_" & nome_pasta_data & "\" & nome_projeto & "\config_" & nome_projeto & ".ini") Then File.Delete(xpath & "\" & nome_projeto & "_" & nome_pasta_data & "\" & nome_projeto & "\config_" & nome_projeto & ".ini")
                         If n = 10 Then
                             ' The file is rewritten with Encoding.Default, the system ANSI code
                             ' page, so accented text keeps the same bytes.
@@ -200,6 +200,8 @@ Public Class form_exportar
                                     pbProgresso.Value = pbProgresso.Value + 3
 
                                 Catch ex As Exception
+                                    MessageBox.Show(ActiveForm, ex.Message)
+                                    Exit Sub
 
                                 End Try
                                 Directory.Delete(xpath & "\" & nome_projeto, True)
