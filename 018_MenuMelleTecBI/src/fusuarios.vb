@@ -1,4 +1,6 @@
 Public Class fusuarios
+    ' The selected user's stored rights (ADM or developer), read when the user is selected.
+    Private alvoadm As Boolean
 
     Private Sub fusuarios_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim configuracao As String
@@ -52,7 +54,7 @@ Public Class fusuarios
                 Dim mast_ As Object
                 mast_ = splash.TextBox1.Text
                 text2.Items.Add(mast_)
-                text2.SelectedItem = 1
+                text2.SelectedIndex = 0
                 ComboBox1.Visible = False
                 GroupBox2.Visible = False
                 Label5.Visible = False
@@ -125,18 +127,6 @@ Public Class fusuarios
             End If
         End If
 
-        SQL = "delete from projetos where usuario='" & SqlTexto(Me.text2.Text) & "'"
-        Form1.ExecutaSQLScalar(SQL, menuu)
-
-        Dim i As Integer
-        For i = 0 To List6.Items.Count - 1
-            If List6.GetSelected(i) = True Then
-                sqlm = ("Insert into projetos (usuario, nomeprojeto) values ('" & SqlTexto(text2.Text) & "','" & SqlTexto(List6.Items(i)) & "')")
-                Form1.ExecutaSQLScalar(sqlm, menuu)
-            End If
-        Next
-
-
         Dim perftela As String = ""
         If RadioButton1.Checked Then
             perftela = "d"
@@ -162,6 +152,17 @@ Public Class fusuarios
             End If
 
         End If
+
+        SQL = "delete from projetos where usuario='" & SqlTexto(Me.text2.Text) & "'"
+        Form1.ExecutaSQLScalar(SQL, menuu)
+
+        Dim i As Integer
+        For i = 0 To List6.Items.Count - 1
+            If List6.GetSelected(i) = True Then
+                sqlm = ("Insert into projetos (usuario, nomeprojeto) values ('" & SqlTexto(text2.Text) & "','" & SqlTexto(List6.Items(i)) & "')")
+                Form1.ExecutaSQLScalar(sqlm, menuu)
+            End If
+        Next
 
 
 
@@ -209,13 +210,13 @@ Public Class fusuarios
         End If
 
         ' nao pode excluir usu. ADM nem Desenvolvedor
-        If perfildesenv = "S" And (CheckBox3.Checked Or CheckBox1.Checked) Then
+        If perfildesenv = "S" And (CheckBox3.Checked Or CheckBox1.Checked Or alvoadm) Then
             MsgBox("Usuario desenvolvedor não pode excluir usuário ADM nem Desenvolvedor !")
             Exit Sub
         End If
 
         If xger = "S" Then
-            If CheckBox3.Checked Or CheckBox1.Checked Then
+            If CheckBox3.Checked Or CheckBox1.Checked Or alvoadm Then
                 MsgBox("Usuario Gerente somente pode excluir outro usuario gerente ou cliente!")
                 Exit Sub
             End If
@@ -318,6 +319,7 @@ Public Class fusuarios
                 IO.File.Delete(arquivo)
             End If
 
+            ComboBox1.Items.Remove(ComboBox2.Text)
             ComboBox2.Items.RemoveAt(ComboBox2.SelectedIndex)
 
             arquivo = Form1.pastaprojeto & "\configs\" & projeto & "_grupos.ini"
@@ -362,7 +364,9 @@ Public Class fusuarios
         Dim i, j As Integer
         sql = "Select * from " & sqlu & " where usuario='" & SqlTexto(text2.Text) & "'"
         dr = Form1.odatareader1(sql, conexaou, 0)
+        alvoadm = False
         If dr.Read Then
+            alvoadm = dr.Item("potimizacao").ToString = "S" Or dr.Item("somenteorca").ToString = "S"
             Text1.Enabled = True
             Text1.Text = dr.Item("senha")
             ComboBox1.Text = IIf(IsDBNull(dr.Item("variavel1")) = True, "", dr.Item("variavel1"))
