@@ -142,6 +142,7 @@ Public Class splash
         If Trim(INIRead(spath, projeto, "nologin", "True")) = "True" Then
             Form1.ShowDialog()
             Me.Close()
+            Exit Sub
         End If
 
         If TextBox1.Text <> "" And TextBox2.Text <> "" Then
@@ -208,7 +209,7 @@ Public Class splash
             cmd.Parameters.AddWithValue("?", If(valor, ""))
         Next
         conn.Open()
-        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
+        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         ExecutaSQLDataReaderoParam = dr
     End Function
 
