@@ -124,6 +124,8 @@ Partial Public Class form4_projeto
         Dim spath5 As String
         Dim spath3 As String
 
+        ComboBoxEdit4.Properties.Items.Clear()
+        ComboBoxEdit1.Properties.Items.Clear()
         For Each familia In FontFamily.Families
             ComboBoxEdit4.Properties.Items.Add(familia.Name)
             ComboBoxEdit1.Properties.Items.Add(familia.Name)
