@@ -348,7 +348,7 @@ Partial Public Class form4_projeto
         ' already created in place.
         For Each fileTemplate In filesTemplate
 
-            File.Copy(fileTemplate, fileTemplate.Replace(anterior, projeto))
+            File.Copy(fileTemplate, form1.pastaprojeto & "\" & pasta & "\Templates\" & Path.GetFileName(fileTemplate).Replace(anterior, projeto))
 
         Next
 
