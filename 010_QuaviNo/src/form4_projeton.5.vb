@@ -178,8 +178,8 @@ Partial Public Class form4_projeton
             If Trim(TextBox48.Text) <> "" Then
                 Dim infoFile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(pastaprojeto & "\JallaTix64.exe")
                 Dim d As Date = CDate(infoFile.LastWriteTime.ToShortDateString())
-                ' A non-empty version text is appended to the main window title.
-                form1.Text = form1.Text & " - " & TextBox48.Text
+                ' A non-empty version text is appended to the main window title, once.
+                If Not form1.Text.EndsWith(" - " & TextBox48.Text) Then form1.Text = form1.Text & " - " & TextBox48.Text
             End If
             Call INIWrite(sPath, projeto, "ulimite", TextBox38.Text, False)
             Call INIWrite(spath1, "section", "editarmanual", CheckBox38.Checked, False)
