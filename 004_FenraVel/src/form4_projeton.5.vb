@@ -259,7 +259,7 @@ Partial Public Class form4_projeton
             INIWrite(spath1, "section", "cversao", TextBox48.Text, False)
             If Trim(TextBox48.Text) <> "" Then
                 Dim pasta As Date = My.Computer.FileSystem.GetFileInfo(pastaprojeto + "\" + fenravel).LastWriteTime.ToShortDateString
-                If nform IsNot Nothing Then
+                If nform IsNot Nothing AndAlso Not nform.Text.EndsWith(" - " + TextBox48.Text) Then
                     nform.Text = nform.Text + " - " + TextBox48.Text
                 End If
             End If
