@@ -286,8 +286,16 @@ Partial Public Class form4_projeton
         param = "?chave=" & TextBox53.Text & "&chavepropria=" & TextBox54.Text
 
         Dim client As New Net.WebClient
-        ' Network or HTTP failures raise an exception that is not caught in this method.
-        Dim dadosxml As String = client.DownloadString(url & param)
+        ' A network or HTTP failure is shown and ends the check.
+        Dim dadosxml As String = ""
+        Try
+            dadosxml = client.DownloadString(url & param)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        Finally
+            client.Dispose()
+        End Try
 
         Dim resp As Integer
         Dim contra As Integer
