@@ -123,6 +123,25 @@ Public Class ProjectMenuTests
         Assert.Equal("demo", Module1.projeto)
     End Sub
 
+    ''' <summary>010's project settings form4_projeto (what Form_tfiltro opens when the value filters fail in desenv).</summary>
+    <Fact>
+    Public Sub Projeto_SaveAs_CopiesTheCubeNamedOnTheLayoutsLastLine()
+        ' the tab's cube is named on the layout's last line, in the case of its folder (the tab's
+        ' folder as this form names it)
+        Directory.Move(Path.Combine(pasta, "demo", "ini", "Tabpage1"), Path.Combine(pasta, "demo", "ini", "TabPage1"))
+        File.WriteAllLines(Path.Combine(pasta, "demo", "ini", "TabPage1", "layout.ini"), {"[bi_1]", "left=10", "nomeinterno=Vendas"})
+        Directory.Move(Path.Combine(pasta, "BI", "vendas"), Path.Combine(pasta, "BI", "Vendas"))
+        Dim novo = "t44" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using p As New form4_projeto
+            p.Show()
+            Responde(Sub() p.SalvarComoToolStripMenuItem1.PerformClick(), Nothing, novo, "Vendas Dois")
+        End Using
+        Assert.Contains(dialogos, Function(d) d.Contains("Projeto novo criado"))
+        Assert.True(File.Exists(Path.Combine(pasta, "BI", novo, "dimension.txt")))
+        Assert.Equal(novo, INIRead(Path.Combine(pasta, novo, "ini", "TabPage1", "layout.ini"), "bi_1", "nomeinterno", ""))
+        Assert.Equal("demo", Module1.projeto)
+    End Sub
+
     <Fact>
     Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
         File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
