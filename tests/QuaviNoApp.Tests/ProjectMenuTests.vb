@@ -143,6 +143,24 @@ Public Class ProjectMenuTests
     End Sub
 
     <Fact>
+    Public Sub Projeto_WebServiceCheck_ShowsThatNoServiceAnswers()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop() ' nothing answers there
+        Using p As New form4_projeto
+            p.Show()
+            p.TabControl1.SelectedTab = p.TabPage9
+            p.TextBox51.Text = "http://127.0.0.1:" & porta & "/ws"
+            p.TextBox53.Text = "chave1"
+            p.TextBox54.Text = "propria1"
+            Responde(Sub() p.Button10.PerformClick(), Nothing)
+        End Using
+        Assert.Single(dialogos) ' the error
+        Assert.DoesNotContain(dialogos, Function(d) d.Contains("Acesso autorizado!"))
+    End Sub
+
+    <Fact>
     Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
         File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
         Dim lista As New List(Of String)
