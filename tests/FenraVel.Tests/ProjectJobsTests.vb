@@ -238,6 +238,25 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub ProjectSettings_WebServiceCheck_ShowsThatNoServiceAnswers()
+        Dim port As Integer = FreePort() ' nothing answers there
+        Dim erro As Exception = Nothing
+        Dim shown = Settings(AdminWith("demo"), DialogResult.OK,
+                             Sub(p)
+                                 p.TextBox51.Text = "http://127.0.0.1:" & port & "/ws"
+                                 p.TextBox53.Text = "chave1"
+                                 p.TextBox54.Text = "propria1"
+                                 Try
+                                     Clica(p.Button10)
+                                 Catch ex As Exception
+                                     erro = ex
+                                 End Try
+                             End Sub)
+        Assert.Null(erro)
+        Assert.DoesNotContain(shown, Function(x) x.Contains("Acesso autorizado!"))
+    End Sub
+
+    <Fact>
     Public Sub Connections_Test_OpensTheProjectDatabase()
         ' MariaDB of .ci/services, through the MySQL provider (the Devart stand-in).
         Dim feito As Boolean = False
