@@ -390,12 +390,19 @@ Partial Public Class form4_projeton
 
         retorno = Trim(Me.ListBox1.SelectedItem & "_email")
 
+        If Me.ListBox1.SelectedIndex < 0 Then Exit Sub
+        Dim nome As String = Trim(Me.ListBox1.SelectedItem)
 
         INIDelete(sPath, retorno, "titulo")
         INIDelete(sPath, retorno, "usuarios")
         INIDelete(sPath, retorno, "abas")
+        INIDelete(sPath, retorno, "itens")
+        INIDelete(sPath, retorno, "somenteimagem")
+        INIDelete(sPath, retorno, "somenteanexo")
+        INIDelete(sPath, retorno, "paisagem")
+        INIDelete(sPath, retorno, "ajustar")
+        If File.Exists(pastaprojeto & "\TXTs\" & projeto & "\" + retorno) Then File.Delete(pastaprojeto & "\TXTs\" & projeto & "\" + retorno)
 
-        ' Removal uses the selected index, so a script must be selected first.
         Me.ListBox1.Items.RemoveAt(Me.ListBox1.SelectedIndex)
 
         itens = ""
@@ -409,7 +416,7 @@ Partial Public Class form4_projeton
         Next
 
         INIWrite(sPath, projeto, "emails_scripts", itens, False)
-        MsgBox("Script " & Trim(Me.ListBox1.SelectedItem) & acha_idioma(" removido!", Nothing, 0))
+        MsgBox("Script " & nome & acha_idioma(" removido!", Nothing, 0))
     End Sub
 
 
@@ -423,10 +430,11 @@ Partial Public Class form4_projeton
 
         Try
             Try
-                ' A failed copy is ignored. The load below then uses whatever file of that name is
-                ' already in images, and throws if there is none.
+                ' A copy onto the same file is ignored, and the load below then uses the file
+                ' already in images. Any other failed copy is reported.
                 File.Copy(Me.Open1.FileName, pastaprojeto & "\images\" & nomex, True)
             Catch ex As Exception
+                If Not String.Equals(Path.GetFullPath(Me.Open1.FileName), Path.GetFullPath(pastaprojeto & "\images\" & nomex), StringComparison.OrdinalIgnoreCase) Then Throw
             End Try
 
             nomexp = fquemm(Me.ComboBox8.SelectedIndex)
