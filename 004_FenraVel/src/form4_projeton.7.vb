@@ -396,15 +396,20 @@ Partial Class form4_projeton
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
 
         Dim email As String = Trim(ListBox1.SelectedItem & "_email")
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
 
-        ' Only these three keys are removed. The other keys in the section and the body text file
-        ' stay on disk.
         INIDelete(sPath, email, "titulo")
         INIDelete(sPath, email, "usuarios")
         INIDelete(sPath, email, "abas")
+        INIDelete(sPath, email, "itens")
+        INIDelete(sPath, email, "somenteimagem")
+        INIDelete(sPath, email, "somenteanexo")
+        INIDelete(sPath, email, "paisagem")
+        INIDelete(sPath, email, "ajustar")
+        INIDelete(sPath, email, "xls")
+        If File.Exists(pastaprojeto & "\TXTs\" & projeto & "\" & email) Then File.Delete(pastaprojeto & "\TXTs\" & projeto & "\" & email)
 
-        ' The name is read before RemoveAt because the removal changes the selection. A script
-        ' must be selected, since RemoveAt(-1) throws.
+        ' The name is read before RemoveAt because the removal changes the selection.
         Dim nome As String = Trim(ListBox1.SelectedItem)
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
 
@@ -434,12 +439,12 @@ Partial Class form4_projeton
         Try
 
             ' Image.FromFile keeps its file open while the image is alive, so overwriting an icon
-            ' already in use can fail. The copy error is ignored and the file already in the
-            ' folder is loaded instead.
+            ' already in use can fail. A copy onto the same file is ignored and the file already
+            ' in the folder is loaded; any other failed copy is reported.
             Try
                 File.Copy(Open1.FileName, pastaprojeto & "\images\" & arquivo, True)
             Catch ex As Exception
-
+                If Not String.Equals(Path.GetFullPath(Open1.FileName), Path.GetFullPath(pastaprojeto & "\images\" & arquivo), StringComparison.OrdinalIgnoreCase) Then Throw
             End Try
 
 
