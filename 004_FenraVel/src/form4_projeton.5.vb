@@ -161,7 +161,7 @@ Partial Public Class form4_projeton
         If TextBox50.Text = "" And ComboBox3.Text <> "" Then
             MsgBox(acha_idioma("Arquivo de licenciamento com expiração gerado no caminho: ", Nothing, 0) + spathexp)
         End If
-        grava_auditoria(projeto, "projeto", GlobalVariables.LoginName, "novo")
+        If TextBox1.Enabled Then grava_auditoria(projeto, "projeto", GlobalVariables.LoginName, "novo")
         ' sPath is only pointed at this project's config file at 170. These two keys therefore go
         ' to whatever file sPath named on entry, and moving this block below 170 would change the
         ' file that receives them.
