@@ -110,6 +110,9 @@ Partial Public Class form5n_abas
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_email", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_email"), False)
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_sms", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_sms"), False)
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_fator", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_fator"), False)
+                    For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                        INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & k, INI.INIRead(p, projeto, "tabpages" & Trim(i) & k), False)
+                    Next
                     ' A folder that is missing or cannot be moved is skipped without stopping the
                     ' renumbering.
                     Try
@@ -126,6 +129,9 @@ Partial Public Class form5n_abas
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_email")
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_sms")
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_fator")
+                For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                    INI.INIDelete(p, projeto, "tabpages" & Trim(t) & k)
+                Next
                 INI.INIWrite(p, projeto, "tabpages", Trim(form1.TabControl1.TabPages.Count), False)
 
                 MessageBox.Show(Form.ActiveForm, "Exclusão concluida! O sistema será reiniciado.", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -139,6 +145,7 @@ Partial Public Class form5n_abas
                 aProcess.Start()
                 End
             Catch ex As Exception
+                MsgBox("Erro ao excluir: " & ex.Message)
             End Try
         End If
     End Sub
