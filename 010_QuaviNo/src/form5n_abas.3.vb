@@ -173,14 +173,20 @@ Partial Public Class form5n_abas
                     ' project's user.mdb path.
                     Dim oconUSER = oconexao(Replace(conexaou, "MDBPath", stringconUSER), "", tipoUSER, "")
                     oconUSER.Open()
-                    Dim ocmdUSER = ocommand(sqlu, oconUSER, "", "", tipoUSER, "")
-                    Dim ordUSER = odatareader(ocmdUSER, tipoUSER)
-
-                    Do While ordUSER.Read
-                        ' Only the first column of each row becomes a list entry.
-                        List6.Items.Add(ordUSER(0))
-                    Loop
-                    oconUSER.Close()
+                    Try
+                        Dim ocmdUSER = ocommand(sqlu, oconUSER, "", "", tipoUSER, "")
+                        Dim ordUSER = odatareader(ocmdUSER, tipoUSER)
+                        Try
+                            Do While ordUSER.Read
+                                ' Only the first column of each row becomes a list entry.
+                                List6.Items.Add(ordUSER(0))
+                            Loop
+                        Finally
+                            ordUSER.Close()
+                        End Try
+                    Finally
+                        oconUSER.Close()
+                    End Try
 
                 Catch exsql As Exception
                     MessageBox.Show(Form.ActiveForm, exsql.Message)
@@ -356,9 +362,14 @@ Partial Public Class form5n_abas
                         Dim ocon = oconexao(conexaou, "", tipou, "")
                         Dim ordu = ExecutaSQLDataReader(sql, conexaou, tipou, False, ocon)
 
-                        If ordu.read Then
-                            usuarios = ordu("usuarios")
-                        End If
+                        Try
+                            If ordu.read Then
+                                usuarios = ordu("usuarios")
+                            End If
+                        Finally
+                            ordu.Close()
+                            ocon.Close()
+                        End Try
                     Else
                         usuarios = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios"))
                     End If
@@ -383,16 +394,16 @@ aquitab:
                     ComboBox1.Items.Add("Tabpages" & Trim(i))
                     textbox1.Items.Add("Tabpages" & Trim(i))
                 End If
-                ' The active tab in form1 is 0-based while i is 1-based, and selecttab is recorded
-                ' even when that tab was not added.
+                ' The active tab in form1 is 0-based while i is 1-based. form1 shows only the
+                ' login's tabs, so its page index is also the tab's place in this list.
                 If i = form1.TabControl1.SelectedTabPageIndex + 1 Then
                     selecttab = i
 
                 End If
             Next
             ' Setting SelectedIndex raises ComboBox1_SelectedIndexChanged, which loads every field
-            ' and reads sPath1, so sPath1 must already be set above. selecttab is a 1-based tab
-            ' number, so tab 3 selects item 2; if no tab matched, selecttab stays 0 and the index
+            ' and reads sPath1, so sPath1 must already be set above. selecttab is form1's 1-based
+            ' page number, so page 3 selects item 2; if no tab matched, selecttab stays 0 and the index
             ' becomes -1, leaving nothing selected.
             If selecttab - 1 < ComboBox1.Items.Count Then
                 ComboBox1.SelectedIndex = selecttab - 1
