@@ -88,10 +88,14 @@ Partial Class form5n_abas
         Dim antigo_cenario As String = pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "")
         Dim antigo_cenario_old As String = pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "") & "_old"
 
-        ' Directory.Move fails if the target exists, so an "_old" folder left over from an earlier
-        ' run is deleted first.
+        ' Directory.Move fails if the target exists, so "_old" folders left over from an earlier
+        ' run are deleted first.
         If Directory.Exists(antigo_old) = True Then
             Directory.Delete(antigo_old, True)
+        End If
+
+        If Directory.Exists(antigo_cenario_old) = True Then
+            Directory.Delete(antigo_cenario_old, True)
         End If
 
         Directory.Move(antigo, antigo_old)
