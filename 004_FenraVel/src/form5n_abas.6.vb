@@ -234,9 +234,10 @@ Partial Public Class form5n_abas
 
         Dim opc As String = pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "")
         Dim npc As String = pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "") & "_old"
-        ' Directory.Move throws if the target exists, so a leftover "_old" folder is removed
+        ' Directory.Move throws if the target exists, so leftover "_old" folders are removed
         ' first.
         If Directory.Exists(npt) Then Directory.Delete(npt, True)
+        If Directory.Exists(npc) Then Directory.Delete(npc, True)
         Directory.Move(opt, npt)
         If Directory.Exists(opc) Then Directory.Move(opc, npc)
 
