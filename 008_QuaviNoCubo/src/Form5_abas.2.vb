@@ -287,10 +287,13 @@ Partial Public Class Form5_abas
         Dim cconto1 As String = pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "") & "_old"
 
 
-        ' Directory.Move throws when the destination exists, so a leftover _old folder from an
-        ' earlier run is removed first.
+        ' Directory.Move throws when the destination exists, so leftover _old folders from an
+        ' earlier run are removed first.
         If Directory.Exists(ctd) Then
             Directory.Delete(ctd, True)
+        End If
+        If Directory.Exists(cconto1) Then
+            Directory.Delete(cconto1, True)
         End If
         ' Renaming to _old frees the Tabpage<o> folder name before the other tabs shift, so none
         ' of them is moved onto a name still in use.
