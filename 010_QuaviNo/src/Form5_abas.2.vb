@@ -71,10 +71,13 @@ Partial Public Class Form5_abas
         Dim b As String = form1.pastaprojeto & "\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "") & "_old"
         Dim c As String = form1.pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "")
         Dim d As String = form1.pastaprojeto & "\cenarios\" & projeto & "\ini\" & ComboBox1.Text.Replace("s", "") & "_old"
-        ' A leftover "_old" folder is removed first because Directory.Move fails when the
+        ' Leftover "_old" folders are removed first because Directory.Move fails when the
         ' destination already exists.
         If Directory.Exists(b) Then
             Directory.Delete(b, True)
+        End If
+        If Directory.Exists(d) Then
+            Directory.Delete(d, True)
         End If
 
         ' The moving page is parked under "_old" to free its slot, so the neighbours can shift
