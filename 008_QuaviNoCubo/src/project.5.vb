@@ -165,6 +165,7 @@ Partial Public Class project
 
     Private Sub SimpleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton4.Click
         Dim email As String = Trim(ListBox1.SelectedItem & "_email")
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
         ' Captured before RemoveAt, because SelectedItem no longer refers to this script after
         ' removal.
         Dim nomeScript As String = Trim(ListBox1.SelectedItem)
@@ -172,6 +173,7 @@ Partial Public Class project
         INIDelete(spath, email, "titulo")
         INIDelete(spath, email, "usuarios")
         INIDelete(spath, email, "abas")
+        If File.Exists(Application.StartupPath & "\TXTs\" & projeto & "\" & email) Then File.Delete(Application.StartupPath & "\TXTs\" & projeto & "\" & email)
 
         ' The script list in the INI is rewritten from the remaining items, in the same way as in
         ' SimpleButton3.
@@ -201,12 +203,12 @@ Partial Public Class project
         Else
             Try
                 Try
-                    ' A failed copy is ignored, so a file with the same name already in the images
-                    ' folder is still used. Only the bare file name is stored, relative to that
-                    ' folder.
+                    ' A copy onto the same file is ignored, so the file already in the images folder
+                    ' is used; any other failed copy is reported. Only the bare file name is
+                    ' stored, relative to that folder.
                     File.Copy(Open1.FileName, Application.StartupPath & "\images\" & lk, True)
                 Catch ex3 As Exception
-
+                    If Not String.Equals(Path.GetFullPath(Open1.FileName), Path.GetFullPath(Application.StartupPath & "\images\" & lk), StringComparison.OrdinalIgnoreCase) Then Throw
                 End Try
                 Dim que As String = fquemm(ComboBox8.SelectedIndex)
 
