@@ -220,7 +220,7 @@ Partial Public Class form4_projeto
             TextBox39.Text = ""
             Do While sw2.Peek <> -1
                 line1 = sw2.ReadLine()
-                TextBox39.Text = TextBox39.Text & " " & line1 & vbCrLf
+                TextBox39.Text = TextBox39.Text & line1 & vbCrLf
             Loop
             sw2.Close()
         End If
@@ -264,7 +264,7 @@ Partial Public Class form4_projeto
         ' The TXTs\<projeto> folder must already exist; StreamWriter does not create it. The body
         ' file is overwritten.
         Dim sw As New StreamWriter(path, False)
-        sw.WriteLine(TextBox39.Text)
+        sw.Write(TextBox39.Text)
         sw.Close()
 
         str = ""
@@ -345,8 +345,8 @@ Partial Public Class form4_projeto
     End Sub
 
     ''' <summary>
-    ''' Only the three INI keys are removed. The body text file and any generated batch file are
-    ''' left in place.
+    ''' The three INI keys and the body text file are removed. Any generated batch file is left
+    ''' in place.
     ''' </summary>
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
         If ListBox1.SelectedIndex < 0 Then Exit Sub
@@ -356,6 +356,7 @@ Partial Public Class form4_projeto
         INIDelete(form1.sPath, str2, "titulo")
         INIDelete(form1.sPath, str2, "usuarios")
         INIDelete(form1.sPath, str2, "abas")
+        If File.Exists(form1.pastaprojeto & "\TXTs\" & projeto & "\" & str2) Then File.Delete(form1.pastaprojeto & "\TXTs\" & projeto & "\" & str2)
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
         str = ""
         For i As Integer = 0 To ListBox1.Items.Count - 1
@@ -376,11 +377,11 @@ Partial Public Class form4_projeto
         Try
             Try
                 ' Image.FromFile keeps its source file locked while the image is alive, so
-                ' overwriting a file already shown in a menu can fail. The error is ignored on
-                ' purpose and the copy already in images is loaded below.
+                ' overwriting a file already shown in a menu can fail. A copy onto the same file is
+                ' ignored and the copy already in images is loaded below; any other is reported.
                 File.Copy(Open1.FileName, form1.pastaprojeto & "\images\" & ima, True)
             Catch ex As Exception
-
+                If Not String.Equals(Path.GetFullPath(Open1.FileName), Path.GetFullPath(form1.pastaprojeto & "\images\" & ima), StringComparison.OrdinalIgnoreCase) Then Throw
             End Try
             Dim quem As String = fquemm(ComboBox8.SelectedIndex)
             imagex.Image = Image.FromFile(form1.pastaprojeto & "\images\" & ima)
