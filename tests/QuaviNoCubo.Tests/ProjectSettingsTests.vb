@@ -47,4 +47,40 @@ Public Class ProjectSettingsTests
             Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("Digite os 3 campos WS requeridos!"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' form4_projeton's Agendar emails: Excluir with no script selected does nothing; a script
+    ''' saved and then deleted leaves no title, option or body for a new script of its name.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjetoN_EmailScript_DeletedLeavesNothingForANewOneOfItsName()
+        vmenu = False
+        Directory.CreateDirectory(Path.Combine(p.pasta, "TXTs", "demo"))
+        Dim nome = Function(d As Form)
+                       For Each caixa In d.Controls.OfType(Of TextBox)()
+                           caixa.Text = "diario" ' the InputBox's script name
+                       Next
+                       Return False
+                   End Function
+        Dim botao = Function(f As Form, n As String) CType(f.Controls.Find(n, True)(0), Button)
+        Using f As New form4_projeton
+            f.Show()
+            f.carrega()
+            f.TabControl1.SelectedTabPage = f.XtraTabPage9 ' "Agendar emails"
+            botao(f, "SimpleButton4").PerformClick() ' Excluir, no script selected
+            ProjetoDemo.Responde(DialogResult.OK, Sub() botao(f, "SimpleButton2").PerformClick(), usuario:=nome)
+            f.TextBox17.Text = "Vendas do dia"
+            f.TextBox39.Text = "Bom dia"
+            f.CheckBox44.Checked = True
+            ProjetoDemo.Responde(DialogResult.OK, Sub() botao(f, "SimpleButton3").PerformClick()) ' Salvar
+            ProjetoDemo.Dialogos.Clear()
+            ProjetoDemo.Responde(DialogResult.OK, Sub() botao(f, "SimpleButton4").PerformClick())
+            Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("Script diario removido!"))
+            ProjetoDemo.Responde(DialogResult.OK, Sub() botao(f, "SimpleButton2").PerformClick(), usuario:=nome)
+            Assert.Equal("diario", f.ListBox1.SelectedItem)
+            Assert.Equal("", f.TextBox17.Text)
+            Assert.Equal("", f.TextBox39.Text)
+            Assert.False(f.CheckBox44.Checked)
+        End Using
+    End Sub
 End Class
