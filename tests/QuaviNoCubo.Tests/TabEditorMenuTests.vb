@@ -46,4 +46,30 @@ Public Class TabEditorMenuTests
         Assert.Equal("Vendas 2", f.TabControl1.TabPages(f.TabControl1.TabPages.Count - 1).Text)
         Assert.Equal({"Vendas", "Vendas 2"}, grupos)
     End Sub
+
+    ''' <summary>
+    ''' Mover of tab 1 to place 2 with a scenario "_old" folder left by an earlier, interrupted move:
+    ''' the tab's folder and its scenarios go to place 2, tab 2's folder to place 1.
+    ''' </summary>
+    <Fact>
+    Public Sub Mover_WithALeftoverScenarioFolder_MovesTheTabWhole()
+        INIWrite(sPath, "demo", "tabpages", "2")
+        INIWrite(sPath, "demo", "tabpages2", "Metas")
+        Dim ini = Path.Combine(p.pasta, "demo", "ini")
+        Directory.CreateDirectory(Path.Combine(ini, "Tabpage2"))
+        Dim cenarios = Path.Combine(p.pasta, "cenarios", "demo", "ini")
+        Directory.CreateDirectory(Path.Combine(cenarios, "Tabpage1"))
+        File.WriteAllText(Path.Combine(cenarios, "Tabpage1", "vendas.lt"), "cenario")
+        Directory.CreateDirectory(Path.Combine(cenarios, "Tabpage1_old"))
+        Dim layout = File.ReadAllLines(p.layout)
+        Using ed As New Form5_abas
+            ed.Show()
+            ed.ComboBox1.SelectedItem = "Tabpages1"
+            ProjetoDemo.Responde(DialogResult.OK, Sub() ed.mover("2"))
+        End Using
+        Assert.Equal(layout, File.ReadAllLines(Path.Combine(ini, "Tabpage2", "layout.ini")))
+        Assert.True(File.Exists(Path.Combine(cenarios, "Tabpage2", "vendas.lt")))
+        Assert.True(Directory.Exists(Path.Combine(ini, "Tabpage1")))
+        Assert.False(Directory.Exists(Path.Combine(ini, "Tabpage1_old")))
+    End Sub
 End Class
