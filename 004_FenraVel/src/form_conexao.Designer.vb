@@ -109,7 +109,7 @@ Partial Class form_conexao
         '
         'ComboBox5
         '
-        Me.ComboBox5.Items.AddRange(New Object() {"SQL", "MySQL", "Oracle", "Firebird", "Postgre", "ODBC", "OLEDB", "JSON", "Sybase", "Hive", "XML", "SQLite", "Sybase", "MongoDB", "csv", "Hana"})
+        Me.ComboBox5.Items.AddRange(New Object() {"SQL", "MySQL", "Oracle", "Firebird", "Postgre", "ODBC", "OLEDB", "JSON", "Sybase", "Hive", "XML", "SQLite", "MongoDB", "csv", "Hana"})
         Me.ComboBox5.Location = New System.Drawing.Point(367, 124)
         Me.ComboBox5.Name = "ComboBox5"
         Me.ComboBox5.Size = New System.Drawing.Size(346, 286)

@@ -456,8 +456,7 @@ Public Class form_conexao
         End If
     End Sub
     ''' <summary>
-    ''' Returns the first matching index, or 0 when there is none. "Sybase" appears twice in the
-    ''' list, and only its first position is ever returned.
+    ''' Returns the first matching index, or 0 when there is none.
     ''' </summary>
     Function achai(ByVal txt As String) As Integer
         For i As Integer = 0 To ComboBox5.Items.Count - 1
