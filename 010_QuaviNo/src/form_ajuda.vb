@@ -86,10 +86,11 @@ Public Class form_ajuda
             tutorial(Me.MenuStrip1, "ajuda")
         End If
         idioma(Me, "ajuda")
-        ' The document is restored before the screen. Each assignment that matches a list item
-        ' raises SelectedIndexChanged and so calls seleciona.
+        ' The document is restored before the screen, then the language. Each assignment that
+        ' matches a list item raises SelectedIndexChanged and so calls seleciona.
         Me.ComboBox2.Text = Trim(INI.INIRead(sPath, projeto, "translate_doc", "", False, False))
         Me.ComboBox1.Text = Trim(INI.INIRead(sPath, projeto, "translate_tela", "", False, False))
+        Me.ComboBox3.Text = Trim(INI.INIRead(sPath, projeto, "translate_idioma", "", False, False))
 
     End Sub
 
@@ -186,6 +187,7 @@ Public Class form_ajuda
             End If
             If controle IsNot Nothing Then
                 varre(controle, manual)
+                If controle IsNot form1 Then controle.Dispose()
             End If
         Else
             ' Tutorial rows come straight from the file. Every line needs at least one "|", or
@@ -400,12 +402,14 @@ Public Class form_ajuda
                 Dim arquivoimp As New StreamReader(arquivo, System.Text.Encoding.UTF8)
                 Dim contlinha As Integer = 0
                 ' Each non-blank line goes to the next grid row. Blank lines are skipped without
-                ' advancing. A row with an empty first cell still consumes a line but is left
-                ' unchanged.
+                ' advancing. Rows with an empty first cell, which export leaves out, take no line.
                 ' Lines past the grid's last row are ignored.
                 While arquivoimp.Peek() <> -1 AndAlso contlinha < GridView2.Rows.Count
                     Dim linha As String = arquivoimp.ReadLine
                     If Trim(linha) <> "" Then
+                        While contlinha < GridView2.Rows.Count - 1 AndAlso Trim(GridView2.Rows(contlinha).Cells(0).Value) = ""
+                            contlinha = contlinha + 1
+                        End While
                         Dim dr As DataGridViewRow = GridView2.Rows(contlinha)
                         If Trim(dr.Cells(0).Value) <> "" Then
                             ' Tutorial has no Campo column, so the text replaces column 0. The
