@@ -74,11 +74,11 @@ Public Class form_ajuda
             tutorial(MenuStrip1, "ajuda")
         End If
         idioma(Me, "ajuda")
-        ' The document is set before the screen. Setting Text fires SelectedIndexChanged, so
-        ' ComboBox3 visibility is settled before ComboBox1 triggers a reload. The language is not
-        ' restored, so in Idioma mode the grid stays empty until a language is picked.
+        ' The document is set before the screen, and the language last. Setting Text fires
+        ' SelectedIndexChanged, so ComboBox3 visibility is settled before ComboBox1 triggers a reload.
         ComboBox2.Text = Trim(INI.INIRead(sPath, projeto, "translate_doc", "", False, False))
         ComboBox1.Text = Trim(INI.INIRead(sPath, projeto, "translate_tela", "", False, False))
+        ComboBox3.Text = Trim(INI.INIRead(sPath, projeto, "translate_idioma", "", False, False))
     End Sub
 
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
@@ -156,6 +156,7 @@ Public Class form_ajuda
             End If
             If Not form Is Nothing Then
                 varre(form, oldf)
+                If ComboBox1.Text <> "Tela Principal" Then form.Dispose()
             End If
         Else
             If Not oldf Is Nothing Then
@@ -353,12 +354,15 @@ Public Class form_ajuda
             If Trim(arq) <> "" Then
                 Dim objReader As New IO.StreamReader(arq, System.Text.Encoding.UTF8)
                 Dim I As Integer = 0
-                ' The n-th non-blank line goes to the n-th grid row. Rows with a blank column 0
-                ' still consume a line. If the file has more non-blank lines than the grid has
-                ' rows, the extra lines are ignored.
+                ' The n-th non-blank line goes to the n-th grid row. Rows with a blank column 0,
+                ' which Exportar leaves out, take no line. If the file has more non-blank lines than
+                ' the grid has rows, the extra lines are ignored.
                 Do While objReader.Peek() <> -1 AndAlso I < GridView2.Rows.Count
                     Dim texto As String = objReader.ReadLine()
                     If Trim(texto) <> "" Then
+                        Do While I < GridView2.Rows.Count - 1 AndAlso Trim(GridView2.Rows(I).Cells(0).Value) = ""
+                            I += 1
+                        Loop
                         Dim linha As DataGridViewRow = GridView2.Rows(I)
                         If Trim(linha.Cells(0).Value) <> "" Then
                             ' In Tutorial mode, column 0 is the tooltip, so it is overwritten.
