@@ -211,9 +211,13 @@ Public Class form_cenarios
             INIWrite(vpath, vgauge, slot, "")
 
         Else
-            grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
+            ' With no free slot (or no object) qualcenario gives Nothing, and a write with no key
+            ' would clear the tile's whole section.
             Dim c As String = qualcenario(grid1.CurrentRow.Cells(0).Value, "i")
-            INIWrite(vpath, vgauge, c, grid1.CurrentRow.Cells(0).Value)
+            If Trim(c) <> "" Then
+                grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
+                INIWrite(vpath, vgauge, c, grid1.CurrentRow.Cells(0).Value)
+            End If
         End If
 
     End Sub
@@ -693,7 +697,8 @@ Public Class form_cenarios
     End Sub
 
     ''' <summary>
-    ''' The .ini file of view cen in the tab's folder, named after the pivot grid or after nomeinterno.
+    ''' The file of view cen: for a pivot grid its .ini in the tab's folder, named after the grid;
+    ''' for a cube the .lt layout in the cube's folder, where Salvar writes it.
     ''' </summary>
     Private Function arquivo_cenario(cen As String) As String
         Dim nome As String = ""
@@ -701,7 +706,7 @@ Public Class form_cenarios
             Dim p As DevExpress.XtraPivotGrid.PivotGridControl = obj
             nome = p.Name
         Else
-            nome = INIRead(vpath, obj.Name, "nomeinterno")
+            Return form1.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno") & "\" & cen & ".lt"
         End If
         Dim s As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
