@@ -265,9 +265,13 @@ Public Class form_cenarios
             grid1.CurrentRow.DefaultCellStyle.BackColor = Color.White
             INIWrite(vpath, vgauge, vslot, "", False)
         Else
-            grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
+            ' With no free slot (or no object) qualcenario gives Nothing, and a write with no key
+            ' would clear the tile's whole section.
             Dim txtt As String = qualcenario(grid1.CurrentRow.Cells(0).Value, "i")
-            INIWrite(vpath, vgauge, txtt, grid1.CurrentRow.Cells(0).Value, False)
+            If Trim(txtt) <> "" Then
+                grid1.CurrentRow.DefaultCellStyle.BackColor = Color.Red
+                INIWrite(vpath, vgauge, txtt, grid1.CurrentRow.Cells(0).Value, False)
+            End If
         End If
     End Sub
     ''' <summary>
@@ -778,15 +782,15 @@ Public Class form_cenarios
         End If
     End Sub
     ''' <summary>
-    ''' The .ini file of view cen in the tab's folder, named after obj.Name for a pivot grid, or after
-    ''' nomeinterno otherwise.
+    ''' The file of view cen: for a pivot grid its .ini in the tab's folder, named after obj.Name;
+    ''' for a cube the .lt layout in the cube's folder, where Salvar writes it.
     ''' </summary>
     Private Function arquivo_cenario(cen As String) As String
         Dim vcan As String = ""
         If TypeOf obj Is PivotGridControl Then
             vcan = obj.Name
         Else
-            vcan = INIRead(vpath, obj.Name, "nomeinterno", "", False, False)
+            Return nform.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno", "", False, False) & "\" & cen & ".lt"
         End If
 
         Dim vtabid As String = ""
