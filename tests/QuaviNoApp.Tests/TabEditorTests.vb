@@ -100,4 +100,32 @@ Public Class TabEditorTests
         End Using
         Assert.Equal({"mensal"}, File.ReadAllLines(Path.Combine(pasta, "cenarios", "demo", "ini", "Tabpage1", "bi_1_cenarios.ini")))
     End Sub
+
+    ''' <summary>
+    ''' The cube tile's four views to open at start are taken: Selecionar para abrir on a fifth
+    ''' leaves the tile's settings in the tab's layout.ini as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub Scenarios_AFifthViewToOpen_KeepsTheTileSettings()
+        Dim f = Global.QuaviNo.My.MyProject.Forms.form1
+        f.carrega_tabpages()
+        Module1.tabp = f.TabControl1.TabPages(0)
+        f.vpathf()
+        vgauge = "bi_1"
+        INIWrite(vpath, "bi_1", "nomeinterno", "vendas")
+        Dim vistas = {"jan", "fev", "mar", "abr", "mai"}
+        Dim aba = Path.Combine(pasta, "cenarios", "demo", "ini", "Tabpage1")
+        Directory.CreateDirectory(aba)
+        For i = 0 To 4
+            File.WriteAllText(Path.Combine(aba, "bi_1_" & vistas(i) & ".ini"), "")
+            If i < 4 Then INIWrite(vpath, "bi_1", "cen_abrir" & If(i = 0, "", CStr(i + 1)), vistas(i))
+        Next
+        Using c As New form_cenarios(New AxCCubeX4.AxContourCubeX With {.Name = "bi_1"})
+            c.Show()
+            c.grid1.CurrentCell = c.grid1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "mai").Cells(0)
+            c.SelecionarParaAbrirToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("vendas", INIRead(vpath, "bi_1", "nomeinterno", ""))
+        Assert.Equal("abr", INIRead(vpath, "bi_1", "cen_abrir4", ""))
+    End Sub
 End Class
