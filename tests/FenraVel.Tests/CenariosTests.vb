@@ -53,4 +53,31 @@ Public Class CenariosTests
             INI.INIDeleteSec(vpath, "demo_bi_1")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Scenarios_AFifthViewToOpen_KeepsTheTileSettings()
+        AbreDemo()
+        nform.vpathf()
+        vgauge = "bi_1"
+        ' the tile's four views to open at start are taken; Selecionar para abrir on a fifth
+        Dim aba As String = Path.Combine(cenarios, "demo", "ini", "Tabpage1")
+        Directory.CreateDirectory(aba)
+        Dim vistas = {"jan", "fev", "mar", "abr", "mai"}
+        INI.INIWrite(vpath, "bi_1", "nomeinterno", "vendas")
+        For i = 0 To 4
+            File.WriteAllText(Path.Combine(aba, "bi_1_" & vistas(i) & ".ini"), "")
+            If i < 4 Then INI.INIWrite(vpath, "bi_1", "cen_abrir" & If(i = 0, "", CStr(i + 1)), vistas(i))
+        Next
+        Try
+            Using c As New form_cenarios(New AxCCubeX4.AxContourCubeX With {.Name = "bi_1"})
+                c.Show()
+                c.grid1.CurrentCell = c.grid1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "mai").Cells(0)
+                c.SelecionarParaAbrirToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal("vendas", INI.INIRead(vpath, "bi_1", "nomeinterno", "", False, False))
+            Assert.Equal("abr", INI.INIRead(vpath, "bi_1", "cen_abrir4", "", False, False))
+        Finally
+            INI.INIDeleteSec(vpath, "bi_1")
+        End Try
+    End Sub
 End Class
