@@ -109,7 +109,7 @@ Partial Public Class form_dashb
                 j3 = 0
                 ' Walks back to the nearest earlier line containing "]" and treats it as the
                 ' section header that owns this ODBC entry.
-                For i4 = i3 - 1 To 1 Step -1
+                For i4 = i3 - 1 To 0 Step -1
                     j3 = InStr(parts(i4), "]")
                     If j3 > 0 Then
                         pp3 = parts(i4)
@@ -169,7 +169,7 @@ Partial Public Class form_dashb
                 pp3g = ""
 
                 j3g = 0
-                For i4g = i3g - 1 To 1 Step -1
+                For i4g = i3g - 1 To 0 Step -1
                     j3g = InStr(partsg(i4g), "]")
                     If j3g > 0 Then
                         pp3g = partsg(i4g)
