@@ -261,9 +261,9 @@ Partial Public Class form_dashb
             tabela_etl.Enabled = False
             GroupBox1.Enabled = False
         Else
-            conexao_etl.Enabled = False
-            tabela_etl.Enabled = False
-            GroupBox1.Enabled = False
+            conexao_etl.Enabled = True
+            tabela_etl.Enabled = True
+            GroupBox1.Enabled = True
         End If
     End Sub
 
