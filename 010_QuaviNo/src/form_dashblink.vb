@@ -101,7 +101,7 @@ Public Class form_dashblink
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 '' acerta o caminho do odbc quando é local, para funcionar no form teste query
                 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True"" Then" Then
+                If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
                     strstring = decifrar(INIRead(spathg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
                     tipocon = decifrar(INIRead(spathg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
                 End If
@@ -269,7 +269,7 @@ Public Class form_dashblink
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '' acerta o caminho do odbc quando é local, para funcionar no form teste query
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-            If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True"" Then" Then
+            If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
                 strstring = decifrar(INIRead(spathg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
                 tipocon = decifrar(INIRead(spathg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
             End If
@@ -411,6 +411,7 @@ Public Class form_dashblink
         INIDelete(sPath, projeto, Label2.Text & "_linkchave")
         INIDelete(sPath, projeto, Label2.Text & "_linklink")
         INIDelete(sPath, projeto, Label2.Text & "_linkcampos")
+        INIDelete(sPath, projeto, Label2.Text & "_linksomar")
         MsgBox("Link externo desfeito!")
 
     End Sub
