@@ -348,12 +348,13 @@ Public Class form_dashblink
     End Sub
 
     Private Sub RemoverToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoverToolStripMenuItem.Click
-        ' Only these four keys are deleted. The clears below affect the screen until the form
+        ' Only these five keys are deleted. The clears below affect the screen until the form
         ' reloads from the file.
         INIDelete(sPath, projeto, Label2.Text & "_link")
         INIDelete(sPath, projeto, Label2.Text & "_linkchave")
         INIDelete(sPath, projeto, Label2.Text & "_linklink")
         INIDelete(sPath, projeto, Label2.Text & "_linkcampos")
+        INIDelete(sPath, projeto, Label2.Text & "_linksomar")
         ListBox1.ClearSelected()
         ListBox2.ClearSelected()
         ListBox3.ClearSelected()
