@@ -23,8 +23,8 @@ Public Class form_dashblinkcon
             ' happens here.
             For I As Integer = 0 To ListBox5.Items.Count - 1
                 For X As Integer = 0 To UBound(separar)
-                    ' The match is exact and case-sensitive.
-                    If Trim(CStr(ListBox5.Items(I))) = separar(X) Then
+                    ' Both sides are trimmed; the match is case-sensitive.
+                    If Trim(CStr(ListBox5.Items(I))) = Trim(separar(X)) Then
                         ' Define como selecionado
                         ListBox5.SetSelected(I, True)
                         Exit For
@@ -40,7 +40,7 @@ Public Class form_dashblinkcon
 
             For I As Integer = 0 To ListBox1.Items.Count - 1
                 For X As Integer = 0 To UBound(separar)
-                    If Trim(CStr(ListBox1.Items(I))) = separar(X) Then
+                    If Trim(CStr(ListBox1.Items(I))) = Trim(separar(X)) Then
                         ' Define como selecionado
                         ListBox1.SetSelected(I, True)
                         Exit For
