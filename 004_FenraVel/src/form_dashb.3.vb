@@ -410,7 +410,7 @@ Partial Public Class form_dashb
             INIWrite(sPath, projeto, nomedatasource & "_subjectemailetl", titulo, False)
             ' The title is appended to the email option with "=", so email "x@y" and title "T"
             ' give "/emailetl=x@y=T".
-            optEmail = optEmail & "=" & titulo
+            If optEmail <> "" Then optEmail = optEmail & "=" & titulo
         End If
         ' The BATs folder must already exist, because StreamWriter throws when the directory is
         ' missing.
