@@ -95,8 +95,8 @@ Partial Public Class form_dashb
         If Trim(subject) <> "" Then
             INI.INIWrite(sPath, projeto, nomedatasource & "_subjectemailetl", subject, False)
             ' The subject follows the email with "=", e.g. email a@b and subject X give
-            ' "/emailetl=a@b=X"; a subject alone gives "=X".
-            sp = sp & "=" & subject
+            ' "/emailetl=a@b=X"; a subject alone adds nothing.
+            If sp <> "" Then sp = sp & "=" & subject
         End If
 
         Dim arquivo = pastaprojeto & "\BATs\ETL_" & textbox1.Text & ".bat"
@@ -163,7 +163,7 @@ Partial Public Class form_dashb
         Dim subject = InputBox("Titulo email (opcional): ", "", INI.INIRead(sPath, projeto, nomedatasource & "_subjectemailetl"))
         If Trim(subject) <> "" Then
             INI.INIWrite(sPath, projeto, nomedatasource & "_subjectemailetl", subject, False)
-            sp = sp & "=" & subject
+            If sp <> "" Then sp = sp & "=" & subject
         End If
         Dim proc = New Process()
         proc.StartInfo.WorkingDirectory = pastaprojeto
