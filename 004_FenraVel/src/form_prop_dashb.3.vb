@@ -599,11 +599,10 @@ Partial Public Class form_prop_dashb
             Try
                 Using novoDashboard1 As DashboardDesigner = New DashboardDesigner()
                 novoDashboard1.LoadDashboard(padrao)
-                ' The current scheme is cleared before copying. If the loaded file has no scheme,
-                ' the dashboard is left with none.
-                nform.dash.Dashboard.ColorScheme.Clear()
-
+                ' The current scheme is cleared only when the loaded file has one, so otherwise the
+                ' dashboard keeps its own.
                 If novoDashboard1.Dashboard.ColorScheme.Count > 0 Then
+                    nform.dash.Dashboard.ColorScheme.Clear()
 
                     For c As Integer = 0 To novoDashboard1.Dashboard.ColorScheme.Count - 1
                         nform.dash.Dashboard.ColorScheme.Add(novoDashboard1.Dashboard.ColorScheme(c))
@@ -649,6 +648,7 @@ Partial Public Class form_prop_dashb
 
         ' compname must name a chart item. The TryCast yields Nothing for other item types.
         Dim itemGrafico As ChartDashboardItem = TryCast(painel.Items(compname), ChartDashboardItem)
+        If itemGrafico Is Nothing Then Exit Sub
 
         fo.ComboBox1.Items.Clear()
         fo.ComboBox2.Items.Clear()
