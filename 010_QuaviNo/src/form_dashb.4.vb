@@ -469,8 +469,8 @@ Partial Public Class form_dashb
         If Trim(tituloe) <> "" Then
             INI.INIWrite(sPath, projeto, nomedatasource + "_subjectemailetl", tituloe, False)
             ' With email E and subject T the arguments become "/emailetl=E=T". A subject without
-            ' an email adds only "=T".
-            parame = parame + "=" + tituloe
+            ' an email adds nothing.
+            If parame <> "" Then parame = parame + "=" + tituloe
         End If
 
         ' The batch file sits in the project's BATs folder and is overwritten on each run. The
