@@ -392,6 +392,30 @@ Public Class ProjectMenuTests
         Assert.Equal(pasta & "\pub", INIRead(pasta & "\Configs\ftp_demo_intranet.ini", "demo", "publicar_pasta"))
     End Sub
 
+    ''' <summary>
+    ''' Fonte de Dados (form_dashb): a connection whose section opens the global settings file is
+    ''' listed; Gerar Script ETL with an e-mail title but no address runs the data source's own ETL.
+    ''' </summary>
+    <Fact>
+    Public Sub DataSource_ListsTheFirstSectionsConnectionAndTheEtlScriptKeepsTheName()
+        File.WriteAllText(spathg, "[vendas_pg]" & vbCrLf & "nome_stringODBC=x" & vbCrLf & File.ReadAllText(spathg))
+        Directory.CreateDirectory(Path.Combine(pasta, "BATs"))
+        Principal()
+        Dim conexoes As New List(Of String)
+        Using d As New form_dashb
+            ' the e-mail asked for is left blank, the title is given
+            Responde(Sub()
+                         d.Show()
+                         conexoes.AddRange(d.ComboBox1.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+                         d.textbox1.Text = "vendas_ds"
+                         d.textbox5.Text = "select * from vendas"
+                         d.GerarScriptETLToolStripMenuItem.PerformClick()
+                     End Sub, Nothing, "", "Diario")
+        End Using
+        Assert.Contains("vendas_pg", conexoes)
+        Assert.Equal("..\quavino.exe cliente/demo/etl=vendas_ds", File.ReadAllLines(Path.Combine(pasta, "BATs", "ETL_vendas_ds.bat"))(0))
+    End Sub
+
     <Fact>
     Public Sub Idioma_ReverseLookupGoesPastALineWithoutSeparator()
         Assert.Equal("Salvar", acha_idioma("Save", {"[menu]", "Salvar|Save"}, 2))
