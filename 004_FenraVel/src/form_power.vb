@@ -108,6 +108,7 @@ Public Class form_power
         If open1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Label2.Text = open1.FileName
             INIWrite(sPath, projeto, "ppt", Label2.Text, False)
+            If GridView1.Columns.Count = 0 Then carrega_grid()
         End If
     End Sub
 
@@ -196,6 +197,7 @@ Public Class form_power
                         fimg = pastaprojeto & "\temp\" & naba & ".bmp"
                         ' With the system's separator: Mono's libgdiplus takes the path as written.
                         bm.Save(Replace(fimg, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
+                        bm.Dispose()
                         ' A blank or non-numeric width or height falls back to the captured
                         ' control's own size.
                         If Not IsNumeric(w) Then
@@ -220,6 +222,7 @@ Public Class form_power
                                 tabp.Controls(obj).DrawToBitmap(bm, tabp.Controls(obj).ClientRectangle)
                                 fimg = pastaprojeto & "\temp\" & naba & "_" & obj & ".jpg"
                                 bm.Save(Replace(fimg, "\", Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
+                                bm.Dispose()
                             End If
                             If Not IsNumeric(w) Then
                                 w = tabp.Controls(obj).Width
@@ -257,7 +260,7 @@ Public Class form_power
                     If Not IsNumeric(nesq) Then nesq = 0
                     If Not IsNumeric(dir) Then dir = 0
                     Dim pic2 As Arctorus.Documents.Picture = Arctorus.Documents.Shape.CreatePicture()
-                    Dim streamimg As New System.IO.FileStream(fimg, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    Dim streamimg As New System.IO.MemoryStream(File.ReadAllBytes(fimg))
                     pic2.FromStream(streamimg)
                     Dim rec As New RectangleF(nesq, dir, w, h)
                     pic2.Bounds = rec
@@ -299,9 +302,13 @@ Public Class form_power
             End If
             If File.Exists(npptt) Then
                 ' DocumentCallBack sets the pixel size and keyword on the template-based output.
-                pptExporter.Export(New System.IO.FileStream(npptt, System.IO.FileMode.Open), New System.IO.FileStream(nomeppt, System.IO.FileMode.Create), AddressOf DocumentCallBack)
+                Using fsModelo As New System.IO.FileStream(npptt, System.IO.FileMode.Open), fsSaida As New System.IO.FileStream(nomeppt, System.IO.FileMode.Create)
+                    pptExporter.Export(fsModelo, fsSaida, AddressOf DocumentCallBack)
+                End Using
             Else
-                Presentation1.Save(ExportType.Pptx, New System.IO.FileStream(nomeppt, System.IO.FileMode.CreateNew, System.IO.FileAccess.ReadWrite))
+                Using fsSaida As New System.IO.FileStream(nomeppt, System.IO.FileMode.CreateNew, System.IO.FileAccess.ReadWrite)
+                    Presentation1.Save(ExportType.Pptx, fsSaida)
+                End Using
             End If
             Presentation1 = Nothing
             pptExporter = Nothing
