@@ -19,10 +19,10 @@ Public Class form_rank
     End Sub
 
     ''' <summary>
-    ''' ItemClicked fires for every menu item, so Confirmar and Cancelar Ranking also close the
-    ''' form.
+    ''' ItemClicked fires for every menu item; Confirmar and Cancelar Ranking only hide the form.
     ''' </summary>
     Private Sub MenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
+        If e.ClickedItem Is ConfirmarToolStripMenuItem OrElse e.ClickedItem Is CancelarRankingToolStripMenuItem Then Return
         Me.Close()
     End Sub
 
