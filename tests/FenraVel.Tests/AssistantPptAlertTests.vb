@@ -88,6 +88,53 @@ Partial Public Class BiComponentTests
         End Using
         File.Delete(saida)
     End Sub
+
+    ''' <summary>
+    ''' Exportar > PowerPoint with no output chosen yet (the project's saved rows in ppoint_demo.ini):
+    ''' picking the output with "(selecionar novo)" loads the grid, and Exportar writes its row's slide.
+    ''' </summary>
+    <Fact>
+    Public Sub PowerPoint_FirstOutputPicked_LoadsTheGridAndExports()
+        Dim saida As String = Path.Combine(Path.GetTempPath(), "demo_" & Guid.NewGuid().ToString("N") & ".pptx")
+        Dim linhas As String = Path.Combine(pasta, "ppoint_demo.ini")
+        File.WriteAllText(linhas, "Tabpage1,,,1,0,0,," & vbCrLf)
+        Dim a As admin = AbreDemo()
+        Dim feito As Boolean = False
+        Dim shown As List(Of String)
+        Try
+            shown = Answer(DialogResult.OK, Sub() Aciona(a, "ajudappt_Click"),
+                           Function(dlg)
+                               Dim f = TryCast(dlg, form_power)
+                               If f Is Nothing Then
+                                   ' The file dialog: the output's name typed, then Save.
+                                   Dim nome = dlg.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   If nome Is Nothing Then Return False
+                                   nome.Text = saida
+                                   dlg.Controls.OfType(Of Button)().First(Function(c) c.Text = "Save").PerformClick()
+                                   Return True
+                               End If
+                               If Not feito Then
+                                   feito = True
+                                   f.BeginInvoke(Sub()
+                                                     f.GetType().GetMethod("LinkLabel1_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Nothing, Nothing})
+                                                     For Each r As DataGridViewRow In f.GridView1.Rows
+                                                         r.Selected = Not r.IsNewRow
+                                                     Next
+                                                     f.Button1.PerformClick()
+                                                     If f.Visible Then f.DialogResult = DialogResult.Cancel
+                                                 End Sub)
+                               End If
+                               Return True
+                           End Function)
+        Finally
+            File.Delete(linhas)
+        End Try
+        Assert.Contains(shown, Function(x) x.Contains("Exportado com sucesso!"))
+        Using p = DocumentFormat.OpenXml.Packaging.PresentationDocument.Open(saida, False)
+            Assert.Equal(1, p.PresentationPart.SlideParts.Single().Slide.Descendants(Of DocumentFormat.OpenXml.Presentation.Picture)().Count())
+        End Using
+        File.Delete(saida)
+    End Sub
 End Class
 
 Partial Public Class ProjectJobsTests
