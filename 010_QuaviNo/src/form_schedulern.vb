@@ -70,7 +70,9 @@ Public Class form_schedulern
         Next
 
         If jaestavalista = False Then
-            ' Names appended here keep a trailing comma after them.
+            ' Names appended here keep a trailing comma after them; a list that Excluir wrote
+            ' without one gets its separator first.
+            If Trim(lista) <> "" AndAlso Not lista.EndsWith(",") Then lista = lista & ","
             lista = lista & nome & ","
             INI.INIWrite(iniFilename, "NomesAlarmes", "NomesAlarmes", lista, False)
         End If
