@@ -254,7 +254,9 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
         Next
         If Not enc Then
             ' A trailing comma is kept, so the list ends with an empty name. recarrega adds that
-            ' empty name to ComboBox1 but skips it when filling the arrays.
+            ' empty name to ComboBox1 but skips it when filling the arrays. A list that excluir
+            ' wrote without one gets its separator first.
+            If Trim(alarmes) <> "" AndAlso Not alarmes.EndsWith(",") Then alarmes = alarmes & ","
             alarmes = alarmes & Me.ComboBox1.Text & ","
             Call INIWrite(pconfig(), "NomesAlarmes", "NomesAlarmes", alarmes)
         End If
