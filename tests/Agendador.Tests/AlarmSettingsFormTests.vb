@@ -93,6 +93,20 @@ Public Class AlarmSettingsFormTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A list that a delete rewrote without its trailing comma (as FenraVel's scheduler does, on
+    ''' the same INI) gets a new schedule listed apart.
+    ''' </summary>
+    <Fact>
+    Public Sub Save_AfterDelete_KeepsNamesApart()
+        form.INIWrite(ini, "NomesAlarmes", "NomesAlarmes", "carga,backup")
+        form.recarrega()
+        form.ComboBox1.Text = "novo"
+        form.TextBox1.Text = ""
+        Answer(DialogResult.OK, AddressOf form.salvar)
+        Assert.Equal("carga,backup,novo,", form.INIRead(ini, "NomesAlarmes", "NomesAlarmes", ""))
+    End Sub
+
     <Fact>
     Public Sub RunNow_StartsFenraVelWithStoredParameters()
         form.Show()
