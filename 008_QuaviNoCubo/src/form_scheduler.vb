@@ -54,7 +54,9 @@ Public Class form_scheduler
 
         If temnomerepetido = False Then
             ' Names are stored with a trailing comma, so "a,b," splits into "a", "b" and an empty
-            ' entry, which the form load skips.
+            ' entry, which the form load skips. A list that a delete wrote without one gets its
+            ' separator first.
+            If Trim(nomes) <> "" AndAlso Not nomes.EndsWith(",") Then nomes = nomes & ","
             nomes = nomes & nome & ","
             INI.INIWrite(RetornoNomes, "NomesAlarmes", "NomesAlarmes", nomes, False)
 
@@ -70,8 +72,9 @@ Public Class form_scheduler
 
         Dim caminhoini As String = pastaprojeto & "\Configs\config_agendador.ini"
 
-        ' CDate throws if the section has no alarmdate, since the default read is an empty string.
-        AlarmDateTimePicker.Value = CDate(INI.INIRead(caminhoini, ComboBox1.Text, "alarmdate", "", False, False))
+        ' A section with no alarmdate leaves the date as it is.
+        Dim dataalarme As String = INI.INIRead(caminhoini, ComboBox1.Text, "alarmdate", "", False, False)
+        If dataalarme <> "" Then AlarmDateTimePicker.Value = CDate(dataalarme)
 
         programa.Text = INI.INIRead(caminhoini, ComboBox1.Text, "programa", "", False, False)
 
