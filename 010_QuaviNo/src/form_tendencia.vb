@@ -95,6 +95,7 @@ Public Class form_tendencia
                 chart1.Visible = False
                 Grid1.Visible = False
                 Me.Close()
+                Exit Sub
             Else
                 vmat = Split(vcolumn, "|")
                 If UBound(vmat) >= 1 Or Trim(vcolumn) = "" Then
@@ -102,6 +103,7 @@ Public Class form_tendencia
                     Grid1.Visible = False
                     chart1.Visible = False
                     Me.Close()
+                    Exit Sub
                 Else
                     vmat = Split(vdata, ",")
                     If UBound(vmat) >= 1 Or Trim(vdata) = "" Then
@@ -109,6 +111,7 @@ Public Class form_tendencia
                         Grid1.Visible = False
                         chart1.Visible = False
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
             End If
@@ -287,8 +290,8 @@ Public Class form_tendencia
 
         End With
 
-        Dim x As Integer = 0, sx As Integer = 0, esx As Integer = 0, ssx As Integer, sy As Double = 0
-        Dim x2 As Integer
+        Dim x As Integer = 0, sx As Integer = 0, esx As Integer = 0, ssx As Double, sy As Double = 0
+        Dim x2 As Double
         For Each rw As DataRow In dt0.Rows
             sy += IIf(IsDBNull(rw("ltotal")), 0, rw("ltotal"))
         Next
@@ -353,8 +356,8 @@ Public Class form_tendencia
                 If disc > 0 Then
                     ang = inc / disc
                 End If
-                ' Intercept b = (Σy − aΣx)/n. ssx is an Integer, so b is rounded to a whole number
-                ' before the forecast. In the example b = (100 − 10·10)/4 = 0.
+                ' Intercept b = (Σy − aΣx)/n, kept as a Double for the forecast. In the example
+                ' b = (100 − 10·10)/4 = 0.
                 ssx = ((IIf(IsDBNull(dtr("ltotal")), 0, dtr("ltotal"))) - (ang * sx)) / x
                 '*** calcula a parte termo independente y=ax+b
                 pp = ssx + (ang * (x + 1))
@@ -396,7 +399,7 @@ Public Class form_tendencia
                         rnew2(vcolumn) = rw("coluna0").ToString()
                     End If
                     ' The intercept is recomputed from the slope stored in angulo, which is
-                    ' already rounded to 2 decimals. x2 is an Integer.
+                    ' already rounded to 2 decimals.
                     x2 = (IIf(IsDBNull(dtr("ltotal")), 0, dtr("ltotal")) - (dtr("angulo") * sx)) / x
 
                     ' Projected value at period position vanopt. Negative projections are plotted
