@@ -274,7 +274,7 @@ Public Class form_tendencia
                 somaxx = somaxx + ((x + 1) * (x + 1))
                 x = x + 1
             Next
-            Dim contt As Integer = 0
+            Dim contt As Double = 0
             Dim B As Double = 0
             Dim A As Double = 0
             Dim aa As New ArrayList
@@ -325,9 +325,8 @@ Public Class form_tendencia
                     If divisor > 0 Then
                         A = (B) / divisor
                     End If
-                    ' contt is declared Integer, so the intercept (Σy − slope·Σx)/n is rounded to
-                    ' a whole number when stored. In the example it is (100 − 10·10)/4 = 0, and
-                    ' the forecast for period n+1 is 0 + 10·5 = 50.
+                    ' contt holds the intercept (Σy − slope·Σx)/n. In the example it is
+                    ' (100 − 10·10)/4 = 0, and the forecast for period n+1 is 0 + 10·5 = 50.
                     contt = ((IIf(IsDBNull(drz("ltotal")), 0, drz("ltotal"))) - (A * somax)) / x
                     A2 = contt + A * (x + 1)
                     ' A negative forecast is clamped to 0 only when the row total is positive.
