@@ -453,8 +453,7 @@ Partial Public Class Form_tfiltro
 
                 dttemp = form1.ExecutaSQLDataTable(wstr, sstring, tb, False, "")
 
-                ' The column list is cleared only after the query returns, so a failed query keeps
-                ' the previous columns.
+                ' The column list is cleared after the query returns, and also when it fails.
                 ComboBox3.Items.Clear()
 
                 wcampos2 = INI.INIRead(form1.sPath, dw, "camposautorizados")
