@@ -77,9 +77,10 @@ Partial Public Class Form_tfiltro
     Private Sub checked1_Popupa(ByVal sender As Object, e As EventArgs) Handles Checked1.Popup
         ' Any mode other than "Contém" limits Checked1 to one ticked value. "Contém" detaches the
         ' handler so several values can be ticked. Removing a handler that was never attached does
-        ' nothing.
+        ' nothing; it is removed before each attach, so one popup after many still detaches it.
         If ComboBox4.Text <> "Contém" Then
             Dim box = CType(TryCast(sender, DevExpress.Utils.Win.IPopupControl).PopupWindow.Controls.OfType(Of PopupContainerControl).First().Controls.OfType(Of CheckedListBoxControl).First(), CheckedListBoxControl)
+            RemoveHandler box.ItemCheck, AddressOf list_ItemCheck
             AddHandler box.ItemCheck, AddressOf list_ItemCheck
         Else
             Dim box = CType(TryCast(sender, DevExpress.Utils.Win.IPopupControl).PopupWindow.Controls.OfType(Of PopupContainerControl).First().Controls.OfType(Of CheckedListBoxControl).First(), CheckedListBoxControl)
