@@ -44,7 +44,9 @@ Partial Public Class Form_tfiltro
     Private Sub checked1_Popupa(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Checked1.Popup
         If ComboBox4.Text <> "Contém" Then
             ' Outside "Contém" mode the list allows only one selection. In "Contém" mode the
-            ' handler is removed so several items can be checked.
+            ' handler is removed so several items can be checked; it is removed before each
+            ' attach, so one popup after many still detaches it.
+            RemoveHandler CType(TryCast(TryCast(sender, IPopupControl).PopupWindow.Controls.OfType(Of PopupContainerControl).First().Controls.OfType(Of CheckedListBoxControl).First(), CheckedListBoxControl), CheckedListBoxControl).ItemCheck, AddressOf list_ItemCheck
             AddHandler CType(TryCast(TryCast(sender, IPopupControl).PopupWindow.Controls.OfType(Of PopupContainerControl).First().Controls.OfType(Of CheckedListBoxControl).First(), CheckedListBoxControl), CheckedListBoxControl).ItemCheck, AddressOf list_ItemCheck
         Else
             RemoveHandler CType(TryCast(TryCast(sender, IPopupControl).PopupWindow.Controls.OfType(Of PopupContainerControl).First().Controls.OfType(Of CheckedListBoxControl).First(), CheckedListBoxControl), CheckedListBoxControl).ItemCheck, AddressOf list_ItemCheck
