@@ -93,44 +93,44 @@ Partial Public Class form_tfiltron
     ''' </summary>
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         emcancela = True
-        ListBox1 = listbox1s
-        ListBox2 = listbox2s
+        ListBox1.Text = listbox1s
+        ListBox2.Text = listbox2s
         pick1.Text = pick1s
         pick2.Text = pick2s
 
-        listbox3 = listbox3s
-        listbox3a = listbox3as
-        listbox3b = listbox3bs
-        listbox3c = listbox3cs
+        listbox3.EditValue = listbox3s
+        listbox3a.EditValue = listbox3as
+        listbox3b.EditValue = listbox3bs
+        listbox3c.EditValue = listbox3cs
 
-        listbox3d = listbox3ds
-        listbox3e = listbox3es
-        listbox3f = listbox3fs
+        listbox3d.EditValue = listbox3ds
+        listbox3e.EditValue = listbox3es
+        listbox3f.EditValue = listbox3fs
 
-        listbox3i = listbox3is
-        listbox3j = listbox3js
+        listbox3i.EditValue = listbox3is
+        listbox3j.EditValue = listbox3js
 
         emcancela = False
         Me.Close()
     End Sub
 
     Sub salva_original()
-        listbox1s = ListBox1
-        listbox2s = ListBox2
+        listbox1s = ListBox1.Text
+        listbox2s = ListBox2.Text
         ' The date pickers are kept as text, so cancelling restores them by setting Text.
         pick1s = pick1.Text
         pick2s = pick2.Text
-        listbox3s = listbox3
-        listbox3as = listbox3a
-        listbox3bs = listbox3b
-        listbox3cs = listbox3c
+        listbox3s = listbox3.EditValue
+        listbox3as = listbox3a.EditValue
+        listbox3bs = listbox3b.EditValue
+        listbox3cs = listbox3c.EditValue
 
-        listbox3ds = listbox3d
-        listbox3es = listbox3e
-        listbox3fs = listbox3f
+        listbox3ds = listbox3d.EditValue
+        listbox3es = listbox3e.EditValue
+        listbox3fs = listbox3f.EditValue
 
-        listbox3is = listbox3i
-        listbox3js = listbox3j
+        listbox3is = listbox3i.EditValue
+        listbox3js = listbox3j.EditValue
     End Sub
 
     Sub acerta_local()

@@ -17,15 +17,14 @@ Partial Public Class form_tfiltron
     Dim ifil As Integer = 0
     Dim ultf As Integer = 0
     ''' <summary>
-    ''' In a VB multi-variable Dim, each As applies to all names before it, so listbox1s and
-    ''' listbox2s are ComboBox while pick1s and pick2s are String.
+    ''' In a VB multi-variable Dim, each As applies to all names before it, so all four are
+    ''' String: the texts salva_original keeps for the cancel menu item.
     ''' </summary>
-    Dim listbox1s, listbox2s As ComboBox, pick1s, pick2s As String
+    Dim listbox1s, listbox2s, pick1s, pick2s As String
     ''' <summary>
-    ''' All four names share the one As clause, so each is a CheckedComboBoxEdit that stays Nothing
-    ''' until assigned.
+    ''' All four names share the one As clause: the EditValue of each list, kept by salva_original.
     ''' </summary>
-    Dim listbox3s, listbox3as, listbox3bs, listbox3cs As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Dim listbox3s, listbox3as, listbox3bs, listbox3cs As Object
     Dim temfiltro As Boolean = False
     Dim listbox3bool As Boolean = False
     Dim listbox3boola As Boolean = False
@@ -38,7 +37,7 @@ Partial Public Class form_tfiltron
     Dim listbox3boolj As Boolean = False
     Dim wult As Integer = 0
     Dim wpult As Integer = 0
-    Dim listbox3ds, listbox3es, listbox3fs, listbox3is, listbox3js As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Dim listbox3ds, listbox3es, listbox3fs, listbox3is, listbox3js As Object
     Dim emcancela As Boolean = False
 
     ''' <summary>
