@@ -114,36 +114,36 @@ Partial Public Class form_tfiltron
         ' emcancela is True only while the saved values are put back, and it is cleared before
         ' Close.
         emcancela = True
-        ListBox1 = listbox1s
-        ListBox2 = listbox2s
+        ListBox1.Text = listbox1s
+        ListBox2.Text = listbox2s
         pick1.Text = pick1s
         pick2.Text = pick2s
-        listbox3 = listbox3s
-        listbox3a = listbox3as
-        listbox3b = listbox3bs
-        listbox3c = listbox3cs
-        listbox3d = listbox3ds
-        listbox3e = listbox3es
-        listbox3f = listbox3fs
-        listbox3i = listbox3is
-        listbox3j = listbox3js
+        listbox3.EditValue = listbox3s
+        listbox3a.EditValue = listbox3as
+        listbox3b.EditValue = listbox3bs
+        listbox3c.EditValue = listbox3cs
+        listbox3d.EditValue = listbox3ds
+        listbox3e.EditValue = listbox3es
+        listbox3f.EditValue = listbox3fs
+        listbox3i.EditValue = listbox3is
+        listbox3j.EditValue = listbox3js
         emcancela = False
         Me.Close()
     End Sub
     Public Sub salva_original()
-        listbox1s = ListBox1
-        listbox2s = ListBox2
+        listbox1s = ListBox1.Text
+        listbox2s = ListBox2.Text
         pick1s = pick1.Text
         pick2s = pick2.Text
-        listbox3s = listbox3
-        listbox3as = listbox3a
-        listbox3bs = listbox3b
-        listbox3cs = listbox3c
-        listbox3ds = listbox3d
-        listbox3es = listbox3e
-        listbox3fs = listbox3f
-        listbox3is = listbox3i
-        listbox3js = listbox3j
+        listbox3s = listbox3.EditValue
+        listbox3as = listbox3a.EditValue
+        listbox3bs = listbox3b.EditValue
+        listbox3cs = listbox3c.EditValue
+        listbox3ds = listbox3d.EditValue
+        listbox3es = listbox3e.EditValue
+        listbox3fs = listbox3f.EditValue
+        listbox3is = listbox3i.EditValue
+        listbox3js = listbox3j.EditValue
     End Sub
     ''' <summary>
     ''' Packs the visible filter rows upward in a fixed order and, only while vopen is False,

@@ -18,10 +18,10 @@ Partial Public Class form_tfiltron
     Dim ultf As Integer = 0
 
     ''' <summary>
-    ''' These reference fields start as Nothing, so check them before use.
+    ''' The texts and values salva_original keeps for the cancel menu item.
     ''' </summary>
-    Private listbox1s As ComboBox
-    Private listbox2s As ComboBox
+    Private listbox1s As String
+    Private listbox2s As String
     ''' <summary>
     ''' These strings are Nothing until set; the VB = operator treats Nothing as equal to "", but
     ''' instance members such as Length would throw.
@@ -29,10 +29,10 @@ Partial Public Class form_tfiltron
     Private pick1s As String
     Private pick2s As String
 
-    Private listbox3s As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3as As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3bs As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3cs As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private listbox3s As Object
+    Private listbox3as As Object
+    Private listbox3bs As Object
+    Private listbox3cs As Object
 
     Private temfiltro As Boolean = False
     Private listbox3bool As Boolean = False
@@ -48,11 +48,11 @@ Partial Public Class form_tfiltron
     Dim wult As Integer = 0
     Dim wpult As Integer = 0
 
-    Private listbox3ds As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3es As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3fs As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3is As DevExpress.XtraEditors.CheckedComboBoxEdit
-    Private listbox3js As DevExpress.XtraEditors.CheckedComboBoxEdit
+    Private listbox3ds As Object
+    Private listbox3es As Object
+    Private listbox3fs As Object
+    Private listbox3is As Object
+    Private listbox3js As Object
     ''' <summary>
     ''' Unlike the other state fields, vopen is Public, so code outside this form can read and
     ''' change it.
