@@ -281,9 +281,9 @@ Partial Public Class form_tfiltron
                     pick2.Top = ListBox2.Top
                     pick2.Left = ListBox2.Left
                     pick2.Width = ListBox2.Width
-                    ' A ListBox2 text that CDate cannot parse throws here, and the outer Catch
-                    ' then skips the command-line date defaults below.
-                    pick2.Value = CDate(ListBox2.Text)
+                    ' A ListBox2 text that is not a date (e.g. empty) leaves the picker as it is,
+                    ' and the command-line date defaults below still run.
+                    If IsDate(ListBox2.Text) Then pick2.Value = CDate(ListBox2.Text)
                     pick2.Visible = True
 
                     Dim parts As Object
