@@ -242,9 +242,9 @@ Partial Public Class Form_tfiltro
                     pick2.Top = ListBox2.Top
                     pick2.Left = ListBox2.Left
                     pick2.Width = ListBox2.Width
-                    ' ListBox2.Text must parse as a date here. Otherwise the outer Catch ends the
-                    ' block.
-                    pick2.Value = ListBox2.Text
+                    ' A ListBox2 text that is not a date (e.g. empty) leaves the picker as it is,
+                    ' and the steps below still run.
+                    If IsDate(ListBox2.Text) Then pick2.Value = ListBox2.Text
                     pick2.Visible = True
                     Dim Wdias As String = INIRead(form1.sPath, projeto, "datef30", "0", False, False)
                     If IsNumeric(Wdias) Then
