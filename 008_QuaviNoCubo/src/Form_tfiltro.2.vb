@@ -187,9 +187,9 @@ Partial Public Class Form_tfiltro
                     pick2.Top = ListBox2.Top
                     pick2.Left = ListBox2.Left
                     pick2.Width = ListBox2.Width
-                    ' Any exception in this Try is swallowed, so a non-date ListBox2.Text skips
-                    ' the end-date offset and the command-line defaults below.
-                    pick2.Value = CDate(ListBox2.Text)
+                    ' A ListBox2 text that is not a date (e.g. empty) leaves the picker as it is,
+                    ' and the end-date offset and the command-line defaults below still run.
+                    If IsDate(ListBox2.Text) Then pick2.Value = CDate(ListBox2.Text)
                     pick2.Visible = True
                     ' The end date becomes pick2 plus datef30 days, e.g. 1 March with datef30 = 15
                     ' gives 16 March; the default "0" leaves it unchanged.
