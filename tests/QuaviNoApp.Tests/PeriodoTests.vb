@@ -35,4 +35,20 @@ Public Class PeriodoTests
         t.carrega_periodo()
         Assert.Equal(New Date(Now.Year, Now.Month, 1), t.pick1.Value.Date)
     End Sub
+
+    ''' <summary>
+    ''' With date pickers and a period query that returns no row (its end-date list left empty), the
+    ''' end date still moves "datef30" days forward.
+    ''' </summary>
+    <Fact>
+    Public Sub DatePickers_WithAnEmptyPeriodQuery_MoveTheEndDateByDatef30()
+        INIWrite(sPath, projeto, "formatdate", "date")
+        INIWrite(sPath, projeto, "datef30", "10")
+        INIWrite(sPath, projeto, "query_combo", "select data from vendas where data > '2999-01-01'")
+        Dim t = Global.QuaviNo.My.MyProject.Forms.Form_tfiltro
+        t.Show() ' as the start does, which shows the form while it fills it
+        Dim fim = t.pick2.Value.Date
+        t.carrega_periodo()
+        Assert.Equal(fim.AddDays(10), t.pick2.Value.Date)
+    End Sub
 End Class
