@@ -123,10 +123,9 @@ Partial Public Class form_tfiltron
             If Trim(qrt) = "" Then qrt = le("filtrob")
             If Trim(qrt) <> "" Then
                 ' Only queries that contain a #tfiltro placeholder are run. This check ignores
-                ' case, but Replace below matches case, so only lowercase placeholders get
-                ' substituted.
+                ' case, and so does the Replace below.
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
                         listbox3b.Enabled = True
