@@ -160,8 +160,8 @@ Partial Public Class form_tfiltron
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
                     ' Each level substitutes the choices from every list before it in the chain.
                     ' The tokens are distinct, so the order of these Replace calls has no effect.
-                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue)
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
                         listbox3c.Enabled = True
@@ -187,9 +187,9 @@ Partial Public Class form_tfiltron
             If Trim(qrt) = "" Then qrt = le("filtrod")
             If Trim(qrt) <> "" Then
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
-                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue)
-                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue)
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     Dim filtrodvl As String = listbox3.EditValue
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
@@ -266,10 +266,10 @@ Partial Public Class form_tfiltron
             If Trim(qrt) = "" Then qrt = le("filtroe")
             If Trim(qrt) <> "" Then
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
-                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue)
-                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue)
-                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue)
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     Dim filtrodvl As String = listbox3.EditValue
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
@@ -307,11 +307,11 @@ Partial Public Class form_tfiltron
             If Trim(qrt) = "" Then qrt = le("filtrof")
             If Trim(qrt) <> "" Then
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
-                    qrt = Replace(qrt, "#tfiltroe#", listbox3e.EditValue)
-                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue)
-                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue)
-                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue)
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltroe#", listbox3e.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     Dim filtrodvl As String = listbox3.EditValue
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
@@ -348,12 +348,12 @@ Partial Public Class form_tfiltron
             If Trim(qrt) = "" Then qrt = le("filtroi")
             If Trim(qrt) <> "" Then
                 If InStr(LCase(qrt), "#tfiltro") > 0 Then
-                    qrt = Replace(qrt, "#tfiltrof#", listbox3f.EditValue)
-                    qrt = Replace(qrt, "#tfiltroe#", listbox3e.EditValue)
-                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue)
-                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue)
-                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue)
-                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue)
+                    qrt = Replace(qrt, "#tfiltrof#", listbox3f.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroe#", listbox3e.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrod#", listbox3d.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroc#", listbox3c.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    qrt = Replace(qrt, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
                     Dim filtrodvl As String = listbox3.EditValue
                     qrt = form1.repc(form1.repq(qrt), "", Nothing, Nothing)
                     If Trim(qrt) <> "" Then
