@@ -12,12 +12,12 @@ Inherits XtraForm
             End If
             If Trim(vsql) <> "" Then
                 If InStr(LCase(vsql), "#tfiltro") > 0 Then
-                    vsql = Replace(vsql, "#tfiltroi#", listbox3i.EditValue)
-                    vsql = Replace(vsql, "#tfiltroe#", listbox3e.EditValue)
-                    vsql = Replace(vsql, "#tfiltrod#", listbox3d.EditValue)
-                    vsql = Replace(vsql, "#tfiltroc#", listbox3c.EditValue)
-                    vsql = Replace(vsql, "#tfiltrob#", listbox3b.EditValue)
-                    vsql = Replace(vsql, "#tfiltroa#", listbox3a.EditValue)
+                    vsql = Replace(vsql, "#tfiltroi#", listbox3i.EditValue, 1, -1, CompareMethod.Text)
+                    vsql = Replace(vsql, "#tfiltroe#", listbox3e.EditValue, 1, -1, CompareMethod.Text)
+                    vsql = Replace(vsql, "#tfiltrod#", listbox3d.EditValue, 1, -1, CompareMethod.Text)
+                    vsql = Replace(vsql, "#tfiltroc#", listbox3c.EditValue, 1, -1, CompareMethod.Text)
+                    vsql = Replace(vsql, "#tfiltrob#", listbox3b.EditValue, 1, -1, CompareMethod.Text)
+                    vsql = Replace(vsql, "#tfiltroa#", listbox3a.EditValue, 1, -1, CompareMethod.Text)
 
                     Dim fil As String = listbox3.EditValue
 
