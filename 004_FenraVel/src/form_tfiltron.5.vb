@@ -79,7 +79,7 @@ Partial Public Class form_tfiltron
         If Trim(t) = "" Then Exit Sub
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
 
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
 
@@ -115,8 +115,8 @@ Partial Public Class form_tfiltron
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
 
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
 
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
 
@@ -152,9 +152,9 @@ Partial Public Class form_tfiltron
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
 
-        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue))
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
 
 
         Dim texto As String = CStr(listbox3.EditValue)
@@ -230,10 +230,10 @@ Partial Public Class form_tfiltron
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
 
-        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue))
-        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue))
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
         Dim texto As String = CStr(listbox3.EditValue)
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
         If Trim(t) = "" Then Exit Sub
@@ -273,11 +273,11 @@ Partial Public Class form_tfiltron
         If Trim(t) = "" Then Exit Sub
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
-        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue))
-        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue))
-        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue))
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
         Dim texto As String = CStr(listbox3.EditValue)
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
         If Trim(t) = "" Then Exit Sub
@@ -317,12 +317,12 @@ Partial Public Class form_tfiltron
         If Trim(t) = "" Then Exit Sub
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
-        t = Replace(t, "#tfiltrof#", CStr(listbox3f.EditValue))
-        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue))
-        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue))
-        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue))
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltrof#", CStr(listbox3f.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
         Dim texto As String = CStr(listbox3.EditValue)
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
 
@@ -359,12 +359,12 @@ Partial Public Class form_tfiltron
         If InStr(LCase(t), "#tfiltro") <= 0 Then Exit Sub
 
 
-        t = Replace(t, "#tfiltroi#", CStr(listbox3i.EditValue))
-        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue))
-        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue))
-        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue))
-        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue))
-        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue))
+        t = Replace(t, "#tfiltroi#", CStr(listbox3i.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroe#", CStr(listbox3e.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrod#", CStr(listbox3d.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroc#", CStr(listbox3c.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltrob#", CStr(listbox3b.EditValue), 1, -1, CompareMethod.Text)
+        t = Replace(t, "#tfiltroa#", CStr(listbox3a.EditValue), 1, -1, CompareMethod.Text)
         Dim texto As String = CStr(listbox3.EditValue)
         t = nform.repc(nform.repq(t), "", Nothing, Nothing)
         If Trim(t) = "" Then Exit Sub
