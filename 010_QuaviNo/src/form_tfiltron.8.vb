@@ -73,6 +73,7 @@ Partial Public Class form_tfiltron
     Private Sub checked1_Popupa(sender As Object, e As EventArgs) Handles Checked1.Popup
         If ComboBox4.Text <> "Contém" Then
             Dim list As CheckedListBoxControl = (TryCast(sender, IPopupControl)).PopupWindow.Controls.OfType(Of PopupContainerControl)().First().Controls.OfType(Of CheckedListBoxControl)().First()
+            RemoveHandler list.ItemCheck, AddressOf list_ItemCheck
             AddHandler list.ItemCheck, AddressOf list_ItemCheck
         Else
             Dim list As CheckedListBoxControl = (TryCast(sender, IPopupControl)).PopupWindow.Controls.OfType(Of PopupContainerControl)().First().Controls.OfType(Of CheckedListBoxControl)().First()
