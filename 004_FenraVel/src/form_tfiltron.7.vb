@@ -118,6 +118,7 @@ Partial Class form_tfiltron
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
             Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            RemoveHandler nnn.ItemCheck, AddressOf list_ItemCheck
             AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
         Else
             ' Removing the handler also clears what an earlier popup attached, because the popup
