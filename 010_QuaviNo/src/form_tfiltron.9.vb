@@ -322,19 +322,19 @@ Partial Public Class form_tfiltron
                     Dim mes_fim As Date
                     Select Case Now.Month
                         Case 1, 2, 3
-                            mes_ini = "01/01/" & Year(Now)
-                            mes_fim = "31/03/" & Year(Now)
+                            mes_ini = DateSerial(Year(Now), 1, 1)
+                            mes_fim = DateSerial(Year(Now), 3, 31)
                         Case 4, 5, 6
-                            mes_ini = "01/04/" & Year(Now)
-                            mes_fim = "30/06/" & Year(Now)
+                            mes_ini = DateSerial(Year(Now), 4, 1)
+                            mes_fim = DateSerial(Year(Now), 6, 30)
 
                         Case 7, 8, 9
-                            mes_ini = "01/07/" & Year(Now)
-                            mes_fim = "30/09/" & Year(Now)
+                            mes_ini = DateSerial(Year(Now), 7, 1)
+                            mes_fim = DateSerial(Year(Now), 9, 30)
 
                         Case 10, 11, 12
-                            mes_ini = "01/10/" & Year(Now)
-                            mes_fim = "31/12/" & Year(Now)
+                            mes_ini = DateSerial(Year(Now), 10, 1)
+                            mes_fim = DateSerial(Year(Now), 12, 31)
 
                     End Select
 
