@@ -324,17 +324,17 @@ Partial Public Class form_tfiltron
                 ' current year.
                 Select Case vmes
                     Case 1, 2, 3
-                        d1 = "01/01/" & Year(Now())
-                        d2 = "31/03/" & Year(Now())
+                        d1 = DateSerial(Year(Now()), 1, 1)
+                        d2 = DateSerial(Year(Now()), 3, 31)
                     Case 4, 5, 6
-                        d1 = "01/04/" & Year(Now())
-                        d2 = "30/06/" & Year(Now())
+                        d1 = DateSerial(Year(Now()), 4, 1)
+                        d2 = DateSerial(Year(Now()), 6, 30)
                     Case 7, 8, 9
-                        d1 = "01/07/" & Year(Now())
-                        d2 = "30/09/" & Year(Now())
+                        d1 = DateSerial(Year(Now()), 7, 1)
+                        d2 = DateSerial(Year(Now()), 9, 30)
                     Case 10, 11, 12
-                        d1 = "01/10/" & Year(Now())
-                        d2 = "31/12/" & Year(Now())
+                        d1 = DateSerial(Year(Now()), 10, 1)
+                        d2 = DateSerial(Year(Now()), 12, 31)
                 End Select
 
                 If Trim(tipo_formato) = "string" Then
