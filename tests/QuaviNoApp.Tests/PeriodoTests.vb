@@ -51,4 +51,21 @@ Public Class PeriodoTests
         t.carrega_periodo()
         Assert.Equal(fim.AddDays(10), t.pick2.Value.Date)
     End Sub
+
+    ''' <summary>"tatual" (this quarter) of the filter bar form_tfiltron spans the quarter on a month-first culture too.</summary>
+    <Fact>
+    Public Sub FilterBar_CurrentQuarter_OnAMonthFirstCulture_SpansTheQuarter()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        INIWrite(sPath, projeto, "tatual", "True")
+        INIWrite(sPath, projeto, "datelimite", "True") ' the pickers are not bound to the day list
+        Using t As New form_tfiltron, fecha As New Windows.Forms.Timer With {.Interval = 300}
+            ' closes an "Erro periodo" message
+            AddHandler fecha.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(d) d.Modal).ToList().ForEach(Sub(d) d.Close())
+            fecha.Start()
+            t.carrega_periodo()
+            Dim ini = New Date(Now.Year, ((Now.Month - 1) \ 3) * 3 + 1, 1)
+            Assert.Equal(ini, t.pick1.Value.Date)
+            Assert.Equal(ini.AddMonths(3).AddDays(-1), t.pick2.Value.Date)
+        End Using
+    End Sub
 End Class
