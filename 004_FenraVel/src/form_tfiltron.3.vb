@@ -96,7 +96,7 @@ Partial Public Class form_tfiltron
             verifica_filtro_i()
             verifica_filtro_j()
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class form_tfiltron
             verifica_filtro_i()
             verifica_filtro_j()
         Catch ex As Exception
-
+            MessageBox.Show(Form.ActiveForm, ex.Message, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
