@@ -123,11 +123,14 @@ Public Class frmData
                 sLine = objReader.ReadLine()
                 If Trim(sLine) = "" Then Continue Do
                 arrText = Split(sLine, "|")
-                ' Each saved line is matched to a row by its first field, and only its second
-                ' field is applied.
+                ' Each saved line is matched to a row by its first field; its second field is
+                ' applied, and its third when the position column was built.
                 For z = 0 To (Me.GridView1.RowCount - 1)
                     If Trim(arrText(0)) = Trim(Me.GridView1.Rows(z).Cells(0).Value) Then
                         Me.GridView1.Rows(z).Cells(1).Value = arrText(1)
+                        If CheckBox1.Checked AndAlso arrText.Length > 2 Then
+                            Me.GridView1.Rows(z).Cells(2).Value = arrText(2)
+                        End If
                     End If
                 Next
             Loop
