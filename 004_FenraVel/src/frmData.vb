@@ -125,9 +125,12 @@ Public Class frmData
                     Dim quebra() As String = Split(texto, "|")
                     For i As Integer = 0 To GridView1.RowCount - 1
                         ' Lines match on the caption text from acha_idioma, not on a fixed key.
-                        ' Only the tick is restored.
+                        ' The tick is restored, and the position when its column was built.
                         If Trim(quebra(0)) = Trim(GridView1.Rows(i).Cells(0).Value) Then
                             GridView1.Rows(i).Cells(1).Value = quebra(1)
+                            If CheckBox1.Checked AndAlso quebra.Length > 2 Then
+                                GridView1.Rows(i).Cells(2).Value = quebra(2)
+                            End If
                         End If
                     Next
                 End If
