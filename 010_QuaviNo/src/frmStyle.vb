@@ -370,9 +370,9 @@ Public Class frmStyle
 
                         va = ""
                         If Trim(cadeia_quebrada(3)) <> "" Then
-                            ' The value is trimmed and multiplied even when it is not numeric, so
-                            ' text in field 3 throws and lands in the Catch below.
-                            va = Trim(cadeia_quebrada(3)) * diviva
+                            ' The value is trimmed, and multiplied only when it is numeric.
+                            va = Trim(cadeia_quebrada(3))
+                            If IsNumeric(va) Then va = va * diviva
                         End If
                         vb = ""
                         If UBound(cadeia_quebrada) >= 11 Then
@@ -528,7 +528,7 @@ Public Class frmStyle
                     ri = ri / 100
                 End If
                 vb = row.Cells(3).Value
-                If InStr(LCase(campox), "_variation") > 0 And Trim(vb) <> "" Then
+                If InStr(LCase(campox), "_variation") > 0 And IsNumeric(vb) Then
                     vb = vb / 100
                 End If
 
