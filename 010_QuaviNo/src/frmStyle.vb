@@ -256,11 +256,12 @@ Public Class frmStyle
         With LinkColumn
             .HeaderText = acha_idioma("Replicar", Nothing, 0)
             .Name = "formatar"
-            .Text = "Abrir"
-            .UseColumnTextForLinkValue = True
         End With
 
         GridView1.Columns.Add(LinkColumn)
+        ' Set once the column is in its grid: Mono's DataGridViewLinkColumn throws on them before.
+        LinkColumn.Text = "Abrir"
+        LinkColumn.UseColumnTextForLinkValue = True
         GridView1.Columns(10).Width = 100
 
         Dim CheckboxColumnol As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn()
