@@ -380,6 +380,20 @@ Public Class ProjectMenuTests
         End Using
     End Sub
 
+    ''' <summary>The conditional format of a tile's field (frmStyle): a rule whose Valor 2 is text loads and is saved again.</summary>
+    <Fact>
+    Public Sub ConditionalFormat_ARuleWithATextValueIsKeptOnSave()
+        Module1.tabp = Principal().TabControl1.TabPages(0)
+        Dim regras = Path.Combine(pasta, "demo", "ini", "Tabpage1", "produto_formatcondition.ini")
+        File.WriteAllLines(regras, {"produto|3|A|M|Yellow|True|False|False|False|Black||False|||"})
+        Using s As New frmStyle("produto")
+            Responde(Sub() s.Show(), Nothing)
+            Assert.Equal("M", s.GridView1.Rows(0).Cells(3).Value)
+            Responde(Sub() s.SalvarToolStripMenuItem.PerformClick(), Nothing)
+        End Using
+        Assert.StartsWith("produto|3|A|M|Yellow|", File.ReadAllText(regras))
+    End Sub
+
     <Fact>
     Public Sub Publicar_SavingANewProfileWritesItsSettings()
         Using p As New Publicar
