@@ -341,8 +341,8 @@ Public Class frmStyle
                         Else
                             v1 = linha(2)
                         End If
-                        v2 = ""
-                        If Trim(linha(3)) <> "" Then v2 = Trim(linha(3)) * d
+                        v2 = Trim(linha(3))
+                        If IsNumeric(v2) Then v2 = v2 * d
                         Dim outro, complemento, cond, cond2 As String
                         outro = ""
                         ' Fields 10 to 14 are optional, so shorter lines still load. Fields 1 to 9
@@ -506,7 +506,7 @@ Public Class frmStyle
 
                 Dim v2 As String = row.Cells(3).Value
 
-                If InStr(LCase(campox), "_variation") > 0 And Trim(v2) <> "" Then
+                If InStr(LCase(campox), "_variation") > 0 And IsNumeric(v2) Then
                     v2 = v2 / 100
                 End If
 
