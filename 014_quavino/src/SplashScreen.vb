@@ -131,7 +131,7 @@ Public NotInheritable Class SplashScreen
                 filePaths = Directory.GetFiles(Application.StartupPath, "devexpress*.dll")
                 For j = 0 To filePaths.Length - 1
                     Dim x As Date = File.GetLastWriteTime(filePaths(j))
-                    lasdlls = CDate(x.ToString("dd-MM-yyyy"))
+                    lasdlls = x.Date
                     Exit For
                 Next j
 
@@ -148,6 +148,7 @@ Public NotInheritable Class SplashScreen
                             entry.WriteToDirectory(filename, ExtractOptions.ExtractFullPath Or ExtractOptions.Overwrite)
                         Catch ex As Exception
                             grava_log("erro ao atualizar", ex.Message, "")
+                            Throw
                         End Try
                     End If
 
@@ -161,7 +162,7 @@ Public NotInheritable Class SplashScreen
                 For j = 0 To filePaths.Length - 1
                     Try
                         Dim x As Date = File.GetLastWriteTime(filePaths(j))
-                        dt = CDate(x.ToString("dd-MM-yyyy"))
+                        dt = x.Date
                         If dt < lasdlls Then
                             File.Delete(filePaths(j))
                         End If
@@ -171,7 +172,7 @@ Public NotInheritable Class SplashScreen
 
 
                 Dim proc As New Process
-                proc.StartInfo.WorkingDirectory = Application.StartupPath + "\MelleTecBI_Atualizacao"
+                proc.StartInfo.WorkingDirectory = localDirectory
                 proc.StartInfo.FileName = "FenraVel Atualizacao Desktop.exe"
                 proc.Start()
                 Threading.Thread.Sleep(15000)
