@@ -314,7 +314,7 @@ Public NotInheritable Class SplashScreen
 				files = Array.FindAll(Directory.GetFiles(Application.StartupPath, "*.dll"), Function(f) LCase(Path.GetFileName(f)) Like "devexpress*.dll") ' Mono: names are case-sensitive
 				Dim dataultimos As Date
 				For i As Integer = 0 To files.Length - 1
-					dataultimos = CDate(File.GetLastWriteTime(files(i)).ToString("dd-MM-yyyy"))
+					dataultimos = File.GetLastWriteTime(files(i)).Date
 					Exit For
 				Next
 
@@ -344,7 +344,7 @@ Public NotInheritable Class SplashScreen
 				files = Array.FindAll(Directory.GetFiles(Application.StartupPath, "*.dll"), Function(f) LCase(Path.GetFileName(f)) Like "devexpress*.dll") ' Mono: names are case-sensitive
 				For i As Integer = 0 To files.Length - 1
 					Try
-						Dim datazero = CDate(File.GetLastWriteTime(files(i)).ToString("dd-MM-yyyy"))
+						Dim datazero = File.GetLastWriteTime(files(i)).Date
 						If datazero < dataultimos Then
 							File.Delete(files(i))
 						End If
