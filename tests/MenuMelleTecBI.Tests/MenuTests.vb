@@ -194,6 +194,39 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Usuarios_recusa_sem_mudar_os_dados()
+        ' A manager's save of an ADM is refused before the user's projects change; a developer
+        ' cannot delete an ADM by unticking its boxes first.
+        Sql("insert into projetos (usuario, nomeprojeto) values (?,?)", "t018", "vendas_demo")
+        Dim f = Menu("d018")
+        xger = "S"
+        Using d = New Dialogos().Tela(Of fusuarios)(Sub(u)
+                                                         u.text2.SelectedItem = "t018"
+                                                         u.List6.SetSelected(u.List6.Items.IndexOf("financeiro"), True)
+                                                         u.CheckBox3.Checked = True
+                                                         u.SalvarToolStripMenuItem.PerformClick()
+                                                         u.Close()
+                                                     End Sub)
+            f.UsuáriosToolStripMenuItem.PerformClick()
+            Assert.Equal({"Usuario Gerente somente pode criar outro usuario gerente ou cliente!"}, d.Mensagens)
+        End Using
+        Assert.Equal(1, CInt(Sql("select count(*) from projetos where usuario=?", "t018")))
+        Forms.fusuarios = Nothing
+        xger = "N" : perfildesenv = "S"
+        Using d = New Dialogos().Responde(DialogResult.Yes).Tela(Of fusuarios)(Sub(u)
+                                                                                    u.text2.SelectedItem = "d018"
+                                                                                    u.CheckBox3.Checked = False
+                                                                                    u.CheckBox1.Checked = False
+                                                                                    u.ExcluirToolStripMenuItem.PerformClick()
+                                                                                    u.Close()
+                                                                                End Sub)
+            f.UsuáriosToolStripMenuItem.PerformClick()
+            Assert.Equal({"Usuario desenvolvedor não pode excluir usuário ADM nem Desenvolvedor !"}, d.Mensagens)
+        End Using
+        Assert.Equal("d018", Sql("select usuario from UserFenraVel where usuario=?", "d018"))
+    End Sub
+
+    <Fact>
     Public Sub Exportar_gera_o_zip_do_projeto()
         ' A BI project folder (its modules' settings in Configs\, each module's folder) and the
         ' folder chosen for the export.
