@@ -262,6 +262,40 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Exportar_deixa_a_config_da_pasta_do_projeto()
+        ' The module's own folder holds a config ini too: the export drops it from its copy and
+        ' leaves the original in place.
+        Dim projetos = Path.Combine(Path.GetTempPath(), "projetos018c")
+        Dim destino = Path.Combine(Path.GetTempPath(), "exporta018c")
+        For Each d In {projetos, destino}
+            If Directory.Exists(d) Then Directory.Delete(d, True)
+            Directory.CreateDirectory(d)
+        Next
+        Directory.CreateDirectory(Path.Combine(projetos, "Configs"))
+        Directory.CreateDirectory(Path.Combine(projetos, "vendas_demo"))
+        Dim propria = Path.Combine(projetos, "vendas_demo", "config_vendas_demo.ini")
+        File.WriteAllText(propria, "[vendas_demo]" & vbLf)
+        File.WriteAllText(Path.Combine(projetos, "Configs", "config_vendas_demo.ini"), "[vendas_demo]" & vbLf & "pastabackup=" & destino & vbLf)
+        Menu("d018")
+        Forms.Form1.pastaprojeto = projetos
+        Dim antes = Environment.CurrentDirectory
+        Environment.CurrentDirectory = projetos
+        Try
+            Using d = New Dialogos().Tela("DialogForm", Sub(fb) fb.DialogResult = DialogResult.OK)
+                Forms.form_exportar.Show()
+                Forms.form_exportar.ListBox1.SelectedItem = "vendas_demo"
+                Forms.form_exportar.ExportarToolStripMenuItem.PerformClick()
+            End Using
+        Finally
+            Environment.CurrentDirectory = antes
+        End Try
+        Assert.True(File.Exists(propria))
+        Using z = Ionic.Zip.ZipFile.Read(Path.Combine(destino, "vendas_demo.zip"))
+            Assert.DoesNotContain("vendas_demo/config_vendas_demo.ini", z.EntryFileNames)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Suporte_remoto_executa_o_programa_de_acesso()
         Dim ajuda = Path.Combine(Pasta, "ajuda")
         Directory.CreateDirectory(ajuda)
