@@ -173,6 +173,20 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub Projeto_com_uma_coluna()
+        ' From three columns to one: the tiles take the whole width, no empty columns beside them.
+        Dim f = Menu("d018")
+        Using d = New Dialogos().Tela(Of form4)(Sub(p)
+                                                     p.TextBox4.Text = "1"
+                                                     p.SalvarToolStripMenuItem.PerformClick()
+                                                 End Sub)
+            f.ProjetoToolStripMenuItem.PerformClick()
+        End Using
+        Dim t = Tiles(f)("panel1")
+        Assert.True(t.Width > t.Parent.ClientSize.Width * 0.8, t.Width & " of " & t.Parent.ClientSize.Width)
+    End Sub
+
+    <Fact>
     Public Sub Usuarios_grava_novo_usuario()
         Dim f = Menu("d018")
         Using d = New Dialogos().Tela(Of fusuarios)(Sub(u)
