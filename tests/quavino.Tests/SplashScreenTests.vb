@@ -41,10 +41,10 @@ Public Class SplashScreenTests
     End Sub
 
     ''' <summary>Runs quavino.exe; presses Enter now and then, as a user answers its message boxes.</summary>
-    Private Function RunQuavino(args As String) As Process
+    Private Function RunQuavino(args As String, Optional lang As String = "pt_BR.UTF-8") As Process
         Dim psi As New ProcessStartInfo("mono", "quavino.exe " & args) With {.WorkingDirectory = pasta, .UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
-        psi.EnvironmentVariables("LANG") = "pt_BR.UTF-8" ' the culture it was written for: its update reads dates day-first
+        psi.EnvironmentVariables("LANG") = lang ' by default the culture it was written for
         Dim p As Process = Process.Start(psi)
         Dim limite = Date.Now.AddSeconds(90)
         While Not p.WaitForExit(1000) AndAlso Date.Now < limite
@@ -135,6 +135,21 @@ Public Class SplashScreenTests
         Dim dlls = Directory.GetFiles(pasta, "DevExpress.*.dll")
         File.SetLastWriteTime(dlls(1), New Date(2020, 1, 1))
         RunQuavino("cliente/demo/update=sim/isquavino=True/versao=32")
+        Assert.True(File.Exists(dlls(0)))
+        Assert.False(File.Exists(dlls(1)))
+    End Sub
+
+    <Fact>
+    Public Sub Update_MonthFirstCulture_DeletesDevExpressDllOlderThanFirstFound()
+        ' Under a month-first culture, the first DLL dated on a day above 12.
+        ServeUpdates()
+        File.Copy(Path.Combine(pasta, "servidor", "update.rar"), Path.Combine(servidor, "update.rar"))
+        File.WriteAllText(Path.Combine(pasta, "DevExpress.Data.v1.dll"), "")
+        File.WriteAllText(Path.Combine(pasta, "DevExpress.Utils.v1.dll"), "")
+        Dim dlls = Directory.GetFiles(pasta, "DevExpress.*.dll")
+        File.SetLastWriteTime(dlls(0), New Date(2024, 3, 25))
+        File.SetLastWriteTime(dlls(1), New Date(2020, 1, 1))
+        RunQuavino("cliente/demo/update=sim/isquavino=True/versao=32", "en_US.UTF-8")
         Assert.True(File.Exists(dlls(0)))
         Assert.False(File.Exists(dlls(1)))
     End Sub
