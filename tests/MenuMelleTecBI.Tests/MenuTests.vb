@@ -242,8 +242,8 @@ Public Class MenuTests
 
     <Fact>
     Public Sub Exportar_gera_o_zip_do_projeto()
-        ' A BI project folder (its modules' settings in Configs\, each module's folder) and the
-        ' folder chosen for the export.
+        ' A BI project folder (its modules' settings in Configs\, each module's folder, which holds
+        ' a config ini of its own too) and the folder chosen for the export.
         Dim projetos = Path.Combine(Path.GetTempPath(), "projetos018")
         Dim destino = Path.Combine(Path.GetTempPath(), "exporta018")
         For Each d In {projetos, destino}
@@ -253,6 +253,8 @@ Public Class MenuTests
         Directory.CreateDirectory(Path.Combine(projetos, "vendas_demo", "ini"))
         Directory.CreateDirectory(destino)
         File.WriteAllText(Path.Combine(projetos, "vendas_demo", "ini", "a.txt"), "a")
+        Dim propria = Path.Combine(projetos, "vendas_demo", "config_vendas_demo.ini")
+        File.WriteAllText(propria, "[vendas_demo]" & vbLf)
         File.WriteAllText(Path.Combine(projetos, "Configs", "config_vendas_demo.ini"), "[vendas_demo]" & vbLf & "pastabackup=" & destino & vbLf)
         Menu("d018")
         Forms.Form1.pastaprojeto = projetos
@@ -272,41 +274,10 @@ Public Class MenuTests
         Using z = Ionic.Zip.ZipFile.Read(Path.Combine(destino, "vendas_demo.zip"))
             Assert.Contains("configs/config_vendas_demo.ini", z.EntryFileNames)
             Assert.Contains("vendas_demo/ini/a.txt", z.EntryFileNames)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Exportar_deixa_a_config_da_pasta_do_projeto()
-        ' The module's own folder holds a config ini too: the export drops it from its copy and
-        ' leaves the original in place.
-        Dim projetos = Path.Combine(Path.GetTempPath(), "projetos018c")
-        Dim destino = Path.Combine(Path.GetTempPath(), "exporta018c")
-        For Each d In {projetos, destino}
-            If Directory.Exists(d) Then Directory.Delete(d, True)
-            Directory.CreateDirectory(d)
-        Next
-        Directory.CreateDirectory(Path.Combine(projetos, "Configs"))
-        Directory.CreateDirectory(Path.Combine(projetos, "vendas_demo"))
-        Dim propria = Path.Combine(projetos, "vendas_demo", "config_vendas_demo.ini")
-        File.WriteAllText(propria, "[vendas_demo]" & vbLf)
-        File.WriteAllText(Path.Combine(projetos, "Configs", "config_vendas_demo.ini"), "[vendas_demo]" & vbLf & "pastabackup=" & destino & vbLf)
-        Menu("d018")
-        Forms.Form1.pastaprojeto = projetos
-        Dim antes = Environment.CurrentDirectory
-        Environment.CurrentDirectory = projetos
-        Try
-            Using d = New Dialogos().Tela("DialogForm", Sub(fb) fb.DialogResult = DialogResult.OK)
-                Forms.form_exportar.Show()
-                Forms.form_exportar.ListBox1.SelectedItem = "vendas_demo"
-                Forms.form_exportar.ExportarToolStripMenuItem.PerformClick()
-            End Using
-        Finally
-            Environment.CurrentDirectory = antes
-        End Try
-        Assert.True(File.Exists(propria))
-        Using z = Ionic.Zip.ZipFile.Read(Path.Combine(destino, "vendas_demo.zip"))
             Assert.DoesNotContain("vendas_demo/config_vendas_demo.ini", z.EntryFileNames)
         End Using
+        ' the export drops the module's own config from its copy and leaves the original in place
+        Assert.True(File.Exists(propria))
     End Sub
 
     <Fact>
