@@ -289,8 +289,8 @@ Partial Public Class form4_projeto
 
 
                                 ' bidois is the old BI folder and bitwo is the new one, named
-                                ' after the new project. Its files are copied with the old BI name
-                                ' replaced in their paths.
+                                ' after the new project. Its files are copied into bitwo with the
+                                ' old BI name replaced in their file names.
                                 Dim bione = form1.pastaprojeto & "\BI\" & input(i)
                                 Dim bidois = Replace(bione, "nomeinterno=", "")
                                 Dim bitres = Replace(input(i), "nomeinterno=", "")
@@ -304,7 +304,7 @@ Partial Public Class form4_projeto
                                 For Each fileBI In filesBI
 
                                     Try
-                                        File.Copy(fileBI, fileBI.Replace(bitres, projeto))
+                                        File.Copy(fileBI, bitwo & "\" & Path.GetFileName(fileBI).Replace(bitres, projeto))
                                     Catch ex As Exception
 
                                     End Try
