@@ -96,6 +96,7 @@ Partial Public Class Form5_abas
         Try
             Dim maxtabs = INIRead(ArquivoINI, projeto, "tabpages")
             Dim pag = Mid(Trim(str), 9)
+            Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
             ' Walks upward so each slot is copied down only after the slot below it has been
             ' emptied. With 5 tabs and "Tabpages2" deleted, pag is 2 and slots 3..5 move to 2..4.
             For i As Integer = pag + 1 To maxtabs
@@ -106,7 +107,7 @@ Partial Public Class Form5_abas
                 INIWrite(ArquivoINI, projeto, "tabpages" & Trim(i - 1) & "_email", INIRead(ArquivoINI, projeto, "tabpages" & Trim(i) & "_email"), False)
                 INIWrite(ArquivoINI, projeto, "tabpages" & Trim(i - 1) & "_sms", INIRead(ArquivoINI, projeto, "tabpages" & Trim(i) & "_sms"), False)
                 INIWrite(ArquivoINI, projeto, "tabpages" & Trim(i - 1) & "_fator", INIRead(ArquivoINI, projeto, "tabpages" & Trim(i) & "_fator"), False)
-                For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                For Each k As String In sufixos
                     INIWrite(ArquivoINI, projeto, "tabpages" & Trim(i - 1) & k, INIRead(ArquivoINI, projeto, "tabpages" & Trim(i) & k), False)
                 Next
                 Try
@@ -127,7 +128,7 @@ Partial Public Class Form5_abas
             INIDelete(ArquivoINI, projeto, "tabpages" & Trim(maxtabs) & "_email")
             INIDelete(ArquivoINI, projeto, "tabpages" & Trim(maxtabs) & "_sms")
             INIDelete(ArquivoINI, projeto, "tabpages" & Trim(maxtabs) & "_fator")
-            For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+            For Each k As String In sufixos
                 INIDelete(ArquivoINI, projeto, "tabpages" & Trim(maxtabs) & k)
             Next
             ' The saved count comes from the live TabControl, which has already lost the removed

@@ -100,6 +100,7 @@ Partial Public Class form5n_abas
                 ' "tabpages" is eight characters, so Mid from position 9 yields the tab number,
                 ' e.g. "tabpages3" gives "3".
                 n = Mid(Trim(str), 9)
+                Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
                 ' Ascending order matters: each slot i-1 is overwritten only after its own values
                 ' moved down, e.g. deleting tabpages3 of 5 copies 4→3 then 5→4.
                 For i As Integer = n + 1 To t
@@ -110,7 +111,7 @@ Partial Public Class form5n_abas
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_email", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_email"), False)
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_sms", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_sms"), False)
                     INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & "_fator", INI.INIRead(p, projeto, "tabpages" & Trim(i) & "_fator"), False)
-                    For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                    For Each k As String In sufixos
                         INI.INIWrite(p, projeto, "tabpages" & Trim(i - 1) & k, INI.INIRead(p, projeto, "tabpages" & Trim(i) & k), False)
                     Next
                     ' A folder that is missing or cannot be moved is skipped without stopping the
@@ -129,7 +130,7 @@ Partial Public Class form5n_abas
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_email")
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_sms")
                 INI.INIDelete(p, projeto, "tabpages" & Trim(t) & "_fator")
-                For Each k As String In {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                For Each k As String In sufixos
                     INI.INIDelete(p, projeto, "tabpages" & Trim(t) & k)
                 Next
                 INI.INIWrite(p, projeto, "tabpages", Trim(form1.TabControl1.TabPages.Count), False)
