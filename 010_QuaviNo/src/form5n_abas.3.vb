@@ -367,7 +367,7 @@ Partial Public Class form5n_abas
                                 usuarios = ordu("usuarios")
                             End If
                         Finally
-                            ordu.Close()
+                            If ordu IsNot Nothing Then ordu.Close()
                             ocon.Close()
                         End Try
                     Else
