@@ -555,7 +555,6 @@ Public Class ObjetosOLAP
                     MsgBox(ex.Message)
                 End If
             End Try
-            cnnDest.Close()
             Return "Fatos"
         Catch ex As Exception
             If Command() <> "" Then
@@ -602,7 +601,6 @@ Public Class ObjetosOLAP
                 cmOLTP = New SqlClient.SqlCommand(strQuery, cnnOLTP)
                 cmOLTP.ExecuteNonQuery()
             Next
-            cnnOLTP.Close()
         Catch ex As Exception
             If Command() <> "" Then
                 frmPrincipal.grava_log("Ocorreu um erro ao popular dimensões: " & ex.Message, "")
