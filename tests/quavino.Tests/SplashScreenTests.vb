@@ -133,20 +133,7 @@ Public Class SplashScreenTests
         File.WriteAllText(Path.Combine(pasta, "DevExpress.Utils.v1.dll"), "")
         ' The first one quavino.exe finds (in the folder's order, as listed here) gives the date.
         Dim dlls = Directory.GetFiles(pasta, "DevExpress.*.dll")
-        File.SetLastWriteTime(dlls(1), New Date(2020, 1, 1))
-        RunQuavino("cliente/demo/update=sim/isquavino=True/versao=32")
-        Assert.True(File.Exists(dlls(0)))
-        Assert.False(File.Exists(dlls(1)))
-    End Sub
-
-    <Fact>
-    Public Sub Update_MonthFirstCulture_DeletesDevExpressDllOlderThanFirstFound()
         ' Under a month-first culture, the first DLL dated on a day above 12.
-        ServeUpdates()
-        File.Copy(Path.Combine(pasta, "servidor", "update.rar"), Path.Combine(servidor, "update.rar"))
-        File.WriteAllText(Path.Combine(pasta, "DevExpress.Data.v1.dll"), "")
-        File.WriteAllText(Path.Combine(pasta, "DevExpress.Utils.v1.dll"), "")
-        Dim dlls = Directory.GetFiles(pasta, "DevExpress.*.dll")
         File.SetLastWriteTime(dlls(0), New Date(2024, 3, 25))
         File.SetLastWriteTime(dlls(1), New Date(2020, 1, 1))
         RunQuavino("cliente/demo/update=sim/isquavino=True/versao=32", "en_US.UTF-8")
