@@ -170,20 +170,15 @@ Public Class MenuTests
         Assert.Equal("2", INI.INIRead(Config, "menubi", "colunas", ""))
         Dim t = Tiles(f)
         Assert.Equal(t("panel1").Left, t("panel3").Left)
-    End Sub
-
-    <Fact>
-    Public Sub Projeto_com_uma_coluna()
-        ' From three columns to one: the tiles take the whole width, no empty columns beside them.
-        Dim f = Menu("d018")
+        ' Down to one column: the tiles take the whole width, no empty columns beside them.
         Using d = New Dialogos().Tela(Of form4)(Sub(p)
                                                      p.TextBox4.Text = "1"
                                                      p.SalvarToolStripMenuItem.PerformClick()
                                                  End Sub)
             f.ProjetoToolStripMenuItem.PerformClick()
         End Using
-        Dim t = Tiles(f)("panel1")
-        Assert.True(t.Width > t.Parent.ClientSize.Width * 0.8, t.Width & " of " & t.Parent.ClientSize.Width)
+        Dim t1 = Tiles(f)("panel1")
+        Assert.True(t1.Width > t1.Parent.ClientSize.Width * 0.8, t1.Width & " of " & t1.Parent.ClientSize.Width)
     End Sub
 
     <Fact>
