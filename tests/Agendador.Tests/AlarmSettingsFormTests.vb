@@ -69,6 +69,14 @@ Public Class AlarmSettingsFormTests
         Assert.Equal("Segunda-feira", form.INIRead(ini, "backup", "alarmday", ""))
         Assert.Equal("True", form.INIRead(ini, "backup", "alarmenabled", ""))
         Assert.Equal("cliente/demo", form.INIRead(ini, "backup", "parametros", ""))
+        ' A list that a delete rewrote without its trailing comma (as FenraVel's scheduler does, on
+        ' the same INI) gets a new schedule listed apart.
+        form.INIWrite(ini, "NomesAlarmes", "NomesAlarmes", "carga,backup")
+        form.recarrega()
+        form.ComboBox1.Text = "novo"
+        form.TextBox1.Text = ""
+        Answer(DialogResult.OK, AddressOf form.salvar)
+        Assert.Equal("carga,backup,novo,", form.INIRead(ini, "NomesAlarmes", "NomesAlarmes", ""))
     End Sub
 
     <Fact>
@@ -91,20 +99,6 @@ Public Class AlarmSettingsFormTests
         For Each chave In {"nhoras", "alarmday", "alarmdate", "alarmenabled", "programa", "parametros"}
             Assert.Equal("", form.INIRead(ini, "carga", chave, ""))
         Next
-    End Sub
-
-    ''' <summary>
-    ''' A list that a delete rewrote without its trailing comma (as FenraVel's scheduler does, on
-    ''' the same INI) gets a new schedule listed apart.
-    ''' </summary>
-    <Fact>
-    Public Sub Save_AfterDelete_KeepsNamesApart()
-        form.INIWrite(ini, "NomesAlarmes", "NomesAlarmes", "carga,backup")
-        form.recarrega()
-        form.ComboBox1.Text = "novo"
-        form.TextBox1.Text = ""
-        Answer(DialogResult.OK, AddressOf form.salvar)
-        Assert.Equal("carga,backup,novo,", form.INIRead(ini, "NomesAlarmes", "NomesAlarmes", ""))
     End Sub
 
     <Fact>
