@@ -214,7 +214,7 @@ terminar:
                             arqsBI = Directory.GetFiles(origemBI)
                             For Each arqBI In arqsBI
                                 Try
-                                    File.Copy(arqBI, arqBI.Replace(nomeBI, projeto))
+                                    File.Copy(arqBI, Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "") + "\" + Path.GetFileName(arqBI).Replace(nomeBI, projeto))
                                 Catch ex As Exception
 
                                 End Try

@@ -206,7 +206,7 @@ Partial Public Class form4_projeton
                                 Directory.CreateDirectory(binewpath)
                                 For Each configFile1 In Directory.GetFiles(bioldfolder)
                                     Try
-                                        File.Copy(configFile1, configFile1.Replace(binewfolder, projeto))
+                                        File.Copy(configFile1, binewpath & "\" & Path.GetFileName(configFile1).Replace(binewfolder, projeto))
                                     Catch ex As Exception
                                     End Try
                                 Next
