@@ -165,16 +165,7 @@ Partial Class form_tfiltron
                 ' setting is not "True". If rightcontrol is not a LookUpEdit, that throws and the
                 ' Catch below swallows it.
                 If Trim(INIRead(sPath, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3e" Then
-                    Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    ' nform.iniciando is True only for the duration of the carrega_sql call,
-                    ' marking the reload as coming from here.
-                    Try
-                        nform.iniciando = True
-                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    Finally
-                        nform.iniciando = False
-                        wait.Close()
-                    End Try
+                    atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -187,14 +178,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltrof = listbox3f.Text
                 If Trim(INIRead(sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
-                    Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        nform.iniciando = True
-                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    Finally
-                        nform.iniciando = False
-                        wait.Close()
-                    End Try
+                    atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -207,14 +191,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltroi = listbox3i.Text
                 If Trim(INIRead(sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
-                    Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        nform.iniciando = True
-                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    Finally
-                        nform.iniciando = False
-                        wait.Close()
-                    End Try
+                    atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -227,14 +204,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltroj = listbox3j.Text
                 If Trim(INIRead(sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
-                    Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        nform.iniciando = True
-                        nform.carrega_sql("sim", "", "", False, "", "", "", False)
-                    Finally
-                        nform.iniciando = False
-                        wait.Close()
-                    End Try
+                    atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -254,4 +224,18 @@ Partial Class form_tfiltron
         PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
 
+    ''' <summary>
+    ''' Reloads the data after a filter's value changed, behind a wait dialog; iniciando is True
+    ''' only for the duration of the reload call.
+    ''' </summary>
+    Private Sub atualiza_dados()
+        Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
+        Try
+            nform.iniciando = True
+            nform.carrega_sql("sim", "", "", False, "", "", "", False)
+        Finally
+            nform.iniciando = False
+            wait.Close()
+        End Try
+    End Sub
 End Class

@@ -22,15 +22,7 @@ Partial Public Class Form_tfiltro
                 If Trim(INIRead(spath, projeto, "refreshc", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3c" Then
 
                     Me.Hide()
-                    Dim waitform = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    ' iniciando is raised only for the duration of the reload.
-                    Try
-                        form1.iniciando = True
-                        form1.carrega_sql("sim", "", "", False, "", "")
-                    Finally
-                        form1.iniciando = False
-                        waitform.Close()
-                    End Try
+                    atualiza_dados()
 
                 End If
 
@@ -49,14 +41,7 @@ Partial Public Class Form_tfiltro
                 If Trim(INIRead(spath, projeto, "refreshd", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3d" Then
 
                     Me.Hide()
-                    Dim waitform = New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        form1.iniciando = True
-                        form1.carrega_sql("sim", "", "", False, "", "")
-                    Finally
-                        form1.iniciando = False
-                        waitform.Close()
-                    End Try
+                    atualiza_dados()
 
                 End If
 

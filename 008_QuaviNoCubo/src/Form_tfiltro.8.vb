@@ -84,15 +84,7 @@ Partial Public Class Form_tfiltro
                 ' Nothing, .Name throws and no reload happens. The "True" comparison is made after
                 ' Trim.
                 If Trim(INI.INIRead(spath$, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3e" Then
-                    Dim waitdialog2 As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        ' Form1.iniciando stays True only while carrega_sql runs.
-                        Form1.iniciando = True
-                        Form1.carrega_sql("sim", "", "", False, "", "")
-                    Finally
-                        Form1.iniciando = False
-                        DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
-                    End Try
+                    atualiza_dados()
                 End If
             Catch ex As Exception
             End Try
@@ -105,14 +97,7 @@ Partial Public Class Form_tfiltro
                 vtfiltrof$ = listbox3f.Text
                 ' This handler reads the "refreshh" key, not "refreshf".
                 If Trim(INI.INIRead(spath$, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3f" Then
-                    Dim waitdialog2 As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-                    Try
-                        Form1.iniciando = True
-                        Form1.carrega_sql("sim", "", "", False, "", "")
-                    Finally
-                        Form1.iniciando = False
-                        DirectCast(waitdialog2, System.Windows.Forms.Form).Close()
-                    End Try
+                    atualiza_dados()
 
                 End If
             Catch ex As Exception
