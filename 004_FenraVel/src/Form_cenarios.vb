@@ -72,20 +72,7 @@ Public Class form_cenarios
         ' list.
         Dim anArray = New String() {acha_idioma("padrao", Nothing, 0)}
         grid1.Rows.Add(anArray)
-        Dim vtabid As String = ""
-        ' The folder id defaults to the selected tab index plus one, for example index 0 gives
-        ' "Tabpage1". A positive number from acha_tabn replaces it, and any failure keeps the
-        ' index-based id. The same block appears in salvar, renaming and arquivo_cenario, and all four
-        ' must agree or they resolve different folders.
-        vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-        Try
-            Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-            If vtabnum > 0 Then
-                vtabid = "Tabpage" & Trim(vtabnum)
-            End If
-        Catch ex As Exception
-
-        End Try
+        Dim vtabid As String = pasta_aba()
         Dim cen_a As String = INIRead(vpath, vgauge, "cen_abrir")
         Dim cen_a2 As String = INIRead(vpath, vgauge, "cen_abrir2")
         Dim cen_a3 As String = INIRead(vpath, vgauge, "cen_abrir3")
@@ -391,16 +378,7 @@ Public Class form_cenarios
                 vcen = cen.Text
             End If
 
-            Dim vtabid As String = ""
-            vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-            Try
-                Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-                If vtabnum > 0 Then
-                    vtabid = "Tabpage" & Trim(vtabnum)
-                End If
-            Catch ex As Exception
-
-            End Try
+            Dim vtabid As String = pasta_aba()
             Dim filename As String
             filename = pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vgauge & "_cenarios.ini"
             ' Overwrites the list file with one name per line, leaving out the default row and
@@ -699,16 +677,7 @@ Public Class form_cenarios
             MsgBox(acha_idioma("Cenário padrão não pode ser renomeado!", Nothing, 0), MsgBoxStyle.Information)
             Exit Sub
         End If
-        Dim vtabid As String = ""
-        vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-        Try
-            Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-            If vtabnum > 0 Then
-                vtabid = "Tabpage" & Trim(vtabnum)
-            End If
-        Catch ex As Exception
-
-        End Try
+        Dim vtabid As String = pasta_aba()
         Dim txt As String = ""
         Dim vcan As String = ""
         Dim nn = InputBox("Novo nome: ")
@@ -782,6 +751,22 @@ Public Class form_cenarios
         End If
     End Sub
     ''' <summary>
+    ''' The folder id of the active tab, the same for the list, Salvar, renaming and the view files:
+    ''' the selected tab index plus one, for example index 0 gives "Tabpage1". A positive number
+    ''' from acha_tabn replaces it, and any failure keeps the index-based id.
+    ''' </summary>
+    Private Function pasta_aba() As String
+        pasta_aba = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
+        Try
+            Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
+            If vtabnum > 0 Then
+                pasta_aba = "Tabpage" & Trim(vtabnum)
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Function
+    ''' <summary>
     ''' The file of view cen: for a pivot grid its .ini in the tab's folder, named after obj.Name;
     ''' for a cube the .lt layout in the cube's folder, where Salvar writes it.
     ''' </summary>
@@ -793,16 +778,7 @@ Public Class form_cenarios
             Return nform.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno", "", False, False) & "\" & cen & ".lt"
         End If
 
-        Dim vtabid As String = ""
-        vtabid = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
-        Try
-            Dim vtabnum As Integer = Trim(acha_tabn(tabp.Text))
-            If vtabnum > 0 Then
-                vtabid = "Tabpage" & Trim(vtabnum)
-            End If
-        Catch ex As Exception
-
-        End Try
+        Dim vtabid As String = pasta_aba()
         Return pastaprojeto & "\cenarios\" & pasta & "\ini\" & vtabid & "\" & vcan & "_" & cen & ".ini"
     End Function
     Private Sub grid1_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles grid1.UserDeletingRow
