@@ -165,7 +165,7 @@ Partial Class form_tfiltron
                 ' setting is not "True". If rightcontrol is not a LookUpEdit, that throws and the
                 ' Catch below swallows it.
                 If Trim(INIRead(sPath, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3e" Then
-                    atualiza_dados()
+                    nform.atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -178,7 +178,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltrof = listbox3f.Text
                 If Trim(INIRead(sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
-                    atualiza_dados()
+                    nform.atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -191,7 +191,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltroi = listbox3i.Text
                 If Trim(INIRead(sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
-                    atualiza_dados()
+                    nform.atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -204,7 +204,7 @@ Partial Class form_tfiltron
             Try
                 vtfiltroj = listbox3j.Text
                 If Trim(INIRead(sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
-                    atualiza_dados()
+                    nform.atualiza_dados()
                 End If
             Catch ex As Exception
 
@@ -224,18 +224,4 @@ Partial Class form_tfiltron
         PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
 
-    ''' <summary>
-    ''' Reloads the data after a filter's value changed, behind a wait dialog; iniciando is True
-    ''' only for the duration of the reload call.
-    ''' </summary>
-    Private Sub atualiza_dados()
-        Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-        Try
-            nform.iniciando = True
-            nform.carrega_sql("sim", "", "", False, "", "", "", False)
-        Finally
-            nform.iniciando = False
-            wait.Close()
-        End Try
-    End Sub
 End Class

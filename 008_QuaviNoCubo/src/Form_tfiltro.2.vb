@@ -356,7 +356,7 @@ Partial Public Class Form_tfiltro
             ' AddHandler.
             If Trim(INIRead(spath, projeto, "refresh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3" Then
                 Me.Hide()
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
             AddHandler listbox3a.EditValueChanged, AddressOf listbox3a_EditValueChanged
@@ -376,7 +376,7 @@ Partial Public Class Form_tfiltro
         Try
             If Trim(INIRead(spath, projeto, "refresha", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3a" Then
                 Me.Hide()
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -392,7 +392,7 @@ Partial Public Class Form_tfiltro
         Try
             If Trim(INIRead(spath, projeto, "refreshb", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3b" Then
                 Me.Hide()
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -400,18 +400,5 @@ Partial Public Class Form_tfiltro
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Reloads the data after a filter's value changed, behind a wait dialog; iniciando is True
-    ''' only for the duration of the reload call.
-    ''' </summary>
-    Private Sub atualiza_dados()
-        Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-        Try
-            form1.iniciando = True
-            form1.carrega_sql("sim", "", "", False, "", "")
-        Finally
-            form1.iniciando = False
-            wait.Close()
-        End Try
-    End Sub
+
 End Class

@@ -22,7 +22,7 @@ Partial Public Class Form_tfiltro
                 If Trim(INIRead(spath, projeto, "refreshc", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3c" Then
 
                     Me.Hide()
-                    atualiza_dados()
+                    form1.atualiza_dados()
 
                 End If
 
@@ -41,7 +41,7 @@ Partial Public Class Form_tfiltro
                 If Trim(INIRead(spath, projeto, "refreshd", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3d" Then
 
                     Me.Hide()
-                    atualiza_dados()
+                    form1.atualiza_dados()
 
                 End If
 

@@ -84,7 +84,7 @@ Partial Public Class Form_tfiltro
                 ' Nothing, .Name throws and no reload happens. The "True" comparison is made after
                 ' Trim.
                 If Trim(INI.INIRead(spath$, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3e" Then
-                    atualiza_dados()
+                    form1.atualiza_dados()
                 End If
             Catch ex As Exception
             End Try
@@ -97,7 +97,7 @@ Partial Public Class Form_tfiltro
                 vtfiltrof$ = listbox3f.Text
                 ' This handler reads the "refreshh" key, not "refreshf".
                 If Trim(INI.INIRead(spath$, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, LookUpEdit).Name = "listbox3f" Then
-                    atualiza_dados()
+                    form1.atualiza_dados()
 
                 End If
             Catch ex As Exception

@@ -443,4 +443,19 @@ Partial Public Class form1
     Public Function primeira(ByVal txt As String) As String
         primeira = UCase(Mid(txt, 1, 1)) & LCase(Mid(txt, 2))
     End Function
+
+    ''' <summary>
+    ''' Reloads the data after a filter's value changed (the filter forms' refresh), behind a wait
+    ''' dialog; iniciando is True only for the duration of the reload call.
+    ''' </summary>
+    Public Sub atualiza_dados()
+        Dim wait As New WaitDialogForm("", "Atualizando dados..")
+        Try
+            iniciando = True
+            carrega_sql("sim", "", "", False, "", "")
+        Finally
+            iniciando = False
+            wait.Close()
+        End Try
+    End Sub
 End Class

@@ -124,7 +124,7 @@ Partial Public Class Form_tfiltro
             ' reload.
             If Trim(INIRead(form1.sPath, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3e" Then
 
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -141,7 +141,7 @@ Partial Public Class Form_tfiltro
             ' This list reads the key "refreshh", and the name check is against "listbox3f".
             If Trim(INIRead(form1.sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
 
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -157,7 +157,7 @@ Partial Public Class Form_tfiltro
             vtfiltroi = listbox3i.Text
             If Trim(INIRead(form1.sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
 
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -173,7 +173,7 @@ Partial Public Class Form_tfiltro
             vtfiltroj = listbox3j.Text
             If Trim(INIRead(form1.sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
 
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
 
         Catch ex As Exception
@@ -201,18 +201,4 @@ Partial Public Class Form_tfiltro
 
     End Function
 
-    ''' <summary>
-    ''' Reloads the data after a filter's value changed, behind a wait dialog; iniciando is True
-    ''' only for the duration of the reload call.
-    ''' </summary>
-    Private Sub atualiza_dados()
-        Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-        Try
-            form1.iniciando = True
-            form1.carrega_sql("sim", "", "", False, "", "", "", False)
-        Finally
-            form1.iniciando = False
-            wait.Close()
-        End Try
-    End Sub
 End Class

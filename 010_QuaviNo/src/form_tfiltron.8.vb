@@ -115,7 +115,7 @@ Partial Public Class form_tfiltron
             ' error, and no reload happens. vtfiltroe is stored before this check, so the new
             ' filter value is kept either way.
             If Trim(INIRead(sPath, projeto, "refreshe", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3e" Then
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
         Catch ex As Exception
         End Try
@@ -127,7 +127,7 @@ Partial Public Class form_tfiltron
         Try
             vtfiltrof = listbox3f.Text
             If Trim(INIRead(sPath, projeto, "refreshh", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3f" Then
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
         Catch ex As Exception
         End Try
@@ -139,7 +139,7 @@ Partial Public Class form_tfiltron
         Try
             vtfiltroi = listbox3i.Text
             If Trim(INIRead(sPath, projeto, "refreshi", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3i" Then
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
         Catch ex As Exception
         End Try
@@ -151,7 +151,7 @@ Partial Public Class form_tfiltron
         Try
             vtfiltroj = listbox3j.Text
             If Trim(INIRead(sPath, projeto, "refreshj", "", False, False)) = "True" And TryCast(rightcontrol, DevExpress.XtraEditors.LookUpEdit).Name = "listbox3j" Then
-                atualiza_dados()
+                form1.atualiza_dados()
             End If
         Catch ex As Exception
         End Try
@@ -165,19 +165,4 @@ Partial Public Class form_tfiltron
     Public Function PrimeiroDiaDaSemana(D As Object, Optional FirstWeekday As Integer = 0) As Object
         PrimeiroDiaDaSemana = CDate(D).AddDays(1 - Weekday(CDate(D), FirstWeekday))
     End Function
-
-    ''' <summary>
-    ''' Reloads the data after a filter's value changed, behind a wait dialog; iniciando is True
-    ''' only for the duration of the reload call.
-    ''' </summary>
-    Private Sub atualiza_dados()
-        Dim wait As New DevExpress.Utils.WaitDialogForm("", "Atualizando dados..")
-        Try
-            form1.iniciando = True
-            form1.carrega_sql("sim", "", "", False, "", "", "", False)
-        Finally
-            form1.iniciando = False
-            wait.Close()
-        End Try
-    End Sub
 End Class
