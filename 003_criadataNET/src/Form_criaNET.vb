@@ -443,11 +443,11 @@ Public Class Form_criaNET
                                         dcube1.Facts(ncol).Appearance.Format = formato
                                     Else
                                         formato = "###,###,###,###,###,###,##"
-                                        Dim fXc As String = seg(5)
-                                        If Not IsNumeric(fXc) Then
-                                            fXc = "2"
+                                        Dim decimais As String = seg(5)
+                                        If Not IsNumeric(decimais) Then
+                                            decimais = "2"
                                         End If
-                                        dcube1.Facts(ncol).Appearance.Format = formato & "0." & New String("0", fXc)
+                                        dcube1.Facts(ncol).Appearance.Format = formato & "0." & New String("0", decimais)
                                     End If
 
                                 End If
@@ -549,17 +549,17 @@ Public Class Form_criaNET
                             If Trim(arqdinam) = "" Or (Not arqdinam = "" And prosseguir = True) Then
 
 
-                                Dim disin As String = ""
+                                Dim tipodim As String = ""
                                 If UBound(seg) >= 9 Then
                                     If Trim(seg(9)) = "Data" Then
-                                        disin = seg(9)
+                                        tipodim = seg(9)
                                     End If
                                 End If
                                 Dim consultas As String = ""
                                 Dim consultes As String = ""
                                 If UBound(seg) >= 9 Then
                                     If Trim(seg(9)) = "Data" Then
-                                        disin = seg(9)
+                                        tipodim = seg(9)
                                     End If
                                 End If
 
@@ -572,13 +572,13 @@ Public Class Form_criaNET
 
                                 Dim passa As Boolean = True
 
-                                If disin = "Data" And consultas = "True" Then
+                                If tipodim = "Data" And consultas = "True" Then
                                     If Not Trim(consultes) = "True" Then
                                         passa = False
                                     End If
                                 End If
 
-                                If disin = "Data" And consultas = "True" Then
+                                If tipodim = "Data" And consultas = "True" Then
                                     If passa = True Then
                                         dcube1.Cube.Dims.Add(Trim(seg(0)), Trim(seg(0)), TxOLAPFieldType.xoft_DateTime, Val(seg(2))).MoveTo(Val(seg(2)), -1)
 
@@ -686,7 +686,7 @@ Public Class Form_criaNET
                                 End If
 
                                 If passa = True Then
-                                    If disin = "Data" And consultas = "True" Then
+                                    If tipodim = "Data" And consultas = "True" Then
 
                                     Else
                                         ncol = ncol + 1
@@ -717,7 +717,7 @@ Public Class Form_criaNET
                     Dim seg() As String
                     Dim txt2 As String
 
-                    Dim teste As Object = 0
+                    Dim temdelta As Object = 0
 
                     Dim arquivoformula As String = Application.StartupPath & "\" & modulo & "\formula.txt"
 
@@ -729,9 +729,9 @@ Public Class Form_criaNET
 
                         If UBound(seg) >= 3 Then
                             vari1 = vari1 + 1
-                            If InStr(LCase(seg(1)), "delta") > 0 And teste = 0 Then
+                            If InStr(LCase(seg(1)), "delta") > 0 And temdelta = 0 Then
                                 dcube1.Cube.CalcContext.Functions.Add("Delta(Val1, Val2)=if(Val1!=0, (Val2-Val1)/%Val1, 0)")
-                                teste = 1
+                                temdelta = 1
                             End If
                             dcube1.Cube.Facts.AddFormula(Trim(seg(0)), Replace(Trim(seg(1)), ";", ","))
                             dcube1.Facts(vari1).Caption = Trim(seg(2))
