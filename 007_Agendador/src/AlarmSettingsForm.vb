@@ -142,7 +142,7 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
         ' The INI entry and the in-memory flag are both disabled here.
         If umavez(v) = "True" Then
             Dim d As String = pconfig()
-            INIWrite(d, Trim(nomesalarmes(v)), "alarmenabled", "False", 0)
+            INIWrite(d, Trim(nomesalarmes(v)), "alarmenabled", "False", False)
             alarmEnabled(v) = False
         End If
         grava_log("executando...", nomesalarmes(v), Now)
@@ -211,34 +211,34 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
             End If
             dsemana = dsemana & ListBox1.SelectedItems(i)
         Next
-        INIWrite(d, Me.ComboBox1.Text, "nhoras", Me.TextBox1.Text, 0)
+        INIWrite(d, Me.ComboBox1.Text, "nhoras", Me.TextBox1.Text, False)
         ' With no day selected the key is removed, which the tick treats as every day.
         If dsemana = "" Then
             INIDelete(d, Me.ComboBox1.Text, "alarmday")
         Else
-            INIWrite(d, Me.ComboBox1.Text, "alarmday", dsemana, 0)
+            INIWrite(d, Me.ComboBox1.Text, "alarmday", dsemana, False)
         End If
         ' The Date becomes text in the current culture, and the tick reads it back with IsDate in
         ' that same culture.
         Dim str As String = Me.AlarmDateTimePicker.Value
         ' A non-numeric, zero or negative N saves only the single time.
         If IsNumeric(Me.TextBox1.Text) AndAlso CInt(Val(Me.TextBox1.Text)) > 0 Then
-            Dim nhoras As Date = Me.AlarmDateTimePicker.Value.AddHours(Val(Me.TextBox1.Text))
-            ' The counter only sets how many repeats are made. With 08:00 and N=4, nhoras starts
+            Dim hora As Date = Me.AlarmDateTimePicker.Value.AddHours(Val(Me.TextBox1.Text))
+            ' The counter only sets how many repeats are made. With 08:00 and N=4, hora starts
             ' at 12:00 and i takes 12, 16, 20, 24, giving 08:00, 12:00, 16:00, 20:00 and 00:00.
             ' The last one fires at midnight because the date is ignored.
-            For i = nhoras.Hour To 24 Step CInt(Val(Me.TextBox1.Text))
+            For i = hora.Hour To 24 Step CInt(Val(Me.TextBox1.Text))
 
-                str = str & "," & nhoras
+                str = str & "," & hora
 
-                nhoras = nhoras.AddHours(Val(Me.TextBox1.Text))
+                hora = hora.AddHours(Val(Me.TextBox1.Text))
             Next
         End If
-        Call INIWrite(d, Me.ComboBox1.Text, "alarmdate", str, 0)
-        Call INIWrite(d, Me.ComboBox1.Text, "alarmenabled", Me.AlarmEnabledCheckBox.Checked, 0)
-        Call INIWrite(d, Me.ComboBox1.Text, "umavez", Me.umav.Checked, 0)
-        Call INIWrite(d, Me.ComboBox1.Text, "alarmeaguardar", Me.CheckBox1.Checked, 0)
-        Call INIWrite(d, Me.ComboBox1.Text, "parametros", Me.parametros.Text, 0)
+        Call INIWrite(d, Me.ComboBox1.Text, "alarmdate", str, False)
+        Call INIWrite(d, Me.ComboBox1.Text, "alarmenabled", Me.AlarmEnabledCheckBox.Checked, False)
+        Call INIWrite(d, Me.ComboBox1.Text, "umavez", Me.umav.Checked, False)
+        Call INIWrite(d, Me.ComboBox1.Text, "alarmeaguardar", Me.CheckBox1.Checked, False)
+        Call INIWrite(d, Me.ComboBox1.Text, "parametros", Me.parametros.Text, False)
 
         alarmes = INIRead(pconfig(), "NomesAlarmes", "NomesAlarmes", "")
         Dim nomes() As String = Split(alarmes, ",")
@@ -268,14 +268,14 @@ Alias "WritePrivateProfileStringW" (<MarshalAs(UnmanagedType.LPTStr)> ByVal lpAp
             If MsgBox("Deseja excluir agendamento: " & Me.ComboBox1.Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim nome As String = Me.ComboBox1.Text
                 ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
-                Dim dsemana As String = ""
+                Dim nomes As String = ""
                 For i = 0 To ComboBox1.Items.Count - 1
-                    If Trim(dsemana) <> "" Then
-                        dsemana = dsemana & ","
+                    If Trim(nomes) <> "" Then
+                        nomes = nomes & ","
                     End If
-                    dsemana = dsemana & ComboBox1.Items(i)
+                    nomes = nomes & ComboBox1.Items(i)
                 Next
-                INIWrite(pconfig(), "NomesAlarmes", "NomesAlarmes", dsemana)
+                INIWrite(pconfig(), "NomesAlarmes", "NomesAlarmes", nomes)
 
                 INIDelete(pconfig(), nome, "nhoras")
                 INIDelete(pconfig(), nome, "alarmday")
