@@ -247,7 +247,7 @@ Public Class FrmPrincipal
                 End If
             Next
 
-            Dim lstNomeDimensao As String
+            Dim lstNomeMedida As String
             ' Dimension lines have two fields, split by ";" in win mode and "," in web mode. A
             ' line whose column matches a measure or exists in dt but has no separator throws
             ' at x(1), and the catch below ends the process.
@@ -268,7 +268,7 @@ Public Class FrmPrincipal
                     x = Split(lstLinha, ",")
                 End If
                 EhMedida = False
-                lstNomeDimensao = ""
+                lstNomeMedida = ""
                 Dim j As Int16
                 ' A dimension line that names a measure column is not a dimension. Instead,
                 ' its second field is inserted into the measure entry and spaces are removed
@@ -276,8 +276,8 @@ Public Class FrmPrincipal
                 ' "Valor;Total;18". The loop does not stop at the first match, so every
                 ' measure entry with that name is rewritten.
                 For j = 0 To LstMedida.Count - 1
-                    lstNomeDimensao = LstMedida(j)
-                    y = Split(lstNomeDimensao, ";")
+                    lstNomeMedida = LstMedida(j)
+                    y = Split(lstNomeMedida, ";")
                     If x(0) = y(0) Then
                         LstMedida(j) = RemoveAcentos(x(0)) & ";" & x(1) & ";" & RemoveAcentos(RemoveEspacos(y(1)))
 
@@ -301,25 +301,25 @@ Public Class FrmPrincipal
             For Each lstLinha In lstformula
                 lstLinha = RemoveAcentos(lstLinha)
                 If Trim(lstLinha) = "" Then Continue For
-                Dim abc() As String
-                Dim aspa As String
-                aspa = ","
-                If tipo <> "win" Then aspa = ";"
-                abc = Split(lstLinha, aspa)
-                abc(1) = Replace(abc(1), ";", ",")
+                Dim campos() As String
+                Dim separador As String
+                separador = ","
+                If tipo <> "win" Then separador = ";"
+                campos = Split(lstLinha, separador)
+                campos(1) = Replace(campos(1), ";", ",")
                 ' Expressions containing SUM(, COUNT( or DISTINCT(, in any case, go to
                 ' LstDistinct as function;argument;fields 2-4. All others go to LstCalculada
                 ' as expression;fields 2-4. Example: "m,Sum(Valor),a,b,c" gives
                 ' "Sum;Valor;a;b;c".
-                If InStr(Trim(abc(1).ToUpper), "SUM(") = 0 And InStr(Trim(abc(1).ToUpper), "COUNT(") = 0 And InStr(Trim(abc(1).ToUpper), "DISTINCT(") = 0 Then
-                    LstCalculada.Add(abc(1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
+                If InStr(Trim(campos(1).ToUpper), "SUM(") = 0 And InStr(Trim(campos(1).ToUpper), "COUNT(") = 0 And InStr(Trim(campos(1).ToUpper), "DISTINCT(") = 0 Then
+                    LstCalculada.Add(campos(1) & ";" & campos(2) & ";" & campos(3) & ";" & campos(4))
                 Else
                     ' inicio holds the first "(" and fim the first ")", so the argument is the
                     ' text between them. With nested calls it stops at the first ")", e.g.
                     ' "COUNT(DISTINCT(Cliente))" yields the argument "DISTINCT(Cliente".
-                    Dim inicio As Integer = abc(1).IndexOf("(")
-                    Dim fim As Integer = abc(1).IndexOf(")")
-                    LstDistinct.Add(abc(1).Substring(0, inicio) & ";" & abc(1).Substring(inicio + 1, fim - inicio - 1) & ";" & abc(2) & ";" & abc(3) & ";" & abc(4))
+                    Dim inicio As Integer = campos(1).IndexOf("(")
+                    Dim fim As Integer = campos(1).IndexOf(")")
+                    LstDistinct.Add(campos(1).Substring(0, inicio) & ";" & campos(1).Substring(inicio + 1, fim - inicio - 1) & ";" & campos(2) & ";" & campos(3) & ";" & campos(4))
                 End If
             Next
 
@@ -638,8 +638,8 @@ Public Class FrmPrincipal
     Private Sub btnDeletaOLTP()
         Try
 
-            Dim cnnstr2 = oconexao(tconex, tpconex)
-            cnnstr2.Open()
+            Dim conn = oconexao(tconex, tpconex)
+            conn.Open()
             Dim x As String
             For Each x In Me.LstDimensao
                 If tpconex = "sqlclient" Then
@@ -647,10 +647,10 @@ Public Class FrmPrincipal
                 ElseIf tpconex = "oledb" Then
                     strSentenca = "DROP TABLE " & Split(x, ";")(1)
                 End If
-                Dim cmd = ocommand(strSentenca, cnnstr2, tpconex)
+                Dim cmd = ocommand(strSentenca, conn, tpconex)
                 cmd.ExecuteNonQuery()
             Next
-            cnnstr2.close()
+            conn.close()
         Catch ex As Exception
             If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro ao Deletar as Tabelas OLTP " & ex.Message)
@@ -1057,8 +1057,7 @@ Public Class FrmPrincipal
                 ' set throws, which yields Nothing.
                 Dim adapter = odataadapter(cmd, tipo2, constring)
                 adapter.Fill(ds2)
-                Dim t As DataTable = ds2.Tables(0)
-                Return t
+                Return ds2.Tables(0)
             End If
             ' This connection is not opened here; Fill opens and closes it itself.
             Dim objConn2 = New OdbcConnection(constring)
@@ -1086,30 +1085,22 @@ Public Class FrmPrincipal
 
         Try
             Dim conex = conexao
-            Dim tipconx = tipo1
-            Select Case tipconx
+            Select Case tipo1
 
                 Case "oledb"
-                    Dim cnnstr2 = New OleDbConnection(conex)
-                    Return cnnstr2
+                    Return New OleDbConnection(conex)
                 Case "mysqlclient"
-                    Dim cnnstr2 = New MySqlConnection(conex)
-                    Return cnnstr2
+                    Return New MySqlConnection(conex)
                 Case "oracleclient"
-                    Dim cnnstr2 = New Devart.Data.Oracle.OracleConnection(conex)
-                    Return cnnstr2
+                    Return New Devart.Data.Oracle.OracleConnection(conex)
                 Case "postgreclient"
-                    Dim cnnstr2 = New Devart.Data.PostgreSql.PgSqlConnection(conex)
-                    Return cnnstr2
+                    Return New Devart.Data.PostgreSql.PgSqlConnection(conex)
                 Case "firebirdclient"
-                    Dim cnnstr2 = New FirebirdSql.Data.FirebirdClient.FbConnection(conex)
-                    Return cnnstr2
+                    Return New FirebirdSql.Data.FirebirdClient.FbConnection(conex)
                 Case "sqlclient"
-                    Dim cnnstr2 = New SqlConnection(conex)
-                    Return cnnstr2
+                    Return New SqlConnection(conex)
             End Select
-            Dim cnnstr3 = New OdbcConnection(conex)
-            Return cnnstr3
+            Return New OdbcConnection(conex)
         Catch ex As Exception
             If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro Conexão: " & ex.Message)
