@@ -621,19 +621,19 @@ Public Class ObjetosOLAP
             ' members.
             strScript = "CALCULATE;"
             script.Commands.Add(New Command(strScript))
-            For itdist As Integer = 0 To lstCalculada.Count - 1
-                Dim instDistinct() As String = lstCalculada(itdist).Split(";")
+            For itcalc As Integer = 0 To lstCalculada.Count - 1
+                Dim instCalculada() As String = lstCalculada(itcalc).Split(";")
 
                 ' Example: "[Measures].[A]/[Measures].[B];Media;x;Percentual" gives CREATE MEMBER
                 ' CurrentCube.Measures.Media As [Measures].[A]/[Measures].[B], FORMAT_STRING =
                 ' "Percent". The name is inserted as written, so one with spaces must carry its
                 ' own brackets.
-                strScript = "CREATE MEMBER CurrentCube.Measures." & instDistinct(1) & " As "
-                strScript = strScript & instDistinct(0) & ","
-                strScript = strScript & " FORMAT_STRING = " & """" & DecodificaFormat(instDistinct(3).Trim) & """"
+                strScript = "CREATE MEMBER CurrentCube.Measures." & instCalculada(1) & " As "
+                strScript = strScript & instCalculada(0) & ","
+                strScript = strScript & " FORMAT_STRING = " & """" & DecodificaFormat(instCalculada(3).Trim) & """"
 
                 ' Every command except the last ends with a semicolon.
-                If itdist < lstCalculada.Count - 1 Then
+                If itcalc < lstCalculada.Count - 1 Then
                     strScript = strScript + ";"
                 End If
                 script.Commands.Add(New Command(strScript))
@@ -999,7 +999,6 @@ Public Class ObjetosOLAP
 
         Dim instServidor As New Server
         Try
-            Dim strData As String
             Dim strDtProcessado As Date
             Dim instCubo As Cube
             Dim instDataBase As Database
@@ -1019,9 +1018,7 @@ Public Class ObjetosOLAP
             instCubo = instDataBase.Cubes.Item(NmCubo)
 
             strDtProcessado = instCubo.LastProcessed
-            strData = strDtProcessado.ToString("yyyy-MM-dd HH:mm:ss")
-
-            Return strData
+            Return strDtProcessado.ToString("yyyy-MM-dd HH:mm:ss")
         Catch ex As Exception
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("*** Erro ao Recuperar Dados do Cubo " & ex.Message, "")
