@@ -676,12 +676,10 @@ Public Class ObjetosOLAP
 
             Dim instCubo As Microsoft.AnalysisServices.Cube
             instCubo = instBancoDados.Cubes(NmCubo)
-            Dim strata As String
 
             ' LastProcessed is formatted with a 24-hour clock. In command-line mode an error makes
             ' the function return Nothing.
-            strata = instCubo.LastProcessed.ToString("yyyy-MM-dd HH:mm:ss")
-            Return strata
+            Return instCubo.LastProcessed.ToString("yyyy-MM-dd HH:mm:ss")
 
         Catch amo
             If Command() <> "" Then
