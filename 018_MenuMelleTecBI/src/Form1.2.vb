@@ -53,7 +53,7 @@ Partial Public Class Form1
             Icon = fico()
             ' With no project name the application ends here.
             If projeto = "" Then
-                MsgBox("Projeto não existente, você deve criar um primeiro, acessando pelo projeto padrão vendas_demo!", 16) : End
+                MsgBox("Projeto não existente, você deve criar um primeiro, acessando pelo projeto padrão vendas_demo!", MsgBoxStyle.Critical) : End
             End If
             If master = True Then
                 ProjetoToolStripMenuItem.Visible = False
@@ -141,7 +141,7 @@ Partial Public Class Form1
                 ' "FF8800" becomes #FF8800.
                 Try
                     BackColor = System.Drawing.Color.FromName(txtred)
-                Catch exxx As Exception
+                Catch ex1 As Exception
                     BackColor = ColorTranslator.FromHtml("#" & txtred)
                 End Try
             End If
