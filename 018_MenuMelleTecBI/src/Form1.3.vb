@@ -27,7 +27,7 @@ Partial Public Class Form1
             Dim xtodos As String
             Dim xlinha As String
             Dim xxmaster As String = ""
-            Dim xxgrupo As String = ""
+            Dim xxadm As String = ""
             Dim nomeconfig As String
             Dim conexao, sql As String
             Dim odr, ordcons
@@ -46,7 +46,7 @@ Partial Public Class Form1
             If nologin <> "True" Then
                 ordcons = odatareader1(sql, conexaou, 1)
                 If ordcons.Read Then
-                    xxgrupo = [null](ordcons(0))
+                    xxadm = [null](ordcons(0))
                     xxmaster = [null](ordcons(1))
 
                 End If
@@ -141,7 +141,7 @@ Partial Public Class Form1
                 ' A panel is shown if its module is in the allowed list, or the user's first
                 ' column is "S" and not master, or the allowed list is empty and not master, or
                 ' nologin is on. In every case its module name must be non-empty.
-                If ((autorizado(sspanel, xxmodulo) Or (xxgrupo = "S" And Not master) Or (Trim(xxmodulo) = "" And Not master) Or nologin = "True") And (Trim(sspanel) <> "")) Then
+                If ((autorizado(sspanel, xxmodulo) Or (xxadm = "S" And Not master) Or (Trim(xxmodulo) = "" And Not master) Or nologin = "True") And (Trim(sspanel) <> "")) Then
                     form_exportar.ListBox1.Items.Add(sspanel)
                     grupoini = INIRead(sPath, "panel" + Trim(i), "grupo", "")
                     If Trim(grupoini) <> "" And indcol = 1 Then
@@ -219,12 +219,12 @@ Partial Public Class Form1
                     While html.Peek() <> -1
                         ' Each tooltip line gets a leading space and a trailing carriage return.
                         ' Any <BR> left in the text also becomes a carriage return.
-                        ttip += " " + html.ReadLine + Chr(13)
+                        ttip += " " + html.ReadLine + ControlChars.Cr
                     End While
                     html.Close()
 
 
-                    ttip = ttip.Replace("<BR>", Chr(13))
+                    ttip = ttip.Replace("<BR>", ControlChars.Cr)
 
                     toolTipItem1.Text = ttip
 
@@ -457,9 +457,7 @@ Partial Public Class Form1
         ' CommandTimeout is in seconds, so 5000 allows a query to run for about 83 minutes.
         scm.CommandTimeout = 5000
         cnn.Open()
-        Dim dr As Data.OleDb.OleDbDataReader
-        dr = scm.ExecuteReader(Data.CommandBehavior.CloseConnection)
-        ExecutaSQLDataReadero = dr
+        ExecutaSQLDataReadero = scm.ExecuteReader(Data.CommandBehavior.CloseConnection)
 
     End Function
 
