@@ -20,9 +20,9 @@ Partial Public Class Form1
     ''' </summary>
     Public Function odatareader(ByVal commandx)
         'BLINDAGEM CONTRA CONECTNOES GENÉRICAS, SQLCLIENT FLAG
-        Dim sqlcliente = (Not INIRead(sPath, projeto, "sqlclient", "") = "True")
+        Dim semsqlclient = (Not INIRead(sPath, projeto, "sqlclient", "") = "True")
         '1o. teste, classe
-        If sqlcliente Or InStr(LCase(commandx.connection.connectionstring), "driver") > 0 Or InStr(LCase(commandx.connection.connectionstring), "provider") > 0 Then
+        If semsqlclient Or InStr(LCase(commandx.connection.connectionstring), "driver") > 0 Or InStr(LCase(commandx.connection.connectionstring), "provider") > 0 Then
             '2o. teste, configuracao
             Dim oledbclient = (INIRead(sPath, projeto, "oledb", "") = "True")
             ' The OleDb check runs before the engine flags, so a "provider" connection string or
@@ -272,15 +272,13 @@ Partial Public Class Form1
 
     Private Sub TutoriaisToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TutoriaisToolStripMenuItem1.Click
         Dim p As New Process()
-        Dim link As String = "https://videos.example/playlist?list=tutoriais"
-        p.StartInfo.FileName = link
+        p.StartInfo.FileName = "https://videos.example/playlist?list=tutoriais"
         p.Start()
     End Sub
 
     Private Sub DicasToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DicasToolStripMenuItem1.Click
         Dim p As New Process()
-        Dim link As String = "https://videos.example/playlist?list=dicas"
-        p.StartInfo.FileName = link
+        p.StartInfo.FileName = "https://videos.example/playlist?list=dicas"
         p.Start()
     End Sub
 
@@ -388,9 +386,8 @@ Partial Public Class Form1
         ' must save it there and choose the option again.
         If Not IO.File.Exists(pathx) Then
             If MsgBox("Deseja fazer download de AcessoRemoto FenraVel?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                MsgBox("Salve o arquivo na pasta AJUDA do sistema BI" + Chr(13) + "Após fazer o download, execute novamente a opção Acesso Remoto no menu ajuda!", MsgBoxStyle.Information)
-                Dim u As String = "http://www.vendor.example/diversos/AcessoRemoto_FenraVel.exe"
-                Process.Start(u)
+                MsgBox("Salve o arquivo na pasta AJUDA do sistema BI" + ControlChars.Cr + "Após fazer o download, execute novamente a opção Acesso Remoto no menu ajuda!", MsgBoxStyle.Information)
+                Process.Start("http://www.vendor.example/diversos/AcessoRemoto_FenraVel.exe")
             End If
         Else
             Process.Start(pathx)
@@ -400,8 +397,7 @@ Partial Public Class Form1
 
     Private Sub TutoriaisEmVídeoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TutoriaisEmVídeoToolStripMenuItem.Click
         Dim p As New Process()
-        Dim url As String = "https://www.produto.example/treinamento"
-        p.StartInfo.FileName = url
+        p.StartInfo.FileName = "https://www.produto.example/treinamento"
         p.Start()
 
     End Sub
