@@ -51,9 +51,7 @@ Public Class fusuarios
         Else
 
             If Trim(INI.INIRead(configuracao, projeto, "nologin", "True")) <> "True" Then
-                Dim mast_ As Object
-                mast_ = splash.TextBox1.Text
-                text2.Items.Add(mast_)
+                text2.Items.Add(splash.TextBox1.Text)
                 text2.SelectedIndex = 0
                 ComboBox1.Visible = False
                 GroupBox2.Visible = False
@@ -99,7 +97,7 @@ Public Class fusuarios
 
     Private Sub SalvarToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalvarToolStripMenuItem.Click
         Dim aprov As String
-        Dim xx As Object
+        Dim dr As Object
         Dim SQL As String
         Dim sqlm As String
         Dim nomeport As String = ""
@@ -109,7 +107,7 @@ Public Class fusuarios
         Dim cadgrupos As String = ""
         Dim telaorca As String = ""
         Dim modpr As String = ""
-        Dim permissao, gerente As String
+        Dim permissao, desenvolvedor As String
 
         If Trim(Text1.Text) = "" Then
             MsgBox("Senha obrigatória!", MsgBoxStyle.Critical)
@@ -120,8 +118,8 @@ Public Class fusuarios
 
         If CheckBox4.Checked Then
             SQL = "Select * from " & sqlu & " where cadusuarios<>'S' and potimizacao='S' and usuario<>'" & SqlTexto(text2.Text) & "'"
-            xx = Form1.odatareader1(SQL, conexaou, 0)
-            If xx.Read = False Then
+            dr = Form1.odatareader1(SQL, conexaou, 0)
+            If dr.Read = False Then
                 MsgBox("Ao menos um usuário Administrador não deve ter perfil GERENTE !")
                 Exit Sub
             End If
@@ -167,8 +165,8 @@ Public Class fusuarios
 
 
         SQL = "Select * from " & sqlu & " where usuario='" & SqlTexto(text2.Text) & "'"
-        xx = Form1.odatareader1(SQL, conexaou, 0)
-        If xx.Read = True Then
+        dr = Form1.odatareader1(SQL, conexaou, 0)
+        If dr.Read = True Then
             permissao = "N"
             If Me.CheckBox1.Checked Then
                 permissao = "S"
@@ -181,14 +179,14 @@ Public Class fusuarios
             Form1.ExecutaSQLScalar(sqlm, conexaou)
 
         Else
-            gerente = "N"
+            desenvolvedor = "N"
             If Me.CheckBox1.Checked Then
-                gerente = "S"
+                desenvolvedor = "S"
                 CheckBox4.Checked = False
             End If
 
 
-            sqlm = ("Insert into " & sqlu & " (usuario, senha, potimizacao, cadusuarios, variavel1, somenteorca, extrairdados) values ('" & SqlTexto(Trim(text2.Text)) & "','" & SqlTexto(Trim(Text1.Text)) & "','" & IIf(CheckBox3.Checked, "S", "N") & ("','" & IIf(CheckBox4.Checked, "S", "N")) & ("','" & SqlTexto(ComboBox1.Text) & "','" & gerente & "','" & perftela & "')"))
+            sqlm = ("Insert into " & sqlu & " (usuario, senha, potimizacao, cadusuarios, variavel1, somenteorca, extrairdados) values ('" & SqlTexto(Trim(text2.Text)) & "','" & SqlTexto(Trim(Text1.Text)) & "','" & IIf(CheckBox3.Checked, "S", "N") & ("','" & IIf(CheckBox4.Checked, "S", "N")) & ("','" & SqlTexto(ComboBox1.Text) & "','" & desenvolvedor & "','" & perftela & "')"))
             Form1.ExecutaSQLScalar(sqlm, conexaou)
             Me.text2.Items.Add(text2.Text)
         End If
