@@ -28,15 +28,15 @@ Public Class form_exportar
     ''' prompt, and 5 also copies the shared ini files. A value starting with 20 copies only one tab
     ''' page folder. aaba is passed to CopyDirectory to skip tabpage folders.
     ''' </summary>
-    Sub backup(Optional n As Integer = 0, Optional xx As String = "", Optional aaba As Boolean = False)
+    Sub backup(Optional n As Integer = 0, Optional confirmado As String = "", Optional aaba As Boolean = False)
         Dim nome_projeto As String = Me.pastaprojeto
         pastaprojeto = Form1.pastaprojeto
         ' Nothing at all happens unless modo equals "desenv".
         If modo = "desenv" Then
             Dim r As Integer = -1
-            If Not n = 1 And Not n = 5 And Not n = 10 And Not xx = "sim" Then r = MessageBox.Show(ActiveForm, "Deseja fazer uma cópia/exportar seu projeto?", nome_projeto, MessageBoxButtons.YesNo)
-            If xx = "sim" Then r = 6
-            If n = 10 Or n = 1 Or n = 5 Or r = 6 Then
+            If Not n = 1 And Not n = 5 And Not n = 10 And Not confirmado = "sim" Then r = MessageBox.Show(ActiveForm, "Deseja fazer uma cópia/exportar seu projeto?", nome_projeto, MessageBoxButtons.YesNo)
+            If confirmado = "sim" Then r = DialogResult.Yes
+            If n = 10 Or n = 1 Or n = 5 Or r = DialogResult.Yes Then
                 If n = 10 Then pbProgresso.Value = 0
                 ' The last chosen folder is kept under the project section, key pastabackup, and
                 ' becomes the dialog's starting folder.
