@@ -40,11 +40,9 @@ Module Module1
         ' An empty icone_padrao yields a folder path, which File.Exists rejects, so the fallback
         ' is tried.
         If System.IO.File.Exists(Form1.pastaprojeto & "\images\" & nomefic) Then
-            Dim fi As New Icon(Form1.pastaprojeto & "\images\" & nomefic)
-            Return fi
+            Return New Icon(Form1.pastaprojeto & "\images\" & nomefic)
         ElseIf System.IO.File.Exists(Form1.pastaprojeto & "\" & projeto & ".ico") Then
-            Dim fi As New Icon(Form1.pastaprojeto & "\" & projeto & ".ico")
-            Return fi
+            Return New Icon(Form1.pastaprojeto & "\" & projeto & ".ico")
         Else
             Return fic
         End If
@@ -53,16 +51,12 @@ Module Module1
 
     Public Function cifrar(ByVal txt As String) As String
         Dim j As New ClsCrypto
-        Dim retorno As String
-        retorno = j.clsCrypto(txt, True)
-        Return retorno
+        Return j.clsCrypto(txt, True)
     End Function
     Public Function decifrar(ByVal txt As String) As String
-        Dim retorno As String
         Try
             Dim j As New ClsCrypto
-            retorno = j.clsCrypto(txt, False)
-            Return retorno
+            Return j.clsCrypto(txt, False)
         Catch ex As Exception
             Return txt
         End Try
