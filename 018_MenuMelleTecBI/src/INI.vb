@@ -22,14 +22,10 @@ Module INI
     End Function
 
     Public Sub INIWrite(ByVal INIPath As String, ByVal SectionName As String, ByVal KeyName As String, ByVal TheValue As String, Optional ByVal cif As Boolean = False)
-        Dim t As String
-
         If cif = True Then
-            t = cifrar(TheValue)
-            Call WritePrivateProfileString(SectionName, KeyName, t, INIPath)
+            Call WritePrivateProfileString(SectionName, KeyName, cifrar(TheValue), INIPath)
         Else
-            t = TheValue
-            Call WritePrivateProfileString(SectionName, KeyName, t, INIPath)
+            Call WritePrivateProfileString(SectionName, KeyName, TheValue, INIPath)
         End If
 
     End Sub
