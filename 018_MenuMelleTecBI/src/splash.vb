@@ -178,16 +178,14 @@ Public Class splash
         Dim cmd As OdbcCommand = New OdbcCommand(sql, conn)
         cmd.CommandTimeout = 5000
         conn.Open()
-        Dim dr As OdbcDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        ExecutaSQLDataReader = dr
+        ExecutaSQLDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
     End Function
     Public Function ExecutaSQLDataReadero(ByVal sql As String, ByVal constring As String) As OleDb.OleDbDataReader
         Dim conn As OleDb.OleDbConnection = New OleDb.OleDbConnection(constring)
         Dim cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand(sql, conn)
         cmd.CommandTimeout = 5000
         conn.Open()
-        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
-        ExecutaSQLDataReadero = dr
+        ExecutaSQLDataReadero = cmd.ExecuteReader()
     End Function
 
     Private Function ExecutaSQLDataReaderParam(ByVal sql As String, ByVal constring As String, ByVal ParamArray valores() As Object) As OdbcDataReader
@@ -198,8 +196,7 @@ Public Class splash
             cmd.Parameters.AddWithValue("?", If(valor, ""))
         Next
         conn.Open()
-        Dim dr As OdbcDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        ExecutaSQLDataReaderParam = dr
+        ExecutaSQLDataReaderParam = cmd.ExecuteReader(CommandBehavior.CloseConnection)
     End Function
     Private Function ExecutaSQLDataReaderoParam(ByVal sql As String, ByVal constring As String, ByVal ParamArray valores() As Object) As OleDb.OleDbDataReader
         Dim conn As OleDb.OleDbConnection = New OleDb.OleDbConnection(constring)
@@ -209,8 +206,7 @@ Public Class splash
             cmd.Parameters.AddWithValue("?", If(valor, ""))
         Next
         conn.Open()
-        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        ExecutaSQLDataReaderoParam = dr
+        ExecutaSQLDataReaderoParam = cmd.ExecuteReader(CommandBehavior.CloseConnection)
     End Function
 
     Public Function ExecutaSQLScalar(ByVal sql As String, ByVal constring As String)
@@ -254,7 +250,7 @@ Public Class splash
     End Sub
 
     Private Sub TextBox2_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
-        If e.KeyChar.ToString = Chr(13) Then
+        If e.KeyChar.ToString = ControlChars.Cr Then
             valida()
         End If
     End Sub
