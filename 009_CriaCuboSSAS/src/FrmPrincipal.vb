@@ -954,26 +954,19 @@ Public Class FrmPrincipal
     Public Function odataadapter(commandx As Object, Optional tipo As String = "", Optional conx As String = "")
         Try
             If tipo = "sqlclient" Then
-                Dim adapter = New SqlDataAdapter(commandx)
-                Return adapter
+                Return New SqlDataAdapter(commandx)
             ElseIf tipo = "mysqlclient" Then
-                Dim adapter = New MySqlDataAdapter(commandx)
-                Return adapter
+                Return New MySqlDataAdapter(commandx)
             ElseIf tipo = "postgreclient" Then
-                Dim adapter = New Devart.Data.PostgreSql.PgSqlDataAdapter(commandx)
-                Return adapter
+                Return New Devart.Data.PostgreSql.PgSqlDataAdapter(commandx)
             ElseIf tipo = "firebirdclient" Then
-                Dim adapter = New FirebirdSql.Data.FirebirdClient.FbDataAdapter(commandx)
-                Return adapter
+                Return New FirebirdSql.Data.FirebirdClient.FbDataAdapter(commandx)
             ElseIf tipo = "oracleclient" Then
-                Dim adapter = New Devart.Data.Oracle.OracleDataAdapter(commandx)
-                Return adapter
+                Return New Devart.Data.Oracle.OracleDataAdapter(commandx)
             ElseIf tipo = "odbc" Then
-                Dim adapter = New OdbcDataAdapter(commandx)
-                Return adapter
+                Return New OdbcDataAdapter(commandx)
             End If
-            Dim adapter2 = New OleDbDataAdapter(commandx)
-            Return adapter2
+            Return New OleDbDataAdapter(commandx)
         Catch ex As Exception
             If Microsoft.VisualBasic.Command() <> "" Then
                 grava_log("*** Erro adapter: " & ex.Message)
@@ -1119,61 +1112,47 @@ Public Class FrmPrincipal
         Select Case tipo2
             Case "oledb"
                 If Not connx Is Nothing Then
-                    Dim cmd = New OleDbCommand(query1, connx)
-                    Return cmd
+                    Return New OleDbCommand(query1, connx)
                 Else
-                    Dim cmd = New OleDbCommand()
-                    Return cmd
+                    Return New OleDbCommand()
                 End If
 
             Case "mysqlclient"
                 If Not connx Is Nothing Then
                     Dim conn As MySqlConnection = connx
-                    Dim cmd = New MySqlCommand(query1, conn)
-                    Return cmd
+                    Return New MySqlCommand(query1, conn)
                 Else
-                    Dim cmd = New MySqlCommand()
-                    Return cmd
+                    Return New MySqlCommand()
                 End If
             Case "oracleclient"
                 If Not connx Is Nothing Then
-                    Dim cmd = New Devart.Data.Oracle.OracleCommand(query1, connx)
-                    Return cmd
+                    Return New Devart.Data.Oracle.OracleCommand(query1, connx)
                 Else
-                    Dim cmd = New Devart.Data.Oracle.OracleCommand()
-                    Return cmd
+                    Return New Devart.Data.Oracle.OracleCommand()
                 End If
             Case "postgreclient"
                 If Not connx Is Nothing Then
-                    Dim cmd = New Devart.Data.PostgreSql.PgSqlCommand(query1, connx)
-                    Return cmd
+                    Return New Devart.Data.PostgreSql.PgSqlCommand(query1, connx)
                 Else
-                    Dim cmd = New Devart.Data.PostgreSql.PgSqlCommand()
-                    Return cmd
+                    Return New Devart.Data.PostgreSql.PgSqlCommand()
                 End If
             Case "firebirdclient"
                 If Not connx Is Nothing Then
-                    Dim cmd = New FirebirdSql.Data.FirebirdClient.FbCommand(query1, connx)
-                    Return cmd
+                    Return New FirebirdSql.Data.FirebirdClient.FbCommand(query1, connx)
                 Else
-                    Dim cmd = New FirebirdSql.Data.FirebirdClient.FbCommand()
-                    Return cmd
+                    Return New FirebirdSql.Data.FirebirdClient.FbCommand()
                 End If
             Case "sqlclient"
                 If Not connx Is Nothing Then
-                    Dim cmd = New SqlCommand(query1, connx)
-                    Return cmd
+                    Return New SqlCommand(query1, connx)
                 Else
-                    Dim cmd = New SqlClient.SqlCommand()
-                    Return cmd
+                    Return New SqlClient.SqlCommand()
                 End If
         End Select
         If Not connx Is Nothing Then
-            Dim cmd = New OdbcCommand(query1, connx)
-            Return cmd
+            Return New OdbcCommand(query1, connx)
         Else
-            Dim cmd = New OdbcCommand()
-            Return cmd
+            Return New OdbcCommand()
         End If
     End Function
 
