@@ -233,8 +233,7 @@ Partial Public Class Form1
                 If Trim(param) <> "" Then
 
                     Dim objProc2 As New System.Diagnostics.Process()
-                    Dim executa_programa As String = param
-                    objProc2.StartInfo.FileName = executa_programa
+                    objProc2.StartInfo.FileName = param
                     objProc2.Start()
                     Exit Sub
                 End If
@@ -387,43 +386,35 @@ Partial Public Class Form1
 
                 If INIRead(sPath, projeto, "oledb", "") = "True" And InStr(LCase(s1), "driver") = 0 Or InStr(LCase(s1), "provider") > 0 Then
                     'oledb
-                    Dim con As New System.Data.OleDb.OleDbConnection(s1)
-                    Return con
+                    Return New System.Data.OleDb.OleDbConnection(s1)
                 Else
                     If INIRead(sPath, projeto, "mysqlclient", "") = "True" Then
                         '' mysql
-                        Dim con As New UniConnection(s1)
-
-                        Return con
+                        Return New UniConnection(s1)
                     End If
                     If INIRead(sPath, projeto, "postgreclient", "") = "True" Then
                         'postgre
-                        Dim con As New UniConnection(s1)
-                        Return con
+                        Return New UniConnection(s1)
                     End If
                     If INIRead(sPath, projeto, "firebirdclient", "") = "True" Then
                         'firebird
-                        Dim con As New UniConnection(s1)
-                        Return con
+                        Return New UniConnection(s1)
                     End If
 
                     If INIRead(sPath, projeto, "oracleclient", "") = "True" Then
                         'oracle
-                        Dim con As New UniConnection(s1)
-                        Return con
+                        Return New UniConnection(s1)
                     End If
 
                     'odbc
-                    Dim connx As New System.Data.Odbc.OdbcConnection(s1)
-                    Return connx
+                    Return New System.Data.Odbc.OdbcConnection(s1)
                 End If
 
 
             Else
 
                 'sqlclient
-                Dim con As New System.Data.SqlClient.SqlConnection(s1)
-                Return con
+                Return New System.Data.SqlClient.SqlConnection(s1)
 
             End If
 
@@ -445,11 +436,9 @@ Partial Public Class Form1
                 '' oledb
                 If connx IsNot Nothing Then
 
-                    Dim cmm = New System.Data.OleDb.OleDbCommand(query1, connx)
-                    Return cmm
+                    Return New System.Data.OleDb.OleDbCommand(query1, connx)
                 Else
-                    Dim cmm = New System.Data.OleDb.OleDbCommand
-                    Return cmm
+                    Return New System.Data.OleDb.OleDbCommand
 
                 End If
 
@@ -458,14 +447,10 @@ Partial Public Class Form1
                     '' mysql
                     If connx IsNot Nothing Then
 
-                        Dim cmm = New UniCommand(query1, connx)
-
-                        Return cmm
+                        Return New UniCommand(query1, connx)
 
                     Else
-                        Dim cmm = New UniCommand
-
-                        Return cmm
+                        Return New UniCommand
 
                     End If
                 End If
@@ -473,14 +458,10 @@ Partial Public Class Form1
                     '' postgre
                     If connx IsNot Nothing Then
 
-                        Dim cmm = New UniCommand(query1, connx)
-
-                        Return cmm
+                        Return New UniCommand(query1, connx)
 
                     Else
-                        Dim cmm = New UniCommand
-
-                        Return cmm
+                        Return New UniCommand
 
                     End If
                 End If
@@ -489,14 +470,10 @@ Partial Public Class Form1
                     '' firebird
                     If connx IsNot Nothing Then
 
-                        Dim cmm = New UniCommand(query1, connx)
-
-                        Return cmm
+                        Return New UniCommand(query1, connx)
 
                     Else
-                        Dim cmm = New UniCommand
-
-                        Return cmm
+                        Return New UniCommand
 
                     End If
                 End If
@@ -505,14 +482,10 @@ Partial Public Class Form1
                     '' oracle
                     If connx IsNot Nothing Then
 
-                        Dim cmm = New UniCommand(query1, connx)
-
-                        Return cmm
+                        Return New UniCommand(query1, connx)
 
                     Else
-                        Dim cmm = New UniCommand
-
-                        Return cmm
+                        Return New UniCommand
 
                     End If
                 End If
@@ -520,22 +493,18 @@ Partial Public Class Form1
 
                 'odbc
                 If connx IsNot Nothing Then
-                    Dim cmm = New System.Data.Odbc.OdbcCommand(query1, connx)
-                    Return cmm
+                    Return New System.Data.Odbc.OdbcCommand(query1, connx)
                 Else
-                    Dim cmm = New System.Data.Odbc.OdbcCommand
-                    Return cmm
+                    Return New System.Data.Odbc.OdbcCommand
                 End If
             End If
 
         Else
             'sqlclient
             If connx IsNot Nothing Then
-                Dim cmm = New System.Data.SqlClient.SqlCommand(query1, connx)
-                Return cmm
+                Return New System.Data.SqlClient.SqlCommand(query1, connx)
             Else
-                Dim cmm = New System.Data.SqlClient.SqlCommand
-                Return cmm
+                Return New System.Data.SqlClient.SqlCommand
             End If
         End If
 
