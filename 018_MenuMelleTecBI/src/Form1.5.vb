@@ -29,8 +29,7 @@ Partial Public Class Form1
             ' the "oledb" flag wins over them.
             If oledbclient Or InStr(LCase(commandx.connection.connectionstring), "provider") > 0 Then
                 Dim command As OleDb.OleDbCommand = commandx
-                Dim odatareadr As OleDb.OleDbDataReader = command.ExecuteReader
-                Return odatareadr
+                Return command.ExecuteReader
             End If
 
             If (INIRead(sPath, projeto, "mysqlclient", "") = "True") Then
