@@ -134,15 +134,15 @@ Partial Public Class Form1
                 JanelaToolStripMenuItem1.Visible = False
             End If
             sPath = pastaprojeto & "\configs\" & projeto & "_config.ini"
-            Dim txtred As String
-            txtred = INIRead(sPath, projeto, "corprincipal", "")
-            If Trim(txtred) <> "" Then
+            Dim corprincipal As String
+            corprincipal = INIRead(sPath, projeto, "corprincipal", "")
+            If Trim(corprincipal) <> "" Then
                 ' An unknown colour name falls through to the catch, which reads it as hex, e.g.
                 ' "FF8800" becomes #FF8800.
                 Try
-                    BackColor = System.Drawing.Color.FromName(txtred)
+                    BackColor = System.Drawing.Color.FromName(corprincipal)
                 Catch ex1 As Exception
-                    BackColor = ColorTranslator.FromHtml("#" & txtred)
+                    BackColor = ColorTranslator.FromHtml("#" & corprincipal)
                 End Try
             End If
             carrega_sql()
