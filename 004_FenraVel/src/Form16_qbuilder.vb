@@ -219,7 +219,6 @@ Public Class Form16_qbuilder
                 TextBox2.Text = nform.repc(nform.repq(TextBox1.Text), "", Nothing, Nothing)
                 TextBox2.Refresh()
                 dataGridView1.DataSource = Nothing
-                Dim sql = Trim(Replace(Replace(TextBox1.Text, vbLf, ""), vbCr, ""))
                 ' An empty query sends the user back to the SQL tab without touching the database.
                 If Trim(TextBox1.Text) = "" Then
                     MessageBox.Show(Form.ActiveForm, "Digite alguma Query!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)

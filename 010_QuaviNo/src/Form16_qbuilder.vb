@@ -229,7 +229,6 @@ Public Class Form16_qbuilder
                 TextBox2.Text = form1.repc(form1.repq(TextBox1.Text), "", Nothing, Nothing)
                 TextBox2.Refresh()
                 dataGridView1.DataSource = Nothing
-                Dim x = Trim(Replace(Replace(TextBox1.Text, vbLf, "", 1, -1, vbBinaryCompare), vbCr, "", 1, -1, vbBinaryCompare))
                 If Trim(TextBox1.Text) = "" Then
                     MessageBox.Show(ActiveForm, "Digite alguma Query!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     tabControl1.SelectedIndex = 0
