@@ -267,8 +267,7 @@ Public Class Form10
             ' The title font is set only when both font and size are present. The size is parsed
             ' by CSng in the current culture.
             If Trim(ctfont) <> "" And Trim(ctsize) <> "" Then
-                Dim MyNewFont As New System.Drawing.Font(ctfont, CSng(ctsize))
-                ct.Font = MyNewFont
+                ct.Font = New System.Drawing.Font(ctfont, CSng(ctsize))
             End If
             ChartControl1.Titles.Clear()
             ChartControl1.Titles.Add(ct)

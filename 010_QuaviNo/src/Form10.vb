@@ -225,25 +225,25 @@ Public Class Form10
 
             Dim v_arq = (pastaprojeto & "\" & pasta & "\ini\" & vtab & "\layout.ini")
             Dim v As System.Data.DataTable
-            Dim vgroup = form1.repq(INI.INIRead(v_arq, vgauge, "value", "", False, False))
+            Dim vquery = form1.repq(INI.INIRead(v_arq, vgauge, "value", "", False, False))
 
             ' A query containing "_memo" in any case is replaced by the gauge's .memo file. Its
             ' lines are joined with a leading space each, so "SELECT a" and "FROM t" become "
             ' SELECT a FROM t".
-            If InStr(LCase(vgroup), "_memo") > 0 Then
+            If InStr(LCase(vquery), "_memo") > 0 Then
                 Dim reader As StreamReader
                 Dim arquivo_script = pastaprojeto & "\" & pasta & "\ini\" & vtab & "\" & vgauge & ".memo"
                 reader = New StreamReader(arquivo_script)
-                vgroup = ""
+                vquery = ""
                 While reader.Peek <> -1
-                    vgroup = vgroup & " " & reader.ReadLine
+                    vquery = vquery & " " & reader.ReadLine
                 End While
                 reader.Close()
             End If
 
-            If vgroup <> "" Then
+            If vquery <> "" Then
                 Dim t As New TextBox
-                t.Text = vgroup
+                t.Text = vquery
                 v = form1.ExecutaSQLDataTable(t, xstring(""), "", False, "")
 
                 ChartControl1.Series.Clear()
@@ -267,10 +267,9 @@ Public Class Form10
                     If v.Columns.Count > 2 Then
                         ChartControl1.SeriesTemplate.ValueDataMembers.Clear()
 
-                        Dim inverter As String = form1.repq(INI.INIRead(v_arq, vgauge, "inverte", "", False, False))
                         ' "s" swaps the roles: column 0 becomes the argument and column 1 the
                         ' series. By default column 1 is the argument and column 0 the series.
-                        If inverter = "s" Then
+                        If form1.repq(INI.INIRead(v_arq, vgauge, "inverte", "", False, False)) = "s" Then
                             ChartControl1.SeriesTemplate.ArgumentDataMember = v.Columns(0).Caption
                             ChartControl1.SeriesDataMember = v.Columns(1).Caption
 
@@ -299,13 +298,11 @@ Public Class Form10
             ' A title font is applied only when both font and size are set. CSng parses the size
             ' with the current culture.
             If Trim(myFonte) <> "" And Trim(mySize) <> "" Then
-                Dim Fonte As Font
-                Fonte = New Font(myFonte, CSng(mySize))
-                titulo.Font = Fonte
+                titulo.Font = New Font(myFonte, CSng(mySize))
             End If
             ChartControl1.Titles.Clear()
             ChartControl1.Titles.Add(titulo)
-            grava_log(vgauge, vgroup, "5= " & Now(), "")
+            grava_log(vgauge, vquery, "5= " & Now(), "")
 
             vt = If(TypeOf ChartControl1.Diagram Is XYDiagram, 0, 1)
             ' The rebuilt series and view may not carry the trackbar angle, so it is applied again
