@@ -85,8 +85,7 @@ Public Class Form17_drill
                             If IsNumeric(strvet1(1)) Then
                                 Dim dec1 As Integer = strvet1(1)
                                 ' With "2" in the format field this gives "########0.00".
-                                Dim saida As String = "########0."
-                                DataGridView1.Columns(i).DefaultCellStyle.Format = saida & StrDup(dec1, "0")
+                                DataGridView1.Columns(i).DefaultCellStyle.Format = "########0." & StrDup(dec1, "0")
                             End If
 
                         End If
