@@ -48,7 +48,7 @@ Public Class Form18
 
         request.Credentials = New Net.NetworkCredential(loginftp.Text, senhaftp.Text)
 
-        request.Method = "MKD"
+        request.Method = WebRequestMethods.Ftp.MakeDirectory
         ' The folder is made by sending the request; one that already exists is answered 550.
         Try
             request.GetResponse().Close()
