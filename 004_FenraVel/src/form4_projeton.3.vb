@@ -107,9 +107,9 @@ Partial Class form4_projeton
 
 
         sPath = pastaprojeto & "\Configs\config_" & projeto & ".ini"
-        ' h keeps the project config path, because spath1 is pointed at config1.ini further down.
-        ' Every read through h therefore still hits config_<projeto>.ini.
-        Dim h As String = spath1
+        ' spathprojeto keeps the project config path, because spath1 is pointed at config1.ini
+        ' further down. Every read through spathprojeto therefore still hits config_<projeto>.ini.
+        Dim spathprojeto As String = spath1
 
         ComboBoxEdit4.Properties.Items.Clear()
         ComboBoxEdit1.Properties.Items.Clear()
@@ -150,7 +150,7 @@ Partial Class form4_projeton
         TextBox37.Text = INIRead(spath1, "section", "server_lic", "", False, False)
         TextBox48.Text = INIRead(spath1, "section", "cversao", "", False, False)
 
-        TextBox38.Text = INIRead(h, projeto, "ulimite", "", False, False)
+        TextBox38.Text = INIRead(spathprojeto, projeto, "ulimite", "", False, False)
 
         ComboBox2.Items.Clear()
         ComboBox2.Items.Add(acha_idioma("Customizada", Nothing, 0))
@@ -216,21 +216,21 @@ Partial Class form4_projeton
         TextBox45.Text = decifrar(INIRead(spath1, "section", "queryuc", "", False, False))
         TextBox50.Text = decifrar(INIRead(spath1, "section", "queryat", "", False, False))
         Dim n As String = pastaprojeto & "\user.mdb"
-        TextBox23.Text = INIRead(h, projeto, "perm_query", "", False, False)
-        TextBox24.Text = INIRead(h, projeto, "perm_result", "", False, False)
-        TextBox25.Text = INIRead(h, projeto, "perm_msg", "", False, False)
-        Me.TextBox4.Text = INIRead(h, projeto, "caption", "", False, False)
-        ComboBox1.Text = INIRead(h, projeto, "formatdate", "", False, False)
+        TextBox23.Text = INIRead(spathprojeto, projeto, "perm_query", "", False, False)
+        TextBox24.Text = INIRead(spathprojeto, projeto, "perm_result", "", False, False)
+        TextBox25.Text = INIRead(spathprojeto, projeto, "perm_msg", "", False, False)
+        Me.TextBox4.Text = INIRead(spathprojeto, projeto, "caption", "", False, False)
+        ComboBox1.Text = INIRead(spathprojeto, projeto, "formatdate", "", False, False)
         TextBox1.Text = projeto
-        TextBox5.Text = INIRead(h, projeto, "query_combo", "", False, False)
-        TextBox20.Text = INIRead(h, projeto, "qhora", "", False, False)
-        TextBox21.Text = INIRead(h, projeto, "ihora", "", False, False)
-        TextBox22.Text = INIRead(h, projeto, "fhora", "", False, False)
-        xhoras.Text = INIRead(h, projeto, "xhoras", "", False, False)
-        xminutos.Text = INIRead(h, projeto, "xminutos", "", False, False)
-        xsegundos.Text = INIRead(h, projeto, "xsegundos", "", False, False)
-        TextBox41.Text = INIRead(h, projeto, "ftexto", "", False, False)
-        TextBox42.Text = INIRead(h, projeto, "itexto", "", False, False)
+        TextBox5.Text = INIRead(spathprojeto, projeto, "query_combo", "", False, False)
+        TextBox20.Text = INIRead(spathprojeto, projeto, "qhora", "", False, False)
+        TextBox21.Text = INIRead(spathprojeto, projeto, "ihora", "", False, False)
+        TextBox22.Text = INIRead(spathprojeto, projeto, "fhora", "", False, False)
+        xhoras.Text = INIRead(spathprojeto, projeto, "xhoras", "", False, False)
+        xminutos.Text = INIRead(spathprojeto, projeto, "xminutos", "", False, False)
+        xsegundos.Text = INIRead(spathprojeto, projeto, "xsegundos", "", False, False)
+        TextBox41.Text = INIRead(spathprojeto, projeto, "ftexto", "", False, False)
+        TextBox42.Text = INIRead(spathprojeto, projeto, "itexto", "", False, False)
         textbox7.Items.Clear()
         Dim arquivo As String = pastaprojeto & "\TXTs\alerta.txt"
         If File.Exists(arquivo) Then
@@ -248,7 +248,7 @@ Partial Class form4_projeton
         Else
             ' Without alerta.txt, the only selectable recipient is the single stored destino
             ' value.
-            textbox7.Items.Add(Trim(INIRead(h, projeto, "destino", "", False, False)))
+            textbox7.Items.Add(Trim(INIRead(spathprojeto, projeto, "destino", "", False, False)))
         End If
         Dim sPathmenu As String = pastaprojeto & "\configs\MenuBI_config.ini"
         ' The menu group is read from the section named "panel" plus the project's menu number.
@@ -265,115 +265,115 @@ Partial Class form4_projeton
         Dim d As String() = Split(textbox7.Text, ";")
         If UBound(d) > 0 Then
             textbox7.Text = ""
-            Dim ok As Integer
-            For ok = 0 To textbox7.Items.Count - 1
-                Dim ok2 As Integer
-                For ok2 = 0 To UBound(d)
-                    If Trim(textbox7.Items(ok)) = Trim(d(ok2)) Then
-                        textbox7.SetSelected(ok, True)
+            Dim i As Integer
+            For i = 0 To textbox7.Items.Count - 1
+                Dim j As Integer
+                For j = 0 To UBound(d)
+                    If Trim(textbox7.Items(i)) = Trim(d(j)) Then
+                        textbox7.SetSelected(i, True)
                     End If
                 Next
             Next
         End If
         ' 587 is the standard SMTP submission port, used when no port is stored.
-        TextBox13.Text = INIRead(h, projeto, "porta", "587", True, False)
-        TextBox9.Text = INIRead(h, projeto, "servidor", "", True, False)
-        TextBox10.Text = INIRead(h, projeto, "login", "", True, False)
-        TextBox11.Text = INIRead(h, projeto, "senha", "", True, False)
-        TextBox12.Text = INIRead(h, projeto, "widthp", "", False, False)
-        TextBox2.Text = INIRead(h, projeto, "heightp", "", False, False)
+        TextBox13.Text = INIRead(spathprojeto, projeto, "porta", "587", True, False)
+        TextBox9.Text = INIRead(spathprojeto, projeto, "servidor", "", True, False)
+        TextBox10.Text = INIRead(spathprojeto, projeto, "login", "", True, False)
+        TextBox11.Text = INIRead(spathprojeto, projeto, "senha", "", True, False)
+        TextBox12.Text = INIRead(spathprojeto, projeto, "widthp", "", False, False)
+        TextBox2.Text = INIRead(spathprojeto, projeto, "heightp", "", False, False)
 
-        TextBox34.Text = INIRead(h, projeto, "heightpweb", "", False, False)
-        TextBox49.Text = INIRead(h, projeto, "heightpwebmob", "", False, False)
+        TextBox34.Text = INIRead(spathprojeto, projeto, "heightpweb", "", False, False)
+        TextBox49.Text = INIRead(spathprojeto, projeto, "heightpwebmob", "", False, False)
 
-        ComboBox10.Text = INIRead(h, projeto, "estilo", "", False, False)
+        ComboBox10.Text = INIRead(spathprojeto, projeto, "estilo", "", False, False)
 
         ' When no resolution is stored, the primary screen's working area is used, which excludes
         ' the taskbar.
-        TextBox28.Text = INIRead(h, projeto, "reswidth", System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width, False, False)
-        TextBox27.Text = INIRead(h, projeto, "resheight", System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height, False, False)
+        TextBox28.Text = INIRead(spathprojeto, projeto, "reswidth", System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width, False, False)
+        TextBox27.Text = INIRead(spathprojeto, projeto, "resheight", System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height, False, False)
         TextBox31.Text = INIRead(spathg, projeto, "fonte1_dash_size", "", False, False)
         TextBox32.Text = INIRead(spathg, projeto, "fonte2_dash_size", "", False, False)
         CheckBox29.Checked = INIRead(spathg, projeto, "dash_cliente", False, False, False)
-        CheckBox39.Checked = INIRead(h, projeto, "linhasalvar", False, False, False)
-        CheckBox43.Checked = INIRead(h, projeto, "tempoatualizacao", False, False, False)
-        CheckBox50.Checked = INIRead(h, projeto, "scriptografado", False, False, False)
-        TextBox43.Text = INIRead(h, projeto, "xdias", "", False, False)
-        TextBox33.Text = INIRead(h, projeto, "date230", "", False, False)
-        TextBox40.Text = INIRead(h, projeto, "datef30", "", False, False)
-        TextBox15.Text = INIRead(h, projeto, "datem30", "", False, False)
+        CheckBox39.Checked = INIRead(spathprojeto, projeto, "linhasalvar", False, False, False)
+        CheckBox43.Checked = INIRead(spathprojeto, projeto, "tempoatualizacao", False, False, False)
+        CheckBox50.Checked = INIRead(spathprojeto, projeto, "scriptografado", False, False, False)
+        TextBox43.Text = INIRead(spathprojeto, projeto, "xdias", "", False, False)
+        TextBox33.Text = INIRead(spathprojeto, projeto, "date230", "", False, False)
+        TextBox40.Text = INIRead(spathprojeto, projeto, "datef30", "", False, False)
+        TextBox15.Text = INIRead(spathprojeto, projeto, "datem30", "", False, False)
         ComboBoxEdit4.Text = INIRead(spathg, projeto, "fonte1_dash_fonte", "", False, False)
         ComboBoxEdit1.Text = INIRead(spathg, projeto, "fonte2_dash_fonte", "", False, False)
-        TextBox8.Text = INIRead(h, projeto, "ndias", "", False, False)
+        TextBox8.Text = INIRead(spathprojeto, projeto, "ndias", "", False, False)
         TextBox56.Text = INIRead(sPath, projeto, "nomesnumericos", "numeric,double,int,decimal,number,int32", False, False)
 
-        TextBox14.Text = INIRead(h, projeto, "pdias", "", False, False)
-        CheckBox1.Checked = INIRead(h, projeto, "date2", "True", False, False)
+        TextBox14.Text = INIRead(spathprojeto, projeto, "pdias", "", False, False)
+        CheckBox1.Checked = INIRead(spathprojeto, projeto, "date2", "True", False, False)
         ' IIf evaluates both branches, so the key is read twice. An empty value is mapped to
         ' "False" because converting "" to Boolean throws.
-        CheckBox15.Checked = IIf(INIRead(h, projeto, "hora", "False", False, False) <> "", INIRead(h, projeto, "hora", "False", False, False), "False")
-        CheckBox11.Checked = IIf(INIRead(h, projeto, "datelimite", "False", False, False) <> "", INIRead(h, projeto, "datelimite", "False", False, False), "False")
-        Tlargura.Text = INIRead(h, projeto, "imagelargura", "", False, False)
-        Taltura.Text = INIRead(h, projeto, "imagealtura", "", False, False)
+        CheckBox15.Checked = IIf(INIRead(spathprojeto, projeto, "hora", "False", False, False) <> "", INIRead(spathprojeto, projeto, "hora", "False", False, False), "False")
+        CheckBox11.Checked = IIf(INIRead(spathprojeto, projeto, "datelimite", "False", False, False) <> "", INIRead(spathprojeto, projeto, "datelimite", "False", False, False), "False")
+        Tlargura.Text = INIRead(spathprojeto, projeto, "imagelargura", "", False, False)
+        Taltura.Text = INIRead(spathprojeto, projeto, "imagealtura", "", False, False)
         ' Only the value "sim" checks these boxes. Any other stored text, including "nao", leaves
         ' them unchecked.
-        CheckBox9.Checked = IIf(INIRead(h, projeto, "desativar", "nao", False, False) = "sim", True, False)
-        CheckBox6.Checked = IIf(INIRead(h, projeto, "full", "nao", False, False) = "sim", True, False)
-        CheckBox19.Checked = INIRead(h, projeto, "f11", "False", False, False)
-        CheckBox42.Checked = INIRead(h, projeto, "mesmoano", "False", False, False)
-        CheckBox3.Checked = INIRead(h, projeto, "midiomas", "False", False, False)
-        CheckBox2.Checked = INIRead(h, projeto, "patual", "False", False, False)
-        CheckBox55.Checked = INIRead(h, projeto, "tatual", "False", False, False)
-        CheckBox46.Checked = INIRead(h, projeto, "panterior", "False", False, False)
-        CheckBox49.Checked = INIRead(h, projeto, "satual", "False", False, False)
-        CheckBox60.Checked = INIRead(h, projeto, "datual", "False", False, False)
-        CheckBox63.Checked = INIRead(h, projeto, "datualano", "False", False, False)
-        CheckBox5.Checked = INIRead(h, projeto, "aatual", "False", False, False)
-        CheckBox35.Checked = INIRead(h, projeto, "aanterior", "False", False, False)
-        CheckBox38.Checked = INIRead(h, projeto, "aanteriorfinal", "False", False, False)
-        CheckBox8.Checked = INIRead(h, projeto, "a12", "False", False, False)
-        CheckBox32.Checked = INIRead(h, projeto, "ssl", "False", False, False)
-        CheckBox33.Checked = INIRead(h, projeto, "semaut", "False", False, False)
-        CheckBox31.Checked = INIRead(h, projeto, "atalhodatas", "False", False, False)
-        CheckBox20.Checked = INIRead(h, projeto, "versao5", "False", False, False)
-        CheckBox27.Checked = INIRead(h, projeto, "nabrir", "False", False, False)
+        CheckBox9.Checked = IIf(INIRead(spathprojeto, projeto, "desativar", "nao", False, False) = "sim", True, False)
+        CheckBox6.Checked = IIf(INIRead(spathprojeto, projeto, "full", "nao", False, False) = "sim", True, False)
+        CheckBox19.Checked = INIRead(spathprojeto, projeto, "f11", "False", False, False)
+        CheckBox42.Checked = INIRead(spathprojeto, projeto, "mesmoano", "False", False, False)
+        CheckBox3.Checked = INIRead(spathprojeto, projeto, "midiomas", "False", False, False)
+        CheckBox2.Checked = INIRead(spathprojeto, projeto, "patual", "False", False, False)
+        CheckBox55.Checked = INIRead(spathprojeto, projeto, "tatual", "False", False, False)
+        CheckBox46.Checked = INIRead(spathprojeto, projeto, "panterior", "False", False, False)
+        CheckBox49.Checked = INIRead(spathprojeto, projeto, "satual", "False", False, False)
+        CheckBox60.Checked = INIRead(spathprojeto, projeto, "datual", "False", False, False)
+        CheckBox63.Checked = INIRead(spathprojeto, projeto, "datualano", "False", False, False)
+        CheckBox5.Checked = INIRead(spathprojeto, projeto, "aatual", "False", False, False)
+        CheckBox35.Checked = INIRead(spathprojeto, projeto, "aanterior", "False", False, False)
+        CheckBox38.Checked = INIRead(spathprojeto, projeto, "aanteriorfinal", "False", False, False)
+        CheckBox8.Checked = INIRead(spathprojeto, projeto, "a12", "False", False, False)
+        CheckBox32.Checked = INIRead(spathprojeto, projeto, "ssl", "False", False, False)
+        CheckBox33.Checked = INIRead(spathprojeto, projeto, "semaut", "False", False, False)
+        CheckBox31.Checked = INIRead(spathprojeto, projeto, "atalhodatas", "False", False, False)
+        CheckBox20.Checked = INIRead(spathprojeto, projeto, "versao5", "False", False, False)
+        CheckBox27.Checked = INIRead(spathprojeto, projeto, "nabrir", "False", False, False)
 
-        CheckBox40.Checked = INIRead(h, projeto, "verificarversao", "False", False, False)
+        CheckBox40.Checked = INIRead(spathprojeto, projeto, "verificarversao", "False", False, False)
 
-        CheckBox22.Checked = INIRead(h, projeto, "tdinamica", "False", False, False)
-        CheckBox23.Checked = INIRead(h, projeto, "naomostrarF5", "False", False, False)
+        CheckBox22.Checked = INIRead(spathprojeto, projeto, "tdinamica", "False", False, False)
+        CheckBox23.Checked = INIRead(spathprojeto, projeto, "naomostrarF5", "False", False, False)
         ' Trim lets values with stray spaces still convert to Boolean.
-        CheckBox17.Checked = Trim(INIRead(h, projeto, "backup", "False", False, False))
-        CheckBox18.Checked = Trim(INIRead(h, projeto, "invisivel", "False", False, False))
-        CheckBox25.Checked = Trim(INIRead(h, projeto, "exportar", "False", False, False))
-        CheckBox36.Checked = Trim(INIRead(h, projeto, "exportardashb", "False", False, False))
-        CheckBox53.Checked = Trim(INIRead(h, projeto, "exportardashbxls", "False", False, False))
-        CheckBox52.Checked = Trim(INIRead(h, projeto, "exportardashbword", "False", False, False))
-        CheckBox13.Checked = Trim(INIRead(h, projeto, "nalerta", "False", False, False))
-        CheckBox21.Checked = Trim(INIRead(h, projeto, "okf", "False", False, False))
-        CheckBox37.Checked = Trim(INIRead(h, projeto, "memoria", "False", False, False))
+        CheckBox17.Checked = Trim(INIRead(spathprojeto, projeto, "backup", "False", False, False))
+        CheckBox18.Checked = Trim(INIRead(spathprojeto, projeto, "invisivel", "False", False, False))
+        CheckBox25.Checked = Trim(INIRead(spathprojeto, projeto, "exportar", "False", False, False))
+        CheckBox36.Checked = Trim(INIRead(spathprojeto, projeto, "exportardashb", "False", False, False))
+        CheckBox53.Checked = Trim(INIRead(spathprojeto, projeto, "exportardashbxls", "False", False, False))
+        CheckBox52.Checked = Trim(INIRead(spathprojeto, projeto, "exportardashbword", "False", False, False))
+        CheckBox13.Checked = Trim(INIRead(spathprojeto, projeto, "nalerta", "False", False, False))
+        CheckBox21.Checked = Trim(INIRead(spathprojeto, projeto, "okf", "False", False, False))
+        CheckBox37.Checked = Trim(INIRead(spathprojeto, projeto, "memoria", "False", False, False))
         CheckBox51.Checked = Trim(INIRead(fpath1, "geral", "memoria", "False", False, False))
-        CheckBox26.Checked = Trim(INIRead(h, projeto, "tipo_ppt", "False", False, False))
+        CheckBox26.Checked = Trim(INIRead(spathprojeto, projeto, "tipo_ppt", "False", False, False))
         ' These boxes are inverted: they are checked when the stored value is "nao".
-        CheckBox24.Checked = IIf(Trim(INIRead(h, projeto, "ajuda", "", False, False)) = "nao", True, False)
-        CheckBox47.Checked = IIf(Trim(INIRead(h, projeto, "zoom", "", False, False)) = "nao", True, False)
-        CheckBox10.Checked = Trim(INIRead(h, projeto, "mprojeto", "False", False, False))
-        CheckBox12.Checked = Trim(INIRead(h, projeto, "mfiltro", "False", False, False))
-        CheckBox62.Checked = Trim(INIRead(h, projeto, "restaurar", "False", False, False))
-        CheckBox28.Checked = Trim(INIRead(h, projeto, "wher_salvar", "False", False, False))
-        gptplus.Checked = Trim(INIRead(h, projeto, "gptplus", "False", False, False))
-        CheckBox16.Checked = Trim(INIRead(h, projeto, "nrelatorio", "False", False, False))
-        CheckBox56.Checked = Trim(INIRead(h, projeto, "srelatorio", "False", False, False))
-        CheckBox34.Checked = Trim(INIRead(h, projeto, "frelatorio", "False", False, False))
-        CheckBox45.Checked = Trim(INIRead(h, projeto, "fprelatorio", "False", False, False))
-        CheckBox41.Checked = Trim(INIRead(h, projeto, "srecarregar", "False", False, False))
-        TextBox18.Text = Trim(INIRead(h, projeto, "wher_texto", "", False, False))
-        gptkey.Text = Trim(INIRead(h, projeto, "gptkey", "", False, False))
+        CheckBox24.Checked = IIf(Trim(INIRead(spathprojeto, projeto, "ajuda", "", False, False)) = "nao", True, False)
+        CheckBox47.Checked = IIf(Trim(INIRead(spathprojeto, projeto, "zoom", "", False, False)) = "nao", True, False)
+        CheckBox10.Checked = Trim(INIRead(spathprojeto, projeto, "mprojeto", "False", False, False))
+        CheckBox12.Checked = Trim(INIRead(spathprojeto, projeto, "mfiltro", "False", False, False))
+        CheckBox62.Checked = Trim(INIRead(spathprojeto, projeto, "restaurar", "False", False, False))
+        CheckBox28.Checked = Trim(INIRead(spathprojeto, projeto, "wher_salvar", "False", False, False))
+        gptplus.Checked = Trim(INIRead(spathprojeto, projeto, "gptplus", "False", False, False))
+        CheckBox16.Checked = Trim(INIRead(spathprojeto, projeto, "nrelatorio", "False", False, False))
+        CheckBox56.Checked = Trim(INIRead(spathprojeto, projeto, "srelatorio", "False", False, False))
+        CheckBox34.Checked = Trim(INIRead(spathprojeto, projeto, "frelatorio", "False", False, False))
+        CheckBox45.Checked = Trim(INIRead(spathprojeto, projeto, "fprelatorio", "False", False, False))
+        CheckBox41.Checked = Trim(INIRead(spathprojeto, projeto, "srecarregar", "False", False, False))
+        TextBox18.Text = Trim(INIRead(spathprojeto, projeto, "wher_texto", "", False, False))
+        gptkey.Text = Trim(INIRead(spathprojeto, projeto, "gptkey", "", False, False))
         lsite.Text = Trim(INIRead(fpath1, projeto, "lsite", "https://www.vendor.example", False, False))
         pathexp.Text = Trim(INIRead(fpath1, projeto, "pathexp"))
-        TextBox47.Text = Trim(INIRead(h, projeto, "caminhorelatorio", "", False, False))
-        TextBox46.Text = Trim(INIRead(h, projeto, "nwidth", "", False, False))
-        TextBox19.Text = Trim(INIRead(h, projeto, "wher_dias", "", False, False))
+        TextBox47.Text = Trim(INIRead(spathprojeto, projeto, "caminhorelatorio", "", False, False))
+        TextBox46.Text = Trim(INIRead(spathprojeto, projeto, "nwidth", "", False, False))
+        TextBox19.Text = Trim(INIRead(spathprojeto, projeto, "wher_dias", "", False, False))
 
         CheckBox30.Checked = Trim(INIRead(spathg, "geral", "desativar_log", "True", False, False))
         CheckBox54.Checked = Trim(INIRead(spathg, "geral", "ativar_auditoria", "False", False, False))
@@ -382,7 +382,7 @@ Partial Class form4_projeton
 
         ' An empty logo2 key leaves only the images folder path. File.Exists is False for a
         ' folder, so the picture is cleared.
-        Dim nlogo2 As String = pastaprojeto & "\images\" & INIRead(h, projeto, "logo2", "", False, False)
+        Dim nlogo2 As String = pastaprojeto & "\images\" & INIRead(spathprojeto, projeto, "logo2", "", False, False)
         If File.Exists(nlogo2) Then
             PictureBox2.Load(nlogo2)
         Else
@@ -390,7 +390,7 @@ Partial Class form4_projeton
         End If
         ' logo1 falls back to logonovo.bmp. If neither file exists, PictureBox1 keeps whatever
         ' image it already had.
-        Dim nlogo1 As String = pastaprojeto & "\images\" & INIRead(h, projeto, "logo1", "", False, False)
+        Dim nlogo1 As String = pastaprojeto & "\images\" & INIRead(spathprojeto, projeto, "logo1", "", False, False)
         If File.Exists(nlogo1) Then
             PictureBox1.Load(nlogo1)
         Else
@@ -411,7 +411,7 @@ Partial Class form4_projeton
                 ListBox1.Items.Add(Trim(lista(i)))
             Next
         End If
-        Dim menubionline As String = INIRead(h, projeto, "menubionline")
+        Dim menubionline As String = INIRead(spathprojeto, projeto, "menubionline")
         If Trim(menubionline) <> "" Then
             Dim lista2 As String()
             ' This list is comma-separated, unlike the ";" lists used for recipients and scripts.
@@ -440,7 +440,7 @@ Partial Class form4_projeton
             Loop
             objReader.Close()
         Else
-            ListBox2.Items.Add(Trim(INIRead(h, projeto, "destino", "", False, False)))
+            ListBox2.Items.Add(Trim(INIRead(spathprojeto, projeto, "destino", "", False, False)))
         End If
 
         ListBox3.Items.Clear()
@@ -507,70 +507,70 @@ Partial Class form4_projeton
         ' Tabs are hidden only when both developer-profile flags are set. Per-login keys
         ' "<LoginName>_checkNN" in the project file hide a tab when they hold "True".
         If perfildesenv = True And perfildesenvuser = True Then
-            Dim ap1 As DevExpress.XtraTab.XtraTabPage
+            Dim tpg As DevExpress.XtraTab.XtraTabPage
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check52", "False", False, False)) = "True" Then
                 ' acha_tab looks the tab up by caption. If nothing matches, the Nothing check
                 ' leaves the tab control untouched.
-                ap1 = acha_tab("Conexão")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Conexão")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check9", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Período")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Período")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check53", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Aparência")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Aparência")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check54", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Diversos")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Diversos")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check55", "False", False, False)) = "True" Then
-                ap1 = acha_tab("E-mail, SMS e Alerta")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("E-mail, SMS e Alerta")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check56", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Agendar e-mails")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Agendar e-mails")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check57", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Permissão atualização")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Permissão atualização")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
 
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check58", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Tabela de feriados")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Tabela de feriados")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
 
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check59", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Comum projetos")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Comum projetos")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
 
             If Trim(INIRead(sPath, projeto, GlobalVariables.LoginName & "_check60", "False", False, False)) = "True" Then
-                ap1 = acha_tab("Licenciamento e Arquivos")
-                If ap1 IsNot Nothing Then
-                    TabControl1.TabPages.Remove(ap1)
+                tpg = acha_tab("Licenciamento e Arquivos")
+                If tpg IsNot Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
 

@@ -279,19 +279,19 @@ terminar:
         ' new entry goes at m + 1. With panels 0 to 3 and 5 used, m is 5 and the entry becomes
         ' panel6; with none used it becomes panel1.
         For i = 0 To 500
-            Dim ss As String
-            ss = INIRead(fl, "panel" + Trim(i), "modulo")
-            If Trim(ss) <> "" Then m = i
+            Dim modulo As String
+            modulo = INIRead(fl, "panel" + Trim(i), "modulo")
+            If Trim(modulo) <> "" Then m = i
         Next
-        Dim zz, nome_img As String
-        zz = "panel" + Trim(m + 1)
-        grava_log("menu", zz)
+        Dim panel, nome_img As String
+        panel = "panel" + Trim(m + 1)
+        grava_log("menu", panel)
         ' When imagem_padrao is missing, logonovo.bmp is used.
         nome_img = INIRead(pastaprojeto + "\configs\config1.ini", "Section", "imagem_padrao", "logonovo.bmp")
-        INIWrite(fl, zz, "image", Application.StartupPath + "\images\" + nome_img)
-        INIWrite(fl, zz, "titulo", capt)
-        INIWrite(fl, zz, "produto", "Dashboard")
-        INIWrite(fl, zz, "modulo", projeto)
+        INIWrite(fl, panel, "image", Application.StartupPath + "\images\" + nome_img)
+        INIWrite(fl, panel, "titulo", capt)
+        INIWrite(fl, panel, "produto", "Dashboard")
+        INIWrite(fl, panel, "modulo", projeto)
         TextBox1.Text = projeto
         MessageBox.Show(form1.ActiveForm, "Projeto novo criado. Voce deve FECHAR e abrir com o novo nome!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
         ' Restores the open project so the rest of the session keeps using it.

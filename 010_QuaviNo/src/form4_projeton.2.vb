@@ -3,7 +3,7 @@ Partial Public Class form4_projeton
 
     Private Sub project_Loadn(sender As Object, e As EventArgs)
 
-        Dim Z As Boolean
+        Dim existe As Boolean
 
         Icon = form1.Icon
         Text = "Configuração do Projeto"
@@ -38,18 +38,18 @@ Partial Public Class form4_projeton
         If Trim(variaveis) <> "" Then
             Dim va = Split(variaveis, ",")
             For i = 0 To UBound(va)
-                Z = False
+                existe = False
                 ' The check compares trimmed text. An empty cell reads as "", so a blank list
                 ' entry matches the new-row placeholder and is skipped.
                 For Each row As DataGridViewRow In GridView2.Rows
                     If Trim(row.Cells(0).Value) = Trim(va(i)) Then
-                        Z = True
+                        existe = True
                         Exit For
                     End If
                 Next
                 ' The name is stored untrimmed; the third value is the 1-based position, so the
                 ' first entry gets "1".
-                If Not Z Then GridView2.Rows.Add({va(i), "False", Trim(i + 1)})
+                If Not existe Then GridView2.Rows.Add({va(i), "False", Trim(i + 1)})
             Next
         End If
 

@@ -91,8 +91,8 @@ Partial Public Class form4_projeton
     End Sub
 
     Private Sub SalvarComoToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles SalvarComoToolStripMenuItem1.Click
-        Dim projetoantigo, ss, oldfile, disfile, projeto1, pasta1, x() As String
-        Dim i, zz As Integer
+        Dim projetoantigo, capt, oldfile, disfile, projeto1, pasta1, x() As String
+        Dim i, itab As Integer
         projetoantigo = projeto
         Dim novoprojeto = InputBox("Novo projeto (nome interno, sem espacos e acentos):")
         If Trim(novoprojeto) = "" Then
@@ -133,11 +133,11 @@ Partial Public Class form4_projeton
         Next
         ' isweb is stored under the current project's section, before projeto is switched below.
         INIWrite(sPath, projeto, "isweb", isweb, False)
-        ss = ""
+        capt = ""
         ' A blank caption cancels the copy; nothing has been created on disk at this point.
-        Do While ss = ""
-            ss = InputBox("Nome do projeto:", "", TextBox4.Text)
-            If Trim(ss) = "" Then Exit Sub
+        Do While capt = ""
+            capt = InputBox("Nome do projeto:", "", TextBox4.Text)
+            If Trim(capt) = "" Then Exit Sub
         Loop
         ' projeto and pasta hold the new name while the copy runs and are set back to projetoantigo at
         ' the end.
@@ -148,17 +148,17 @@ Partial Public Class form4_projeton
         Directory.CreateDirectory(pastaprojeto & "\" & pasta)
         Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini")
         ' Val of an empty "tabpages" value is 0, so no tab pages are copied.
-        For zz = 1 To Val(tpags)
+        For itab = 1 To Val(tpags)
             ' Only tab pages that have a layout.ini are copied.
-            If File.Exists(pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz) & "\layout.ini") Then
-                Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(zz))
-                Dim configDirectory = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz)
+            If File.Exists(pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(itab) & "\layout.ini") Then
+                Directory.CreateDirectory(pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(itab))
+                Dim configDirectory = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(itab)
                 For Each configFile In Directory.GetFiles(configDirectory)
                     Try
                         ' Each copy goes into the new project's TabPage folder, with the old name
                         ' in the file name replaced by the new one. Copy errors such as an
                         ' existing target are ignored.
-                        File.Copy(configFile, pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(zz) & "\" & Path.GetFileName(configFile).Replace(projetoantigo, projeto))
+                        File.Copy(configFile, pastaprojeto & "\" & pasta & "\ini\TabPage" & Trim(itab) & "\" & Path.GetFileName(configFile).Replace(projetoantigo, projeto))
                     Catch ex As Exception
                     End Try
                 Next
@@ -166,8 +166,8 @@ Partial Public Class form4_projeton
                     Dim bioldfile, binewfile As String
                     ' This copy stays inside the new folder: <old>.xml is duplicated as <new>.xml,
                     ' overwriting it.
-                    bioldfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(zz) & "\" & projetoantigo & ".xml"
-                    binewfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(zz) & "\" & projeto & ".xml"
+                    bioldfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(itab) & "\" & projetoantigo & ".xml"
+                    binewfile = pastaprojeto & "\" & projeto & "\ini\Tabpage" & Trim(itab) & "\" & projeto & ".xml"
                     If File.Exists(bioldfile) Then
                         File.Copy(bioldfile, binewfile, True)
                     End If
@@ -185,7 +185,7 @@ Partial Public Class form4_projeton
 
                 End Try
                 Try
-                    disfile = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(zz) & "\layout.ini"
+                    disfile = pastaprojeto & "\" & projetoantigo & "\ini\TabPage" & Trim(itab) & "\layout.ini"
                     Dim sdis As Object = File.ReadAllLines(disfile)
                     Dim posit As Integer = -1
                     For i = 0 To UBound(sdis)
@@ -200,13 +200,13 @@ Partial Public Class form4_projeton
                                 ' project name, and the files are copied into a folder of that
                                 ' name.
                                 Dim bioldfolder As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
-                                Dim binewfolder As String = Replace(sdis(i), "nomeinterno=", "")
-                                sdis(i) = Replace(LCase(sdis(i)), LCase(binewfolder), projeto)
+                                Dim nomeBI As String = Replace(sdis(i), "nomeinterno=", "")
+                                sdis(i) = Replace(LCase(sdis(i)), LCase(nomeBI), projeto)
                                 Dim binewpath As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
                                 Directory.CreateDirectory(binewpath)
                                 For Each configFile1 In Directory.GetFiles(bioldfolder)
                                     Try
-                                        File.Copy(configFile1, binewpath & "\" & Path.GetFileName(configFile1).Replace(binewfolder, projeto))
+                                        File.Copy(configFile1, binewpath & "\" & Path.GetFileName(configFile1).Replace(nomeBI, projeto))
                                     Catch ex As Exception
                                     End Try
                                 Next
@@ -217,7 +217,7 @@ Partial Public Class form4_projeton
                     ' The rewritten lines replace the copied layout.ini only when at least one
                     ' nomeinterno entry was found.
                     If posit >= 0 Then
-                        disfile = pastaprojeto & "\" & projeto & "\ini\TabPage" & Trim(zz) & "\layout.ini"
+                        disfile = pastaprojeto & "\" & projeto & "\ini\TabPage" & Trim(itab) & "\layout.ini"
                         File.WriteAllLines(disfile, sdis)
                     End If
                 Catch ex As Exception
@@ -245,7 +245,7 @@ Partial Public Class form4_projeton
         projetoa(0) = "[" & pasta & "]"
         File.WriteAllLines(pasta1, projetoa, Encoding.Default)
         ' The caption entered above is stored in the new config.
-        INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "caption", ss, False)
+        INIWrite(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "caption", capt, False)
         If Not Directory.Exists(pastaprojeto & "\Datasources\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\Datasources\" & pasta)
         form1.CopyDirectory(pastaprojeto & "\Datasources\" & projetoantigo, pastaprojeto & "\Datasources\" & projeto, False, False)
         If Not Directory.Exists(pastaprojeto & "\TXTs\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\TXTs\" & pasta)
@@ -272,7 +272,7 @@ Partial Public Class form4_projeton
         ' When config1.ini has no "imagem_padrao" key, "logonovo.bmp" is used.
         Dim image As String = INIRead(oldfile2a, "Section", "imagem_padrao", "logonovo.bmp", False, False)
         INIWrite(disfile, panel, "image", Application.StartupPath & "\images\" & image, False)
-        INIWrite(disfile, panel, "titulo", ss, False)
+        INIWrite(disfile, panel, "titulo", capt, False)
         INIWrite(disfile, panel, "produto", "Dashboard", False)
         INIWrite(disfile, panel, "modulo", projeto, False)
         TextBox1.Text = projeto
@@ -292,9 +292,7 @@ Partial Public Class form4_projeton
         End If
         If Not salvar() Then Exit Sub
 
-        Dim ab = MessageBox.Show(Form.ActiveForm, "Deseja reiniciar o sistema?", projeto, MessageBoxButtons.YesNo)
-
-        If ab = DialogResult.Yes Then
+        If MessageBox.Show(Form.ActiveForm, "Deseja reiniciar o sistema?", projeto, MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Dim Run_win As New Process
             Run_win.StartInfo.WorkingDirectory = pastaprojeto
             ' The new instance gets the same command-line arguments and starts in pastaprojeto.
