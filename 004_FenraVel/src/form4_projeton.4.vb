@@ -36,11 +36,10 @@ Partial Public Class form4_projeton
             TextBox7.Items.Add(Trim(INI.INIRead(vpath, projeto, "destino", "", False, False)))
         End If
         Listbox2.Items.Clear()
-        ' This local hides the TextBox1 field for the rest of the method.
-        Dim TextBox1 As String
-        TextBox1 = pastaprojeto & "\TXTs\alerta.txt"
-        If IO.File.Exists(TextBox1) Then
-            Using oRead2 As System.IO.StreamReader = New System.IO.StreamReader(TextBox1)
+        Dim arquivo As String
+        arquivo = pastaprojeto & "\TXTs\alerta.txt"
+        If IO.File.Exists(arquivo) Then
+            Using oRead2 As System.IO.StreamReader = New System.IO.StreamReader(arquivo)
 
             Do While oRead2.Peek <> -1  ' -1 quando não há mais linhas a serem lidas
                 Dim texto() As String = Split(oRead2.ReadLine(), ";")
@@ -59,7 +58,6 @@ Partial Public Class form4_projeton
 
         Try
             ' Configurações do servidor SMTP
-            Dim smtpusuario As String = pastaprojeto & "\Configs\config_" & projeto & ".ini"
             Dim smtpFrom As String = TextBox6.Text
             ' TextBox7 is the ListBox, so this is the selected item's text. It is empty when
             ' nothing is selected, and the MailMessage constructor then throws into the Catch.
@@ -73,8 +71,7 @@ Partial Public Class form4_projeton
             mail.Priority = System.Net.Mail.MailPriority.Normal
             ' Configura cliente SMTP
 
-            Dim smtpServer As String = TextBox9.Text
-            Using smtpClient As New System.Net.Mail.SmtpClient(smtpServer)
+            Using smtpClient As New System.Net.Mail.SmtpClient(TextBox9.Text)
             ' CInt throws on an empty or non-numeric port, which is reported by the Catch.
             smtpClient.Port = CInt(TextBox13.Text)
             smtpClient.UseDefaultCredentials = False
@@ -91,8 +88,7 @@ Partial Public Class form4_projeton
             ' When CheckBox33 is checked, no credentials are set, and with UseDefaultCredentials
             ' False the send is anonymous.
             If CheckBox33.Checked = False Then
-                Dim nc As New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
-                smtpClient.Credentials = nc
+                smtpClient.Credentials = New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
             End If
 
             smtpClient.Send(mail)
@@ -109,8 +105,7 @@ Partial Public Class form4_projeton
         Try
             ' The pattern appears in the dialog's file-name box.
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Dim result As DialogResult = Open1.ShowDialog()
-            If result = Windows.Forms.DialogResult.OK Then
+            If Open1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Label3.Text = Open1.SafeFileName
                 Try
                     ' An existing image with the same name is overwritten. A failed copy that
@@ -138,8 +133,7 @@ Partial Public Class form4_projeton
 
 
             Open1.FileName = "*.bmp; *.jpg; *.png"
-            Dim result As DialogResult = Open1.ShowDialog()
-            If result = Windows.Forms.DialogResult.OK Then
+            If Open1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
 
                 Label3.Text = Open1.SafeFileName

@@ -113,12 +113,12 @@ Partial Public Class form4_projeton
         End If
 
         If TextBox1.Enabled Then
-            Dim pasta As String = TextBox1.Text
+            Dim projetovar As String = TextBox1.Text
             ' An empty name makes this the root folder itself, so it is rejected here whenever
             ' that folder exists. Windows paths ignore case, so "vendas" collides with an existing
             ' "Vendas".
-            If System.IO.Directory.Exists(pastaprojeto + "\" + pasta) Then
-                MessageBox.Show(Form.ActiveForm, "Projeto já existe na pasta: " + pastaprojeto + "\" + pasta + " e não pode ser criado!")
+            If System.IO.Directory.Exists(pastaprojeto + "\" + projetovar) Then
+                MessageBox.Show(Form.ActiveForm, "Projeto já existe na pasta: " + pastaprojeto + "\" + projetovar + " e não pode ser criado!")
                 Exit Function
             End If
         End If
@@ -258,7 +258,7 @@ Partial Public Class form4_projeton
             INIWrite(spath1, "section", "server_lic", TextBox37.Text, False)
             INIWrite(spath1, "section", "cversao", TextBox48.Text, False)
             If Trim(TextBox48.Text) <> "" Then
-                Dim pasta As Date = My.Computer.FileSystem.GetFileInfo(pastaprojeto + "\" + fenravel).LastWriteTime.ToShortDateString
+                Dim ultima_modif As Date = My.Computer.FileSystem.GetFileInfo(pastaprojeto + "\" + fenravel).LastWriteTime.ToShortDateString
                 If nform IsNot Nothing AndAlso Not nform.Text.EndsWith(" - " + TextBox48.Text) Then
                     nform.Text = nform.Text + " - " + TextBox48.Text
                 End If

@@ -129,16 +129,16 @@ Partial Class form4_projeton
 
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
-        Dim passworda As String
+        Dim resp As String
 
-        passworda = InputBox("Nome script:")
-        If Trim(passworda) = "" Then Exit Sub
+        resp = InputBox("Nome script:")
+        If Trim(resp) = "" Then Exit Sub
 
         ' Names are compared after trimming and are case-sensitive, so "Vendas" and "vendas" count
         ' as two different scripts.
         Dim existe As Boolean = False
         For i = 0 To ListBox1.Items.Count - 1
-            If Trim(ListBox1.Items(i)) = Trim(passworda) Then
+            If Trim(ListBox1.Items(i)) = Trim(resp) Then
                 existe = True
                 Exit For
             End If
@@ -151,7 +151,7 @@ Partial Class form4_projeton
 
         ' Selecting the new entry raises SelectedIndexChanged, which loads the still-empty INI
         ' section. Nothing is written until SALVAR is clicked.
-        ListBox1.Items.Add(Trim(passworda))
+        ListBox1.Items.Add(Trim(resp))
         ListBox1.SetSelected(ListBox1.Items.Count - 1, True)
         MsgBox(acha_idioma("Complete os demais dados e não esqueça de clicar em SALVAR !", Nothing, 0))
 
@@ -501,13 +501,10 @@ Partial Class form4_projeton
     Function fimage()
 
         Try
-            Dim arquivo As String
             ' Pre-fills the dialog with an ".ico" pattern, but any file can still be chosen.
             Open1.FileName = "*.ico"
             If Open1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                arquivo = Open1.SafeFileName()
-
-                Return arquivo
+                Return Open1.SafeFileName()
             End If
         Catch ex As Exception
             MessageBox.Show(ActiveForm, ex.Message)

@@ -5,9 +5,7 @@ Partial Public Class form4_projeton
 
     Private Sub ExcluirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExcluirToolStripMenuItem.Click
         Dim a As String
-        Dim resp As MsgBoxResult
-        resp = MsgBox("Deseja realmente excluir o projeto?", MsgBoxStyle.YesNo)
-        If resp = MsgBoxResult.Yes Then
+        If MsgBox("Deseja realmente excluir o projeto?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim arq As String
             ' Each block swallows its own errors, so one failed delete does not stop the others.
             ' Within a block, a failure skips that block's later deletes.
@@ -180,7 +178,7 @@ Partial Public Class form4_projeton
         Dim FolderBrowserDialog1 As New FolderBrowserDialog
         FolderBrowserDialog1.Description = acha_idioma("Selecione a pasta de Relatórios" & vbCrLf & "            ")
         ' Keys are 1-based: the first tab (index 0) reads "tabpages1_caminhorelatorio".
-        Dim s_pr As String = Trim(INIRead(sPath, projeto, "tabpages" + Trim(Trim(CStr(nform.TabControl1.SelectedTabPageIndex + 1))) + "_caminhorelatorio"))
+        Dim s_pr As String = Trim(INIRead(sPath, projeto, "tabpages" + Trim(CStr(nform.TabControl1.SelectedTabPageIndex + 1)) + "_caminhorelatorio"))
         FolderBrowserDialog1.SelectedPath = pastaprojeto & ".\temp"
         If Trim(s_pr) <> "" Then
             FolderBrowserDialog1.SelectedPath = s_pr

@@ -45,8 +45,7 @@ Partial Public Class form4_projeton
                 ' Before the credentials: setting UseDefaultCredentials clears them.
                 cliente_smtp.UseDefaultCredentials = False
                 If (Trim(TextBox10.Text) <> "") Then
-                    Dim email As New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
-                    cliente_smtp.Credentials = email
+                    cliente_smtp.Credentials = New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
                 End If
                 ' Send errors are caught here so the message is still disposed below.
                 Try
@@ -132,7 +131,6 @@ Partial Public Class form4_projeton
 
             Dim smtp, from, destin As String
             Dim from1 As String
-            Dim htmlstr As String
             Dim result As Integer
             smtp = configfile
             from = TextBox6.Text
@@ -148,8 +146,7 @@ Partial Public Class form4_projeton
 
             message.IsBodyHtml = True
             message.Priority = System.Net.Mail.MailPriority.Normal
-            htmlstr = TextBox9.Text
-            mailer = New System.Net.Mail.SmtpClient(htmlstr) ' criar o ambiente email
+            mailer = New System.Net.Mail.SmtpClient(TextBox9.Text) ' criar o ambiente email
             mailer.Port = TextBox13.Text
             mailer.UseDefaultCredentials = False
 
@@ -162,8 +159,7 @@ Partial Public Class form4_projeton
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             ' Credentials are sent only when CheckBox33 is unchecked.
             If CheckBox33.Checked = False Then
-                Dim email As New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
-                mailer.Credentials = email
+                mailer.Credentials = New Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
             End If
 
             mailer.Send(message)

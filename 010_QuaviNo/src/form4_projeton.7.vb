@@ -125,7 +125,7 @@ Partial Public Class form4_projeton
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim retorno As String
+        Dim email As String
         Dim usuarios As String
         Dim itens As String
         Dim abas As String
@@ -134,21 +134,21 @@ Partial Public Class form4_projeton
         ' Every script keeps its settings in its own section, named after the script plus "_email"
         ' (for example "daily" becomes "daily_email"). The body text goes in a file of the same
         ' name under TXTs\project.
-        retorno = Trim(Me.ListBox1.SelectedItem & "_email")
+        email = Trim(Me.ListBox1.SelectedItem & "_email")
 
-        usuarios = INIRead(sPath, retorno, "usuarios")
-        abas = INIRead(sPath, retorno, "abas")
+        usuarios = INIRead(sPath, email, "usuarios")
+        abas = INIRead(sPath, email, "abas")
 
-        Me.TextBox17.Text = INIRead(sPath, retorno, "titulo")
+        Me.TextBox17.Text = INIRead(sPath, email, "titulo")
 
-        Me.CheckBox44.Checked = INIRead(sPath, retorno, "somenteimagem", "False", False, False)
-        Me.CheckBox57.Checked = INIRead(sPath, retorno, "somenteanexo", "False", False, False)
-        Me.CheckBox58.Checked = INIRead(sPath, retorno, "paisagem", "False", False, False)
-        Me.CheckBox59.Checked = INIRead(sPath, retorno, "ajustar", "False", False, False)
+        Me.CheckBox44.Checked = INIRead(sPath, email, "somenteimagem", "False", False, False)
+        Me.CheckBox57.Checked = INIRead(sPath, email, "somenteanexo", "False", False, False)
+        Me.CheckBox58.Checked = INIRead(sPath, email, "paisagem", "False", False, False)
+        Me.CheckBox59.Checked = INIRead(sPath, email, "ajustar", "False", False, False)
 
         Dim itens1() As String
 
-        caminho = pastaprojeto & "\TXTs\" & projeto & "\" + retorno
+        caminho = pastaprojeto & "\TXTs\" & projeto & "\" + email
         Me.TextBox39.Text = ""
         If IO.File.Exists(caminho) = True Then
             Dim Arquivo As StreamReader
@@ -193,7 +193,7 @@ Partial Public Class form4_projeton
             Next
         Next
 
-        itens = INIRead(sPath, retorno, "itens")
+        itens = INIRead(sPath, email, "itens")
 
         ' Item selections are restored only when the script has tabs; with no tabs, ListBox5 and
         ' ListBox6 are cleared.
@@ -227,19 +227,19 @@ Partial Public Class form4_projeton
         Dim itens As String
         Dim itensb As String
         Dim i As Integer
-        Dim retorno As String
+        Dim email As String
 
-        retorno = Trim(Me.ListBox1.SelectedItem & "_email")
+        email = Trim(Me.ListBox1.SelectedItem & "_email")
 
-        INIWrite(sPath, retorno, "titulo", Me.TextBox17.Text, False)
+        INIWrite(sPath, email, "titulo", Me.TextBox17.Text, False)
 
-        INIWrite(sPath, retorno, "somenteimagem", Me.CheckBox44.Checked, False)
-        INIWrite(sPath, retorno, "somenteanexo", Me.CheckBox57.Checked, False)
-        INIWrite(sPath, retorno, "paisagem", Me.CheckBox58.Checked, False)
-        INIWrite(sPath, retorno, "ajustar", Me.CheckBox59.Checked, False)
+        INIWrite(sPath, email, "somenteimagem", Me.CheckBox44.Checked, False)
+        INIWrite(sPath, email, "somenteanexo", Me.CheckBox57.Checked, False)
+        INIWrite(sPath, email, "paisagem", Me.CheckBox58.Checked, False)
+        INIWrite(sPath, email, "ajustar", Me.CheckBox59.Checked, False)
 
 
-        Dim caminho = pastaprojeto & "\TXTs\" & projeto & "\" + retorno
+        Dim caminho = pastaprojeto & "\TXTs\" & projeto & "\" + email
 
         Arquivo = New StreamWriter(caminho, False)
         Arquivo.Write(Me.TextBox39.Text)
@@ -257,7 +257,7 @@ Partial Public Class form4_projeton
             itens = itens & Me.ListBox2.SelectedItems(i)
         Next
 
-        INIWrite(sPath, retorno, "usuarios", itens, False)
+        INIWrite(sPath, email, "usuarios", itens, False)
 
         itens = ""
 
@@ -269,7 +269,7 @@ Partial Public Class form4_projeton
             itens = itens & Me.ListBox3.SelectedItems(i)
         Next
 
-        INIWrite(sPath, retorno, "abas", itens, False)
+        INIWrite(sPath, email, "abas", itens, False)
 
         itens = ""
 
@@ -297,7 +297,7 @@ Partial Public Class form4_projeton
             itensb = itensb & Me.ListBox5.Items.Item(Me.ListBox6.SelectedIndices(i))
         Next
 
-        INIWrite(sPath, retorno, "itens", itensb, False)
+        INIWrite(sPath, email, "itens", itensb, False)
 
         MsgBox(acha_idioma("Script ", Nothing, 0) & Trim(Me.ListBox1.SelectedItem) & acha_idioma(" salvo!", Nothing, 0))
     End Sub
@@ -308,7 +308,7 @@ Partial Public Class form4_projeton
         Dim abas As String
         Dim ipi As String
         Dim itens3 As String
-        Dim espera As String
+        Dim somenteanexos As String
         Dim anexo As String
         Dim login As String
 
@@ -359,9 +359,9 @@ Partial Public Class form4_projeton
             anexo = "=imagem"
         End If
 
-        espera = ""
+        somenteanexos = ""
         If Me.CheckBox57.Checked = True Then
-            espera = "/somenteanexo"
+            somenteanexos = "/somenteanexo"
         End If
 
         login = ""
@@ -377,7 +377,7 @@ Partial Public Class form4_projeton
         Arquivo.WriteLine(
             "..\quavinoapp" & ipi & ".exe cliente/" & projeto & login & "/enviaemail:=" &
                             itens3 & "=" & itens & "=" & Me.TextBox17.Text & "=" &
-                            Me.ListBox1.SelectedItem & anexo & espera
+                            Me.ListBox1.SelectedItem & anexo & somenteanexos
             )
         Arquivo.Close()
 
@@ -386,22 +386,22 @@ Partial Public Class form4_projeton
 
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
         Dim itens As String
-        Dim retorno As String
+        Dim email As String
 
-        retorno = Trim(Me.ListBox1.SelectedItem & "_email")
+        email = Trim(Me.ListBox1.SelectedItem & "_email")
 
         If Me.ListBox1.SelectedIndex < 0 Then Exit Sub
         Dim nome As String = Trim(Me.ListBox1.SelectedItem)
 
-        INIDelete(sPath, retorno, "titulo")
-        INIDelete(sPath, retorno, "usuarios")
-        INIDelete(sPath, retorno, "abas")
-        INIDelete(sPath, retorno, "itens")
-        INIDelete(sPath, retorno, "somenteimagem")
-        INIDelete(sPath, retorno, "somenteanexo")
-        INIDelete(sPath, retorno, "paisagem")
-        INIDelete(sPath, retorno, "ajustar")
-        If File.Exists(pastaprojeto & "\TXTs\" & projeto & "\" + retorno) Then File.Delete(pastaprojeto & "\TXTs\" & projeto & "\" + retorno)
+        INIDelete(sPath, email, "titulo")
+        INIDelete(sPath, email, "usuarios")
+        INIDelete(sPath, email, "abas")
+        INIDelete(sPath, email, "itens")
+        INIDelete(sPath, email, "somenteimagem")
+        INIDelete(sPath, email, "somenteanexo")
+        INIDelete(sPath, email, "paisagem")
+        INIDelete(sPath, email, "ajustar")
+        If File.Exists(pastaprojeto & "\TXTs\" & projeto & "\" + email) Then File.Delete(pastaprojeto & "\TXTs\" & projeto & "\" + email)
 
         Me.ListBox1.Items.RemoveAt(Me.ListBox1.SelectedIndex)
 
@@ -504,11 +504,11 @@ Partial Public Class form4_projeton
     End Function
 
     Private Sub Label57_Click(sender As Object, e As EventArgs) Handles Label57.Click
-        Dim retorno As String
+        Dim quem As String
 
-        retorno = fquemm(Me.ComboBox8.SelectedIndex)
+        quem = fquemm(Me.ComboBox8.SelectedIndex)
 
-        INIDelete(spathg, "imagens", retorno)
+        INIDelete(spathg, "imagens", quem)
 
         Me.imagex.Image = Nothing
     End Sub
