@@ -556,7 +556,7 @@ Partial Public Class form4_projeto
 
         Dim x1 As Integer
         Dim pv As Boolean
-        Dim musuarios, usuarioslog As String
+        Dim musuarios, sql As String
         For x1 = 1 To itab
             pv = False
             musuarios = ""
@@ -579,9 +579,9 @@ Partial Public Class form4_projeto
                     ' this tab number and project. With no row the list stays empty and the tab is
                     ' not listed.
                     If Not Trim(musuariosup) = "" Then
-                        usuarioslog = "Select * from " & musuariosup & " where tabpages='" & Trim(x1) & "' and projeto='" & Replace(projeto, "'", "''") & "'"
+                        sql = "Select * from " & musuariosup & " where tabpages='" & Trim(x1) & "' and projeto='" & Replace(projeto, "'", "''") & "'"
                         Dim result As Object
-                        result = form1.ExecutaSQLDataReader(usuarioslog, form1.conexaou, "", False)
+                        result = form1.ExecutaSQLDataReader(sql, form1.conexaou, "", False)
                         If result.read Then
                             musuarios = result("usuarios")
 
@@ -653,75 +653,75 @@ Partial Public Class form4_projeto
         ' one tab by caption, and a caption that acha_tab does not find is skipped.
         If perfildesenv And perfildesenvuser Then
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check52", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Conexão")
-                If Not tnnp1 Is Nothing Then
+                Dim tpg As TabPage
+                tpg = acha_tab("Conexão")
+                If Not tpg Is Nothing Then
                     ' Removal is from the live TabControl, so a later call of carrega does not
                     ' bring the tab back.
-                    TabControl1.TabPages.Remove(tnnp1)
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check9", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Período")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Período")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check53", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Aparência")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Aparência")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check54", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Diversos")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Diversos")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check55", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("E-mail, SMS e Alerta")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("E-mail, SMS e Alerta")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check56", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Agendar e-mails")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Agendar e-mails")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check57", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Permissão atualização")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Permissão atualização")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check58", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Tabela de feriados")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Tabela de feriados")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check59", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Comum projetos")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Comum projetos")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             If Trim(INIRead(form1.sPath, projeto, LoginName & "_check60", "False", False, False)) = "True" Then
-                Dim tnnp1 As TabPage
-                tnnp1 = acha_tab("Licenciamento e Arquivos")
-                If Not tnnp1 Is Nothing Then
-                    TabControl1.TabPages.Remove(tnnp1)
+                Dim tpg As TabPage
+                tpg = acha_tab("Licenciamento e Arquivos")
+                If Not tpg Is Nothing Then
+                    TabControl1.TabPages.Remove(tpg)
                 End If
             End If
             ' The same per-user scheme hides a menu item instead of a tab.
