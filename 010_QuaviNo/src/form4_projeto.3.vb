@@ -65,8 +65,7 @@ Partial Public Class form4_projeto
                 ' is contacted without authentication. Setting UseDefaultCredentials clears them, so it goes first.
                 Smtp.UseDefaultCredentials = False
                 If Trim(TextBox10.Text) <> "" Then
-                    Dim Auth As New System.Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
-                    Smtp.Credentials = Auth
+                    Smtp.Credentials = New System.Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
                 End If
 
 
@@ -87,11 +86,11 @@ Partial Public Class form4_projeto
     Private Sub CheckBox8_CheckedChanged(sender As Object, e As EventArgs)
         If CheckBox8.Checked Then
             ' 0 and 1 convert to False and True; a checked CheckBox8 locks both fields.
-            TextBox2.Enabled = 0
-            TextBox12.Enabled = 0
+            TextBox2.Enabled = False
+            TextBox12.Enabled = False
         Else
-            TextBox2.Enabled = 1
-            TextBox12.Enabled = 1
+            TextBox2.Enabled = True
+            TextBox12.Enabled = True
         End If
     End Sub
 
@@ -123,9 +122,9 @@ Partial Public Class form4_projeto
             Dim objReader As StreamReader
             objReader = New System.IO.StreamReader(pathemail)
             Do While objReader.Peek() <> -1
-                Dim Pastas As String
-                Pastas = objReader.ReadLine
-                colunas = Split(Pastas, ";")
+                Dim linha As String
+                linha = objReader.ReadLine
+                colunas = Split(linha, ";")
                 ' The second ';'-separated field of each line of alerta.txt, trimmed, is the
                 ' recipient listed. A line with no ';' is skipped.
                 If UBound(colunas) >= 1 Then textbox7.Items.Add(Trim(colunas(1)))
@@ -146,9 +145,9 @@ Partial Public Class form4_projeto
             Dim objReader As StreamReader
             objReader = New System.IO.StreamReader(pathemail)
             Do While objReader.Peek() <> -1
-                Dim Pastas As String
-                Pastas = objReader.ReadLine
-                colunas = Split(Pastas, ";")
+                Dim linha As String
+                linha = objReader.ReadLine
+                colunas = Split(linha, ";")
                 If UBound(colunas) >= 1 Then ListBox2.Items.Add(Trim(colunas(1)))
             Loop
             objReader.Close()
@@ -166,8 +165,6 @@ Partial Public Class form4_projeto
             Dim server As String
             Dim from As String
 
-            Dim strCamConf As String = form1.pastaprojeto & "\Configs\config_" & projeto & ".ini"
-            Dim pathcubo As String = strCamConf
 
             from = TextBox6.Text
             emailTo = textbox7.Text
@@ -191,8 +188,7 @@ Partial Public Class form4_projeto
             End If
             ' CheckBox33 checked means no credentials are sent.
             If Not (CheckBox33.Checked) Then
-                Dim creds As New System.Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
-                smtps.Credentials = creds
+                smtps.Credentials = New System.Net.NetworkCredential(TextBox10.Text, TextBox11.Text)
             End If
             smtps.Send(newMessage)
             MessageBox.Show(Form.ActiveForm, "Teste realizado com sucesso.", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
