@@ -23,9 +23,9 @@ Partial Public Class form4_projeto
         salvar = False
         ' Only ASCII letters, digits, "_" and "-" are allowed because the name becomes a folder
         ' and part of config file names. An empty name runs no iterations and passes this check.
-        For emp = 1 To Len(TextBox1.Text)
-            If Asc(Mid(TextBox1.Text, emp, 1)) >= 97 And Asc(Mid(TextBox1.Text, emp, 1)) <= 122 Or
-         Asc(Mid(TextBox1.Text, emp, 1)) >= 65 And Asc(Mid(TextBox1.Text, emp, 1)) <= 90 Or Mid(TextBox1.Text, emp, 1) = "_" Or Mid(TextBox1.Text, emp, 1) = "-" Or Asc(Mid(TextBox1.Text, emp, 1)) >= 48 And Asc(Mid(TextBox1.Text, emp, 1)) <= 57 Then
+        For i = 1 To Len(TextBox1.Text)
+            If Asc(Mid(TextBox1.Text, i, 1)) >= 97 And Asc(Mid(TextBox1.Text, i, 1)) <= 122 Or
+         Asc(Mid(TextBox1.Text, i, 1)) >= 65 And Asc(Mid(TextBox1.Text, i, 1)) <= 90 Or Mid(TextBox1.Text, i, 1) = "_" Or Mid(TextBox1.Text, i, 1) = "-" Or Asc(Mid(TextBox1.Text, i, 1)) >= 48 And Asc(Mid(TextBox1.Text, i, 1)) <= 57 Then
 
             Else
                 MessageBox.Show(Form.ActiveForm, "Atenção, o nome do projeto nao pode conter acentos, espaços ou qualquer caracter especial!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -78,13 +78,13 @@ Partial Public Class form4_projeto
                 Exit Function
             End If
         End If
-        Dim pi As String
+        Dim projetovar As String
         If TextBox1.Enabled Then
-            pi = TextBox1.Text
+            projetovar = TextBox1.Text
             ' Only a new project (name box still enabled) is refused when its folder already
             ' exists. An existing project is saved in place.
-            If Directory.Exists(form1.pastaprojeto & "\" & pi) Then
-                MessageBox.Show(Form.ActiveForm, "Projeto já existe na pasta: " & form1.pastaprojeto & "\" & pi & " e não pode ser criado!")
+            If Directory.Exists(form1.pastaprojeto & "\" & projetovar) Then
+                MessageBox.Show(Form.ActiveForm, "Projeto já existe na pasta: " & form1.pastaprojeto & "\" & projetovar & " e não pode ser criado!")
                 Exit Function
             End If
 
@@ -161,14 +161,14 @@ Partial Public Class form4_projeto
         If Not TextBox1.Enabled Then
 
 
-            Dim aa1 As String
-            aa1 = ""
+            Dim destino As String
+            destino = ""
             ' Destinations are joined with ";" rather than ",".
             For ii = 0 To textbox7.SelectedItems.Count - 1
-                If Trim(aa1) <> "" Then
-                    aa1 &= ";"
+                If Trim(destino) <> "" Then
+                    destino &= ";"
                 End If
-                aa1 &= textbox7.SelectedItems(ii)
+                destino &= textbox7.SelectedItems(ii)
             Next
             INIWrite(cfgn1, projeto, "origem", TextBox6.Text)
             INIWrite(cfgn1, projeto, "perm_query", TextBox23.Text)
@@ -177,7 +177,7 @@ Partial Public Class form4_projeto
             INIWrite(cfgn1, projeto, "smsprovedor", TextBox3.Text, True)
             INIWrite(cfgn1, projeto, "smsquery", TextBox15.Text, True)
 
-            INIWrite(cfgn1, projeto, "destino", aa1)
+            INIWrite(cfgn1, projeto, "destino", destino)
             INIWrite(cfgn1, projeto, "porta", TextBox13.Text, True)
             INIWrite(cfgn1, projeto, "servidor", TextBox9.Text, True)
             INIWrite(cfgn1, projeto, "login", TextBox10.Text, True)
