@@ -124,8 +124,6 @@ Partial Public Class form4_projeto
             Exit Sub
         End If
 
-        Dim spath5 = form1.pastaprojeto & "\Configs\config_" & projeto & ".ini"
-
     End Sub
 
     Private Sub SalvarComoToolStripMenuItem1_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles SalvarComoToolStripMenuItem1.Click
@@ -135,7 +133,7 @@ Partial Public Class form4_projeto
         Dim destino As String
         Dim filesConfig(), anterior As String
         Dim caminho_logo_relativo As String, caminho_logo_absoluto As String
-        Dim aux As String, programa As String, spath4 As String
+        Dim aux As String, panel As String, spath4 As String
         Dim spath As String, spath2 As String
         Dim X As Integer
         ' anterior keeps the current project name, because projeto is switched to the new name
@@ -288,23 +286,22 @@ Partial Public Class form4_projeto
                             If Trim(bi) <> "" Then
 
 
-                                ' bidois is the old BI folder and bitwo is the new one, named
-                                ' after the new project. Its files are copied into bitwo with the
-                                ' old BI name replaced in their file names.
-                                Dim bione = form1.pastaprojeto & "\BI\" & input(i)
-                                Dim bidois = Replace(bione, "nomeinterno=", "")
-                                Dim bitres = Replace(input(i), "nomeinterno=", "")
-                                input(i) = Replace(LCase(input(i)), LCase(bitres), projeto)
-                                Dim bitwo = form1.pastaprojeto & "\BI\" & Replace(input(i), "nomeinterno=", "")
-                                Directory.CreateDirectory(bitwo)
+                                ' bioldfolder is the old BI folder and binewpath is the new one,
+                                ' named after the new project. Its files are copied into binewpath
+                                ' with the old BI name replaced in their file names.
+                                Dim bioldfolder = Replace(form1.pastaprojeto & "\BI\" & input(i), "nomeinterno=", "")
+                                Dim nomeBI = Replace(input(i), "nomeinterno=", "")
+                                input(i) = Replace(LCase(input(i)), LCase(nomeBI), projeto)
+                                Dim binewpath = form1.pastaprojeto & "\BI\" & Replace(input(i), "nomeinterno=", "")
+                                Directory.CreateDirectory(binewpath)
 
                                 'fazer aqui a cópia de pasta
-                                Dim filesBI = Directory.GetFiles(bidois)
+                                Dim filesBI = Directory.GetFiles(bioldfolder)
 
                                 For Each fileBI In filesBI
 
                                     Try
-                                        File.Copy(fileBI, bitwo & "\" & Path.GetFileName(fileBI).Replace(bitres, projeto))
+                                        File.Copy(fileBI, binewpath & "\" & Path.GetFileName(fileBI).Replace(nomeBI, projeto))
                                     Catch ex As Exception
 
                                     End Try
@@ -412,15 +409,15 @@ Partial Public Class form4_projeto
 
         Next T
 
-        programa = "panel" & Trim(X + 1)
+        panel = "panel" & Trim(X + 1)
         spath2 = form1.pastaprojeto & "\configs\config1.ini"
         ' logonovo.bmp is used when config1.ini has no imagem_padrao.
         aux = INIRead(spath2, "Section", "imagem_padrao", "logonovo.bmp")
 
-        INIWrite(spath, programa, "image", Application.StartupPath & "\images\" & aux)
-        INIWrite(spath, programa, "titulo", destinot)
-        INIWrite(spath, programa, "produto", "Dashboard")
-        INIWrite(spath, programa, "modulo", projeto)
+        INIWrite(spath, panel, "image", Application.StartupPath & "\images\" & aux)
+        INIWrite(spath, panel, "titulo", destinot)
+        INIWrite(spath, panel, "produto", "Dashboard")
+        INIWrite(spath, panel, "modulo", projeto)
         TextBox1.Text = projeto
 
         MessageBox.Show(Form.ActiveForm, "Projeto novo criado. Voce deve FECHAR e abrir com o novo nome!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
