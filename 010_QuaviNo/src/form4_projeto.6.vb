@@ -202,33 +202,33 @@ Partial Public Class form4_projeto
     ''' lives in a file of that same name under TXTs\&lt;projeto&gt;.
     ''' </summary>
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim str2 As String
-        Dim str3 As String
-        Dim str4 As String = Trim(ListBox1.SelectedItem & "_email")
-        str3 = INIRead(form1.sPath, str4, "usuarios")
-        str2 = INIRead(form1.sPath, str4, "abas")
-        TextBox17.Text = INIRead(form1.sPath, str4, "titulo")
+        Dim abas As String
+        Dim usuarios As String
+        Dim email As String = Trim(ListBox1.SelectedItem & "_email")
+        usuarios = INIRead(form1.sPath, email, "usuarios")
+        abas = INIRead(form1.sPath, email, "abas")
+        TextBox17.Text = INIRead(form1.sPath, email, "titulo")
 
-        Dim arquivo = form1.pastaprojeto & "\TXTs\" & projeto & "\" & str4
+        Dim arquivo = form1.pastaprojeto & "\TXTs\" & projeto & "\" & email
         ' When the body file does not exist, TextBox39 keeps the text of the previously selected
         ' script.
         If System.IO.File.Exists(arquivo) Then
-            Dim sw2 As StreamReader
-            sw2 = New StreamReader(arquivo)
+            Dim sr As StreamReader
+            sr = New StreamReader(arquivo)
             Dim line1 As String = ""
 
             TextBox39.Text = ""
-            Do While sw2.Peek <> -1
-                line1 = sw2.ReadLine()
+            Do While sr.Peek <> -1
+                line1 = sr.ReadLine()
                 TextBox39.Text = TextBox39.Text & line1 & vbCrLf
             Loop
-            sw2.Close()
+            sr.Close()
         End If
 
         Dim arrLines() As String
         Dim arrLines2() As String
         ' An empty stored value splits into one empty element, so no non-blank item gets selected.
-        arrLines2 = Split(str3, ";")
+        arrLines2 = Split(usuarios, ";")
         For i As Integer = 0 To ListBox2.Items.Count - 1
             ' Every item is cleared first, so only names stored for this script stay selected.
             ' Names are compared after trimming.
@@ -240,7 +240,7 @@ Partial Public Class form4_projeto
                 End If
             Next
         Next
-        arrLines = Split(str2, ";")
+        arrLines = Split(abas, ";")
         For i As Integer = 0 To ListBox3.Items.Count - 1
             ListBox3.SetSelected(i, False)
             For j As Integer = 0 To UBound(arrLines)
@@ -258,9 +258,9 @@ Partial Public Class form4_projeto
     ''' </summary>
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         Dim str As String
-        Dim str2 As String = Trim(ListBox1.SelectedItem & "_email")
-        INIWrite(form1.sPath, str2, "titulo", TextBox17.Text, False)
-        Dim path = form1.pastaprojeto & "\TXTs\" & projeto & "\" & str2
+        Dim email As String = Trim(ListBox1.SelectedItem & "_email")
+        INIWrite(form1.sPath, email, "titulo", TextBox17.Text, False)
+        Dim path = form1.pastaprojeto & "\TXTs\" & projeto & "\" & email
         ' The TXTs\<projeto> folder must already exist; StreamWriter does not create it. The body
         ' file is overwritten.
         Dim sw As New StreamWriter(path, False)
@@ -275,7 +275,7 @@ Partial Public Class form4_projeto
             End If
             str = str & ListBox2.SelectedItems(i)
         Next
-        INIWrite(form1.sPath, str2, "usuarios", str, False)
+        INIWrite(form1.sPath, email, "usuarios", str, False)
         str = ""
         For i As Integer = 0 To ListBox3.SelectedItems.Count - 1
             If Trim(str) <> "" Then
@@ -283,7 +283,7 @@ Partial Public Class form4_projeto
             End If
             str = str & ListBox3.SelectedItems(i)
         Next
-        INIWrite(form1.sPath, str2, "abas", str, False)
+        INIWrite(form1.sPath, email, "abas", str, False)
 
         str = ""
 
@@ -304,7 +304,7 @@ Partial Public Class form4_projeto
     ''' </summary>
     Private Sub SimpleButton1_Click_1(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Dim str As String
-        Dim str2 As String
+        Dim abas As String
         Dim path = form1.pastaprojeto & "\BATs\" & ListBox1.SelectedItem & ".bat"
         Dim sw As New StreamWriter(path, False)
         str = ""
@@ -314,16 +314,16 @@ Partial Public Class form4_projeto
             End If
             str = str & ListBox2.SelectedItems(i)
         Next
-        str2 = ""
+        abas = ""
         For i As Integer = 0 To ListBox3.SelectedItems.Count - 1
-            If Trim(str2) <> "" Then
-                str2 = str2 & ";"
+            If Trim(abas) <> "" Then
+                abas = abas & ";"
             End If
             ' Each tab name becomes "tabpage" plus the acha_tabi result plus one. Example: a
             ' result of 2 gives tabpage3.
-            str2 = str2 & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(i)) + 1)
+            abas = abas & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(i)) + 1)
         Next
-        Dim str3 As String = str2
+        Dim str3 As String = abas
         Dim ig As String = ""
         ' Any versao other than "32" points the batch at the executable with the 64 suffix.
         If form1.versao = "32" Then
@@ -351,12 +351,12 @@ Partial Public Class form4_projeto
     Private Sub SimpleButton4_Click(sender As Object, e As EventArgs) Handles SimpleButton4.Click
         If ListBox1.SelectedIndex < 0 Then Exit Sub
         Dim str As String
-        Dim str2 As String = Trim(ListBox1.SelectedItem & "_email")
+        Dim email As String = Trim(ListBox1.SelectedItem & "_email")
         Dim nome As String = Trim(ListBox1.SelectedItem)
-        INIDelete(form1.sPath, str2, "titulo")
-        INIDelete(form1.sPath, str2, "usuarios")
-        INIDelete(form1.sPath, str2, "abas")
-        If File.Exists(form1.pastaprojeto & "\TXTs\" & projeto & "\" & str2) Then File.Delete(form1.pastaprojeto & "\TXTs\" & projeto & "\" & str2)
+        INIDelete(form1.sPath, email, "titulo")
+        INIDelete(form1.sPath, email, "usuarios")
+        INIDelete(form1.sPath, email, "abas")
+        If File.Exists(form1.pastaprojeto & "\TXTs\" & projeto & "\" & email) Then File.Delete(form1.pastaprojeto & "\TXTs\" & projeto & "\" & email)
         ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
         str = ""
         For i As Integer = 0 To ListBox1.Items.Count - 1
