@@ -130,36 +130,28 @@ Partial Public Class form4_projeto
             End Try
 
             Try
-                Dim directoryPath As String = form1.pastaprojeto & "\" & projeto
-
                 ' The recursive delete removes the project folder with everything under it.
-                Directory.Delete(directoryPath, True)
+                Directory.Delete(form1.pastaprojeto & "\" & projeto, True)
 
 
             Catch ex As Exception
 
             End Try
             Try
-                Dim directoryPath As String = form1.pastaprojeto & "\datasources\" & projeto
-
-                Directory.Delete(directoryPath, True)
+                Directory.Delete(form1.pastaprojeto & "\datasources\" & projeto, True)
 
             Catch ex As Exception
 
             End Try
 
             Try
-                Dim directoryPath As String = form1.pastaprojeto & "\txts\" & projeto
-
-                Directory.Delete(directoryPath, True)
+                Directory.Delete(form1.pastaprojeto & "\txts\" & projeto, True)
 
             Catch ex As Exception
 
             End Try
             Try
-                Dim directoryPath As String = form1.pastaprojeto & "\cenarios\" & projeto
-
-                Directory.Delete(directoryPath, True)
+                Directory.Delete(form1.pastaprojeto & "\cenarios\" & projeto, True)
 
             Catch ex As Exception
 
@@ -284,7 +276,7 @@ Partial Public Class form4_projeto
 
         ' The key depends on the selected dashboard tab: index 0 reads
         ' "tabpages1_caminhorelatorio".
-        path = Trim(INIRead(form1.sPath, projeto, "tabpages" & Trim(Trim(form1.TabControl1.SelectedTabPageIndex + 1)) & "_caminhorelatorio"))
+        path = Trim(INIRead(form1.sPath, projeto, "tabpages" & Trim(form1.TabControl1.SelectedTabPageIndex + 1) & "_caminhorelatorio"))
         browseDialog.SelectedPath = form1.pastaprojeto & ".\temp"
         ' A stored report path, when non-blank, replaces the default starting folder.
         If Trim(path) <> "" Then
@@ -298,14 +290,14 @@ Partial Public Class form4_projeto
     End Sub
 
     Private Sub SimpleButton5_Click_1(sender As Object, e As EventArgs) Handles SimpleButton5.Click
-        Dim paginas As String = ""
-        ' Selected pages are joined with ";" and no trailing separator, e.g. "A;B".
+        Dim destinatarios As String = ""
+        ' Selected recipients are joined with ";" and no trailing separator, e.g. "A;B".
         For i = 0 To ListBox2.SelectedItems.Count - 1
-            If Trim(paginas) <> "" Then
-                paginas = paginas & ";"
+            If Trim(destinatarios) <> "" Then
+                destinatarios = destinatarios & ";"
             End If
 
-            paginas = paginas & ListBox2.SelectedItems(i)
+            destinatarios = destinatarios & ListBox2.SelectedItems(i)
         Next
         Dim tabpages As String = ""
         For i = 0 To ListBox3.SelectedItems.Count - 1
@@ -318,8 +310,8 @@ Partial Public Class form4_projeto
             tabpages = tabpages & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(i)) + 1)
         Next
         Dim sufixo As String = ""
-        Dim dblink As String = tabpages
-        Dim userchave As String
+        Dim relatorios As String = tabpages
+        Dim anexo As String
 
         ' Any versao other than "32" selects the 64-bit executable, quavinoapp64.exe.
         If form1.versao = "32" Then
@@ -330,14 +322,14 @@ Partial Public Class form4_projeto
         Dim scheduler As New form_scheduler
         scheduler.programa.Text = "quavinoapp" & sufixo & ".exe"
 
-        userchave = ""
+        anexo = ""
         If CheckBox44.Checked Then
-            userchave = "=imagem"
+            anexo = "=imagem"
         End If
 
-        ' Fields are separated by "=": tabpages, pages, TextBox17, the selected ListBox1 item, and
-        ' optionally "imagem". A value that itself contains "=" shifts every later field.
-        scheduler.parametros.Text = "cliente/" & projeto & "/enviaemail:=" & dblink & "=" & paginas & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & userchave
+        ' Fields are separated by "=": tabpages, recipients, TextBox17, the selected ListBox1 item,
+        ' and optionally "imagem". A value that itself contains "=" shifts every later field.
+        scheduler.parametros.Text = "cliente/" & projeto & "/enviaemail:=" & relatorios & "=" & destinatarios & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & anexo
         scheduler.ComboBox1.Text = "Email script " & ListBox1.SelectedItem
         scheduler.ShowDialog()
 
@@ -487,15 +479,15 @@ Partial Public Class form4_projeto
 
             Exit Sub
         End If
-        Dim ultimo_sem_projeto As Integer = 0
+        Dim ultimo_com_projeto As Integer = 0
 
-        ' Sections panel0 to panel200 are scanned in full. ultimo_sem_projeto ends at the highest
+        ' Sections panel0 to panel200 are scanned in full. ultimo_com_projeto ends at the highest
         ' filled index, so gaps below it are never reused. When nothing is filled, the new section
         ' is panel1.
         For i = 0 To 200
             Dim vlr As String = INIRead(localconfigmenu, "panel" & Trim(i), "modulo")
             If Trim(vlr) <> "" Then
-                ultimo_sem_projeto = i
+                ultimo_com_projeto = i
             End If
             ' Names are compared after trimming. A duplicate aborts before anything is written.
             If Trim(vlr) = Trim(nome) Then
@@ -506,7 +498,7 @@ Partial Public Class form4_projeto
         Next
         ' The new section always sits one past the last filled one, e.g. panel7 when panel6 was
         ' the highest in use.
-        Dim secaoini As String = "panel" & Trim(ultimo_sem_projeto + 1)
+        Dim secaoini As String = "panel" & Trim(ultimo_com_projeto + 1)
         INIWrite(localconfigmenu, secaoini, "image", Application.StartupPath & "\images\" & imagem_padrao, False)
         INIWrite(localconfigmenu, secaoini, "titulo", titulo, False)
         INIWrite(localconfigmenu, secaoini, "produto", "Dashboard", False)
