@@ -215,7 +215,6 @@ Partial Class form4_projeton
         TextBox44.Text = decifrar(INIRead(spath1, "section", "queryu", "", False, False))
         TextBox45.Text = decifrar(INIRead(spath1, "section", "queryuc", "", False, False))
         TextBox50.Text = decifrar(INIRead(spath1, "section", "queryat", "", False, False))
-        Dim n As String = pastaprojeto & "\user.mdb"
         TextBox23.Text = INIRead(spathprojeto, projeto, "perm_query", "", False, False)
         TextBox24.Text = INIRead(spathprojeto, projeto, "perm_result", "", False, False)
         TextBox25.Text = INIRead(spathprojeto, projeto, "perm_msg", "", False, False)

@@ -266,9 +266,6 @@ Partial Public Class form4_projeton
         TextBox45.Text = decifrar(INIRead(spath1, "section", "queryuc", "", False, False))
         TextBox50.Text = decifrar(INIRead(spath1, "section", "queryat", "", False, False))
 
-        Dim patha As String
-        patha = pastaprojeto & "\user.mdb"
-
 
         TextBox23.Text = INIRead(spathprojeto, projeto, "perm_query", "", False, False)
         TextBox24.Text = INIRead(spathprojeto, projeto, "perm_result", "", False, False)
