@@ -122,7 +122,6 @@ Partial Public Class form4_projeto
         Dim spath As String = spath1
         Dim spath2 As String
         Dim spath5 As String
-        Dim spath3 As String
 
         ComboBoxEdit4.Properties.Items.Clear()
         ComboBoxEdit1.Properties.Items.Clear()
@@ -273,8 +272,6 @@ Partial Public Class form4_projeto
 
 
         TextBox50.Text = decifrar(INIRead(spath1, "section", "queryat", "", False, False))
-
-        spath3 = form1.pastaprojeto & "\user.mdb"
 
         TextBox23.Text = INIRead(spath, projeto, "perm_query", "", False, False)
         TextBox24.Text = INIRead(spath, projeto, "perm_result", "", False, False)
