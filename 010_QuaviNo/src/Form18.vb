@@ -24,23 +24,23 @@ Public Class Form18
             End If
 
 
-            Dim tabpages As String = ""
-            Dim xtd As Integer
+            Dim pag As String = ""
+            Dim i As Integer
             Dim txt As String
             Dim total_menu As Integer
 
             Try
                 txt = INI.INIRead(sPath, projeto, "tabpages", "", False, False)
                 total_menu = Val(txt)
-                For xtd = 1 To total_menu
+                For i = 1 To total_menu
 
-                    tabpages = TextEdit1.Text & "\ini\TabPage" & Trim(xtd)
+                    pag = TextEdit1.Text & "\ini\TabPage" & Trim(i)
 
                     If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
 
-                        If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(xtd), tabpages, True) Then Exit Sub
+                        If Not CopyDirectoryftp(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True) Then Exit Sub
                     Else
-                        form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(xtd), tabpages, True, False)
+                        form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\Tabpage" & Trim(i), pag, True, False)
                     End If
                 Next
                 If InStr(LCase(TextEdit1.Text), "ftp") > 0 Then
@@ -52,7 +52,7 @@ Public Class Form18
 
                 status.Text = "Indicadores publicados com sucesso."
             Catch ex As Exception
-                MessageBox.Show(Form.ActiveForm, "erro ao copiar para: " & tabpages, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(Form.ActiveForm, "erro ao copiar para: " & pag, projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
