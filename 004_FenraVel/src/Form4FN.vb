@@ -7,27 +7,27 @@ Partial Public Class form4fn
     ''' handle Nothing.
     ''' </summary>
     Public Function lee(ByVal str As String) As String
-        Dim campo As String
+        Dim linha As String
         Dim resultado As String
-        Dim str1 As String
-        Dim str2 As String
+        Dim pastatxt As String
+        Dim arquivo As String
         Dim buffer As System.IO.StreamReader
-        str1 = pastaprojeto & "\TXTs\" & projeto
+        pastatxt = pastaprojeto & "\TXTs\" & projeto
         ' For key "X", reads "<pastaprojeto>\TXTs\<projeto>\<projeto>_X.memo".
-        str2 = str1 & "\" & projeto & "_" & str & ".memo"
-        If File.Exists(str2) Then
-            buffer = New System.IO.StreamReader(str2)
+        arquivo = pastatxt & "\" & projeto & "_" & str & ".memo"
+        If File.Exists(arquivo) Then
+            buffer = New System.IO.StreamReader(arquivo)
             Do While buffer.Peek <> -1
-                campo = buffer.ReadLine()
+                linha = buffer.ReadLine()
                 ' Whitespace-only lines count as blank and are dropped. For example, "a", "", "b"
                 ' becomes "a" CR LF "b".
-                If Trim(Replace(Replace(campo, Chr(13), ""), Chr(10), "")) <> "" Then
+                If Trim(Replace(Replace(linha, ControlChars.Cr, ""), ControlChars.Lf, "")) <> "" Then
                     ' The separator is added only after a kept line, so there is no leading or
                     ' trailing line break.
                     If Trim(resultado) <> "" Then
-                        resultado = resultado & Chr(13) & Chr(10)
+                        resultado = resultado & ControlChars.Cr & ControlChars.Lf
                     End If
-                    resultado = resultado & campo
+                    resultado = resultado & linha
                 End If
             Loop
             buffer.Close()

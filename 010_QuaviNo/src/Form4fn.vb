@@ -25,7 +25,7 @@ Partial Public Class form4fn
 
         Dim pastatxt As String = pastaprojeto & "\TXTs\" & projeto
 
-        Dim teste As String
+        Dim resultado As String
         ' For example, projeto "P1" and str "notas" read pastaprojeto\TXTs\P1\P1_notas.memo.
         Dim arquivo As String = pastatxt & "\" & projeto & "_" & str & ".memo"
         Dim sr As StreamReader
@@ -39,17 +39,17 @@ Partial Public Class form4fn
                 If Trim(Replace(Replace(linha, vbCr, ""), vbLf, "")) <> "" Then
                     ' A separator is added only after the first kept line, so the result never
                     ' starts with a line break.
-                    If Trim(teste) <> "" Then
-                        teste = teste + vbCrLf
+                    If Trim(resultado) <> "" Then
+                        resultado = resultado + vbCrLf
                     End If
-                    teste = teste + linha
+                    resultado = resultado + linha
 
                 End If
 
             Loop
             sr.Close()
         End If
-        Return teste
+        Return resultado
 
 
     End Function
