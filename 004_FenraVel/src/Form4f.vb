@@ -35,7 +35,7 @@ Partial Public Class Form4f
                 Dim valor As String = reader.ReadLine
                 ' Lines that are empty or only whitespace are skipped, but kept lines are appended
                 ' untrimmed.
-                If Trim(Replace(Replace(valor, Chr(13), ""), Chr(10), "")) <> "" Then
+                If Trim(Replace(Replace(valor, ControlChars.Cr, ""), ControlChars.Lf, "")) <> "" Then
                     ' The break goes only between kept lines, so the result never starts with one.
                     If Trim(result) <> "" Then result += vbNewLine
                     result += valor
