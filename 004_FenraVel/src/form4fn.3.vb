@@ -222,8 +222,8 @@ Partial Public Class form4fn
         End Select
         ' Line breaks are removed before trimming, so a box that holds only blank lines counts as
         ' empty.
-        Str = Replace(Str, Chr(10), "")
-        Str = Replace(Str, Chr(13), "")
+        Str = Replace(Str, ControlChars.Lf, "")
+        Str = Replace(Str, ControlChars.Cr, "")
         Str = Trim(Str)
         Return Str
 

@@ -315,8 +315,8 @@ Partial Public Class form4fn
 
         ' Line breaks are removed before Trim, so a query made only of line breaks and spaces
         ' counts as blank.
-        aq = Replace(aq, Chr(10), "")
-        aq = Replace(aq, Chr(13), "")
+        aq = Replace(aq, ControlChars.Lf, "")
+        aq = Replace(aq, ControlChars.Cr, "")
         aq = Trim(aq)
 
     End Function
