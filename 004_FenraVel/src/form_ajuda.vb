@@ -340,7 +340,7 @@ Public Class form_ajuda
             End If
         Next
         sw.Close()
-        MsgBox("Arquivo exportado para: " & arq & Chr(13) & "Salve na mesma sequencia a tradução!")
+        MsgBox("Arquivo exportado para: " & arq & ControlChars.Cr & "Salve na mesma sequencia a tradução!")
     End Sub
 
     Private Sub ImportarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarToolStripMenuItem.Click
@@ -377,7 +377,7 @@ Public Class form_ajuda
                     End If
                 Loop
                 objReader.Close()
-                MsgBox("Arquivo importado!" & Chr(13) & "Confirme se a sequencia ficou correta em tela!")
+                MsgBox("Arquivo importado!" & ControlChars.Cr & "Confirme se a sequencia ficou correta em tela!")
             End If
         End If
     End Sub

@@ -389,7 +389,7 @@ Public Class form_ajuda
             End If
         Next
         newarquivo.Close()
-        MsgBox("Arquivo exportado para: " & arquivo & Chr(13) & "Salve na mesma sequencia a tradução!")
+        MsgBox("Arquivo exportado para: " & arquivo & ControlChars.Cr & "Salve na mesma sequencia a tradução!")
     End Sub
 
     Private Sub ImportarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportarToolStripMenuItem.Click
@@ -426,7 +426,7 @@ Public Class form_ajuda
                 arquivoimp.Close()
 
 
-                MsgBox("Arquivo importado!" & Chr(13) & "Confirme se a sequencia ficou correta em tela!")
+                MsgBox("Arquivo importado!" & ControlChars.Cr & "Confirme se a sequencia ficou correta em tela!")
             End If
         End If
     End Sub
