@@ -87,7 +87,7 @@ Partial Public Class Form_bi
                     stringconx = IIf(Trim(stringconx) = "", connstring(), stringconx)
 
                     ' Line breaks are flattened to spaces only on this data-source branch.
-                    queryr = Trim(Replace(Replace(queryr, Chr(10), " "), Chr(13), " "))
+                    queryr = Trim(Replace(Replace(queryr, ControlChars.Lf, " "), ControlChars.Cr, " "))
                 Else
                     vtipoc = acha_tipoc(ComboBox17.Text)
                     stringconx = IIf(Trim(stringconx) = "", connstring(), stringconx)
@@ -99,8 +99,7 @@ Partial Public Class Form_bi
                 If ret = True Then
                     Dim txtquery As New TextBox()
                     txtquery.Text = queryr
-                    Dim Columns2 = nform.ExecutaSQLDataTable(txtquery, stringconx, vtipoc, False, "", "")
-                    Return Columns2
+                    Return nform.ExecutaSQLDataTable(txtquery, stringconx, vtipoc, False, "", "")
                 End If
 
 
