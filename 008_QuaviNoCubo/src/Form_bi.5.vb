@@ -474,8 +474,6 @@ Partial Public Class Form_bi
     End Sub
     ' Rotina principal de salvar
     Public Function salvar() As Boolean
-        Dim vretorno As Boolean
-        vretorno = True
         ' Only TextBox1 is checked for "--". The text in MemoEdit1 is not checked here.
         If TextBox1.Text.Contains("--") = True Then
             MsgBox("Comentários não permitidos!")
@@ -538,8 +536,7 @@ Partial Public Class Form_bi
         Next i
         objwriter2.Close()
 
-        vretorno = salva_chart()
-        Return vretorno
+        Return salva_chart()
     End Function
 
     Private Sub CorFundoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
