@@ -261,8 +261,7 @@ Partial Public Class Form5_abas
                 MsgBox("A aba de destino não existe!", vbCritical)
                 Exit Sub
             End If
-            Dim x = MsgBox("Atenção, você moverá a tabpage: " & TextBox2.Text & " para a posição " & textbox1.Text & ", confirma? (um backup será realizado e após o procedimento, o projeto será reaberto!)", vbYesNo)
-            If x = vbYes Then
+            If MsgBox("Atenção, você moverá a tabpage: " & TextBox2.Text & " para a posição " & textbox1.Text & ", confirma? (um backup será realizado e após o procedimento, o projeto será reaberto!)", vbYesNo) = vbYes Then
                 ' A backup is taken before any folder or key is renamed. The designer is then
                 ' started again in the project folder with the same arguments, and this instance
                 ' closes.
