@@ -9,31 +9,31 @@ Partial Public Class Form_bi
     ''' an exception is shown.
     ''' </summary>
     Public Function roda_query(ByVal queryr As String, Optional ByVal ret As Boolean = False) As DataTable
-        Dim TX As String = ""
-        Dim tcoi As String = ""
+        Dim alis As String = ""
+        Dim nomeconexao As String = ""
         Dim Columns As DataTable
         If Trim(ComboBox18.Text) <> "" Then
-            TX = ComboBox18.Text
+            alis = ComboBox18.Text
             ' The link setting is read for the source picked in ComboBox18. Only when it is set,
             ' differs from the project connection, and ComboBox21 has a value does the ComboBox21
             ' source replace it.
-            Dim vinculacao = decifrar(INIRead(sPath, projeto, TX & "_vinculacao", String.Empty, False, False))
+            Dim vinculacao = decifrar(INIRead(sPath, projeto, alis & "_vinculacao", String.Empty, False, False))
             Dim vconexao As String = acha_conexao("")
             If Trim(vinculacao) <> "" And Trim(vinculacao) <> Trim(vconexao) And Trim(ComboBox21.Text) <> "" Then
-                TX = ComboBox21.Text
-                vinculacao = decifrar(INIRead(sPath, projeto, TX & "_vinculacao", String.Empty, False, False))
+                alis = ComboBox21.Text
+                vinculacao = decifrar(INIRead(sPath, projeto, alis & "_vinculacao", String.Empty, False, False))
             End If
             ' The memo is looked for under datasources\pasta first, then in the project root.
-            Dim obj = pastaprojeto & "\datasources\" & pasta & "\" & TX & ".memo"
-            If Not File.Exists(obj) Then
-                obj = pastaprojeto & "\" & TX & ".memo"
+            Dim arquivosql = pastaprojeto & "\datasources\" & pasta & "\" & alis & ".memo"
+            If Not File.Exists(arquivosql) Then
+                arquivosql = pastaprojeto & "\" & alis & ".memo"
             End If
             ' With a source selected, the passed query is discarded. If no memo file exists,
             ' queryr stays empty and nothing below runs.
             queryr = ""
-            grava_log("roda query:", obj, "  " & Trim(File.Exists(obj)), "")
-            If File.Exists(obj) Then
-                Dim objReader As New System.IO.StreamReader(obj)
+            grava_log("roda query:", arquivosql, "  " & Trim(File.Exists(arquivosql)), "")
+            If File.Exists(arquivosql) Then
+                Dim objReader As New System.IO.StreamReader(arquivosql)
                 Do While objReader.Peek() <> -1
                     ' Lines are joined with spaces before decryption, so the whole file is
                     ' decrypted as one string.
@@ -44,7 +44,7 @@ Partial Public Class Form_bi
                 queryr = decifrar(queryr)
                 queryr = nform.repc(nform.repq(queryr), "", Nothing, Nothing)
             End If
-            tcoi = decifrar(INIRead(sPath, projeto, TX & "_nomeconexao", String.Empty, False, False))
+            nomeconexao = decifrar(INIRead(sPath, projeto, alis & "_nomeconexao", String.Empty, False, False))
         End If
         ' This is a case-insensitive substring test, so any text containing "inner" triggers the
         ' prompt.
@@ -70,15 +70,15 @@ Partial Public Class Form_bi
                 campo.Items.Clear()
                 Dim vtipoc = ""
                 If Trim(ComboBox18.Text) <> "" Then
-                    stringconx = decifrar(INIRead(sPath, tcoi, "nome_stringODBC", String.Empty, False, False))
-                    vtipoc = decifrar(INIRead(sPath, tcoi, "tipo_stringODBC", String.Empty, False, False))
+                    stringconx = decifrar(INIRead(sPath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+                    vtipoc = decifrar(INIRead(sPath, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
                     stringconx = Replace(stringconx, "propath", propath)
                     stringconx = Replace(stringconx, "path", pparceiro(pastaprojeto, ""))
                     ' When conexgeral is exactly "True", the global settings file overrides this
                     ' connection's string and type.
                     If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                        stringconx = decifrar(INIRead(spathg, tcoi, "nome_stringODBC", String.Empty, False, False))
-                        vtipoc = decifrar(INIRead(spathg, tcoi, "tipo_stringODBC", String.Empty, False, False))
+                        stringconx = decifrar(INIRead(spathg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+                        vtipoc = decifrar(INIRead(spathg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
                     End If
 
 
@@ -119,77 +119,77 @@ Partial Public Class Form_bi
                 ' connection stays open until the grids are filled.
                 readttabela.close()
                 ocon2.close()
-                ' The link keys use TX, which is empty when no source is selected.
-                Dim link = INIRead(sPath, projeto, TX & "_link")
-                Dim iguais = INIRead(sPath, projeto, TX & "_iguais")
-                Dim linklink = INIRead(sPath, projeto, TX & "_linklink")
-                Dim linkcampo = INIRead(sPath, projeto, TX & "_linkcampos")
+                ' The link keys use alis, which is empty when no source is selected.
+                Dim link = INIRead(sPath, projeto, alis & "_link")
+                Dim iguais = INIRead(sPath, projeto, alis & "_iguais")
+                Dim linklink = INIRead(sPath, projeto, alis & "_linklink")
+                Dim linkcampo = INIRead(sPath, projeto, alis & "_linkcampos")
                 If Trim(link) <> "" Then
-                    Dim tcoi2 = Trim(link)
+                    Dim alislink = Trim(link)
                     Dim spath1 = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
-                    Dim tconex2 As String = ""
+                    Dim querylink As String = ""
                     ' The linked memo is looked for under datasources\projeto, not under pasta.
-                    Dim objarquivo1 = pastaprojeto & "\datasources\" & projeto & "\" & tcoi2 & ".memo"
-                    If File.Exists(objarquivo1) Then
-                        tconex2 = ""
-                        Dim objReader As New System.IO.StreamReader(objarquivo1)
+                    Dim arquivosqllink = pastaprojeto & "\datasources\" & projeto & "\" & alislink & ".memo"
+                    If File.Exists(arquivosqllink) Then
+                        querylink = ""
+                        Dim objReader As New System.IO.StreamReader(arquivosqllink)
                         Do While objReader.Peek() <> -1
-                            tconex2 = tconex2 & " " & objReader.ReadLine()
+                            querylink = querylink & " " & objReader.ReadLine()
                         Loop
                         objReader.Close()
                     End If
-                    tconex2 = nform.repc(nform.repq(decifrar(tconex2)), "", Nothing, Nothing)
-                    Dim tcoi1 = decifrar(INIRead(sPath, projeto, tcoi2 & "_nomeconexao", String.Empty, False, False))
+                    querylink = nform.repc(nform.repq(decifrar(querylink)), "", Nothing, Nothing)
+                    Dim nomeconexaolink = decifrar(INIRead(sPath, projeto, alislink & "_nomeconexao", String.Empty, False, False))
 
-                    Dim a2string As String
-                    Dim vval As String
+                    Dim stringconexlink As String
+                    Dim tipolink As String
                     ' "Conexão do Projeto" means the project's own stringODBC, which is read
                     ' without decryption.
-                    If tcoi1 = "Conexão do Projeto" Then
-                        a2string = INIRead(sPath, projeto, "stringODBC")
-                        vval = acha_conexao("")
+                    If nomeconexaolink = "Conexão do Projeto" Then
+                        stringconexlink = INIRead(sPath, projeto, "stringODBC")
+                        tipolink = acha_conexao("")
                     Else
-                        a2string = decifrar(INIRead(sPath, tcoi1, "nome_stringODBC", String.Empty, False, False))
-                        vval = decifrar(INIRead(sPath, tcoi1, "tipo_stringODBC", String.Empty, False, False))
+                        stringconexlink = decifrar(INIRead(sPath, nomeconexaolink, "nome_stringODBC", String.Empty, False, False))
+                        tipolink = decifrar(INIRead(sPath, nomeconexaolink, "tipo_stringODBC", String.Empty, False, False))
                     End If
                     If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                        a2string = decifrar(INIRead(spathg, tcoi1, "nome_stringODBC", String.Empty, False, False))
-                        vval = decifrar(INIRead(spathg, tcoi1, "tipo_stringODBC", String.Empty, False, False))
+                        stringconexlink = decifrar(INIRead(spathg, nomeconexaolink, "nome_stringODBC", String.Empty, False, False))
+                        tipolink = decifrar(INIRead(spathg, nomeconexaolink, "tipo_stringODBC", String.Empty, False, False))
                     End If
-                    vtipoc = vval
-                    Dim vtip2 = acha_tipoc(vtipoc)
+                    vtipoc = tipolink
+                    Dim tipodblink = acha_tipoc(vtipoc)
                     Dim ocon1 As Object
                     Dim commandrev As Object
-                    ocon1 = oconexao(a2string, "x", vtip2, "", "")
-                    commandrev = ocommand("", ocon1, "x", "", vtip2, "")
+                    ocon1 = oconexao(stringconexlink, "x", tipodblink, "", "")
+                    commandrev = ocommand("", ocon1, "x", "", tipodblink, "")
                     commandrev.CommandTimeout = 5000
                     commandrev.Connection.Open()
 
                     Dim ocon11 As Object
                     Dim readertabelarev As Object
-                    ocon11 = oconexao(a2string, "", vtip2, "", "")
-                    readertabelarev = ExecutaSQLDataReader(tconex2, a2string, vtip2, False, ocon11, "")
+                    ocon11 = oconexao(stringconexlink, "", tipodblink, "", "")
+                    readertabelarev = ExecutaSQLDataReader(querylink, stringconexlink, tipodblink, False, ocon11, "")
                     'CARREGAR GRID  
-                    commandrev.commandtext = tconex2
+                    commandrev.commandtext = querylink
                     readertabelarev = commandrev.ExecuteReader
                     Dim columnsrev As DataTable = readertabelarev.GetSchemaTable()
                     grava_log("esquema2", Trim(columnsrev.Rows.Count), "", "")
                     ' The linkcampos list is comma-separated, and entries are trimmed before
                     ' comparing.
-                    Dim vco = Split(linkcampo, ",")
+                    Dim camposlink = Split(linkcampo, ",")
 
                     ' Only linked schema rows whose first field (the column name) appears in
                     ' linkcampos are appended to Columns.
-                    For Each rawq As DataRow In columnsrev.Rows
+                    For Each rowlink As DataRow In columnsrev.Rows
                         Dim achou_campo = False
-                        For o12 = 0 To UBound(vco)
-                            If rawq(0) = Trim(vco(o12)) Then
+                        For j = 0 To UBound(camposlink)
+                            If rowlink(0) = Trim(camposlink(j)) Then
                                 achou_campo = True
                                 Exit For
                             End If
                         Next
                         If achou_campo = True Then
-                            Columns.ImportRow(rawq)
+                            Columns.ImportRow(rowlink)
                         End If
                     Next
 
@@ -208,33 +208,33 @@ Partial Public Class Form_bi
 
 
                 monta_grid()
-                Dim mobj As String
+                Dim dadosvalor As String
                 Dim vetor_linha = Trim(INIRead(vPath, vgauge, "valorlinha", "", False, False))
                 ' Types are matched by substring of the lowercased .NET type name. For example,
                 ' "System.Int32" contains "int" and becomes Valor.
                 Dim vnum As String() = Split(INIRead(sPath, projeto, "nomesnumericos", "numeric,double,int,decimal", False, False), ",")
-                For Each rawy As DataRow In Columns.Rows
-                    mobj = acha_valor(Trim(rawy("ColumnName")), "")
+                For Each row As DataRow In Columns.Rows
+                    dadosvalor = acha_valor(Trim(row("ColumnName")), "")
                     Dim tiporow = "Texto"
                     For o As Integer = 0 To UBound(vnum)
-                        If InStr(LCase(rawy("Datatype").ToString), Trim(LCase(vnum(o)))) > 0 Then
+                        If InStr(LCase(row("Datatype").ToString), Trim(LCase(vnum(o)))) > 0 Then
                             tiporow = "Valor"
                             Exit For
                         End If
                     Next
                     'TEXTO OU DATA
-                    If InStr(LCase(rawy("Datatype").ToString), "date") > 0 Then
+                    If InStr(LCase(row("Datatype").ToString), "date") > 0 Then
                         tiporow = "Data"
                     End If
 
-                    campo.Items.Add(Trim(rawy("ColumnName")))
+                    campo.Items.Add(Trim(row("ColumnName")))
                     Dim vonde1 = ""
                     Dim vonde2 = ""
                     ' A configured value forces Valor whatever the column's type. Field 0 is the
                     ' name and field 1 is required, so a value with no ";" throws and the outer
                     ' Catch stops the grid fill.
-                    If mobj <> "" Then
-                        Dim valob = Split(mobj, ";")
+                    If dadosvalor <> "" Then
+                        Dim valob = Split(dadosvalor, ";")
                         tiporow = "Valor"
                         Dim vlinha = False
                         Dim vvl = Split(vetor_linha, "|")
@@ -255,7 +255,7 @@ Partial Public Class Form_bi
                         vonde2 = valob(1)
                     End If
 
-                    Dim ick As String = acha_dim(Trim(rawy("ColumnName")), "")
+                    Dim dadosdim As String = acha_dim(Trim(row("ColumnName")), "")
                     Dim arrCol3 As String = "false"
                     Dim vonde3 As String = ""
                     Dim arrCol7 As String = "false"
@@ -271,11 +271,11 @@ Partial Public Class Form_bi
                     Dim arrCol18 = ""
                     'Utilizado no grid1
                     arrCol3 = ""
-                    If ick <> "" Then
+                    If dadosdim <> "" Then
                         ' Field 1 is read unconditionally, so a configured dimension needs at
                         ' least one ";". Trailing fields may be absent and keep their defaults.
                         ' Field 9, when present, overrides the detected type.
-                        Dim arr = Split(ick, ";")
+                        Dim arr = Split(dadosdim, ";")
                         vonde1 = arr(1)
                         If UBound(arr) >= 2 Then arrCol3 = Trim(arr(2))
                         If UBound(arr) >= 3 Then vonde3 = Trim(arr(3))
@@ -306,7 +306,7 @@ Partial Public Class Form_bi
                         If Trim(arrCol18) = "" Then arrCol18 = "False"
                         ' Grid columns 11 and 12 are always empty. Fields 10 and 11 land in
                         ' columns 13 and 14, and fields 12 to 15 in columns 15 to 18.
-                        Dim fila = New String() {Trim(rawy("ColumnName")), vonde1, tiporow, vonde2, arrCol3, vonde3, arrCol7, arrCol8, arrCol9, arrCol10, arrCol11, Nothing, Nothing, arrCol13, arrCol12, arrCol14, arrCol15, arrCol17, arrCol18}
+                        Dim fila = New String() {Trim(row("ColumnName")), vonde1, tiporow, vonde2, arrCol3, vonde3, arrCol7, arrCol8, arrCol9, arrCol10, arrCol11, Nothing, Nothing, arrCol13, arrCol12, arrCol14, arrCol15, arrCol17, arrCol18}
                         GridView1.Rows.Add(fila)
                         'Se não tiver nada configurado
                     Else
@@ -321,7 +321,7 @@ Partial Public Class Form_bi
 
                         ' A failed Add here skips only this column's row.
                         Try
-                            Dim fila = New String() {Trim(rawy("ColumnName")), "", tiporow, "", "false", "", arrCol7, arrCol8, arrCol9, arrCol10, arrCol11, Nothing, Nothing, arrCol13, arrCol12, arrCol14, arrCol15, arrCol17, arrCol18}
+                            Dim fila = New String() {Trim(row("ColumnName")), "", tiporow, "", "false", "", arrCol7, arrCol8, arrCol9, arrCol10, arrCol11, Nothing, Nothing, arrCol13, arrCol12, arrCol14, arrCol15, arrCol17, arrCol18}
                             GridView1.Rows.Add(fila)
                         Catch ex As Exception
                         End Try
