@@ -54,19 +54,19 @@ Partial Public Class Form_bi
             Dim vTypecon As String
             vTypecon = ""
             vTypecon = QuaviNoCubo.form1.acha_tipoc(ComboBox17.Text)
-            Dim vWildf As String
+            Dim stringconex As String
             ' A blank connection box falls back to connstring().
-            vWildf = IIf(Trim(strconex) = "", connstring(), strconex)
+            stringconex = IIf(Trim(strconex) = "", connstring(), strconex)
             If Trim(vTypecon) = "" Then
-                le_conex(vWildf)
+                le_conex(stringconex)
             End If
             Dim ocon
-            ocon = oconexao(vWildf, "x", vTypecon, "")
+            ocon = oconexao(stringconex, "x", vTypecon, "")
             ocmd = ocommand("", ocon, "x", "", vTypecon, "")
             ocmd.CommandTimeout = 5000
             ocmd.Connection.Open()
-            ocon1 = oconexao(vWildf, "", vTypecon, "")
-            Dim abc = ExecutaSQLDataReader(queryr, vWildf, vTypecon, False, ocon1)
+            ocon1 = oconexao(stringconex, "", vTypecon, "")
+            ExecutaSQLDataReader(queryr, stringconex, vTypecon, False, ocon1)
             ' Only the schema is used: the reader is closed right after GetSchemaTable, without
             ' reading any rows.
             ocmd.commandtext = queryr
@@ -79,52 +79,52 @@ Partial Public Class Form_bi
             ComboBox1.Items.Clear()
             ComboBox19.Items.Clear()
             ComboBox19.Items.Add("")
-            Dim potx As String
-            potx = Trim(INIRead(vPath, vgauge, "valorlinha", "", False, False))
-            Dim arn() As String
+            Dim valorlinha As String
+            valorlinha = Trim(INIRead(vPath, vgauge, "valorlinha", "", False, False))
+            Dim tiposnumericos() As String
             ' Matching is by substring on the lowercased type name, so "int" covers "system.int32"
             ' and "system.int64". Any type not matching the list, such as System.Single, stays
             ' "Texto". The date test below runs last, so "Data" wins.
-            arn = Split(INIRead(spath, projeto, "nomesnumericos", "numeric,double,int,decimal", False, False), ",")
+            tiposnumericos = Split(INIRead(spath, projeto, "nomesnumericos", "numeric,double,int,decimal", False, False), ",")
             For Each dataRow As DataRow In schemaTable.Rows
-                Dim txtgravac As String
-                txtgravac = acha_valor(Trim(dataRow.Item("ColumnName")), "")
-                Dim statusat As String
-                statusat = "Texto"
-                For i = 0 To UBound(arn)
-                    If InStr(LCase(dataRow.Item("Datatype").ToString), Trim(LCase(arn(i)))) > 0 Then
-                        statusat = "Valor"
+                Dim dadosvalor As String
+                dadosvalor = acha_valor(Trim(dataRow.Item("ColumnName")), "")
+                Dim tipoc As String
+                tipoc = "Texto"
+                For i = 0 To UBound(tiposnumericos)
+                    If InStr(LCase(dataRow.Item("Datatype").ToString), Trim(LCase(tiposnumericos(i)))) > 0 Then
+                        tipoc = "Valor"
                         Exit For
                     End If
                 Next i
                 If InStr(LCase(dataRow.Item("Datatype").ToString), "date") > 0 Then
-                    statusat = "Data"
+                    tipoc = "Data"
                 End If
                 Dim esimu As String = ""
                 Dim fmt1 As String = ""
                 ' A saved value entry forces "Valor" whatever the column type. A blank TextBox7
                 ' selects ';'-separated entries; otherwise they are ','-separated.
-                If txtgravac <> "" Then
+                If dadosvalor <> "" Then
                     Dim Separador() As String
                     If Trim(TextBox7.Text) = "" Then
-                        Separador = Split(txtgravac, ";")
+                        Separador = Split(dadosvalor, ";")
                     Else
-                        Separador = Split(txtgravac, ",")
+                        Separador = Split(dadosvalor, ",")
                     End If
-                    statusat = "Valor"
-                    Dim txtx1 As Boolean = False
-                    ' potx is a "|"-separated list; a match on the entry's first field marks the
+                    tipoc = "Valor"
+                    Dim achou As Boolean = False
+                    ' valorlinha is a "|"-separated list; a match on the entry's first field marks the
                     ' column as "ValorLinha", which keeps it out of ComboBox16.
-                    For i12 As Integer = 0 To UBound(Split(potx, "|"))
-                        If Trim(Split(potx, "|")(i12)) = Trim(Separador(0)) Then
-                            txtx1 = True
+                    For i12 As Integer = 0 To UBound(Split(valorlinha, "|"))
+                        If Trim(Split(valorlinha, "|")(i12)) = Trim(Separador(0)) Then
+                            achou = True
                             Exit For
                         End If
                     Next i12
-                    If txtx1 Then
-                        statusat = "ValorLinha"
+                    If achou Then
+                        tipoc = "ValorLinha"
                     End If
-                    If statusat = "Valor" Then
+                    If tipoc = "Valor" Then
                         ComboBox16.Items.Add(Trim(Separador(0)))
                     End If
                     Dim hid1 As String = ""
@@ -149,7 +149,7 @@ Partial Public Class Form_bi
                             hid1 = ""
                         End If
                         Try
-                            Dim rowArray111 As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, statusat, fmt1, "False", "", hid1, "N"}
+                            Dim rowArray111 As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, tipoc, fmt1, "False", "", hid1, "N"}
                             Me.GridView1.Rows.Add(rowArray111)
                         Catch ex As Exception
 
@@ -162,8 +162,8 @@ Partial Public Class Form_bi
                         fmt1 = Separador(1)
                     End If
                 End If
-                Dim afd1 As String
-                afd1 = acha_dim(Trim(dataRow.Item("ColumnName")), "")
+                Dim dadosdim As String
+                dadosdim = acha_dim(Trim(dataRow.Item("ColumnName")), "")
                 Dim checketapa As String = "false"
                 Dim nomeetp As String = ""
                 Dim espec1 As String = "false"
@@ -179,13 +179,13 @@ Partial Public Class Form_bi
                 Dim repveztexto As String = ""
                 checketapa = ""
 
-                If afd1 <> "" Then
+                If dadosdim <> "" Then
                     ComboBox1.Items.Add(Trim(dataRow.Item("ColumnName")))
                     Dim Separdim() As String
                     If Trim(TextBox7.Text) = "" Then
-                        Separdim = Split(afd1, ";")
+                        Separdim = Split(dadosdim, ";")
                     Else
-                        Separdim = Split(afd1, ",")
+                        Separdim = Split(dadosdim, ",")
                     End If
                     ' Field 1 is required; an entry with no separator raises and ends the load
                     ' through the outer Catch.
@@ -213,7 +213,7 @@ Partial Public Class Form_bi
                             addsubx = Trim(Separdim(8))
                         End If
                         If UBound(Separdim) >= 9 Then
-                            statusat = Trim(Separdim(9))
+                            tipoc = Trim(Separdim(9))
                         End If
                         If UBound(Separdim) >= 10 Then
                             fmtxs = Trim(Separdim(10))
@@ -262,7 +262,7 @@ Partial Public Class Form_bi
                         End If
                         ' Nineteen cells, with positions 11 and 12 left Nothing. The order must
                         ' match GridView1's columns in this mode.
-                        Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, statusat, fmt1, checketapa, nomeetp, espec1, filtrox, addtotax, addtotaltl, addsubx, Nothing, Nothing, fmtxs, axyz1, protegeda, matrix11, representaval, repveztexto}
+                        Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, tipoc, fmt1, checketapa, nomeetp, espec1, filtrox, addtotax, addtotaltl, addsubx, Nothing, Nothing, fmtxs, axyz1, protegeda, matrix11, representaval, repveztexto}
                         Me.GridView1.Rows.Add(rowArray1)
                     Else
                         Dim ordemitem As String = ""
@@ -281,7 +281,7 @@ Partial Public Class Form_bi
                         End If
                         If UBound(Separdim) >= 7 Then repr6 = Trim(Separdim(7))
                         If UBound(Separdim) >= 9 Then
-                            statusat = Trim(Separdim(9))
+                            tipoc = Trim(Separdim(9))
                         End If
                         ' Only a blank value or "False" gives "N"; any other text, including "N"
                         ' itself, becomes "S".
@@ -310,7 +310,7 @@ Partial Public Class Form_bi
                         Try
                             ' The ',' mode uses the shorter nine-cell layout. The two layouts must
                             ' not be mixed in one grid.
-                            Dim rowArray As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, statusat, fmt1, checketapa, nomeetp, ordemitem, repr5, repr6}
+                            Dim rowArray As String() = New String() {Trim(dataRow.Item("ColumnName")), esimu, tipoc, fmt1, checketapa, nomeetp, ordemitem, repr5, repr6}
                             Me.GridView1.Rows.Add(rowArray)
                         Catch ex1 As Exception
                         End Try
@@ -328,13 +328,13 @@ Partial Public Class Form_bi
                         If Trim(representaval) = "" Then representaval = "False"
                         If Trim(repveztexto) = "" Then repveztexto = "False"
                         Try
-                            Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), "", statusat, "", "false", "", espec1, filtrox, addtotax, addtotaltl, addsubx, Nothing, Nothing, fmtxs, axyz1, protegeda, matrix11, representaval, repveztexto}
+                            Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), "", tipoc, "", "false", "", espec1, filtrox, addtotax, addtotaltl, addsubx, Nothing, Nothing, fmtxs, axyz1, protegeda, matrix11, representaval, repveztexto}
                             Me.GridView1.Rows.Add(rowArray1)
                         Catch ex As Exception
                         End Try
                     Else
                         ' In TextBox7 mode an unconfigured column is placed outside the cube.
-                        Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), "", statusat, "", "false", "", acha_idioma("Fora do cubo", Nothing, 0), "S"}
+                        Dim rowArray1 As String() = New String() {Trim(dataRow.Item("ColumnName")), "", tipoc, "", "false", "", acha_idioma("Fora do cubo", Nothing, 0), "S"}
                         Me.GridView1.Rows.Add(rowArray1)
                     End If
                 End If
@@ -342,21 +342,21 @@ Partial Public Class Form_bi
             ' Mono opens the first cell's editor (EditOnEnter) empty as the rows are added: reload it.
             Me.GridView1.RefreshEdit()
             ocmd.Connection.close()
-            Dim tabeax As String
+            Dim abaformula As String
             ' The folder name comes from the selected page index plus one, so index 0 gives
             ' "Tabpage1". A positive acha_tabn result replaces it, and a failed conversion keeps
             ' the index-based name.
-            tabeax = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+            abaformula = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
             Try
                 Dim tabnum As Integer = Trim(form1.acha_tabn(tabp.Text))
                 If tabnum > 0 Then
-                    tabeax = "Tabpage" & Trim(tabnum)
+                    abaformula = "Tabpage" & Trim(tabnum)
                 End If
             Catch ex As Exception
             End Try
             'formula
             If Trim(TextBox7.Text) = "" Then
-                Dim arqcarga As String = Application.StartupPath & "\" & pasta & "\ini\" & tabeax & "\" & vgauge & "_formula.ini"
+                Dim arqcarga As String = Application.StartupPath & "\" & pasta & "\ini\" & abaformula & "\" & vgauge & "_formula.ini"
                 If IO.File.Exists(arqcarga) Then
                     Using sr1000 As New StreamReader(arqcarga, Encoding.Default)
                     Do While sr1000.Peek <> -1
@@ -364,23 +364,23 @@ Partial Public Class Form_bi
                         ' Formula lines are comma-separated. Field 0 is ignored, and fields 1 and
                         ' 2 are required, so a line with fewer than three fields ends the load. A
                         ' blank field 4 defaults to "2".
-                        Dim strngu() As String = Split(linha20, ",")
+                        Dim partesformula() As String = Split(linha20, ",")
                         Dim valrepr As String = ""
                         Dim rep6 As String = ""
                         Dim rep7 As String = ""
-                        If UBound(strngu) >= 4 Then
-                            valrepr = Trim(strngu(4))
+                        If UBound(partesformula) >= 4 Then
+                            valrepr = Trim(partesformula(4))
                         End If
-                        If UBound(strngu) >= 5 Then
-                            rep6 = Trim(strngu(5))
+                        If UBound(partesformula) >= 5 Then
+                            rep6 = Trim(partesformula(5))
                         End If
-                        If UBound(strngu) >= 6 Then
-                            rep7 = Trim(strngu(6))
+                        If UBound(partesformula) >= 6 Then
+                            rep7 = Trim(partesformula(6))
                         End If
                         If Trim(valrepr) = "" Then
                             valrepr = "2"
                         End If
-                        Dim rowArray1 As String() = New String() {Trim(strngu(1)), Trim(strngu(2)), valrepr, rep6, rep7}
+                        Dim rowArray1 As String() = New String() {Trim(partesformula(1)), Trim(partesformula(2)), valrepr, rep6, rep7}
                         Me.GridView2.Rows.Add(rowArray1)
                     Loop
                     End Using
@@ -396,15 +396,15 @@ Partial Public Class Form_bi
                     Using sr1000s As New StreamReader(arqcarga11, Encoding.Default)
                     Do While sr1000s.Peek <> -1
                         Dim linha20 As String = sr1000s.ReadLine()
-                        Dim strngu() As String = Split(linha20, ",")
+                        Dim partesformula() As String = Split(linha20, ",")
                         Dim valrepr As String = ""
-                        If UBound(strngu) >= 4 Then
-                            valrepr = Trim(strngu(4))
+                        If UBound(partesformula) >= 4 Then
+                            valrepr = Trim(partesformula(4))
                         End If
                         If Trim(valrepr) = "" Then
                             valrepr = "2"
                         End If
-                        Dim rowArray1 As String() = New String() {Trim(strngu(1)), Trim(strngu(2)), valrepr, "false"}
+                        Dim rowArray1 As String() = New String() {Trim(partesformula(1)), Trim(partesformula(2)), valrepr, "false"}
                         ' Mono throws on values beyond the grid's columns (cube mode has three); .NET drops them.
                         Me.GridView2.Rows.Add(rowArray1.Take(GridView2.Columns.Count).ToArray())
                     Loop
@@ -443,22 +443,22 @@ Partial Public Class Form_bi
                 TextBox1.Text = "Select * from sua(s) tabela(s) <--- " & acha_idioma("substitua o nome da tabela por sua QUERY (retire essa obs.)", Nothing, 0)
             End If
         ElseIf InStr(LCase(strx), "txt") > 0 Then
-            Dim xtsx1 As String = ""
+            Dim nomearq As String = ""
             ' Scans back to the last "\" to split off the file name. Jet's text driver takes the
             ' folder as Data Source and the file as the table, e.g. "C:\dados\v.txt" gives Data
             ' Source "C:\dados\" and "Select * from v.txt". Replace drops every occurrence of the
             ' name in the path, not just the last one.
             For i = Len(strx) To 1 Step -1
                 If Mid(strx, i, 1) = "\" Then
-                    xtsx1 = Mid(strx, i + 1)
+                    nomearq = Mid(strx, i + 1)
                     Exit For
                 End If
             Next
-            If Trim(xtsx1) <> "" Then
-                strx = Replace(strx, xtsx1, "")
+            If Trim(nomearq) <> "" Then
+                strx = Replace(strx, nomearq, "")
             End If
             TextBox3.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strx & ";Extended Properties='text;HDR=Yes;FMT=Delimited'"
-            TextBox1.Text = "Select * from " & xtsx1
+            TextBox1.Text = "Select * from " & nomearq
         End If
     End Sub
     Private Sub SairToolStripMenuItem_Click(sender As Object, e As EventArgs)
