@@ -174,19 +174,19 @@ Partial Public Class Form_bi
             ' hidden rather than closed, with indelete set on form1.
             File.Delete(Application.StartupPath & "\" & pasta & "\Templates\" & vgauge & ".xml")
             ' Obtém o índice da aba selecionada
-            Dim zz1 = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+            Dim vpage = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
             Try
                 ' The tab found from tabp overrides the selected tab only when it is positive. A
                 ' value that fails to convert keeps the selected tab.
                 Dim numero As Integer = Trim(form1.acha_tabn(tabp.Text))
                 If numero > 0 Then
-                    zz1 = "Tabpage" & Trim(numero)
+                    vpage = "Tabpage" & Trim(numero)
                 End If
             Catch ex As Exception
 
             End Try
 
-            INI.INIDeleteSec(Application.StartupPath & "\" & pasta & "\ini\" & zz1 & "\layout.ini", vgauge)
+            INI.INIDeleteSec(Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\layout.ini", vgauge)
             status1.Text = "BI excluido."
             form1.indelete = True
             Me.Hide()
