@@ -13,9 +13,9 @@ Partial Public Class Form_bi
         Try
             ' A positive number from acha_tabn replaces that folder. If the lookup fails or does
             ' not convert to an integer, the exception is swallowed and the default stays.
-            Dim xv = CInt(Trim(form1.acha_tabn(tabp.Text)))
-            If xv > 0 Then
-                tabv = "Tabpage" & Trim(xv)
+            Dim numero = CInt(Trim(form1.acha_tabn(tabp.Text)))
+            If numero > 0 Then
+                tabv = "Tabpage" & Trim(numero)
             End If
         Catch ex As Exception
         End Try
@@ -485,7 +485,7 @@ Partial Public Class Form_bi
                                 End Try
                             End If
                         End If
-                        Dim spath5 As String
+                        Dim linha As String
                         Dim vvisivel As String
                         Dim drill1 As String
                         Dim xacumulativo1 As String
@@ -494,7 +494,7 @@ Partial Public Class Form_bi
                         Dim xposicao1 As String
                         Dim vcor1 As String
                         Dim texto1 As String
-                        spath5 = st
+                        linha = st
                         vvisivel = "false"
                         drill1 = ""
                         xacumulativo1 = "false"
@@ -504,10 +504,10 @@ Partial Public Class Form_bi
                         vcor1 = "false"
                         texto1 = ""
                         vvisivel = ""
-                        ' spath5 is the whole line, which the blank check above has already ruled
+                        ' linha is the whole line, which the blank check above has already ruled
                         ' out. So every line also gets a dimension row here, and in cube mode a
                         ' line found by acha_valor ends up with two rows in GridView1.
-                        If spath5 <> "" Then
+                        If linha <> "" Then
                             ' A field 9 of exactly "Data" overrides the Texto/Valor/ValorLinha
                             ' type decided above.
                             If UBound(xsplit) >= 9 Then
@@ -516,9 +516,9 @@ Partial Public Class Form_bi
                             ComboBox1.Items.Add(Trim(xsplit(0)))
                             Dim xsplit4 As String()
                             If Trim(TextBox7.Text) = "" Then
-                                xsplit4 = Split(spath5, ";")
+                                xsplit4 = Split(linha, ";")
                             Else
-                                xsplit4 = Split(spath5, ",")
+                                xsplit4 = Split(linha, ",")
                             End If
 
                             others = xsplit4(1)
