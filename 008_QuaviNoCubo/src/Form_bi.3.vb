@@ -29,29 +29,29 @@ Partial Public Class Form_bi
 
         INI.INIWrite(vArq, vgauge, "qdic", vgauge & "_qmemo", False)
 
-        Dim vArq1 As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+        Dim vpage As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
 
-            ' Any exception here leaves vArq1 at the selected-tab folder.
+            ' Any exception here leaves vpage at the selected-tab folder.
             Dim vtb As Integer = Trim(form1.acha_tabn(tabp.Text))
 
             ' Only a positive result replaces the folder; 0 or a negative value keeps the default.
             If vtb > 0 Then
-                vArq1 = "Tabpage" & Trim(vtb)
+                vpage = "Tabpage" & Trim(vtb)
 
             End If
 
         Catch ex As Exception
 
         End Try
-        Dim vlayo As String = Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & vgauge & ".memo"
+        Dim vlayo As String = Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & vgauge & ".memo"
         ' Encoding.Default is the system ANSI code page, so readers must decode with the same
         ' page. The file is overwritten, not appended.
         Dim IO As New StreamWriter(vlayo, False, System.Text.Encoding.Default)
         IO.WriteLine(TextBox1.Text)
         IO.Close()
 
-        Dim vlayo1 As String = Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & vgauge & ".qmemo"
+        Dim vlayo1 As String = Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & vgauge & ".qmemo"
         Dim IO1 As New StreamWriter(vlayo1, False, System.Text.Encoding.Default)
         IO1.WriteLine(MemoEdit1.Text)
         IO1.Close()
@@ -218,11 +218,11 @@ Partial Public Class Form_bi
         INI.INIWrite(pconfig, projeto, "caminhorede", TextBox4.Text, False)
         INI.INIWrite(pconfig, projeto, "video_cubo", TextBox24.Text, False)
 
-        ' The backup is copied from the vArq1 folder, which can differ from the selected-tab
+        ' The backup is copied from the vpage folder, which can differ from the selected-tab
         ' folder used for vArq. It is taken after the writes above, so it holds the state just
         ' saved. File.Copy throws if layout.ini does not exist there.
-        System.IO.File.Copy(Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & "layout.ini",
-               Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & "layout Backup.ini", True)
+        System.IO.File.Copy(Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & "layout.ini",
+               Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & "layout Backup.ini", True)
 
         If Trim(TextBox7.Text) <> "" Then
 
@@ -362,9 +362,9 @@ Partial Public Class Form_bi
         Else
 
             If GridView1.Rows.Count > 0 Then
-                Dim vArq8 As String = Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & vgauge & "_valores" & ".ini"
+                Dim vArq8 As String = Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & vgauge & "_valores" & ".ini"
 
-                Dim vArq9 As String = Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & vgauge & "_dimension" & ".ini"
+                Dim vArq9 As String = Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & vgauge & "_dimension" & ".ini"
                 Dim IO8 As New StreamWriter(vArq8, False, System.Text.Encoding.Default)
 
                 Dim IO9 As New StreamWriter(vArq9, False, System.Text.Encoding.Default)
@@ -433,20 +433,20 @@ Partial Public Class Form_bi
         Else
             If GridView2.Rows.Count > 0 Then
 
-                Dim vArq27 As String = Application.StartupPath & "\" & pasta & "\ini\" & vArq1 & "\" & vgauge & "_formula" & ".ini"
+                Dim vArq27 As String = Application.StartupPath & "\" & pasta & "\ini\" & vpage & "\" & vgauge & "_formula" & ".ini"
                 Dim IO27 As New StreamWriter(vArq27, False, System.Text.Encoding.Default)
                 ' Commits a cell still being edited so that its value is included.
                 GridView2.EndEdit()
                 ' The counter advances only on written rows, so names stay contiguous. Rows "x",
                 ' "", "y" become formula0 and formula1.
-                Dim vgg As Integer = 0
+                Dim vcont As Integer = 0
                 For Each row As DataGridViewRow In GridView2.Rows
 
                     If Trim(row.Cells(0).Value) <> "" Then
                         ' The INI form has seven fields: the fourth is always N, and it adds cells
                         ' 2–4. The cube file below stops after cell 2.
-                        IO27.WriteLine("formula" & Trim(vgg) & "," & row.Cells(0).Value & "," & row.Cells(1).Value & ",N," & row.Cells(2).Value & "," & row.Cells(3).Value & "," & row.Cells(4).Value)
-                        vgg = vgg + 1
+                        IO27.WriteLine("formula" & Trim(vcont) & "," & row.Cells(0).Value & "," & row.Cells(1).Value & ",N," & row.Cells(2).Value & "," & row.Cells(3).Value & "," & row.Cells(4).Value)
+                        vcont = vcont + 1
                     End If
                 Next
 
