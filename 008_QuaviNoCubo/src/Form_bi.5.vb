@@ -148,10 +148,10 @@ Partial Public Class Form_bi
         GridView1.Columns.Add(decimal_tipo)
 
         If Trim(TextBox7.Text) = "" Then
-            Dim dde As New DataGridViewCheckBoxColumn
-            dde.HeaderText = acha_idioma("Invisivel", Nothing, 0)
-            dde.Name = "invisivel"
-            GridView1.Columns.Add(dde)
+            Dim invisivel As New DataGridViewCheckBoxColumn
+            invisivel.HeaderText = acha_idioma("Invisivel", Nothing, 0)
+            invisivel.Name = "invisivel"
+            GridView1.Columns.Add(invisivel)
 
             GridView1.Columns.Add("width", acha_idioma("Tamanho Campo(opcional)", Nothing, 0))
             ' Index 5 is the "width" column and 3 is "decimais".
@@ -188,10 +188,10 @@ Partial Public Class Form_bi
             GridView1.Columns(10).Width = 50
 
         Else
-            Dim dde As New DataGridViewCheckBoxColumn
-            dde.HeaderText = acha_idioma("Invisivel", Nothing, 0)
-            dde.Name = "invisivel"
-            GridView1.Columns.Add(dde)
+            Dim invisivel As New DataGridViewCheckBoxColumn
+            invisivel.HeaderText = acha_idioma("Invisivel", Nothing, 0)
+            invisivel.Name = "invisivel"
+            GridView1.Columns.Add(invisivel)
 
             GridView1.Columns.Add("width", acha_idioma("Tamanho Campo(opcional)", Nothing, 0))
             GridView1.Columns(5).Width = 120
