@@ -7,10 +7,10 @@ Partial Public Class Form_bi
     ''' vPath.
     ''' </summary>
     Public Sub skin()
-        Dim t1 As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSkinName
-        Dim t2 As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSvgPaletteName
-        INI.INIWrite(vPath, vgauge, "estilo", t1)
-        INI.INIWrite(vPath, vgauge, "paleta", t2)
+        Dim estilo As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSkinName
+        Dim paleta As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSvgPaletteName
+        INI.INIWrite(vPath, vgauge, "estilo", estilo)
+        INI.INIWrite(vPath, vgauge, "paleta", paleta)
     End Sub
     Public Function acha_valor(ByVal txt As String, ByVal tabpn As String) As String
         'funcao para ler o ini e ver se encontra a chave, retornando o valor
@@ -307,10 +307,10 @@ Partial Public Class Form_bi
 
 
         ' Writes the same estilo and paleta keys as skin().
-        Dim itmt1 As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSkinName
-        Dim itmt2 As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSvgPaletteName
-        INI.INIWrite(vPath, vgauge, "estilo", itmt1)
-        INI.INIWrite(vPath, vgauge, "paleta", itmt2)
+        Dim estilo As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSkinName
+        Dim paleta As Object = DevExpress.LookAndFeel.UserLookAndFeel.Default.ActiveSvgPaletteName
+        INI.INIWrite(vPath, vgauge, "estilo", estilo)
+        INI.INIWrite(vPath, vgauge, "paleta", paleta)
 
         status.Text = acha_idioma("BI salvo.")
 
