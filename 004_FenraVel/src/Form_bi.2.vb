@@ -109,9 +109,9 @@ Partial Public Class Form_bi
             ' "Tabpage1".
             label56.Text = "Tabpage" & nform.TabControl1.SelectedTabPageIndex + 1
 
-            Dim ffun As String
-            ffun = INIRead(vPath, vgauge, "value", "", False, False)
-            grava_log(vgauge, ffun, "", "")
+            Dim vvstring As String
+            vvstring = INIRead(vPath, vgauge, "value", "", False, False)
+            grava_log(vgauge, vvstring, "", "")
             grava_log(vgauge, tabpag, "", "")
             Dim ffmemo As String
             ffmemo = pastaprojeto & "\" & pasta & "\ini\" & tabpag & "\" & vgauge & ".memo"
@@ -128,11 +128,11 @@ Partial Public Class Form_bi
                 Loop
                 io1.Close()
             End If
-            ffun = INIRead(vPath, vgauge, "qdic", "", False, False)
+            vvstring = INIRead(vPath, vgauge, "qdic", "", False, False)
             ' Case-insensitive. A "qdic" value containing "_qmemo" means the query text is kept in
             ' the .qmemo file. Otherwise the value itself is the text. If the file is missing,
             ' MemoEdit1 keeps its earlier text.
-            If InStr(LCase(ffun), "_qmemo") > 0 Then
+            If InStr(LCase(vvstring), "_qmemo") > 0 Then
                 Dim ffmemoq As String
                 ffmemoq = pastaprojeto & "\" & pasta & "\ini\" & tabpag & "\" & vgauge & ".qmemo"
                 If IO.File.Exists(ffmemoq) Then
@@ -145,15 +145,15 @@ Partial Public Class Form_bi
                     Loop
                     io1.Close()
                 End If
-            ElseIf ffun <> "" Then
-                MemoEdit1.Text = ffun
+            ElseIf vvstring <> "" Then
+                MemoEdit1.Text = vvstring
             End If
-            ffun = INIRead(vPath, vgauge, "height", "", False, False)
-            If ffun <> "" Then
+            vvstring = INIRead(vPath, vgauge, "height", "", False, False)
+            If vvstring <> "" Then
                 ' Val reads the leading number with '.' as the decimal separator whatever the
                 ' culture: "250px" gives 250, "12,5" gives 12, "abc" gives 0. An empty value falls
                 ' back to 200, or to 400 for width.
-                TextBox10.Text = Val(ffun)
+                TextBox10.Text = Val(vvstring)
             Else
                 TextBox10.Text = 200
             End If
@@ -175,9 +175,9 @@ Partial Public Class Form_bi
             CheckBox27.Checked = CBool(INIRead(vPath, vgauge, "topoutros", "False", False, False))
             ComboBox17.Text = INIRead(vPath, vgauge, "tipoconex", "", False, False)
 
-            ffun = INIRead(vPath, vgauge, "width", "", False, False)
-            If ffun <> "" Then
-                TextBox9.Text = Val(ffun)
+            vvstring = INIRead(vPath, vgauge, "width", "", False, False)
+            If vvstring <> "" Then
+                TextBox9.Text = Val(vvstring)
             Else
                 TextBox9.Text = 400
             End If
