@@ -68,13 +68,13 @@ Partial Public Class form5n_abas
                     Else
                         xuser = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios"))
 
-                        Dim x01 As String = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios1"))
-                        Dim x02 As String = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios2"))
+                        Dim xuser1 As String = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios1"))
+                        Dim xuser2 As String = Trim(INIRead(pconfigp, projeto, "tabpages" & Trim(i) & "_usuarios2"))
 
 
                         ' The three parts are joined with no separator, so a list split across
                         ' keys must carry its own commas at the joins.
-                        xuser = xuser & x01 & x02
+                        xuser = xuser & xuser1 & xuser2
                     End If
 
                 End If
@@ -95,7 +95,7 @@ Partial Public Class form5n_abas
                 End If
             Next
             grava_log("todas", CStr(xpass), "", "")
-            Dim peri As Integer = 0
+            Dim selecttab As Integer = 0
             For i = 1 To ntabpages
                 Dim xpagina As Boolean = True
                 If dtodos = False And xpass = False Then
@@ -133,15 +133,15 @@ Partial Public Class form5n_abas
                     textbox1.Items.Add("Tabpages" & Trim(i))
                 End If
 
-                ' peri holds the 1-based number of the page selected in the main form; when none
+                ' selecttab holds the 1-based number of the page selected in the main form; when none
                 ' matches it stays 0, giving index -1 and no selection.
                 If i = nform.TabControl1.SelectedTabPageIndex + 1 Then
-                    peri = i
+                    selecttab = i
                 End If
 
             Next
-            If peri - 1 < ComboBox1.Items.Count Then
-                ComboBox1.SelectedIndex = peri - 1
+            If selecttab - 1 < ComboBox1.Items.Count Then
+                ComboBox1.SelectedIndex = selecttab - 1
             End If
 
 
