@@ -175,14 +175,14 @@ Partial Public Class form5n_abas
                 Return
             End If
 
-            Dim impPath As String = fd.SelectedPath
-            If Trim(impPath) <> "" Then
+            Dim selectpath As String = fd.SelectedPath
+            If Trim(selectpath) <> "" Then
                 ' The chosen folder is saved as the start folder for the next export.
-                INI.INIWrite(sPath, projeto, "pastabackup", impPath, False)
-                grava_auditoria(projeto, impPath, nform.login, "aba exportada")
-                nform.CopyDirectory(pastaprojeto + "\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", ""), impPath + "\" + ComboBox1.Text, False)
+                INI.INIWrite(sPath, projeto, "pastabackup", selectpath, False)
+                grava_auditoria(projeto, selectpath, nform.login, "aba exportada")
+                nform.CopyDirectory(pastaprojeto + "\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", ""), selectpath + "\" + ComboBox1.Text, False)
                 If Directory.Exists(pastaprojeto + "\cenarios\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", "")) Then
-                    nform.CopyDirectory(pastaprojeto + "\cenarios\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", ""), impPath + "\cenarios\" + pasta + "\ini\" + ComboBox1.Text, False)
+                    nform.CopyDirectory(pastaprojeto + "\cenarios\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", ""), selectpath + "\cenarios\" + pasta + "\ini\" + ComboBox1.Text, False)
                 End If
                 Dim docm As String = pastaprojeto + "\" + pasta + "\ini\" + Replace(ComboBox1.Text, "s", "") + "\" + projeto + ".xml"
                 If File.Exists(docm) Then
@@ -191,23 +191,23 @@ Partial Public Class form5n_abas
                     ' The dashboard XML is loaded only to list its data sources. Each source's
                     ' .memo file is copied and overwrites any file with the same name.
                     le.LoadFromXml(docm)
-                    If Not Directory.Exists(impPath + "\datasources\" + projeto) Then
-                        Directory.CreateDirectory(impPath + "\datasources\" + projeto)
+                    If Not Directory.Exists(selectpath + "\datasources\" + projeto) Then
+                        Directory.CreateDirectory(selectpath + "\datasources\" + projeto)
                     End If
                     For x As Integer = 0 To le.DataSources.Count - 1
                         Dim dataSourceId As String = CType(le.DataSources(x), IDashboardComponent).Name
                         If File.Exists(pastaprojeto + "\datasources\" + projeto & "\" & dataSourceId & ".memo") Then
-                            System.IO.File.Copy(pastaprojeto + "\datasources\" + projeto & "\" & dataSourceId & ".memo", impPath + "\datasources\" + projeto & "\" & dataSourceId & ".memo", True)
+                            System.IO.File.Copy(pastaprojeto + "\datasources\" + projeto & "\" & dataSourceId & ".memo", selectpath + "\datasources\" + projeto & "\" & dataSourceId & ".memo", True)
                         End If
                     Next
                 End If
                 ' The tab's settings go into config_<projeto>.ini inside the export folder, under
                 ' the tab's plural name.
-                INI.INIWrite(impPath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text), Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text))), False)
-                INI.INIWrite(impPath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_backcolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_backcolor")), False)
-                INI.INIWrite(impPath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerbackcolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_headerbackcolor")), False)
-                INI.INIWrite(impPath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerforecolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_headerforecolor")), False)
-                MessageBox.Show(Form.ActiveForm, "Aba exportada com sucesso em: " & impPath)
+                INI.INIWrite(selectpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text), Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text))), False)
+                INI.INIWrite(selectpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_backcolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_backcolor")), False)
+                INI.INIWrite(selectpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerbackcolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_headerbackcolor")), False)
+                INI.INIWrite(selectpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerforecolor", Trim(INI.INIRead(sPath, projeto, Trim(ComboBox1.Text) & "_headerforecolor")), False)
+                MessageBox.Show(Form.ActiveForm, "Aba exportada com sucesso em: " & selectpath)
             End If
         Catch ex As Exception
             MsgBox("Erro ao exportar: " & ex.Message)
