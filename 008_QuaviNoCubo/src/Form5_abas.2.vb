@@ -15,8 +15,7 @@ Partial Public Class Form5_abas
 
 
             Dim arquivoconfig As String = form1.pconfig
-            Dim bx As String = INI.INIRead(arquivoconfig, projeto, Trim(ComboBox1.Text))
-            TextBox2.Text = bx
+            TextBox2.Text = INI.INIRead(arquivoconfig, projeto, Trim(ComboBox1.Text))
             Try
                 ' Colours are stored as hex without "#". When that parse throws, the raw value is
                 ' read as a colour name, which is how the "white" and "black" defaults are
