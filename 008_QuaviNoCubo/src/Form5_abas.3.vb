@@ -189,10 +189,10 @@ Partial Public Class Form5_abas
                 Dim st As DevExpress.Utils.SuperToolTip = (New DevExpress.Utils.SuperToolTip())
                 Dim sti As New ToolTipItem
 
-                Dim ssib As String = TextBox8.Text
+                Dim ttip1 As String = TextBox8.Text
                 ' Only the upper-case "<BR>" becomes a line break in the tooltip.
-                ssib = Replace(ssib, "<BR>", vbCr)
-                sti.Text = ssib
+                ttip1 = Replace(ttip1, "<BR>", vbCr)
+                sti.Text = ttip1
                 st.Items.Add(sti)
 
                 ' The settings below are applied only when the index is within the current tab
