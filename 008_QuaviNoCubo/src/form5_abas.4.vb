@@ -33,13 +33,13 @@ Partial Public Class Form5_abas
                     ' Dropping every "s" turns the key "tabpages3" into the folder name
                     ' "tabpage3".
                     If IO.Directory.Exists(Application.StartupPath & "\" & pasta & "\ini\" & str.Replace("s", "")) Then
-                        Dim aa() As String = {}
-                        aa = IO.Directory.GetFiles(Application.StartupPath & "\" & pasta & "\ini\" & str.Replace("s", ""), "*.*")
+                        Dim arquivos() As String = {}
+                        arquivos = IO.Directory.GetFiles(Application.StartupPath & "\" & pasta & "\ini\" & str.Replace("s", ""), "*.*")
                         ' Files are deleted one by one so that each failure gets its own message.
                         ' The recursive delete then removes any subfolders.
-                        For I = 0 To aa.Length - 1
+                        For I = 0 To arquivos.Length - 1
                             Try
-                                IO.File.Delete(aa(I))
+                                IO.File.Delete(arquivos(I))
                             Catch exx As Exception
                                 MsgBox("Erro ao excluir arquivo: " & exx.Message)
                             End Try
@@ -137,20 +137,20 @@ Partial Public Class Form5_abas
 
             fd.Description = "Selecione um caminho para exportar"
             resultado = fd.ShowDialog()
-            Dim fed = fd.SelectedPath
+            Dim newpath = fd.SelectedPath
 
             ' Cancelling the dialog leaves SelectedPath empty, so nothing is written.
-            If Trim(fed) <> "" Then
+            If Trim(newpath) <> "" Then
                 ' The export folder is named after the key, for example "Tabpages3", and holds a
                 ' copy of the "Tabpage3" folder. Import relies on this: the folder name is the
                 ' key, and its parent holds config_<projeto>.ini.
-                form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\" & Replace(ComboBox1.Text, "s", ""), fed & "\" & ComboBox1.Text, False, False)
+                form1.CopyDirectory(pastaprojeto & "\" & pasta & "\ini\" & Replace(ComboBox1.Text, "s", ""), newpath & "\" & ComboBox1.Text, False, False)
                 Dim arquivo As String = form1.pconfig()
-                INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text), Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text))), False)
-                INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_backcolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_backcolor")), False)
-                INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerbackcolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_headerbackcolor")), False)
-                INIWrite(fed & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerforecolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_headerforecolor")), False)
-                MessageBox.Show(ActiveForm, "Aba exportada com sucesso em: " & fed)
+                INIWrite(newpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text), Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text))), False)
+                INIWrite(newpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_backcolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_backcolor")), False)
+                INIWrite(newpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerbackcolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_headerbackcolor")), False)
+                INIWrite(newpath & "\config_" & projeto & ".ini", projeto, Trim(ComboBox1.Text) & "_headerforecolor", Trim(INIRead(arquivo, projeto, Trim(ComboBox1.Text) & "_headerforecolor")), False)
+                MessageBox.Show(ActiveForm, "Aba exportada com sucesso em: " & newpath)
             End If
         Catch ex As Exception
             MsgBox("Erro ao exportar: " & ex.Message)
