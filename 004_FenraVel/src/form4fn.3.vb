@@ -234,43 +234,43 @@ Partial Public Class form4fn
     ''' It does not check what the query returns.
     ''' </summary>
     Public Sub testar(ByVal queryf As String)
-        Dim conss As String
-        Dim conect, connect As String
-        conss = INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "conexao_filtros", "", False, False)
-        conect = ""
-        connect = ""
+        Dim conexf As String
+        Dim tipoconex, connstr As String
+        conexf = INIRead(pastaprojeto & "\Configs\config_" & projeto & ".ini", projeto, "conexao_filtros", "", False, False)
+        tipoconex = ""
+        connstr = ""
         ' A blank name or the literal "Conexão do Projeto" means the project's own connection. Any
         ' other value names a section in sPath that holds that connection's type and ODBC string.
-        If Trim(conss) <> "" And Trim(conss) <> "Conexão do Projeto" Then
-            conect = INIRead(sPath, conss, "tipo_stringODBC", "", False, False)
-            connect = INIRead(sPath, conss, "nome_stringODBC", "", False, False)
+        If Trim(conexf) <> "" And Trim(conexf) <> "Conexão do Projeto" Then
+            tipoconex = INIRead(sPath, conexf, "tipo_stringODBC", "", False, False)
+            connstr = INIRead(sPath, conexf, "nome_stringODBC", "", False, False)
         Else
-            connect = connstring()
-            conect = acha_conexao("")
+            connstr = connstring()
+            tipoconex = acha_conexao("")
         End If
         ' This log line runs before the "path" token is replaced, so it records the placeholder
         ' rather than the real folder.
-        grava_log("conexao filtro: ", connect, conect, "")
+        grava_log("conexao filtro: ", connstr, tipoconex, "")
         ' Replace is case-sensitive by default and swaps every occurrence. Only lowercase "path"
         ' is expanded, including where it appears inside a longer word.
-        connect = Replace(connect, "path", pastaprojeto)
-        Dim conPBIf = oconexao(connect, conect, acha_tipoc(conect), "", "")
+        connstr = Replace(connstr, "path", pastaprojeto)
+        Dim con1 = oconexao(connstr, tipoconex, acha_tipoc(tipoconex), "", "")
         ' The query is rewritten by repq and then repc before it runs. The test therefore runs the
         ' transformed text, not the raw contents of the text box.
         queryf = nform.repc(nform.repq(queryf), "", Nothing, Nothing)
-        Dim commanf = ocommand(queryf, conPBIf, "", "", acha_tipoc(conect), "")
+        Dim cmd1 = ocommand(queryf, con1, "", "", acha_tipoc(tipoconex), "")
         ' ADO.NET command timeouts are in seconds, so 5000 allows about 83 minutes before the test
         ' gives up.
-        commanf.CommandTimeout = 5000
+        cmd1.CommandTimeout = 5000
         ' Only building the adapter and Fill are inside this Try. Errors raised while creating the
         ' connection, rewriting the query or building the command are not turned into a message
         ' box here.
         Try
-            Dim a As New TextBox
-            a.Text = queryf
-            Dim adapf = odataadapter(commanf, "", Trim(connect), acha_tipoc(conect))
-            Dim DataSetPBIf As New DataTable
-            adapf.Fill(DataSetPBIf)
+            Dim tb2 As New TextBox
+            tb2.Text = queryf
+            Dim ad1 = odataadapter(cmd1, "", Trim(connstr), acha_tipoc(tipoconex))
+            Dim dbt1 As New DataTable
+            ad1.Fill(dbt1)
 
             MsgBox("Filtro executado com sucesso!")
         Catch ex As Exception
