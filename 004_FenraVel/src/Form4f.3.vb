@@ -297,20 +297,20 @@ Partial Public Class Form4f
         ' Every "path" in the connection string becomes the project folder, so file-based sources
         ' can be given relative to the project.
         stringconx = Replace(stringconx, "path", pastaprojeto)
-        Dim c = oconexao(stringconx, tcon, acha_tipoc(tcon), "", "")
+        Dim con1 = oconexao(stringconx, tcon, acha_tipoc(tcon), "", "")
         ' The query goes through form1.repq and then form1.repc before it runs, so the test uses
         ' the substituted text, not the raw box contents.
         queryf = form1.repc(form1.repq(queryf), "", Nothing, Nothing)
-        Dim cms As Object = ocommand(queryf, c, "", "", acha_tipoc(tcon), "")
+        Dim cmd1 As Object = ocommand(queryf, con1, "", "", acha_tipoc(tcon), "")
         ' A large timeout, so a slow filter query is allowed to finish during the test.
-        cms.CommandTimeout = 5000
+        cmd1.CommandTimeout = 5000
 
         ' Only filling the table is inside Try; an error from opening the connection or building
         ' the command above is not caught here and does not produce this message.
         Try
-            Dim x As New TextBox
-            x.Text = queryf
-            Dim da = odataadapter(cms, "", Trim(stringconx), acha_tipoc(tcon))
+            Dim tb2 As New TextBox
+            tb2.Text = queryf
+            Dim da = odataadapter(cmd1, "", Trim(stringconx), acha_tipoc(tcon))
 
             Dim dt As New DataTable
 
