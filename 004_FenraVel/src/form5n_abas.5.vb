@@ -120,15 +120,15 @@ Partial Public Class form5n_abas
             ' no memo file exists, the box is cleared, so the INI "_ttip" value is dropped.
             If File.Exists(sttip) Then 'Recupera tooltip
                 ' Encoding.Default reads the memo in the system ANSI code page, not UTF-8.
-                Dim REDIT As New StreamReader(sttip, System.Text.Encoding.Default)
+                Dim leitor As New StreamReader(sttip, System.Text.Encoding.Default)
                 TextBox8.Text = ""
-                Do While REDIT.Peek <> -1
+                Do While leitor.Peek <> -1
                     If Trim(TextBox8.Text) <> "" Then
                         TextBox8.Text = TextBox8.Text & " " & vbCrLf
                     End If
-                    TextBox8.Text = TextBox8.Text & REDIT.ReadLine
+                    TextBox8.Text = TextBox8.Text & leitor.ReadLine
                 Loop
-                REDIT.Close()
+                leitor.Close()
             Else
                 TextBox8.Text = ""
             End If
