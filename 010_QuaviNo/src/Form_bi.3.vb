@@ -32,15 +32,15 @@ Partial Public Class Form_bi
         Dim result As String = ""
         Dim op As String = ""
         Dim phrase As String
-        Dim arrows() As String
+        Dim partes() As String
 
         op = pastaprojeto + "\" + pasta + "\ini\Tabpage" & IIf(Trim(tabpn) = "", Trim(form1.TabControl1.SelectedTabPageIndex + 1), tabpn) & "\" & vgauge & "_valores.ini"
         If File.Exists(op) Then
             Dim objReader As New System.IO.StreamReader(op, System.Text.Encoding.Default)
             Do While objReader.Peek() <> -1
                 phrase = objReader.ReadLine()
-                arrows = Split(phrase, ";")
-                If Trim(arrows(0)) = Trim(txt) Then
+                partes = Split(phrase, ";")
+                If Trim(partes(0)) = Trim(txt) Then
                     result = phrase
                     ' Close before the jump, because GoTo skips the Close after the loop.
                     objReader.Close()
@@ -60,15 +60,15 @@ sai:
         Dim result As String = ""
         Dim op As String = ""
         Dim phrase As String
-        Dim arrows() As String
+        Dim partes() As String
 
         op = pastaprojeto + "\" + pasta + "\ini\Tabpage" & IIf(Trim(tabpn) = "", Trim(form1.TabControl1.SelectedTabPageIndex + 1), tabpn) & "\" & vgauge & "_dimension.ini"
         If File.Exists(op) Then
             Dim objReader As New System.IO.StreamReader(op, System.Text.Encoding.Default)
             Do While objReader.Peek() <> -1
                 phrase = objReader.ReadLine()
-                arrows = Split(phrase, ";")
-                If Trim(arrows(0)) = Trim(txt) Then
+                partes = Split(phrase, ";")
+                If Trim(partes(0)) = Trim(txt) Then
                     result = phrase
                     objReader.Close()
                     GoTo sai
