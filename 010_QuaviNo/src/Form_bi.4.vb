@@ -84,7 +84,7 @@ Partial Public Class Form_bi
         Dim linhagrid() As String
         Dim numeroaba2 As Integer
         Dim linha As String
-        Dim resquivo As StreamReader
+        Dim leitorformula As StreamReader
         Dim partesformula() As String
         Dim ativa As String
         Dim row1() As String
@@ -485,10 +485,10 @@ Partial Public Class Form_bi
                         ' Encoding.Default is the system ANSI code page, so the formula file
                         ' must be saved in that encoding for accented text to read back
                         ' unchanged.
-                        resquivo = New StreamReader(arquivoformula, System.Text.Encoding.Default)
+                        leitorformula = New StreamReader(arquivoformula, System.Text.Encoding.Default)
                         linha = ""
-                        Do While resquivo.Peek() <> -1
-                            linha = resquivo.ReadLine()
+                        Do While leitorformula.Peek() <> -1
+                            linha = leitorformula.ReadLine()
                             ' Formula lines are comma separated. Fields 1 and 2 are required.
                             ' Field 4 gives the decimals and defaults to "2", fields 5 and 6
                             ' are extras, and field 7 is the active flag, defaulting to
@@ -519,7 +519,7 @@ Partial Public Class Form_bi
                             row1 = New String() {Trim(partesformula(1)), Trim(partesformula(2)), casas, extraf1, extraf2, ativa}
                             GridView2.Rows.Add(row1)
                         Loop
-                        resquivo.Close()
+                        leitorformula.Close()
                     Else
                         ' Without a formula file a single blank row is added to GridView2.
                         row33 = New String() {"", "", "", "false", "", "", "False"}
@@ -530,7 +530,7 @@ Partial Public Class Form_bi
                     ' to the grids are kept.
                     MessageBox.Show(Form.ActiveForm, erro.Message)
                     If scomm IsNot Nothing Then scomm.Connection.close()
-                    If resquivo IsNot Nothing Then resquivo.Close()
+                    If leitorformula IsNot Nothing Then leitorformula.Close()
                 End Try
             End If
         End If
