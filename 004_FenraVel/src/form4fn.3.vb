@@ -162,9 +162,9 @@ Partial Public Class form4fn
     ''' already exist, or the StreamWriter throws. An existing file is overwritten.
     ''' </summary>
     Public Sub salvaf(ByVal str As String, ByVal cont As String)
-        Dim iniPat As String = pastaprojeto & "\TXTs\" & projeto
-        Dim iniPath As String = iniPat & "\" & projeto & "_" & str & ".memo"
-        Dim writer As New System.IO.StreamWriter(iniPath)
+        Dim path As String = pastaprojeto & "\TXTs\" & projeto
+        Dim strFile As String = path & "\" & projeto & "_" & str & ".memo"
+        Dim writer As New System.IO.StreamWriter(strFile)
         ' WriteLine adds a line break after the text, so the file always ends with a newline, even
         ' for an empty query.
         writer.WriteLine(cont)
