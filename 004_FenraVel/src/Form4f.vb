@@ -26,11 +26,11 @@ Partial Public Class Form4f
     Public Function lee(ByVal str As String) As String
         Dim result As String
 
-        Dim regpath As String = pastaprojeto & "\TXTs\" & projeto
+        Dim pastatxt As String = pastaprojeto & "\TXTs\" & projeto
         ' For example, projeto "P1" and key "notes" give pastaprojeto\TXTs\P1\P1_notes.memo.
-        Dim regfile As String = regpath & "\" & projeto & "_" & str & ".memo"
-        If IO.File.Exists(regfile) Then
-            Dim reader As StreamReader = New StreamReader(regfile)
+        Dim arquivo As String = pastatxt & "\" & projeto & "_" & str & ".memo"
+        If IO.File.Exists(arquivo) Then
+            Dim reader As StreamReader = New StreamReader(arquivo)
             Do While reader.Peek <> -1
                 Dim valor As String = reader.ReadLine
                 ' Lines that are empty or only whitespace are skipped, but kept lines are appended
