@@ -135,8 +135,8 @@ Partial Public Class form5n_abas
 
             End If
         Else
-            Dim t1 = nform.TabControl1.TabPages.Count
-            Dim t2 = ComboBox1.SelectedIndex
+            Dim count = nform.TabControl1.TabPages.Count
+            Dim itab = ComboBox1.SelectedIndex
             Dim tooltip As New DevExpress.Utils.SuperToolTip
             Dim item1 As New DevExpress.Utils.ToolTipItem
             Dim ttip1 = TextBox8.Text
@@ -148,39 +148,39 @@ Partial Public Class form5n_abas
 
             ' The window is changed only when the selected index is within its page count. The ini
             ' values above are saved either way.
-            If CInt(t2) < CInt(t1) Then
-                nform.TabControl1.TabPages(t2).SuperTip = tooltip
-                nform.TabControl1.TabPages(t2).Text = nform.repc(nform.repq(Me.TextBox2.Text), "", Nothing, Nothing)
+            If itab < count Then
+                nform.TabControl1.TabPages(itab).SuperTip = tooltip
+                nform.TabControl1.TabPages(itab).Text = nform.repc(nform.repq(Me.TextBox2.Text), "", Nothing, Nothing)
                 ' CheckBox8 hides the tab name after it has been set.
-                If Me.CheckBox8.Checked = True Then nform.TabControl1.TabPages(t2).Text = ""
+                If Me.CheckBox8.Checked = True Then nform.TabControl1.TabPages(itab).Text = ""
                 If PictureBox1.Image IsNot Nothing Then
                     ' With a background image, both colours are reset to an empty Color so they
                     ' are not applied.
-                    nform.TabControl1.TabPages(t2).BackColor = New Color
-                    nform.TabControl1.TabPages(t2).Appearance.Header.BackColor = New Color
+                    nform.TabControl1.TabPages(itab).BackColor = New Color
+                    nform.TabControl1.TabPages(itab).Appearance.Header.BackColor = New Color
 
                     ' Images are loaded from pastaprojeto\TXTs\<projeto>\, with the file name held
                     ' in the label.
                     ' Mono's Image.FromFile takes no backslash path.
-                    nform.TabControl1.TabPages(t2).Appearance.PageClient.Image = Image.FromFile((pastaprojeto & "\TXTs\" & projeto & "\" & Label12.Text).Replace("\"c, IO.Path.DirectorySeparatorChar))
+                    nform.TabControl1.TabPages(itab).Appearance.PageClient.Image = Image.FromFile((pastaprojeto & "\TXTs\" & projeto & "\" & Label12.Text).Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                 Else
-                    nform.TabControl1.TabPages(t2).Appearance.Header.BackColor = Button1.BackColor
-                    nform.TabControl1.TabPages(t2).Appearance.Header.ForeColor = Button13.ForeColor
-                    nform.TabControl1.TabPages(t2).Appearance.PageClient.Image = Nothing
+                    nform.TabControl1.TabPages(itab).Appearance.Header.BackColor = Button1.BackColor
+                    nform.TabControl1.TabPages(itab).Appearance.Header.ForeColor = Button13.ForeColor
+                    nform.TabControl1.TabPages(itab).Appearance.PageClient.Image = Nothing
                 End If
                 Dim corfundo As String = Button4.BackColor.ToString
                 If corfundo <> "" Then
                     Try
                         Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & corfundo))
-                        AddHandler nform.TabControl1.TabPages(t2).Paint, Sub(sender, e)
+                        AddHandler nform.TabControl1.TabPages(itab).Paint, Sub(sender, e)
                                                                              Dim height As Integer = 50
                                                                              Dim width As Integer = 50
                                                                              e.Graphics.FillRectangle(aTextBrush, New Rectangle(0, 0, width, height))
                                                                          End Sub
                     Catch ex As Exception
                         Dim aTextBrush As New SolidBrush(Color.FromName(corfundo))
-                        AddHandler nform.TabControl1.TabPages(t2).Paint, Sub(sender, e)
+                        AddHandler nform.TabControl1.TabPages(itab).Paint, Sub(sender, e)
                                                                              Dim height As Integer = 50
                                                                              Dim width As Integer = 50
                                                                              e.Graphics.FillRectangle(aTextBrush, New Rectangle(0, 0, width, height))
@@ -194,11 +194,11 @@ Partial Public Class form5n_abas
                 Dim p1 = INIRead(ini, projeto, "headerbackcolorativa", "", False, False)
                 If Trim(p1) <> "" Then
                     Try
-                        nform.TabControl1.TabPages(t2).Appearance.Header.BackColor = ColorTranslator.FromHtml("#" & p1)
-                        nform.TabControl1.TabPages(t2).Appearance.HeaderActive.BackColor = ColorTranslator.FromHtml("#" & p1)
+                        nform.TabControl1.TabPages(itab).Appearance.Header.BackColor = ColorTranslator.FromHtml("#" & p1)
+                        nform.TabControl1.TabPages(itab).Appearance.HeaderActive.BackColor = ColorTranslator.FromHtml("#" & p1)
                     Catch ex As Exception
-                        nform.TabControl1.TabPages(t2).Appearance.Header.BackColor = Color.FromName(p1)
-                        nform.TabControl1.TabPages(t2).Appearance.HeaderActive.BackColor = Color.FromName(p1)
+                        nform.TabControl1.TabPages(itab).Appearance.Header.BackColor = Color.FromName(p1)
+                        nform.TabControl1.TabPages(itab).Appearance.HeaderActive.BackColor = Color.FromName(p1)
                     End Try
                 End If
                 If Me.PictureBox2.Image IsNot Nothing Then
@@ -208,14 +208,14 @@ Partial Public Class form5n_abas
                     Dim bm As New Bitmap(15, 15)
                     Dim g As Graphics = Graphics.FromImage(bm)
                     g.DrawImage(img, 0, 0, bm.Width + 1, bm.Height + 1)
-                    nform.TabControl1.TabPages(t2).Image = bm
+                    nform.TabControl1.TabPages(itab).Image = bm
                     ' CheckBox9 hides the text only when an icon is shown.
                     If CheckBox9.Checked = True Then
-                        nform.TabControl1.TabPages(t2).Text = ""
+                        nform.TabControl1.TabPages(itab).Text = ""
                     End If
 
                 Else
-                    nform.TabControl1.TabPages(t2).Image = Nothing
+                    nform.TabControl1.TabPages(itab).Image = Nothing
 
                 End If
             End If
