@@ -591,12 +591,12 @@ Partial Public Class form1
                         ' "conexao=" is 8 characters. Since "/" separates options, a connection
                         ' string arrives with "|" in place of "/", and the text is restored before
                         ' it is deciphered.
-                        Dim suppp = decifrar(Replace(Mid(la2(x), 9), "|", "/"))
+                        Dim novaconexao = decifrar(Replace(Mid(la2(x), 9), "|", "/"))
 
                         ' The connection string is written only when it differs from the current
                         ' one.
-                        If Trim(xstring("")) <> Trim(suppp) Then
-                            INIWrite(spath, pasta1, tag1 + "stringODBC", suppp, True)
+                        If Trim(xstring("")) <> Trim(novaconexao) Then
+                            INIWrite(spath, pasta1, tag1 + "stringODBC", novaconexao, True)
                         End If
 
                     End If
