@@ -334,8 +334,8 @@ Partial Public Class form1
             ' variable or datasource name and resolved through executaini. The check is a
             ' substring test, so a name that contains "select" or "drop" goes to the database.
             If InStr(LCase(sql), "drop") = 0 And InStr(LCase(sql), "create") = 0 And InStr(LCase(sql), "select") = 0 And InStr(LCase(sql), "delete") = 0 And InStr(LCase(sql), "insert") = 0 And sql <> "" And Mid(Trim(LCase(sql)), 1, 4) <> "exec" And Mid(Trim(LCase(sql)), 1, 4) <> "call" Then
-                Dim verri = executaini(sql)
-                If TypeOf (verri) Is DataTable Then
+                Dim resultado = executaini(sql)
+                If TypeOf (resultado) Is DataTable Then
                     Dim argument = ""
                     If Not gauge Is Nothing Then
 
@@ -350,7 +350,7 @@ Partial Public Class form1
                         End If
                     End If
 
-                    Dim dt As DataTable = verri
+                    Dim dt As DataTable = resultado
                     If Trim(argument) <> "" Then
                         If Not dt Is Nothing Then
                             ' A datasource used as a single value must return one row: several
@@ -375,10 +375,10 @@ Partial Public Class form1
                     Else
                         ' With no argument column, the whole DataTable goes back to the caller
                         ' instead of a scalar.
-                        Return verri
+                        Return resultado
                     End If
                 End If
-                Return verri
+                Return resultado
             End If
 
             ' "path" and "dirg" are replaced with propath regardless of case.
