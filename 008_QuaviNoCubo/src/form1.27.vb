@@ -192,11 +192,11 @@ Partial Public Class form1
 
     Private Sub AlterarTextoCondiçãoWHERToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Dim wtexto As String
-        Dim wteste As String
+        Dim wtextoini As String
 
         ' Each prompt reads its own key: wher_texto, wher_texto2 and wher_texto3.
-        wteste = INIRead(spath, projeto, "wher_texto", "Conteudo para condição Wher: ")
-        wtexto = Trim(wteste)
+        wtextoini = INIRead(spath, projeto, "wher_texto", "Conteudo para condição Wher: ")
+        wtexto = Trim(wtextoini)
         ' InputBox returns an empty string on Cancel, so cancelling clears the condition and, when
         ' saving is on, stores the empty value.
         wher = InputBox(acha_idioma(wtexto, Nothing), , wher)
@@ -208,16 +208,16 @@ Partial Public Class form1
             INIWrite(spath, projeto, "wher_ultdata", Now)
         End If
 
-        wteste = INIRead(spath, projeto, "wher_texto2", "Conteudo para condição Wher2: ")
-        wtexto = Trim(wteste)
+        wtextoini = INIRead(spath, projeto, "wher_texto2", "Conteudo para condição Wher2: ")
+        wtexto = Trim(wtextoini)
         wher2 = InputBox(acha_idioma(wtexto, Nothing), , wher2)
         If Trim(INIRead(spath, projeto, "wher_salvar")) = "True" Then
             INIWrite(spath, projeto, "wher_conteudo2", wher2)
             INIWrite(spath, projeto, "wher_ultdata", Now)
         End If
 
-        wteste = INIRead(spath, projeto, "wher_texto3", "Conteudo para condição Wher3: ")
-        wtexto = Trim(wteste)
+        wtextoini = INIRead(spath, projeto, "wher_texto3", "Conteudo para condição Wher3: ")
+        wtexto = Trim(wtextoini)
         wher3 = InputBox(acha_idioma(wtexto, Nothing), , wher3)
         If Trim(INIRead(spath, projeto, "wher_salvar")) = "True" Then
             INIWrite(spath, projeto, "wher_conteudo3", wher3)
