@@ -65,9 +65,9 @@ Partial Public Class form1
                         repc = x
                         Continue While
                     ElseIf LCase(Mid(cont5, 1, 9)) = "diasuteis" Then
-                        Dim ipmt As String = ""
-                        ipmt = Mid(cont5, 11)
-                        x = x.Replace("#" & cont5 & "#", DiasUteis(ipmt))
+                        Dim argdias As String = ""
+                        argdias = Mid(cont5, 11)
+                        x = x.Replace("#" & cont5 & "#", DiasUteis(argdias))
 
                         repc = x
                         Continue While
@@ -185,10 +185,10 @@ Partial Public Class form1
 
                         If Trim(INI.INIRead(Module1.spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                             wher = Trim(INI.INIRead(Module1.spath, projeto, "wher_conteudo", "", False, False))
-                            Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
+                            Dim ultdata As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
-                            If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
+                            If IsDate(ultdata) And IsNumeric(itxt) Then
+                                If DateDiff(DateInterval.Day, CDate(ultdata), Now) >= itxt Then
                                     wher = ""
                                 End If
                             End If
@@ -214,10 +214,10 @@ Partial Public Class form1
 
                         If Trim(INI.INIRead(Module1.spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                             wher2 = Trim(INI.INIRead(Module1.spath, projeto, "wher_conteudo2", "", False, False))
-                            Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
+                            Dim ultdata As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
-                            If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
+                            If IsDate(ultdata) And IsNumeric(itxt) Then
+                                If DateDiff(DateInterval.Day, CDate(ultdata), Now) >= itxt Then
                                     wher2 = ""
                                 End If
                             End If
@@ -245,10 +245,10 @@ Partial Public Class form1
 
                         If Trim(INI.INIRead(Module1.spath, projeto, "wher_salvar", "", False, False)) = "True" Then
                             wher3 = Trim(INI.INIRead(Module1.spath, projeto, "wher_conteudo3", "", False, False))
-                            Dim ipmt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
+                            Dim ultdata As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_ultdata", "", False, False))
                             Dim itxt As String = Trim(INI.INIRead(Module1.spath, projeto, "wher_dias", "", False, False))
-                            If IsDate(ipmt) And IsNumeric(itxt) Then
-                                If DateDiff(DateInterval.Day, CDate(ipmt), Now) >= itxt Then
+                            If IsDate(ultdata) And IsNumeric(itxt) Then
+                                If DateDiff(DateInterval.Day, CDate(ultdata), Now) >= itxt Then
                                     wher3 = ""
                                 End If
                             End If
