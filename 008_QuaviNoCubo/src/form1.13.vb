@@ -187,11 +187,11 @@ Partial Public Class form1
         If atualizaControls = True Then
             For Each controle As Control In tabp.Controls
                 If TypeOf controle Is ChartControl Then
-                    Dim ucht As New ChartControl
+                    Dim grafico As New ChartControl
                     If System.IO.File.Exists(pastaprojeto & "\" & pasta & "\Templates\" & controle.Name & ".xml") Then
-                        ucht = controle
+                        grafico = controle
                         Dim vgrafico As ChartControl = Nothing
-                        load_chart(ucht, vgrafico, True, "", "", "", "", "", "", "")
+                        load_chart(grafico, vgrafico, True, "", "", "", "", "", "", "")
                     Else
                         If System.IO.File.Exists(pastaprojeto & "\" & pasta & "\Templates\" & controle.Name & ".xml") = False Then
                             controle.Visible = False
@@ -531,8 +531,8 @@ Partial Public Class form1
         If TypeOf rightcontrol Is ChartControl Then
             vgauge = CType(rightcontrol, ChartControl).Name
             gaugexch = rightcontrol
-            Dim unif As New fchart1
-            unif.ShowDialog()
+            Dim frmchart As New fchart1
+            frmchart.ShowDialog()
         End If
     End Sub
     Private Sub HTMLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HTMLToolStripMenuItem.Click
