@@ -188,10 +188,10 @@ Partial Public Class form1
                     If Trim(visiveis) <> "" Then
                         ' "visiveis" is a "|" list of series names. With "A|B", only series named
                         ' A or B stay visible. An empty value leaves visibility untouched.
-                        Dim aaa() As String = Split(visiveis, "|")
+                        Dim avisiveis() As String = Split(visiveis, "|")
                         For i As Integer = 0 To cco.Series.Count - 1
-                            For x As Integer = 0 To UBound(aaa)
-                                If Trim(aaa(x)) = Trim(cco.Series(i).Name) Then
+                            For x As Integer = 0 To UBound(avisiveis)
+                                If Trim(avisiveis(x)) = Trim(cco.Series(i).Name) Then
                                     cco.Series(i).Visible = True
                                     ' Jumping out once a name matches stops later entries from
                                     ' hiding the series again.
