@@ -413,11 +413,11 @@ Partial Public Class form1
         ' olha no grid se a coluna/campo tem filtro passado
         If Trim(linha) <> "" Then
             For c1 = 0 To UBound(vlinha)
-                Dim vvgvv As String() = Split(vlinha(c1), ";")
+                Dim partes As String() = Split(vlinha(c1), ";")
                 ' An entry matches only if it has at least one ";" and its first part equals tipo
                 ' plus vvis1(1) in brackets, e.g. "Soma (Valor);...". vvis1 needs at least two
                 ' elements.
-                If UBound(vvgvv) > 0 And Trim(vvgvv(0)) <> "" And Trim(vvgvv(0)) = tipo & " (" & Trim(vvis1(1)) & ")" Then
+                If UBound(partes) > 0 And Trim(partes(0)) <> "" And Trim(partes(0)) = tipo & " (" & Trim(vvis1(1)) & ")" Then
 
                     fflagv = 1
                     Exit For
@@ -426,8 +426,8 @@ Partial Public Class form1
         End If
         If Trim(coluna) <> "" Then
             For c1 = 0 To UBound(vcoluna)
-                Dim vvgvv As String() = Split(vcoluna(c1), ";")
-                If UBound(vvgvv) > 0 And Trim(vvgvv(0)) <> "" And Trim(vvgvv(0)) = tipo & " (" & Trim(vvis1(1)) & ")" Then
+                Dim partes As String() = Split(vcoluna(c1), ";")
+                If UBound(partes) > 0 And Trim(partes(0)) <> "" And Trim(partes(0)) = tipo & " (" & Trim(vvis1(1)) & ")" Then
 
                     fflagv = 2
                     Exit For
