@@ -377,7 +377,7 @@ Partial Public Class form1
             ' Colours live under section "<chart name>_<variable>", key "color".
             Dim vvcor As String = INIRead(vpath, gaugexch.Name & "_" & vnvar1, "color")
 
-            Dim vvvcor As String
+            Dim nomegrafico As String
             ' The stored value is tried as hex, then as a colour name; if both fail the dialog
             ' keeps its previous colour.
             If vvcor <> "" Then
@@ -392,12 +392,12 @@ Partial Public Class form1
                 End Try
             End If
 
-            vvvcor = gaugexch.Name
+            nomegrafico = gaugexch.Name
             Dim dialogResult As DialogResult = ColorDialog1.ShowDialog()
             If dialogResult = DialogResult.OK Then
                 ' Color.Name is saved, so a known colour is stored by name and others as hex
                 ' digits. The chart is reloaded only on OK.
-                INIWrite(vpath, vvvcor & "_" & vnvar1, "color", ColorDialog1.Color.Name)
+                INIWrite(vpath, nomegrafico & "_" & vnvar1, "color", ColorDialog1.Color.Name)
                 load_chart(gaugexch, Nothing, True, "", "", "", "", "", "", "")
             End If
 
@@ -407,14 +407,14 @@ Partial Public Class form1
     Public Shared Function GetImgTransparent(ByVal img As Image, ByVal transp As Single) As Image
         Dim bmpTransp As Bitmap = New Bitmap(img.Width, img.Height)
         Dim graph As Graphics = Graphics.FromImage(bmpTransp)
-        Dim mxxt As Imaging.ColorMatrix = New Imaging.ColorMatrix
+        Dim matriz As Imaging.ColorMatrix = New Imaging.ColorMatrix
         Dim attx As Imaging.ImageAttributes = New Imaging.ImageAttributes()
 
         ' Matrix33 scales alpha: 1 leaves the image unchanged, 0.5 halves each pixel's opacity and
         ' 0 makes it invisible. The other entries keep the constructor's identity values.
-        mxxt.Matrix33 = transp
+        matriz.Matrix33 = transp
 
-        attx.SetColorMatrix(mxxt, Imaging.ColorMatrixFlag.Default, Imaging.ColorAdjustType.Bitmap)
+        attx.SetColorMatrix(matriz, Imaging.ColorMatrixFlag.Default, Imaging.ColorAdjustType.Bitmap)
 
         graph.DrawImage(img, New Rectangle(0, 0, bmpTransp.Width, bmpTransp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, attx)
 
