@@ -406,7 +406,7 @@ Public Class feditor
     Private Sub GridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridView1.CellContentClick
         If RadioButton3.Checked Then
             If e.ColumnIndex = 3 Then
-                Dim nomecrappy As Object = Convert.ToString(GridView1.Rows(e.RowIndex).Cells(2).Value)
+                Dim nomedatasource As Object = Convert.ToString(GridView1.Rows(e.RowIndex).Cells(2).Value)
                 Dim n1 As Boolean = False
                 ' Defaults to the tab selected in form1, counted from 1. A positive acha_tabn
                 ' result replaces it, and any failure there keeps the default.
@@ -420,7 +420,7 @@ Public Class feditor
 
                 End Try
                 ' Each datasource keeps its query in TXTs\<name>_<project>.txt.
-                Dim arquivopath As String = pastaprojeto & "\TXTs\" & nomecrappy & "_" & projeto & ".txt"
+                Dim arquivopath As String = pastaprojeto & "\TXTs\" & nomedatasource & "_" & projeto & ".txt"
 
                 Dim query As Object = String.Empty
                 Dim conn As Object = String.Empty
@@ -428,14 +428,14 @@ Public Class feditor
                 Dim nomeconnw As Object = String.Empty
                 Dim connw As Object = String.Empty
                 Dim tp As Object = String.Empty
-                form_dashb.textbox1.Text = nomecrappy
+                form_dashb.textbox1.Text = nomedatasource
                 If Not System.IO.File.Exists(arquivopath) Then
                     n1 = True
                     conn = connstring()
                     connw = connstring()
                     form_dashb.ComboBox1.Text = "Conexão do Projeto"
                     form_dashb.Text = "Novo Datasource"
-                    If Trim(nomecrappy) = "" Then form_dashb.textbox1.Text = projeto
+                    If Trim(nomedatasource) = "" Then form_dashb.textbox1.Text = projeto
                     form_dashb.textbox5.Focus()
                 Else
                     query = ""
@@ -450,14 +450,14 @@ Public Class feditor
 
                 ' Connection settings live in TXTs\<name>_<project>.ini, under the project
                 ' section, with keys prefixed by the datasource name.
-                Dim arquivoini As String = pastaprojeto & "\TXTs\" & nomecrappy & "_" & projeto & ".ini"
+                Dim arquivoini As String = pastaprojeto & "\TXTs\" & nomedatasource & "_" & projeto & ".ini"
                 If System.IO.File.Exists(arquivoini) Then
-                    conn = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexao", String.Empty, False, False))
-                    connw = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_conexaoweb", String.Empty, False, False))
+                    conn = decifrar(INIRead(arquivoini, projeto, nomedatasource & "_conexao", String.Empty, False, False))
+                    connw = decifrar(INIRead(arquivoini, projeto, nomedatasource & "_conexaoweb", String.Empty, False, False))
                 End If
-                tp = INIRead(arquivoini, projeto, nomecrappy & "_tpconexao", String.Empty, False, False)
-                nomeconn = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_nomeconexao", String.Empty, False, False))
-                nomeconnw = decifrar(INIRead(arquivoini, projeto, nomecrappy & "_nomeconexaoweb", String.Empty, False, False))
+                tp = INIRead(arquivoini, projeto, nomedatasource & "_tpconexao", String.Empty, False, False)
+                nomeconn = decifrar(INIRead(arquivoini, projeto, nomedatasource & "_nomeconexao", String.Empty, False, False))
+                nomeconnw = decifrar(INIRead(arquivoini, projeto, nomedatasource & "_nomeconexaoweb", String.Empty, False, False))
                 ' An empty stored name means the project's own connection.
                 If Trim(nomeconn) = "" Then
                     form_dashb.ComboBox1.Text = "Conexão do Projeto"
@@ -526,10 +526,10 @@ Public Class feditor
                 ' A new datasource takes the name from the dialog back into the grid, and its query
                 ' goes to ini\<tabpage>\<name>.memo.
                 If n1 = True Then
-                    nomecrappy = form_dashb.textbox1.Text
-                    GridView1.Rows(e.RowIndex).Cells(2).Value = nomecrappy
+                    nomedatasource = form_dashb.textbox1.Text
+                    GridView1.Rows(e.RowIndex).Cells(2).Value = nomedatasource
 
-                    arquivopath = pastaprojeto & "\" & pasta & "\ini\" & tabpage & "\" & nomecrappy & ".memo"
+                    arquivopath = pastaprojeto & "\" & pasta & "\ini\" & tabpage & "\" & nomedatasource & ".memo"
                 End If
 
                 ' Create the file, or overwrite if the file exists.
@@ -544,15 +544,15 @@ Public Class feditor
                 ' The stored string is converted to Boolean, with "False" used when the key is
                 ' missing.
                 Dim gravarsem As Boolean = INIRead(sPath, projeto, "gravarsem", "False", False, False)
-                INIWrite(arquivoini, projeto, nomecrappy & "_conexao", conn, Not gravarsem)
+                INIWrite(arquivoini, projeto, nomedatasource & "_conexao", conn, Not gravarsem)
                 nomeconn = form_dashb.ComboBox1.Text
                 nomeconnw = form_dashb.ComboBox2.Text
 
-                INIWrite(arquivoini, projeto, nomecrappy & "_nomeconexao", nomeconn, False)
-                INIWrite(arquivoini, projeto, nomecrappy & "_nomeconexaoweb", nomeconnw, False)
+                INIWrite(arquivoini, projeto, nomedatasource & "_nomeconexao", nomeconn, False)
+                INIWrite(arquivoini, projeto, nomedatasource & "_nomeconexaoweb", nomeconnw, False)
 
-                INIWrite(arquivoini, projeto, nomecrappy & "_conexaoweb", connw, Not gravarsem)
-                INIWrite(arquivoini, projeto, nomecrappy & "_tpconexao", tp, False)
+                INIWrite(arquivoini, projeto, nomedatasource & "_conexaoweb", connw, Not gravarsem)
+                INIWrite(arquivoini, projeto, nomedatasource & "_tpconexao", tp, False)
             End If
         End If
     End Sub
