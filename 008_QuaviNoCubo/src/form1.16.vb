@@ -84,8 +84,7 @@ Partial Public Class form1
         Next
     End Sub
     Private Sub form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
-        ' 17 is the Ctrl key code.
-        If e.KeyValue = 17 Then
+        If e.KeyValue = Keys.ControlKey Then
             m_ControlKeyPressed = True
         End If
         If e.KeyCode = Keys.F5 Then
