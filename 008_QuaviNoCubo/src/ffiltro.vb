@@ -73,7 +73,7 @@ Partial Public Class ffiltro
             MsgBox("Selecione somente um valor. Filtro nao salvo.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        If rdFirstOf.Checked = 0 Or cbNoSort.Checked = True Then
+        If rdFirstOf.Checked = False Or cbNoSort.Checked = True Then
             MsgBox("Nesta opção voce deve selecionar PRIMEIROS e nao precisa usar opcao SEM ORDENAR.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -131,7 +131,7 @@ Partial Public Class ffiltro
             Dim inverse As Boolean
             inverse = cbInverse.Checked
             ' With no option chosen, for example after Limpar or after typing, nothing is applied.
-            If rdFirstOf.Checked = 0 And rdValue.Checked = 0 And rdPercent.Checked = 0 Then
+            If rdFirstOf.Checked = False And rdValue.Checked = False And rdPercent.Checked = False Then
                 Exit Sub
             End If
             If rdFirstOf.Checked = True Then
