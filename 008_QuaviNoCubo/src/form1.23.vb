@@ -235,7 +235,7 @@ Partial Public Class form1
             End If
 
         Catch ex As Exception
-            MessageBox.Show(Form.ActiveForm, "EXCEPTION " & ex.Message & Chr(13) + Chr(10))
+            MessageBox.Show(Form.ActiveForm, "EXCEPTION " & ex.Message & vbCrLf)
         End Try
 
     End Sub
