@@ -33,7 +33,7 @@ Partial Public Class form1
             If oconnection IsNot Nothing Then oconnection.Close()
             ' Errors are shown and logged, not rethrown, so callers cannot tell that the statement
             ' failed.
-            MessageBox.Show(ActiveForm, "Erro(1noquery): " + ex.Message + Chr(13) + " query: " + sql + Chr(13) + " conexao= " + constring)
+            MessageBox.Show(ActiveForm, "Erro(1noquery): " + ex.Message + vbCr + " query: " + sql + vbCr + " conexao= " + constring)
             grava_log("erro noquery", sql, ex.ToString, "")
         End Try
     End Sub
