@@ -262,7 +262,7 @@ Partial Public Class form1
 
                 test.StartInfo.WorkingDirectory = Application.StartupPath & "\Instalador\CreateInstall Free"
                 test.StartInfo.FileName = "cif.exe"
-                test.StartInfo.Arguments = Chr(34) & pastaprojeto & "\Instalador\fenravel.ci" & Chr(34)
+                test.StartInfo.Arguments = ControlChars.Quote & pastaprojeto & "\Instalador\fenravel.ci" & ControlChars.Quote
                 ' The packager is started without waiting, so this handler returns before the
                 ' installer is built.
                 test.Start()
