@@ -469,7 +469,7 @@ Partial Public Class admin
         ' folder and run this option again. Nothing is started in the same click.
         If System.IO.File.Exists(pastaprojeto & "\ajuda\AcessoRemoto_FenraVel.exe") = False Then
             If MsgBox("Deseja fazer download de AcessoRemoto FenraVel?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                MsgBox("Salve o arquivo na pasta AJUDA do sistema BI" & Chr(13) & "Após fazer o download, execute novamente a opção Acesso Remoto no menu ajuda!", MsgBoxStyle.Information)
+                MsgBox("Salve o arquivo na pasta AJUDA do sistema BI" & vbCr & "Após fazer o download, execute novamente a opção Acesso Remoto no menu ajuda!", MsgBoxStyle.Information)
 
                 System.Diagnostics.Process.Start("https://www.vendor.example/diversos/AcessoRemoto_FenraVel.exe")
                 Exit Sub
