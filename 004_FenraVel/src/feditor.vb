@@ -443,7 +443,7 @@ Public Class feditor
                     While SR1.Peek <> -1	'Check to see if this is the end of the file.
                         ' Rebuilds the multi-line text for the textbox, with each line padded by
                         ' spaces and ended with CRLF.
-                        query = query & " " & SR1.ReadLine & " " & ChrW(13) & ChrW(10)
+                        query = query & " " & SR1.ReadLine & " " & vbCrLf
                     End While
                     SR1.Close()
                 End If

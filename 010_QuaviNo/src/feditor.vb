@@ -497,7 +497,7 @@ Public Class feditor
                     Do While objreader.Peek() <> -1
                         ' Each line is stored as " line \r\n", so the text gains spaces but keeps
                         ' its line breaks.
-                        query = query & " " & objreader.ReadLine() & " " & Chr(13) & Chr(10)
+                        query = query & " " & objreader.ReadLine() & " " & vbCrLf
                     Loop
                     objreader.Close()
                 End If
