@@ -137,7 +137,7 @@ Partial Public Class admin
             If File.Exists(pastaprojeto & "\" & fenravel) Then
                 ' The write time passes through its short-date string, so only the day part
                 ' reaches the version text.
-                Dim dataBr As Date = CStr(My.Computer.FileSystem.GetFileInfo(pastaprojeto & "\" & fenravel).LastWriteTime.ToShortDateString)
+                Dim dataBr As Date = My.Computer.FileSystem.GetFileInfo(pastaprojeto & "\" & fenravel).LastWriteTime.ToShortDateString
 
                 ' The version is the last two digits of the year, then the month and day of fenravel's
                 ' last write time, with no zero padding. Month 3, day 5 of a year ending in 24
@@ -197,8 +197,7 @@ Partial Public Class admin
 
 
     Public Function pconfig() As String
-        Dim m_Path As String = pastaprojeto & "\Configs\MenuBI_config.ini"
-        Return m_Path
+        Return pastaprojeto & "\Configs\MenuBI_config.ini"
     End Function
 
     ''' <summary>
