@@ -146,8 +146,7 @@ Partial Public Class form1
 
 
     Function pconfigp() As String
-        Dim x = pastaprojeto & "\Configs\configp_" & projeto & ".ini"
-        Return x
+        Return pastaprojeto & "\Configs\configp_" & projeto & ".ini"
     End Function
 
     Function pconfig() As String
