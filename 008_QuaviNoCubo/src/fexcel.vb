@@ -182,7 +182,7 @@ Public Class fexcel
         Dim dcube1 As AxCCubeX4.AxContourCubeX
 
         ' Throws NullReferenceException when tabp has no control named "form_ccubex".
-        dcube1 = DirectCast(DirectCast(tabp.Controls("form_ccubex"), Form), Form_ccubex).dcube1
+        dcube1 = DirectCast(tabp.Controls("form_ccubex"), Form_ccubex).dcube1
 
         Dim ini1 As Integer, ini2 As Integer, fim_linha As Integer
 
