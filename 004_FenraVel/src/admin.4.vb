@@ -65,18 +65,18 @@ Partial Public Class admin
 
         Try
             Dim xsql As String
-            Dim xx As Object
+            Dim conexao As Object
             xxstring = "Provider=SQLite; Data Source =" & pastaprojeto & "\favoritos.db;Version=3;"
 
             ' Single quotes in the login are doubled so the name stays inside the SQL string
             ' literal.
             xsql = "Select * from tfavoritos where empresa='" & Replace(GlobalVariables.LoginName, "'", "''") & "'"
 
-            xx = oconexao(xxstring, "sqlite", "sqlite", "", "")
+            conexao = oconexao(xxstring, "sqlite", "sqlite", "", "")
 
-            If Not xx Is Nothing Then
+            If Not conexao Is Nothing Then
                 Dim drx As Object
-                drx = ExecutaSQLDataReader(xsql, xxstring, "sqlite", False, xx, "")
+                drx = ExecutaSQLDataReader(xsql, xxstring, "sqlite", False, conexao, "")
                 Try
                 Do While drx.read()
                     t = New AccordionControlElement
@@ -145,29 +145,29 @@ Partial Public Class admin
         '------------------------------
         For iprocc = 0 To 300
 
-            Dim zz As String
+            Dim modulo As String
 
             ' Panel sections are read as panel0 to panel300, 301 slots; a missing section returns
             ' "" and is skipped, so gaps in numbering are allowed.
-            zz = INI.INIRead(spathadm, "panel" & Trim(iprocc), "modulo", "", False, False)
+            modulo = INI.INIRead(spathadm, "panel" & Trim(iprocc), "modulo", "", False, False)
 
-            If zz <> "" Then
+            If modulo <> "" Then
                 ' A project is listed when autorizado accepts it, the user is admin (xadm "S"), no
                 ' permitted list was found (empty ordena allows every project) or usite is set.
                 ' mmaster True hides every project whatever else holds.
-                If (autorizado(zz, ordena) = True Or xadm = "S" Or Trim(ordena) = "" Or usite) And mmaster = False And Trim(zz) <> "" Then
-                    pasta = zz
+                If (autorizado(modulo, ordena) = True Or xadm = "S" Or Trim(ordena) = "" Or usite) And mmaster = False And Trim(modulo) <> "" Then
+                    pasta = modulo
 
 
                     'montar objetos na tela
                     If (Trim(pasta) <> "") Then
                         'confere se projeto existe
                         If (Directory.Exists(pastaprojeto + "\" + pasta) = True) Then
-                            Dim jy As Boolean
+                            Dim novogrupo As Boolean
 
                             Dim v As String
                             Dim ty As Boolean
-                            Dim gg As AccordionControlElement
+                            Dim grupo As AccordionControlElement
 
                             v = INI.INIRead(spathadm, "panel" & Trim(iprocc), "grupo", "", False, False)
 
@@ -186,8 +186,8 @@ Partial Public Class admin
                             If v = "" Then
                                 v = "Selecione o Projeto"
                             End If
-                            jy = True
-                            gg = New AccordionControlElement
+                            novogrupo = True
+                            grupo = New AccordionControlElement
                             If v <> "" Then
                                 ' Stores this panel index in the project's own config file, but
                                 ' only for projects with a real group.
@@ -199,19 +199,19 @@ Partial Public Class admin
                                     ' header, and a later call to monta finds the headers built
                                     ' earlier.
                                     If mprojetos.Elements(iy).Text = v Then
-                                        jy = False
-                                        gg = mprojetos.Elements(iy)
+                                        novogrupo = False
+                                        grupo = mprojetos.Elements(iy)
 
                                         Exit For
                                     End If
                                 Next
 
-                                If jy = True Then
-                                    gg.Text = v
+                                If novogrupo = True Then
+                                    grupo.Text = v
                                     ' Name is set equal to the caption so the default group can
                                     ' later be found by its name.
-                                    gg.Name = v
-                                    mprojetos.Elements.Add(gg)
+                                    grupo.Name = v
+                                    mprojetos.Elements.Add(grupo)
 
                                 End If
 
@@ -233,7 +233,7 @@ Partial Public Class admin
                             w.Tag = pasta
                             w.Style = ElementStyle.Item
                             If v <> "" Then
-                                gg.Elements.Add(w)
+                                grupo.Elements.Add(w)
                             Else
                                 mprojetos.Elements.Add(w)
                             End If
@@ -442,9 +442,9 @@ Partial Public Class admin
 
 
     Private Sub ajudamanual_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ajudamanual.Click
-        Dim zz As New Process
-        zz.StartInfo.FileName = "http://cloud.example:88/FenraVel"
-        zz.Start()
+        Dim proc As New Process
+        proc.StartInfo.FileName = "http://cloud.example:88/FenraVel"
+        proc.Start()
     End Sub
 
     Private Sub ajudamanualweb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ajudamanualweb.Click
@@ -452,11 +452,11 @@ Partial Public Class admin
 
         ' The web manual opens only in "desenv" mode.
         If modo = "desenv" Then
-            Dim zz As New Process
-            zz.StartInfo.WorkingDirectory = Application.StartupPath + "\ajuda"
-            zz.StartInfo.FileName = "http://cloud.example:88/Fenravel%20Web/default.aspx#pageid=manual-web"
+            Dim proc As New Process
+            proc.StartInfo.WorkingDirectory = Application.StartupPath + "\ajuda"
+            proc.StartInfo.FileName = "http://cloud.example:88/Fenravel%20Web/default.aspx#pageid=manual-web"
 
-            zz.Start()
+            proc.Start()
 
         End If
 
@@ -487,9 +487,9 @@ Partial Public Class admin
 
     Private Sub ajudacentrotreinamento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ajudacentrotreinamento.Click
 
-        Dim zz As New Process
-        zz.StartInfo.FileName = "https://www.vendor.example/treinamento-fenravel"
-        zz.Start()
+        Dim proc As New Process
+        proc.StartInfo.FileName = "https://www.vendor.example/treinamento-fenravel"
+        proc.Start()
     End Sub
 
     Private Sub editarabas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles editarabas.Click
@@ -737,9 +737,9 @@ Partial Public Class admin
     Private Sub AccordionControlElement15_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mabrirchamado.Click
 
 
-        Dim zz As New Process
-        zz.StartInfo.FileName = "http://helpdesk.example"
-        zz.Start()
+        Dim proc As New Process
+        proc.StartInfo.FileName = "http://helpdesk.example"
+        proc.Start()
 
 
     End Sub
