@@ -136,8 +136,8 @@ Partial Public Class admin
                 Exit Sub
             End If
             Dim atualizar As Boolean = False
-            ServicePointManager.SecurityProtocol = 3072
-            Dim iens As New WebClient
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+            Dim clienteweb As New WebClient
             Dim lsite As String
 
             lsite = INIRead(pastaprojeto + "\Configs\config_geral.ini", "geral", "lsite", "", False, False)
@@ -145,7 +145,7 @@ Partial Public Class admin
             If Trim(lsite) <> "" Then link = lsite
             link = link + "/versao.txt"
             Dim date2 As String
-            Dim ste As String = iens.DownloadString(link)
+            Dim ste As String = clienteweb.DownloadString(link)
             Dim arrlist As String()
             Dim arrlist2 As String()
             arrlist = Split(ste, vbLf)
