@@ -123,26 +123,26 @@ Partial Public Class form1
                         End If
 
                     Else
-                        Dim dost As String
+                        Dim ultdia As String
                         ' The month's last day is found by trying 31, 30, 29, then 28 until IsDate
                         ' accepts it. This relies on IsDate reading the text day first. For
                         ' example, "202402" gives "29/02/2024".
-                        dost = "31/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
-                        If Not IsDate(dost) Then
-                            dost = "30/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
+                        ultdia = "31/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
+                        If Not IsDate(ultdia) Then
+                            ultdia = "30/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
                         End If
-                        If Not IsDate(dost) Then
-                            dost = "29/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
+                        If Not IsDate(ultdia) Then
+                            ultdia = "29/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
                         End If
-                        If Not IsDate(dost) Then
-                            dost = "28/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
+                        If Not IsDate(ultdia) Then
+                            ultdia = "28/" & Mid(Form_tfiltro.ListBox2.Text, 5, 2) & "/" & Mid(Form_tfiltro.ListBox2.Text, 1, 4)
                         End If
                         If LCase(INIRead(arqconfig, projeto, "formatbd", "", False, False)) = "date" Then
                             If Trim(txtformatdata) <> "brasileiro" Then
-                                dost = Mid(dost, 4, 3) + Mid(dost, 1, 3) + Mid(dost, 7, 4)
+                                ultdia = Mid(ultdia, 4, 3) + Mid(ultdia, 1, 3) + Mid(ultdia, 7, 4)
                             End If
                         End If
-                        retorno = retorno.Replace("#dtl2#", dost)
+                        retorno = retorno.Replace("#dtl2#", ultdia)
                     End If
                 End If
             Else
