@@ -90,7 +90,7 @@ Public Class fchart1
                 toolTipItem.Text = toolTipItem.Text & " (" & FormatNumber(((val / total) * 100), 2) & "%)"
             End If
 
-            superTip1.Items.Add(CType(toolTipItem, DevExpress.Utils.BaseToolTipItem))
+            superTip1.Items.Add(toolTipItem)
             eArgs.SuperTip = superTip1
             eArgs.ToolTipType = DevExpress.Utils.ToolTipType.SuperTip
             ToolTipController1.ShowHint(eArgs, MousePosition)
