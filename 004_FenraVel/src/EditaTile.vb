@@ -12,7 +12,7 @@ Public Class EditaTile
     End Sub
 
     Private Sub EditaTile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim TabelaAtiva As String
+        Dim abaativa As String
         If String.IsNullOrWhiteSpace(controlName) Then
             MessageBox.Show("Erro: Nome do controle não repassado no construtor do Form")
             Me.Close()
@@ -23,10 +23,10 @@ Public Class EditaTile
         Next
 
         ' SelectedTabPageIndex is zero-based, so the first tab maps to the "Tabpage1" folder.
-        TabelaAtiva = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
+        abaativa = "Tabpage" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
         ' The path is fixed here at load, so OK saves to this tab's file even if another tab is
         ' selected meanwhile.
-        iniPath = pastaprojeto & "\" & pasta & "\ini\" & TabelaAtiva & "\layout.ini"
+        iniPath = pastaprojeto & "\" & pasta & "\ini\" & abaativa & "\layout.ini"
 
         tbTitulo.Text = INIRead(iniPath, controlName, TileProperties.Titulo, "", False, False)
         cbNomeFonte.Text = INIRead(iniPath, controlName, TileProperties.NomeFonte, "", False, False)
