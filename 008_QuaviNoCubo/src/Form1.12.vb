@@ -290,7 +290,7 @@ Partial Public Class form1
 
                         Try
 
-                            Dim w8 As String = name1
+                            Dim nomeinteiro As String = name1
 
 
                             Dim t1 As Integer = InStr(name1, "/")
@@ -318,7 +318,7 @@ Partial Public Class form1
 
                                     Dim c4 As String = Trim(Mid(x, t2 + 1, t3 - (t2 + 1)))
 
-                                    ctabpage = Replace(w8, "/tabpage" & Trim(indextab + 1) & "/", "")
+                                    ctabpage = Replace(nomeinteiro, "/tabpage" & Trim(indextab + 1) & "/", "")
 
                                     t1 = InStr(ctabpage, "/")
 
