@@ -247,19 +247,19 @@ proxx:
                                 ' type.
                                 Dim aca As String = Trim(i - 1)
                                 If i = 1 Then aca = ""
-                                Dim tcado As String = Trim(INI.INIRead(vpath, cco.Name, "tipo" & aca, "", False, False))
-                                If i = 1 Then ctp = tcado
-                                If Trim(tcado) = "" Then tcado = ctp
+                                Dim tiposerie As String = Trim(INI.INIRead(vpath, cco.Name, "tipo" & aca, "", False, False))
+                                If i = 1 Then ctp = tiposerie
+                                If Trim(tiposerie) = "" Then tiposerie = ctp
                                 ' A 3D type ends the whole handler, so later series keep their
                                 ' current view.
-                                If InStr(tcado, "3D") > 0 Then Exit Sub
+                                If InStr(tiposerie, "3D") > 0 Then Exit Sub
                                 Try
                                     ' Case-insensitive parse. An unknown type name throws and is
                                     ' shown as "bound=".
-                                    If Trim(tcado) <> "" Then cco.Series(i - 1).ChangeView(System.Enum.Parse(GetType(DevExpress.XtraCharts.ViewType), tcado, True))
+                                    If Trim(tiposerie) <> "" Then cco.Series(i - 1).ChangeView(System.Enum.Parse(GetType(DevExpress.XtraCharts.ViewType), tiposerie, True))
                                     ' Only exact "line" or "spline" get thick lines and markers.
                                     ' Markers are size 3 when "nomarker" is "True", otherwise 10.
-                                    If Trim(LCase(tcado)) = "line" Or Trim(LCase(tcado)) = "spline" Then
+                                    If Trim(LCase(tiposerie)) = "line" Or Trim(LCase(tiposerie)) = "spline" Then
                                         CType(cco.Series(i - 1).View, LineSeriesView).LineStyle.Thickness = 3
                                         CType(cco.Series(i - 1).View, LineSeriesView).LineMarkerOptions.Visible = True
                                         If Trim(INI.INIRead(vpath, cco.Name, "nomarker", "", False, False)) = "True" Then
