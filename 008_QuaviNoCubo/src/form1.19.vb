@@ -21,7 +21,7 @@ Partial Public Class form1
             Case "rodapé"
                 TabControl1.HeaderLocation = TabHeaderLocation.Bottom
         End Select
-        Dim sict As String = ""
+        Dim usuarios As String = ""
         Dim arrusuarios
         Form_tabpages.ComboBox1.Items.Clear()
         Form_tabpages.ComboBox1.Items.Add("Mesma tabpage")
@@ -43,7 +43,7 @@ Partial Public Class form1
 
         For vrownum = vntreal To vfinal
             Dim posso As Boolean = False
-            sict = ""
+            usuarios = ""
             ' With no login active every tab is allowed. Otherwise "<LoginName>_tabas" = True
             ' grants all tabs. Failing that, the user must appear in the tab's comma-separated
             ' user list, compared trimmed and case-sensitive.
@@ -63,19 +63,19 @@ Partial Public Class form1
                         Dim oDataRead As Object = ExecutaSQLDataReader(vxsql, conexaou, tipou, False, dbconex)
                         ' Only the first matching row's user list is used.
                         If oDataRead.read() Then
-                            sict = oDataRead("usuarios")
+                            usuarios = oDataRead("usuarios")
                         End If
                         oDataRead.close()
                         dbconex.close()
 
                     Else
-                        sict = Trim(INIRead(spath, projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
+                        usuarios = Trim(INIRead(spath, projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
                         ' The project settings and the tab editor keep the list in pconfigp.
-                        If sict = "" Then sict = Trim(INIRead(pconfigp(), projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
+                        If usuarios = "" Then usuarios = Trim(INIRead(pconfigp(), projeto, "tabpages" & Trim(vrownum) & "_usuarios"))
                     End If
 
-                    If Trim(sict) <> "" Then
-                        arrusuarios = Split(sict, ",")
+                    If Trim(usuarios) <> "" Then
+                        arrusuarios = Split(usuarios, ",")
                         For ipipt = 0 To UBound(arrusuarios)
                             If Trim(arrusuarios(ipipt)) = Trim(LoginName) Then
                                 posso = True
@@ -449,14 +449,14 @@ Partial Public Class form1
             Open1.FileName = "*.bmp; *.jpg; *.png"
             Open1.ShowDialog()
 
-            Dim itextoinvert1 As String = Open1.SafeFileName
+            Dim arqimagem As String = Open1.SafeFileName
 
             ' A name already in the project folder gets "_1" before its first dot, e.g. "logo.png"
             ' becomes "logo_1.png". An existing "_1" file is overwritten.
             If File.Exists(pastaprojeto & "\" & Open1.SafeFileName) Then
                 Dim ixn = InStr(Open1.SafeFileName, ".")
                 If ixn > 0 Then
-                    itextoinvert1 = Mid(Open1.SafeFileName, 1, ixn - 1) & "_1." & Mid(Open1.SafeFileName, ixn + 1)
+                    arqimagem = Mid(Open1.SafeFileName, 1, ixn - 1) & "_1." & Mid(Open1.SafeFileName, ixn + 1)
                 End If
             End If
 
@@ -464,7 +464,7 @@ Partial Public Class form1
             ' A failed copy is ignored; the picture still loads from the chosen path and the INI
             ' still records the new name.
             Try
-                File.Copy(Open1.FileName, pastaprojeto & "\" & itextoinvert1, True)
+                File.Copy(Open1.FileName, pastaprojeto & "\" & arqimagem, True)
             Catch ex As Exception
 
             End Try
@@ -473,7 +473,7 @@ Partial Public Class form1
             xc.Load(Open1.FileName)
             ' The saved name is relative to the project folder and is stored in vpathf(0) under
             ' the control's name.
-            INIWrite(varq, xc.Name, "imagem", itextoinvert1)
+            INIWrite(varq, xc.Name, "imagem", arqimagem)
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, ex.Message)
         End Try
