@@ -245,13 +245,13 @@ Partial Public Class form1
         Dim cc As ChartControl = rightcontrol
         ' Example: "DevExpress.XtraCharts.SideBySideBarSeriesView" becomes "SideBySideBar",
         ' stored as "Bar".
-        Dim stt0 = Replace(Replace(cc.SeriesTemplate.View.GetType.ToString, "DevExpress.XtraCharts.", ""), "SeriesView", "")
+        Dim tipografico = Replace(Replace(cc.SeriesTemplate.View.GetType.ToString, "DevExpress.XtraCharts.", ""), "SeriesView", "")
 
-        If stt0 = "SideBySideBar" Then stt0 = "Bar"
+        If tipografico = "SideBySideBar" Then tipografico = "Bar"
 
         ' tipo_old is written under the section vgauge still names, before vgauge is switched
         ' to this chart.
-        INIWrite(spath, vgauge, "tipo_old", stt0, False)
+        INIWrite(spath, vgauge, "tipo_old", tipografico, False)
 
         vgauge = cc.Name
         Dim wiz = New DevExpress.XtraCharts.Wizard.ChartWizard(cc)
@@ -289,9 +289,9 @@ Partial Public Class form1
             ' This local spath is the tab's layout.ini and hides the outer spath used above.
             Dim spath As String = pastaprojeto & "\" & pasta & "\ini\" & stab & "\layout.ini"
 
-            stt0 = Replace(Replace(cc.SeriesTemplate.View.GetType.ToString, "DevExpress.XtraCharts.", ""), "SeriesView", "")
-            If stt0 = "SideBySideBar" Then stt0 = "Bar"
-            INIWrite(spath, vgauge, "tipo", stt0, False)
+            tipografico = Replace(Replace(cc.SeriesTemplate.View.GetType.ToString, "DevExpress.XtraCharts.", ""), "SeriesView", "")
+            If tipografico = "SideBySideBar" Then tipografico = "Bar"
+            INIWrite(spath, vgauge, "tipo", tipografico, False)
 
             Dim ccp As ChartControl = Nothing
 
