@@ -223,14 +223,14 @@ proxx:
 
                             Dim diagram2d As DevExpress.XtraCharts.XYDiagram
                             diagram2d = cco.Diagram
-                            CType(diagram2d, XYDiagram).Panes.Clear()
+                            diagram2d.Panes.Clear()
                             ' The first series stays in the default pane. Each later series gets a
                             ' pane of its own, added in order because Panes starts empty.
                             For i As Integer = 1 To cco.Series.Count - 1
                                 ' Create a new pane.
                                 Dim newPane As New DevExpress.XtraCharts.XYDiagramPane("The Pane's Name")
                                 ' Add the pane to the chart.
-                                If CType(diagram2d, XYDiagram).Panes.Count < i Then CType(diagram2d, XYDiagram).Panes.Add(newPane)
+                                If diagram2d.Panes.Count < i Then diagram2d.Panes.Add(newPane)
                                 CType(cco.Series(i).View, DevExpress.XtraCharts.XYDiagramSeriesViewBase).Pane = newPane
                             Next
                         End If
