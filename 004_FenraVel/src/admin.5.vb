@@ -403,14 +403,14 @@ Partial Public Class admin
                 End If
             Next
 
-            Dim modo As String = tit
+            Dim nomepasta As String = tit
             ' Folders are created only when the project folder does not exist yet. An existing
             ' folder is reused with whatever it already holds.
-            If Not IO.Directory.Exists(pastaprojeto & "\" & modo) Then
-                IO.Directory.CreateDirectory(pastaprojeto & "\" & modo)
-                IO.Directory.CreateDirectory(pastaprojeto & "\" & modo & "\ini")
-                IO.Directory.CreateDirectory(pastaprojeto & "\" & modo & "\ini\TabPage1")
-                IO.Directory.CreateDirectory(pastaprojeto & "\" & modo & "\Templates")
+            If Not IO.Directory.Exists(pastaprojeto & "\" & nomepasta) Then
+                IO.Directory.CreateDirectory(pastaprojeto & "\" & nomepasta)
+                IO.Directory.CreateDirectory(pastaprojeto & "\" & nomepasta & "\ini")
+                IO.Directory.CreateDirectory(pastaprojeto & "\" & nomepasta & "\ini\TabPage1")
+                IO.Directory.CreateDirectory(pastaprojeto & "\" & nomepasta & "\Templates")
             End If
 
             Dim iimagem As String = INI.INIRead(pastaprojeto & "\configs\config1.ini", "Section", "imagem_padrao", "logonovo.bmp", False, False)
@@ -432,14 +432,14 @@ Partial Public Class admin
             sPath = pastaprojeto & "\Configs\config_" & tit & ".ini"
             ' Seeds the new project with one tab named "Aba 1", full screen kept on, and the
             ' current user set to see all tabs. The section is named after the project.
-            INI.INIWrite(sPath, modo, "tabpages", "1", False)
-            INI.INIWrite(sPath, modo, "tabpages1", "Aba 1", False)
-            INI.INIWrite(sPath, modo, "caption", tit1, False)
-            INI.INIWrite(sPath, modo, "telacheia", "sim", False)
-            INI.INIWrite(sPath, modo, "mantercheia", "sim", False)
-            INI.INIWrite(sPath, modo, GlobalVariables.LoginName & "_tabas", "True", False)
-            INI.INIWrite(sPath, modo, "isweb", nn.CheckBox1.Checked, False)
-            INI.INIWrite(sPath, modo, "grupo", nn.textbox6.Text, False)
+            INI.INIWrite(sPath, nomepasta, "tabpages", "1", False)
+            INI.INIWrite(sPath, nomepasta, "tabpages1", "Aba 1", False)
+            INI.INIWrite(sPath, nomepasta, "caption", tit1, False)
+            INI.INIWrite(sPath, nomepasta, "telacheia", "sim", False)
+            INI.INIWrite(sPath, nomepasta, "mantercheia", "sim", False)
+            INI.INIWrite(sPath, nomepasta, GlobalVariables.LoginName & "_tabas", "True", False)
+            INI.INIWrite(sPath, nomepasta, "isweb", nn.CheckBox1.Checked, False)
+            INI.INIWrite(sPath, nomepasta, "grupo", nn.textbox6.Text, False)
 
             Dim mmenu As AccordionControlElement = Nothing
             Dim grupo As String = nn.textbox6.Text
