@@ -531,7 +531,7 @@ Partial Class form1
                     Dim arquivo_local As String
                     Dim formatoDec As String = ""
 
-                    Dim ccali As Integer = 0
+                    Dim deltacriado As Integer = 0
                     Do While sr3.Peek() <> -1
                         arquivo_local = sr3.ReadLine()
                         If Trim(arquivo_local) <> "" Then
@@ -552,11 +552,11 @@ Partial Class form1
                                 Try
 
                                     ' Delta is registered only once, and only when some formula
-                                    ' mentions it; ccali blocks a second registration. It returns
+                                    ' mentions it; deltacriado blocks a second registration. It returns
                                     ' 0 when Val1 is 0 instead of dividing by zero.
-                                    If InStr(LCase(proc(1)), "delta") > 0 And ccali = 0 Then
+                                    If InStr(LCase(proc(1)), "delta") > 0 And deltacriado = 0 Then
                                         dcube1.Cube.CalcContext.Functions.Add("Delta(Val1, Val2)=if(Val1!=0, (Val2-Val1)/%Val1, 0)")
-                                        ccali = 1
+                                        deltacriado = 1
                                     End If
 
                                     dcube1.Cube.Facts.AddFormula(Trim(proc(0)), Replace(Trim(proc(1)), ";", ","))
