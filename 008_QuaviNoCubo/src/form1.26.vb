@@ -357,9 +357,9 @@ Partial Public Class form1
     End Sub
 
     Private Sub NovaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NovaToolStripMenuItem1.Click
-        Dim udf As String = InputBox(acha_idioma("Digite novo nome: ", Nothing, 0), "", tabp.Text)
-        If Trim(udf) <> "" Then
-            If existe(udf) Then Exit Sub
+        Dim novonome As String = InputBox(acha_idioma("Digite novo nome: ", Nothing, 0), "", tabp.Text)
+        If Trim(novonome) <> "" Then
+            If existe(novonome) Then Exit Sub
             ' The folder number is the tab count before Add plus one, which matches the 1-based
             ' number the new tab will have. The config backup is made only when that folder is
             ' new.
@@ -368,16 +368,16 @@ Partial Public Class form1
                 File.Copy(pconfig(), pconfig() & "_bkp", True)
             End If
 
-            TabControl1.TabPages.Add(udf)
+            TabControl1.TabPages.Add(novonome)
             ' vnometab is indexed by 1-based tab number, so the array must be larger than the tab
             ' count.
-            vnometab(TabControl1.TabPages.Count) = udf
+            vnometab(TabControl1.TabPages.Count) = novonome
             AddHandler TabControl1.TabPages(TabControl1.TabPages.Count - 1).DragEnter, New System.Windows.Forms.DragEventHandler(AddressOf TabPage1_DragEnter)
             AddHandler TabControl1.TabPages(TabControl1.TabPages.Count - 1).DragDrop, New System.Windows.Forms.DragEventHandler(AddressOf TabPage1_DragDrop)
 
             TabControl1.TabPages(TabControl1.TabPages.Count - 1).AllowDrop = True
             idioma(ContextMenuStrip5_tabp, gtela)
-            TabControl1.TabPages(TabControl1.TabPages.Count - 1).Name = udf
+            TabControl1.TabPages(TabControl1.TabPages.Count - 1).Name = novonome
             TabControl1.TabPages(TabControl1.TabPages.Count - 1).ContextMenuStrip = ContextMenuStrip5_tabp
 
 
@@ -385,20 +385,20 @@ Partial Public Class form1
             ' "tabpages" holds the total count, and "tabpages<n>" and "tabpages<n>_backcolor"
             ' describe tab n.
             INIWrite(spath, projeto, "tabpages", Trim(TabControl1.TabPages.Count), False)
-            INIWrite(spath, projeto, "tabpages" & Trim(TabControl1.TabPages.Count), udf, False)
+            INIWrite(spath, projeto, "tabpages" & Trim(TabControl1.TabPages.Count), novonome, False)
             INIWrite(spath, projeto, "tabpages" & Trim(TabControl1.TabPages.Count) & "_backcolor", "White", False)
             pnNavBar.Visible = True
         End If
     End Sub
 
     Private Sub RenomearToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RenomearToolStripMenuItem.Click
-        Dim udf As String = InputBox(acha_idioma("Digite novo nome: ", Nothing, 0), "", tabp.Text)
-        If Trim(udf) <> "" Then
-            If existe(udf) Then Exit Sub
-            tabp.Text = udf
+        Dim novonome As String = InputBox(acha_idioma("Digite novo nome: ", Nothing, 0), "", tabp.Text)
+        If Trim(novonome) <> "" Then
+            If existe(novonome) Then Exit Sub
+            tabp.Text = novonome
             ' The INI key and vnometab both use the 1-based number of the selected tab.
-            INIWrite(spath, projeto, "tabpages" & Trim(TabControl1.SelectedTabPageIndex + 1), udf, False)
-            vnometab(TabControl1.SelectedTabPageIndex + 1) = udf
+            INIWrite(spath, projeto, "tabpages" & Trim(TabControl1.SelectedTabPageIndex + 1), novonome, False)
+            vnometab(TabControl1.SelectedTabPageIndex + 1) = novonome
         End If
     End Sub
 
@@ -479,15 +479,15 @@ Partial Public Class form1
         ' Mono: ShowDialog disables every open form, this one too (the start has shown it), leaves it
         ' under form1 (brought to the front since) and enables the forms again only when the dialog
         ' closes, which this one never does: it hides. While shown it is enabled and on top.
-        Dim mono As EventHandler = Sub()
+        Dim habilitafiltro As EventHandler = Sub()
                                        For Each f As Form In Application.OpenForms
                                            f.Enabled = f Is Form_tfiltro OrElse Not Form_tfiltro.Visible
                                        Next
                                        Form_tfiltro.TopMost = Form_tfiltro.Visible
                                    End Sub
-        AddHandler Form_tfiltro.VisibleChanged, mono
+        AddHandler Form_tfiltro.VisibleChanged, habilitafiltro
         Form_tfiltro.ShowDialog()
-        RemoveHandler Form_tfiltro.VisibleChanged, mono
+        RemoveHandler Form_tfiltro.VisibleChanged, habilitafiltro
         ' The form was resized and given a border only for this dialog. Here it goes back to a
         ' borderless, zero-size form at 512,52.
         Form_tfiltro.FormBorderStyle = FormBorderStyle.None
