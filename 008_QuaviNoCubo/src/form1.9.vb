@@ -430,11 +430,11 @@ Partial Public Class form1
                     ' A value containing "_memo" means the query text lives in vgauge.memo. Its
                     ' lines are joined with spaces.
                     If InStr(LCase(vm), "_memo") > 0 Then
-                        Dim path13 As String = ""
-                        path13 = pastaprojeto & "\" & pasta & "\ini\" & vtab & "\" & vgauge & ".memo"
-                        If File.Exists(path13) Then
+                        Dim arqmemo As String = ""
+                        arqmemo = pastaprojeto & "\" & pasta & "\ini\" & vtab & "\" & vgauge & ".memo"
+                        If File.Exists(arqmemo) Then
                             Dim vi As String
-                            Dim MyFile As System.IO.StreamReader = New StreamReader(path13)
+                            Dim MyFile As System.IO.StreamReader = New StreamReader(arqmemo)
                             vm = ""
                             ' Read in all the text from the file.
                             Do While MyFile.Peek <> -1
