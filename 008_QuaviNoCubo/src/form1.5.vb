@@ -327,8 +327,7 @@ Partial Public Class form1
             ' Text other than True or False throws here. The outer Catch then skips everything up
             ' to closing the splash screen.
             perfildesenv = CBool(INIRead(spath, projeto, "perfiladm", "False", False, False))
-            Dim ocube2 = projeto
-            Dim cub = caminhocubo + "\" + ocube2
+            Dim cub = caminhocubo + "\" + projeto
 
             If System.IO.Directory.Exists(cub) = True Then
                 vmenu = True
