@@ -138,7 +138,7 @@ Partial Public Class form1
         End If
         If TypeOf rightcontrol Is Form_ccubex Then
             Dim form_ccube7 As Form_ccubex = New Form_ccubex
-            Dim form_ccube7n As Form_ccubex = CType(CType(tabp.Controls("form_ccubex"), Form), Form_ccubex)
+            Dim form_ccube7n As Form_ccubex = CType(tabp.Controls("form_ccubex"), Form_ccubex)
             vgauge = form_ccube7n.dcube1n(form_ccube7n).Name
             Dim frmc As New Form_bi
             frmc.ShowDialog()
