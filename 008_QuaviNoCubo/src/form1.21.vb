@@ -104,23 +104,23 @@ Partial Public Class form1
         Dim conexao As String = ""
         Dim nomeconexao As String = ""
 
-        Dim flag2 As String = INI.INIRead(vpath, vgauge, "datasource", "", False, False)
+        Dim fonte As String = INI.INIRead(vpath, vgauge, "datasource", "", False, False)
 
-        Dim flag22 As String = INI.INIRead(vpath, vgauge, "datasource2", "", False, False)
+        Dim fonte2 As String = INI.INIRead(vpath, vgauge, "datasource2", "", False, False)
 
         ' A datasource replaces whatever query came from "value". When its linked connection
         ' is set and differs from the current one, datasource2 is used instead, provided it is
         ' configured.
-        If Trim(flag2) <> "" Then 'preenche cubo com outro datasource
+        If Trim(fonte) <> "" Then 'preenche cubo com outro datasource
 
-            Dim conexvinc = decifrar(INI.INIRead(spath, projeto, flag2 + "_vinculacao", String.Empty, False, False))
+            Dim conexvinc = decifrar(INI.INIRead(spath, projeto, fonte + "_vinculacao", String.Empty, False, False))
 
             Dim conexatual As String = acha_conexao()
 
-            If Trim(conexvinc) <> "" And Trim(conexvinc) <> Trim(conexatual) And Trim(flag22) <> "" Then
-                flag2 = flag22
+            If Trim(conexvinc) <> "" And Trim(conexvinc) <> Trim(conexatual) And Trim(fonte2) <> "" Then
+                fonte = fonte2
 
-                conexvinc = decifrar(INI.INIRead(spath, projeto, flag22 + "_vinculacao", String.Empty, False, False))
+                conexvinc = decifrar(INI.INIRead(spath, projeto, fonte2 + "_vinculacao", String.Empty, False, False))
 
             End If
 
@@ -128,15 +128,15 @@ Partial Public Class form1
 
             ' Memo lookup order: the project datasources folder, then the pasta folder, then
             ' the tab's ini folder.
-            Dim arquivomemo As String = pastaprojeto + "\datasources\" + flag2 + ".memo"
+            Dim arquivomemo As String = pastaprojeto + "\datasources\" + fonte + ".memo"
 
             If System.IO.File.Exists(arquivomemo) = False Then
-                arquivomemo = pastaprojeto + "\" + pasta + "\" + flag2 + ".memo"
+                arquivomemo = pastaprojeto + "\" + pasta + "\" + fonte + ".memo"
 
             End If
 
             If System.IO.File.Exists(arquivomemo) = False Then
-                arquivomemo = pastaprojeto + "\" + pasta + "\ini\" + nabatual + "\" + flag2 + ".memo"
+                arquivomemo = pastaprojeto + "\" + pasta + "\ini\" + nabatual + "\" + fonte + ".memo"
 
             End If
 
@@ -161,7 +161,7 @@ Partial Public Class form1
             ' words.
             query = Trim(Replace(Replace(query, vbLf, ""), vbCr, ""))
 
-            nomeconexao = decifrar(INI.INIRead(spath, projeto, flag2 + "_nomeconexao", String.Empty, False, False))
+            nomeconexao = decifrar(INI.INIRead(spath, projeto, fonte + "_nomeconexao", String.Empty, False, False))
 
             conexao = decifrar(INI.INIRead(spath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
             tipoconc = decifrar(INI.INIRead(spath, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
@@ -401,32 +401,32 @@ Partial Public Class form1
             End If
 
 
-            flag2 = INI.INIRead(vpath, vgauge, "datasource", "", False, False)
-            flag22 = INI.INIRead(vpath, vgauge, "datasource2", "", False, False)
+            fonte = INI.INIRead(vpath, vgauge, "datasource", "", False, False)
+            fonte2 = INI.INIRead(vpath, vgauge, "datasource2", "", False, False)
 
-            If Trim(flag2) <> "" Then 'preenche cubo com outro datasource
+            If Trim(fonte) <> "" Then 'preenche cubo com outro datasource
 
 
-                Dim conexvinc = decifrar(INI.INIRead(spath, projeto, flag2 + "_vinculacao", String.Empty, False, False))
+                Dim conexvinc = decifrar(INI.INIRead(spath, projeto, fonte + "_vinculacao", String.Empty, False, False))
 
                 Dim conexatual As String = acha_conexao()
 
-                If Trim(conexvinc) <> "" And Trim(conexvinc) <> Trim(conexatual) And Trim(flag22) <> "" Then
-                    flag2 = flag22
+                If Trim(conexvinc) <> "" And Trim(conexvinc) <> Trim(conexatual) And Trim(fonte2) <> "" Then
+                    fonte = fonte2
 
-                    conexvinc = decifrar(INI.INIRead(spath, projeto, flag22 + "_vinculacao", String.Empty, False, False))
-
-                End If
-
-                Dim arquivomemo As String = pastaprojeto + "\datasources\" + flag2 + ".memo"
-
-                If System.IO.File.Exists(arquivomemo) = False Then
-                    arquivomemo = pastaprojeto + "\" + pasta + "\" + flag2 + ".memo"
+                    conexvinc = decifrar(INI.INIRead(spath, projeto, fonte2 + "_vinculacao", String.Empty, False, False))
 
                 End If
 
+                Dim arquivomemo As String = pastaprojeto + "\datasources\" + fonte + ".memo"
+
                 If System.IO.File.Exists(arquivomemo) = False Then
-                    arquivomemo = pastaprojeto + "\" + pasta + "\ini\" + nabatual + "\" + flag2 + ".memo"
+                    arquivomemo = pastaprojeto + "\" + pasta + "\" + fonte + ".memo"
+
+                End If
+
+                If System.IO.File.Exists(arquivomemo) = False Then
+                    arquivomemo = pastaprojeto + "\" + pasta + "\ini\" + nabatual + "\" + fonte + ".memo"
 
                 End If
 
@@ -441,7 +441,7 @@ Partial Public Class form1
                     sr.Close()
                 End If
 
-                nomeconexao = decifrar(INI.INIRead(spath, projeto, flag2 + "_nomeconexao", String.Empty, False, False))
+                nomeconexao = decifrar(INI.INIRead(spath, projeto, fonte + "_nomeconexao", String.Empty, False, False))
 
                 conexao = decifrar(INI.INIRead(spath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
 
