@@ -132,15 +132,15 @@ Partial Public Class form1
     End Sub
 
     Private Sub PlanilhasComBancoDeDadosToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim text_Open1 As New System.Diagnostics.Process
+        Dim proc As New System.Diagnostics.Process
         Dim endereco = INIRead(spath, projeto, "Planilhadados", "", False, False)
         ' A blank Planilhadados setting falls back to the default help page address.
         If Trim(endereco) <> "" Then
-            text_Open1.StartInfo.FileName = endereco
+            proc.StartInfo.FileName = endereco
         Else
-            text_Open1.StartInfo.FileName = "www.vendor.example/Quavino/Planilhadados/Planilhadados.html "
+            proc.StartInfo.FileName = "www.vendor.example/Quavino/Planilhadados/Planilhadados.html "
         End If
-        text_Open1.Start()
+        proc.Start()
     End Sub
 
     Private Sub ContextMenuStrip2_Closed(sender As Object, e As ToolStripDropDownClosedEventArgs)
