@@ -166,18 +166,18 @@ Partial Public Class admin
                             Dim novogrupo As Boolean
 
                             Dim v As String
-                            Dim ty As Boolean
+                            Dim novonacombo As Boolean
                             Dim grupo As AccordionControlElement
 
                             v = INI.INIRead(spathadm, "panel" & Trim(iprocc), "grupo", "", False, False)
 
                             ' Each group name is added once to both combo boxes, which therefore
                             ' keep the same list after the leading blank entry.
-                            ty = True
+                            novonacombo = True
                             For iy = 0 To nn.textbox6.Items.Count - 1
-                                If nn.textbox6.Items(iy) = v Then ty = False : Exit For
+                                If nn.textbox6.Items(iy) = v Then novonacombo = False : Exit For
                             Next
-                            If ty = True Then
+                            If novonacombo = True Then
                                 nn.textbox6.Items.Add(v)
                                 np.ComboBox4.Items.Add(v)
                             End If
