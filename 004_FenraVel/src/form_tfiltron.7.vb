@@ -29,8 +29,8 @@ Partial Class form_tfiltron
             ' popup does not hold one, so this only works for the CheckedComboBoxEdit popup
             ' layout.
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popupa(sender As Object, e As EventArgs) Handles listbox3a.Popup
@@ -38,8 +38,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
 
@@ -48,8 +48,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
 
@@ -58,8 +58,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popupd(sender As Object, e As EventArgs) Handles listbox3d.Popup
@@ -67,8 +67,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popupe(sender As Object, e As EventArgs) Handles listbox3e.Popup
@@ -76,8 +76,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popuph(sender As Object, e As EventArgs) Handles listbox3f.Popup
@@ -85,8 +85,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popupi(sender As Object, e As EventArgs) Handles listbox3i.Popup
@@ -94,8 +94,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     Private Sub listbox3_Popupj(sender As Object, e As EventArgs) Handles listbox3j.Popup
@@ -103,8 +103,8 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
 
@@ -117,17 +117,17 @@ Partial Class form_tfiltron
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            RemoveHandler nnn.ItemCheck, AddressOf list_ItemCheck
-            AddHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            RemoveHandler lista.ItemCheck, AddressOf list_ItemCheck
+            AddHandler lista.ItemCheck, AddressOf list_ItemCheck
         Else
             ' Removing the handler also clears what an earlier popup attached, because the popup
             ' list is reached the same way in both branches.
             Dim b = TryCast(sender, DevExpress.Utils.Win.IPopupControl)
             Dim pop = b.PopupWindow
             Dim pcc = pop.Controls.OfType(Of DevExpress.XtraEditors.PopupContainerControl).First
-            Dim nnn = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
-            RemoveHandler nnn.ItemCheck, AddressOf list_ItemCheck
+            Dim lista = pcc.Controls.OfType(Of DevExpress.XtraEditors.CheckedListBoxControl).First
+            RemoveHandler lista.ItemCheck, AddressOf list_ItemCheck
         End If
     End Sub
     ''' <summary>
