@@ -259,8 +259,8 @@ Partial Public Class form_tfiltron
                         End While
                         If INI.INIRead(sPath, projeto, "datelimite", "", False, False) <> "True" And Trim(INI.INIRead(sPath, projeto, "embranco", "", False, False)) <> "True" Then
                             If ListBox1.Items.Count > 0 Then
-                                Dim xcidade1 As Date = CDate(ListBox1.Items(0).ToString)
-                                Dim xcidade2 As Date = CDate(ListBox1.Items(ListBox1.Items.Count - 1).ToString)
+                                Dim xdata1 As Date = CDate(ListBox1.Items(0).ToString)
+                                Dim xdata2 As Date = CDate(ListBox1.Items(ListBox1.Items.Count - 1).ToString)
                             End If
                         End If
 
@@ -565,8 +565,8 @@ Partial Public Class form_tfiltron
             If Trim(tipo_formato) <> "integer" And Trim(tipo_formato) <> "string" Then
                 If INI.INIRead(sPath, projeto, "datelimite", "", False, False) <> "True" And Trim(INI.INIRead(sPath, projeto, "embranco", "", False, False)) <> "True" Then
                     If ListBox1.Items.Count > 0 Then
-                        Dim xcidade1 As Date = CDate(ListBox1.Items(0).ToString)
-                        Dim xcidade2 As Date = CDate(ListBox1.Items(ListBox1.Items.Count - 1).ToString)
+                        Dim xdata1 As Date = CDate(ListBox1.Items(0).ToString)
+                        Dim xdata2 As Date = CDate(ListBox1.Items(ListBox1.Items.Count - 1).ToString)
                     End If
                 End If
             End If
