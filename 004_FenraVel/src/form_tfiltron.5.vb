@@ -26,7 +26,7 @@ Partial Public Class form_tfiltron
                     pick2.EditValue = DateAdd(DateInterval.Day, x, Now)
                 Case 3
                     Dim ano As Integer
-                    Dim validator4 As String
+                    Dim maior As String
                     ' Verifique se o ano é bissexto.
                     If Year(Now) Mod 4 = 0 Then
                         ano = 29
@@ -34,8 +34,8 @@ Partial Public Class form_tfiltron
                         ano = 28
                     End If
                     Dim arrMeses() = {31, ano, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
-                    validator4 = DateSerial(Year(Now), Month(Now), arrMeses(Month(Now) - 1))
-                    pick2.EditValue = FormatDateTime(validator4, DateFormat.ShortDate)
+                    maior = DateSerial(Year(Now), Month(Now), arrMeses(Month(Now) - 1))
+                    pick2.EditValue = FormatDateTime(maior, DateFormat.ShortDate)
                     Dim menor As String = DateSerial(Year(Now), Month(Now), "01")
                     pick1.EditValue = FormatDateTime(menor, DateFormat.ShortDate)
                 Case 4
