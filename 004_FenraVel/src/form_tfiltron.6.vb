@@ -97,8 +97,7 @@ Partial Public Class form_tfiltron
             ' "LojaCentro".
             mfil = tfiltro.Text & listbox3.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro", "", False, False))
-                listbox3.Width = xlargura
+                listbox3.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro", "", False, False))
             End If
         Else
             listbox3.Visible = False
@@ -122,8 +121,7 @@ Partial Public Class form_tfiltron
             tfiltroa.Text = INI.INIRead(sPath, projeto, "nome_filtroa", "", False, False)
             mfil += "," & tfiltroa.Text & listbox3a.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_a", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_a", "", False, False))
-                listbox3a.Width = xlargura
+                listbox3a.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_a", "", False, False))
             End If
         Else
             listbox3a.Visible = False
@@ -151,8 +149,7 @@ Partial Public Class form_tfiltron
             tfiltrob.Text = INI.INIRead(sPath, projeto, "nome_filtrob", "", False, False)
             mfil += "," & tfiltrob.Text & listbox3b.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_b", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_b", "", False, False))
-                listbox3b.Width = xlargura
+                listbox3b.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_b", "", False, False))
             End If
         Else
             listbox3b.Visible = False
@@ -165,8 +162,7 @@ Partial Public Class form_tfiltron
             ' For this filter only, the width is applied before the list is built rather than
             ' after.
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_c", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_c", "", False, False))
-                listbox3c.Width = xlargura
+                listbox3c.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_c", "", False, False))
             End If
             If InStr(commandline, "args") = 0 Then
                 monta_list(listbox3c, mtabela, fil4, "c", minicial, tfiltroc)
@@ -204,8 +200,7 @@ Partial Public Class form_tfiltron
             tfiltrod.Text = INI.INIRead(sPath, projeto, "nome_filtrod", "", False, False)
             mfil += "," & tfiltrod.Text & listbox3d.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_d", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_d", "", False, False))
-                listbox3d.Width = xlargura
+                listbox3d.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_d", "", False, False))
             End If
         Else
             listbox3d.Visible = False
@@ -228,8 +223,7 @@ Partial Public Class form_tfiltron
             tfiltroe.Text = INI.INIRead(sPath, projeto, "nome_filtroe", "", False, False)
             mfil += "," & tfiltroe.Text & listbox3e.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_e", "", False, False)) Then
-                Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_e", "", False, False))
-                listbox3e.Width = xlargura
+                listbox3e.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_e", "", False, False))
             End If
         Else
             listbox3e.Visible = False
@@ -257,8 +251,7 @@ Partial Public Class form_tfiltron
                 tfiltrof.Text = INI.INIRead(sPath, projeto, "nome_filtroh", "", False, False)
                 mfil += "," & tfiltrof.Text & listbox3f.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_h", "", False, False)) Then
-                    Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_h", "", False, False))
-                    listbox3f.Width = xlargura
+                    listbox3f.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_h", "", False, False))
                 End If
             Else
                 listbox3f.Visible = False
@@ -286,8 +279,7 @@ Partial Public Class form_tfiltron
                 tfiltroi.Text = INI.INIRead(sPath, projeto, "nome_filtroi", "", False, False)
                 mfil += "," & tfiltroi.Text & listbox3i.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_i", "", False, False)) Then
-                    Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_i", "", False, False))
-                    listbox3i.Width = xlargura
+                    listbox3i.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_i", "", False, False))
                 End If
             Else
                 listbox3i.Visible = False
@@ -316,8 +308,7 @@ Partial Public Class form_tfiltron
                 tfiltroj.Text = INI.INIRead(sPath, projeto, "nome_filtroj", "", False, False)
                 mfil += "," & tfiltroj.Text & listbox3j.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_j", "", False, False)) Then
-                    Dim xlargura As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_j", "", False, False))
-                    listbox3j.Width = xlargura
+                    listbox3j.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_j", "", False, False))
                 End If
             Else
                 listbox3j.Visible = False

@@ -113,8 +113,7 @@ Partial Public Class form_tfiltron
             tfiltroa.Text = INI.INIRead(sPath, projeto, "nome_filtroa", "")
             ini_0 = ini_0 & "," & tfiltroa.Text & listbox3a.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_a", "")) Then
-                Dim wf As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_a", ""))
-                listbox3a.Width = wf
+                listbox3a.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_a", ""))
             End If
         Else
             listbox3a.Visible = False
@@ -138,8 +137,7 @@ Partial Public Class form_tfiltron
             ini_0 = ini_0 & "," & tfiltrob.Text & listbox3b.Text
 
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_b", "")) Then
-                Dim wf As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_b", ""))
-                listbox3b.Width = wf
+                listbox3b.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_b", ""))
             End If
 
         Else
@@ -154,8 +152,7 @@ Partial Public Class form_tfiltron
             ' For this filter the width is applied before monta_list runs, while the others apply
             ' it afterwards.
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_c", "")) Then
-                Dim w7 As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_c", ""))
-                listbox3c.Width = w7
+                listbox3c.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_c", ""))
             End If
 
             If InStr(Command, "args") = 0 Then
@@ -192,8 +189,7 @@ Partial Public Class form_tfiltron
             tfiltrod.Text = INI.INIRead(sPath, projeto, "nome_filtrod", "")
             ini_0 = ini_0 & "," & tfiltrod.Text & listbox3d.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_d", "")) Then
-                Dim wd As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_d", ""))
-                listbox3d.Width = wd
+                listbox3d.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_d", ""))
             End If
         Else
             listbox3d.Visible = False
@@ -218,8 +214,7 @@ Partial Public Class form_tfiltron
             tfiltroe.Text = INI.INIRead(sPath, projeto, "nome_filtroe", "")
             ini_0 = ini_0 & "," & tfiltroe.Text & listbox3e.Text
             If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_e", "")) Then
-                Dim we As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_e", ""))
-                listbox3e.Width = we
+                listbox3e.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_e", ""))
             End If
 
         Else
@@ -247,8 +242,7 @@ Partial Public Class form_tfiltron
                 tfiltrof.Text = INI.INIRead(sPath, projeto, "nome_filtroh", "")
                 ini_0 = ini_0 & "," & tfiltrof.Text & listbox3f.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_h", "")) Then
-                    Dim wf As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_h", ""))
-                    listbox3f.Width = wf
+                    listbox3f.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_h", ""))
                 End If
 
             Else
@@ -277,8 +271,7 @@ Partial Public Class form_tfiltron
                 tfiltroi.Text = INI.INIRead(sPath, projeto, "nome_filtroi", "")
                 ini_0 = ini_0 & "," & tfiltroi.Text & listbox3i.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_i", "")) Then
-                    Dim wf As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_i", ""))
-                    listbox3i.Width = wf
+                    listbox3i.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_i", ""))
                 End If
             Else
                 listbox3i.Visible = False
@@ -308,8 +301,7 @@ Partial Public Class form_tfiltron
                 tfiltroj.Text = INI.INIRead(sPath, projeto, "nome_filtroj", "")
                 ini_0 = ini_0 & "," & tfiltroj.Text & listbox3j.Text
                 If IsNumeric(INI.INIRead(sPath, projeto, "tam_filtro_j", "")) Then
-                    Dim wf As Integer = CInt(INI.INIRead(sPath, projeto, "tam_filtro_j", ""))
-                    listbox3j.Width = wf
+                    listbox3j.Width = CInt(INI.INIRead(sPath, projeto, "tam_filtro_j", ""))
                 End If
             Else
                 listbox3j.Visible = False
