@@ -366,8 +366,8 @@ Partial Public Class form_tfiltron
             End If
             Dim campos As String = ""
             Dim arr = Split(snull(Checked1.EditValue, ""), ",")
-            Dim someObject As Object = Checked1.Properties.Items.Count
-            If someObject = arr.Count And someObject > 0 Then
+            Dim qtitens As Object = Checked1.Properties.Items.Count
+            If qtitens = arr.Count And qtitens > 0 Then
                 'todos
                 campos = "Todos"
             Else

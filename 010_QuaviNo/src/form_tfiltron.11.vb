@@ -307,9 +307,9 @@ Partial Public Class form_tfiltron
 
         xtodas = Split(snull(Checked1.EditValue, ""), ",")
 
-        Dim xt1 = Checked1.Properties.Items.Count
+        Dim qtitens = Checked1.Properties.Items.Count
 
-        If xt1 = xtodas.Count And xt1 > 0 Then
+        If qtitens = xtodas.Count And qtitens > 0 Then
 
             naspas = "Todos"
 
