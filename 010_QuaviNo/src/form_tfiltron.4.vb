@@ -294,9 +294,9 @@ Partial Public Class form_tfiltron
                     listbox3x.CheckAll()
                 Else
                     If Trim(INI.INIRead(sPath, projeto, "todos_filtron" & sup, "", False, False)) <> "True" Then
-                        Dim ttt1 As Object = listbox3x.Properties.GetItems
-                        If ttt1.count > 0 Then
-                            listbox3x.SetEditValue(ttt1(0).Value)
+                        Dim itens As Object = listbox3x.Properties.GetItems
+                        If itens.count > 0 Then
+                            listbox3x.SetEditValue(itens(0).Value)
                         End If
                     End If
                 End If
