@@ -260,13 +260,13 @@ Partial Public Class project
     End Sub
 
     Sub salvar()
-        Dim xxx As Integer
+        Dim pos As Integer
 
-        For xxx = 1 To Len(TextBox1.Text)
+        For pos = 1 To Len(TextBox1.Text)
             ' Only ASCII letters, digits, "_" and "-" pass (codes 65-90, 97-122, 48-57), because
             ' the name becomes a folder, a config file name and an INI section. An empty name runs
             ' no iterations and passes.
-            If (Asc(Mid(TextBox1.Text, xxx, 1)) >= 97 And Asc(Mid(TextBox1.Text, xxx, 1)) <= 122) Or (Asc(Mid(TextBox1.Text, xxx, 1)) >= 65 And Asc(Mid(TextBox1.Text, xxx, 1)) <= 90) Or (Mid(TextBox1.Text, xxx, 1) = "_") Or (Mid(TextBox1.Text, xxx, 1) = "-") Or (Asc(Mid(TextBox1.Text, xxx, 1)) >= 48 And Asc(Mid(TextBox1.Text, xxx, 1)) <= 57) Then
+            If (Asc(Mid(TextBox1.Text, pos, 1)) >= 97 And Asc(Mid(TextBox1.Text, pos, 1)) <= 122) Or (Asc(Mid(TextBox1.Text, pos, 1)) >= 65 And Asc(Mid(TextBox1.Text, pos, 1)) <= 90) Or (Mid(TextBox1.Text, pos, 1) = "_") Or (Mid(TextBox1.Text, pos, 1) = "-") Or (Asc(Mid(TextBox1.Text, pos, 1)) >= 48 And Asc(Mid(TextBox1.Text, pos, 1)) <= 57) Then
             Else
                 MessageBox.Show(ActiveForm, "Atenção, o nome do projeto nao pode conter acentos, espaços ou qualquer caracter especial!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
