@@ -282,9 +282,9 @@ Public Class frmStyle
         ' used.
         Dim nome_tabela As String = "Tabpage" & Microsoft.VisualBasic.Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim zz As Integer = Trim(acha_tabn(tabp.Text))
-            If zz > 0 Then
-                nome_tabela = "Tabpage" & Microsoft.VisualBasic.Trim(zz)
+            Dim tabn As Integer = Trim(acha_tabn(tabp.Text))
+            If tabn > 0 Then
+                nome_tabela = "Tabpage" & Microsoft.VisualBasic.Trim(tabn)
             End If
         Catch ex As Exception
 
@@ -357,14 +357,14 @@ Public Class frmStyle
                     Try
 
 
-                        Dim diviva As Object = 1
+                        Dim fator As Object = 1
                         ' Stored values are fractions for "_variation" fields: 0.15 on disk shows
                         ' as 15. Save divides by 100 on the same condition.
                         If InStr(LCase(campox), "_variation") > 0 Then
-                            diviva = 100
+                            fator = 100
                         End If
                         If IsNumeric(cadeia_quebrada(2)) Then
-                            ri = Trim(cadeia_quebrada(2)) * diviva
+                            ri = Trim(cadeia_quebrada(2)) * fator
                         Else
                             ri = cadeia_quebrada(2)
                         End If
@@ -373,7 +373,7 @@ Public Class frmStyle
                         If Trim(cadeia_quebrada(3)) <> "" Then
                             ' The value is trimmed, and multiplied only when it is numeric.
                             va = Trim(cadeia_quebrada(3))
-                            If IsNumeric(va) Then va = va * diviva
+                            If IsNumeric(va) Then va = va * fator
                         End If
                         vb = ""
                         If UBound(cadeia_quebrada) >= 11 Then
@@ -464,9 +464,9 @@ Public Class frmStyle
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
         Dim nome_tabela As String = "Tabpage" & Microsoft.VisualBasic.Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim zz As Integer = Trim(acha_tabn(tabp.Text))
-            If zz > 0 Then
-                nome_tabela = "Tabpage" & Microsoft.VisualBasic.Trim(zz)
+            Dim tabn As Integer = Trim(acha_tabn(tabp.Text))
+            If tabn > 0 Then
+                nome_tabela = "Tabpage" & Microsoft.VisualBasic.Trim(tabn)
             End If
         Catch ex As Exception
 
