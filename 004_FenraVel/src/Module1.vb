@@ -347,12 +347,12 @@ Partial Module Module1
                 Try
                     conn = oconexao(xstring(""), "", acha_conexao(""))
                     dr = ExecutaSQLDataReader(nform.repc(nform.repq(sql), "", Nothing, Nothing), xstring(""), acha_conexao(""), True, conn, "")
-                    Dim rowsss As DataTable = dr.GetSchemaTable
+                    Dim esquema As DataTable = dr.GetSchemaTable
                     ' The schema table is taken before the reader and connection are closed, since
                     ' ExecutaSQLDataReader leaves closing to its caller.
                     dr.close()
                     conn.close()
-                    Dim i As Integer = rowsss.Rows.Count
+                    Dim i As Integer = esquema.Rows.Count
                     Dim j As Integer = 0
                     ' And binds tighter than Or. The warning appears when the columns exceed
                     ' conteudo + numeros, or when no column came back although some were expected.
@@ -1382,8 +1382,7 @@ Partial Module Module1
         Return string1
     End Function
     Public Function pparceiro(ByVal pat As String, Optional ByVal promodulo1 As String = "") As String
-        Dim s As String = pat
-        Return s
+        Return pat
     End Function
     Public Function acha_pass(x() As String) As String
         Dim cpass As String = ""
@@ -1453,14 +1452,10 @@ Partial Module Module1
         Return tult
     End Function
     Public Function pconfigp() As String
-        Dim xsql As String
-        xsql = pastaprojeto & "\Configs\configp_" & projeto & ".ini"
-        Return xsql
+        Return pastaprojeto & "\Configs\configp_" & projeto & ".ini"
     End Function
     Public Function pconfig() As String
-        Dim xsql As String
-        xsql = pastaprojeto & "\Configs\config_" & projeto & ".ini"
-        Return xsql
+        Return pastaprojeto & "\Configs\config_" & projeto & ".ini"
     End Function
     ''' <summary>
     ''' A set dll_tab selects that tabpage's layout; otherwise the selected tab is used. As side

@@ -1676,8 +1676,7 @@ Module Module1
         Return ods
     End Function
     Public Function pparceiro(ByVal pat As String, Optional promodulo1 As String = "") As String
-        Dim pg As String = pat
-        Return pg
+        Return pat
     End Function
     ''' <summary>
     ''' Returns the first "/"-separated argument containing "pass1" (case-insensitive), minus its
