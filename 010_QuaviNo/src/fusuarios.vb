@@ -308,7 +308,7 @@ Public Class fusuarios
             tabn = ""
             If CheckBox40.Checked Then
                 If CheckBox8.Checked = False Then
-                    If MsgBox(acha_idioma("Existe ao menos 1 usuario com perfil Admnistrador?"), 4) = 7 Then
+                    If MsgBox(acha_idioma("Existe ao menos 1 usuario com perfil Admnistrador?"), MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         MsgBox(acha_idioma("Operação cancelada!"))
                         Exit Sub
                     End If
