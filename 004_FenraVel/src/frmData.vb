@@ -99,17 +99,17 @@ Public Class frmData
         For i As Integer = 0 To UBound(titulo)
             ' Captions that come back blank get no row and are never saved.
             If Trim(titulo(i)) <> "" Then
-                Dim letras() As String
+                Dim row() As String
                 If CheckBox1.Checked Then
 
                     ' Each array must match the column count: two values, or three with the
                     ' position column.
-                    letras = {titulo(i), "False", acha_idioma("Fora do Cubo", Nothing, 0)}
+                    row = {titulo(i), "False", acha_idioma("Fora do Cubo", Nothing, 0)}
                 Else
-                    letras = {titulo(i), "False"}
+                    row = {titulo(i), "False"}
 
                 End If
-                GridView1.Rows.Add(letras)
+                GridView1.Rows.Add(row)
             End If
         Next
 

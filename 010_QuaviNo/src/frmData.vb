@@ -14,8 +14,8 @@ Public Class frmData
         ' or saved choices will not reload.
         Dim p As String = "Tabpage" + Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim q = CInt(Trim(acha_tabn(tabp.Text)))
-            If q > 0 Then p = "Tabpage" + Trim(q)
+            Dim tabn = CInt(Trim(acha_tabn(tabp.Text)))
+            If tabn > 0 Then p = "Tabpage" + Trim(tabn)
         Catch ex As Exception
         End Try
         If Not Directory.Exists(pastaprojeto + "\" + pasta + "\ini\" + p) Then
@@ -80,14 +80,14 @@ Public Class frmData
         End If
         Dim p As String = "Tabpage" + Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim q = CInt(Trim(acha_tabn(tabp.Text)))
-            If q > 0 Then p = "Tabpage" + Trim(q)
+            Dim tabn = CInt(Trim(acha_tabn(tabp.Text)))
+            If tabn > 0 Then p = "Tabpage" + Trim(tabn)
         Catch ex As Exception
         End Try
         label4.Text = vgauge
         label56.Text = "Tabpage" & (form1.TabControl1.SelectedTabPageIndex + 1)
         ' dados(12) gives 13 slots, indexes 0 to 12.
-        Dim dados(12), idades() As String
+        Dim dados(12), row() As String
 
         dados(0) = acha_idioma("Ano", Nothing, 0)
         dados(1) = acha_idioma("Mes", Nothing, 0)
@@ -106,11 +106,11 @@ Public Class frmData
             ' Blank translations produce no row, so the grid can have fewer than 13 rows.
             If Trim(dados(i)) <> "" Then
                 If CheckBox1.Checked Then
-                    idades = {dados(i), "False", acha_idioma("Fora do Cubo", Nothing, 0)}
+                    row = {dados(i), "False", acha_idioma("Fora do Cubo", Nothing, 0)}
                 Else
-                    idades = {dados(i), "False"}
+                    row = {dados(i), "False"}
                 End If
-                Me.GridView1.Rows.Add(idades)
+                Me.GridView1.Rows.Add(row)
             End If
         Next
         Dim filePath As String = pastaprojeto + "\" + pasta + "\ini\" + p + "\" + Me.label4.Text _
