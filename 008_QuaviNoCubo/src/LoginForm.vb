@@ -21,17 +21,17 @@ Public Class LoginForm
             local_O = Application.StartupPath & "\Configs\config_" & projeto & ".ini"
         End If
 
-        Dim logo1 As String = INIRead(local_O, projeto, "logo2", "")
-        Dim logo2 = INIRead(local_O, projeto, "logo1", "")
+        Dim logo2 As String = INIRead(local_O, projeto, "logo2", "")
+        Dim logo1 = INIRead(local_O, projeto, "logo1", "")
 
-        If File.Exists(pastaprojeto & "\images\" & logo1) Then
-            PictureBox.Load(pastaprojeto & "\images\" & logo1)
-        ElseIf File.Exists(pastaprojeto & "\images\" & logo2) Then
+        If File.Exists(pastaprojeto & "\images\" & logo2) Then
             PictureBox.Load(pastaprojeto & "\images\" & logo2)
-        ElseIf File.Exists(pastaprojeto & "\" & logo1) Then
-            PictureBox.Load(pastaprojeto & "\" & logo1)
+        ElseIf File.Exists(pastaprojeto & "\images\" & logo1) Then
+            PictureBox.Load(pastaprojeto & "\images\" & logo1)
         ElseIf File.Exists(pastaprojeto & "\" & logo2) Then
             PictureBox.Load(pastaprojeto & "\" & logo2)
+        ElseIf File.Exists(pastaprojeto & "\" & logo1) Then
+            PictureBox.Load(pastaprojeto & "\" & logo1)
         ElseIf File.Exists(pastaprojeto & "\" & projeto & "\logotipo_icone.png") Then
             PictureBox.Load(pastaprojeto & "\" & projeto & "\logotipo_icone.png")
         ElseIf File.Exists(pastaprojeto & "\logotipo_icone.png") Then
