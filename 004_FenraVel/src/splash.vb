@@ -19,8 +19,8 @@ Public Class splash
     Private ambi As String = ""
     Private Sub fm_main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DeserializationSettings.RegisterTrustedAssembly("System.Data, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089")
-        Dim Region As IntPtr = New IntPtr(CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 50, 50))
-        Me.Region = System.Drawing.Region.FromHrgn(Region)
+        Dim hrgn As IntPtr = New IntPtr(CreateRoundRectRgn(0, 0, Me.Width, Me.Height, 50, 50))
+        Me.Region = System.Drawing.Region.FromHrgn(hrgn)
         Me.FormBorderStyle = FormBorderStyle.None
         Dim spath As String = pastaprojeto & "\configs\menuBI_config.ini"
         ambi = INIRead(spath, "MenuBI", "caption")
