@@ -20,7 +20,7 @@ Public Class form_transparencia
         If img1 IsNot src Then src.Dispose()
         Dim page = nform.TabControl1.TabPages(nform.TabControl1.SelectedTabPageIndex)
         Dim oldImg As Image = page.BackgroundImage
-        page.BackgroundImage = CType(img1, Bitmap)
+        page.BackgroundImage = img1
         If oldImg IsNot Nothing AndAlso oldImg IsNot img1 Then oldImg.Dispose()
         ' Slider steps are tenths, e.g. 7 gives 0.7; the text follows the current culture,
         ' matching CDbl on load.
