@@ -103,10 +103,10 @@ Public Class form_usernew
     Sub limpa()
         Text1.Text = ""
         For i As Integer = 0 To list6.Items.Count - 1
-            CType(list6, BaseListBoxControl).SetSelected(i, False)
+            list6.SetSelected(i, False)
         Next
         For i As Integer = 0 To Listbox1.Items.Count - 1
-            CType(Listbox1, BaseListBoxControl).SetSelected(i, False)
+            Listbox1.SetSelected(i, False)
         Next
     End Sub
     Private Sub text2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles text2.SelectedIndexChanged
@@ -235,13 +235,13 @@ Public Class form_usernew
                     Listbox1.Items.Clear()
                     For ii As Integer = 0 To UBound(listaDeProjeto)
                         Listbox1.Items.Add(listaDeProjeto(ii))
-                        CType(Listbox1, BaseListBoxControl).SetSelected(Listbox1.Items.Count - 1, True)
+                        Listbox1.SetSelected(Listbox1.Items.Count - 1, True)
                     Next
                 Else
                     For i As Integer = 0 To Listbox1.Items.Count - 1
                         For ii As Integer = 0 To UBound(listaDeProjeto)
                             If Trim(Listbox1.Items(i)) = Trim(listaDeProjeto(ii)) Then
-                                CType(Listbox1, BaseListBoxControl).SetSelected(i, True)
+                                Listbox1.SetSelected(i, True)
                             End If
                         Next
                     Next
@@ -449,11 +449,11 @@ Public Class form_usernew
             End If
             sq.Text = "delete from projetos where usuario='" & sqltexto(text2.Text) & "' or usuario='" & sqltexto(cifrar(text2.Text)) & "'"
             ExecutaSQLScalar(sq, con1, , pr_tip)
-            For i As Integer = 0 To CType(Listbox1, BaseListBoxControl).SelectedItems.Count - 1
+            For i As Integer = 0 To Listbox1.SelectedItems.Count - 1
                 sq = New TextBox
-                sq.Text = "Insert into projetos (usuario, nomeprojeto) values ('" & sqltexto(text2.Text) & "','" & sqltexto(CType(Listbox1, BaseListBoxControl).SelectedItems(i)) & "')"
+                sq.Text = "Insert into projetos (usuario, nomeprojeto) values ('" & sqltexto(text2.Text) & "','" & sqltexto(Listbox1.SelectedItems(i)) & "')"
                 ExecutaSQLScalar(sq, con1, , pr_tip)
-                grava_auditoria("", "", GlobalVariables.LoginName, "Permissões alteradas ou nao: usuario: " & text2.Text & " projeto: " & CType(Listbox1, BaseListBoxControl).SelectedItems(i))
+                grava_auditoria("", "", GlobalVariables.LoginName, "Permissões alteradas ou nao: usuario: " & text2.Text & " projeto: " & Listbox1.SelectedItems(i))
             Next
             If Tag = "primm" Or Tag = "primeiro" Then
                 If Tag = "primeiro" Then
@@ -742,8 +742,8 @@ Public Class form_usernew
     End Sub
     Function selecionado(txt As String) As Boolean
         selecionado = False
-        For i As Integer = 0 To CType(list6, BaseListBoxControl).SelectedItems.Count - 1
-            If CType(list6, BaseListBoxControl).SelectedItems(i) = txt Then
+        For i As Integer = 0 To list6.SelectedItems.Count - 1
+            If list6.SelectedItems(i) = txt Then
                 selecionado = True
                 Exit For
             End If
@@ -790,14 +790,14 @@ Public Class form_usernew
                 listaaut = Split(sq, ",")
                 For j As Integer = 0 To UBound(listaaut)
                     If Trim(text2.Text) = Trim(listaaut(j)) Then
-                        CType(list6, BaseListBoxControl).SetSelected(i, True)
+                        list6.SetSelected(i, True)
                         Exit For
                     Else
-                        CType(list6, BaseListBoxControl).SetSelected(i, False)
+                        list6.SetSelected(i, False)
                     End If
                 Next
             Else
-                CType(list6, BaseListBoxControl).SetSelected(i, False)
+                list6.SetSelected(i, False)
             End If
 
         Next
