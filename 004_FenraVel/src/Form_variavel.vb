@@ -91,8 +91,7 @@ Public Class Form_variavel
 
     Private Sub CheckEdit2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckEdit2.CheckedChanged
         CheckEdit2.Enabled = False : CheckEdit1.Enabled = False
-        Dim txt As String = " and " & Trim(TextBox6.Text) & "='#planil#'"
-        TextBox1.Text = TextBox1.Text & txt
+        TextBox1.Text = TextBox1.Text & " and " & Trim(TextBox6.Text) & "='#planil#'"
     End Sub
     Private Sub CheckEdit3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckEdit3.CheckedChanged
         CheckEdit3.Enabled = False

@@ -91,8 +91,7 @@ Public Class Form_variavel
         CheckEdit2.Enabled = False
         CheckEdit1.Enabled = False
 
-        Dim tx = " and " & Trim(TextBox6.Text) & "='#planil#'"
-        TextBox1.Text = TextBox1.Text & tx
+        TextBox1.Text = TextBox1.Text & " and " & Trim(TextBox6.Text) & "='#planil#'"
     End Sub
 
     Private Sub CheckEdit3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckEdit3.CheckedChanged
