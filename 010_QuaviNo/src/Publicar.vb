@@ -37,7 +37,7 @@ Public Class Publicar
             ElseIf RadioButton2.Checked = True Then
                 Dim local1 As String
                 Dim baix(), sp() As String
-                Dim lines As Integer
+                Dim x As Integer
                 local1 = INIRead(sPath, projeto, "lsite", "", False, False)
                 ' This Return is inside the Try, so Finally still re-enables the button and resets
                 ' the cursor.
@@ -49,12 +49,12 @@ Public Class Publicar
                 If File.Exists(Application.StartupPath & "\temp\versao.txt") Then
                     baix = File.ReadAllLines(Application.StartupPath & "\temp\versao.txt")
                     Dim achou As Boolean = False
-                    For lines = 0 To baix.Length - 1
-                        sp = Split(baix(lines), ",")
+                    For x = 0 To baix.Length - 1
+                        sp = Split(baix(x), ",")
                         ' The first field is trimmed and lowercased before it is compared with
                         ' projeto, also lowercased. If no line matches, a new entry is appended.
                         If Trim(LCase(sp(0))) = LCase(projeto) Then
-                            baix(lines) = projeto & "," & Now
+                            baix(x) = projeto & "," & Now
                             achou = True
                         End If
                     Next
@@ -64,13 +64,13 @@ Public Class Publicar
                     End If
                     File.WriteAllLines(Application.StartupPath & "\temp\versao.txt", baix)
                 ElseIf File.Exists(Application.StartupPath & "\versao.txt") Then
-                    Dim lsitem As New StreamWriter(Application.StartupPath & "\temp\versao.txt", True)
-                    lsitem.WriteLine(projeto & "," & Now)
-                    lsitem.Close()
+                    Dim objWriter As New StreamWriter(Application.StartupPath & "\temp\versao.txt", True)
+                    objWriter.WriteLine(projeto & "," & Now)
+                    objWriter.Close()
                 Else
-                    Dim lsitem As New StreamWriter(Application.StartupPath & "\temp\versao.txt", False)
-                    lsitem.WriteLine(projeto & "," & Now)
-                    lsitem.Close()
+                    Dim objWriter As New StreamWriter(Application.StartupPath & "\temp\versao.txt", False)
+                    objWriter.WriteLine(projeto & "," & Now)
+                    objWriter.Close()
                 End If
                 MsgBox("Projeto pronto para subir no local: " & local1 & vbCr &
                        "Suba os arquivos: " & vbCr &
