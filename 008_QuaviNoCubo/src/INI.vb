@@ -39,9 +39,9 @@ Module INI
                             posfim = InStr(line, "]")
                             ' For "[Main]" posfim is 6, so Mid takes 4 characters from position 2:
                             ' "Main".
-                            Dim bu = Trim(Mid(line, 2, posfim - 2))
-                            pos = InStr(LCase(bu), "_")
-                            If Trim(LCase(bu)) = Trim(LCase(SectionName)) Then
+                            Dim secc = Trim(Mid(line, 2, posfim - 2))
+                            pos = InStr(LCase(secc), "_")
+                            If Trim(LCase(secc)) = Trim(LCase(SectionName)) Then
                                 inside = True
                             End If
                         Else
@@ -114,9 +114,9 @@ Module INI
                                     Return DefaultValue
                                 End If
                                 posfim = InStr(line, "]")
-                                Dim bu = Trim(Mid(line, 2, posfim - 2))
-                                pos = InStr(LCase(bu), "_")
-                                If Trim(LCase(bu)) = Trim(LCase(SectionName)) Then
+                                Dim secc = Trim(Mid(line, 2, posfim - 2))
+                                pos = InStr(LCase(secc), "_")
+                                If Trim(LCase(secc)) = Trim(LCase(SectionName)) Then
                                     inside = True
                                 End If
                             Else
