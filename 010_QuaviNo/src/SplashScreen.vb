@@ -31,17 +31,17 @@ Public NotInheritable Class SplashScreen
             End Try
 
 
-            Dim abt1 As Object
+            Dim arrayparametros As Object
             ' For "edit/ demo", modo is "edit" and projeto is "demo"; without a slash projeto is
             ' left unchanged.
-            abt1 = Split(Command(), "/")
+            arrayparametros = Split(Command(), "/")
 
-            If UBound(abt1) >= 1 And Command() <> "" Then
-                projeto = Trim(abt1(1))
+            If UBound(arrayparametros) >= 1 And Command() <> "" Then
+                projeto = Trim(arrayparametros(1))
             End If
 
             If Command() <> "" Then
-                modo = abt1(0)
+                modo = arrayparametros(0)
             End If
 
             If projeto = String.Empty Then
