@@ -22,12 +22,12 @@ Public Class fusuarios
             le_users(conexaou)
             lines = Nothing
             Dim stabpages As String
-            Dim aas, i As Integer
+            Dim sval, i As Integer
             stabpages = INIRead(spath, projeto, "tabpages", "")
-            aas = Val(stabpages)
-            If aas = 0 Then aas = 1
+            sval = Val(stabpages)
+            If sval = 0 Then sval = 1
             List6.Items.Clear()
-            For i = 1 To aas
+            For i = 1 To sval
                 If Not Trim(INIRead(spath, projeto, "tabpages" & Trim(i), "")) = "" Then List6.Items.Add(Trim(INIRead(spath, projeto, "tabpages" & Trim(i), "")))
             Next
 
