@@ -640,7 +640,7 @@ Public Class form_usernew
         sp = pastaprojeto & "\Configs\config_" & ComboBox2.SelectedItem & ".ini"
         spp = pastaprojeto & "\Configs\configp_" & ComboBox2.SelectedItem & ".ini"
         sq = ""
-        Dim cone1, dread, tabs
+        Dim cone1, dread, arr
         Dim left3, left1, left2 As String
         Dim escontain As Boolean
         For i As Integer = 0 To list6.Items.Count - 1
@@ -666,9 +666,9 @@ Public Class form_usernew
                     saut = text2.Text
                 Else
                     escontain = False
-                    tabs = Split(saut, ",")
-                    For j As Integer = 0 To UBound(tabs)
-                        If Trim(tabs(j)) = Trim(text2.Text) Then
+                    arr = Split(saut, ",")
+                    For j As Integer = 0 To UBound(arr)
+                        If Trim(arr(j)) = Trim(text2.Text) Then
                             escontain = True
                             Exit For
                         End If
@@ -681,15 +681,15 @@ Public Class form_usernew
                 escontain = False
                 Dim ja As String
                 ja = ""
-                tabs = Split(saut, ",")
-                For j As Integer = 0 To UBound(tabs)
+                arr = Split(saut, ",")
+                For j As Integer = 0 To UBound(arr)
                     If Trim(ja) <> "" Then
                         ja = ja & ","
                     End If
-                    If Trim(tabs(j)) = Trim(text2.Text) Then
+                    If Trim(arr(j)) = Trim(text2.Text) Then
                         escontain = True
                     Else
-                        ja = ja & tabs(j)
+                        ja = ja & arr(j)
                     End If
                 Next
                 If escontain Then
