@@ -1221,13 +1221,11 @@ Partial Module Module1
     ''' </summary>
     Public Function ExecutaSQLDataReader(ByVal sql As String, ByVal constring As String, ByVal tipo2 As String, ByVal mostra As Boolean, ByVal conn As Object, Optional ByVal vlogin As String = "")
         Dim command = ocommand(sql, conn, "", "", tipo2)
-        Dim dr
         Try
             ' CommandTimeout is in seconds, and 99999999 is roughly three years.
             command.CommandTimeout = 99999999
             conn.Open()
-            dr = odatareader(command, tipo2)
-            Return dr
+            Return odatareader(command, tipo2)
         Catch ex As Exception
             grava_log("erro sqldatareader= ", sql, ex.ToString)
             If conn IsNot Nothing Then conn.Close()

@@ -1503,10 +1503,8 @@ Module Module1
 
         Try
 
-            Dim dr As Object = odatareader(sqlOP, tipo2)
-
             'retorna o valor de DataReader DR
-            ExecutaSQLDataReader = dr
+            ExecutaSQLDataReader = odatareader(sqlOP, tipo2)
         Catch Exc As Exception
 
             grava_log("erro sqldatareader= ", sql, Exc.ToString)
