@@ -165,16 +165,16 @@ Partial Public Class form_tfiltron
         vtem = True
         ' This is the fallback when acha_tabn fails or returns 0. A selected index of 2 gives
         ' "Tabpages3".
-        Dim Tabcontrol As String = "Tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
+        Dim tabs1 As String = "Tabpages" & Trim(nform.TabControl1.SelectedTabPageIndex + 1)
         Try
             Dim ntab As Integer = Trim(acha_tabn(tabp.Text))
             If ntab > 0 Then
-                Tabcontrol = "Tabpages" & Trim(ntab)
+                tabs1 = "Tabpages" & Trim(ntab)
             End If
         Catch ex As Exception
 
         End Try
-        Dim cfiltros As String = Trim(INIRead(sPath, projeto, Tabcontrol & "_filtros"))
+        Dim cfiltros As String = Trim(INIRead(sPath, projeto, tabs1 & "_filtros"))
         If Trim(cfiltros) <> "" Then
             ' Entries are trimmed, so "Filtro 2, Filtro 5" excludes filtroa and filtrod.
             Dim gf() As String = Split(cfiltros, ",")
