@@ -185,9 +185,9 @@ Partial Public Class form_tfiltron
                     End If
 
                     For i As Integer = 0 To dsd.Dashboard.DataSources.Count - 1
-                        Dim ddarea As String
-                        ddarea = dsd.Dashboard.DataSources(i).Name
-                        ComboBox2.Items.Add(ddarea)
+                        Dim fonte As String
+                        fonte = dsd.Dashboard.DataSources(i).Name
+                        ComboBox2.Items.Add(fonte)
                     Next
 
                 End If

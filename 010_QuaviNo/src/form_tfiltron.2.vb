@@ -168,9 +168,9 @@ Partial Public Class form_tfiltron
 
                     Dim i As Integer = 0
                     For i = 0 To CInt(dx.Dashboard.DataSources.Count - 1)
-                        Dim d2 As String
-                        d2 = dx.Dashboard.DataSources(i).Name
-                        ComboBox2.Items.Add(d2)
+                        Dim fonte As String
+                        fonte = dx.Dashboard.DataSources(i).Name
+                        ComboBox2.Items.Add(fonte)
                     Next
 
 
