@@ -195,8 +195,8 @@ Partial Module Module1
     Public Function acha_id(ByVal txt As String, ByVal g As String, ByVal tb As String) As String
         Dim v As String = ""
         Dim m As String = INI.INIRead(pconfig, projeto, "tabpages", "", 0, 0)
-        Dim itab As Integer
-        Dim tabn As String = ""
+        Dim posfim As Integer
+        Dim nomegrupo As String = ""
         Dim vlinha As String = ""
         For i As Integer = 1 To Val(m)
             Dim arq As String = pastaprojeto & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini"
@@ -205,18 +205,18 @@ Partial Module Module1
                 Do While objReader.Peek() <> -1
                     vlinha = objReader.ReadLine()
                     If Mid(vlinha, 1, 1) = "[" Then
-                        itab = InStr(vlinha, "]")
-                        ' Section lines must close with "]": "[campo1]" gives itab 8 and the name
+                        posfim = InStr(vlinha, "]")
+                        ' Section lines must close with "]": "[campo1]" gives posfim 8 and the name
                         ' "campo1". A line starting with "[" but lacking "]" makes Mid raise.
-                        tabn = Trim(Mid(vlinha, 2, itab - 2))
+                        nomegrupo = Trim(Mid(vlinha, 2, posfim - 2))
                         ' Sections with a blank value are ignored even when their id matches.
-                        If Trim(INI.INIRead(arq, tabn, "value", "", 0, 0)) <> "" Then
-                            If Trim(INI.INIRead(arq, tabn, "id", "", 0, 0)) = Trim(txt) Then
-                                If Trim(tb) <> Trim(tabn) Or Trim(g) <> Trim("Tabpage" & Trim(i)) Then
+                        If Trim(INI.INIRead(arq, nomegrupo, "value", "", 0, 0)) <> "" Then
+                            If Trim(INI.INIRead(arq, nomegrupo, "id", "", 0, 0)) = Trim(txt) Then
+                                If Trim(tb) <> Trim(nomegrupo) Or Trim(g) <> Trim("Tabpage" & Trim(i)) Then
                                     ' Exit For leaves both loops, so the reader must be closed
                                     ' here as well as after the Do loop.
                                     objReader.Close()
-                                    v = tabn & " (Tabpage" & Trim(i) & ")"
+                                    v = nomegrupo & " (Tabpage" & Trim(i) & ")"
                                     Exit For
                                 End If
                             End If

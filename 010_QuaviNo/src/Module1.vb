@@ -154,7 +154,7 @@ Module Module1
     ''' none or when tabpages is blank (Val gives 0).
     ''' </summary>
     Public Function acha_id(ByVal txt As String, g As String, tb As String) As String
-        Dim somatxt As Integer
+        Dim posfim As Integer
         Dim line_read As String
         Dim nomegrupo As String
         Dim tpages As String
@@ -179,10 +179,10 @@ Module Module1
                     line_read = file.ReadLine()
 
                     If Mid(line_read, 1, 1) = "[" Then
-                        somatxt = InStr(line_read, "]")
+                        posfim = InStr(line_read, "]")
                         ' "[name]" gives "name". This assumes each header line has its closing
                         ' bracket.
-                        nomegrupo = Trim(Mid(line_read, 2, somatxt - 2))
+                        nomegrupo = Trim(Mid(line_read, 2, posfim - 2))
 
                         If Trim(INIRead(conf, nomegrupo, "value")) <> "" Then
                             If Trim(INIRead(conf, nomegrupo, "id")) = Trim(txt) Then
