@@ -341,7 +341,7 @@ Partial Module Module1
     Public Function valida(ByVal sql As String, ByVal conteudo As Integer, ByVal numeros As Integer) As Boolean
         Dim v As Boolean = True
         If InStr(LCase(sql), "select") <> 0 Then
-            If Trim(Replace(Replace(sql, Chr(10), ""), Chr(13), "")) <> "" Then
+            If Trim(Replace(Replace(sql, vbLf, ""), vbCr, "")) <> "" Then
                 Dim conn As Object = Nothing
                 Dim dr As Object = Nothing
                 Try
@@ -522,7 +522,7 @@ Partial Module Module1
         t.InitialDelay = 500
         t.ReshowDelay = 500
         t.IsBalloon = True
-        k = Replace(k, "<BR>", Chr(13))
+        k = Replace(k, "<BR>", vbCr)
         t.SetToolTip(controle1, k)
         If Trim(k) <> "" Then
             controle1.forecolor = Drawing.Color.Blue
