@@ -55,7 +55,7 @@ Partial Public Class project
                 message.Dispose()
             End If
         Catch ex As Exception
-            MessageBox.Show(ActiveForm, "ERRO: " & ex.Message + Chr(13) + Chr(10))
+            MessageBox.Show(ActiveForm, "ERRO: " & ex.Message + vbCr + vbLf)
         End Try
 
 
@@ -75,7 +75,7 @@ Partial Public Class project
     Sub cria_atalho(txt As String)
         ' No message in "novoprojeto" mode.
         If InStr(LCase(commandline), "novoprojeto") = 0 Then
-            MessageBox.Show(ActiveForm, "Atalhos criados em: " & pastaprojeto & Chr(13) & "com o nome: " & "\BATs\AtalhoBI_" & txt & ".bat")
+            MessageBox.Show(ActiveForm, "Atalhos criados em: " & pastaprojeto & vbCr & "com o nome: " & "\BATs\AtalhoBI_" & txt & ".bat")
         End If
 
     End Sub
