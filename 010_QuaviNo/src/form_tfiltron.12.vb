@@ -47,7 +47,7 @@ Partial Public Class form_tfiltron
                 End If
                 If Trim(conteudo) <> "" Then
                     ' CR and LF are stripped so the query text goes on as a single line.
-                    conteudo = Trim(Replace(Replace(conteudo, Chr(10), ""), Chr(13), ""))
+                    conteudo = Trim(Replace(Replace(conteudo, vbLf, ""), vbCr, ""))
                     ' A blank connection string falls back to connstring().
                     If Trim(sqlt) = "" Then
                         sqlt = connstring()
