@@ -225,11 +225,11 @@ Partial Public Class project
 
         Dim originalFilePath As String = Application.StartupPath & "\Configs\config_" & nome_interno_antigo & ".ini"
         Dim newFilePath As String = Application.StartupPath & "\Configs\config_" & pasta & ".ini"
-        Dim var = File.ReadAllLines(originalFilePath)
+        Dim linhas = File.ReadAllLines(originalFilePath)
         ' Assumes the config file's first line is its section header, which is renamed to the new
         ' project.
-        var(0) = "[" & pasta & "]"
-        File.WriteAllLines(newFilePath, var)
+        linhas(0) = "[" & pasta & "]"
+        File.WriteAllLines(newFilePath, linhas)
 
         INIWrite(spath, projeto, "caption", nome_projeto, False)
         If Not Directory.Exists(Application.StartupPath & "\Datasources\" & pasta) Then
