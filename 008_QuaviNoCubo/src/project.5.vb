@@ -28,28 +28,28 @@ Partial Public Class project
 
             ' Cria uma instância de StreamReader para ler de um arquivo.
             Dim sr As StreamReader = New StreamReader(arquivo)
-            Dim aba As String = ""
+            Dim linha As String = ""
             While sr.Peek <> -1
-                aba = sr.ReadLine()
-                TextBox39.Text = TextBox39.Text & aba & vbCrLf
+                linha = sr.ReadLine()
+                TextBox39.Text = TextBox39.Text & linha & vbCrLf
             End While
 
             sr.Close()
 
         End If
 
-        Dim Abas2() As String
-        ' Inicialize o array Abas2 com a string usuarios, separando os usuarios onde houver pontos-e-vírgulas.
-        Abas2 = Split(usu, ";")
-        ' Seleciona cada usuario do array Abas2.
+        Dim UsuariosLista() As String
+        ' Inicialize o array UsuariosLista com a string usuarios, separando os usuarios onde houver pontos-e-vírgulas.
+        UsuariosLista = Split(usu, ";")
+        ' Seleciona cada usuario do array UsuariosLista.
         For cont = 0 To ListBox2.Items.Count - 1
             ' Clears the selection left over from the previously chosen script before matching
             ' against this one.
             ListBox2.SetSelected(cont, False)
-            For cont2 = 0 To UBound(Abas2)
+            For cont2 = 0 To UBound(UsuariosLista)
                 ' Names are compared after trimming on both sides, so spaces around the ';'
                 ' separators do not stop a match.
-                If Trim(ListBox2.Items(cont)) = Trim(Abas2(cont2)) Then
+                If Trim(ListBox2.Items(cont)) = Trim(UsuariosLista(cont2)) Then
                     ListBox2.SetSelected(cont, True)
                     Exit For
                 End If
@@ -125,10 +125,10 @@ Partial Public Class project
     ''' send for this script.
     ''' </summary>
     Private Sub SimpleButton1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
-        Dim img As String = Application.StartupPath & "\BATs\" & ListBox1.SelectedItem & ".bat"
+        Dim arquivo As String = Application.StartupPath & "\BATs\" & ListBox1.SelectedItem & ".bat"
 
         ' False overwrites any existing BAT of the same name.
-        Dim sw As New StreamWriter(img, False)
+        Dim sw As New StreamWriter(arquivo, False)
 
         Dim rel As String = ""
         For cont = 0 To ListBox2.SelectedItems.Count - 1
@@ -146,7 +146,6 @@ Partial Public Class project
             ' result plus one, so a result of 2 becomes "tabpage3".
             tabs = tabs & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(cont)) + 1)
         Next
-        Dim dmp As String = tabs
         Dim vb As String = ""
         ' A versao of "32" selects quavinoapp.exe. Any other value selects quavinoapp64.exe.
         If form1.versao = "32" Then
@@ -156,10 +155,10 @@ Partial Public Class project
         End If
         ' Fields are joined by '=' in the order tabs, users, title, script name, so none of these
         ' values may contain '='.
-        sw.WriteLine("..\quavinoapp" & vb & ".exe cliente/" & projeto & "/enviaemail:=" & dmp & "=" & rel & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem)
+        sw.WriteLine("..\quavinoapp" & vb & ".exe cliente/" & projeto & "/enviaemail:=" & tabs & "=" & rel & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem)
         sw.Close()
 
-        MsgBox("Script " & img & acha_idioma(" gerado!", Nothing, 0))
+        MsgBox("Script " & arquivo & acha_idioma(" gerado!", Nothing, 0))
 
     End Sub
 
