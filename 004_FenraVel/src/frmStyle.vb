@@ -329,20 +329,20 @@ Public Class frmStyle
                     End If
 
                     Try
-                        Dim d As Object = 1
+                        Dim fator As Object = 1
                         ' Load scales by 100 only when campox contains "_variation" (any case), so
                         ' a stored 0.15 shows as 15.
                         If InStr(LCase(campox), "_variation") > 0 Then
-                            d = 100
+                            fator = 100
                         End If
                         Dim v1, v2 As String
                         If IsNumeric(linha(2)) Then
-                            v1 = Trim(linha(2)) * d
+                            v1 = Trim(linha(2)) * fator
                         Else
                             v1 = linha(2)
                         End If
                         v2 = Trim(linha(3))
-                        If IsNumeric(v2) Then v2 = v2 * d
+                        If IsNumeric(v2) Then v2 = v2 * fator
                         Dim outro, complemento, cond, cond2 As String
                         outro = ""
                         ' Fields 10 to 14 are optional, so shorter lines still load. Fields 1 to 9

@@ -404,25 +404,25 @@ Public Class frmStyle
                         GridView1.Rows.Add(row)
 
                         If UBound(cadeia_quebrada) >= 10 Then
-                            Dim objetovb As String = cadeia_quebrada(10)
-                            If Trim(objetovb) <> "" Then
+                            Dim fonte As String = cadeia_quebrada(10)
+                            If Trim(fonte) <> "" Then
                                 ' Field 10 holds Font.ToString text such as "[Font: Name=Arial,
                                 ' Size=8.25, ...]". The value after "Name=" runs up to the next
                                 ' comma.
-                                Dim ii1 As Integer = InStr(objetovb, "Name=") + 5
-                                Dim ii2 As Integer = InStr(ii1 + 1, objetovb, ",")
+                                Dim ii1 As Integer = InStr(fonte, "Name=") + 5
+                                Dim ii2 As Integer = InStr(ii1 + 1, fonte, ",")
                                 Dim nomefont As String = ""
                                 Dim sizefont As Single = 0
                                 If ii2 > 0 Then
-                                    nomefont = Mid(objetovb, ii1, ii2 - ii1)
+                                    nomefont = Mid(fonte, ii1, ii2 - ii1)
                                 End If
-                                ii1 = InStr(objetovb, "Size=") + 5
-                                ii2 = InStr(ii1 + 1, objetovb, ",")
+                                ii1 = InStr(fonte, "Size=") + 5
+                                ii2 = InStr(ii1 + 1, fonte, ",")
                                 If ii2 > 0 Then
                                     ' Val reads "8.25" as 8.25, and the size keeps it. Only the
                                     ' name and a positive size are read back, and the font is
                                     ' rebuilt as Regular.
-                                    sizefont = Val(Mid(objetovb, ii1, ii2 - ii1))
+                                    sizefont = Val(Mid(fonte, ii1, ii2 - ii1))
                                 End If
 
                                 Dim ccelula As String
