@@ -544,9 +544,9 @@ Partial Module Module1
             Catch ex As Exception
             End Try
             If TypeOf controle1 Is Label Then
-                Dim dd As Label = controle1
-                AddHandler dd.MouseHover, AddressOf mouseh
-                AddHandler dd.Click, AddressOf mousec
+                Dim lb As Label = controle1
+                AddHandler lb.MouseHover, AddressOf mouseh
+                AddHandler lb.Click, AddressOf mousec
             End If
         End If
     End Sub
@@ -1704,16 +1704,16 @@ Partial Module Module1
         Return connstring
     End Function
     Public Function oconexao(Optional ByVal conexao As String = "", Optional ByVal tipo As String = "", Optional ByVal tipo1 As String = "", Optional ByVal etl As String = "", Optional ByVal vlogin As String = "")
-        Dim dd As String = tipo_nome(tipo1)
+        Dim tipo_nome1 As String = tipo_nome(tipo1)
         ' dotConnect Universal picks its underlying provider from the "provider=" key, so one is
         ' appended when missing. Oracle and MySQL also get Direct=True unless the string already
         ' mentions direct; "oracleclient" yields ";Direct=True;provider=oracle".
-        If InStr(LCase(dd), "postgre") > 0 And InStr(LCase(conexao), "provider=") = 0 Then 'ver se é pg
+        If InStr(LCase(tipo_nome1), "postgre") > 0 And InStr(LCase(conexao), "provider=") = 0 Then 'ver se é pg
             conexao = conexao & ";provider=postgreSQL"
-        ElseIf InStr(LCase(dd), "sqlite") > 0 And InStr(LCase(conexao), "provider=") = 0 Then
+        ElseIf InStr(LCase(tipo_nome1), "sqlite") > 0 And InStr(LCase(conexao), "provider=") = 0 Then
             conexao = conexao & ";provider=sqlite"
-        ElseIf (InStr(LCase(dd), "oracle") > 0 Or InStr(LCase(dd), "mysql") > 0) And InStr(LCase(conexao), "direct") = 0 Then
-            conexao = conexao & ";Direct=True" & ";provider=" & Replace(dd, "client", "")
+        ElseIf (InStr(LCase(tipo_nome1), "oracle") > 0 Or InStr(LCase(tipo_nome1), "mysql") > 0) And InStr(LCase(conexao), "direct") = 0 Then
+            conexao = conexao & ";Direct=True" & ";provider=" & Replace(tipo_nome1, "client", "")
         End If
         ' A blank connection string falls back to connstring().
         Dim x As String = IIf(Trim(conexao) = "", connstring(), conexao)
