@@ -362,10 +362,10 @@ Module Module1
 
             ' GetSchemaTable has one row per result column, so Rows.Count is the column count.
             ' With conteudo 2 and numeros 3, six columns trigger the warning.
-            Dim dr As DataTable = leb.GetSchemaTable
+            Dim esquema As DataTable = leb.GetSchemaTable
             leb.close()
             co.close()
-            Dim x1 As Integer = dr.Rows.Count
+            Dim x1 As Integer = esquema.Rows.Count
             Dim x2 As Integer = 0
 
             If (x1 > (conteudo + numeros) Or (x1 = 0 And (conteudo + numeros) > 0)) Then
