@@ -25,20 +25,20 @@ Public Class form_usernew
             Dim sp As String
             sp = pastaprojeto & "\Configs\MenuBI_config.ini"
             le_users(conexaou)
-            Dim lines() As String
+            Dim linhas() As String
             If File.Exists(spath) Then
-                lines = System.IO.File.ReadAllLines(spath, System.Text.Encoding.Default)
+                linhas = System.IO.File.ReadAllLines(spath, System.Text.Encoding.Default)
                 ComboBox1.Items.Clear()
-                For i = 0 To UBound(lines)
-                    If InStr(lines(i), "nome_stringODBC") > 0 Then
+                For i = 0 To UBound(linhas)
+                    If InStr(linhas(i), "nome_stringODBC") > 0 Then
                         Dim nomeconf, nome1 As String
                         Dim ii As Integer
                         nome1 = ""
                         ii = 0
                         For j = i - 1 To 0 Step -1
-                            ii = InStr(lines(j), "]")
+                            ii = InStr(linhas(j), "]")
                             If ii > 0 Then
-                                nome1 = lines(j)
+                                nome1 = linhas(j)
                                 Exit For
                             End If
                         Next
@@ -52,7 +52,7 @@ Public Class form_usernew
                     End If
                 Next
             End If
-            lines = Nothing
+            linhas = Nothing
             Listbox1.Items.Clear()
             ComboBox2.Items.Clear()
             For i = 1 To 500
@@ -416,17 +416,17 @@ Public Class form_usernew
                         MessageBox.Show(Form.ActiveForm, "Login já existe, escolha outro nome.", projeto, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
                     End If
-                    Dim pot As String
-                    pot = ""
+                    Dim upd As String
+                    upd = ""
                     If (Tag = "primm" Or Tag = "primeiro") Then
-                        pot = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "'"
+                        upd = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "'"
                     Else
-                        pot = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "', potimizacao='" & IIf(CheckBox8.Checked, "S", "N") & "', lerbase='" & IIf(CheckBox1.Checked, "S", "N") & "', exportar='" & IIf(CheckBox10.Checked, "S", "N") & "', somenteorca='" & IIf(CheckBox5.Checked, "S", "N") & "', cadusuarios='" & IIf(CheckBox15.Checked, "S", "N") & "'"
+                        upd = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "', potimizacao='" & IIf(CheckBox8.Checked, "S", "N") & "', lerbase='" & IIf(CheckBox1.Checked, "S", "N") & "', exportar='" & IIf(CheckBox10.Checked, "S", "N") & "', somenteorca='" & IIf(CheckBox5.Checked, "S", "N") & "', cadusuarios='" & IIf(CheckBox15.Checked, "S", "N") & "'"
 
                     End If
-                    pot = pot & " where usuario='" & sqltexto(Trim(cifrar(text2.Text))) & "' or usuario='" & sqltexto(text2.Text) & "'"
+                    upd = upd & " where usuario='" & sqltexto(Trim(cifrar(text2.Text))) & "' or usuario='" & sqltexto(text2.Text) & "'"
                     Dim sqt As New TextBox
-                    sqt.Text = pot
+                    sqt.Text = upd
                     nform.ExecutaSQLScalar(sqt, conexaou, , tipou)
                     grava_auditoria("", "", GlobalVariables.LoginName, "Alteração usuário: " & text2.Text)
                 Else
