@@ -25,15 +25,15 @@ Partial Public Class form_tfiltron
                     pick1.EditValue = DateAdd(DateInterval.Day, wd - Weekday(Now, vbSunday) - wd + 1, Now)
                     pick2.EditValue = DateAdd(DateInterval.Day, x, Now)
                 Case 3
-                    Dim ano As Integer
+                    Dim fev As Integer
                     Dim maior As String
                     ' Verifique se o ano é bissexto.
                     If Year(Now) Mod 4 = 0 Then
-                        ano = 29
+                        fev = 29
                     Else
-                        ano = 28
+                        fev = 28
                     End If
-                    Dim arrMeses() = {31, ano, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+                    Dim arrMeses() = {31, fev, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                     maior = DateSerial(Year(Now), Month(Now), arrMeses(Month(Now) - 1))
                     pick2.EditValue = FormatDateTime(maior, DateFormat.ShortDate)
                     Dim menor As String = DateSerial(Year(Now), Month(Now), "01")
@@ -44,14 +44,14 @@ Partial Public Class form_tfiltron
                     pick2.EditValue = FormatDateTime(maior, DateFormat.ShortDate)
                     pick1.EditValue = FormatDateTime(menor, DateFormat.ShortDate)
                 Case 5
-                    Dim ano As Integer
+                    Dim fev As Integer
                     ' Verifique se o ano é bissexto.
                     If Year(Now) Mod 4 = 0 Then
-                        ano = 29
+                        fev = 29
                     Else
-                        ano = 28
+                        fev = 28
                     End If
-                    Dim arrMeses() = {31, ano, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+                    Dim arrMeses() = {31, fev, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                     Dim Result As String = Now.AddMonths(-1)
                     Result = DateSerial(Year(Result), Month(Result), arrMeses(Month(Result) - 1))
                     Dim menor2 As String = CDate(Result).AddMonths(-11)

@@ -503,18 +503,18 @@ Partial Public Class form_tfiltron
 
             ElseIf Trim(INI.INIRead(sPath, projeto, "a12", "", False, False)) = "True" Then
                 Dim lasdate As String
-                Dim ia As Integer
+                Dim fev As Integer
                 If Year(Now) Mod 4 = 0 Then
-                    ia = 29
+                    fev = 29
                 Else
-                    ia = 28
+                    fev = 28
                 End If
-                Dim array() = New Object() {31, ia, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+                Dim arrMeses() = New Object() {31, fev, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                 lasdate = Now.AddMonths(-1)
                 ' lasdate is the last day of the previous month, and firstdate the first day
                 ' eleven months earlier, giving twelve whole months. In May 2024 that is
                 ' 01/05/2023 to 30/04/2024. February's length comes from the Year Mod 4 test.
-                lasdate = DateSerial(Year(lasdate), Month(lasdate), array(Month(lasdate) - 1))
+                lasdate = DateSerial(Year(lasdate), Month(lasdate), arrMeses(Month(lasdate) - 1))
                 Dim firstdate As String
                 firstdate = CDate(lasdate).AddMonths(-11)
 

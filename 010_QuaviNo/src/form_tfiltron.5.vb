@@ -43,14 +43,14 @@ Partial Public Class form_tfiltron
                     pick2.Value = ff
                 Case 3
                     'mes corrente
-                    Dim inixf As Integer
+                    Dim fev As Integer
                     If Microsoft.VisualBasic.Year(Now) Mod 4 = 0 Then
-                        inixf = 29
+                        fev = 29
                     Else
-                        inixf = 28
+                        fev = 28
                     End If
-                    ' Days per month, indexed by Month - 1. February takes its length from inixf.
-                    Dim dias() = {31, inixf, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+                    ' Days per month, indexed by Month - 1. February takes its length from fev.
+                    Dim dias() = {31, fev, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                     Dim ini As String
                     Dim Final As String
                     ' Combines the month-length table with the current year and month to give the
@@ -77,13 +77,13 @@ Partial Public Class form_tfiltron
                     pick1.Value = FormatDateTime(CDate(ini), DateFormat.ShortDate)
                 Case 5
                     'ano ultimos 12 meses
-                    Dim inixf As Integer
+                    Dim fev As Integer
                     If Microsoft.VisualBasic.Year(Now) Mod 4 = 0 Then
-                        inixf = 29
+                        fev = 29
                     Else
-                        inixf = 28
+                        fev = 28
                     End If
-                    Dim dias() = {31, inixf, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
+                    Dim dias() = {31, fev, 31, 30, 31, 30, 31, 31, 30, 31, 30, 31}
                     Dim ini As String
                     Dim Final As String
                     Final = Now.AddMonths(-1)
