@@ -249,8 +249,8 @@ Public Class form_Indic
                         Label1.Text = "Atualizando Empresa: " & empresa & " período: " & perio & " Indicador: " & Trim(content(i))
                         Label1.Refresh()
 
-                        Dim caca = ok(1)
-                        Dim ggg = ok(0)
+                        Dim nomeindic = ok(1)
+                        Dim grupoindic = ok(0)
                         Dim htm As String
                         htm = ok(2)
                         Dim vxls As String
@@ -301,7 +301,7 @@ Public Class form_Indic
                             If valor <> 0 Then
                                 Dim ssql As String
                                 ssql = "Insert into indicadores (nomeindic, grupoindic, anomes, ano, mes, empresa, valor) values ('" _
-                                & caca & "','" & ggg & "','" & perio & "','" & ano & "','" & mes & "','" & Replace(empresa, "'", "''") & "'," & Replace(valor, ",", ".") & ")"
+                                & nomeindic & "','" & grupoindic & "','" & perio & "','" & ano & "','" & mes & "','" & Replace(empresa, "'", "''") & "'," & Replace(valor, ",", ".") & ")"
                                 Dim ors
                                 ors = form1.ocommand(ssql, ocon, "x", "", "", "")
                                 ors.ExecuteNonQuery()
