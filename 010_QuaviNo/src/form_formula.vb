@@ -56,7 +56,7 @@ Public Class form_formula
         End If
         Dim strings As String()
         strings = Directory.GetFiles(pastaprojeto + "\TXTs\formulas\" + ComboBox1.Text)
-        Dim opss, x, y, a As Integer
+        Dim pbarra, x, y, a As Integer
         Dim nome As String
         For Each s As String In strings
             y = Len(s)
@@ -64,9 +64,9 @@ Public Class form_formula
             ' Only lines that end in a dot are listed, and the name stops at the first dot, so a
             ' file "a.b.ini" is listed as "a".
             For x = y To 1 Step -1
-                opss = InStr(Mid(nome, x, 1), "\")
-                If opss > 0 Then
-                    nome = Mid(nome, opss + 1)
+                pbarra = InStr(Mid(nome, x, 1), "\")
+                If pbarra > 0 Then
+                    nome = Mid(nome, pbarra + 1)
                 End If
             Next
             a = InStr(nome, ".")
@@ -112,15 +112,15 @@ Public Class form_formula
 
             Dim strings As String()
             strings = Directory.GetFiles(pastaprojeto + "\TXTs\formulas\" + ComboBox1.Text)
-            Dim opss, x, y, a As Integer
+            Dim pbarra, x, y, a As Integer
             Dim nome As String
             For Each s As String In strings
                 y = Len(s)
                 nome = s
                 For x = y To 1 Step -1
-                    opss = InStr(Mid(nome, x, 1), "\")
-                    If opss > 0 Then
-                        nome = Mid(nome, opss + 1)
+                    pbarra = InStr(Mid(nome, x, 1), "\")
+                    If pbarra > 0 Then
+                        nome = Mid(nome, pbarra + 1)
                     End If
                 Next
                 a = InStr(nome, ".")
@@ -179,15 +179,15 @@ Public Class form_formula
             ComboBox2.Items.Clear()
             Dim strings As String()
             strings = Directory.GetFiles(pastaprojeto + "\TXTs\formulas\" + ComboBox1.Text)
-            Dim opss, x, y, a As Integer
+            Dim pbarra, x, y, a As Integer
             Dim nome As String
             For Each s As String In strings
                 y = Len(s)
                 nome = s
                 For x = y To 1 Step -1
-                    opss = InStr(Mid(nome, x, 1), "\")
-                    If opss > 0 Then
-                        nome = Mid(nome, opss + 1)
+                    pbarra = InStr(Mid(nome, x, 1), "\")
+                    If pbarra > 0 Then
+                        nome = Mid(nome, pbarra + 1)
                     End If
                 Next
                 a = InStr(nome, ".")
