@@ -78,7 +78,7 @@ Public Class form_indic_vinculos
     End Sub
     Function monta_lista()
         Dim dr As Object, nivel As String
-        Dim teste As Boolean = True
+        Dim temdados As Boolean = True
         Dim ncaixa As Integer
         Dim linha, x, estrutura As String
         Dim xnivel As String, dic As ListBox
@@ -95,8 +95,8 @@ Public Class form_indic_vinculos
         Loop
         If List1.Items.Count = 0 Then
             MsgBox("Não existem dados preparados da empresa " & Trim(empresa), MsgBoxStyle.Critical)
-            teste = False
-            Return teste
+            temdados = False
+            Return temdados
         End If
         linha = "Select contadre, descricao from dre_titulo where codempresa='" & aspas(empresa) & "'"
         dr = form1.odatareader1(linha, Replace(LCase(form1.xstring("")), "indicadores.", "dre_prosoft\dre_prosoft."), "", False)
@@ -170,7 +170,7 @@ Public Class form_indic_vinculos
                 ' When the stored level-1 value is no longer in List1, nothing is selected and the
                 ' load still counts as successful.
                 If List1.SelectedItems.Count = 0 Then
-                    Return teste
+                    Return temdados
                 End If
                 ' Accounts are restored last because every seleciona call refills List15 and would
                 ' drop this selection.
@@ -189,7 +189,7 @@ Public Class form_indic_vinculos
             End If
 
         End If
-        Return teste
+        Return temdados
     End Function
     ''' <summary>
     ''' Levels 1 to 6 map to their lists; any other number, including 15 for accounts and 7, returns
