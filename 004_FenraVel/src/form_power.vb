@@ -82,10 +82,10 @@ Public Class form_power
         Dim sarr As String = pastaprojeto + "\ppoint_" + projeto + ".ini"
         If File.Exists(sarr) Then
             ' False turns off detection of encoding from a byte order mark.
-            Dim objWriter As New System.IO.StreamReader(sarr, False)
+            Dim objReader As New System.IO.StreamReader(sarr, False)
             If File.Exists(sarr) Then
-                While objWriter.Peek <> -1
-                    Dim sv As String() = Split(objWriter.ReadLine, ",")
+                While objReader.Peek <> -1
+                    Dim sv As String() = Split(objReader.ReadLine, ",")
                     ' Only the eighth character is read, so "Tabpage3" gives 3; this relies on tab
                     ' numbers below 10.
                     Dim np As Integer = Mid(sv(0), 8, 1)
@@ -96,7 +96,7 @@ Public Class form_power
                     Dim rowArray As String() = {Trim(sv(0)), nompp, Trim(sv(1)), Trim(sv(2)), Trim(sv(3)), Trim(sv(4)), Trim(sv(5)), Trim(sv(6)), If(UBound(sv) >= 7, Trim(sv(7)), Trim(sv(6)))}
                     GridView1.Rows.Add(rowArray)
                 End While
-                objWriter.Close()
+                objReader.Close()
             End If
             Me.GridView1.Sort(Me.GridView1.Columns("slide"), System.ComponentModel.ListSortDirection.Ascending)
             grava_log("exp ppt", "final da leitura", "", "")

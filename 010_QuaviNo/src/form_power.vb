@@ -126,7 +126,7 @@ Public Class form_power
 
         If File.Exists(arquivoppt) = True Then
             Dim leiapowerpoint As New StreamReader(arquivoppt, False)
-            Dim vv1 As String
+            Dim vlinha As String
             Dim linha() As String
             Dim p As Integer
             Dim po() As String
@@ -134,9 +134,9 @@ Public Class form_power
             If File.Exists(arquivoppt) Then
                 While leiapowerpoint.Peek <> -1
 
-                    vv1 = leiapowerpoint.ReadLine
+                    vlinha = leiapowerpoint.ReadLine
 
-                    po = Split(vv1, ",")
+                    po = Split(vlinha, ",")
                     ' Each line holds at least 8 comma fields in the order aba, component, group,
                     ' slide, left, top, width, height. The first field is "Tabpage" plus a number,
                     ' so Mid from 8 yields that number, e.g. "Tabpage12" gives 12.
