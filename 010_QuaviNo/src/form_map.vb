@@ -162,13 +162,13 @@ Public Class form_map
     End Sub
     Public Sub carregac()
         ListBox1.Items.Clear()
-        Dim oDataReader As DataTable
+        Dim myTable As DataTable
         ' If the result is Nothing, the field list stays empty.
-        oDataReader = form1.le_datasource(ComboBox18.Text, Nothing, "", "")
-        If oDataReader IsNot Nothing Then
+        myTable = form1.le_datasource(ComboBox18.Text, Nothing, "", "")
+        If myTable IsNot Nothing Then
             Dim i As Integer
-            For i = 0 To oDataReader.Columns.Count - 1
-                ListBox1.Items.Add(oDataReader.Columns(i).ColumnName)
+            For i = 0 To myTable.Columns.Count - 1
+                ListBox1.Items.Add(myTable.Columns(i).ColumnName)
             Next i
         End If
 
