@@ -122,7 +122,7 @@ Public Class form_tendencia
             Dim linhas As Integer = -1
             Dim allidname As String = ""
             For i As Integer = 0 To gaugexbc.Fields.Count - 1
-                If gaugexbc.Fields(i).Area = 0 Then
+                If gaugexbc.Fields(i).Area = PivotArea.RowArea Then
                     If Not cd2 = "" Then
                         cd2 = cd2 + vbTab
                     End If
@@ -136,7 +136,7 @@ Public Class form_tendencia
             Next
             Dim iscol As Boolean = False
             For i As Integer = 0 To gaugexbc.Fields.Count - 1
-                If gaugexbc.Fields(i).Area = 1 Then
+                If gaugexbc.Fields(i).Area = PivotArea.ColumnArea Then
                     coluns = coluns + 1
                     dttx.Columns.Add("coluna" & Trim(coluns), GetType(String))
                 End If
@@ -151,7 +151,7 @@ Public Class form_tendencia
                     Try
                         If gaugexbc.Cells.GetCellInfo(0, ir).RowValueType = 0 And gaugexbc.Cells.GetCellInfo(0, ir).ColumnValueType = 0 Then
                             For e As Integer = 0 To linhas
-                                Dim fato = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(0, e), ir)
+                                Dim fato = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(PivotArea.RowArea, e), ir)
                                 If Not fato Is Nothing Then
                                     linha = linha + Convert.ToString(fato) + vbTab
                                 End If
@@ -166,7 +166,7 @@ Public Class form_tendencia
                 For ic As Integer = 0 To gaugexbc.Cells.ColumnCount - 1
                     If ir = -1 Then
                         Try
-                            Dim coluna As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(1, 0), ic)
+                            Dim coluna As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(PivotArea.ColumnArea, 0), ic)
                             If Not coluna Is Nothing Then
                                 Dim coluna2 As String = coluna
                                 If iscol Then

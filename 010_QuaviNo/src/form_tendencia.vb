@@ -148,7 +148,7 @@ Public Class form_tendencia
             Dim iq As String = ""
 
             For i As Integer = 0 To gaugexbc.Fields.Count - 1
-                If gaugexbc.Fields(i).Area = 0 Then
+                If gaugexbc.Fields(i).Area = DevExpress.XtraPivotGrid.PivotArea.RowArea Then
 
                     If c <> "" Then c &= vbTab
                     c &= gaugexbc.Fields(i).Caption
@@ -164,7 +164,7 @@ Public Class form_tendencia
 
             dp = False
             For i As Integer = 0 To gaugexbc.Fields.Count - 1
-                If gaugexbc.Fields(i).Area = 1 Then
+                If gaugexbc.Fields(i).Area = DevExpress.XtraPivotGrid.PivotArea.ColumnArea Then
                     vinicolin2 += 1
                     dt1.Columns.Add("coluna" & Trim(vinicolin2), GetType(System.String))
                 End If
@@ -181,7 +181,7 @@ Public Class form_tendencia
                         ' empty and are skipped at the check after the column loop.
                         If gaugexbc.Cells.GetCellInfo(0, iLin).RowValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(0, iLin).ColumnValueType = 0 Then
                             For i As Integer = 0 To vinicolin
-                                Dim o As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(0, i), iLin)
+                                Dim o As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(DevExpress.XtraPivotGrid.PivotArea.RowArea, i), iLin)
                                 If o IsNot Nothing Then
                                     iq = iq & Convert.ToString(o) & vbTab
                                 End If
@@ -198,7 +198,7 @@ Public Class form_tendencia
                     ' column-area field into l.
                     If iLin = -1 Then
                         Try
-                            Dim rt As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(1, 0), iCol)
+                            Dim rt As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(DevExpress.XtraPivotGrid.PivotArea.ColumnArea, 0), iCol)
                             If rt IsNot Nothing Then
                                 Dim vt As String
                                 vt = rt
