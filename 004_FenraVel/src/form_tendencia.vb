@@ -92,7 +92,6 @@ Public Class form_tendencia
             chart1 = Me.Chart1
         End If
 
-        Dim xx() As String = Split(vrow, ",")
         If Trim(vrow) = "" Then
             MessageBox.Show(Form.ActiveForm, acha_idioma("Análise de tendência funciona ao menos com um conteudo na linha, um na coluna e um valor. Você deve retornar e alterar seu grid de análise.", Nothing, 0))
             chart1.Visible = False
@@ -414,7 +413,6 @@ Public Class form_tendencia
                 .Columns("potencial").Caption = acha_idioma("Potencial", Nothing, 0)
                 .Columns("acum").Caption = acha_idioma("Participação (%) s/total", Nothing, 0)
                 Grid1.DataSource = dtt
-                Dim xxx() As String = Split(vrow, ",")
                 Grid1.Columns("linha" & Trim(0)).HeaderText = "Campo (" & Replace(cd2, vbTab, ",") & ")"
                 Grid1.Columns(0).Width = 400
                 Grid1.Columns("angulo").HeaderText = "Ângulo"

@@ -305,7 +305,6 @@ Public Class form_tendencia
             x = x + 1
         Next
         Dim campo0 As Integer = 0
-        Dim tmvol As New System.Collections.ArrayList
         dt = New System.Data.DataTable
         Dim col() As String = Split(vrow, ",")
         dt.Columns.Add(col(0), GetType(System.String))
@@ -439,7 +438,6 @@ Public Class form_tendencia
             dt0.Columns("acum").Caption = acha_idioma("Participação (%) s/total", Nothing, 0)
 
             Grid1.DataSource = dt0
-            Dim mtotxc() As String = Split(vrow, ",")
             Grid1.Columns("linha" & Trim(0)).HeaderText = "Campo"
             Grid1.Columns(0).Width = 400
             Grid1.Columns("angulo").HeaderText = "Ângulo"
