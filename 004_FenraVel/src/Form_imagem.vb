@@ -48,11 +48,11 @@ Public Class Form_imagem
             Dim objReader As New StreamReader(tic)
             Try
                 Do While objReader.Peek() <> -1
-                    Dim xx As String() = Split(objReader.ReadLine(), ";")
+                    Dim vdado As String() = Split(objReader.ReadLine(), ";")
                     Try
                         ' Lines with fewer than four fields throw here and are skipped. The fourth
                         ' field, the image path, is kept untrimmed.
-                        Dim linhas As String() = New String() {Trim(xx(0)), Trim(xx(1)), Trim(xx(2)), xx(3)}
+                        Dim linhas As String() = New String() {Trim(vdado(0)), Trim(vdado(1)), Trim(vdado(2)), vdado(3)}
                         gridview2.Rows.Add(linhas)
                     Catch ex As Exception
                     End Try
@@ -105,23 +105,23 @@ Public Class Form_imagem
                 ' Only the first rule whose range holds the figure is used. Any exception in this
                 ' scan stops it, and the image saved under "value" is shown instead.
                 Do While objReader.Peek() <> -1
-                    Dim xx As String() = Split(objReader.ReadLine(), ";")
-                    If Trim(xx(0)) <> "" Then
+                    Dim vdado As String() = Split(objReader.ReadLine(), ";")
+                    If Trim(vdado(0)) <> "" Then
                         'CONDICIONAL
                         Dim ldocondicional As New TextBox
-                        ldocondicional.Text = nform.repq(nform.repc(xx(0), "", Nothing, Nothing))
+                        ldocondicional.Text = nform.repq(nform.repc(vdado(0), "", Nothing, Nothing))
                         Dim ldocalculo As Double = nform.ExecutaSQLScalar(ldocondicional, xstring(""), "", "", Nothing, "")
                         ' When "sinalp" is "True" in vpath, no rule can match and the saved image
                         ' is always shown.
                         If Trim(INI.INIRead(vpath, vgauge, "sinalp", "", False, False)) <> "True" Then
                             Dim tlimit1 As New TextBox
-                            tlimit1.Text = nform.repq(nform.repc(xx(1), "", Nothing, Nothing))
+                            tlimit1.Text = nform.repq(nform.repc(vdado(1), "", Nothing, Nothing))
                             Dim tlimit2 As New TextBox
-                            tlimit2.Text = nform.repq(nform.repc(xx(2), "", Nothing, Nothing))
+                            tlimit2.Text = nform.repq(nform.repc(vdado(2), "", Nothing, Nothing))
                             ' Both limits are inclusive. With a figure of 50, limits 10 and 50
                             ' match, but 50.5 does not.
                             If ldocalculo >= nform.executaini(tlimit1) And ldocalculo <= nform.executaini(tlimit2) Then
-                                tcondicional = xx(3)
+                                tcondicional = vdado(3)
                                 Exit Do
                             End If
                         End If
@@ -302,20 +302,20 @@ Public Class Form_imagem
         ' The rules file is rewritten from the grid, so rows removed from the grid are removed
         ' from the file.
         Dim objWriter As New StreamWriter(arquivo)
-        Dim xxxx As String = ""
+        Dim linha2 As String = ""
         For Each row As DataGridViewRow In gridview2.Rows
-            xxxx = ""
+            linha2 = ""
             For x = 0 To gridview2.ColumnCount - 1
                 ' A separator goes before every field after the first, so blank cells keep their
                 ' place in the saved line.
                 If x > 0 Then
-                    xxxx = xxxx & ";"
+                    linha2 = linha2 & ";"
                 End If
-                xxxx = xxxx & row.Cells(x).Value
+                linha2 = linha2 & row.Cells(x).Value
             Next
             ' The grid's empty new-entry row builds a line of separators only and is not written.
-            If Trim(Replace(xxxx, ";", "")) <> "" Then
-                objWriter.WriteLine(xxxx)
+            If Trim(Replace(linha2, ";", "")) <> "" Then
+                objWriter.WriteLine(linha2)
             End If
         Next
         objWriter.Close()
