@@ -148,7 +148,7 @@ Public Class form_tendencia
                 Dim linha As String = ""
                 If ir <> -1 Then
                     Try
-                        If gaugexbc.Cells.GetCellInfo(0, ir).RowValueType = 0 And gaugexbc.Cells.GetCellInfo(0, ir).ColumnValueType = 0 Then
+                        If gaugexbc.Cells.GetCellInfo(0, ir).RowValueType = PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(0, ir).ColumnValueType = PivotGridValueType.Value Then
                             For e As Integer = 0 To linhas
                                 Dim fato = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(PivotArea.RowArea, e), ir)
                                 If Not fato Is Nothing Then
@@ -179,7 +179,7 @@ Public Class form_tendencia
                             cd = cd & 0 & vbTab
                         End Try
                     Else
-                        If gaugexbc.Cells.GetCellInfo(ic, ir).RowValueType = 0 And gaugexbc.Cells.GetCellInfo(ic, ir).ColumnValueType = 0 Then
+                        If gaugexbc.Cells.GetCellInfo(ic, ir).RowValueType = PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(ic, ir).ColumnValueType = PivotGridValueType.Value Then
                             linha = linha & Convert.ToDouble(gaugexbc.GetCellValue(ic, ir)) & vbTab
                         End If
                     End If

@@ -179,7 +179,7 @@ Public Class form_tendencia
                     Try
                         ' Only plain data cells are read. Total rows fail this test, leave iq
                         ' empty and are skipped at the check after the column loop.
-                        If gaugexbc.Cells.GetCellInfo(0, iLin).RowValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(0, iLin).ColumnValueType = 0 Then
+                        If gaugexbc.Cells.GetCellInfo(0, iLin).RowValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(0, iLin).ColumnValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value Then
                             For i As Integer = 0 To vinicolin
                                 Dim o As Object = gaugexbc.GetFieldValue(gaugexbc.GetFieldByArea(DevExpress.XtraPivotGrid.PivotArea.RowArea, i), iLin)
                                 If o IsNot Nothing Then
@@ -213,7 +213,7 @@ Public Class form_tendencia
                             l = l & CStr(0) & vbTab
                         End Try
                     Else
-                        If gaugexbc.Cells.GetCellInfo(iCol, iLin).RowValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(iCol, iLin).ColumnValueType = 0 Then
+                        If gaugexbc.Cells.GetCellInfo(iCol, iLin).RowValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value And gaugexbc.Cells.GetCellInfo(iCol, iLin).ColumnValueType = DevExpress.XtraPivotGrid.PivotGridValueType.Value Then
                             iq &= Convert.ToDouble(gaugexbc.GetCellValue(iCol, iLin)) & vbTab
                         End If
                     End If
