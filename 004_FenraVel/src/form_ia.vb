@@ -143,10 +143,10 @@ Public Class form_ia
                     End Try
 
 
-                    posicao = CInt(123)
+                    posicao = 123
                     Dim resultado As String = content
                     Dim table As DataTable = GetDataTable(resultado)
-                    posicao = CInt(13)
+                    posicao = 13
                     If table IsNot Nothing Then
                         If resultado.Contains("error") Then
                             TextBox1.Text = "IA: Ocorreu erro ao subir arquivo, chatgtp pode estar instável, tente em alguns minutos novamente!"
@@ -187,7 +187,7 @@ Public Class form_ia
             For i As Integer = 0 To arrFileID.Length - 1 Step 1
                 fileids2.Add(arrFileID(i))
             Next
-            posicao = CInt(2)
+            posicao = 2
             Dim url As String = "https://api.openai.com/v1/assistants"  'oficial para novos - ok
             If assistantsid <> "" Then
                 url = "https://api.openai.com/v1/assistants/" & assistantsid  ' para obter - ok
@@ -205,7 +205,7 @@ Public Class form_ia
 
             instructions &= ";" & TextBox1.Text & ";" & pergunta
 
-            Dim mensagem As String = "Responda a análise completa, diretamente e sem interrupções, baseado no contexto, nos arquivos vinculados e dados fornecidos: " & pergunta & ";" & resultn.Replace(vbCrLf, ";") & ";" & instructions.ToString
+            Dim mensagem As String = "Responda a análise completa, diretamente e sem interrupções, baseado no contexto, nos arquivos vinculados e dados fornecidos: " & pergunta & ";" & resultn.Replace(vbCrLf, ";") & ";" & instructions
 
             If modelopagou = "sim" Then
                 instructions = "calculated fields in dashboard web Devexpress: " & pergunta & ";Responda de forma direta somente com a formula (campo calculado) que devo utilizar. Também de a resposta em uma única linha ocultando o título da sua respota. Troque qualquer palavra escrita devexpress por FenraVel."
@@ -227,13 +227,13 @@ Public Class form_ia
              }
             Dim request As New RestSharp.RestRequest(url, RestSharp.Method.Post)
             request.AddHeader("OpenAI-Beta", "assistants=v2")
-            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY.ToString)
+            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
             ' Serializando o objeto para JSON
             Dim jsonBody As String = Newtonsoft.Json.JsonConvert.SerializeObject(requestAssistant)
             request.AddJsonBody(jsonBody)
-            posicao = CInt(3)
+            posicao = 3
             Dim response = client.ExecuteAsync(request).GetAwaiter().GetResult()
-            posicao = CInt(4)
+            posicao = 4
             ' On success, row 0 is the new object's id. When the service returns an error object,
             ' row 0 holds the serialized error instead, which is where the "invalid" text is
             ' searched.
@@ -244,12 +244,12 @@ Public Class form_ia
                     ' Assistant creation is retried once with the same body before giving up.
                     request = New RestSharp.RestRequest(url, RestSharp.Method.Post)
                     request.AddHeader("OpenAI-Beta", "assistants=v2")
-                    request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY.ToString)
+                    request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
                     ' Serializando o objeto para JSON
                     jsonBody = Newtonsoft.Json.JsonConvert.SerializeObject(requestAssistant)
                     request.AddJsonBody(jsonBody)
                     response = client.ExecuteAsync(request).GetAwaiter().GetResult()
-                    posicao = CInt(4)
+                    posicao = 4
                     Dim table1 As DataTable = GetDataTable(response.Content)
                     If table1 IsNot Nothing Then
                         assistantsid = table1.Rows(0).Item(1).ToString
@@ -274,28 +274,28 @@ Public Class form_ia
             End If
 
             Dim thread_idx As String = ""
-            posicao = CInt(5)
+            posicao = 5
             Dim url1 As String = "https://api.openai.com/v1/threads"
             request = New RestSharp.RestRequest(url1, RestSharp.Method.Post)
             request.AddHeader("OpenAI-Beta", "assistants=v2")
-            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY.ToString)
+            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
             Dim response1 As RestSharp.RestResponse = client.ExecuteAsync(request).GetAwaiter().GetResult()
             Dim table1t As DataTable = GetDataTable(response1.Content)
             If table1t IsNot Nothing Then
                 thread_idx = table1t.Rows(0).Item(1).ToString
             End If
-            posicao = CInt(6)
+            posicao = 6
             Dim url2 As String = "https://api.openai.com/v1/threads/" & thread_idx & "/messages"
             Dim requestData0 = New With {.role = "user", .content = instructions}
             request = New RestSharp.RestRequest(url2, RestSharp.Method.Post)
             request.AddHeader("OpenAI-Beta", "assistants=v2")
-            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY.ToString)
+            request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
             ' Serializando o objeto para JSON
             jsonBody = Newtonsoft.Json.JsonConvert.SerializeObject(requestData0)
             request.AddJsonBody(jsonBody)
 
             Dim response0 = client.ExecuteAsync(request).GetAwaiter().GetResult()
-            posicao = CInt(7)
+            posicao = 7
 
             Dim table0t As DataTable = GetDataTable(response0.Content)
 
@@ -317,12 +317,12 @@ Public Class form_ia
                 Dim requestDataxx = New With {.assistant_id = assistantsid}
                 request = New RestSharp.RestRequest(url4a, RestSharp.Method.Post)
                 request.AddHeader("OpenAI-Beta", "assistants=v2")
-                request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY.ToString)
+                request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
                 ' Serializando o objeto para JSON
                 jsonBody = Newtonsoft.Json.JsonConvert.SerializeObject(requestDataxx)
                 request.AddJsonBody(jsonBody)
                 response0 = client.ExecuteAsync(request).GetAwaiter().GetResult()
-                posicao = CInt(8)
+                posicao = 8
                 Dim runid As Object = ""
                 Dim tablex As DataTable = GetDataTable(response0.Content)
                 If Not tablex Is Nothing Then
@@ -375,7 +375,7 @@ Public Class form_ia
                             End If
                         Loop
 
-                        posicao = CInt(9)
+                        posicao = 9
                         request = New RestSharp.RestRequest(url2, RestSharp.Method.[Get])
                         request.AddHeader("OpenAI-Beta", "assistants=v2")
                         request.AddHeader("Authorization", "Bearer " + OPENAI_API_KEY)
@@ -403,10 +403,10 @@ Public Class form_ia
 
                         End If
 
-                        posicao = CInt(10)
+                        posicao = 10
 
                         resultnx = ""
-                        posicao = CInt(11)
+                        posicao = 11
                         ' The service lists messages newest first by default. Walking backwards
                         ' therefore gives oldest-to-newest order, and index Count-1, the user's
                         ' own question, is skipped.
@@ -431,7 +431,7 @@ Public Class form_ia
 
                 End If
             End If
-            posicao = CInt(13)
+            posicao = 13
             ' The answer is appended below the question text, so the box keeps both.
             TextBox1.Text = TextBox1.Text + Environment.NewLine & "IA: " & resultnx
             MenuStrip2.Enabled = True
