@@ -35,7 +35,7 @@ Partial Public Class Form_tfiltro
                     v_nconexao = connstring()
                     v_tconexao = form1.acha_conexao()
                 End If
-                form1.grava_log("conexao filtro: ", CStr(v_nconexao), CStr(v_tconexao), "")
+                form1.grava_log("conexao filtro: ", v_nconexao, v_tconexao, "")
                 ' The token "path" in the connection string is replaced by the project folder.
                 v_nconexao = Replace(v_nconexao, "path", pastaprojeto)
 
@@ -43,10 +43,10 @@ Partial Public Class Form_tfiltro
                 ' The current text is taken before the reload so the previous choice can be
                 ' restored.
                 Dim svitem As String = Trim(listbox3x.Text)
-                Dim con2 As Object = oconexao(CStr(v_nconexao), CStr(v_tconexao), form1.acha_tipoc(v_tconexao), "")
+                Dim con2 As Object = oconexao(v_nconexao, v_tconexao, form1.acha_tipoc(v_tconexao), "")
 
                 queryf = form1.repc(queryf, "")
-                Dim com2 As Object = ocommand(CStr(queryf), con2, "", "", form1.acha_tipoc(v_tconexao), "")
+                Dim com2 As Object = ocommand(queryf, con2, "", "", form1.acha_tipoc(v_tconexao), "")
 
                 com2.CommandTimeout = 5000
 
@@ -171,8 +171,8 @@ Partial Public Class Form_tfiltro
                     ' Placeholder texts count as no selection, so the fallback vitem is shown
                     ' instead.
                     If svitem <> "" And svitem <> "[EditValue é Nulo]" And Trim(svitem) <> "[EditValue is null]" And svitem <> "Selecione.." Then
-                        form1.grava_log("sindex= ", CStr(svitem), "", "")
-                        listbox3x.Text = CStr(svitem)
+                        form1.grava_log("sindex= ", svitem, "", "")
+                        listbox3x.Text = svitem
                     Else
                         If CType(listbox3x.Properties.DataSource, System.ComponentModel.IListSource).GetList().Count > 0 Then
 
