@@ -100,7 +100,7 @@ Public Class Form_tabpgrupos
             If Trim(abas) <> "" Then
                 abas = abas & ","
             End If
-            abas = abas & CStr(ListBox1.SelectedItems(i).ToString)
+            abas = abas & ListBox1.SelectedItems(i).ToString
         Next
 
         Dim grupo As String, sArq As String
