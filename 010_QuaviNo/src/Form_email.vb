@@ -117,7 +117,7 @@ Public Class Form_email
             End If
 
         Catch ex As Exception
-            MessageBox.Show(Form.ActiveForm, "EXCEPTION " + ex.Message + Chr(13) + Chr(10))
+            MessageBox.Show(Form.ActiveForm, "EXCEPTION " + ex.Message + vbCrLf)
             Return
         End Try
 
