@@ -19,7 +19,7 @@ Public Class form_tempoatualizacao
                     ' the warning: "00:30" passes, "01:00:30" warns.
                     ipra = InStr(ipra + 1, ComboBoxEdit1.Text, ":")
                     If ipra > 0 Then
-                        MsgBox("Tempo de atualização inválido, deve ser em MINUTOS:SEGUNDOS - exemplo: 00:30" & Chr(13) & "Válido para ambiente windows em modo CLIENTE FINAL !")
+                        MsgBox("Tempo de atualização inválido, deve ser em MINUTOS:SEGUNDOS - exemplo: 00:30" & vbCr & "Válido para ambiente windows em modo CLIENTE FINAL !")
                         Exit Sub
                     End If
 
