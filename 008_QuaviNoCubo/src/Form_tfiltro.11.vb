@@ -150,7 +150,7 @@ Partial Class Form_tfiltro
                 objReader.Close()
             End If
 
-            strq = Trim(Replace(Replace(strq, Chr(10), ""), Chr(13), ""))
+            strq = Trim(Replace(Replace(strq, vbLf, ""), vbCr, ""))
             strq = form1.repq(strq)
             strq = form1.repc(strq, "")
 
@@ -250,7 +250,7 @@ Partial Class Form_tfiltro
 
                 If Trim(strq) <> "" Then
 
-                    strq = Trim(Replace(Replace(strq, Chr(10), ""), Chr(13), ""))
+                    strq = Trim(Replace(Replace(strq, vbLf, ""), vbCr, ""))
 
                     If Trim(c) = "" Then
                         c = connstring()
