@@ -291,7 +291,7 @@ Public Class form_tendencia
         End With
 
         Dim x As Integer = 0, sx As Integer = 0, esx As Integer = 0, ssx As Double, sy As Double = 0
-        Dim x2 As Double
+        Dim contt As Double
         For Each rw As DataRow In dt0.Rows
             sy += IIf(IsDBNull(rw("ltotal")), 0, rw("ltotal"))
         Next
@@ -399,11 +399,11 @@ Public Class form_tendencia
                     End If
                     ' The intercept is recomputed from the slope stored in angulo, which is
                     ' already rounded to 2 decimals.
-                    x2 = (IIf(IsDBNull(dtr("ltotal")), 0, dtr("ltotal")) - (dtr("angulo") * sx)) / x
+                    contt = (IIf(IsDBNull(dtr("ltotal")), 0, dtr("ltotal")) - (dtr("angulo") * sx)) / x
 
                     ' Projected value at period position vanopt. Negative projections are plotted
                     ' as 0.
-                    ssx2 = dtr("angulo") * vanopt + x2
+                    ssx2 = dtr("angulo") * vanopt + contt
                     If ssx2 < 0 Then ssx2 = 0
                     vanopt = vanopt + 1
                     rnew2(vdata) = Trim(ssx2)
