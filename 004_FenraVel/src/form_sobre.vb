@@ -50,21 +50,21 @@ Public Class form_sobre
             Try
                 Open1.FileName = "*.bmp; *.jpg; *.png"
                 If Open1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    Dim adata As String = Open1.SafeFileName
+                    Dim nomearq As String = Open1.SafeFileName
                     If File.Exists(pastaprojeto + "\images\" + Open1.SafeFileName) Then
                         Dim pontopos As Integer = InStr(Open1.SafeFileName, ".")
                         If pontopos > 0 Then
                             ' Splits at the first dot, so "a.b.png" becomes "a_1.b.png"; an
                             ' existing "_1" file is overwritten.
-                            adata = Mid(Open1.SafeFileName, 1, pontopos - 1) + "_1." + Mid(Open1.SafeFileName, pontopos + 1)
+                            nomearq = Mid(Open1.SafeFileName, 1, pontopos - 1) + "_1." + Mid(Open1.SafeFileName, pontopos + 1)
                         End If
                     End If
                     ' If the copy fails, the error goes to the outer handler, so logo2 is left
                     ' unchanged.
                     Directory.CreateDirectory(pastaprojeto + "\images")
-                    File.Copy(Open1.FileName, pastaprojeto + "\images\" + adata, True)
-                    PictureBox1.Load(pastaprojeto + "\images\" + adata)
-                    INI.INIWrite(pastaprojeto + "\Configs\config_" + projeto + ".ini", projeto, "logo2", adata, False)
+                    File.Copy(Open1.FileName, pastaprojeto + "\images\" + nomearq, True)
+                    PictureBox1.Load(pastaprojeto + "\images\" + nomearq)
+                    INI.INIWrite(pastaprojeto + "\Configs\config_" + projeto + ".ini", projeto, "logo2", nomearq, False)
                 End If
             Catch ex As Exception
                 MessageBox.Show(Form.ActiveForm, ex.Message)
