@@ -12,14 +12,14 @@ Public Class form_seletor
 
             If MessageBox.Show(Form.ActiveForm, "Deseja fechar e abrir o projeto: " & ListBoxcontrol1.SelectedItem & "?", projeto, MessageBoxButtons.YesNo) = DialogResult.Yes Then
 
-                Dim prcl1 As New Process
+                Dim myProcess As New Process
 
-                prcl1.StartInfo.WorkingDirectory = pastaprojeto
+                myProcess.StartInfo.WorkingDirectory = pastaprojeto
                 ' The hidden list must keep the same order as the visible one.
-                prcl1.StartInfo.Arguments = "desenv/" & ListBoxcontrol2.Items(ListBoxcontrol1.SelectedIndex)
-                prcl1.StartInfo.FileName = "quavino.exe"
+                myProcess.StartInfo.Arguments = "desenv/" & ListBoxcontrol2.Items(ListBoxcontrol1.SelectedIndex)
+                myProcess.StartInfo.FileName = "quavino.exe"
 
-                prcl1.Start()
+                myProcess.Start()
 
                 nform.Close()
 
