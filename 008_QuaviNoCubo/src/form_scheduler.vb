@@ -21,11 +21,9 @@ Public Class form_scheduler
 
         Dim caminhoini As String = pastaprojeto & "\Configs\config_agendador.ini"
 
-        Dim RetornoNomes As String = caminhoini
+        Dim nomes As String = caminhoini
 
-        Dim nomes As String = RetornoNomes
-
-        nomes = INI.INIRead(RetornoNomes, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        nomes = INI.INIRead(caminhoini, "NomesAlarmes", "NomesAlarmes", "", False, False)
 
         ' The combo text is the section name, so saving under an existing name overwrites that
         ' job's settings.
@@ -35,7 +33,7 @@ Public Class form_scheduler
         INI.INIWrite(caminhoini, ComboBox1.Text, "programa", programa.Text, False)
         INI.INIWrite(caminhoini, ComboBox1.Text, "parametros", parametros.Text, False)
 
-        nomes = INI.INIRead(RetornoNomes, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        nomes = INI.INIRead(caminhoini, "NomesAlarmes", "NomesAlarmes", "", False, False)
         Dim lista() As String = Split(nomes, ",")
 
         'avaliar se já existe este nome na combo de seleção; se não existir, então inserir
@@ -58,7 +56,7 @@ Public Class form_scheduler
             ' separator first.
             If Trim(nomes) <> "" AndAlso Not nomes.EndsWith(",") Then nomes = nomes & ","
             nomes = nomes & nome & ","
-            INI.INIWrite(RetornoNomes, "NomesAlarmes", "NomesAlarmes", nomes, False)
+            INI.INIWrite(caminhoini, "NomesAlarmes", "NomesAlarmes", nomes, False)
 
         End If
         form_scheduler_Load(sender, e)
