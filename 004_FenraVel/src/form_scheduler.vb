@@ -20,11 +20,8 @@ Public Class form_scheduler
 
     Private Sub salvar()
         Dim inif As String = pastaprojeto & "\Configs\config_agendador.ini"
-        Dim lista As String
-
         Dim lista2 As String
-        lista = inif
-        lista2 = INIRead(lista, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        lista2 = INIRead(inif, "NomesAlarmes", "NomesAlarmes", "", False, False)
         ' The INI section is whatever is typed in ComboBox1, so a new name starts a new job.
         INIWrite(inif, Me.ComboBox1.Text, "alarmdate", Me.AlarmDateTimePicker.Value, False)
         INIWrite(inif, Me.ComboBox1.Text, "programa", Me.programa.Text, False)
@@ -32,7 +29,7 @@ Public Class form_scheduler
         INIWrite(inif, Me.ComboBox1.Text, "alarmenabled", Me.AlarmEnabledCheckBox.Checked, False)
         INIWrite(inif, Me.ComboBox1.Text, "umavez", Me.umav.Checked, False)
         INIWrite(inif, Me.ComboBox1.Text, "alarmeaguardar", Me.CheckBox1.Checked, False)
-        lista2 = INIRead(lista, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        lista2 = INIRead(inif, "NomesAlarmes", "NomesAlarmes", "", False, False)
         Dim alarmes() As String = Split(lista2, ",")
         Dim nome As String = Me.ComboBox1.Text
         Me.ComboBox1.Items.Clear()
@@ -49,7 +46,7 @@ Public Class form_scheduler
             ' Names are appended with a trailing comma, e.g. "a," becomes "a,b,".
             If Trim(lista2) <> "" AndAlso Not lista2.EndsWith(",") Then lista2 = lista2 & ","
             lista2 = lista2 & nome & ","
-            INIWrite(lista, "NomesAlarmes", "NomesAlarmes", lista2, False)
+            INIWrite(inif, "NomesAlarmes", "NomesAlarmes", lista2, False)
         End If
         recarrega()
         Me.ComboBox1.Text = nome
@@ -78,7 +75,6 @@ Public Class form_scheduler
 
 
             Dim inif As String = pastaprojeto & "\Configs\config_agendador.ini"
-            Dim lista As String = inif
 
 
             Dim nome As String = Me.ComboBox1.Text
@@ -90,7 +86,7 @@ Public Class form_scheduler
                 lista2 = lista2 & Me.ComboBox1.Items(i)
             Next
 
-            INIWrite(lista, "NomesAlarmes", "NomesAlarmes", lista2, False)
+            INIWrite(inif, "NomesAlarmes", "NomesAlarmes", lista2, False)
             INIDelete(inif, nome, "alarmdate")
             INIDelete(inif, nome, "alarmenabled")
             INIDelete(inif, nome, "programa")
