@@ -113,16 +113,16 @@ Public Class form_scheduler
     End Sub
 
     Private Sub AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirAgendamentoQuandoWindowsIniciarToolStripMenuItem.Click
-        Dim ee As String
+        Dim exe As String
         ' Cancelling the prompt returns an empty string, and nothing is stored.
-        ee = InputBox("Confirme o caminho do agendador: ", "", Application.StartupPath + "\agendador.exe")
-        If ee = "" Then Exit Sub
+        exe = InputBox("Confirme o caminho do agendador: ", "", Application.StartupPath + "\agendador.exe")
+        If exe = "" Then Exit Sub
         ' The HKCU Run key starts the path for the current user at logon; running this again
         ' replaces the "Agendador" value.
         Dim StartUpApps As RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
         With StartUpApps
             .OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            .SetValue("Agendador", ee)
+            .SetValue("Agendador", exe)
         End With
         StartUpApps.Close()
         MsgBox("Agendador ativado ao iniciar windows!")
