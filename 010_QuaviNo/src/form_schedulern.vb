@@ -40,9 +40,8 @@ Public Class form_schedulern
         Dim jaestavalista As Boolean
         Dim lista As String
         Dim IniFile As String = pastaprojeto & "\Configs\config_agendador.ini"
-        Dim iniFilename As String = IniFile
 
-        lista = INI.INIRead(iniFilename, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        lista = INI.INIRead(IniFile, "NomesAlarmes", "NomesAlarmes", "", False, False)
 
         ' The typed combo text is the section name, so a new name creates its section here.
         ' Booleans are stored as "True"/"False".
@@ -53,7 +52,7 @@ Public Class form_schedulern
         INI.INIWrite(IniFile, ComboBox1.Text, "umavez", umav.Checked, False)
         INI.INIWrite(IniFile, ComboBox1.Text, "alarmeaguardar", CheckBox1.Checked, False)
 
-        lista = INI.INIRead(iniFilename, "NomesAlarmes", "NomesAlarmes", "", False, False)
+        lista = INI.INIRead(IniFile, "NomesAlarmes", "NomesAlarmes", "", False, False)
 
         Dim listav() As String = Split(lista, ",")
         Dim nome As String = ComboBox1.Text
@@ -74,7 +73,7 @@ Public Class form_schedulern
             ' without one gets its separator first.
             If Trim(lista) <> "" AndAlso Not lista.EndsWith(",") Then lista = lista & ","
             lista = lista & nome & ","
-            INI.INIWrite(iniFilename, "NomesAlarmes", "NomesAlarmes", lista, False)
+            INI.INIWrite(IniFile, "NomesAlarmes", "NomesAlarmes", lista, False)
         End If
         Call recarrega()
         ComboBox1.Text = nome
@@ -104,7 +103,6 @@ Public Class form_schedulern
         If ComboBox1.SelectedIndex >= 0 AndAlso MsgBox("Deseja excluir agendamento: " & ComboBox1.Text & " ?", vbYesNo) = vbYes Then
             Dim lista As String
             Dim IniFile As String = pastaprojeto & "\Configs\config_agendador.ini"
-            Dim iniFilename As String = IniFile
             Dim nome As String = ComboBox1.Text
             ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
             lista = ""
@@ -116,7 +114,7 @@ Public Class form_schedulern
                 End If
                 lista = lista & ComboBox1.Items(i)
             Next
-            INI.INIWrite(iniFilename, "NomesAlarmes", "NomesAlarmes", lista, False)
+            INI.INIWrite(IniFile, "NomesAlarmes", "NomesAlarmes", lista, False)
 
             INI.INIDelete(IniFile, nome, "alarmdate")
             INI.INIDelete(IniFile, nome, "alarmenabled")
