@@ -92,14 +92,14 @@ Public Class form_link
         ' The old selection is cleared first, so a field with no saved link shows no column.
         ListBox2.SelectedItems.Clear()
 
-        Dim deu As String
+        Dim vinculo As String
         ' The key is the prefix plus the field, for example "sch_" & "datainicial" gives
         ' "sch_datainicial". A column is highlighted only if its name exactly matches the saved
         ' value.
-        deu = INI.INIRead(pconfig, projeto, tipo & ListBox1.SelectedItem)
-        If Trim(deu) <> "" Then
+        vinculo = INI.INIRead(pconfig, projeto, tipo & ListBox1.SelectedItem)
+        If Trim(vinculo) <> "" Then
             For f = 0 To ListBox2.Items.Count - 1
-                If ListBox2.Items(f).ToString = deu Then
+                If ListBox2.Items(f).ToString = vinculo Then
                     ListBox2.SetSelected(f, True)
                 End If
             Next
@@ -148,13 +148,13 @@ Public Class form_link
 
             sql1 = ""
             If System.IO.File.Exists(pasta_arquivo) Then
-                Dim objResader As New System.IO.StreamReader(pasta_arquivo)
-                Do While objResader.Peek() <> -1
+                Dim objReader As New System.IO.StreamReader(pasta_arquivo)
+                Do While objReader.Peek() <> -1
                     ' Each line is padded with spaces and a line break, so a word ending one line
                     ' cannot fuse with the first word of the next.
-                    sql1 = sql1 & " " & objResader.ReadLine() & " " & vbNewLine
+                    sql1 = sql1 & " " & objReader.ReadLine() & " " & vbNewLine
                 Loop
-                objResader.Close()
+                objReader.Close()
             End If
 
 
@@ -229,11 +229,11 @@ Public Class form_link
             End If
             sql1 = ""
             If System.IO.File.Exists(pasta_arquivo) Then
-                Dim objResader As New System.IO.StreamReader(pasta_arquivo)
-                Do While objResader.Peek() <> -1
-                    sql1 = sql1 & " " & objResader.ReadLine() & " " & vbNewLine
+                Dim objReader As New System.IO.StreamReader(pasta_arquivo)
+                Do While objReader.Peek() <> -1
+                    sql1 = sql1 & " " & objReader.ReadLine() & " " & vbNewLine
                 Loop
-                objResader.Close()
+                objReader.Close()
             End If
 
 

@@ -68,12 +68,12 @@ Public Class form_link
         ListBox2.SelectedItems.Clear()
         ' The key is tipo plus the field name, e.g. "sch_" & "cor" gives "sch_cor". Button1 and
         ' Button2 build the same key, so the three must keep the same prefix.
-        Dim global1 = INI.INIRead(pconfig(), projeto, tipo & ListBox1.SelectedItem)
+        Dim vinculo = INI.INIRead(pconfig(), projeto, tipo & ListBox1.SelectedItem)
         ' The stored column is marked only if it exactly matches a listed column name, so it must
         ' be among the query columns loaded by roda_query.
-        If Trim(global1) <> "" Then
+        If Trim(vinculo) <> "" Then
             For i = 0 To ListBox2.Items.Count - 1
-                If ListBox2.Items(i).ToString = global1 Then
+                If ListBox2.Items(i).ToString = vinculo Then
                     ListBox2.SetSelected(i, True)
                 End If
             Next
@@ -109,7 +109,7 @@ Public Class form_link
             Dim dt1 As DataTable
             Dim sdatasource As String
             Dim query As String = ""
-            Dim global1, global2, global3, global4, global5 As String
+            Dim nomeconexao, stringconexao, tipoconexao, tipoc As String
 
             ' The project's own datasource folder is tried first, then the shared datasources
             ' folder.
@@ -130,50 +130,49 @@ Public Class form_link
             End If
             query = Form1.repc(Form1.repq(query), "", Nothing, Nothing)
             grava_log("query-ltempo:", query)
-            global1 = decifrar(INI.INIRead(sPath, projeto, nomedatasource & "_" & "nomeconexao", String.Empty, False, False))
-            global2 = ""
-            global3 = ""
+            nomeconexao = decifrar(INI.INIRead(sPath, projeto, nomedatasource & "_" & "nomeconexao", String.Empty, False, False))
+            stringconexao = ""
+            tipoconexao = ""
             ' The alternate connection file is sPath without its last four characters plus
             ' "_conexao.ini", e.g. "C:\p\app.ini" becomes "C:\p\app_conexao.ini".
             Dim lCaminho As String = Mid(sPath, 1, Len(sPath) - 4) & "_" & "conexao" & ".ini"
 
             ' This exact text selects the project connection; any other value is used as the
             ' section name holding the connection string and its type.
-            If global1 = "Conexão do Projeto" Then
-                global2 = INI.INIRead(sPath, projeto, "stringODBC")
-                global3 = acha_conexao()
+            If nomeconexao = "Conexão do Projeto" Then
+                stringconexao = INI.INIRead(sPath, projeto, "stringODBC")
+                tipoconexao = acha_conexao()
                 If dconexao Then
-                    global2 = INI.INIRead(lCaminho, projeto, "stringODBC")
-                    global3 = acha_conexao()
-                    grava_log("dconexao projeto", global2, global3)
+                    stringconexao = INI.INIRead(lCaminho, projeto, "stringODBC")
+                    tipoconexao = acha_conexao()
+                    grava_log("dconexao projeto", stringconexao, tipoconexao)
                 End If
             Else
-                global2 = decifrar(INI.INIRead(sPath, global1, "nome_stringODBC", String.Empty, False, False))
-                global3 = decifrar(INI.INIRead(sPath, global1, "tipo_stringODBC", String.Empty, False, False))
+                stringconexao = decifrar(INI.INIRead(sPath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+                tipoconexao = decifrar(INI.INIRead(sPath, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
                 If dconexao Then
-                    global2 = decifrar(INI.INIRead(lCaminho, global1, "nome_stringODBC", String.Empty, False, False))
-                    global3 = acha_conexao()
-                    grava_log("dconexao", global2, global3)
+                    stringconexao = decifrar(INI.INIRead(lCaminho, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+                    tipoconexao = acha_conexao()
+                    grava_log("dconexao", stringconexao, tipoconexao)
                 End If
             End If
             ' "propath" must be replaced before "path", because "path" is inside "propath"; the
             ' other order would leave "pro" plus the partner folder in the string.
-            global2 = Replace(global2, "propath", propath)
-            global2 = Replace(global2, "path", pparceiro(pastaprojeto))
+            stringconexao = Replace(stringconexao, "propath", propath)
+            stringconexao = Replace(stringconexao, "path", pparceiro(pastaprojeto))
 
             ' This override runs after the placeholder replacement, so a string read from spathg
             ' keeps any "propath" or "path" text as it is.
             If Trim(INI.INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                global2 = decifrar(INI.INIRead(spathg, global1, "nome_stringODBC", String.Empty, False, False))
-                global3 = decifrar(INI.INIRead(spathg, global1, "tipo_stringODBC", String.Empty, False, False))
+                stringconexao = decifrar(INI.INIRead(spathg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+                tipoconexao = decifrar(INI.INIRead(spathg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
             End If
-            global4 = global3
-            global5 = acha_tipoc(global4)
+            tipoc = acha_tipoc(tipoconexao)
             If Not Trim(query) = "" Then
                 Dim tQuery = New TextBox
                 tQuery.Text = query
                 ' Only the column names of the result are used here.
-                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
+                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(stringconexao), tipoc, False)
                 For coll = 0 To dt1.Columns.Count - 1
                     ListBox2.Items.Add(dt1.Columns(coll).ColumnName)
                 Next
@@ -196,7 +195,7 @@ Public Class form_link
             If Not Trim(query) = "" Then
                 Dim tQuery = New TextBox
                 tQuery.Text = query
-                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(global2), global5, False)
+                dt1 = Form1.ExecutaSQLDataTable(tQuery, Trim(stringconexao), tipoc, False)
                 For coll = 0 To dt1.Columns.Count - 1
                     ListBox2.Items.Add(dt1.Columns(coll).ColumnName)
                 Next
@@ -212,23 +211,23 @@ Public Class form_link
     ''' back.
     ''' </summary>
     Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
-        Dim global6 As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
-        nomedatasource = INI.INIRead(global6, projeto, "nomedatasource", "LinhaDoTempo")
+        Dim nomearquivolp As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
+        nomedatasource = INI.INIRead(nomearquivolp, projeto, "nomedatasource", "LinhaDoTempo")
         If Trim(nomedatasource) = "" Then
             nomedatasource = "LinhaDoTempo"
         End If
         form_dashb.textbox1.Text = nomedatasource
         form_dashb.ShowDialog()
         nomedatasource = form_dashb.textbox1.Text
-        INI.INIWrite(global6, projeto, "nomedatasource", nomedatasource, False)
+        INI.INIWrite(nomearquivolp, projeto, "nomedatasource", nomedatasource, False)
     End Sub
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         ' The name is locked so the "_recurso" suffix cannot be edited. form_dashb is reused, so
         ' its textbox is enabled again after the dialog closes.
         form_dashb.textbox1.Enabled = False
-        Dim global6 As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
-        nomedatasource = INI.INIRead(global6, projeto, "nomedatasource", "LinhaDoTempo")
+        Dim nomearquivolp As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
+        nomedatasource = INI.INIRead(nomearquivolp, projeto, "nomedatasource", "LinhaDoTempo")
         If Trim(nomedatasource) = "" Then
             nomedatasource = "LinhaDoTempo"
         End If
@@ -241,8 +240,8 @@ Public Class form_link
         ' Same as the resource button, with the "_corlabel" suffix; the stored datasource name is
         ' not changed.
         form_dashb.textbox1.Enabled = False
-        Dim global6 As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
-        nomedatasource = INI.INIRead(global6, projeto, "nomedatasource", "LinhaDoTempo")
+        Dim nomearquivolp As String = pastaprojeto & "\" & pasta & "\ini\" & CurrentTabFolder() & "\layout.ini"
+        nomedatasource = INI.INIRead(nomearquivolp, projeto, "nomedatasource", "LinhaDoTempo")
         If Trim(nomedatasource) = "" Then
             nomedatasource = "LinhaDoTempo"
         End If
