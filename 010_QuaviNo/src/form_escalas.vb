@@ -197,13 +197,13 @@ Public Class form_escalas
             End If
         Catch ex As Exception
         End Try
-        Dim pale As String = pastaprojeto & "\" & pasta & "\ini\" & nometab & "\" & gauge & "_scales.ini"
-        If File.Exists(pale) = True Then
+        Dim arq As String = pastaprojeto & "\" & pasta & "\ini\" & nometab & "\" & gauge & "_scales.ini"
+        If File.Exists(arq) = True Then
             Dim valorIni As String = ""
             Dim valorFim As String = ""
             Dim cor As String = ""
             Dim percentual As String = ""
-            Dim re As New StreamReader(pale)
+            Dim re As New StreamReader(arq)
             Try
                 ' Reads whole four-line blocks. If the file ends mid-block, ReadLine gives
                 ' Nothing, which Trim turns into "".
@@ -239,8 +239,8 @@ Public Class form_escalas
     ''' Rewrites the whole scales file from the grid, then stores the "apply to" choice.
     ''' </summary>
     Private Sub SalvarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvarToolStripMenuItem.Click
-        Dim pale As String
-        Dim sr As StreamWriter
+        Dim arq As String
+        Dim objWriter As StreamWriter
         Dim nometab = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
         Dim n As Integer
         Try
@@ -264,21 +264,21 @@ Public Class form_escalas
                 End If
             End If
         Next
-        pale = pastaprojeto & "\" & pasta & "\ini\" & nometab & "\" & gauge & "_scales.ini"
+        arq = pastaprojeto & "\" & pasta & "\ini\" & nometab & "\" & gauge & "_scales.ini"
 
         ' Overwrites any existing file. The target folder must already exist.
-        sr = New StreamWriter(pale)
+        objWriter = New StreamWriter(arq)
 
         For Each row As DataGridViewRow In Me.GridView1.Rows
             If Trim(row.Cells(0).Value) <> "" Then
-                sr.WriteLine(row.Cells(0).Value)
-                sr.WriteLine(row.Cells(1).Value)
-                sr.WriteLine(row.Cells(2).Value)
-                sr.WriteLine(row.Cells(3).Value)
+                objWriter.WriteLine(row.Cells(0).Value)
+                objWriter.WriteLine(row.Cells(1).Value)
+                objWriter.WriteLine(row.Cells(2).Value)
+                objWriter.WriteLine(row.Cells(3).Value)
             End If
         Next
 
-        sr.Close()
+        objWriter.Close()
         ' Reached only after the scales file has been written and closed.
         INI.INIWrite(MODULE1.vpath, gauge, "svalor", Me.svalor.Text, False)
         MsgBox("Salvo.")
