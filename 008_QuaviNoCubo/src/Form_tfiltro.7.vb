@@ -23,8 +23,8 @@ Partial Public Class Form_tfiltro
         Dim ftf3 As String = ""
         Dim ftf4 As String = ""
         Dim ftf5 As String = ""
+        Dim ftf6 As String = ""
         Dim ftf7 As String = ""
-        Dim ftf8 As String = ""
 
 
         ' Only parts after the second "/" can carry filter values; parts 0 and 1 are never
@@ -49,13 +49,12 @@ Partial Public Class Form_tfiltro
                 If InStr(LCase(arg(z)), "tfiltro5") > 0 Then
                     ftf5 = Mid(Trim(arg(z)), 10)
                 End If
-                ' The numbering shifts here: tfiltro6 feeds ftf7 (listbox3e) and tfiltro7 feeds
-                ' ftf8 (listbox3f). No ftf6 exists.
+                ' tfiltro6 feeds ftf6 (listbox3e) and tfiltro7 feeds ftf7 (listbox3f).
                 If InStr(LCase(arg(z)), "tfiltro6") > 0 Then
-                    ftf7 = Mid(Trim(arg(z)), 10)
+                    ftf6 = Mid(Trim(arg(z)), 10)
                 End If
                 If InStr(LCase(arg(z)), "tfiltro7") > 0 Then
-                    ftf8 = Mid(Trim(arg(z)), 10)
+                    ftf7 = Mid(Trim(arg(z)), 10)
                 End If
             Next
         End If
@@ -209,9 +208,9 @@ Partial Public Class Form_tfiltro
             If Trim(qrf) = "" Then qrf = le("filtroe")
             If Trim(qrf) <> "" Then
                 If InStr(commandline, "args") = 0 Then
-                    monta_list(listbox3e, qrf, ftf7, "e", iniciais, tfiltroe)
+                    monta_list(listbox3e, qrf, ftf6, "e", iniciais, tfiltroe)
                 Else
-                    listbox3e.EditValue = ftf7
+                    listbox3e.EditValue = ftf6
                 End If
                 temfiltro = True
                 If listbox3e.Visible = True Then tfiltroe.Visible = True
@@ -240,9 +239,9 @@ Partial Public Class Form_tfiltro
             If Trim(qrf) = "" Then qrf = le("filtroh")
             If Trim(qrf) <> "" Then
                 If InStr(commandline, "args") = 0 Then
-                    monta_list(listbox3f, qrf, ftf8, "h", iniciais, tfiltrof)
+                    monta_list(listbox3f, qrf, ftf7, "h", iniciais, tfiltrof)
                 Else
-                    listbox3f.EditValue = ftf8
+                    listbox3f.EditValue = ftf7
                 End If
                 temfiltro = True
                 If listbox3f.Visible = True Then tfiltrof.Visible = True
