@@ -164,8 +164,7 @@ Partial Public Class form_prop_dashb
             Dim pie = INIRead(vpath, itemName, "pielegenda", "", False, False)
             If IsNumeric(pie) Then
                 ' The stored value is a zero-based index into ListBoxControl1.
-                Dim sel = CInt(pie)
-                ListBoxControl1.SetSelected(sel, True)
+                ListBoxControl1.SetSelected(CInt(pie), True)
             End If
 
             CheckBox1.Checked = CBool(INIRead(vpath, projeto, "nparametro", "False"))
