@@ -46,7 +46,7 @@ Partial Class Form_tfiltro
         Dim vTags As String = ""
         Dim strValor As String = snull(Checked1.EditValue, "")
         Dim var = Split(strValor, ",")
-        Dim Caixa = DirectCast(Checked1.Properties, DevExpress.XtraEditors.Repository.RepositoryItemCheckedComboBoxEdit)
+        Dim Caixa = Checked1.Properties
         Dim ce = Caixa.Items.Count
 
         If ce = var.Count And ce > 0 Then
