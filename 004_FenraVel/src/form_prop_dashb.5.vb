@@ -18,7 +18,7 @@ Partial Public Class form_prop_dashb
             If TypeOf g.Columns(i) Is GridMeasureColumn Then
             ElseIf TypeOf g.Columns(i) Is GridDimensionColumn Then
                 Dim g2 As GridDimensionColumn = g.Columns(i)
-                gridform.ComboBox3.Items.Add(CType(g2.Dimension, DevExpress.DashboardCommon.DataItem).DataMember)
+                gridform.ComboBox3.Items.Add(g2.Dimension.DataMember)
             End If
         Next
 
