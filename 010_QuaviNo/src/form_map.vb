@@ -232,8 +232,6 @@ Public Class form_map
     Sub salva_custom(ByVal nome As String, ByVal comp As String, ByVal colordialog1 As ColorDialog)
 
         Dim customcolors As Integer() = CType(colordialog1.CustomColors.Clone(), Integer())
-        Dim oi As String
-        oi = ""
 
         For i = 0 To colordialog1.CustomColors.Length - 1
             ' Keys are written with the same custom_N names that monta_custom reads.
