@@ -18,7 +18,7 @@ Public Class Form_tabpgrupos
             Button2.Visible = False
             Button3.Visible = False
         End If
-        Dim n As Integer, Text As String
+        Dim n As Integer, nome As String
         ' Val gives 0 for a missing or non-numeric count. Raising it to 1 means the loop always
         ' reads at least the key tabpages1, even when that key is blank.
         n = Val(INI.INIRead(sPath, projeto, "tabpages", "", False, False))
@@ -29,8 +29,8 @@ Public Class Form_tabpgrupos
         ListBox2.Items.Clear()
         For i = 1 To n
             ' Keys run from tabpages1 to tabpagesN, in the order the list shows them.
-            Text = INI.INIRead(sPath, projeto, "tabpages" & Trim(i), "", False, False)
-            ListBox1.Items.Add(Text)
+            nome = INI.INIRead(sPath, projeto, "tabpages" & Trim(i), "", False, False)
+            ListBox1.Items.Add(nome)
         Next
 
         Dim sArq As String

@@ -5,7 +5,7 @@ Public Class Form_tabpgrupos
     End Sub
 
     Private Sub Form_tabpgrupos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim conta, grupos As Integer
+        Dim conta, numtabs As Integer
         Dim grupo As String
         Dim sLine As String
         Dim sr As System.IO.StreamReader
@@ -27,17 +27,17 @@ Public Class Form_tabpgrupos
         End If
 
         ' The tab count is stored as text; Val turns a missing or non-numeric value into 0.
-        grupos = Val(INI.INIRead(sPath, projeto, "tabpages", "", False, False))
+        numtabs = Val(INI.INIRead(sPath, projeto, "tabpages", "", False, False))
 
         ' With no count saved, at least one key, "tabpages1", is still read, so the list may hold
         ' a single empty name.
-        If grupos = 0 Then grupos = 1
+        If numtabs = 0 Then numtabs = 1
 
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
 
         'popular ListBox1 com todos os tabpages
-        For conta = 1 To grupos
+        For conta = 1 To numtabs
             ' Tab names are kept under numbered keys "tabpages1" to "tabpagesN"; Trim turns the
             ' number into text without spaces.
             grupo = INI.INIRead(sPath, projeto, "tabpages" & Trim(conta), "", False, False)
