@@ -7,8 +7,7 @@ Partial Public Class Form_tfiltro
     ''' 700-wide form give Left 610; Top stays 150.
     ''' </summary>
     Private Sub Form_tfiltro_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Dim Left As Integer = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
-        Me.Left = Left
+        Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
         Me.Top = 150
     End Sub
 
@@ -110,8 +109,7 @@ Partial Public Class Form_tfiltro
             Panel1.Height = wpult
             Me.Height = wult
         End If
-        Dim Left As Integer = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
-        Me.Left = Left
+        Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
         Me.Top = 150
     End Sub
 
