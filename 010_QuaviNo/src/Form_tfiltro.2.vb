@@ -155,8 +155,7 @@ Partial Public Class Form_tfiltro
 
         ' This centers the form on the primary screen's working area. For example, (1920 - 800) /
         ' 2 = 560.
-        Dim x As Integer = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
-        Me.Left = x
+        Me.Left = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
         Me.Top = 150
 
     End Sub

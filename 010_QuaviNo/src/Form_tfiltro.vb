@@ -74,8 +74,7 @@ Partial Public Class Form_tfiltro
         ' Centres against the primary screen's working area only. Example: width 1920, form 800
         ' gives 560. CInt rounds halves to even, so 1121 / 2 = 560.5 gives 560. A form wider than
         ' the area gets a negative Left.
-        Dim startPostionX As Integer = CInt((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2)
-        Me.Left = startPostionX
+        Me.Left = CInt((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2)
         ' Fixed 150 pixels from the top, whatever the screen height.
         Me.Top = 150
 
