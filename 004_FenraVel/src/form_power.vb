@@ -79,11 +79,11 @@ Public Class form_power
             GridView1.Enabled = False
         End If
         grava_log("exp ppt", "ao iniciar leitura", "", "")
-        Dim sarr As String = pastaprojeto + "\ppoint_" + projeto + ".ini"
-        If File.Exists(sarr) Then
+        Dim arquivoppt As String = pastaprojeto + "\ppoint_" + projeto + ".ini"
+        If File.Exists(arquivoppt) Then
             ' False turns off detection of encoding from a byte order mark.
-            Dim objReader As New System.IO.StreamReader(sarr, False)
-            If File.Exists(sarr) Then
+            Dim objReader As New System.IO.StreamReader(arquivoppt, False)
+            If File.Exists(arquivoppt) Then
                 While objReader.Peek <> -1
                     Dim sv As String() = Split(objReader.ReadLine, ",")
                     ' Only the eighth character is read, so "Tabpage3" gives 3; this relies on tab
