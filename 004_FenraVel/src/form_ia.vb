@@ -144,11 +144,10 @@ Public Class form_ia
 
 
                     posicao = 123
-                    Dim resultado As String = content
-                    Dim table As DataTable = GetDataTable(resultado)
+                    Dim table As DataTable = GetDataTable(content)
                     posicao = 13
                     If table IsNot Nothing Then
-                        If resultado.Contains("error") Then
+                        If content.Contains("error") Then
                             TextBox1.Text = "IA: Ocorreu erro ao subir arquivo, chatgtp pode estar instável, tente em alguns minutos novamente!"
                             MenuStrip2.Enabled = True
                             Exit Sub
