@@ -91,7 +91,7 @@ namespace DevExpress.XtraPivotGrid
             return Rows[rowIndex].Cells[cols[columnIndex].Index].Value;
         }
 
-        /// <summary>The areaIndex-th visible field of an area (PivotArea or its number).</summary>
+        /// <summary>The areaIndex-th visible field of an area.</summary>
         public PivotGridField GetFieldByArea(PivotArea area, int areaIndex)
         {
             int i = 0;
@@ -99,7 +99,6 @@ namespace DevExpress.XtraPivotGrid
                 if (f.Area == area && f.Visible) { if (i == areaIndex) return f; i++; }
             return null;
         }
-        public PivotGridField GetFieldByArea(int area, int areaIndex) => GetFieldByArea((PivotArea)area, areaIndex);
 
         /// <summary>The value of a row or column field at the given row.</summary>
         public object GetFieldValue(PivotGridField field, int index)
