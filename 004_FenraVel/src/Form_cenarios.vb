@@ -115,12 +115,12 @@ Public Class form_cenarios
                         End If
 
                         If Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(anArray2(0)) & "_privado", "", False, False)) <> "True" Then
-                            Dim vvv As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(anArray2(0)) & "_permissao", "", False, False))
-                            If Trim(vvv) = "" Then
+                            Dim permissao As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(anArray2(0)) & "_permissao", "", False, False))
+                            If Trim(permissao) = "" Then
 
                                 privado = True
                             Else
-                                Dim aarr As String() = Split(vvv, ",")
+                                Dim aarr As String() = Split(permissao, ",")
                                 For a = 0 To UBound(aarr)
                                     If Trim(aarr(a)) = Trim(nform.xlogin) Then
                                         privado = True
@@ -546,12 +546,12 @@ Public Class form_cenarios
         Else
             RadioButton1.Checked = True
         End If
-        Dim vvv As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(cen.Text) & "_permissao", "", False, False))
-        If Trim(vvv) <> "" Then
-            Dim aarr As String() = Split(vvv, ",")
+        Dim permissao As String = Trim(INIRead(vpath, projeto & "_" & vgauge, Trim(cen.Text) & "_permissao", "", False, False))
+        If Trim(permissao) <> "" Then
+            Dim aarr As String() = Split(permissao, ",")
             ' Users are preselected only when the _privado key holds a value.
             If Trim(tem_privado) <> "" Then
-                Dim aarr2 As String() = Split(vvv, ",")
+                Dim aarr2 As String() = Split(permissao, ",")
                 For a = 0 To UBound(aarr2)
 
                     For i As Integer = 0 To List6.Items.Count - 1
@@ -580,18 +580,18 @@ Public Class form_cenarios
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If List6.Visible = True Then
             Dim txtt As String = grid1.CurrentRow.Cells(0).Value
-            Dim vccc As String = ""
+            Dim permissao As String = ""
             For i As Integer = 0 To List6.Items.Count - 1
                 If List6.GetSelected(i) = True Then
-                    If vccc <> "" Then
-                        vccc = vccc & ","
+                    If permissao <> "" Then
+                        permissao = permissao & ","
                     End If
-                    vccc = vccc & List6.Items(i)
+                    permissao = permissao & List6.Items(i)
                 End If
             Next
 
             If RadioButton1.Checked = True Then
-                INIWrite(vpath, projeto & "_" & vgauge, txtt & "_permissao", vccc, False)
+                INIWrite(vpath, projeto & "_" & vgauge, txtt & "_permissao", permissao, False)
             Else
                 INIWrite(vpath, projeto & "_" & vgauge, txtt & "_permissao", nform.xlogin, False)
             End If
