@@ -173,7 +173,7 @@ Public Class Form_dic
                 ' and the grid is left empty.
                 Dim tabpages As String = INI.INIRead(ini_pconfig, projeto, "tabpages", "", False, False)
                 Dim linha As String
-                Dim inicio As Integer
+                Dim fim As Integer
                 Dim res As String
                 Dim arq As System.IO.StreamReader
                 Dim psalvar As String
@@ -192,8 +192,8 @@ Public Class Form_dic
                                 ' length -2, Mid raises an exception, and the Catch below reports
                                 ' it.
                                 If Mid(linha, 1, 1) = "[" Then
-                                    inicio = InStr(linha, "]")
-                                    res = Trim(Mid(linha, 2, inicio - 2))
+                                    fim = InStr(linha, "]")
+                                    res = Trim(Mid(linha, 2, fim - 2))
                                     ' Only sections with a non-empty "value" are listed. The
                                     ' inserted text takes the form "/tabpage3/Gauge1", and "text"
                                     ' is the label shown.
