@@ -8,7 +8,7 @@ Partial Public Class form_dashb
     Inherits System.Windows.Forms.Form
 
     Private Sub ExcluirToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExcluirToolStripMenuItem.Click
-        If MsgBox(acha_idioma("Confirma a exclusão do datasource: ", Nothing, 0) & textbox1.Text & " ?", 4) = MsgBoxResult.Yes Then
+        If MsgBox(acha_idioma("Confirma a exclusão do datasource: ", Nothing, 0) & textbox1.Text & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim nomesource As String = textbox1.Text
             ' Every key for a datasource lives in the project section as the name plus a suffix,
             ' so each suffix has to be deleted separately.
@@ -167,9 +167,9 @@ Partial Public Class form_dashb
 
     Public Sub recria_query()
         If etl.Checked = True Then
-            ' Option 4 shows Yes/No buttons. Converting the result to String gives its number, so
+            ' MsgBoxStyle.YesNo shows Yes/No buttons. Converting the result to String gives its number, so
             ' "6" means Yes.
-            Dim usaaspas As String = MsgBox("Deseja com aspas no nome dos campos?", 4)
+            Dim usaaspas As String = MsgBox("Deseja com aspas no nome dos campos?", MsgBoxStyle.YesNo)
             Dim dt As DataTable = nform.le_datasource(textbox1.Text, Nothing, "agora", "")
             If dt IsNot Nothing Then
                 Dim tabela As String = "CREATE TABLE " & tabela_etl.Text & " (" & vbNewLine
