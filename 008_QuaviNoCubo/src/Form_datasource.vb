@@ -70,9 +70,9 @@ Public Class Form_datasource
                         JJ += 1
                         If InStr(JjDash, "_conexao") > 0 And Trim(iDash) <> "" Then
                             Dim ipt = InStr(JjDash, "=")
-                            Dim testando = "windows"
+                            Dim versaoConexao = "windows"
                             If InStr(JjDash, "_conexaoweb") > 0 Then
-                                testando = "web"
+                                versaoConexao = "web"
                             End If
                             Dim chave As String = Trim(Mid(JjDash, 1, ipt - 1))
                             If chave.EndsWith("_conexaoweb") Then
@@ -80,7 +80,7 @@ Public Class Form_datasource
                             ElseIf chave.EndsWith("_conexao") Then
                                 chave = chave.Substring(0, chave.Length - 8)
                             End If
-                            Dim row As String() = New String() {chave, Trim(Mid(JjDash, ipt + 1)), "", "", testando, "", "", "tabpage" & Trim(i), iDash}
+                            Dim row As String() = New String() {chave, Trim(Mid(JjDash, ipt + 1)), "", "", versaoConexao, "", "", "tabpage" & Trim(i), iDash}
                             With GridView1
                                 .Rows.Add(row)
                             End With
