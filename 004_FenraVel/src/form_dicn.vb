@@ -195,9 +195,9 @@ Public Class form_dicn
             If Trim(conexao) = "" Then conexao = xstring("")
             ' ExecutaSQLDataTable takes the SQL through a TextBox, so a throwaway one wraps the
             ' substituted text.
-            Dim rrr = New TextBox()
-            rrr.Text = txt.Text
-            Dim dtReader As DataTable = nform.ExecutaSQLDataTable(rrr, conexao, tipo2, False, "", "")
+            Dim txtsql = New TextBox()
+            txtsql.Text = txt.Text
+            Dim dtReader As DataTable = nform.ExecutaSQLDataTable(txtsql, conexao, tipo2, False, "", "")
             ' Trim turns the row count into a string for the label.
             LabelControl4.Text = "Query executada: " & Trim(dtReader.Rows.Count) & " linhas retornadas."
             DataGridView2.DataSource = dtReader
