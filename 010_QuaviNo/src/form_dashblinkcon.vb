@@ -11,15 +11,15 @@ Public Class form_dashblinkcon
         Dim sconde = INI.INIRead(sPath, projeto, Label2.Text & "_condesktop")
         Dim sconw = INI.INIRead(sPath, projeto, Label2.Text & "_conweb")
         If Trim(sconde) <> "" Then
-            Dim vv() As String
-            vv = Split(sconde, ",")
+            Dim separar() As String
+            separar = Split(sconde, ",")
             ' ListBox1 is read from and saved to the "_condesktop" key, so keep Load and Save
             ' pairing the same list with the same key.
             For i = 0 To ListBox1.Items.Count - 1
-                For j = 0 To UBound(vv)
+                For j = 0 To UBound(separar)
                     ' Both the list item and the stored name are trimmed, so padding saved
                     ' by Save does not prevent a match.
-                    If Trim(ListBox1.Items(i)) = Trim(vv(j)) Then
+                    If Trim(ListBox1.Items(i)) = Trim(separar(j)) Then
                         ListBox1.SetSelected(i, True)
                         Exit For
                     End If
@@ -27,11 +27,11 @@ Public Class form_dashblinkcon
             Next
         End If
         If Trim(sconw) <> "" Then
-            Dim vv() As String
-            vv = Split(sconw, ",")
+            Dim separar() As String
+            separar = Split(sconw, ",")
             For i = 0 To ListBox5.Items.Count - 1
-                For j = 0 To UBound(vv)
-                    If Trim(ListBox5.Items(i)) = Trim(vv(j)) Then
+                For j = 0 To UBound(separar)
+                    If Trim(ListBox5.Items(i)) = Trim(separar(j)) Then
                         ListBox5.SetSelected(i, True)
                         Exit For
                     End If
