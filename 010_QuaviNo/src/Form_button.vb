@@ -258,9 +258,9 @@ Public Class Form_button
 
         ' Query editor font and colours are project-wide. An empty or unparsable value leaves the
         ' designer defaults.
-        Dim savethis2 As Font = form1.FontFromString(INIRead(sPath, projeto, "query_fonte", "", False, False))
-        If savethis2 IsNot Nothing Then
-            Me.textbox1.Font = savethis2
+        Dim fonte As Font = form1.FontFromString(INIRead(sPath, projeto, "query_fonte", "", False, False))
+        If fonte IsNot Nothing Then
+            Me.textbox1.Font = fonte
         End If
 
         Dim valor As String
