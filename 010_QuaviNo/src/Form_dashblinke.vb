@@ -84,7 +84,7 @@ Public Class Form_dashblinke
 
 
         Dim sr As New StreamReader(sPath, Encoding.Default)
-        Dim teste As String = ""
+        Dim ultimalinha As String = ""
 
         ' Every line containing "nomedatasource" in any section counts; the name is the trimmed
         ' text after the first "=".
@@ -96,12 +96,12 @@ Public Class Form_dashblinke
             If InStr(line, "nomedatasource") > 0 Then
                 req = InStr(line, "=")
                 If req >= 1 Then
-                    Dim nuser As String = Trim(Mid(line, req + 1))
-                    ComboBox3.Items.Add(nuser)
+                    Dim nomeds As String = Trim(Mid(line, req + 1))
+                    ComboBox3.Items.Add(nomeds)
                 End If
 
             End If
-            teste = line
+            ultimalinha = line
         End While
 
         sr.Close()
