@@ -83,9 +83,9 @@ Partial Public Class form_dashb
         Dim tag1 As String = "Tabpage" & Trim(CStr(nform.TabControl1.SelectedTabPageIndex + 1))
 
         Try
-            Dim abba As Integer = Trim(acha_tabn(tabp.Text))
-            If abba > 0 Then
-                tag1 = "Tabpage" & Trim(CStr(abba))
+            Dim vtabn As Integer = Trim(acha_tabn(tabp.Text))
+            If vtabn > 0 Then
+                tag1 = "Tabpage" & Trim(CStr(vtabn))
             End If
         Catch ex As Exception
 
@@ -312,9 +312,9 @@ Partial Public Class form_dashb
         Dim tag1 As String = "Tabpage" & Trim(CStr(nform.TabControl1.SelectedTabPageIndex + 1))
         Dim tag2 As String
         Try
-            Dim abba As Integer = Trim(acha_tabn(tabp.Text))
-            If abba > 0 Then
-                tag2 = "Tabpage" & Trim(CStr(abba))
+            Dim vtabn As Integer = Trim(acha_tabn(tabp.Text))
+            If vtabn > 0 Then
+                tag2 = "Tabpage" & Trim(CStr(vtabn))
             End If
         Catch ex As Exception
 
