@@ -47,19 +47,19 @@ Public Class form_conexao
         ' which is read as its section header.
         For i As Integer = 0 To UBound(arquivo)
             If InStr(arquivo(i), "nome_stringODBC") > 0 Then
-                Dim comando As String = ""
+                Dim seca As String = ""
                 Dim pos As Integer = 0
                 For a = i - 1 To 0 Step -1
                     pos = InStr(arquivo(a), "]")
                     If pos > 0 Then
-                        comando = arquivo(a)
+                        seca = arquivo(a)
                         Exit For
                     End If
                 Next
                 If pos > 0 Then
                     ' Takes the text between the leading character and "]". For example,
-                    ' "[vendas]" gives pos = 8 and Mid(comando, 2, 6) = "vendas".
-                    Dim ctitulo As String = Trim(Mid(comando, 2, pos - 2))
+                    ' "[vendas]" gives pos = 8 and Mid(seca, 2, 6) = "vendas".
+                    Dim ctitulo As String = Trim(Mid(seca, 2, pos - 2))
 
                     If Trim(acha_idioma(ctitulo)) <> "Conexão do Projeto" Then
                         ComboBox1.Items.Add(ctitulo)
@@ -72,17 +72,17 @@ Public Class form_conexao
         Dim aconex As String() = File.ReadAllLines(spathg, System.Text.Encoding.Default)
         For i As Integer = 0 To UBound(aconex)
             If InStr(aconex(i), "nome_stringODBC") > 0 Then
-                Dim comando As String = ""
+                Dim seca As String = ""
                 Dim pos As Integer = 0
                 For a = i - 1 To 0 Step -1
                     pos = InStr(aconex(a), "]")
                     If pos > 0 Then
-                        comando = aconex(a)
+                        seca = aconex(a)
                         Exit For
                     End If
                 Next
                 If pos > 0 Then
-                    Dim ctitulo As String = Trim(Mid(comando, 2, pos - 2))
+                    Dim ctitulo As String = Trim(Mid(seca, 2, pos - 2))
 
                     If Trim(acha_idioma(ctitulo)) <> "Conexão do Projeto" Then
                         ComboBox1.Items.Add(ctitulo)
@@ -94,21 +94,21 @@ Public Class form_conexao
         If dconexao = True Then
             ' Drops the last four characters of spath and appends "_conexao.ini". For example,
             ' "C:\p\vendas.ini" becomes "C:\p\vendas_conexao.ini".
-            Dim csubpasta As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
-            Dim arq() As String = File.ReadAllLines(csubpasta, System.Text.Encoding.Default)
+            Dim spcon As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
+            Dim arq() As String = File.ReadAllLines(spcon, System.Text.Encoding.Default)
             For i As Integer = 0 To UBound(arq)
                 If InStr(arq(i), "nome_stringODBC") > 0 Then
-                    Dim comando As String = ""
+                    Dim seca As String = ""
                     Dim pos As Integer = 0
                     For a = i - 1 To 0 Step -1
                         pos = InStr(arq(a), "]")
                         If pos > 0 Then
-                            comando = arq(a)
+                            seca = arq(a)
                             Exit For
                         End If
                     Next
                     If pos > 0 Then
-                        Dim ctitulo As String = Trim(Mid(comando, 2, pos - 2))
+                        Dim ctitulo As String = Trim(Mid(seca, 2, pos - 2))
 
                         If Trim(acha_idioma(ctitulo)) <> "Conexão do Projeto" Then
                             ComboBox1.Items.Add(ctitulo)
@@ -121,20 +121,20 @@ Public Class form_conexao
 
         ' emcarga is cleared before selecting, so the selection below can load the fields.
         emcarga = False
-        Dim lloca As Integer = 0
+        Dim indexcon As Integer = 0
         If Trim(oconex) <> "" Then
             ' oconex is a one-shot request from the caller to open on a given connection. It is
             ' cleared after use so a later Load does not reuse it.
-            lloca = achan(oconex)
-            ComboBox1.SetSelected(lloca, True)
+            indexcon = achan(oconex)
+            ComboBox1.SetSelected(indexcon, True)
             oconex = ""
 
         Else
             ComboBox1.Text = pconfig()
-            lloca = achan(ComboBox1.Text)
+            indexcon = achan(ComboBox1.Text)
         End If
 
-        ComboBox1.SelectedIndex = lloca
+        ComboBox1.SelectedIndex = indexcon
         ' changed() is called directly because setting SelectedIndex to the index already selected
         ' raises no event.
         changed()
@@ -154,7 +154,7 @@ Public Class form_conexao
         INIWrite(spath, projeto, "dconexao", CheckBox27.Checked)
         INIWrite(spathg, "geral", "conexgeral", CheckBox1.Checked)
 
-        Dim csubpasta As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
+        Dim spcon As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
 
         INIWrite(spath, acha_idioma(ComboBox1.Text), "delimiter_csv", TextBox8.Text)
         INIWrite(spath, acha_idioma(ComboBox1.Text), "linhainicial_csv", TextBox9.Text)
@@ -168,9 +168,9 @@ Public Class form_conexao
                 INIWrite(spath, acha_idioma(ComboBox1.Text), "tipo_stringODBC_web", ComboBox5.Text, True)
 
                 If CheckBox27.Checked = True Then
-                    INIWrite(csubpasta, projeto, "stringODBC_web", TextBox3.Text, True)
+                    INIWrite(spcon, projeto, "stringODBC_web", TextBox3.Text, True)
                 Else
-                    INIDelete(csubpasta, projeto, "stringODBC_web")
+                    INIDelete(spcon, projeto, "stringODBC_web")
                 End If
 
                 INIWrite(spath, projeto, "token_json_web", TextBox7.Text, False)
@@ -187,9 +187,9 @@ Public Class form_conexao
                 INIWrite(spath, acha_idioma(ComboBox1.Text), "tipo_stringODBC", ComboBox5.Text, True)
 
                 If CheckBox27.Checked = True Then
-                    INIWrite(csubpasta, projeto, "stringODBC", TextBox3.Text, True)
+                    INIWrite(spcon, projeto, "stringODBC", TextBox3.Text, True)
                 Else
-                    INIDelete(csubpasta, projeto, "stringODBC")
+                    INIDelete(spcon, projeto, "stringODBC")
                 End If
 
                 INIWrite(spath, projeto, "token_json", TextBox7.Text, False)
@@ -270,11 +270,11 @@ Public Class form_conexao
             ' The separate file receives the named connection only while "Armazenar conexão em
             ' local diferente" is checked. Unchecking it deletes the keys from that file on save.
             If CheckBox27.Checked = True Then
-                INIWrite(csubpasta, acha_idioma(ComboBox1.Text), "nome_stringODBC", TextBox3.Text, True)
-                INIWrite(csubpasta, acha_idioma(ComboBox1.Text), "tipo_stringODBC", ComboBox5.Text, False)
+                INIWrite(spcon, acha_idioma(ComboBox1.Text), "nome_stringODBC", TextBox3.Text, True)
+                INIWrite(spcon, acha_idioma(ComboBox1.Text), "tipo_stringODBC", ComboBox5.Text, False)
             Else
-                INIDelete(csubpasta, acha_idioma(ComboBox1.Text), "nome_stringODBC")
-                INIDelete(csubpasta, acha_idioma(ComboBox1.Text), "tipo_stringODBC")
+                INIDelete(spcon, acha_idioma(ComboBox1.Text), "nome_stringODBC")
+                INIDelete(spcon, acha_idioma(ComboBox1.Text), "tipo_stringODBC")
             End If
 
             If CheckBox1.Checked = True Then
@@ -436,11 +436,11 @@ Public Class form_conexao
                 ComboBox5.SetSelected(achai(INIRead(spath, ComboBox1.Text, "tipo_stringODBC", "")), True)
                 TextBox3.Text = INIRead(spath, ComboBox1.Text, "nome_stringODBC", "", True)
 
-                Dim csubpasta As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
+                Dim spcon As String = Mid(spath, 1, Len(spath) - 4) & "_conexao.ini"
                 ' Selecting a named connection while CheckBox27 is checked also writes its string
                 ' into the separate "_conexao.ini" file, so reading has a write side effect.
                 If CheckBox27.Checked = True Then
-                    INIWrite(csubpasta, ComboBox1.Text, "nome_stringODBC", TextBox3.Text, True)
+                    INIWrite(spcon, ComboBox1.Text, "nome_stringODBC", TextBox3.Text, True)
                 End If
             End If
 
@@ -495,14 +495,14 @@ Public Class form_conexao
             Try
                 ' Every occurrence of the lowercase text "path" is replaced by the project folder,
                 ' matching the "path\..." form in the examples. The replace is case-sensitive.
-                Dim webc = oconexao(Replace(TextBox3.Text, "path", pastaprojeto), "", tipo, "", "")
-                webc.open
+                Dim oc = oconexao(Replace(TextBox3.Text, "path", pastaprojeto), "", tipo, "", "")
+                oc.open
                 ' GetSchema makes a real round trip to the server after Open. The table list
                 ' itself is not used.
                 Try
-                    Dim pdt As DataTable = webc.GetSchema("Tables")
+                    Dim pdt As DataTable = oc.GetSchema("Tables")
                 Finally
-                    webc.close
+                    oc.close
                 End Try
                 MessageBox.Show(ActiveForm, "Teste realizado com sucesso!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
