@@ -29,18 +29,18 @@ Public Class form_edit
         For i As Integer = 0 To UBound(config)
             If InStr(config(i), "nome_stringODBC") > 0 Then
                 Dim linhaante As String = ""
-                Dim pla As Integer = 0
+                Dim fim As Integer = 0
                 For j As Integer = i - 1 To 0 Step -1
-                    pla = InStr(config(j), "]")
-                    If pla > 0 Then
+                    fim = InStr(config(j), "]")
+                    If fim > 0 Then
                         linhaante = config(j)
                         Exit For
                     End If
                 Next
-                If pla > 0 Then
-                    Dim ey As String = Trim(Mid(linhaante, 2, pla - 2))
-                    If Trim(acha_idioma(ey, Nothing, 0)) <> "Conexão do Projeto" Then
-                        ComboBox2.Properties.Items.Add(ey)
+                If fim > 0 Then
+                    Dim secao As String = Trim(Mid(linhaante, 2, fim - 2))
+                    If Trim(acha_idioma(secao, Nothing, 0)) <> "Conexão do Projeto" Then
+                        ComboBox2.Properties.Items.Add(secao)
                     End If
                 End If
             End If
@@ -48,26 +48,26 @@ Public Class form_edit
         Dim config_projeto = pastaprojeto & "\Configs\" & "config_" & projeto & ".ini"
         TextBox4.Text = decifrar(Trim(INIRead(config_projeto, projeto, "filtro")))
         ComboBox2.Text = decifrar(Trim(INIRead(config_projeto, projeto, "dtabela_conexao")))
-        Dim ey1 As String = ComboBox2.Text
+        Dim nomeconexao As String = ComboBox2.Text
         Dim nomeodbc As String = ""
         Dim tipoodbc As String = ""
-        If ey1 = "Conexão do Projeto" Or ey1 = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(ey1) = "" Then
+        If nomeconexao = "Conexão do Projeto" Or nomeconexao = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(nomeconexao) = "" Then
             nomeodbc = INIRead(sPath, projeto, "stringODBC")
             tipoodbc = acha_conexao()
         Else
-            nomeodbc = decifrar(INIRead(sPath, ey1, "nome_stringODBC", String.Empty, False, False))
-            tipoodbc = decifrar(INIRead(sPath, ey1, "tipo_stringODBC", String.Empty, False, False))
+            nomeodbc = decifrar(INIRead(sPath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+            tipoodbc = decifrar(INIRead(sPath, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
             If Trim(nomeodbc) = "" Then
-                nomeodbc = decifrar(INIRead(sPath, projeto, ey1 + "_conexao", String.Empty, False, False))
+                nomeodbc = decifrar(INIRead(sPath, projeto, nomeconexao + "_conexao", String.Empty, False, False))
                 If Trim(nomeodbc) = "" Then
-                    nomeodbc = decifrar(INIRead(sPath, Me.Name, ey1 + "_conexao", String.Empty, False, False))
+                    nomeodbc = decifrar(INIRead(sPath, Me.Name, nomeconexao + "_conexao", String.Empty, False, False))
                 End If
             End If
         End If
         Dim confg = pastaprojeto & "\configs\config_geral.ini"
         If Trim(INIRead(confg, "geral", "conexgeral", "", False, False)) = "True" Then
-            nomeodbc = decifrar(INIRead(confg, ey1, "nome_stringODBC", String.Empty, False, False))
-            tipoodbc = decifrar(INIRead(confg, ey1, "tipo_stringODBC", String.Empty, False, False))
+            nomeodbc = decifrar(INIRead(confg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+            tipoodbc = decifrar(INIRead(confg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
         End If
         TextBox1.Text = nomeodbc
         TextBox2.Text = tipoodbc
@@ -101,9 +101,9 @@ Public Class form_edit
         omens = decifrar(INIRead(sPath, projeto, "table_ocultar"))
 
         ComboBox7.Text = decifrar(Trim(INIRead(config_projeto, projeto, "dtabela")))
-        Dim idioma1 = "Tabpages" + Trim(Trim(si + 1))
+        Dim nametbp = "Tabpages" + Trim(Trim(si + 1))
 
-        Dim ttab As String = Trim(INIRead(sPath, projeto, idioma1 + "_tabelaedicao", "", False, False))
+        Dim ttab As String = Trim(INIRead(sPath, projeto, nametbp + "_tabelaedicao", "", False, False))
 
         If ttab <> "" Then
             ComboBox7.Text = ttab
@@ -216,36 +216,36 @@ Public Class form_edit
 
         End If
 
-        Dim ey As String = ComboBox2.Text
+        Dim nomeconexao As String = ComboBox2.Text
         Dim nomeodbc As String = ""
         Dim tipoodbc As String = ""
-        If ey = "Conexão do Projeto" Or ey = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(ey) = "" Then
+        If nomeconexao = "Conexão do Projeto" Or nomeconexao = acha_idioma("Conexão do Projeto", Nothing, 0) Or Trim(nomeconexao) = "" Then
             nomeodbc = INIRead(sPath, projeto, "stringODBC")
             tipoodbc = acha_conexao()
         Else
-            nomeodbc = decifrar(INIRead(sPath, ey, "nome_stringODBC", String.Empty, False, False))
-            tipoodbc = decifrar(INIRead(sPath, ey, "tipo_stringODBC", String.Empty, False, False))
+            nomeodbc = decifrar(INIRead(sPath, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+            tipoodbc = decifrar(INIRead(sPath, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
             If Trim(nomeodbc) = "" Then
-                nomeodbc = decifrar(INIRead(sPath, projeto, ey + "_conexao", String.Empty, False, False))
+                nomeodbc = decifrar(INIRead(sPath, projeto, nomeconexao + "_conexao", String.Empty, False, False))
                 If Trim(nomeodbc) = "" Then
-                    nomeodbc = decifrar(INIRead(sPath, Me.Name, ey + "_conexao", String.Empty, False, False))
+                    nomeodbc = decifrar(INIRead(sPath, Me.Name, nomeconexao + "_conexao", String.Empty, False, False))
                 End If
             End If
         End If
         Dim confg = pastaprojeto & "\configs\config_geral.ini"
         If Trim(INIRead(confg, "geral", "conexgeral", "", False, False)) = "True" Then
-            nomeodbc = decifrar(INIRead(confg, ey, "nome_stringODBC", String.Empty, False, False))
-            tipoodbc = decifrar(INIRead(confg, ey, "tipo_stringODBC", String.Empty, False, False))
+            nomeodbc = decifrar(INIRead(confg, nomeconexao, "nome_stringODBC", String.Empty, False, False))
+            tipoodbc = decifrar(INIRead(confg, nomeconexao, "tipo_stringODBC", String.Empty, False, False))
         End If
         TextBox1.Text = nomeodbc
         TextBox2.Text = tipoodbc
         Try
             Dim All_Tables As String = "TABLES"
             Dim all_tables_dt As DataTable
-            Dim oco = oconexao(TextBox1.Text, "", acha_tipoc(TextBox2.Text), "", "")
-            oco.Open()
+            Dim conexao = oconexao(TextBox1.Text, "", acha_tipoc(TextBox2.Text), "", "")
+            conexao.Open()
             Try
-            all_tables_dt = oco.getschema(All_Tables)
+            all_tables_dt = conexao.getschema(All_Tables)
             Dim dtView As New DataView(all_tables_dt)
             If TextBox2.Text <> "MySQL" Then
                 dtView.Sort = " TABLE_NAME"
@@ -263,13 +263,13 @@ Public Class form_edit
 
             Next
             Finally
-                oco.close()
+                conexao.close()
             End Try
             ComboBox7.Text = decifrar(Trim(INIRead(config_projeto, projeto, "dtabela")))
 
-            Dim idioma1 = "Tabpages" + Trim(Trim(si + 1))
+            Dim nametbp = "Tabpages" + Trim(Trim(si + 1))
 
-            Dim ttab As String = Trim(INIRead(sPath, projeto, idioma1 + "_tabelaedicao", "", False, False))
+            Dim ttab As String = Trim(INIRead(sPath, projeto, nametbp + "_tabelaedicao", "", False, False))
 
             If ttab <> "" Then
                 ComboBox7.Text = ttab
@@ -346,9 +346,9 @@ Public Class form_edit
     End Sub
     Sub popular()
         ComboBox7.Text = decifrar(Trim(INIRead(sPath1, projeto, "dtabela")))
-        Dim idioma1 = "Tabpages" + Trim(Trim(si + 1))
+        Dim nametbp = "Tabpages" + Trim(Trim(si + 1))
 
-        Dim ttab As String = Trim(INIRead(sPath, projeto, idioma1 + "_tabelaedicao", "", False, False))
+        Dim ttab As String = Trim(INIRead(sPath, projeto, nametbp + "_tabelaedicao", "", False, False))
 
         If ttab <> "" Then
             ComboBox7.Text = ttab
