@@ -224,18 +224,18 @@ Public Class form_correlacao
 
         End If
 
-        Dim wut As Integer
-        For wut = 0 To Grid1.RowCount - 1
+        Dim lin As Integer
+        For lin = 0 To Grid1.RowCount - 1
             ' Colouring matches the words returned by intens, so changing that text also changes
             ' which rows get coloured.
-            If InStr(Grid1.Rows(wut).Cells(2).Value, "Forte") > 0 Then
-                Grid1.Rows(wut).DefaultCellStyle.BackColor = Color.LightGreen
+            If InStr(Grid1.Rows(lin).Cells(2).Value, "Forte") > 0 Then
+                Grid1.Rows(lin).DefaultCellStyle.BackColor = Color.LightGreen
             End If
-            If InStr(Grid1.Rows(wut).Cells(2).Value, "Moderada") > 0 Then
-                Grid1.Rows(wut).DefaultCellStyle.BackColor = Color.Yellow
+            If InStr(Grid1.Rows(lin).Cells(2).Value, "Moderada") > 0 Then
+                Grid1.Rows(lin).DefaultCellStyle.BackColor = Color.Yellow
             End If
-            If InStr(Grid1.Rows(wut).Cells(2).Value, "Fraca") > 0 Then
-                Grid1.Rows(wut).DefaultCellStyle.BackColor = Color.White
+            If InStr(Grid1.Rows(lin).Cells(2).Value, "Fraca") > 0 Then
+                Grid1.Rows(lin).DefaultCellStyle.BackColor = Color.White
             End If
         Next
 
