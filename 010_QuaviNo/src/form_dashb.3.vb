@@ -150,7 +150,7 @@ Partial Public Class form_dashb
 
         Dim coneca As String
         Dim conecac As String
-        Dim x1 As String
+        Dim emails As String
         Dim x5 As String
         Dim tpconec As String
         Dim tpconec2 As String
@@ -191,7 +191,7 @@ Partial Public Class form_dashb
         INIWrite(sPath, projeto, nometabela & "_tpconexaoweb", tpconec2, False)
 
 
-        x1 = ""
+        emails = ""
         x5 = ""
 
 
@@ -201,14 +201,14 @@ Partial Public Class form_dashb
         Dim count As Integer = combobox3.Properties.Items.Count
         Dim i As Integer
         For i = 0 To UBound(y1)
-            If Trim(x1) <> "" Then x1 = x1 & ","
-            x1 = x1 & Trim(y1(i))
+            If Trim(emails) <> "" Then emails = emails & ","
+            emails = emails & Trim(y1(i))
 
         Next
 
-        Dim x2 As String
+        Dim etls As String
         Dim y2 As Object()
-        x2 = ""
+        etls = ""
 
         Dim x6 As String
         x6 = ""
@@ -218,13 +218,13 @@ Partial Public Class form_dashb
         Dim count2 As Integer = ComboBox4.Properties.Items.Count
         Dim i2 As Integer
         For i2 = 0 To UBound(y2)
-            If Trim(x2) <> "" Then x2 = x2 & ","
-            x2 = x2 & Trim(y2(i2))
+            If Trim(etls) <> "" Then etls = etls & ","
+            etls = etls & Trim(y2(i2))
 
         Next
 
-        INIWrite(sPath, projeto, nometabela & "_emailalerta", x1, False)
-        INIWrite(sPath, projeto, nometabela & "_etls", x2, False)
+        INIWrite(sPath, projeto, nometabela & "_emailalerta", emails, False)
+        INIWrite(sPath, projeto, nometabela & "_etls", etls, False)
         INIWrite(sPath, projeto, nometabela & "_etl", etl.Checked, False)
 
         INIWrite(sPath, projeto, nometabela & "_manteretl", manter_etl.Checked, False)
