@@ -177,9 +177,9 @@ Public Class form_dashblink
             ' longer a column is skipped.
             Dim linklink = INIRead(sPath, projeto, Label2.Text & "_linklink")
             Dim linkcampos = INIRead(sPath, projeto, Label2.Text & "_linkcampos")
-            If Trim(CStr(linkcampos)) <> "" Then
+            If Trim(linkcampos) <> "" Then
 
-                Dim arr() As String = Split(CStr(linkcampos), ",")
+                Dim arr() As String = Split(linkcampos, ",")
 
                 For i As Integer = 0 To ListBox2.Items.Count - 1
                     For x As Integer = 0 To UBound(arr)
@@ -196,8 +196,8 @@ Public Class form_dashblink
             End If
 
             Dim linksomar = INIRead(sPath, projeto, Label2.Text & "_linksomar")
-            If Trim(CStr(linksomar)) <> "" Then
-                Dim arr() As String = Split(CStr(linksomar), ",")
+            If Trim(linksomar) <> "" Then
+                Dim arr() As String = Split(linksomar, ",")
 
                 For i As Integer = 0 To ListBox6.Items.Count - 1
                     For x As Integer = 0 To UBound(arr)
@@ -212,8 +212,8 @@ Public Class form_dashblink
             End If
 
 
-            If Trim(CStr(linklink)) <> "" Then
-                Dim arr() As String = Split(CStr(linklink), ",")
+            If Trim(linklink) <> "" Then
+                Dim arr() As String = Split(linklink, ",")
 
                 For i As Integer = 0 To ListBox1.Items.Count - 1
                     For x As Integer = 0 To UBound(arr)
@@ -334,8 +334,8 @@ Public Class form_dashblink
         Dim linkcampos = INIRead(sPath, projeto, Label2.Text & "_separarcampos")
 
 
-        If Trim(CStr(linkcampos)) <> "" Then
-            Dim arr() As String = Split(CStr(linkcampos), ",")
+        If Trim(linkcampos) <> "" Then
+            Dim arr() As String = Split(linkcampos, ",")
 
             For i As Integer = 0 To ListBox4.Items.Count - 1
                 For x As Integer = 0 To UBound(arr)
@@ -348,8 +348,8 @@ Public Class form_dashblink
             Next
         End If
 
-        If Trim(CStr(linklink)) <> "" Then
-            Dim arr() As String = Split(CStr(linklink), ",")
+        If Trim(linklink) <> "" Then
+            Dim arr() As String = Split(linklink, ",")
 
             For i As Integer = 0 To ListBox3.Items.Count - 1
                 For x As Integer = 0 To UBound(arr)
