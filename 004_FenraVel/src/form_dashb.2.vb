@@ -145,7 +145,7 @@ Partial Public Class form_dashb
         Dim gsem As Boolean
         ' The INI value is converted to Boolean. Anything other than a True/False spelling raises
         ' InvalidCastException here, and nothing has been written to the INI at that point.
-        gsem = (CStr(INIRead(sPath, projeto, "gravarsem", "False")))
+        gsem = (INIRead(sPath, projeto, "gravarsem", "False"))
         Dim NomeConexao = acha_idioma(ComboBox1.Text, Nothing)
         Dim NomeConexaoWeb = acha_idioma(ComboBox2.Text, Nothing)
         Dim tpc As String
@@ -157,7 +157,7 @@ Partial Public Class form_dashb
         Else
 
 
-            tpc = (CStr(INIRead(sPath, (acha_idioma(ComboBox1.Text, Nothing)), "tipo_stringODBC", "")))
+            tpc = (INIRead(sPath, (acha_idioma(ComboBox1.Text, Nothing)), "tipo_stringODBC", ""))
         End If
         Dim tpcw As String
         tpcw = ""
@@ -165,7 +165,7 @@ Partial Public Class form_dashb
             tpcw = acha_conexao("")
         Else
 
-            tpcw = (CStr(INIRead(sPath, (ComboBox2.Text), "tipo_stringODBC", "")))
+            tpcw = (INIRead(sPath, (ComboBox2.Text), "tipo_stringODBC", ""))
         End If
 
 
@@ -191,7 +191,7 @@ Partial Public Class form_dashb
             If Trim(emails) <> "" Then
                 emails = emails & ","
             End If
-            emails = emails & Trim(CType(strarray(j), String))
+            emails = emails & Trim(strarray(j))
         Next
 
         strarray = Split(snull(ComboBox4.EditValue), ",")
@@ -201,7 +201,7 @@ Partial Public Class form_dashb
             If Trim(etls) <> "" Then
                 etls = etls & ","
             End If
-            etls = etls & Trim(CType(strarray(j), String))
+            etls = etls & Trim(strarray(j))
         Next
 
         INIWrite(sPath, projeto, dss & "_emailalerta", emails)
@@ -242,40 +242,40 @@ Partial Public Class form_dashb
         If acha_idioma(ComboBox1.Text, Nothing) = "Conexão do Projeto" Then
             ' The project connection is read from the "stringODBC" key. A named connection is read
             ' from "nome_stringODBC" in the section with that connection's name.
-            textbox2.Text = (CStr(INIRead(sPath, projeto, "stringODBC", "")))
+            textbox2.Text = (INIRead(sPath, projeto, "stringODBC", ""))
         Else
 
 
-            textbox2.Text = (CStr(INIRead(sPath, (acha_idioma(ComboBox1.Text, Nothing)), "nome_stringODBC", "")))
+            textbox2.Text = (INIRead(sPath, (acha_idioma(ComboBox1.Text, Nothing)), "nome_stringODBC", ""))
 
         End If
         ' When sPath has no value, spathg is tried with the same section and key.
         If Trim(textbox2.Text) = "" Then
             If acha_idioma(ComboBox1.Text, Nothing) = "Conexão do Projeto" Then
-                textbox2.Text = (CStr(INIRead(spathg, projeto, "stringODBC", "")))
+                textbox2.Text = (INIRead(spathg, projeto, "stringODBC", ""))
             Else
 
 
-                textbox2.Text = (CStr(INIRead(spathg, (acha_idioma(ComboBox1.Text, Nothing)), "nome_stringODBC", "")))
+                textbox2.Text = (INIRead(spathg, (acha_idioma(ComboBox1.Text, Nothing)), "nome_stringODBC", ""))
 
             End If
         End If
 
 
         If acha_idioma(ComboBox2.Text, Nothing) = "Conexão do Projeto" Then
-            textbox3.Text = (CStr(INIRead(sPath, projeto, "stringODBC", "")))
+            textbox3.Text = (INIRead(sPath, projeto, "stringODBC", ""))
         Else
 
 
-            textbox3.Text = (CStr(INIRead(sPath, (ComboBox2.Text), "nome_stringODBC", "")))
+            textbox3.Text = (INIRead(sPath, (ComboBox2.Text), "nome_stringODBC", ""))
 
         End If
         If Trim(textbox3.Text) = "" Then
             If acha_idioma(ComboBox2.Text, Nothing) = "Conexão do Projeto" Then
-                textbox3.Text = (CStr(INIRead(spathg, projeto, "stringODBC", "")))
+                textbox3.Text = (INIRead(spathg, projeto, "stringODBC", ""))
             Else
 
-                textbox3.Text = (CStr(INIRead(spathg, (ComboBox2.Text), "nome_stringODBC", "")))
+                textbox3.Text = (INIRead(spathg, (ComboBox2.Text), "nome_stringODBC", ""))
 
             End If
 
