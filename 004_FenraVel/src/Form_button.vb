@@ -6,7 +6,7 @@ Public Class Form_button
         Me.Top = 100
         nform.indelete = False
         ' Right-clicking the query memo offers the Query Builder entry.
-        CType(textbox1, BaseEdit).ContextMenuStrip = ContextMenuStrip1
+        textbox1.ContextMenuStrip = ContextMenuStrip1
         Dim vc As String
         Label1.Font = nform.cbutton.Font
         Label1.ForeColor = nform.cbutton.ForeColor
@@ -135,9 +135,9 @@ Public Class Form_button
         FontDialog1.Font = Label1.Font
 
         If FontDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            CType(textbox1, BaseEdit).Font = FontDialog1.Font
+            textbox1.Font = FontDialog1.Font
             INIWrite(vpath, nform.cbutton.Name, "query_fonte", FontDialog1.Font.ToString, False)
-            INIWrite(vpath, nform.cbutton.Name, "query_estilo", CStr(CInt(CType(textbox1, BaseEdit).Font.Style)), False)
+            INIWrite(vpath, nform.cbutton.Name, "query_estilo", CStr(CInt(textbox1.Font.Style)), False)
         End If
 
     End Sub
@@ -160,8 +160,7 @@ Public Class Form_button
 
             ' Width is only checked when fixed width is on. A bad width stops here, before any
             ' file has been written.
-            Dim vcheck = CheckBox2.Checked
-            If vcheck = True Then
+            If CheckBox2.Checked = True Then
                 If IsNumeric(TextBox10.Text) = False Then
                     status.Text = "Largura deve ser numérico!"
                     Exit Sub
@@ -266,11 +265,10 @@ Public Class Form_button
 
     Public Sub qfonte()
         'le a fonte definida para as querys como font e carrega no memo 
-        Dim tf = INIRead(sPath, projeto, "query_fonte", "", False, False)
-        Dim fo = form1.FontFromString(tf)
+        Dim fo = form1.FontFromString(INIRead(sPath, projeto, "query_fonte", "", False, False))
         ' If no usable query font is stored, the memo keeps its designer font.
         If fo IsNot Nothing Then
-            CType(textbox1, BaseEdit).Font = fo
+            textbox1.Font = fo
         Else
         End If
 
@@ -279,7 +277,7 @@ Public Class Form_button
             Try
                 ' Colours are stored as ARGB integers. A value that does not convert is ignored,
                 ' and the memo keeps its current colour.
-                CType(textbox1, TextEdit).BackColor = Color.FromArgb(CInt(vf))
+                textbox1.BackColor = Color.FromArgb(CInt(vf))
             Catch ex As Exception
 
             End Try
@@ -289,7 +287,7 @@ Public Class Form_button
         vf = INIRead(sPath, projeto, "query_fonte_letras", "", False, False)
         If vf <> "" Then
             Try
-                CType(textbox1, BaseEdit).ForeColor = Color.FromArgb(CInt(vf))
+                textbox1.ForeColor = Color.FromArgb(CInt(vf))
             Catch ex As Exception
 
             End Try
