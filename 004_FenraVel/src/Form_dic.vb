@@ -209,8 +209,8 @@ Public Class Form_dic
                 Try
 
                     Dim linha As String
-                    Dim pointeiro As Integer
-                    Dim posini As String
+                    Dim fim As Integer
+                    Dim secao As String
 
                     For x As Integer = 1 To Val(tp)
                         Dim arquivo_ini As String = ""
@@ -228,19 +228,19 @@ Public Class Form_dic
                                 ' becomes -2, and Mid throws; the Catch below then ends the whole
                                 ' scan.
                                 If Mid(linha, 1, 1) = "[" Then
-                                    pointeiro = InStr(linha, "]")
-                                    posini = Trim(Mid(linha, 2, pointeiro - 2))
+                                    fim = InStr(linha, "]")
+                                    secao = Trim(Mid(linha, 2, fim - 2))
 
                                     ' Only sections whose "value" key is non-blank are listed. For
                                     ' example, section [g1] in tabpage2 gives COLUNA
                                     ' "/tabpage2/g1" with its "text" key as the label.
-                                    If Trim(INI.INIRead(arquivo_ini, posini, "value", "", False, False)) <> "" Then
+                                    If Trim(INI.INIRead(arquivo_ini, secao, "value", "", False, False)) <> "" Then
 
 
                                         Dim newRow As DataRow = dt.NewRow()
-                                        newRow("COLUNA") = "/tabpage" & Trim(x) & "/" & Trim(posini)
+                                        newRow("COLUNA") = "/tabpage" & Trim(x) & "/" & Trim(secao)
 
-                                        newRow("TABELA") = Trim(INI.INIRead(arquivo_ini, posini, "text", "", False, False))
+                                        newRow("TABELA") = Trim(INI.INIRead(arquivo_ini, secao, "text", "", False, False))
 
 
                                         dt.Rows.Add(newRow)
