@@ -3,15 +3,15 @@ Public Class Form_datasource
     Private Sub Form_datasource_Load(sender As Object, e As EventArgs) Handles Me.Load
         Icon = form1.Icon
         Text = form1.Text
-        Dim xinfo2 As String
+        Dim nametbp As String
         GridView1.Rows.Clear()
-        xinfo2 = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+        nametbp = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
 
         Try
-            Dim TEMP As Integer
-            TEMP = Trim(form1.acha_tabn(tabp.Text))
-            If TEMP > 0 Then
-                xinfo2 = "Tabpage" & Trim(TEMP)
+            Dim vtabn As Integer
+            vtabn = Trim(form1.acha_tabn(tabp.Text))
+            If vtabn > 0 Then
+                nametbp = "Tabpage" & Trim(vtabn)
             End If
         Catch ex As Exception
 
@@ -23,17 +23,17 @@ Public Class Form_datasource
             While FR.Peek <> -1
                 Dim wvet() As String = Split(FR.ReadLine, "|")
                 Dim wnomebanco = ""
-                Dim wdash = ""
+                Dim wlogin = ""
                 If Trim(wvet(0)) <> "" Then
                     If UBound(wvet) >= 5 Then
                         wnomebanco = wvet(5)
                     End If
 
                     If UBound(wvet) >= 6 Then
-                        wdash = wvet(6)
+                        wlogin = wvet(6)
                     End If
                     With GridView1
-                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), Trim(wvet(3)), Trim(wvet(4)), wnomebanco, wdash}
+                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), Trim(wvet(3)), Trim(wvet(4)), wnomebanco, wlogin}
                         .Rows.Add(row)
                     End With
                 End If
@@ -47,40 +47,40 @@ Public Class Form_datasource
         Try
             For i As Integer = 1 To CInt(Val(stits))
 
+                Dim arquivoLayout As String
+                Dim fim As Integer
+                Dim nomeDash As String
                 Dim linha As String
-                Dim INFO22 As Integer
-                Dim iDash As String
-                Dim JjDash As String
-                linha = Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini"
+                arquivoLayout = Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini"
                 If File.Exists(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(i) & "\layout.ini") Then
 
-                    Using objReader As IO.StreamReader = IO.File.OpenText(linha)
-                    iDash = ""
+                    Using objReader As IO.StreamReader = IO.File.OpenText(arquivoLayout)
+                    nomeDash = ""
                     Dim JJ As Integer = 0
                     While objReader.Peek <> -1
-                        JjDash = objReader.ReadLine()
+                        linha = objReader.ReadLine()
                         If JJ = 0 Then
-                            INFO22 = InStr(JjDash, "]")
-                            If INFO22 > 0 And Trim(iDash) = "" Then
-                                If Mid(JjDash, 2, 5) = "dash_" Then
-                                    iDash = Trim(Mid(JjDash, 2, INFO22 - 2))
+                            fim = InStr(linha, "]")
+                            If fim > 0 And Trim(nomeDash) = "" Then
+                                If Mid(linha, 2, 5) = "dash_" Then
+                                    nomeDash = Trim(Mid(linha, 2, fim - 2))
                                 End If
                             End If
                         End If
                         JJ += 1
-                        If InStr(JjDash, "_conexao") > 0 And Trim(iDash) <> "" Then
-                            Dim ipt = InStr(JjDash, "=")
+                        If InStr(linha, "_conexao") > 0 And Trim(nomeDash) <> "" Then
+                            Dim ipt = InStr(linha, "=")
                             Dim versaoConexao = "windows"
-                            If InStr(JjDash, "_conexaoweb") > 0 Then
+                            If InStr(linha, "_conexaoweb") > 0 Then
                                 versaoConexao = "web"
                             End If
-                            Dim chave As String = Trim(Mid(JjDash, 1, ipt - 1))
+                            Dim chave As String = Trim(Mid(linha, 1, ipt - 1))
                             If chave.EndsWith("_conexaoweb") Then
                                 chave = chave.Substring(0, chave.Length - 11)
                             ElseIf chave.EndsWith("_conexao") Then
                                 chave = chave.Substring(0, chave.Length - 8)
                             End If
-                            Dim row As String() = New String() {chave, Trim(Mid(JjDash, ipt + 1)), "", "", versaoConexao, "", "", "tabpage" & Trim(i), iDash}
+                            Dim row As String() = New String() {chave, Trim(Mid(linha, ipt + 1)), "", "", versaoConexao, "", "", "tabpage" & Trim(i), nomeDash}
                             With GridView1
                                 .Rows.Add(row)
                             End With
@@ -110,14 +110,14 @@ Public Class Form_datasource
     End Sub
 
     Public Sub salvar()
-        Dim info2 As String
-        info2 = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
+        Dim nametbp As String
+        nametbp = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
 
         Try
-            Dim TEMP As Integer
-            TEMP = Trim(form1.acha_tabn(tabp.Text))
-            If TEMP > 0 Then
-                info2 = "Tabpage" & Trim(TEMP)
+            Dim vtabn As Integer
+            vtabn = Trim(form1.acha_tabn(tabp.Text))
+            If vtabn > 0 Then
+                nametbp = "Tabpage" & Trim(vtabn)
             End If
         Catch ex As Exception
 
@@ -170,13 +170,13 @@ Public Class Form_datasource
 
         For Each row As DataGridViewRow In GridView1.Rows
             If row.Cells(1).Value IsNot Nothing And Trim(CStr(row.Cells("tabpage").Value)) <> "" Then
-                Dim linha As String
-                linha = Application.StartupPath & "\" & pasta & "\ini\" & Trim(row.Cells("tabpage").Value) & "\layout.ini"
+                Dim arquivoLayout As String
+                arquivoLayout = Application.StartupPath & "\" & pasta & "\ini\" & Trim(row.Cells("tabpage").Value) & "\layout.ini"
 
                 If Trim(LCase(row.Cells(4).Value)) = "windows" Then
-                    INI.INIWrite(linha, Trim(row.Cells("dashb").Value), Trim(row.Cells(0).Value) & "_conexao", row.Cells(1).Value, False)
+                    INI.INIWrite(arquivoLayout, Trim(row.Cells("dashb").Value), Trim(row.Cells(0).Value) & "_conexao", row.Cells(1).Value, False)
                 Else
-                    INI.INIWrite(linha, Trim(row.Cells("dashb").Value), Trim(row.Cells(0).Value) & "_conexaoweb", row.Cells(1).Value, False)
+                    INI.INIWrite(arquivoLayout, Trim(row.Cells("dashb").Value), Trim(row.Cells(0).Value) & "_conexaoweb", row.Cells(1).Value, False)
                 End If
             End If
         Next

@@ -12,8 +12,8 @@ Public Class Form_datasource
 
         Dim nametbp As String = "Tabpage" & Trim(Form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim nn As Integer = Trim(Form1.acha_tabn(tabp.Text))
-            If nn > 0 Then nametbp = "Tabpage" & Trim(nn)
+            Dim vtabn As Integer = Trim(Form1.acha_tabn(tabp.Text))
+            If vtabn > 0 Then nametbp = "Tabpage" & Trim(vtabn)
         Catch ex As Exception
         End Try
 
@@ -114,8 +114,8 @@ Public Class Form_datasource
     Sub salvar()
         Dim nametbp As String = "Tabpage" & Trim(Form1.TabControl1.SelectedTabPageIndex + 1)
         Try
-            Dim nn As Integer = Trim(Form1.acha_tabn(tabp.Text))
-            If nn > 0 Then nametbp = "Tabpage" & Trim(nn)
+            Dim vtabn As Integer = Trim(Form1.acha_tabn(tabp.Text))
+            If vtabn > 0 Then nametbp = "Tabpage" & Trim(vtabn)
         Catch ex As Exception
         End Try
 
