@@ -114,12 +114,12 @@ Partial Public Class Form_bi
             ' first "=", e.g. "nomedatasource1 = Vendas" gives "Vendas". A line without "=" adds
             ' the whole trimmed line.
             If InStr(vLinha, "nomedatasource") > 0 Then
-                Dim cmd As Integer = InStr(vLinha, "=")
-                Dim varray As String = Mid(vLinha, cmd + 1)
-                varray = Trim(varray)
-                If Trim(varray) <> "" Then
-                    ComboBox18.Items.Add(varray)
-                    ComboBox21.Items.Add(varray)
+                Dim posi As Integer = InStr(vLinha, "=")
+                Dim nomeds As String = Mid(vLinha, posi + 1)
+                nomeds = Trim(nomeds)
+                If Trim(nomeds) <> "" Then
+                    ComboBox18.Items.Add(nomeds)
+                    ComboBox21.Items.Add(nomeds)
                 End If
             End If
         End While
