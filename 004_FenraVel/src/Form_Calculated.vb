@@ -20,23 +20,23 @@ Public Class form_calculated
                 ' Items are parsed as "a:b:c". The part before the first colon is not used, the
                 ' middle part is the field name and the rest is the expression. Example: "A: B :
                 ' C" gives name "B" and expression "C".
-                Dim nome As String = Trim(Mid(texto, 1, (InStr(texto, ":") - 1)))
-                Dim expressao As Integer = InStr(InStr(texto, ":") + 1, texto, ":") + 1
-                Dim name As String = Trim(Mid(texto, expressao))
+                Dim primeiro_campo As String = Trim(Mid(texto, 1, (InStr(texto, ":") - 1)))
+                Dim segundo_delim As Integer = InStr(InStr(texto, ":") + 1, texto, ":") + 1
+                Dim formula As String = Trim(Mid(texto, segundo_delim))
                 ' With no colon, or only one, Mid gets a negative length and throws, which the
                 ' Catch reports.
-                Dim ex As String = Trim(Mid(texto, InStr(texto, ":") + 1, expressao - InStr(texto, ":") - 2))
+                Dim desc As String = Trim(Mid(texto, InStr(texto, ":") + 1, segundo_delim - InStr(texto, ":") - 2))
 
                 For i = 0 To form1.dash.SelectedDataSource.CalculatedFields.Count - 1
                     ' Names are compared trimmed. A match stops before Add, so no success message
                     ' is shown.
-                    If Trim(form1.dash.SelectedDataSource.CalculatedFields(i).Name) = Trim(ex) Then
+                    If Trim(form1.dash.SelectedDataSource.CalculatedFields(i).Name) = Trim(desc) Then
                         MsgBox("Campo Calculado já existente com este nome no datasource corrente!")
                         Exit Sub
                     End If
                 Next
 
-                form1.dash.SelectedDataSource.CalculatedFields.Add(name, ex)
+                form1.dash.SelectedDataSource.CalculatedFields.Add(formula, desc)
             Catch ex As Exception
                 MsgBox("Erro ao adicionar: " & ex.Message)
                 Exit Sub
