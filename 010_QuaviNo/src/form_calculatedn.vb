@@ -11,26 +11,26 @@ Public Class form_calculatedn
             Try
                 Dim sn As String = ListBox1.SelectedItem
                 ' Items read "x : name : expression", and the second colon ends the name. For "a :
-                ' Total : [Q]*2" the colons are at 3 and 11, so par2 = 12, caption = "Total" and
-                ' nome = "[Q]*2". An item with fewer than two colons gives a negative length and
+                ' Total : [Q]*2" the colons are at 3 and 11, so segundo_delim = 12, desc = "Total" and
+                ' formula = "[Q]*2". An item with fewer than two colons gives a negative length and
                 ' ends in the Catch.
-                Dim expressao As String = Trim(Mid(sn, 1, InStr(sn, ":") - 1))
-                Dim par2 As Integer = InStr(InStr(sn, ":") + 1, sn, ":") + 1
-                Dim nome As String = Trim(Mid(sn, par2))
-                Dim caption As String = Trim(Mid(sn, InStr(sn, ":") + 1, par2 - InStr(sn, ":") - 2))
+                Dim primeiro_campo As String = Trim(Mid(sn, 1, InStr(sn, ":") - 1))
+                Dim segundo_delim As Integer = InStr(InStr(sn, ":") + 1, sn, ":") + 1
+                Dim formula As String = Trim(Mid(sn, segundo_delim))
+                Dim desc As String = Trim(Mid(sn, InStr(sn, ":") + 1, segundo_delim - InStr(sn, ":") - 2))
 
                 'Checar se já tem este campo calculado
                 For i = 0 To form1.dash.SelectedDataSource.CalculatedFields.Count - 1
                     Dim t As String = form1.dash.SelectedDataSource.CalculatedFields.Item(i).Name
                     ' Names are compared after trimming, and the comparison is case-sensitive.
-                    If Trim(t) = Trim(caption) Then
+                    If Trim(t) = Trim(desc) Then
                         MsgBox("Campo Calculado já existente com este nome no datasource corrente!")
                         Exit Sub
                     End If
                 Next
 
                 ' Add takes the expression first and the field name second.
-                form1.dash.SelectedDataSource.CalculatedFields.Add(nome, caption)
+                form1.dash.SelectedDataSource.CalculatedFields.Add(formula, desc)
                 MsgBox("Cálculo adicionado ao datasource corrente!")
             Catch ex As Exception
                 MsgBox("Erro ao adicionar: " & ex.Message)
