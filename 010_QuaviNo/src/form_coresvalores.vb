@@ -17,13 +17,13 @@ Public Class form_coresvalores
         ' Save and load must build the same path, or the rules end up somewhere else. Keep this
         ' block the same as the one in Load. For example, selected index 0 gives "Tabpage1".
         tab = "Tabpage" & Trim(CStr(form1.TabControl1.SelectedTabPageIndex + 1))
-        Dim achou As Integer
+        Dim nabac As Integer
         Try
             ' A positive result from acha_tabn replaces the selected tab number. If the result is
             ' non-numeric, the conversion throws and the default tab is kept.
-            achou = Trim(acha_tabn(tabp.Text))
-            If achou > 0 Then
-                tab = "Tabpage" & Trim(CStr(achou))
+            nabac = Trim(acha_tabn(tabp.Text))
+            If nabac > 0 Then
+                tab = "Tabpage" & Trim(CStr(nabac))
             End If
         Catch ex As Exception
             'Ocorreu um erro, provavelmente estão abrindo o gadget ou algum outro componente sem dashboard
@@ -240,11 +240,11 @@ Public Class form_coresvalores
         Dim sr As System.IO.StreamReader
         Dim tab As String
         tab = "Tabpage" & Trim(CStr(form1.TabControl1.SelectedTabPageIndex + 1))
-        Dim achou As Integer
+        Dim nabac As Integer
         Try
-            achou = Trim(acha_tabn(tabp.Text))
-            If achou > 0 Then
-                tab = "Tabpage" & Trim(CStr(achou))
+            nabac = Trim(acha_tabn(tabp.Text))
+            If nabac > 0 Then
+                tab = "Tabpage" & Trim(CStr(nabac))
             End If
         Catch ex As Exception
             'Ocorreu um erro, provavelmente estão abrindo o gadget ou algum outro componente sem dashboard
