@@ -249,15 +249,15 @@ Public Class form_coresvalores
             Dim campo As String = ""
             Dim aplicar As String = ""
             Dim cor As String = ""
-            Dim objWriter As New System.IO.StreamReader(filename)
+            Dim objReader As New System.IO.StreamReader(filename)
             Try
                 ' Reads four lines per rule. If the file ends partway through a rule, the missing
                 ' lines come back as Nothing, and Trim turns them into "".
-                Do While objWriter.Peek() <> -1
-                    campo = objWriter.ReadLine
-                    conteudo = objWriter.ReadLine
-                    aplicar = objWriter.ReadLine
-                    cor = objWriter.ReadLine
+                Do While objReader.Peek() <> -1
+                    campo = objReader.ReadLine
+                    conteudo = objReader.ReadLine
+                    aplicar = objReader.ReadLine
+                    cor = objReader.ReadLine
 
                     Dim campovalido As Boolean = False
                     For i As Integer = 0 To ComboBox1.Items.Count - 1
@@ -295,7 +295,7 @@ Public Class form_coresvalores
 
             Finally
                 ' Closed even when reading fails; rows added before the error stay in the grid.
-                objWriter.Close()
+                objReader.Close()
             End Try
         End If
         Exit Sub
