@@ -106,14 +106,14 @@ Public Class form_dashblink
                 Dim nqy As String = pastaprojeto & "\datasources\" & projeto & "\" & oa & ".memo"
                 Dim qy As String = ""
                 If System.IO.File.Exists(nqy) = True Then
-                    Dim passwordReader As New StreamReader(nqy)
-                    While passwordReader.Peek <> -1
+                    Dim reader As New StreamReader(nqy)
+                    While reader.Peek <> -1
                         ' Lines are joined with a space so words on separate lines don't run
                         ' together. The leading space is trimmed below, and line breaks are
                         ' stripped before decifrar.
-                        qy = qy & " " & passwordReader.ReadLine()
+                        qy = qy & " " & reader.ReadLine()
                     End While
-                    passwordReader.Close()
+                    reader.Close()
                 End If
                 qy = decifrar(Trim(Replace(Replace(qy, Chr(10), ""), Chr(13), "")))
                 qy = nform.repc(nform.repq(qy), "", Nothing, Nothing)
@@ -234,11 +234,11 @@ Public Class form_dashblink
             Dim nqy As String = pastaprojeto & "\datasources\" & projeto & "\" & oa & ".memo"
             Dim qy As String = ""
             If System.IO.File.Exists(nqy) = True Then
-                Dim passwordReader As New StreamReader(nqy)
-                While passwordReader.Peek <> -1
-                    qy = qy & " " & passwordReader.ReadLine()
+                Dim reader As New StreamReader(nqy)
+                While reader.Peek <> -1
+                    qy = qy & " " & reader.ReadLine()
                 End While
-                passwordReader.Close()
+                reader.Close()
             End If
             qy = decifrar(Trim(Replace(Replace(qy, Chr(10), ""), Chr(13), "")))
             qy = nform.repc(nform.repq(qy), "", Nothing, Nothing)
