@@ -30,20 +30,20 @@ Public Class form_dashblink
         ComboBox3.Items.Clear()
         ' Any line of sPath containing "nomedatasource" and an "=" adds the trimmed text after the
         ' first "=". This replaces the designer's fixed items.
-        Dim folderReader As New StreamReader(sPath, System.Text.Encoding.Default)
-        While folderReader.Peek <> -1
+        Dim reader As New StreamReader(sPath, System.Text.Encoding.Default)
+        While reader.Peek <> -1
             Dim linha As String
-            linha = folderReader.ReadLine()
+            linha = reader.ReadLine()
             If InStr(linha, "nomedatasource") > 0 Then
                 Dim posi As Integer = InStr(linha, "=")
                 If posi >= 1 Then
-                    Dim oconj As String = Mid(linha, posi + 1)
-                    oconj = Trim(oconj)
-                    ComboBox3.Items.Add(oconj)
+                    Dim nomeds As String = Mid(linha, posi + 1)
+                    nomeds = Trim(nomeds)
+                    ComboBox3.Items.Add(nomeds)
                 End If
             End If
         End While
-        folderReader.Close()
+        reader.Close()
         ' When the saved name matches a listed item, setting Text selects it. That raises
         ' SelectedIndexChanged, which fills the upper lists and restores their selections.
         ComboBox3.Text = INIRead(sPath, projeto, Label2.Text & "_link")

@@ -26,8 +26,8 @@ Public Class form_dashblink
                 Dim Pos As Integer
                 Pos = InStr(linhaatual, "=")
                 If Pos >= 1 Then
-                    Dim nomeconexao As String = Trim(Mid(linhaatual, Pos + 1))
-                    ComboBox3.Items.Add(nomeconexao)
+                    Dim nomeds As String = Trim(Mid(linhaatual, Pos + 1))
+                    ComboBox3.Items.Add(nomeds)
                 End If
 
             End If
