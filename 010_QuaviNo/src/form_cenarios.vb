@@ -143,28 +143,28 @@ Public Class form_cenarios
             RadioButton1.Visible = True
             RadioButton2.Visible = True
             Button1.Visible = True
-            Dim myTableAdapter As Object = Nothing
+            Dim connector As Object = Nothing
             Dim rusuario As Object = Nothing
             List6.Items.Clear()
             Try
 
 
-                myTableAdapter = oconexao(conexaou, "", tipou, "")
+                connector = oconexao(conexaou, "", tipou, "")
                 Dim queryu As String = decifrar(INIRead(sPath1, "section", "queryuc"))
                 If Trim(queryu) = "" Then
                     queryu = "Select * from " & sqlu & " order by usuario"
                 End If
                 grava_log("cenario", queryu, conexaou & "/" & tipou)
-                rusuario = ExecutaSQLDataReader(queryu, conexaou, tipou, False, myTableAdapter)
+                rusuario = ExecutaSQLDataReader(queryu, conexaou, tipou, False, connector)
                 Do While rusuario.Read
                     List6.Items.Add(decifrar(rusuario(0)))
                 Loop
-                myTableAdapter.Close()
+                connector.Close()
             Catch ex As Exception
                 Windows.Forms.MessageBox.Show(Form.ActiveForm, ex.Message)
             Finally
                 If rusuario IsNot Nothing Then rusuario.Close()
-                If myTableAdapter IsNot Nothing Then myTableAdapter.Close()
+                If connector IsNot Nothing Then connector.Close()
             End Try
         Else
             grid1.Width = Me.Width - 50
