@@ -389,20 +389,20 @@ Public Class form_conexao
     End Function
 
     Private Sub TestarConexãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TestarConexãoToolStripMenuItem.Click
-        Dim myOleDbConnection1 As Object
+        Dim oc As Object
         Dim tipoc As String = acha_tipoc(ComboBox5.Text)
         Try
             ' Every occurrence of "path" in the string is replaced with the project folder.
             ' Replace is case-sensitive here. For example, "Data Source=path\database.accdb"
             ' points into the project folder.
-            myOleDbConnection1 = oconexao(Replace(TextBox3.Text, "path", pastaprojeto), "", tipoc, "")
-            myOleDbConnection1.open()
+            oc = oconexao(Replace(TextBox3.Text, "path", pastaprojeto), "", tipoc, "")
+            oc.open()
             ' Reading the table schema checks more than the login: the provider must also answer a
             ' metadata query.
             Try
-                Dim tables As DataTable = myOleDbConnection1.GetSchema("Tables")
+                Dim tables As DataTable = oc.GetSchema("Tables")
             Finally
-                myOleDbConnection1.close()
+                oc.close()
             End Try
             MessageBox.Show(Form.ActiveForm, "Teste realizado com sucesso!", projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
