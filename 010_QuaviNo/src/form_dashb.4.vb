@@ -193,8 +193,8 @@ Partial Public Class form_dashb
             MsgBox("Marque a opção ETL, na aba opções!")
         Else
             'rodar a SQL
-            Dim sShape As DataTable = form1.le_datasource(textbox1.Text, Nothing, "agora", "")
-            If Not sShape Is Nothing Then
+            Dim dt As DataTable = form1.le_datasource(textbox1.Text, Nothing, "agora", "")
+            If Not dt Is Nothing Then
                 Dim query_str = "CREATE TABLE " + tabela_etl.Text + " (" + Chr(13) + Chr(10)
                 Dim vcampos As String = ""
                 Dim tipo = ""
@@ -204,7 +204,7 @@ Partial Public Class form_dashb
                 ' Each .NET column type is mapped to a SQL type by substring. System.Double gives
                 ' float, System.Int32 gives int, System.Decimal gives numeric(10,2),
                 ' System.DateTime gives DATE and System.String gives varchar(255).
-                For i As Integer = 0 To sShape.Columns.Count - 1 'campos
+                For i As Integer = 0 To dt.Columns.Count - 1 'campos
                     vtipo = ""
                     tipo = "varchar"
                     ' This setting lists the type-name fragments treated as numeric. Each
@@ -213,8 +213,8 @@ Partial Public Class form_dashb
                     Dim nomessnum() As String = Split(nomesnum, ",")
                     Dim vnomes As String = ""
                     For jj As Integer = 0 To UBound(nomessnum)
-                        If InStr(LCase(sShape.Columns(i).DataType.ToString), Trim(LCase(nomessnum(jj)))) > 0 Then
-                            vnomes = LCase(sShape.Columns(i).DataType.ToString)
+                        If InStr(LCase(dt.Columns(i).DataType.ToString), Trim(LCase(nomessnum(jj)))) > 0 Then
+                            vnomes = LCase(dt.Columns(i).DataType.ToString)
                             Exit For
                         End If
                     Next
@@ -230,7 +230,7 @@ Partial Public Class form_dashb
                         End If
                     End If
                     ' This runs after the numeric mapping, so a date type always ends up as DATE.
-                    If InStr(LCase(sShape.Columns(i).DataType.ToString), "date") > 0 Then
+                    If InStr(LCase(dt.Columns(i).DataType.ToString), "date") > 0 Then
                         tipo = "DATE"
                     End If
                     ' A comma and line break go before every column except the first, which keeps
@@ -238,7 +238,7 @@ Partial Public Class form_dashb
                     If Trim(vcampos) <> "" Then vcampos = vcampos + "," + Chr(13) + Chr(10)
 
                     ' Column names are written exactly as the query returns them.
-                    vcampos = vcampos + sShape.Columns(i).ColumnName + " " & tipo & " "
+                    vcampos = vcampos + dt.Columns(i).ColumnName + " " & tipo & " "
 
                     If tipo = "varchar" Then vcampos = vcampos + "(255)"
                 Next
@@ -409,12 +409,12 @@ Partial Public Class form_dashb
             pontotext.Text = form1.repc(form1.repq(textbox5.Text))
 
 
-            Dim sShape As DataTable = form1.ExecutaSQLDataTable(pontotext, vconexao, tipo2)
+            Dim dds As DataTable = form1.ExecutaSQLDataTable(pontotext, vconexao, tipo2)
 
             ' A returned table counts as success even with zero rows. Nothing returned is reported
             ' as an error.
-            If Not sShape Is Nothing Then
-                MsgBox(acha_idioma("Query executada com sucesso: ") & Trim(sShape.Rows.Count) & acha_idioma(" linhas retornadas!"))
+            If Not dds Is Nothing Then
+                MsgBox(acha_idioma("Query executada com sucesso: ") & Trim(dds.Rows.Count) & acha_idioma(" linhas retornadas!"))
             Else
                 MsgBox(acha_idioma("Ocorreu erro ao executar!"))
             End If
