@@ -148,15 +148,15 @@ Public Class Form_dic
                 dt_analises.Columns.Add("TABELA")
                 dt_analises.Columns.Add("COLUNA")
 
-                Dim xs As String = INI.INIRead(form1.pconfig(), projeto, "tabpages", "", False, False)
+                Dim tabpages As String = INI.INIRead(form1.pconfig(), projeto, "tabpages", "", False, False)
                 'carrega a quantidade de pestanas em tabpages()
                 Try
                     Dim strLine As String
                     Dim strTag As String
-                    Dim timeent As Integer
+                    Dim fim As Integer
                     ' Val gives 0 for an empty or non-numeric "tabpages" value, and then the loop
                     ' does not run. Tab folders are numbered from 1.
-                    For ntab As Integer = 1 To Val(xs)
+                    For ntab As Integer = 1 To Val(tabpages)
                         Dim arquivo As String = Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(ntab) & "\layout.ini"
                         ' A tab with no layout.ini is skipped.
                         If System.IO.File.Exists(Application.StartupPath & "\" & pasta & "\ini\tabpage" & Trim(ntab) & "\layout.ini") Then
@@ -169,9 +169,9 @@ Public Class Form_dic
                                 ' becomes a candidate object.
                                 If Mid(strLine, 1, 1) = "[" Then
                                     'localiza o fechamento da tag
-                                    timeent = InStr(strLine, "]")
+                                    fim = InStr(strLine, "]")
                                     'retorna a tag
-                                    strTag = Trim(Mid(strLine, 2, timeent - 2))
+                                    strTag = Trim(Mid(strLine, 2, fim - 2))
                                     ' Only sections with a non-empty "value" are listed. The
                                     ' inserted text is the tab and section path, e.g. tab 2 with
                                     ' section grafico1 gives "/tabpage2/grafico1".

@@ -179,10 +179,10 @@ Public Class Form_dic
                 Dim psalvar As String
                 Dim pacha_ini_p As Boolean = False
                 Try
-                    For php As Integer = 1 To Val(tabpages)
-                        ' Example: php = 3 gives <pastaprojeto>\<pasta>\ini\tabpage3\layout.ini.
-                        psalvar = form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(php) + "\layout.ini"
-                        If System.IO.File.Exists(form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(php) + "\layout.ini") Then
+                    For ntab As Integer = 1 To Val(tabpages)
+                        ' Example: ntab = 3 gives <pastaprojeto>\<pasta>\ini\tabpage3\layout.ini.
+                        psalvar = form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(ntab) + "\layout.ini"
+                        If System.IO.File.Exists(form1.pastaprojeto + "\" + pasta + "\ini\tabpage" + Trim(ntab) + "\layout.ini") Then
                             arq = System.IO.File.OpenText(psalvar)
                             Using arq
                             While arq.Peek <> -1
@@ -199,7 +199,7 @@ Public Class Form_dic
                                     ' is the label shown.
                                     If Trim(INI.INIRead(psalvar, res, "value", "", False, False)) <> "" Then
                                         dr = DT.NewRow
-                                        dr("COLUNA") = "/tabpage" + Trim(php) + "/" + Trim(res)
+                                        dr("COLUNA") = "/tabpage" + Trim(ntab) + "/" + Trim(res)
                                         dr("TABELA") = Trim(INI.INIRead(psalvar, res, "text", "", False, False))
                                         DT.Rows.Add(dr)
                                     End If
