@@ -58,8 +58,8 @@ Public Class Form_button
 
         qfonte()
 
-        Dim vc1 As String
-        vc1 = INIRead(vpi, nform.cbutton.Name, "query_fonte", "", False, False)
+        Dim vfonte As String
+        vfonte = INIRead(vpi, nform.cbutton.Name, "query_fonte", "", False, False)
         label4.Text = nform.cbutton.Name
 
         ' The page number shown is one-based.

@@ -14,7 +14,7 @@ Public Class Form_button
     Public varg As String
     Private Sub Form3_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim temp As String
-        Dim vgcor As String
+        Dim vfonte As String
         Dim vfile As String
         Dim vfilez As String
         Dim shortpath As String
@@ -67,7 +67,7 @@ Public Class Form_button
 
         qfonte()
 
-        vgcor = INIRead(vfile, form1.cbutton.Name, "query_fonte", "", False, False)
+        vfonte = INIRead(vfile, form1.cbutton.Name, "query_fonte", "", False, False)
 
         Me.label4.Text = form1.cbutton.Name
         ' The tab index is zero-based, so index 0 shows as "Tabpage1".
@@ -113,10 +113,10 @@ Public Class Form_button
             ' returns more than 0, and any failure keeps the default.
             Dim vcurfolder As String = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
             Try
-                Dim vb As Integer
-                vb = (Trim(acha_tabn(tabp.Text)))
-                If vb > 0 Then
-                    vcurfolder = "Tabpage" & Trim(vb)
+                Dim vtabn As Integer
+                vtabn = (Trim(acha_tabn(tabp.Text)))
+                If vtabn > 0 Then
+                    vcurfolder = "Tabpage" & Trim(vtabn)
                 End If
             Catch ex As Exception
             End Try
@@ -151,10 +151,10 @@ Public Class Form_button
         End If
         status.Text = ""
 
-        Dim ignora As String
-        ignora = isok(Me)
-        If ignora <> "" Then
-            MessageBox.Show("Conteúdo: " & ignora & " deve ser numérico!", "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        Dim vmsg As String
+        vmsg = isok(Me)
+        If vmsg <> "" Then
+            MessageBox.Show("Conteúdo: " & vmsg & " deve ser numérico!", "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Exit Sub
         End If
 
