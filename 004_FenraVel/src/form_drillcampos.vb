@@ -156,17 +156,17 @@ Public Class form_drillcampos
     Sub carregad()
         combobox18.Items.Clear()
         Dim sr As New System.IO.StreamReader(sPath, System.Text.Encoding.Default)
-        Dim Str As String
-        Str = ""
+        Dim linha As String
+        linha = ""
         Do While sr.Peek() <> -1
-            Str = sr.ReadLine()
+            linha = sr.ReadLine()
 
-            If InStr(Str, "nomedatasource") > 0 Then
+            If InStr(linha, "nomedatasource") > 0 Then
                 ' On a line with no "=", InStr returns 0, so the whole line is added.
-                Dim posi As Integer = InStr(Str, "=")
-                Dim strb As String = Trim(Mid(Str, posi + 1))
-                If Trim(strb) <> "" Then
-                    combobox18.Items.Add(strb)
+                Dim posi As Integer = InStr(linha, "=")
+                Dim nomeds As String = Trim(Mid(linha, posi + 1))
+                If Trim(nomeds) <> "" Then
+                    combobox18.Items.Add(nomeds)
                 End If
             End If
         Loop
