@@ -115,7 +115,7 @@ Public Class form_dashblink
                     End While
                     reader.Close()
                 End If
-                qy = decifrar(Trim(Replace(Replace(qy, Chr(10), ""), Chr(13), "")))
+                qy = decifrar(Trim(Replace(Replace(qy, ControlChars.Lf, ""), ControlChars.Cr, "")))
                 qy = nform.repc(nform.repq(qy), "", Nothing, Nothing)
                 Dim data1 As New TextBox
                 data1.Text = qy
@@ -240,7 +240,7 @@ Public Class form_dashblink
                 End While
                 reader.Close()
             End If
-            qy = decifrar(Trim(Replace(Replace(qy, Chr(10), ""), Chr(13), "")))
+            qy = decifrar(Trim(Replace(Replace(qy, ControlChars.Lf, ""), ControlChars.Cr, "")))
             qy = nform.repc(nform.repq(qy), "", Nothing, Nothing)
             grava_log("popula", "conexao: ", tpconex)
             grava_log("popula", "datasource: ", oa)
