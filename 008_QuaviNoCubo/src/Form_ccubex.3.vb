@@ -169,8 +169,8 @@ Partial Public Class Form_ccubex
                     dcube1n(Me).ReportToFile(dir & filename, nome, fileformat)
                 End If
 
-                ' Chr(13) puts the question on a new line.
-                If MsgBox("Exportado com sucesso no caminho: " + dir & filename & Chr(13) & "Deseja abrir o arquivo agora?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                ' ControlChars.Cr puts the question on a new line.
+                If MsgBox("Exportado com sucesso no caminho: " + dir & filename & ControlChars.Cr & "Deseja abrir o arquivo agora?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Call OpenDocument(dir + filename)
                 End If
             End If
