@@ -58,7 +58,7 @@ Partial Public Class Form_ccubex
         INIWrite(Application.StartupPath & "\Configs\setup.ini", "Default", "log_tipo", "HTML")
         INIWrite(Application.StartupPath & "\Configs\setup.ini", "Default", "path_relat", Application.StartupPath)
         INIWrite(Application.StartupPath & "\Configs\setup.ini", "Default", "path", Application.StartupPath & "\")
-        MessageBox.Show(Form.ActiveForm, "Atenção, criado script em: " & Chr(13) & nomeArq & Chr(13) & Chr(13) & " agende no agendador de tarefas do windows!" & Chr(13) & " e acompanhe em log_cubo.html")
+        MessageBox.Show(Form.ActiveForm, "Atenção, criado script em: " & ControlChars.Cr & nomeArq & ControlChars.Cr & ControlChars.Cr & " agende no agendador de tarefas do windows!" & ControlChars.Cr & " e acompanhe em log_cubo.html")
 
     End Sub
     Private Sub LimparTodosFiltrosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LimparTodosFiltrosToolStripMenuItem.Click, LimparTodosFiltrosToolStripMenuItem1.Click, LimparTodosFiltrosToolStripMenuItem2.Click, LimparTodosFiltrosToolStripMenuItem3.Click
@@ -96,7 +96,7 @@ Partial Public Class Form_ccubex
                 ' below.
                 form1.carrega_sql("sim", "", "", False, "", "")
             Else
-                MsgBox("Atenção, caminho: " & arquivoOrigem & Chr(13) & "não encontrado!")
+                MsgBox("Atenção, caminho: " & arquivoOrigem & ControlChars.Cr & "não encontrado!")
             End If
         Catch ex As Exception
             MsgBox("Erro ao copiar cubo: " & ex.Message & " no caminho: " & nomelocal)
