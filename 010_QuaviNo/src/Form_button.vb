@@ -53,7 +53,7 @@ Public Class Form_button
             While objStreamReader1.Peek() <> -1
                 ' Lines read back are joined with CRLF. The one CRLF that WriteLine adds at the end
                 ' is removed before the text reaches the memo.
-                temp = temp & objStreamReader1.ReadLine() & ChrW(13) & ChrW(10)
+                temp = temp & objStreamReader1.ReadLine() & ControlChars.CrLf
             End While
             objStreamReader1.Close()
             If temp.EndsWith(vbCrLf) Then temp = temp.Substring(0, temp.Length - 2)
