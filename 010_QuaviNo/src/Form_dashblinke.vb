@@ -197,7 +197,7 @@ Public Class Form_dashblinke
                 End If
                 ' Line breaks are stripped and lines were joined with a leading space, which Trim
                 ' removes, before decifrar sees the stored query.
-                squery = decifrar(Trim(Replace(Replace(squery, Chr(10), ""), Chr(13), "")))
+                squery = decifrar(Trim(Replace(Replace(squery, ControlChars.Lf, ""), ControlChars.Cr, "")))
                 squery = form1.repc(form1.repq(squery), "", Nothing, Nothing)
 
                 grava_log("unir: ", ss1, stipo & "  query: " & squery, "")
@@ -257,7 +257,7 @@ Public Class Form_dashblinke
     End Sub
 
     Private Sub AjudaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AjudaToolStripMenuItem.Click
-        MessageBox.Show(ActiveForm, acha_idioma("Para UNIR dois datasources: " & Chr(13) & "1- selecioneo o 2o datasource que deseja unir;" & Chr(13) & "2- Clique no menu UNIR-adicionar;" & Chr(13) & "3- Clique em Salvar." & Chr(13) & "Obs. Se desejar UNIR dois datasources por algum campo em COMUM, marque o checkbox UNIR somente CONTEÚDO IGUAL e selecione o campo de LIGAÇÃO.", Nothing, 0))
+        MessageBox.Show(ActiveForm, acha_idioma("Para UNIR dois datasources: " & ControlChars.Cr & "1- selecioneo o 2o datasource que deseja unir;" & ControlChars.Cr & "2- Clique no menu UNIR-adicionar;" & ControlChars.Cr & "3- Clique em Salvar." & ControlChars.Cr & "Obs. Se desejar UNIR dois datasources por algum campo em COMUM, marque o checkbox UNIR somente CONTEÚDO IGUAL e selecione o campo de LIGAÇÃO.", Nothing, 0))
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
