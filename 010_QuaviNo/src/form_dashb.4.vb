@@ -195,7 +195,7 @@ Partial Public Class form_dashb
             'rodar a SQL
             Dim dt As DataTable = form1.le_datasource(textbox1.Text, Nothing, "agora", "")
             If Not dt Is Nothing Then
-                Dim query_str = "CREATE TABLE " + tabela_etl.Text + " (" + Chr(13) + Chr(10)
+                Dim query_str = "CREATE TABLE " + tabela_etl.Text + " (" + ControlChars.CrLf
                 Dim vcampos As String = ""
                 Dim tipo = ""
                 Dim nomesnum As String = ""
@@ -235,7 +235,7 @@ Partial Public Class form_dashb
                     End If
                     ' A comma and line break go before every column except the first, which keeps
                     ' the closing parenthesis free of a trailing comma.
-                    If Trim(vcampos) <> "" Then vcampos = vcampos + "," + Chr(13) + Chr(10)
+                    If Trim(vcampos) <> "" Then vcampos = vcampos + "," + ControlChars.CrLf
 
                     ' Column names are written exactly as the query returns them.
                     vcampos = vcampos + dt.Columns(i).ColumnName + " " & tipo & " "
@@ -483,7 +483,7 @@ Partial Public Class form_dashb
         SWerror.Close()
 
 
-        MessageBox.Show(ActiveForm, "Atenção, criado script ETL em: " + Chr(13) + patherror)
+        MessageBox.Show(ActiveForm, "Atenção, criado script ETL em: " + ControlChars.Cr + patherror)
 
 
     End Sub
