@@ -146,7 +146,7 @@ Partial Public Class form_dashb
         sw.WriteLine("..\quavino.exe cliente/" & projeto & "/etl=" & Me.textbox1.Text & par_email)
 
         sw.Close()
-        MessageBox.Show(Form.ActiveForm, "Atenção, criado script ETL em: " & Chr(13) & pasta_arquivo_bat)
+        MessageBox.Show(Form.ActiveForm, "Atenção, criado script ETL em: " & ControlChars.Cr & pasta_arquivo_bat)
 
     End Sub
 
