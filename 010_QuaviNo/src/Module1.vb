@@ -1503,8 +1503,10 @@ Module Module1
 
         Try
 
+            Dim dr As Object = odatareader(sqlOP, tipo2)
+
             'retorna o valor de DataReader DR
-            ExecutaSQLDataReader = odatareader(sqlOP, tipo2)
+            ExecutaSQLDataReader = dr
         Catch Exc As Exception
 
             grava_log("erro sqldatareader= ", sql, Exc.ToString)
