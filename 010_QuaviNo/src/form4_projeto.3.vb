@@ -85,7 +85,7 @@ Partial Public Class form4_projeto
 
     Private Sub CheckBox8_CheckedChanged(sender As Object, e As EventArgs)
         If CheckBox8.Checked Then
-            ' 0 and 1 convert to False and True; a checked CheckBox8 locks both fields.
+            ' A checked CheckBox8 locks both fields.
             TextBox2.Enabled = False
             TextBox12.Enabled = False
         Else
