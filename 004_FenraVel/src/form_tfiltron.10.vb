@@ -388,6 +388,37 @@ Partial Public Class form_tfiltron
         End If
     End Sub
 
+    ''' <summary>
+    ''' The connection string and type of source nome_query, as the field lists read them.
+    ''' Precedence runs from the project or per-query connection, to the _conexao.ini copy when
+    ''' dconexao is set, to the general file when conexgeral is "True".
+    ''' </summary>
+    Private Sub conexao_fonte(nome_query As String, ByRef connstringb As String, ByRef tipoconnb As String)
+        ' The connection file sits beside sPath. Dropping the last 4 characters turns
+        ' "x.ini" into "x_conexao.ini".
+        Dim sPathconex = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
+        Dim nomeconexao = INIRead(sPath, projeto, nome_query & "_nomeconexao")
+        If nomeconexao = "Conexão do Projeto" Then
+            connstringb = INIRead(sPath, projeto, "stringODBC")
+            tipoconnb = acha_conexao(nomeconexao)
+            If dconexao Then
+                connstringb = INIRead(sPathconex, projeto, "stringODBC")
+                tipoconnb = acha_conexao(nomeconexao)
+            End If
+        Else
+            connstringb = decifrar(INIRead(sPath, nome_query, "nome_stringODBC", "", False, False))
+            tipoconnb = decifrar(INIRead(sPath, nome_query, "tipo_stringODBC", "", False, False))
+            If dconexao Then
+                connstringb = decifrar(INIRead(sPathconex, nome_query, "nome_stringODBC", "", False, False))
+                tipoconnb = acha_conexao(nomeconexao)
+            End If
+        End If
+        If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
+            connstringb = decifrar(INIRead(spathg, nome_query, "nome_stringODBC", "", False, False))
+            tipoconnb = decifrar(INIRead(spathg, nome_query, "tipo_stringODBC", "", False, False))
+        End If
+    End Sub
+
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
         If Trim(ComboBox2.Text) <> "" Then
             Dim xwait As New WaitDialogForm("", "Aguarde, processando campos....")
@@ -396,32 +427,8 @@ Partial Public Class form_tfiltron
                 Dim nome_query = Me.ComboBox2.Text
                 Dim connstringb As String
                 Dim tipoconnb As String
-                ' The connection file sits beside sPath. Dropping the last 4 characters turns
-                ' "x.ini" into "x_conexao.ini".
-                Dim sPathconex = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
-                Dim nomeconexao = INIRead(sPath, projeto, nome_query & "_nomeconexao")
-                ' Precedence runs from the project or per-query connection, to the _conexao.ini
-                ' copy when dconexao is set, to the general file when conexgeral is "True". An
-                ' empty result falls back to connstring().
-                If nomeconexao = "Conexão do Projeto" Then
-                    connstringb = INIRead(sPath, projeto, "stringODBC")
-                    tipoconnb = acha_conexao(nomeconexao)
-                    If dconexao Then
-                        connstringb = INIRead(sPathconex, projeto, "stringODBC")
-                        tipoconnb = acha_conexao(nomeconexao)
-                    End If
-                Else
-                    connstringb = decifrar(INIRead(sPath, nome_query, "nome_stringODBC", "", False, False))
-                    tipoconnb = decifrar(INIRead(sPath, nome_query, "tipo_stringODBC", "", False, False))
-                    If dconexao Then
-                        connstringb = decifrar(INIRead(sPathconex, nome_query, "nome_stringODBC", "", False, False))
-                        tipoconnb = acha_conexao(nomeconexao)
-                    End If
-                End If
-                If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                    connstringb = decifrar(INIRead(spathg, nome_query, "nome_stringODBC", "", False, False))
-                    tipoconnb = decifrar(INIRead(spathg, nome_query, "tipo_stringODBC", "", False, False))
-                End If
+                ' An empty result falls back to connstring().
+                conexao_fonte(nome_query, connstringb, tipoconnb)
                 If Trim(connstringb) = "" Then
                     connstringb = connstring()
                 End If

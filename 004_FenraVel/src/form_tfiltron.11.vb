@@ -23,27 +23,10 @@ Partial Public Class form_tfiltron
                 Dim ntbl As String = Trim(ComboBox2.Text)
                 Dim connstring As String = ""
                 Dim tipoodbc As String = ""
-                Dim nodbc As String = INIRead(sPath, projeto, ntbl & "_nomeconexao")
-                ' This name picks the project connection; any other name reads the source's own
-                ' string and type through decifrar. The _conexao.ini copy (dconexao) and the
-                ' general file (conexgeral) apply as when ComboBox2 lists the fields.
-                Dim sPathconex = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
-                If nodbc = "Conexão do Projeto" Then
-                    connstring = INIRead(sPath, projeto, "stringODBC")
-                    tipoodbc = acha_conexao(nodbc)
-                    If dconexao Then connstring = INIRead(sPathconex, projeto, "stringODBC")
-                Else
-                    connstring = decifrar(INIRead(sPath, ntbl, "nome_stringODBC", String.Empty, False, False))
-                    tipoodbc = decifrar(INIRead(sPath, ntbl, "tipo_stringODBC", String.Empty, False, False))
-                    If dconexao Then
-                        connstring = decifrar(INIRead(sPathconex, ntbl, "nome_stringODBC", String.Empty, False, False))
-                        tipoodbc = acha_conexao(nodbc)
-                    End If
-                End If
-                If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                    connstring = decifrar(INIRead(spathg, ntbl, "nome_stringODBC", String.Empty, False, False))
-                    tipoodbc = decifrar(INIRead(spathg, ntbl, "tipo_stringODBC", String.Empty, False, False))
-                End If
+                ' The connection is resolved as when ComboBox2 lists the fields: the project
+                ' connection or the source's own string and type, then the _conexao.ini copy
+                ' (dconexao), then the general file (conexgeral).
+                conexao_fonte(ntbl, connstring, tipoodbc)
                 connstring = Replace(connstring, "path", pparceiro(pastaprojeto, ""))
                 Dim sarquivo As String = pastaprojeto & "\datasources\" & projeto & "\" & ntbl & ".memo"
                 Dim squery As String = ""
