@@ -206,15 +206,15 @@ terminar:
                             origemBI = Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "")
                             nomeBI = Replace(linhas(il), "nomeinterno=", "")
                             ' The line is lowercased and then its value is replaced by the new
-                            ' project name, so the layout points at the new BI folder created on
-                            ' the next line.
+                            ' project name, so the layout points at the new BI folder created below.
                             linhas(il) = Replace(LCase(linhas(il)), LCase(nomeBI), projeto)
-                            Directory.CreateDirectory(Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", ""))
+                            Dim destinoBI As String = Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "")
+                            Directory.CreateDirectory(destinoBI)
                             Dim arqsBI() As String, arqBI As String
                             arqsBI = Directory.GetFiles(origemBI)
                             For Each arqBI In arqsBI
                                 Try
-                                    File.Copy(arqBI, Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "") + "\" + Path.GetFileName(arqBI).Replace(nomeBI, projeto))
+                                    File.Copy(arqBI, destinoBI + "\" + Path.GetFileName(arqBI).Replace(nomeBI, projeto))
                                 Catch ex As Exception
 
                                 End Try
