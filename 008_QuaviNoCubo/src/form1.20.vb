@@ -77,7 +77,6 @@ Partial Public Class form1
                         End If
                     End While
 saida:
-                    fichario.Close()
                     End Using
                 End If
             Catch ex As Exception

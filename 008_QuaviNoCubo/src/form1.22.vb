@@ -191,7 +191,6 @@ Partial Class form1
                         vindexf_local = vindexf_local + 1
 
                     Loop
-                    sr3.Close()
                     End Using
 
                 End If
@@ -405,7 +404,6 @@ Partial Class form1
                             End If
                         End If
                     Loop
-                    sr3.Close()
                     End Using
 
                 End If

@@ -51,7 +51,6 @@ Partial Public Class form1
 
             End While
 
-            arquivo.Close()
             End Using
 
         Else
