@@ -21,7 +21,7 @@ Public Class form_scheduler
 
         Dim caminhoini As String = pastaprojeto & "\Configs\config_agendador.ini"
 
-        Dim nomes As String = caminhoini
+        Dim nomes As String
 
         nomes = INI.INIRead(caminhoini, "NomesAlarmes", "NomesAlarmes", "", False, False)
 
