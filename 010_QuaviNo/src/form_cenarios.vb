@@ -49,7 +49,7 @@ Public Class form_cenarios
         Dim row() As String = New String() {acha_idioma("padrao", Nothing)}
 
         grid1.Rows.Add(row)
-        Dim s As String = pasta_aba()
+        Dim s As String = CurrentTabFolder()
         Dim c As String = INIRead(vpath, vgauge, "cen_abrir")
         Dim c2 As String = INIRead(vpath, vgauge, "cen_abrir2")
         Dim c3 As String = INIRead(vpath, vgauge, "cen_abrir3")
@@ -319,7 +319,7 @@ Public Class form_cenarios
         End If
 
         '2- limpa ini das tabelas
-        Dim s As String = pasta_aba()
+        Dim s As String = CurrentTabFolder()
         Dim filePath As String = pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & vgauge & "_cenarios.ini"
         Dim wFile As New StreamWriter(filePath, False)
         For i As Integer = 0 To grid1.RowCount - 1
@@ -605,7 +605,7 @@ Public Class form_cenarios
             MsgBox(acha_idioma("Cenário padrão não pode ser renomeado!", Nothing), MsgBoxStyle.Information)
             Exit Sub
         End If
-        Dim s As String = pasta_aba()
+        Dim s As String = CurrentTabFolder()
         Dim pasta2 As String = ""
         Dim nome As String = ""
         Dim c As String = InputBox("Novo nome: ")
@@ -676,21 +676,6 @@ Public Class form_cenarios
     End Sub
 
     ''' <summary>
-    ''' The folder id of the active tab, the same for the list, Salvar, renaming and the view files:
-    ''' "Tabpage" and the selected tab index plus one, or the number acha_tabn gives when positive.
-    ''' </summary>
-    Private Function pasta_aba() As String
-        pasta_aba = "Tabpage" & Trim(form1.TabControl1.SelectedTabPageIndex + 1)
-        Try
-            Dim i As Integer = Trim(acha_tabn(tabp.Text))
-            If i > 0 Then
-                pasta_aba = "Tabpage" & Trim(i)
-            End If
-        Catch ex As Exception
-        End Try
-    End Function
-
-    ''' <summary>
     ''' The file of view cen: for a pivot grid its .ini in the tab's folder, named after the grid;
     ''' for a cube the .lt layout in the cube's folder, where Salvar writes it.
     ''' </summary>
@@ -702,7 +687,7 @@ Public Class form_cenarios
         Else
             Return form1.caminhocubo & "\" & INIRead(vpath, obj.Name, "nomeinterno") & "\" & cen & ".lt"
         End If
-        Dim s As String = pasta_aba()
+        Dim s As String = CurrentTabFolder()
         Return pastaprojeto & "\cenarios\" & pasta & "\ini\" & s & "\" & nome & "_" & cen & ".ini"
     End Function
 
