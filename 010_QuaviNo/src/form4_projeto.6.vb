@@ -323,7 +323,6 @@ Partial Public Class form4_projeto
             ' result of 2 gives tabpage3.
             abas = abas & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(i)) + 1)
         Next
-        Dim str3 As String = abas
         Dim ig As String = ""
         ' Any versao other than "32" points the batch at the executable with the 64 suffix.
         If form1.versao = "32" Then
@@ -339,7 +338,7 @@ Partial Public Class form4_projeto
         ' tabpage1;tabpage3, recipients ana;joao, title Vendas and script diario give
         ' enviaemail:=tabpage1;tabpage3=ana;joao=Vendas=diario, plus "=imagem" when CheckBox44 is
         ' checked.
-        sw.WriteLine("..\quavinoapp" & ig & ".exe cliente/" & projeto & "/enviaemail:=" & str3 & "=" & str & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & im)
+        sw.WriteLine("..\quavinoapp" & ig & ".exe cliente/" & projeto & "/enviaemail:=" & abas & "=" & str & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & im)
         sw.Close()
         MsgBox("Script " & path & acha_idioma(" gerado!", Nothing, 0))
     End Sub

@@ -310,7 +310,6 @@ Partial Public Class form4_projeto
             tabpages = tabpages & "tabpage" & Trim(form1.acha_tabi(ListBox3.SelectedItems(i)) + 1)
         Next
         Dim sufixo As String = ""
-        Dim relatorios As String = tabpages
         Dim anexo As String
 
         ' Any versao other than "32" selects the 64-bit executable, quavinoapp64.exe.
@@ -329,7 +328,7 @@ Partial Public Class form4_projeto
 
         ' Fields are separated by "=": tabpages, recipients, TextBox17, the selected ListBox1 item,
         ' and optionally "imagem". A value that itself contains "=" shifts every later field.
-        scheduler.parametros.Text = "cliente/" & projeto & "/enviaemail:=" & relatorios & "=" & destinatarios & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & anexo
+        scheduler.parametros.Text = "cliente/" & projeto & "/enviaemail:=" & tabpages & "=" & destinatarios & "=" & TextBox17.Text & "=" & ListBox1.SelectedItem & anexo
         scheduler.ComboBox1.Text = "Email script " & ListBox1.SelectedItem
         scheduler.ShowDialog()
 
