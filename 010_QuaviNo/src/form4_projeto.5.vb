@@ -179,12 +179,26 @@ Partial Public Class form4_projeto
             MessageBox.Show(Form.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
+        X = 0
+        spath = form1.pastaprojeto & "\configs\menubi_config.ini"
+
+        ' X ends as the highest panel index, from 0 to 200, that has a module. The new entry goes
+        ' to X+1. For example, with panels 0 to 4 and 7 filled, X is 7 and the new entry is
+        ' panel8. If none is filled, it is panel1.
         For T = 0 To 200
-            If Trim(INIRead(form1.pastaprojeto & "\configs\menubi_config.ini", "panel" & Trim(T), "modulo")) = Trim(destino) Then
+
+            aux = INIRead(spath, "panel" & Trim(T), "modulo")
+
+            If Trim(aux) <> "" Then
+                X = T
+            End If
+
+            If Trim(aux) = Trim(destino) Then
                 MsgBox("Nome de projeto já existente!")
                 Exit Sub
             End If
-        Next
+
+        Next T
 
         ' The isweb flag is stored for the current project before the copy, in form1.sPath under
         ' the old section name.
@@ -392,22 +406,6 @@ Partial Public Class form4_projeto
             form1.CopyDirectory(form1.pastaprojeto & "\cenarios\" & anterior, form1.pastaprojeto & "\cenarios\" & projeto, False, False)
 
         End If
-
-        X = 0
-        spath = form1.pastaprojeto & "\configs\menubi_config.ini"
-
-        ' X ends as the highest panel index, from 0 to 200, that has a module. The new entry goes
-        ' to X+1. For example, with panels 0 to 4 and 7 filled, X is 7 and the new entry is
-        ' panel8. If none is filled, it is panel1.
-        For T = 0 To 200
-
-            aux = INIRead(spath, "panel" & Trim(T), "modulo")
-
-            If Trim(aux) <> "" Then
-                X = T
-            End If
-
-        Next T
 
         panel = "panel" & Trim(X + 1)
         spath2 = form1.pastaprojeto & "\configs\config1.ini"

@@ -125,8 +125,17 @@ Partial Public Class form4_projeton
             MessageBox.Show(Form.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
-        For i = 0 To 500
-            If Trim(INIRead(pastaprojeto & "\configs\menubi_config.ini", "panel" & Trim(i), "modulo", "", False, False)) = Trim(novoprojeto) Then
+        Dim posis, posid As Integer
+        posid = 0
+        ' The scan covers panel0 to panel500. posid keeps the highest index with a module, so the
+        ' new entry goes one past it. With panel0 to panel3 used it becomes panel4, and with none
+        ' used it becomes panel1.
+        For posis = 0 To 500
+            Dim bi As String = INIRead(pastaprojeto & "\configs\menubi_config.ini", "panel" & Trim(posis), "modulo", "", False, False)
+            If Trim(bi) <> "" Then
+                posid = posis
+            End If
+            If Trim(bi) = Trim(novoprojeto) Then
                 MsgBox("Nome de projeto já existente!")
                 Exit Sub
             End If
@@ -254,18 +263,7 @@ Partial Public Class form4_projeton
             If Not Directory.Exists(pastaprojeto & "\cenarios\" & pasta) Then Directory.CreateDirectory(pastaprojeto & "\cenarios\" & pasta)
             form1.CopyDirectory(pastaprojeto & "\cenarios\" & projetoantigo, pastaprojeto & "\cenarios\" & projeto, False, False)
         End If
-        Dim posis, posid As Integer
-        posid = 0
         disfile = pastaprojeto & "\configs\menubi_config.ini"
-        ' The scan covers panel0 to panel500. posid keeps the highest index with a module, so the
-        ' new entry goes one past it. With panel0 to panel3 used it becomes panel4, and with none
-        ' used it becomes panel1.
-        For posis = 0 To 500
-            Dim bi As String = INIRead(disfile, "panel" & Trim(posis), "modulo", "", False, False)
-            If Trim(bi) <> "" Then
-                posid = posis
-            End If
-        Next
         Dim panel = "panel" & Trim(posid + 1)
         grava_log("menu", panel, "", "")
         Dim oldfile2a As String = pastaprojeto & "\configs\config1.ini"
