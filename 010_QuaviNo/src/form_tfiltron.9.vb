@@ -402,7 +402,6 @@ Partial Public Class form_tfiltron
                             Dim dia_ini As Date = DateAdd("d", dia_semana * -1, Now)
 
                             Dim mdias = 7 - (dia_semana + 1)
-                            Dim dia_ini2 As Date = dia_ini
                             Dim dia_fim = DateAdd("m", 1, DateSerial(Year(Now), Month(Now), 1))
                             dia_fim = DateAdd("d", mdias, Now)
                             ' In string mode only year and month survive, so a week that spans two
@@ -410,11 +409,11 @@ Partial Public Class form_tfiltron
                             If Trim(mtipodata) = "string" Then
                                 Dim anomes_ini As String
                                 Dim anomes_fim As String
-                                Dim mes_str_ini As String = Month(dia_ini2)
+                                Dim mes_str_ini As String = Month(dia_ini)
                                 If Len(Trim(mes_str_ini)) < 2 Then
                                     mes_str_ini = "0" & mes_str_ini
                                 End If
-                                anomes_ini = Year(dia_ini2) & "/" & mes_str_ini
+                                anomes_ini = Year(dia_ini) & "/" & mes_str_ini
                                 Dim mes_str_fim As String = Month(dia_fim)
                                 If Len(Trim(mes_str_fim)) < 2 Then
                                     mes_str_fim = "0" & mes_str_fim
@@ -423,10 +422,10 @@ Partial Public Class form_tfiltron
                                 ListBox1.Text = anomes_ini
                                 ListBox2.Text = anomes_fim
                             Else
-                                pick1.Value = dia_ini2
+                                pick1.Value = dia_ini
                                 pick2.Value = dia_fim
                                 Module1.grava_log("pick1", pick1.Value, "", "")
-                                ListBox1.Text = dia_ini2
+                                ListBox1.Text = dia_ini
                                 ListBox2.Text = dia_fim
                             End If
                         Else
