@@ -123,8 +123,18 @@ terminar:
             MessageBox.Show(form1.ActiveForm, "Config do projeto já existe. Projeto não pode ser criado!")
             Exit Sub
         End If
+        Dim m As Integer
+        m = 0
+        Dim fl As String
+        fl = pastaprojeto + "\configs\menubi_config.ini"
+        ' Scans panel0 to panel500. m ends as the highest index with a non-blank modulo, and the
+        ' new entry goes at m + 1. With panels 0 to 3 and 5 used, m is 5 and the entry becomes
+        ' panel6; with none used it becomes panel1.
         For i = 0 To 500
-            If Trim(INIRead(pastaprojeto + "\configs\menubi_config.ini", "panel" + Trim(i), "modulo")) = Trim(nprojeto) Then
+            Dim modulo As String
+            modulo = INIRead(fl, "panel" + Trim(i), "modulo")
+            If Trim(modulo) <> "" Then m = i
+            If Trim(modulo) = Trim(nprojeto) Then
                 MsgBox("Nome de projeto já existente!")
                 Exit Sub
             End If
@@ -271,18 +281,6 @@ terminar:
             If Not Directory.Exists(pastaprojeto + "\cenarios\" + pasta) Then Directory.CreateDirectory(pastaprojeto + "\cenarios\" + pasta)
             nform.CopyDirectory(pastaprojeto + "\cenarios\" + oldp, pastaprojeto + "\cenarios\" + projeto, False)
         End If
-        Dim m As Integer
-        m = 0
-        Dim fl As String
-        fl = pastaprojeto + "\configs\menubi_config.ini"
-        ' Scans panel0 to panel500. m ends as the highest index with a non-blank modulo, and the
-        ' new entry goes at m + 1. With panels 0 to 3 and 5 used, m is 5 and the entry becomes
-        ' panel6; with none used it becomes panel1.
-        For i = 0 To 500
-            Dim modulo As String
-            modulo = INIRead(fl, "panel" + Trim(i), "modulo")
-            If Trim(modulo) <> "" Then m = i
-        Next
         Dim panel, nome_img As String
         panel = "panel" + Trim(m + 1)
         grava_log("menu", panel)
