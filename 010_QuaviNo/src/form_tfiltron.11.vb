@@ -332,44 +332,51 @@ Partial Public Class form_tfiltron
 
     End Sub
 
+    ''' <summary>
+    ''' The connection string and type of source cc, as the field lists read them. Precedence
+    ''' runs from the project or per-source entry, then the _conexao file when dconexao is set,
+    ''' then the general file when conexgeral is "True".
+    ''' </summary>
+    Private Sub conexao_fonte(cc As String, ByRef tstringODBC As String, ByRef wtipo As String)
+        ' Swaps the last four characters of sPath for "_conexao.ini", so "proj.ini" becomes
+        ' "proj_conexao.ini".
+        Dim spath2 As String = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
+        Dim xconexao As String = INIRead(sPath, projeto, cc & "_nomeconexao")
+
+        If xconexao = "Conexão do Projeto" Then
+            tstringODBC = INIRead(sPath, projeto, "stringODBC")
+            wtipo = acha_conexao(xconexao)
+            If dconexao Then
+                tstringODBC = INIRead(spath2, projeto, "stringODBC")
+                wtipo = acha_conexao(xconexao)
+            End If
+        Else
+            tstringODBC = decifrar(INIRead(sPath, cc, "nome_stringODBC", String.Empty, False, False))
+            wtipo = decifrar(INIRead(sPath, cc, "tipo_stringODBC", String.Empty, False, False))
+            If dconexao Then
+                tstringODBC = decifrar(INIRead(spath2, cc, "nome_stringODBC", String.Empty, False, False))
+                wtipo = acha_conexao(xconexao)
+            End If
+        End If
+
+        If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
+            tstringODBC = decifrar(INIRead(spathg, cc, "nome_stringODBC", String.Empty, False, False))
+            wtipo = decifrar(INIRead(spathg, cc, "tipo_stringODBC", String.Empty, False, False))
+        End If
+    End Sub
+
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
         If Trim(ComboBox2.Text) = "" Then Exit Sub
         Dim xw As DevExpress.Utils.WaitDialogForm = New DevExpress.Utils.WaitDialogForm("", "Aguarde, processando campos....")
         xw.Show()
         Try
-            Dim xc, cc, spath2, xconexao, xtipoconex As String
+            Dim xc, cc, xtipoconex As String
 
             cc = ComboBox2.Text
 
-            ' Swaps the last four characters of sPath for "_conexao.ini", so "proj.ini" becomes
-            ' "proj_conexao.ini".
-            spath2 = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
-            xconexao = INIRead(sPath, projeto, cc & "_nomeconexao")
-
             Dim tstringODBC, wtipo As String
-            ' Connection precedence runs from the project or per-source entry, then the _conexao
-            ' file when dconexao is set, then the general file when conexgeral is "True". An empty
-            ' result falls back to connstring().
-            If xconexao = "Conexão do Projeto" Then
-                tstringODBC = INIRead(sPath, projeto, "stringODBC")
-                wtipo = acha_conexao(xconexao)
-                If dconexao Then
-                    tstringODBC = INIRead(spath2, projeto, "stringODBC")
-                    wtipo = acha_conexao(xconexao)
-                End If
-            Else
-                tstringODBC = decifrar(INIRead(sPath, cc, "nome_stringODBC", String.Empty, False, False))
-                wtipo = decifrar(INIRead(sPath, cc, "tipo_stringODBC", String.Empty, False, False))
-                If dconexao Then
-                    tstringODBC = decifrar(INIRead(spath2, cc, "nome_stringODBC", String.Empty, False, False))
-                    wtipo = acha_conexao(xconexao)
-                End If
-            End If
-
-            If Trim(INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                tstringODBC = decifrar(INIRead(spathg, cc, "nome_stringODBC", String.Empty, False, False))
-                wtipo = decifrar(INIRead(spathg, cc, "tipo_stringODBC", String.Empty, False, False))
-            End If
+            ' An empty result falls back to connstring().
+            conexao_fonte(cc, tstringODBC, wtipo)
 
             If Trim(tstringODBC) = "" Then
                 tstringODBC = connstring()

@@ -11,26 +11,10 @@ Partial Public Class form_tfiltron
                 Dim fonte As String = Trim(Me.ComboBox2.Text), caminho As String, conteudo As String, n As String, Sr As System.IO.StreamReader
                 sqlt = ""
                 conne = ""
-                tipoc = INI.INIRead(sPath, projeto, fonte + "_nomeconexao")
-                ' The _conexao.ini copy (dconexao) and the general file (conexgeral) apply as when
-                ' ComboBox2 lists the fields.
-                Dim spath2 As String = Mid(sPath, 1, Len(sPath) - 4) & "_conexao.ini"
-                If tipoc = "Conexão do Projeto" Then
-                    sqlt = INI.INIRead(sPath, projeto, "stringODBC")
-                    conne = acha_conexao(tipoc)
-                    If dconexao Then sqlt = INI.INIRead(spath2, projeto, "stringODBC")
-                Else
-                    sqlt = decifrar(INI.INIRead(sPath, fonte, "nome_stringODBC", String.Empty, False, False))
-                    conne = decifrar(INI.INIRead(sPath, fonte, "tipo_stringODBC", String.Empty, False, False))
-                    If dconexao Then
-                        sqlt = decifrar(INI.INIRead(spath2, fonte, "nome_stringODBC", String.Empty, False, False))
-                        conne = acha_conexao(tipoc)
-                    End If
-                End If
-                If Trim(INI.INIRead(spathg, "geral", "conexgeral", "", False, False)) = "True" Then
-                    sqlt = decifrar(INI.INIRead(spathg, fonte, "nome_stringODBC", String.Empty, False, False))
-                    conne = decifrar(INI.INIRead(spathg, fonte, "tipo_stringODBC", String.Empty, False, False))
-                End If
+                ' The connection is resolved as when ComboBox2 lists the fields: the project
+                ' connection or the source's own string and type, then the _conexao.ini copy
+                ' (dconexao), then the general file (conexgeral).
+                conexao_fonte(fonte, sqlt, conne)
                 ' The "path" placeholder in the connection string becomes the project folder.
                 sqlt = Replace(sqlt, "path", Module1.pparceiro(Module1.pastaprojeto, ""))
                 caminho = Module1.pastaprojeto + "\datasources\" + Module1.projeto + "\" + fonte + ".memo"
