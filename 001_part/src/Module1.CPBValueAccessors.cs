@@ -813,6 +813,8 @@ unsafe internal partial class Module1
 
         *Field(s, IsRefOffset) = bIsRef;
 
+        *Field(s, NullCheckOffset) = bIsNuLL;
+
         *Field(s, ArrayDimensionOffset) = nArrayDimensional;
 
         *Field(s, RowsOffset) = (int)lRows;
