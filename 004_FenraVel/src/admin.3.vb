@@ -10,7 +10,7 @@ Partial Public Class admin
         If FluentDesignFormContainer1.Controls.Count > 0 Then
             Dim Process As New Process
             Process.StartInfo.WorkingDirectory = Application.StartupPath
-            Process.StartInfo.Arguments = modo + "/" & sender.tag & "/login=" & LoginName & "/pass=" & ssenha
+            Process.StartInfo.Arguments = modo + "/" & sender.tag & "/login=" & LoginName
             Process.StartInfo.FileName = fenravel
             Process.Start()
         Else

@@ -165,6 +165,38 @@ Public Class FenraVelTests
         Assert.Equal("demo", INI.INIRead(menu, "MenuBI", "ultimoprojeto", "", False, False))
     End Sub
 
+    ''' <summary>
+    ''' A project opened while another is docked starts another FenraVel.exe with the mode, the
+    ''' project and the login (the README's start); the password stays out of its command line.
+    ''' </summary>
+    <Fact>
+    Public Sub OpenProject_WhileOneIsDocked_StartsFenraVelWithoutThePassword()
+        Dim a As admin = AdminWithDemo()
+        Dim runs As String = Path.Combine(pasta, "fenravel_args.txt")
+        ' FenraVel.exe stand-in of the test: records the arguments it was started with.
+        Dim fake As String = Path.Combine(pasta, "fenravel_fake.sh")
+        File.WriteAllText(fake, "#!/bin/sh" & vbLf & "echo ""$@"" > '" & runs & "'" & vbLf)
+        Process.Start("chmod", "+x '" & fake & "'").WaitForExit()
+        File.Delete(runs)
+        Dim exe As String = Module1.fenravel
+        Module1.fenravel = fake
+        Module1.ssenha = "admin"
+        Try
+            Dim item As New DevExpress.XtraBars.Navigation.AccordionControlElement With {.Text = "Demo", .Tag = "demo"}
+            a.GetType().GetMethod("clique", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, {item, EventArgs.Empty})
+            For i = 1 To 50
+                If File.Exists(runs) AndAlso File.ReadAllText(runs) <> "" Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("desenv/demo/login=admin", File.ReadAllText(runs).Trim())
+        Finally
+            Module1.fenravel = exe
+            Module1.ssenha = Nothing
+            File.Delete(fake)
+            File.Delete(runs)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub NewProject_CreatesFoldersSettingsAndMenuEntry()
         Module1.modo = "desenv"
