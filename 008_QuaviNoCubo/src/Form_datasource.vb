@@ -33,7 +33,7 @@ Public Class Form_datasource
                         wlogin = wvet(6)
                     End If
                     With GridView1
-                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), Trim(wvet(3)), Trim(wvet(4)), wnomebanco, wlogin}
+                        Dim row As String() = New String() {Trim(wvet(0)), decifrar(Trim(wvet(1))), Trim(wvet(2)), decifrar(Trim(wvet(3))), Trim(wvet(4)), wnomebanco, wlogin}
                         .Rows.Add(row)
                     End With
                 End If
@@ -137,7 +137,7 @@ Public Class Form_datasource
 
         For Each row As DataGridViewRow In GridView1.Rows
             If row.Cells(1).Value IsNot Nothing And Trim(CStr(row.Cells("tabpage").Value)) = "" Then
-                writer.WriteLine(row.Cells(0).Value & "|" & cifrar(CStr(row.Cells(1).Value)) & "|" & row.Cells(2).Value & "|" & row.Cells(3).Value & "|" & row.Cells(4).Value & "|" & row.Cells(5).Value & "|" & row.Cells(6).Value)
+                writer.WriteLine(row.Cells(0).Value & "|" & cifrar(CStr(row.Cells(1).Value)) & "|" & row.Cells(2).Value & "|" & cifrar(row.Cells(3).Value & "") & "|" & row.Cells(4).Value & "|" & row.Cells(5).Value & "|" & row.Cells(6).Value)
                 If Trim(row.Cells(0).Value) <> "" Then
                     Dim passa1 = Trim(row.Cells(6).Value)
                     If Trim(passa1) <> "" Then

@@ -27,6 +27,30 @@ Public Class ProjectSettingsTests
     End Sub
 
     ''' <summary>
+    ''' The project's data sources (Form_datasource, in datasources\ beside the program): a
+    ''' password, read as written before, is not saved there in plain text and reads back the same.
+    ''' </summary>
+    <Fact>
+    Public Sub DataSources_APasswordIsNotSavedInPlainTextAndReadsBack()
+        Dim arquivo = Path.Combine(Directory.CreateDirectory(Path.Combine(Application.StartupPath, "datasources")).FullName, "datasources.ini")
+        File.WriteAllText(arquivo, "vendas|" & cifrar("127.0.0.1") & "|demo|Segredo42|windows|demo|" & vbCrLf)
+        Try
+            Using d As New Form_datasource
+                d.Show()
+                Assert.Equal("Segredo42", d.GridView1.Rows(0).Cells(3).Value)
+                ProjetoDemo.Responde(DialogResult.OK, Sub() d.SalvarToolStripMenuItem.PerformClick())
+            End Using
+            Assert.DoesNotContain("Segredo42", File.ReadAllText(arquivo))
+            Using d As New Form_datasource
+                d.Show()
+                Assert.Equal("Segredo42", d.GridView1.Rows(0).Cells(3).Value)
+            End Using
+        Finally
+            File.Delete(arquivo)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' 010's project settings form form4_projeton (what form_tfiltron opens when the value filters
     ''' fail), with its connection, link and button handlers from 004's form4_projeton.8.vb.
     ''' </summary>
