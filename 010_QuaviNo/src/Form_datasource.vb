@@ -35,9 +35,10 @@ Public Class Form_datasource
                     If UBound(campos) >= 6 Then
                         pw = campos(6)
                     End If
-                    ' Columns 5 and 6 go to "Nome Banco" and "Login (opcional)". The server is
-                    ' stored ciphered and shown deciphered here, and salvar ciphers it again.
-                    Dim Row = New String() {Trim(campos(0)), decifrar(Trim(campos(1))), Trim(campos(2)), Trim(campos(3)), Trim(campos(4)), arqv, pw}
+                    ' Columns 5 and 6 go to "Nome Banco" and "Login (opcional)". The server and
+                    ' the password are stored ciphered and shown deciphered here (a plain one as
+                    ' it is), and salvar ciphers them again.
+                    Dim Row = New String() {Trim(campos(0)), decifrar(Trim(campos(1))), Trim(campos(2)), decifrar(Trim(campos(3))), Trim(campos(4)), arqv, pw}
                     GridView1.Rows.Add(Row)
                 End If
             Loop
@@ -135,7 +136,7 @@ Public Class Form_datasource
         GridView1.EndEdit()
         For Each row As DataGridViewRow In GridView1.Rows
             If row.Cells(1).Value IsNot Nothing And Trim(row.Cells("tabpage").Value) = "" Then
-                sw.WriteLine(row.Cells(0).Value & "|" & cifrar(row.Cells(1).Value) & "|" & row.Cells(2).Value & "|" & row.Cells(3).Value & "|" & row.Cells(4).Value & "|" & row.Cells(5).Value & "|" & row.Cells(6).Value)
+                sw.WriteLine(row.Cells(0).Value & "|" & cifrar(row.Cells(1).Value) & "|" & row.Cells(2).Value & "|" & cifrar(row.Cells(3).Value & "") & "|" & row.Cells(4).Value & "|" & row.Cells(5).Value & "|" & row.Cells(6).Value)
 
                 If Trim(row.Cells(0).Value) <> "" Then
                     Dim nome As String = Trim(row.Cells(6).Value)

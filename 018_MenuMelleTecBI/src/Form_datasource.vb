@@ -20,7 +20,7 @@ Public Class Form_datasource
                 Dim valor() As String
                 valor = Split(temp, "|")
                 If Trim(valor(0)) <> "" Then
-                    Dim row As String() = New String() {Trim(valor(0)), Trim(valor(1)), Trim(valor(2)), Trim(valor(3)), Trim(valor(4))}
+                    Dim row As String() = New String() {Trim(valor(0)), Trim(valor(1)), Trim(valor(2)), decifrar(Trim(valor(3))), Trim(valor(4))}
                     GridView1.Rows.Add(row)
 
 
@@ -52,7 +52,7 @@ Public Class Form_datasource
 
         For Each linha As DataGridViewRow In GridView1.Rows
 
-            INIFile.WriteLine(linha.Cells(0).Value & "|" & linha.Cells(1).Value & "|" & linha.Cells(2).Value & "|" & linha.Cells(3).Value & "|" & linha.Cells(4).Value)
+            INIFile.WriteLine(linha.Cells(0).Value & "|" & linha.Cells(1).Value & "|" & linha.Cells(2).Value & "|" & cifrar(linha.Cells(3).Value & "") & "|" & linha.Cells(4).Value)
 
             If Trim(linha.Cells(0).Value) <> "" Then
                 If Trim(LCase(linha.Cells(4).Value)) = "windows" Then

@@ -217,6 +217,26 @@ Public Class ProjectMenuTests
         Assert.Equal("", INIRead(layout, "dash_vendas", "vendas_conexao_conexao", ""))
     End Sub
 
+    ''' <summary>A data source's password, read from datasources.ini as written before, is not saved there in plain text and reads back the same.</summary>
+    <Fact>
+    Public Sub Datasources_APasswordIsNotSavedInPlainTextAndReadsBack()
+        Dim arquivo = Path.Combine(Directory.CreateDirectory(Path.Combine(pastaprojeto, "datasources")).FullName, "datasources.ini")
+        File.WriteAllText(arquivo, "vendas|" & cifrar("127.0.0.1") & "|demo|Segredo42|windows|demo|" & vbCrLf)
+        Principal()
+        Using d As New Form_datasource
+            Responde(Sub()
+                         d.Show()
+                         Assert.Equal("Segredo42", d.GridView1.Rows(0).Cells(3).Value)
+                         d.SalvarToolStripMenuItem.PerformClick()
+                     End Sub, Nothing)
+        End Using
+        Assert.DoesNotContain("Segredo42", File.ReadAllText(arquivo))
+        Using d As New Form_datasource
+            d.Show()
+            Assert.Equal("Segredo42", d.GridView1.Rows(0).Cells(3).Value)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Users_AddTwoWithATabRightAndDeleteOne()
         Dim u1 = "t19a" & Guid.NewGuid().ToString("N").Substring(0, 5), u2 = "t19b" & Guid.NewGuid().ToString("N").Substring(0, 5)
