@@ -115,7 +115,7 @@ Partial Public Class form5n_abas
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Appearance.Header.ForeColor = Button13.ForeColor
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Name = TextBox2.Text
             nform.TabControl1.TabPages.Item(nform.TabControl1.TabPages.Count - 1).Appearance.Header.Font = Button8.Font
-            Dim corfundo As String = Button4.BackColor.ToString
+            Dim corfundo As String = Button4.BackColor.Name
             If corfundo <> "" Then
                 Try
                     Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & corfundo))
@@ -169,7 +169,7 @@ Partial Public Class form5n_abas
                     nform.TabControl1.TabPages(itab).Appearance.Header.ForeColor = Button13.ForeColor
                     nform.TabControl1.TabPages(itab).Appearance.PageClient.Image = Nothing
                 End If
-                Dim corfundo As String = Button4.BackColor.ToString
+                Dim corfundo As String = Button4.BackColor.Name
                 If corfundo <> "" Then
                     Try
                         Dim aTextBrush As New SolidBrush(ColorTranslator.FromHtml("#" & corfundo))

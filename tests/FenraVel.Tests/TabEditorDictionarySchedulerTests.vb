@@ -93,6 +93,46 @@ Public Class TabEditorDictionarySchedulerTests
         Assert.Contains("Vendas 2", abas)
     End Sub
     ''' <summary>
+    ''' Editar abas > Fundo da aba: the colour picked for the demo's tab and then for a new tab is
+    ''' the colour of the block each page paints at its top left.
+    ''' </summary>
+    <Fact>
+    Public Sub EditTabs_BackgroundColour_IsPaintedOnThePage()
+        Dim a = AbreDemo()
+        Dim f = CType(a.FluentDesignFormContainer1.Controls(0), form1)
+        Dim cor = Drawing.Color.FromArgb(255, 200, 30, 30)
+        Dim cornova = Drawing.Color.FromArgb(255, 30, 120, 200)
+        Dim editor As form5n_abas = Nothing
+        Answer(DialogResult.OK, Sub() Aciona(a, "editarabas_Click"),
+               Function(dlg)
+                   If TypeOf dlg Is form5n_abas AndAlso editor Is Nothing Then
+                       editor = CType(dlg, form5n_abas)
+                       editor.BeginInvoke(Sub()
+                                              ' As the colour dialog leaves it on the button.
+                                              editor.Button4.BackColor = cor
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              editor.NovaToolStripMenuItem1.PerformClick()
+                                              editor.TextBox2.Text = "Metas"
+                                              editor.Button4.BackColor = cornova
+                                              editor.SalvarToolStripMenuItem.PerformClick()
+                                              editor.Close()
+                                          End Sub)
+                       Return True
+                   End If
+                   Return TypeOf dlg Is form5n_abas
+               End Function)
+        Assert.NotNull(editor)
+        ' What a page's Paint draws at (10, 10).
+        Dim pinta = Function(p As Control)
+                        Using bm As New Drawing.Bitmap(60, 60), g = Drawing.Graphics.FromImage(bm)
+                            p.GetType().GetMethod("OnPaint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {New PaintEventArgs(g, New Drawing.Rectangle(0, 0, 60, 60))})
+                            Return bm.GetPixel(10, 10).ToArgb()
+                        End Using
+                    End Function
+        Assert.Equal(cor.ToArgb(), pinta(f.TabControl1.TabPages(0)))
+        Assert.Equal(cornova.ToArgb(), pinta(f.TabControl1.TabPages(f.TabControl1.TabPages.Count - 1)))
+    End Sub
+    ''' <summary>
     ''' Editar abas > Excluir of a tab that has one after it: that one moves down with its own
     ''' settings, its "Período inicial" in config_demo.ini and its users in configp_demo.ini.
     ''' </summary>
