@@ -86,6 +86,9 @@ Public Class form_power
             If File.Exists(arquivoppt) Then
                 While objReader.Peek <> -1
                     Dim sv As String() = Split(objReader.ReadLine, ",")
+                    ' A group cell listing several groups is saved with its commas: past eight
+                    ' fields, those between the component and the last five are the group's.
+                    If UBound(sv) > 7 Then sv = sv.Take(2).Concat({Join(sv.Skip(2).Take(UBound(sv) - 6).ToArray(), ",")}).Concat(sv.Skip(UBound(sv) - 4)).ToArray()
                     ' Only the eighth character is read, so "Tabpage3" gives 3; this relies on tab
                     ' numbers below 10.
                     Dim np As Integer = Mid(sv(0), 8, 1)

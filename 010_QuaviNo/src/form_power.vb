@@ -137,6 +137,9 @@ Public Class form_power
                     vlinha = leiapowerpoint.ReadLine
 
                     po = Split(vlinha, ",")
+                    ' A group cell listing several groups is saved with its commas: past eight
+                    ' fields, those between the component and the last five are the group's.
+                    If UBound(po) > 7 Then po = po.Take(2).Concat({Join(po.Skip(2).Take(UBound(po) - 6).ToArray(), ",")}).Concat(po.Skip(UBound(po) - 4)).ToArray()
                     ' Each line holds at least 8 comma fields in the order aba, component, group,
                     ' slide, left, top, width, height. The first field is "Tabpage" plus a number,
                     ' so Mid from 8 yields that number, e.g. "Tabpage12" gives 12.

@@ -90,6 +90,39 @@ Partial Public Class BiComponentTests
     End Sub
 
     ''' <summary>
+    ''' Exportar > PowerPoint: a row whose group cell lists two groups (as the export splits it, by
+    ''' commas) is saved and read back when the form loads the grid again, each value in its column.
+    ''' </summary>
+    <Fact>
+    Public Sub PowerPoint_RowWithSeveralGroups_IsReadBackAsSaved()
+        Dim a As admin = AbreDemo()
+        Dim feito As Boolean = False
+        Dim lida As String() = Nothing
+        Try
+            Answer(DialogResult.OK, Sub() Aciona(a, "ajudappt_Click"),
+                   Function(dlg)
+                       Dim f = TryCast(dlg, form_power)
+                       If f Is Nothing Then Return False
+                       If Not feito Then
+                           feito = True
+                           f.BeginInvoke(Sub()
+                                             f.carrega_grid()
+                                             f.GridView1.Rows.Add("Tabpage1", "Aba 1", "", "diretoria,vendas", 2, "36", "36", "320", "180")
+                                             f.SalvarToolStripMenuItem.PerformClick()
+                                             f.carrega_grid()
+                                             lida = f.GridView1.Rows(0).Cells.Cast(Of DataGridViewCell)().Skip(3).Select(Function(c) CStr(c.Value)).ToArray()
+                                             f.DialogResult = DialogResult.Cancel
+                                         End Sub)
+                       End If
+                       Return True
+                   End Function)
+        Finally
+            File.Delete(Path.Combine(pasta, "ppoint_demo.ini"))
+        End Try
+        Assert.Equal({"diretoria,vendas", "2", "36", "36", "320", "180"}, lida)
+    End Sub
+
+    ''' <summary>
     ''' Exportar > PowerPoint with no output chosen yet (the project's saved rows in ppoint_demo.ini):
     ''' picking the output with "(selecionar novo)" loads the grid, and Exportar writes its row's slide.
     ''' </summary>
