@@ -628,7 +628,7 @@ Public Class form_edit
         monta()
     End Sub
     Sub monta()
-        If table Is Nothing Then
+        If table.Columns.Count = 0 Then
             Dim iniqsql = decifrar(INIRead(sPath, projeto, "table_permis"))
 
             If Trim(iniqsql) <> "" Then

@@ -4,7 +4,7 @@ Imports FenraVel
 
 ''' <summary>
 ''' FenraVel.exe's jobs left from the first tests: the refresh time of a project opened from the
-''' menu, the first access and the Chinese language.
+''' menu, the first access, the Chinese language and the data editor's column lists.
 ''' </summary>
 Public Class LeftoverJobsTests
     Implements IDisposable
@@ -90,6 +90,27 @@ Public Class LeftoverJobsTests
             Thread.CurrentThread.CurrentCulture = antes
             Thread.CurrentThread.CurrentUICulture = antesui
             INI.INIWrite(Module1.sPath, "demo", "culture", "PT-BR")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The data editor (form_edit) with no table shown yet: choosing a table lists the columns of
+    ''' the authorized table (table_permis) for the check-box, read-only and hidden columns.
+    ''' </summary>
+    <Fact>
+    Public Sub DataEdit_ChoosingATable_ListsTheAuthorizedTablesColumns()
+        AbreDemo()
+        INI.INIWrite(Module1.sPath, "demo", "table_permis", "vendas", True)
+        Try
+            Dim f As New form_edit
+            vistos.Add(f)
+            ' The load's messages (Mono's ODBC gives no list of tables; no table to show yet) are answered.
+            Answer(DialogResult.OK, AddressOf f.Show)
+            f.ComboBox7.Properties.Items.Add("vendas")
+            Answer(DialogResult.OK, Sub() f.ComboBox7.SelectedIndex = 0)
+            Assert.Contains("produto", f.List1.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
+        Finally
+            INI.INIWrite(Module1.sPath, "demo", "table_permis", Nothing)
         End Try
     End Sub
 End Class
