@@ -3,6 +3,8 @@ Public Class form_cenarios
     Public vcenarios As String = ""
     Public obj As Object = Nothing
     Public bionline As Boolean = False
+    ' Views of the list file that the load filter hides from this user; salvar writes them back.
+    Private ocultos As New System.Collections.Generic.List(Of String)
     Private Sub form_cenarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         gtela = "Cenários BI"
         manual_translate(Me, "Cenários BI")
@@ -97,6 +99,8 @@ Public Class form_cenarios
                 End If
                 If incluir = True Then
                     grid1.Rows.Add(txt)
+                Else
+                    ocultos.Add(txt(0))
                 End If
             Loop
             sr.Close()
@@ -317,6 +321,9 @@ Public Class form_cenarios
                         Exit For
                     End If
                 Next
+                For Each oculto As String In ocultos
+                    If Trim(LCase(oculto)) = Trim(LCase(cen.Text)) Then a = True
+                Next
                 If a = True Then
                     MsgBox(acha_idioma("Cenário já existe!", Nothing, 0))
                     Exit Sub
@@ -355,14 +362,17 @@ Public Class form_cenarios
             End Try
             Dim arquivo As String = pastaprojeto & "\" & pasta & "\ini\" & tabp1 & "\" & vgauge & "_cenarios.ini"
 
-            ' The list file is overwritten (append False) from the grid, so the grid is the source
-            ' of truth. The default row and blank rows are never written, and rows removed from
-            ' the grid disappear from the file.
+            ' The list file is overwritten (append False) from the grid, followed by the views
+            ' hidden from this user. The default row and blank rows are never written, and rows
+            ' removed from the grid disappear from the file.
             Dim file As New System.IO.StreamWriter(arquivo, False)
             For i As Integer = 0 To grid1.RowCount - 1
                 If grid1.Rows(i).Cells(0).Value <> acha_idioma("padrao", Nothing, 0) And grid1.Rows(i).Cells(0).Value <> "" Then
                     file.WriteLine(grid1.Rows(i).Cells(0).Value)
                 End If
+            Next
+            For Each oculto As String In ocultos
+                file.WriteLine(oculto)
             Next
             file.Close()
 
@@ -426,16 +436,16 @@ Public Class form_cenarios
                     grid1.Rows(i).DefaultCellStyle.BackColor = Color.Yellow
                 End If
             Next
-            If a1c = False And Trim(a1) <> "" Then
+            If a1c = False And Trim(a1) <> "" And Not ocultos.Contains(a1) Then
                 INIDelete(vpath, vgauge, "cen_abrir")
             End If
-            If a2c = False And Trim(a2) <> "" Then
+            If a2c = False And Trim(a2) <> "" And Not ocultos.Contains(a2) Then
                 INIDelete(vpath, vgauge, "cen_abrir2")
             End If
-            If a3c = False And Trim(a3) <> "" Then
+            If a3c = False And Trim(a3) <> "" And Not ocultos.Contains(a3) Then
                 INIDelete(vpath, vgauge, "cen_abrir3")
             End If
-            If a4c = False And Trim(a4) <> "" Then
+            If a4c = False And Trim(a4) <> "" And Not ocultos.Contains(a4) Then
                 INIDelete(vpath, vgauge, "cen_abrir4")
             End If
             cen.Text = ""

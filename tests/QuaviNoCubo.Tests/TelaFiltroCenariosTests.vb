@@ -135,6 +135,32 @@ Public Class TelaFiltroCenariosTests
     End Sub
 
     <Fact>
+    Public Sub Scenarios_ASaveKeepsTheViewsOfOtherUsers()
+        tipou = "odbc"
+        Using l As New LoginForm
+            l.UsernameTextBox.Text = "admin"
+            l.PasswordTextBox.Text = "admin"
+            l.Button3.PerformClick()
+        End Using
+        Dim c = ProjetoDemo.Cubo(f)
+        Dim cubo = c.dcube1n(c).Name
+        ' the tab's list holds the demo user's private view, which the admin does not see
+        Dim lista = Path.Combine(p.pasta, "demo", "ini", "Tabpage1", cubo & "_cenarios.ini")
+        File.WriteAllLines(lista, {"dodemo"})
+        INIWrite(p.layout, "demo_" & cubo, "dodemo_privado", "True")
+        INIWrite(p.layout, "demo_" & cubo, "dodemo_permissao", "demo")
+        ' the admin saves one of his own: Novo, a name, Arquivo > Salvar; Sair
+        Cenarios(c,
+            Sub(fc)
+                fc.NovoToolStripMenuItem.PerformClick()
+                fc.cen.Text = "mensal"
+                fc.SalvarToolStripMenuItem.PerformClick()
+            End Sub,
+            Sub(fc) fc.SairToolStripMenuItem1.PerformClick())
+        Assert.Equal({"mensal", "dodemo"}, File.ReadAllLines(lista))
+    End Sub
+
+    <Fact>
     Public Sub CubeScript_RebuildsTheCube()
         ' criadata.exe reads the cube's definition from bi\<cube>\ beside it: the cube folder is the one
         ' beside the exes, as on an install whose project sits beside them
