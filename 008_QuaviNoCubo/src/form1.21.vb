@@ -21,10 +21,12 @@ Partial Public Class form1
 
         Dim forminter As Form_ccubex = tabp.Controls("form_ccubex")
 
-        forminter.dcube1n(forminter)
         ' From here on every INI read under vgauge uses the cube control's name as the
-        ' section.
-        vgauge = forminter.dcube1n(forminter).Name
+        ' section. A tab without its cube form keeps vgauge; the form is made below.
+        If forminter IsNot Nothing Then
+            forminter.dcube1n(forminter)
+            vgauge = forminter.dcube1n(forminter).Name
+        End If
 
         ' Permission check. If the first column of the first row equals perm_result, the
         ' refresh is refused: perm_msg is shown if set, otherwise it jumps silently to Salta.

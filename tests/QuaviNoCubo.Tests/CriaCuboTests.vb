@@ -29,4 +29,19 @@ Public Class CriaCuboTests
         Assert.True(c.dcube1n(c).Cube.Active)
         Assert.Contains("Notebook", c.dcube1n(c).Cube.Dims("produto").GetValues(1).Cast(Of Object).Select(Function(v) CStr(v)))
     End Sub
+
+    <Fact>
+    Public Sub BuildCube_OnATabWithoutItsViewer_PutsOneThere()
+        Dim f As form1 = Nothing
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f = p.Abre())
+        ' the tab has no cube viewer yet, and the tile loads its rows itself (no criadata)
+        Dim antigo = ProjetoDemo.Cubo(f)
+        Module1.tabp.Controls.Remove(antigo)
+        antigo.Dispose()
+        INIWrite(p.layout, "bi_1", "volumes", "False")
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f.cria_cubo(0))
+        Dim c = ProjetoDemo.Cubo(f)
+        Assert.True(c.dcube1n(c).Cube.Active)
+        Assert.Contains("Notebook", c.dcube1n(c).Cube.Dims("produto").GetValues(1).Cast(Of Object).Select(Function(v) CStr(v)))
+    End Sub
 End Class
