@@ -563,7 +563,7 @@ Partial Public Class Form_bi
     End Sub
 
     Function salvar() As Boolean
-        salvar = True
+        salvar = False
 
         ' Any "--" in the query is rejected, including one inside a string literal.
         If TextBox1.Text.Contains("--") Then

@@ -354,8 +354,8 @@ Public Class ProjectMenuTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub CubeTile_FormBiRodarQueryAndSalvarKeepEveryFieldName()
+    ''' <summary>A BI tile on the demo tab, its cube not built, and its Editar (Form_bi) open for the steps.</summary>
+    Private Sub EditaTile(passos As Action(Of Form_bi))
         Dim aba = Path.Combine(pasta, "demo", "ini", "Tabpage1")
         File.WriteAllLines(Path.Combine(aba, "layout.ini"), {"[bi_1]", "left=10", "nomeinterno=vendas", "volumes=True", "value=select data, produto, regiao, vendedor, quantidade, valor from vendas"})
         INIWrite(sPath, "topmost", "esconder", "true")
@@ -363,16 +363,34 @@ Public Class ProjectMenuTests
         f.emcarga = False
         Module1.tabp = f.TabControl1.TabPages(0)
         Responde(Sub() f.carrega_sql(), Function(d) Sub() d.DialogResult = DialogResult.No) ' no cube built
-        ' the tile's Editar: Rodar query, Arquivo > Salvar
-        Responde(Sub() f.ToolStripMenuItem16.PerformClick(),
-                 Function(d) If(TypeOf d IsNot Form_bi, Nothing, Sub()
-                                                                    Dim b = CType(d, Form_bi)
-                                                                    b.TabControl1.SelectedTabPage = b.TabPage1
-                                                                    b.SimpleButton1.PerformClick()
-                                                                    b.SalvarToolStripMenuItem1.PerformClick()
-                                                                    b.Close()
-                                                                End Sub))
-        Assert.Equal({"data", "produto", "quantidade", "regiao", "valor", "vendedor"}, File.ReadAllLines(Path.Combine(aba, "bi_1_dimension.ini")).Select(Function(l) l.Split(";"c)(0)))
+        Responde(Sub() f.ToolStripMenuItem16.PerformClick(), Function(d) If(TypeOf d IsNot Form_bi, Nothing, Sub() passos(CType(d, Form_bi))))
+    End Sub
+
+    <Fact>
+    Public Sub CubeTile_FormBiRodarQueryAndSalvarKeepEveryFieldName()
+        ' Rodar query, Arquivo > Salvar
+        EditaTile(Sub(b)
+                      b.TabControl1.SelectedTabPage = b.TabPage1
+                      b.SimpleButton1.PerformClick()
+                      b.SalvarToolStripMenuItem1.PerformClick()
+                      b.Close()
+                  End Sub)
+        Assert.Equal({"data", "produto", "quantidade", "regiao", "valor", "vendedor"}, File.ReadAllLines(Path.Combine(pasta, "demo", "ini", "Tabpage1", "bi_1_dimension.ini")).Select(Function(l) l.Split(";"c)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CubeTile_FormBiSalvarESairWithACommentInTheQueryKeepsTheFormOpen()
+        Dim fechou As Boolean? = Nothing
+        EditaTile(Sub(b)
+                      Dim fechando = False
+                      AddHandler b.FormClosing, Sub() fechando = True
+                      b.TextBox1.Text &= " -- vendas do mês"
+                      b.SalvarESairToolStripMenuItem.PerformClick() ' "Comentários não permitidos!": nothing is saved
+                      fechou = fechando
+                      b.Close()
+                  End Sub)
+        Assert.Contains(dialogos, Function(d) d.Contains("Comentários não permitidos!"))
+        Assert.False(fechou)
     End Sub
 
     <Fact>
