@@ -6,10 +6,10 @@ Partial Public Class form4_projeton
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Button3 also has Button3_Click_2 attached, so one click runs both handlers and sends two
-    ''' test messages.
+    ''' Not attached to Button3: its test message is Button3_Click_2's, which honours the SSL and
+    ''' no-credentials boxes, so one click sends one message.
     ''' </summary>
-    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click_1(sender As Object, e As EventArgs)
         Try
             Dim configfile, strerr, body As String
             Dim assunto As String

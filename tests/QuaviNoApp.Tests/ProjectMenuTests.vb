@@ -160,6 +160,35 @@ Public Class ProjectMenuTests
         Assert.DoesNotContain(dialogos, Function(d) d.Contains("Acesso autorizado!"))
     End Sub
 
+    ''' <summary>010's project settings form4_projeton (what form_tfiltron opens): Testar email through a local SMTP server.</summary>
+    <Fact>
+    Public Sub ProjetoN_TestarEmailSendsOneMessage()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim porta = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim caixa = Path.Combine(pasta, "caixa")
+        Using smtp = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & porta & " -c aiosmtpd.handlers.Mailbox """ & caixa & """") With {.UseShellExecute = False}),
+              p As New form4_projeton
+            Try
+                Threading.Thread.Sleep(1500) ' the server's start
+                p.Show()
+                p.TabControl1.SelectedTabPage = p.XtraTabPage8 ' where the mail settings stand
+                p.TextBox6.Text = "bi@example.org"
+                p.textbox7.Items.Add("ana@example.org")
+                p.textbox7.SelectedIndex = 0
+                p.TextBox9.Text = "127.0.0.1"
+                p.TextBox13.Text = CStr(porta)
+                p.CheckBox33.Checked = True ' no credentials
+                Responde(Sub() p.Button3.PerformClick(), Nothing)
+            Finally
+                smtp.Kill()
+            End Try
+        End Using
+        Assert.Contains(dialogos, Function(d) d.Contains("Teste realizado com sucesso."))
+        Assert.Single(Directory.GetFiles(Path.Combine(caixa, "new")))
+    End Sub
+
     <Fact>
     Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
         File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
