@@ -24,9 +24,9 @@ Public Class form_selecao_datasourcen
             If MsgBox("Deseja excluir o datasource: " & Me.ComboBox1.Text & " do relatorio?", vbYesNo) = vbYes Then
 
                 Dim vtemp As String = INI.INIRead(vpathf, projeto, "nomedatasource")
-                ' Removes every occurrence of the name's text from the stored value. Separators
-                ' around it stay as they were.
-                nomedatasource = Replace(vtemp, Me.ComboBox1.Text, "")
+                ' The stored value is one datasource name (as form_link writes it): it is emptied
+                ' only when it is the name deleted, so a name that merely contains it stays whole.
+                nomedatasource = If(vtemp = Me.ComboBox1.Text, "", vtemp)
                 INI.INIWrite(vpathf, projeto, "nomedatasource", nomedatasource, False)
 
                 Me.ComboBox1.Items.RemoveAt(Me.ComboBox1.SelectedIndex)

@@ -266,6 +266,21 @@ Public Class ProjectMenuTests
         End Using
     End Sub
 
+    ''' <summary>form_selecao_datasourcen's Excluir of a datasource whose name is part of the tab's stored one.</summary>
+    <Fact>
+    Public Sub DatasourceSelection_DeletingANameInsideTheStoredOneKeepsTheStoredName()
+        Dim layout = Path.Combine(pasta, "demo", "ini", "Tabpage1", "layout.ini")
+        INIWrite(layout, "demo", "nomedatasource", "Vendas2")
+        Using s As New form_selecao_datasourcen With {.vpathf = layout}
+            s.ComboBox1.Items.AddRange({"Vendas", "Vendas2"})
+            s.ComboBox1.SelectedIndex = 0
+            s.Show()
+            Responde(Sub() s.ExcluirToolStripMenuItem.PerformClick(), Nothing) ' Deseja excluir? Yes
+            Assert.Equal({"Vendas2"}, s.ComboBox1.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+        End Using
+        Assert.Equal("Vendas2", INIRead(layout, "demo", "nomedatasource", ""))
+    End Sub
+
     <Fact>
     Public Sub Users_AddTwoWithATabRightAndDeleteOne()
         Dim u1 = "t19a" & Guid.NewGuid().ToString("N").Substring(0, 5), u2 = "t19b" & Guid.NewGuid().ToString("N").Substring(0, 5)
