@@ -419,7 +419,7 @@ Public Class form_tendencia
                 Grid1.Columns("previsao").HeaderText = "Previsão"
                 Grid1.Columns("potencial").HeaderText = "Potencial"
                 Grid1.Columns("acum").HeaderText = "Participação sobre total(%)"
-                Grid1.Columns("ltotal").Width = 0
+                Grid1.Columns("ltotal").Visible = False
                 Grid1.AllowUserToResizeColumns = False
                 Grid1.Columns("angulo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 Grid1.Columns("previsao").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

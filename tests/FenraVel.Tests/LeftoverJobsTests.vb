@@ -4,7 +4,8 @@ Imports FenraVel
 
 ''' <summary>
 ''' FenraVel.exe's jobs left from the first tests: the refresh time of a project opened from the
-''' menu, the first access, the Chinese language and the data editor's column lists.
+''' menu, the first access, the Chinese language, the data editor's column lists and the trend
+''' analysis.
 ''' </summary>
 Public Class LeftoverJobsTests
     Implements IDisposable
@@ -111,6 +112,46 @@ Public Class LeftoverJobsTests
             Assert.Contains("produto", f.List1.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
         Finally
             INI.INIWrite(Module1.sPath, "demo", "table_permis", Nothing)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The trend analysis of a pivot (rows produto, four periods of mes, one value) fills the grid
+    ''' and binds the chart, with no error shown; the period total column is kept out of sight.
+    ''' </summary>
+    <Fact>
+    Public Sub Trend_OfAPivotWithFourPeriods_FillsTheGridAndTheChart()
+        ' the stand-in pivot: a period of the column field per row, a data field per period
+        Dim p As New DevExpress.XtraPivotGrid.PivotGridControl With {.AllowUserToAddRows = False}
+        For Each c In {"produto", "mes", "p1", "p2", "p3", "p4"}
+            p.Columns.Add(c, c)
+        Next
+        p.Fields.Add("produto", DevExpress.XtraPivotGrid.PivotArea.RowArea)
+        p.Fields.Add("mes", DevExpress.XtraPivotGrid.PivotArea.ColumnArea)
+        For Each c In {"p1", "p2", "p3", "p4"}
+            p.Fields.Add(c, DevExpress.XtraPivotGrid.PivotArea.DataArea)
+        Next
+        p.Rows.Add("A", "jan", 10, 20, 30, 40)
+        p.Rows.Add("B", "fev", 40, 30, 20, 10)
+        p.Rows.Add("C", "mar", 5, 5, 5, 5)
+        p.Rows.Add("D", "abr", 1, 2, 3, 4)
+        Dim antes = {Module1.vrow, Module1.vcolumn, Module1.vdata}
+        Dim antesForm = Module1.nform
+        Module1.vrow = "produto" : Module1.vcolumn = "mes" : Module1.vdata = "valor"
+        Try
+            Module1.nform = New form1
+            vistos.Add(Module1.nform)
+            Dim t As New form_tendencia With {.pivot = p}
+            vistos.Add(t)
+            Assert.Empty(Answer(DialogResult.OK, Sub() t.Show()))
+            Assert.Equal(4, CType(t.Grid1.DataSource, System.Data.DataTable).Rows.Count)
+            Assert.False(t.Grid1.Columns("ltotal").Visible)
+            ' four periods and the forecast of each row
+            Assert.Equal(20, CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count)
+        Finally
+            Module1.vrow = antes(0) : Module1.vcolumn = antes(1) : Module1.vdata = antes(2)
+            Module1.nform = antesForm
+            p.Dispose()
         End Try
     End Sub
 End Class

@@ -512,6 +512,44 @@ Public Class ProjectMenuTests
         Assert.Equal("..\quavino.exe cliente/demo/etl=vendas_ds", File.ReadAllLines(Path.Combine(pasta, "BATs", "ETL_vendas_ds.bat"))(0))
     End Sub
 
+    ''' <summary>
+    ''' The trend analysis of the tab's pivot (rows produto, four periods of mes, one value) fills
+    ''' the grid and binds the chart, with no error shown; the period total column is kept out of sight.
+    ''' </summary>
+    <Fact>
+    Public Sub Trend_OfAPivotWithFourPeriods_FillsTheGridAndTheChart()
+        ' the stand-in pivot: a period of the column field per row, a data field per period
+        Dim p As New DevExpress.XtraPivotGrid.PivotGridControl With {.AllowUserToAddRows = False}
+        For Each c In {"produto", "mes", "p1", "p2", "p3", "p4"}
+            p.Columns.Add(c, c)
+        Next
+        p.Fields.Add("produto", DevExpress.XtraPivotGrid.PivotArea.RowArea)
+        p.Fields.Add("mes", DevExpress.XtraPivotGrid.PivotArea.ColumnArea)
+        For Each c In {"p1", "p2", "p3", "p4"}
+            p.Fields.Add(c, DevExpress.XtraPivotGrid.PivotArea.DataArea)
+        Next
+        p.Rows.Add("A", "jan", 10, 20, 30, 40)
+        p.Rows.Add("B", "fev", 40, 30, 20, 10)
+        p.Rows.Add("C", "mar", 5, 5, 5, 5)
+        p.Rows.Add("D", "abr", 1, 2, 3, 4)
+        Dim antes = {vrow, vcolumn, vdata}
+        vrow = "produto" : vcolumn = "mes" : vdata = "valor"
+        Try
+            Principal().gaugexbc = p
+            Using t As New form_tendencia With {.pivot = p}
+                Responde(Sub() t.Show(), Nothing)
+                Assert.Empty(dialogos)
+                Assert.Equal(4, CType(t.Grid1.DataSource, System.Data.DataTable).Rows.Count)
+                Assert.False(t.Grid1.Columns("ltotal").Visible)
+                ' four periods and the forecast of each row
+                Assert.Equal(20, CType(t.Chart1.DataSource, System.Data.DataTable).Rows.Count)
+            End Using
+        Finally
+            vrow = antes(0) : vcolumn = antes(1) : vdata = antes(2)
+            p.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Idioma_ReverseLookupGoesPastALineWithoutSeparator()
         Assert.Equal("Salvar", acha_idioma("Save", {"[menu]", "Salvar|Save"}, 2))
