@@ -68,7 +68,7 @@ Partial Public Class form_prop_dashb
         End If
         Dim w As Integer
         Dim String1 As String
-        Chart = TryCast(dashboard.Items(form1.dash.SelectedDashboardItem.ComponentName), ChartDashboardItem)
+        Chart = TryCast(dashboard.Items(itemName), ChartDashboardItem)
         If Chart Is Nothing Then Exit Sub
         form_coresvalores0.ComboBox1.Items.Clear()
         form_coresvalores0.ComboBox2.Items.Clear()
