@@ -267,10 +267,10 @@ Partial Public Class form_prop_dashb
                 Dim gridItem As GridDashboardItem = TryCast(form1.dash.SelectedDashboardItem, GridDashboardItem)
 
                 For k As Integer = 0 To gridItem.Columns.Count - 1
-                    ' A column goes to Comboper when its type name contains "date" or its display
-                    ' name is "anomes". Every other column is offered to both Comboval and
-                    ' Comboan.
-                    If LCase(gridItem.Columns(k).GetType.ToString.Contains("date")) Or gridItem.Columns(k).GetDisplayName = "anomes" Then
+                    ' A column goes to Comboper when its dimension's data type name contains
+                    ' "date" or its display name is "anomes". Every other column is offered to
+                    ' both Comboval and Comboan.
+                    If (TypeOf gridItem.Columns(k) Is GridDimensionColumn AndAlso LCase(CType(gridItem.Columns(k), GridDimensionColumn).Dimension.DataSourceFieldType.ToString).Contains("date")) Or gridItem.Columns(k).GetDisplayName = "anomes" Then
                         Comboper.Items.Add(gridItem.Columns(k).GetDisplayName)
                     Else
                         Comboval.Items.Add(gridItem.Columns(k).GetDisplayName)
