@@ -240,7 +240,8 @@ Public Class form_dtabela
     End Sub
     ''' <summary>
     ''' Picks the command builder for the configured client, first "True" flag winning. With
-    ''' advantageclient set, or after an error, it returns DBNull.Value.
+    ''' advantageclient set, or after an error, it throws InvalidOperationException, which popular
+    ''' handles.
     ''' </summary>
     Function ocommandBuilder(da As IDataAdapter)
         Dim sPath As String
@@ -280,7 +281,7 @@ Public Class form_dtabela
         Catch ex As Exception
             MessageBox.Show(ActiveForm, "erro(ocommandbuilder)= " & ex.Message)
         End Try
-        Return DBNull.Value
+        Throw New InvalidOperationException("ocommandbuilder")
     End Function
     Private Sub ComboBox2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox2.SelectedIndexChanged
         carrega()

@@ -316,8 +316,8 @@ Public Class form_dtabela
     End Sub
 
     ''' <summary>
-    ''' Picks the builder from the first flag set to "True" in this order; returns DBNull.Value for
-    ''' Advantage and on any error.
+    ''' Picks the builder from the first flag set to "True" in this order; throws
+    ''' InvalidOperationException, which popular handles, for Advantage and on any error.
     ''' </summary>
     Function ocommandBuilder(ByVal da As IDataAdapter)
         Try
@@ -342,13 +342,13 @@ Public Class form_dtabela
             ElseIf INIRead(l_spath, l_pconex, "Sybase", "", False, False) = "True" Then
                 Return New Sap.Data.SQLAnywhere.SACommandBuilder(da)
             ElseIf INIRead(l_spath, l_pconex, "advantageclient", "", False, False) = "True" Then
-                Return DBNull.Value
+                Throw New InvalidOperationException("advantageclient")
             Else
                 Return New Odbc.OdbcCommandBuilder(da)
             End If
         Catch ex As Exception
             MessageBox.Show(Form.ActiveForm, "erro(ocommandbuilder)= " & ex.Message)
-            Return DBNull.Value
+            Throw New InvalidOperationException("ocommandbuilder")
         End Try
 
 

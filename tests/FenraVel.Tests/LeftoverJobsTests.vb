@@ -4,8 +4,8 @@ Imports FenraVel
 
 ''' <summary>
 ''' FenraVel.exe's jobs left from the first tests: the refresh time of a project opened from the
-''' menu, the first access, the Chinese language, the data editor's column lists and the trend
-''' analysis.
+''' menu, the first access, the Chinese language, the data editor's column lists, the table
+''' editor's Popular and the trend analysis.
 ''' </summary>
 Public Class LeftoverJobsTests
     Implements IDisposable
@@ -111,6 +111,25 @@ Public Class LeftoverJobsTests
             Answer(DialogResult.OK, Sub() f.ComboBox7.SelectedIndex = 0)
             Assert.Contains("produto", f.List1.Items.Cast(Of Object)().Select(Function(x) CStr(x)))
         Finally
+            INI.INIWrite(Module1.sPath, "demo", "table_permis", Nothing)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Editar Dados (form_dtabela) on a SQLite project, whose adapter the command builder of the
+    ''' project's client list does not take: Popular shows the grid's message and goes on.
+    ''' </summary>
+    <Fact>
+    Public Sub DataTable_Popular_WithoutItsCommandBuilder_ShowsTheGridsMessage()
+        INI.INIWrite(Module1.sPath, "demo", "table_permis", "vendas", True)
+        INI.INIWrite(Module1.sPath, "demo", "sqlite", "True")
+        Try
+            Dim f As New form_dtabela
+            vistos.Add(f)
+            Dim shown = Answer(DialogResult.OK, Sub() Aciona(f, "PopularToolStripMenuItem_Click"))
+            Assert.Contains(shown, Function(x) x.Contains("Erro ao popular grid"))
+        Finally
+            INI.INIWrite(Module1.sPath, "demo", "sqlite", Nothing)
             INI.INIWrite(Module1.sPath, "demo", "table_permis", Nothing)
         End Try
     End Sub
