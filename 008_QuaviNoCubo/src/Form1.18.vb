@@ -275,12 +275,12 @@ Partial Public Class form1
             ' The state is toggled before saving, so the stored value is the new state.
             EsticarToolStripMenuItem.Checked = Not (EsticarToolStripMenuItem.Checked)
             If EsticarToolStripMenuItem.Checked Then
-                TabControl1.TabPages(TabControl1.SelectedTabPageIndex + 1).BackgroundImageLayout = ImageLayout.Stretch
+                TabControl1.TabPages(TabControl1.SelectedTabPageIndex).BackgroundImageLayout = ImageLayout.Stretch
             Else
-                TabControl1.TabPages(TabControl1.SelectedTabPageIndex + 1).BackgroundImageLayout = ImageLayout.None
+                TabControl1.TabPages(TabControl1.SelectedTabPageIndex).BackgroundImageLayout = ImageLayout.None
             End If
-            ' Saved under key tabpagesN_stret in the projeto section, with the same N as used for
-            ' the tab page above.
+            ' Saved under key tabpagesN_stret in the projeto section; N is 1-based, so the selected
+            ' index 0 writes "tabpages1_stret".
             INIWrite(spath, projeto, "tabpages" & Trim(CStr(TabControl1.SelectedTabPageIndex + 1)) & "_stret", EsticarToolStripMenuItem.Checked, False)
         Catch err As Exception
         End Try

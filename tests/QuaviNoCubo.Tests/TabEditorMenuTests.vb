@@ -72,4 +72,14 @@ Public Class TabEditorMenuTests
         Assert.True(Directory.Exists(Path.Combine(ini, "Tabpage1")))
         Assert.False(Directory.Exists(Path.Combine(ini, "Tabpage1_old")))
     End Sub
+
+    ''' <summary>The tab's menu Esticar on the last (here the only) tab: it stretches that tab's background and keeps the choice.</summary>
+    <Fact>
+    Public Sub Esticar_OnTheLastTab_StretchesItAndSavesTheChoice()
+        f.TabControl1.SelectedTabPageIndex = 0
+        f.EsticarToolStripMenuItem.Checked = False
+        f.EsticarToolStripMenuItem.PerformClick()
+        Assert.Equal(ImageLayout.Stretch, f.TabControl1.TabPages(0).BackgroundImageLayout)
+        Assert.Equal("True", INIRead(sPath, "demo", "tabpages1_stret", ""))
+    End Sub
 End Class
