@@ -41,6 +41,7 @@ Partial Public Class form1
             If rstp.read Then
                 Dim valp As String = rstp(0)
                 If Trim(rstp(0)) = Trim(INI.INIRead(spath, projeto, "perm_result", "", False, False)) Then
+                    wait.Close()
 
                     Dim sms As String = Trim(INI.INIRead(spath, projeto, "perm_msg", "", False, False))
 
