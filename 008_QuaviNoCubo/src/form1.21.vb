@@ -484,6 +484,8 @@ Partial Public Class form1
                 ' as it was.
                 If dts.Rows.Count = 0 Then
                     MessageBox.Show(acha_idioma("Atenção, cubo sem dados!", Nothing, 0), projeto, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    wait4.Hide()
+                    wait.Close()
                     Exit Sub
                 End If
                 ' The cube is opened from an ADODB recordset, so the DataTable is converted

@@ -44,4 +44,15 @@ Public Class CriaCuboTests
         Assert.True(c.dcube1n(c).Cube.Active)
         Assert.Contains("Notebook", c.dcube1n(c).Cube.Dims("produto").GetValues(1).Cast(Of Object).Select(Function(v) CStr(v)))
     End Sub
+
+    <Fact>
+    Public Sub BuildCube_WithNoRows_SaysSoAndClosesItsWaitDialog()
+        Dim f As form1 = Nothing
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f = p.Abre())
+        INIWrite(p.layout, "bi_1", "volumes", "False")
+        INIWrite(p.layout, "bi_1", "value", "select produto, valor from vendas where valor < 0")
+        ProjetoDemo.Responde(DialogResult.OK, Sub() f.cria_cubo(0))
+        Assert.Contains(ProjetoDemo.Dialogos, Function(d) d.Contains("cubo sem dados"))
+        Assert.DoesNotContain(Application.OpenForms.OfType(Of DevExpress.Utils.WaitDialogForm)(), Function(w) w.Visible)
+    End Sub
 End Class
