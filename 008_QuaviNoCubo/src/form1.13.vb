@@ -227,11 +227,12 @@ Partial Public Class form1
 
     ''' <summary>
     ''' End stops the process at once without raising FormClosing, so the backup in
-    ''' Form1_FormClosing does not run when the user exits this way.
+    ''' Form1_FormClosing is run here first.
     ''' </summary>
     Private Sub SairToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SairToolStripMenuItem.Click
         If emcargap = True Then Exit Sub
         Try
+            Form1_FormClosing(Me, New FormClosingEventArgs(CloseReason.UserClosing, False))
             End
         Catch ex As Exception
             Close()

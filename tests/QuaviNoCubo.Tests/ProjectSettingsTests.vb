@@ -107,4 +107,33 @@ Public Class ProjectSettingsTests
             Assert.False(f.CheckBox44.Checked)
         End Using
     End Sub
+
+    ''' <summary>quavinocubo.exe's menu Sair with the backup on close (above) set: the backup is offered (No) before the program ends.</summary>
+    <Fact>
+    Public Sub Sair_WithBackupOnClose_OffersTheBackupFirst()
+        INIWrite(sPath, "demo", "backup", "True")
+        INIWrite(sPath, "topmost", "esconder", "false") ' the window shows, as for the user
+        INIWrite(sPath, "demo", "admin_atalhos", "False") ' the shortcuts window's "Não mostrar novamente"
+        Dim pasta = p.pasta.Replace("/", "\")
+        Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(ProjetoDemo.saida, "quavinocubo.exe") & """ 'desenv/demo/login=admin/password=admin/pastaprojeto=" & pasta & "/caminhocubo=" & pasta & "\BI'") With {.UseShellExecute = False}
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        ' xdotool finds the window named and clicks it, within a minute
+        Dim clica = Function(janela As String, xy As String)
+                        Using x = Diagnostics.Process.Start("xdotool", "search --sync --onlyvisible --name ^" & janela & "$ mousemove --window %1 " & xy & " click 1")
+                            If x.WaitForExit(60000) Then Return True
+                            x.Kill()
+                            Return False
+                        End Using
+                    End Function
+        Using programa = Diagnostics.Process.Start(psi)
+            Try
+                Assert.True(clica("No", "5 5"), "no trial question") ' the unregistered copy's: No
+                Assert.True(clica("MenuStrip1", "20 10"), "no main window") ' its first item, Sair
+                Assert.True(clica("No", "5 5"), "no backup question") ' Deseja fazer uma cópia...? No
+                Assert.True(programa.WaitForExit(30000))
+            Finally
+                If Not programa.HasExited Then programa.Kill()
+            End Try
+        End Using
+    End Sub
 End Class
