@@ -509,12 +509,15 @@ Public Class form_tendenciacubo
             dcube1 = CType(tabp.Controls("form_ccubex"), Form_ccubex).dcube1
             Try
                 ' Undoes a drill-down by moving the chosen dimension out of the view and resetting
-                ' the filter on label3. Then it reloads, and any failure closes the form.
+                ' the filter on each row dimension in label3. Then it reloads, and any failure
+                ' closes the form.
                 dcube1.Cube.Dims(form_campos.selecionados).MoveTo(CCubeX4.TxDimAxis.xda_outside, -1)
                 form_campos.selecionados = ""
 
                 Dim Filter As CCubeX4.IDimsFilter = dcube1.Cube.DimensionsFilter
-                Filter.FilterAll(label3, CCubeX4.TxFilterOperation.xfo_Reset)
+                For Each dimensao As String In Split(label3, ",")
+                    Filter.FilterAll(dimensao, CCubeX4.TxFilterOperation.xfo_Reset)
+                Next
                 Filter.Apply()
                 label3 = ""
 
@@ -537,27 +540,31 @@ Public Class form_tendenciacubo
                 Dim dcube1 As AxCCubeX4.AxContourCubeX
                 dcube1 = CType(tabp.Controls("form_ccubex"), Form_ccubex).dcube1
 
-                ' Drill-down moves the chosen dimension onto the vertical axis, then filters the
-                ' current row dimensions to the clicked value.
+                ' Drill-down moves the chosen dimension onto the vertical axis, then filters each
+                ' current row dimension to its part of the clicked value ("a/b" for "d1,d2").
                 dcube1.Cube.Dims(form_campos.selecionados).MoveTo(CCubeX4.TxDimAxis.xda_vertical, -1)
                 label3 = nome_linha
-                Dim valor As String = grid1.Rows(e.RowIndex).Cells(0).Value
+                Dim valores() As String = Split(grid1.Rows(e.RowIndex).Cells(0).Value, "/")
                 Try
                     With dcube1.Cube
-                        .Dims(label3).Filter(CCubeX4.TxFilterOperation.xfo_FilterAll)
+                        For k = 0 To UBound(Split(label3, ","))
+                        Dim dimensao As String = Split(label3, ",")(k)
+                        Dim valor As String = valores(k)
+                        .Dims(dimensao).Filter(CCubeX4.TxFilterOperation.xfo_FilterAll)
                         Try
                             If IsDate(valor) = True Then
                                 Dim tValor As Date
                                 tValor = CType(valor, Date)
                                 ' Taking the date part drops the time of day.
                                 tValor = tValor.Date
-                                .Dims(label3).FilterValue(tValor, False)
+                                .Dims(dimensao).FilterValue(tValor, False)
                             Else
-                                .Dims(label3).FilterValue(Trim(valor), False)
+                                .Dims(dimensao).FilterValue(Trim(valor), False)
                             End If
                         Catch ex As Exception
                             Throw
                         End Try
+                        Next
 
                         .DimensionsFilter.Apply()
                     End With
