@@ -96,10 +96,17 @@ Public Class form_analise
                 End If
                 form1.ExecutaSQLDataReader(sql, ProviderIndicadores, "", False)
 
+                ' An analysis already listed in the group (an earlier save) is not added again.
+                Dim listada As Boolean = False
+                For Each link As NavBarItemLink In form1.NavBarControl1.Groups("Análises disponiveis").ItemLinks
+                    If link.Caption = Trim(row.Cells(0).Value) Then listada = True
+                Next
+                If Not listada Then
                 Dim nnav As NavBarItem = form1.NavBarControl1.Items.Add()
                 nnav.Caption = Trim(row.Cells(0).Value)
                 nnav.Name = "analises"
                 form1.NavBarControl1.Groups("Análises disponiveis").ItemLinks.Add(nnav)
+                End If
 
             End If
 
