@@ -207,14 +207,15 @@ Public Class DynamicL2S
         Dim provider As ICodeCompiler
         provider = New Microsoft.CSharp.CSharpCodeProvider().CreateCompiler
         Dim cp As CompilerParameters = New CompilerParameters()
-        cp.ReferencedAssemblies.Add("system.dll")
-        cp.ReferencedAssemblies.Add("system.xml.dll")
-        cp.ReferencedAssemblies.Add("system.data.dll")
-        cp.ReferencedAssemblies.Add("system.windows.forms.dll")
-        cp.ReferencedAssemblies.Add("system.drawing.dll")
-        cp.ReferencedAssemblies.Add("system.core.dll")
-        cp.ReferencedAssemblies.Add("system.data.linq.dll")
-        cp.ReferencedAssemblies.Add("system.xml.linq.dll")
+        ' Named in their files' case: Mono's compiler on Linux finds no "system.dll".
+        cp.ReferencedAssemblies.Add("System.dll")
+        cp.ReferencedAssemblies.Add("System.Xml.dll")
+        cp.ReferencedAssemblies.Add("System.Data.dll")
+        cp.ReferencedAssemblies.Add("System.Windows.Forms.dll")
+        cp.ReferencedAssemblies.Add("System.Drawing.dll")
+        cp.ReferencedAssemblies.Add("System.Core.dll")
+        cp.ReferencedAssemblies.Add("System.Data.Linq.dll")
+        cp.ReferencedAssemblies.Add("System.Xml.Linq.dll")
         ' The running assembly is referenced so that the generated code can use its types.
         cp.ReferencedAssemblies.Add(System.Reflection.Assembly.GetExecutingAssembly().Location)
 

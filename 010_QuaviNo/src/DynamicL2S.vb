@@ -229,15 +229,16 @@ Public Class DynamicL2S
         compiler = CType(provider.CreateCompiler, System.CodeDom.Compiler.ICodeCompiler)
 
         'Add the references
+        ' Named in their files' case: Mono's compiler on Linux finds no "system.dll".
         CompilerParams = New System.CodeDom.Compiler.CompilerParameters
-        CompilerParams.ReferencedAssemblies.Add("system.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.xml.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.data.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.windows.forms.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.drawing.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.core.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.data.linq.dll")
-        CompilerParams.ReferencedAssemblies.Add("system.xml.linq.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Xml.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Data.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Windows.Forms.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Drawing.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Core.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Data.Linq.dll")
+        CompilerParams.ReferencedAssemblies.Add("System.Xml.Linq.dll")
 
         'This is THIS assembly
         CompilerParams.ReferencedAssemblies.Add(System.Reflection.Assembly.GetExecutingAssembly().Location)
