@@ -96,7 +96,7 @@ Partial Public Class Form5_abas
         Try
             Dim maxtabs = INIRead(ArquivoINI, projeto, "tabpages")
             Dim pag = Mid(Trim(str), 9)
-            Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+            Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "_refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_headerforecolor", "_icone", "_iconew", "_iconeh", "_ismobile", "_width", "_cfonte", "_cfonteWeb", "_cfontemobile", "_iconewmob", "_iconehmob", "_ftexto", "_itexto"}
             ' Walks upward so each slot is copied down only after the slot below it has been
             ' emptied. With 5 tabs and "Tabpages2" deleted, pag is 2 and slots 3..5 move to 2..4.
             For i As Integer = pag + 1 To maxtabs

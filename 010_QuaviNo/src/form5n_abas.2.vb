@@ -100,7 +100,7 @@ Partial Public Class form5n_abas
                 ' "tabpages" is eight characters, so Mid from position 9 yields the tab number,
                 ' e.g. "tabpages3" gives "3".
                 n = Mid(Trim(str), 9)
-                Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "__refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_icone", "_iconew", "_iconeh"}
+                Dim sufixos() As String = {"_stret", "_pinicial", "_fundo", "_fator2", "_fator3", "_filtros", "_refresh", "_back", "_pnome", "_pfinal", "_pdashboard", "_contemBI", "_alturadashb", "_rodizio", "_original", "_sicone", "_headerbackcolor", "_headerforecolor", "_icone", "_iconew", "_iconeh", "_ismobile", "_width", "_cfonte", "_cfonteWeb", "_cfontemobile", "_iconewmob", "_iconehmob", "_ftexto", "_itexto", "_invisivel", "_ababackcolor"}
                 ' Ascending order matters: each slot i-1 is overwritten only after its own values
                 ' moved down, e.g. deleting tabpages3 of 5 copies 4→3 then 5→4.
                 For i As Integer = n + 1 To t
