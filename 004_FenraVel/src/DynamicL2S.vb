@@ -84,9 +84,9 @@ Public Class DynamicL2S
             sb.Append("[global::System.Data.Linq.Mapping.ColumnAttribute(Storage = ""_")
             sb.Append(dr("ColumnName").ToString())
             sb.Append(""", DbType = """)
-            sb.Append(dr("DataType").ToString())
-            ' DbType holds the .NET type name, with " NOT NULL" appended only when AllowDBNull
-            ' is False.
+            sb.Append(dr("DataTypeName").ToString())
+            ' DbType holds the column's database type name, with " NOT NULL" appended only when
+            ' AllowDBNull is False.
             If dr("AllowDBNull").ToString() = "False" Then
                 sb.Append(" NOT NULL")
             End If

@@ -95,7 +95,7 @@ Public Class DynamicL2S
             prop.Append("[global::System.Data.Linq.Mapping.ColumnAttribute(Storage = ""_")
             prop.Append(r("ColumnName").ToString)
             prop.Append(""", DbType = """)
-            prop.Append(r("DataType").ToString)
+            prop.Append(r("DataTypeName").ToString)
             If r("AllowDBNull").ToString = "False" Then prop.Append(" NOT NULL")
             prop.Append("""")
 

@@ -128,4 +128,20 @@ Public Class TabEditorTests
         Assert.Equal("vendas", INIRead(vpath, "bi_1", "nomeinterno", ""))
         Assert.Equal("abr", INIRead(vpath, "bi_1", "cen_abrir4", ""))
     End Sub
+
+    ''' <summary>DynamicL2S: the LINQ to SQL class written for a query maps each column with its database type.</summary>
+    <Fact>
+    Public Sub DynamicL2S_MapsEachColumnWithItsDatabaseType()
+        Using c As New Devart.Data.Universal.UniConnection("Provider=SQLite;Data Source=" & Path.Combine(pasta, "l2s.db"))
+            c.Open()
+            Using k = c.CreateCommand()
+                k.CommandText = "create table vendas (id INT NOT NULL PRIMARY KEY, produto NVARCHAR(50))"
+                k.ExecuteNonQuery()
+            End Using
+            c.Close()
+            Dim classe As Type = DynamicL2S.L2SClassObject(c, "select id, produto from vendas").GetType()
+            Assert.Equal("INT NOT NULL", classe.GetProperty("id").GetCustomAttributes(False)(0).DbType)
+            Assert.Equal("NVARCHAR", classe.GetProperty("produto").GetCustomAttributes(False)(0).DbType)
+        End Using
+    End Sub
 End Class
