@@ -215,16 +215,19 @@ terminar:
                             Dim origemBI As String, nomeBI As String
                             origemBI = Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "")
                             nomeBI = Replace(linhas(il), "nomeinterno=", "")
-                            ' The line is lowercased and then its value is replaced by the new
-                            ' project name, so the layout points at the new BI folder created below.
-                            linhas(il) = Replace(LCase(linhas(il)), LCase(nomeBI), projeto)
+                            ' The line is lowercased and then its value is replaced by the cube's
+                            ' name with the old project name replaced by the new one (a cube is made
+                            ' as <project>_TabpageN), else by the new project name, so the layout
+                            ' points at the new BI folder created below.
+                            Dim novoBI As String = If(InStr(LCase(nomeBI), LCase(oldp)) > 0, Replace(LCase(nomeBI), LCase(oldp), projeto), projeto)
+                            linhas(il) = Replace(LCase(linhas(il)), LCase(nomeBI), novoBI)
                             Dim destinoBI As String = Replace(pastaprojeto + "\BI\" & linhas(il), "nomeinterno=", "")
                             Directory.CreateDirectory(destinoBI)
                             Dim arqsBI() As String, arqBI As String
                             arqsBI = Directory.GetFiles(origemBI)
                             For Each arqBI In arqsBI
                                 Try
-                                    File.Copy(arqBI, destinoBI + "\" + Path.GetFileName(arqBI).Replace(nomeBI, projeto))
+                                    File.Copy(arqBI, destinoBI + "\" + Path.GetFileName(arqBI).Replace(nomeBI, novoBI))
                                 Catch ex As Exception
 
                                 End Try

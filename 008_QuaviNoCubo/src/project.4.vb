@@ -180,14 +180,17 @@ Partial Public Class project
                                 Dim pasta1 As String = Replace(form1.caminhocubo & "\" & aut(n), "nomeinterno=", "")
                                 Dim nomeinterno As String = Replace(aut(n), "nomeinterno=", "")
                                 ' The layout line is rewritten so the chart points at a folder
-                                ' named after the new project.
-                                aut(n) = Replace(LCase(aut(n)), LCase(nomeinterno), projeto)
+                                ' named as the chart with the old project name replaced by the new
+                                ' one (a cube is made as <project>_TabpageN), else after the new
+                                ' project.
+                                Dim novoBI As String = If(InStr(LCase(nomeinterno), LCase(nome_interno_antigo)) > 0, Replace(LCase(nomeinterno), LCase(nome_interno_antigo), projeto), projeto)
+                                aut(n) = Replace(LCase(aut(n)), LCase(nomeinterno), novoBI)
 
                                 IO.Directory.CreateDirectory(Replace(form1.caminhocubo & "\" & aut(n), "nomeinterno=", ""))
 
                                 For Each filep As String In Directory.GetFiles(pasta1)
                                     Try
-                                        File.Copy(filep, filep.Replace(nomeinterno, projeto))
+                                        File.Copy(filep, filep.Replace(nomeinterno, novoBI))
                                     Catch ex As Exception
                                     End Try
                                 Next

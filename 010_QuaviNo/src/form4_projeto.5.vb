@@ -301,11 +301,14 @@ Partial Public Class form4_projeto
 
 
                                 ' bioldfolder is the old BI folder and binewpath is the new one,
-                                ' named after the new project. Its files are copied into binewpath
-                                ' with the old BI name replaced in their file names.
+                                ' named as the cube with the old project name replaced by the new
+                                ' one (a cube is made as <project>_TabpageN), else after the new
+                                ' project. Its files are copied into binewpath with the old BI name
+                                ' replaced in their file names.
                                 Dim bioldfolder = Replace(form1.pastaprojeto & "\BI\" & input(i), "nomeinterno=", "")
                                 Dim nomeBI = Replace(input(i), "nomeinterno=", "")
-                                input(i) = Replace(LCase(input(i)), LCase(nomeBI), projeto)
+                                Dim novoBI As String = If(InStr(LCase(nomeBI), LCase(anterior)) > 0, Replace(LCase(nomeBI), LCase(anterior), projeto), projeto)
+                                input(i) = Replace(LCase(input(i)), LCase(nomeBI), novoBI)
                                 Dim binewpath = form1.pastaprojeto & "\BI\" & Replace(input(i), "nomeinterno=", "")
                                 Directory.CreateDirectory(binewpath)
 
@@ -315,7 +318,7 @@ Partial Public Class form4_projeto
                                 For Each fileBI In filesBI
 
                                     Try
-                                        File.Copy(fileBI, binewpath & "\" & Path.GetFileName(fileBI).Replace(nomeBI, projeto))
+                                        File.Copy(fileBI, binewpath & "\" & Path.GetFileName(fileBI).Replace(nomeBI, novoBI))
                                     Catch ex As Exception
 
                                     End Try

@@ -205,17 +205,19 @@ Partial Public Class form4_projeton
                             Dim niname As String = Mid(sdis(i), z + 12)
                             If Trim(niname) <> "" Then
                                 ' The old BI folder is pastaprojeto\BI\<value>. The layout line is
-                                ' then rewritten in lower case so its value becomes the new
-                                ' project name, and the files are copied into a folder of that
-                                ' name.
+                                ' then rewritten in lower case so its value becomes the cube's
+                                ' name with the old project name replaced by the new one (a cube
+                                ' is made as <project>_TabpageN), else the new project name, and
+                                ' the files are copied into a folder of that name.
                                 Dim bioldfolder As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
                                 Dim nomeBI As String = Replace(sdis(i), "nomeinterno=", "")
-                                sdis(i) = Replace(LCase(sdis(i)), LCase(nomeBI), projeto)
+                                Dim novoBI As String = If(InStr(LCase(nomeBI), LCase(projetoantigo)) > 0, Replace(LCase(nomeBI), LCase(projetoantigo), projeto), projeto)
+                                sdis(i) = Replace(LCase(sdis(i)), LCase(nomeBI), novoBI)
                                 Dim binewpath As String = Replace(pastaprojeto & "\BI\" & sdis(i), "nomeinterno=", "")
                                 Directory.CreateDirectory(binewpath)
                                 For Each configFile1 In Directory.GetFiles(bioldfolder)
                                     Try
-                                        File.Copy(configFile1, binewpath & "\" & Path.GetFileName(configFile1).Replace(nomeBI, projeto))
+                                        File.Copy(configFile1, binewpath & "\" & Path.GetFileName(configFile1).Replace(nomeBI, novoBI))
                                     Catch ex As Exception
                                     End Try
                                 Next

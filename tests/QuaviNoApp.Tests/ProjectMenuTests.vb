@@ -189,6 +189,26 @@ Public Class ProjectMenuTests
         Assert.Single(Directory.GetFiles(Path.Combine(caixa, "new")))
     End Sub
 
+    ''' <summary>form4_projeton's Salvar como of a project with a cube on each of two tabs, named as the palette names them.</summary>
+    <Fact>
+    Public Sub ProjetoN_SaveAs_GivesEachTabsCubeItsOwnFolder()
+        Directory.Move(Path.Combine(pasta, "demo", "ini", "Tabpage1"), Path.Combine(pasta, "demo", "ini", "TabPage1"))
+        INIWrite(sPath, "demo", "tabpages", "2")
+        For Each t In {"1", "2"}
+            File.WriteAllLines(Path.Combine(Directory.CreateDirectory(Path.Combine(pasta, "demo", "ini", "TabPage" & t)).FullName, "layout.ini"), {"[bi_1]", "nomeinterno=demo_Tabpage" & t})
+            File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(pasta, "BI", "demo_Tabpage" & t)).FullName, "dimension.txt"), "cubo " & t)
+        Next
+        Dim novo = "t41" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using p As New form4_projeton
+            p.Show()
+            Responde(Sub() p.SalvarComoToolStripMenuItem1.PerformClick(), Nothing, novo, "Vendas Dois")
+        End Using
+        For Each t In {"1", "2"}
+            Dim cubo = INIRead(Path.Combine(pasta, novo, "ini", "TabPage" & t, "layout.ini"), "bi_1", "nomeinterno", "")
+            Assert.Equal("cubo " & t, File.ReadAllText(Path.Combine(pasta, "BI", cubo, "dimension.txt")))
+        Next
+    End Sub
+
     <Fact>
     Public Sub SwitchProject_ListsTheProjectsAndAsksToReopenTheChosenOne()
         File.WriteAllLines(Path.Combine(pasta, "Configs", "config_vendas2.ini"), {"[vendas2]", "caption=Vendas Dois", "tabpages=1", "tabpages1=Vendas"})
