@@ -421,7 +421,8 @@ Public Class form_usernew
                     If (Tag = "primm" Or Tag = "primeiro") Then
                         upd = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "'"
                     Else
-                        upd = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "', potimizacao='" & IIf(CheckBox8.Checked, "S", "N") & "', lerbase='" & IIf(CheckBox1.Checked, "S", "N") & "', exportar='" & IIf(CheckBox10.Checked, "S", "N") & "', somenteorca='" & IIf(CheckBox5.Checked, "S", "N") & "', cadusuarios='" & IIf(CheckBox15.Checked, "S", "N") & "'"
+                        ' cadusuarios (may register users: 018's Perfil Gerente) has no control here: it keeps its value
+                        upd = "Update " & sqlu & " set senha='" & sqltexto(cifrar(Trim(Text1.Text))) & "', usuario='" & sqltexto(cifrar(text2.Text)) & "', potimizacao='" & IIf(CheckBox8.Checked, "S", "N") & "', lerbase='" & IIf(CheckBox1.Checked, "S", "N") & "', exportar='" & IIf(CheckBox10.Checked, "S", "N") & "', somenteorca='" & IIf(CheckBox5.Checked, "S", "N") & "', cadusuarios=cadusuarios"
 
                     End If
                     upd = upd & " where usuario='" & sqltexto(Trim(cifrar(text2.Text))) & "' or usuario='" & sqltexto(text2.Text) & "'"

@@ -434,12 +434,12 @@ Public Class fusuarios
                     If Me.Tag = "primm" Or Me.Tag = "primeiro" Then
                         upd = "Update " & sqlu & " set senha='" & sqlvalor(cifrar(Trim(Text1.Text))) & "', usuario='" & sqlvalor(cifrar(text2.Text)) & "'"
                     Else
+                        ' cadusuarios (may register users: 018's Perfil Gerente) has no control here: it keeps its value
                         upd = "Update " & sqlu & " set senha='" & sqlvalor(cifrar(Trim(Text1.Text))) & "', usuario='" & sqlvalor(cifrar(text2.Text)) & "', potimizacao='" &
                            IIf(CheckBox8.Checked = True, "S", "N") & "', lerbase='" &
                             IIf(CheckBox1.Checked = True, "S", "N") & "', exportar='" &
                              IIf(CheckBox10.Checked = True, "S", "N") & "', variavel='" & sqlvalor(tabn) & "', somenteorca='" &
-                              IIf(CheckBox5.Checked = True, "S", "N") & "', cadusuarios='" &
-                            IIf(CheckBox15.Checked = True, "S", "N") & "'"
+                              IIf(CheckBox5.Checked = True, "S", "N") & "', cadusuarios=cadusuarios"
                     End If
 
                     upd = upd & " where usuario='" & sqlvalor(Trim(cifrar(text2.Text))) & "' or usuario='" & sqlvalor(text2.Text) & "'"

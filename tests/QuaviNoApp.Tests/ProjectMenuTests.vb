@@ -344,6 +344,37 @@ Public Class ProjectMenuTests
         End Try
     End Sub
 
+    ''' <summary>An existing user saved again with Exportações para XLS keeps the user-registration right (cadusuarios), which the form has no control for.</summary>
+    <Fact>
+    Public Sub Users_SavingAgainWithXlsExportKeepsTheRegistrationRight()
+        Dim u1 = "t43" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim cad As Object = Nothing
+        Responde(Sub() Principal().UsuáriosToolStripMenuItem1.PerformClick(),
+                 Function(d)
+                     Dim u = TryCast(d, fusuarios)
+                     If u Is Nothing Then Return Nothing
+                     Return Sub()
+                                u.NovoToolStripMenuItem.PerformClick()
+                                u.text2.Text = u1
+                                u.Text1.Text = "senha"
+                                u.List6.SetSelected(0, True)
+                                u.SalvarToolStripMenuItem1.PerformClick()
+                                u.text2.Text = u1
+                                u.CheckBox15.Checked = True ' Exportações para XLS
+                                u.SalvarToolStripMenuItem1.PerformClick()
+                                u.Close()
+                            End Sub
+                 End Function)
+        Using c As New Odbc.OdbcConnection("Driver={MariaDB Unicode};Server=127.0.0.1;Port=3306;Database=demo;Uid=demo;Pwd=demo;"), le As New Odbc.OdbcCommand("select cadusuarios from UserFenraVel where usuario = ?", c), apaga As New Odbc.OdbcCommand("delete from UserFenraVel where usuario = ?", c)
+            c.Open()
+            le.Parameters.AddWithValue("a", cifrar(u1))
+            apaga.Parameters.AddWithValue("a", cifrar(u1))
+            cad = le.ExecuteScalar()
+            Assert.Equal(1, apaga.ExecuteNonQuery())
+        End Using
+        Assert.IsType(Of DBNull)(cad) ' as the Insert left it
+    End Sub
+
     <Fact>
     Public Sub QueryBuilder_BuildsAndRunsAQueryOnTheDemoDatabase()
         Dim linhas = -1
