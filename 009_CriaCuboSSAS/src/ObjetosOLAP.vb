@@ -798,7 +798,7 @@ Public Class ObjetosOLAP
             If Microsoft.VisualBasic.Command() <> "" Then
                 FrmPrincipal.grava_log("--- gravando tabela.", "")
             End If
-            ' A failed copy is only reported here, and the method still returns Fatos.
+            ' A failed copy is reported here and then fails the method as any other error does.
             Try
                 bkpCopy.WriteToServer(Dt)
             Catch ex As Exception
@@ -807,6 +807,7 @@ Public Class ObjetosOLAP
                 Else
                     MsgBox(ex.Message)
                 End If
+                Throw
             End Try
 
             'Fecha a conexão destino

@@ -545,8 +545,8 @@ Public Class ObjetosOLAP
             bulk.BulkCopyTimeout = 0
             bulk.DestinationTableName = "MelleTec_Fatos"
             Try
-                ' A failed bulk copy is only reported; the method still returns "Fatos", and the
-                ' following steps work on whatever rows reached the table.
+                ' A failed bulk copy is reported here and then fails the method as any other
+                ' error does.
                 bulk.WriteToServer(Dt)
             Catch ex As Exception
                 If Command() <> "" Then
@@ -554,6 +554,7 @@ Public Class ObjetosOLAP
                 Else
                     MsgBox(ex.Message)
                 End If
+                Throw
             End Try
             Return "Fatos"
         Catch ex As Exception
