@@ -102,10 +102,10 @@ Public Class form_analise
                     If link.Caption = Trim(row.Cells(0).Value) Then listada = True
                 Next
                 If Not listada Then
-                Dim nnav As NavBarItem = form1.NavBarControl1.Items.Add()
-                nnav.Caption = Trim(row.Cells(0).Value)
-                nnav.Name = "analises"
-                form1.NavBarControl1.Groups("Análises disponiveis").ItemLinks.Add(nnav)
+                    Dim nnav As NavBarItem = form1.NavBarControl1.Items.Add()
+                    nnav.Caption = Trim(row.Cells(0).Value)
+                    nnav.Name = "analises"
+                    form1.NavBarControl1.Groups("Análises disponiveis").ItemLinks.Add(nnav)
                 End If
 
             End If

@@ -548,22 +548,22 @@ Public Class form_tendenciacubo
                 Try
                     With dcube1.Cube
                         For k = 0 To UBound(Split(label3, ","))
-                        Dim dimensao As String = Split(label3, ",")(k)
-                        Dim valor As String = valores(k)
-                        .Dims(dimensao).Filter(CCubeX4.TxFilterOperation.xfo_FilterAll)
-                        Try
-                            If IsDate(valor) = True Then
-                                Dim tValor As Date
-                                tValor = CType(valor, Date)
-                                ' Taking the date part drops the time of day.
-                                tValor = tValor.Date
-                                .Dims(dimensao).FilterValue(tValor, False)
-                            Else
-                                .Dims(dimensao).FilterValue(Trim(valor), False)
-                            End If
-                        Catch ex As Exception
-                            Throw
-                        End Try
+                            Dim dimensao As String = Split(label3, ",")(k)
+                            Dim valor As String = valores(k)
+                            .Dims(dimensao).Filter(CCubeX4.TxFilterOperation.xfo_FilterAll)
+                            Try
+                                If IsDate(valor) = True Then
+                                    Dim tValor As Date
+                                    tValor = CType(valor, Date)
+                                    ' Taking the date part drops the time of day.
+                                    tValor = tValor.Date
+                                    .Dims(dimensao).FilterValue(tValor, False)
+                                Else
+                                    .Dims(dimensao).FilterValue(Trim(valor), False)
+                                End If
+                            Catch ex As Exception
+                                Throw
+                            End Try
                         Next
 
                         .DimensionsFilter.Apply()
