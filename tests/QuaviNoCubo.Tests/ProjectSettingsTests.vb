@@ -117,17 +117,21 @@ Public Class ProjectSettingsTests
         Dim pasta = p.pasta.Replace("/", "\")
         Dim psi As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(ProjetoDemo.saida, "quavinocubo.exe") & """ 'desenv/demo/login=admin/password=admin/pastaprojeto=" & pasta & "/caminhocubo=" & pasta & "\BI'") With {.UseShellExecute = False}
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
-        ' xdotool finds the window named and clicks it, within a minute
+        ' xdotool finds the program's window named (not this runner's) and clicks it, within a minute,
+        ' after a second's hover (Sair acts only once hovered: a tab's load sets emcargap, the hover clears it)
+        Dim programa As Diagnostics.Process = Nothing
         Dim clica = Function(janela As String, xy As String)
-                        Using x = Diagnostics.Process.Start("xdotool", "search --sync --onlyvisible --name ^" & janela & "$ mousemove --window %1 " & xy & " click 1")
+                        Using x = Diagnostics.Process.Start("xdotool", "search --sync --onlyvisible --pid " & programa.Id & " --name ^" & janela & "$ mousemove --window %1 " & xy & " sleep 1 click 1")
                             If x.WaitForExit(60000) Then Return True
                             x.Kill()
                             Return False
                         End Using
                     End Function
-        Using programa = Diagnostics.Process.Start(psi)
+        programa = Diagnostics.Process.Start(psi)
+        Using programa
             Try
                 Assert.True(clica("No", "5 5"), "no trial question") ' the unregistered copy's: No
+                Threading.Thread.Sleep(5000) ' the first tab loads
                 Assert.True(clica("MenuStrip1", "20 10"), "no main window") ' its first item, Sair
                 Assert.True(clica("No", "5 5"), "no backup question") ' Deseja fazer uma cópia...? No
                 Assert.True(programa.WaitForExit(30000))
