@@ -545,10 +545,11 @@ Public Class form_tendenciacubo
                 dcube1.Cube.Dims(form_campos.selecionados).MoveTo(CCubeX4.TxDimAxis.xda_vertical, -1)
                 label3 = nome_linha
                 Dim valores() As String = Split(grid1.Rows(e.RowIndex).Cells(0).Value, "/")
+                Dim dimensoes() As String = Split(label3, ",")
                 Try
                     With dcube1.Cube
-                        For k = 0 To UBound(Split(label3, ","))
-                            Dim dimensao As String = Split(label3, ",")(k)
+                        For k = 0 To UBound(dimensoes)
+                            Dim dimensao As String = dimensoes(k)
                             Dim valor As String = valores(k)
                             .Dims(dimensao).Filter(CCubeX4.TxFilterOperation.xfo_FilterAll)
                             Try
